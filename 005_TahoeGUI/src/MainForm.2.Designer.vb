@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsbPowerStateTransition As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmCurrentBalance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPwmEmulator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmForceI2cPMBusOk As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEnableTelemetryUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmScanAddress As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbConfigComparator As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmUse8BitAddress As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssUSB As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents tssHardware As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents tss8BitAddress As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents tssI2cSpeed As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tssLicenseDay As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tssMessage As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tssOnline As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsmDeleteDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsDevice As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmLoadDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsGroup As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmsAddDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmTahoeA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmXDPE10250 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmXDPE10251 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmXDPE10280 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmXDPE10281 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmManhattanSVID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem38 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem39 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem40 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem41 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem42 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsBoard As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmAddGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsDeleteGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLoadSystemFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveSystemFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmReadDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmWriteDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmReadAllDevices As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmWriteAllDevices As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSvidEmulator As System.Windows.Forms.ToolStripMenuItem
+End Class

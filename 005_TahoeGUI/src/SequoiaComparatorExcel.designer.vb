@@ -1,0 +1,165 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class SequoiaComparatorExcel
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnOK = New System.Windows.Forms.Button()
+        Me.txtConfigPath2 = New System.Windows.Forms.TextBox()
+        Me.txtConfigPath1 = New System.Windows.Forms.TextBox()
+        Me.btnReadRegisters2 = New System.Windows.Forms.Button()
+        Me.btnReadRegisters1 = New System.Windows.Forms.Button()
+        Me.btnLoadConfig2 = New System.Windows.Forms.Button()
+        Me.btnLoadConfig1 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(3, 108)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(678, 16)
+        Me.Label1.TabIndex = 905
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnCancel
+        '
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancel.Location = New System.Drawing.Point(371, 140)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(72, 24)
+        Me.btnCancel.TabIndex = 904
+        Me.btnCancel.Text = "Cancel"
+        '
+        'btnOK
+        '
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOK.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnOK.Location = New System.Drawing.Point(241, 140)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(72, 24)
+        Me.btnOK.TabIndex = 903
+        Me.btnOK.Text = "OK"
+        '
+        'txtConfigPath2
+        '
+        Me.txtConfigPath2.BackColor = System.Drawing.SystemColors.Window
+        Me.txtConfigPath2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtConfigPath2.Font = New System.Drawing.Font("Lucida Sans", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtConfigPath2.Location = New System.Drawing.Point(144, 67)
+        Me.txtConfigPath2.Name = "txtConfigPath2"
+        Me.txtConfigPath2.ReadOnly = True
+        Me.txtConfigPath2.Size = New System.Drawing.Size(536, 23)
+        Me.txtConfigPath2.TabIndex = 902
+        '
+        'txtConfigPath1
+        '
+        Me.txtConfigPath1.BackColor = System.Drawing.SystemColors.Window
+        Me.txtConfigPath1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtConfigPath1.Font = New System.Drawing.Font("Lucida Sans", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtConfigPath1.Location = New System.Drawing.Point(144, 23)
+        Me.txtConfigPath1.Name = "txtConfigPath1"
+        Me.txtConfigPath1.ReadOnly = True
+        Me.txtConfigPath1.Size = New System.Drawing.Size(536, 23)
+        Me.txtConfigPath1.TabIndex = 901
+        '
+        'btnReadRegisters2
+        '
+        Me.btnReadRegisters2.BackColor = System.Drawing.Color.White
+        Me.btnReadRegisters2.Font = New System.Drawing.Font("Lucida Sans", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnReadRegisters2.Location = New System.Drawing.Point(102, 134)
+        Me.btnReadRegisters2.Name = "btnReadRegisters2"
+        Me.btnReadRegisters2.Size = New System.Drawing.Size(46, 36)
+        Me.btnReadRegisters2.TabIndex = 900
+        Me.btnReadRegisters2.Text = "Read from Device"
+        Me.btnReadRegisters2.UseVisualStyleBackColor = False
+        Me.btnReadRegisters2.Visible = False
+        '
+        'btnReadRegisters1
+        '
+        Me.btnReadRegisters1.BackColor = System.Drawing.Color.White
+        Me.btnReadRegisters1.Font = New System.Drawing.Font("Lucida Sans", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnReadRegisters1.Location = New System.Drawing.Point(36, 134)
+        Me.btnReadRegisters1.Name = "btnReadRegisters1"
+        Me.btnReadRegisters1.Size = New System.Drawing.Size(46, 36)
+        Me.btnReadRegisters1.TabIndex = 899
+        Me.btnReadRegisters1.Text = "Read from Device"
+        Me.btnReadRegisters1.UseVisualStyleBackColor = False
+        Me.btnReadRegisters1.Visible = False
+        '
+        'btnLoadConfig2
+        '
+        Me.btnLoadConfig2.BackColor = System.Drawing.Color.White
+        Me.btnLoadConfig2.Font = New System.Drawing.Font("Lucida Sans", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnLoadConfig2.Location = New System.Drawing.Point(10, 59)
+        Me.btnLoadConfig2.Name = "btnLoadConfig2"
+        Me.btnLoadConfig2.Size = New System.Drawing.Size(128, 36)
+        Me.btnLoadConfig2.TabIndex = 898
+        Me.btnLoadConfig2.Text = "Load Config File 2"
+        Me.btnLoadConfig2.UseVisualStyleBackColor = False
+        '
+        'btnLoadConfig1
+        '
+        Me.btnLoadConfig1.BackColor = System.Drawing.Color.White
+        Me.btnLoadConfig1.Font = New System.Drawing.Font("Lucida Sans", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnLoadConfig1.Location = New System.Drawing.Point(10, 15)
+        Me.btnLoadConfig1.Name = "btnLoadConfig1"
+        Me.btnLoadConfig1.Size = New System.Drawing.Size(128, 36)
+        Me.btnLoadConfig1.TabIndex = 897
+        Me.btnLoadConfig1.Text = "Load Config File 1"
+        Me.btnLoadConfig1.UseVisualStyleBackColor = False
+        '
+        'SequoiaComparatorExcel
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(685, 179)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.txtConfigPath2)
+        Me.Controls.Add(Me.txtConfigPath1)
+        Me.Controls.Add(Me.btnReadRegisters2)
+        Me.Controls.Add(Me.btnReadRegisters1)
+        Me.Controls.Add(Me.btnLoadConfig2)
+        Me.Controls.Add(Me.btnLoadConfig1)
+        Me.Name = "SequoiaComparatorExcel"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Sequoia Comparator"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As Label
+    Friend WithEvents btnCancel As Button
+    Friend WithEvents btnOK As Button
+    Friend WithEvents txtConfigPath2 As TextBox
+    Friend WithEvents txtConfigPath1 As TextBox
+    Friend WithEvents btnReadRegisters2 As Button
+    Friend WithEvents btnReadRegisters1 As Button
+    Friend WithEvents btnLoadConfig2 As Button
+    Friend WithEvents btnLoadConfig1 As Button
+End Class

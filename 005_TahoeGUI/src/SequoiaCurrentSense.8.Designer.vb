@@ -1,0 +1,57 @@
+Partial Class SequoiaCurrentSense
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtLoopBtLDCR As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopBtMismatchUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBDCReff As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBLeff As System.Windows.Forms.TextBox
+    Friend WithEvents chkLoopBUseRc As System.Windows.Forms.CheckBox
+    Friend WithEvents lblLoopBDCReffUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBRcUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBRb As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBLeff As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBMismatch As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBLeffUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBRc As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBRbUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ExistingCharacteristics As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBtLDCR As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBCb As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBRb As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBtNetworkUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBtLDCRUnit As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBCb As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBCbUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBtNetwork As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAtMismatch As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBtMismatch As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAVoutIoffsetAdjust As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAVoutGainAdjust As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBVoutIoffsetAdjust As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBVoutGainAdjust As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents grpLoopACal As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAIOffset1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh1Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAIoffsetUnit8 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAIoffsetUnit1 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAIOffset3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit6 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAIoffsetUnit3 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset6 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAIOffset5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit4 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAIoffsetUnit7 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit5 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit2 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset2 As System.Windows.Forms.NumericUpDown
+End Class

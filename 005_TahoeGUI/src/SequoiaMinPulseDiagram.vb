@@ -1,0 +1,6 @@
+''' <summary>
+''' All layout, the zoomed picture and centring come from InitializeComponent.
+''' </summary>
+Public Class SequoiaMinPulseDiagram
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class SequoiaMultiFunction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents grpBVRREADY As System.Windows.Forms.GroupBox
+    Friend WithEvents cboBvrReadyDrive As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cboBvrReadyPolarity As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboBvrReadyFunction As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAMaxDutyCycle As System.Windows.Forms.Label
+    Friend WithEvents grpBVREN As System.Windows.Forms.GroupBox
+    Friend WithEvents cboBvrEnDrive As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBvrEnPolarity As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBvrEnFunction As System.Windows.Forms.ComboBox
+    Friend WithEvents grpBVREN_Selection As System.Windows.Forms.GroupBox
+    Friend WithEvents cboVrEnSelectionLoopB As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cboVrEnSelectionLoopA As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents grpLPMOutputSelection As System.Windows.Forms.GroupBox
+    Friend WithEvents chkLPMLoopB As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLPMLoopA As System.Windows.Forms.CheckBox
+    Friend WithEvents grpFAULT1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboFault1Drive As System.Windows.Forms.ComboBox
+    Friend WithEvents cboFault1Polarity As System.Windows.Forms.ComboBox
+    Friend WithEvents cboFault1Function As System.Windows.Forms.ComboBox
+    Friend WithEvents grpFAULT2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboFault2Drive As System.Windows.Forms.ComboBox
+    Friend WithEvents cboFault2Polarity As System.Windows.Forms.ComboBox
+    Friend WithEvents cboFault2Function As System.Windows.Forms.ComboBox
+    Friend WithEvents grpIMON As System.Windows.Forms.GroupBox
+    Friend WithEvents cboIMONDrive As System.Windows.Forms.ComboBox
+    Friend WithEvents cboIMONPolarity As System.Windows.Forms.ComboBox
+    Friend WithEvents cboIMONFunction As System.Windows.Forms.ComboBox
+    Friend WithEvents grpPINALERT As System.Windows.Forms.GroupBox
+    Friend WithEvents cboPinAlertDrive As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPinAlertPolarity As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPinAlertFunction As System.Windows.Forms.ComboBox
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents tabPinSetting As System.Windows.Forms.TabPage
+    Friend WithEvents tabFaultSetting As System.Windows.Forms.TabPage
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+End Class

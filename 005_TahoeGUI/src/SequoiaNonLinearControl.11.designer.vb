@@ -1,0 +1,57 @@
+Partial Class SequoiaNonLinearControl
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudLoopBAtrKpDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBAtrlKiDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox35 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox36 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBATRH2OnTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBATRH2OffTime As System.Windows.Forms.ComboBox
+    Friend WithEvents nudLoopBATRH2Threshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrh2Control As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox37 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBATRH1Threshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrh1Control As System.Windows.Forms.ComboBox
+    Friend WithEvents tbcLoopBFatr As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox38 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox39 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopBFatrKfp2SteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBFatrKfp1SteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBFatrKdSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBFatrKpSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents cboLoopBFatrPhaseCount As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox40 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopBFatrKfp2Actual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBFatrKfp1Actual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBFatrKdActual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBFatrKpActual As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox41 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBFatrKfp2Delta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBFatrKfp1Delta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBFatrKdDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBFatrKpDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBFatrAdjustPid As System.Windows.Forms.ComboBox
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox42 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBFatrDisabledAtrh As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBFatrDisabledAtrl As System.Windows.Forms.ComboBox
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBFatrDisabledAutoPhasing As System.Windows.Forms.ComboBox
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox43 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBFatrIbalKp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+End Class

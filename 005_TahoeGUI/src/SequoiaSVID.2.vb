@@ -1,0 +1,4 @@
+Partial Public Class SequoiaSVID
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls and layout are declared in the designer partial of this class.
+''' </summary>
+Public Class SequoiaStatusForm
+
+End Class

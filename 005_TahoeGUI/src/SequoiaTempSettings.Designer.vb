@@ -1,0 +1,682 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class SequoiaTempSettings
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SequoiaTempSettings))
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.nudLoopBOtpShutdown = New System.Windows.Forms.NumericUpDown()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.nudLoopAOtpShutdown = New System.Windows.Forms.NumericUpDown()
+        Me.cboShutdownResponse = New System.Windows.Forms.ComboBox()
+        Me.lblLoopBFsw = New System.Windows.Forms.Label()
+        Me.cboLoopBTempSource = New System.Windows.Forms.ComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.cboLoopATempSource = New System.Windows.Forms.ComboBox()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.btnWrite = New System.Windows.Forms.Button()
+        Me.tmrErrorProvider = New System.Windows.Forms.Timer(Me.components)
+        Me.WarningProvider = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.errWriteButton = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.nudLoopBVRHOT = New System.Windows.Forms.NumericUpDown()
+        Me.nudLoopAVRHOT = New System.Windows.Forms.NumericUpDown()
+        Me.grpLoopA = New System.Windows.Forms.GroupBox()
+        Me.PanelcboLoopATempSource = New System.Windows.Forms.Panel()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.grpLoopB = New System.Windows.Forms.GroupBox()
+        Me.PanelcboLoopBTempSource = New System.Windows.Forms.Panel()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.btnRefresh = New System.Windows.Forms.Button()
+        Me.btnThermalNTC = New System.Windows.Forms.Button()
+        Me.lblLoopBPS1State = New System.Windows.Forms.Label()
+        Me.nudTsen2Offset = New System.Windows.Forms.NumericUpDown()
+        Me.lblLoopBPS0State = New System.Windows.Forms.Label()
+        Me.nudTsen1Offset = New System.Windows.Forms.NumericUpDown()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.PanelcboTsen1Method = New System.Windows.Forms.Panel()
+        Me.cboTsen1Method = New System.Windows.Forms.ComboBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.PanelcboTsen2Method = New System.Windows.Forms.Panel()
+        Me.cboTsen2Method = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.PanelcboShutdownResponse = New System.Windows.Forms.Panel()
+        Me.btnHelp = New System.Windows.Forms.Button()
+        CType(Me.nudLoopBOtpShutdown, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudLoopAOtpShutdown, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.WarningProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.errWriteButton, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudLoopBVRHOT, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudLoopAVRHOT, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpLoopA.SuspendLayout()
+        Me.PanelcboLoopATempSource.SuspendLayout()
+        Me.grpLoopB.SuspendLayout()
+        Me.PanelcboLoopBTempSource.SuspendLayout()
+        CType(Me.nudTsen2Offset, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudTsen1Offset, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        Me.PanelcboTsen1Method.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.PanelcboTsen2Method.SuspendLayout()
+        Me.PanelcboShutdownResponse.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.Color.Black
+        Me.Label8.Location = New System.Drawing.Point(227, 107)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(20, 15)
+        Me.Label8.TabIndex = 26
+        Me.Label8.Text = "°C"
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.ForeColor = System.Drawing.Color.Black
+        Me.Label11.Location = New System.Drawing.Point(55, 108)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(104, 15)
+        Me.Label11.TabIndex = 23
+        Me.Label11.Text = "VR_HOT - Loop B"
+        '
+        'nudLoopBOtpShutdown
+        '
+        Me.nudLoopBOtpShutdown.BackColor = System.Drawing.SystemColors.Window
+        Me.nudLoopBOtpShutdown.Location = New System.Drawing.Point(164, 77)
+        Me.nudLoopBOtpShutdown.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
+        Me.nudLoopBOtpShutdown.Name = "nudLoopBOtpShutdown"
+        Me.nudLoopBOtpShutdown.Size = New System.Drawing.Size(61, 22)
+        Me.nudLoopBOtpShutdown.TabIndex = 2
+        Me.nudLoopBOtpShutdown.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudLoopBOtpShutdown.Value = New Decimal(New Integer() {135, 0, 0, 0})
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.Color.Black
+        Me.Label7.Location = New System.Drawing.Point(69, 81)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(89, 15)
+        Me.Label7.TabIndex = 21
+        Me.Label7.Text = "OTP Shutdown"
+        '
+        'nudLoopAOtpShutdown
+        '
+        Me.nudLoopAOtpShutdown.BackColor = System.Drawing.SystemColors.Window
+        Me.nudLoopAOtpShutdown.Location = New System.Drawing.Point(160, 77)
+        Me.nudLoopAOtpShutdown.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
+        Me.nudLoopAOtpShutdown.Name = "nudLoopAOtpShutdown"
+        Me.nudLoopAOtpShutdown.Size = New System.Drawing.Size(61, 22)
+        Me.nudLoopAOtpShutdown.TabIndex = 2
+        Me.nudLoopAOtpShutdown.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudLoopAOtpShutdown.Value = New Decimal(New Integer() {135, 0, 0, 0})
+        '
+        'cboShutdownResponse
+        '
+        Me.cboShutdownResponse.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboShutdownResponse.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboShutdownResponse.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cboShutdownResponse.FormattingEnabled = True
+        Me.cboShutdownResponse.Items.AddRange(New Object() {"Ignore", "Hiccup", "Latch"})
+        Me.cboShutdownResponse.Location = New System.Drawing.Point(0, 0)
+        Me.cboShutdownResponse.Name = "cboShutdownResponse"
+        Me.cboShutdownResponse.Size = New System.Drawing.Size(104, 23)
+        Me.cboShutdownResponse.TabIndex = 0
+        '
+        'lblLoopBFsw
+        '
+        Me.lblLoopBFsw.AutoSize = True
+        Me.lblLoopBFsw.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLoopBFsw.ForeColor = System.Drawing.Color.Black
+        Me.lblLoopBFsw.Location = New System.Drawing.Point(49, 16)
+        Me.lblLoopBFsw.Name = "lblLoopBFsw"
+        Me.lblLoopBFsw.Size = New System.Drawing.Size(116, 15)
+        Me.lblLoopBFsw.TabIndex = 17
+        Me.lblLoopBFsw.Text = "Shutdown response"
+        '
+        'cboLoopBTempSource
+        '
+        Me.cboLoopBTempSource.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboLoopBTempSource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboLoopBTempSource.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cboLoopBTempSource.FormattingEnabled = True
+        Me.cboLoopBTempSource.Items.AddRange(New Object() {"TSEN1", "TSEN2"})
+        Me.cboLoopBTempSource.Location = New System.Drawing.Point(0, 0)
+        Me.cboLoopBTempSource.Name = "cboLoopBTempSource"
+        Me.cboLoopBTempSource.Size = New System.Drawing.Size(196, 23)
+        Me.cboLoopBTempSource.TabIndex = 0
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.Black
+        Me.Label1.Location = New System.Drawing.Point(39, 27)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(81, 15)
+        Me.Label1.TabIndex = 17
+        Me.Label1.Text = "Temp Source"
+        '
+        'cboLoopATempSource
+        '
+        Me.cboLoopATempSource.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboLoopATempSource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboLoopATempSource.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cboLoopATempSource.FormattingEnabled = True
+        Me.cboLoopATempSource.Items.AddRange(New Object() {"TSEN1", "TSEN2"})
+        Me.cboLoopATempSource.Location = New System.Drawing.Point(0, 0)
+        Me.cboLoopATempSource.Name = "cboLoopATempSource"
+        Me.cboLoopATempSource.Size = New System.Drawing.Size(206, 23)
+        Me.cboLoopATempSource.TabIndex = 0
+        '
+        'btnClose
+        '
+        Me.btnClose.Location = New System.Drawing.Point(349, 308)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(75, 27)
+        Me.btnClose.TabIndex = 4
+        Me.btnClose.Text = "Close"
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'btnWrite
+        '
+        Me.btnWrite.Enabled = False
+        Me.btnWrite.Location = New System.Drawing.Point(45, 308)
+        Me.btnWrite.Name = "btnWrite"
+        Me.btnWrite.Size = New System.Drawing.Size(120, 27)
+        Me.btnWrite.TabIndex = 3
+        Me.btnWrite.Text = "Write to device"
+        Me.btnWrite.UseVisualStyleBackColor = True
+        '
+        'WarningProvider
+        '
+        Me.WarningProvider.BlinkStyle = System.Windows.Forms.ErrorBlinkStyle.NeverBlink
+        Me.WarningProvider.ContainerControl = Me
+        Me.WarningProvider.Icon = CType(resources.GetObject("WarningProvider.Icon"), System.Drawing.Icon)
+        '
+        'ErrorProvider1
+        '
+        Me.ErrorProvider1.BlinkStyle = System.Windows.Forms.ErrorBlinkStyle.NeverBlink
+        Me.ErrorProvider1.ContainerControl = Me
+        Me.ErrorProvider1.Icon = CType(resources.GetObject("ErrorProvider1.Icon"), System.Drawing.Icon)
+        '
+        'errWriteButton
+        '
+        Me.errWriteButton.BlinkStyle = System.Windows.Forms.ErrorBlinkStyle.NeverBlink
+        Me.errWriteButton.ContainerControl = Me
+        Me.errWriteButton.Icon = CType(resources.GetObject("errWriteButton.Icon"), System.Drawing.Icon)
+        '
+        'nudLoopBVRHOT
+        '
+        Me.nudLoopBVRHOT.BackColor = System.Drawing.SystemColors.Window
+        Me.nudLoopBVRHOT.Location = New System.Drawing.Point(164, 105)
+        Me.nudLoopBVRHOT.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
+        Me.nudLoopBVRHOT.Name = "nudLoopBVRHOT"
+        Me.nudLoopBVRHOT.Size = New System.Drawing.Size(61, 22)
+        Me.nudLoopBVRHOT.TabIndex = 3
+        Me.nudLoopBVRHOT.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudLoopBVRHOT.Value = New Decimal(New Integer() {135, 0, 0, 0})
+        '
+        'nudLoopAVRHOT
+        '
+        Me.nudLoopAVRHOT.BackColor = System.Drawing.SystemColors.Window
+        Me.nudLoopAVRHOT.Location = New System.Drawing.Point(160, 105)
+        Me.nudLoopAVRHOT.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
+        Me.nudLoopAVRHOT.Name = "nudLoopAVRHOT"
+        Me.nudLoopAVRHOT.Size = New System.Drawing.Size(61, 22)
+        Me.nudLoopAVRHOT.TabIndex = 3
+        Me.nudLoopAVRHOT.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudLoopAVRHOT.Value = New Decimal(New Integer() {135, 0, 0, 0})
+        '
+        'grpLoopA
+        '
+        Me.grpLoopA.Controls.Add(Me.PanelcboLoopATempSource)
+        Me.grpLoopA.Controls.Add(Me.Label4)
+        Me.grpLoopA.Controls.Add(Me.Label9)
+        Me.grpLoopA.Controls.Add(Me.Label12)
+        Me.grpLoopA.Controls.Add(Me.Label13)
+        Me.grpLoopA.Controls.Add(Me.Label7)
+        Me.grpLoopA.Controls.Add(Me.nudLoopAVRHOT)
+        Me.grpLoopA.Controls.Add(Me.nudLoopAOtpShutdown)
+        Me.grpLoopA.ForeColor = System.Drawing.Color.Blue
+        Me.grpLoopA.Location = New System.Drawing.Point(11, 41)
+        Me.grpLoopA.Name = "grpLoopA"
+        Me.grpLoopA.Size = New System.Drawing.Size(267, 140)
+        Me.grpLoopA.TabIndex = 1
+        Me.grpLoopA.TabStop = False
+        Me.grpLoopA.Text = "Loop A"
+        '
+        'PanelcboLoopATempSource
+        '
+        Me.PanelcboLoopATempSource.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelcboLoopATempSource.Controls.Add(Me.cboLoopATempSource)
+        Me.PanelcboLoopATempSource.Location = New System.Drawing.Point(31, 45)
+        Me.PanelcboLoopATempSource.Name = "PanelcboLoopATempSource"
+        Me.PanelcboLoopATempSource.Size = New System.Drawing.Size(208, 23)
+        Me.PanelcboLoopATempSource.TabIndex = 68
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.Black
+        Me.Label4.Location = New System.Drawing.Point(27, 27)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(81, 15)
+        Me.Label4.TabIndex = 33
+        Me.Label4.Text = "Temp Source"
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.ForeColor = System.Drawing.Color.Black
+        Me.Label9.Location = New System.Drawing.Point(224, 81)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(20, 15)
+        Me.Label9.TabIndex = 30
+        Me.Label9.Text = "°C"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.ForeColor = System.Drawing.Color.Black
+        Me.Label12.Location = New System.Drawing.Point(223, 109)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(20, 15)
+        Me.Label12.TabIndex = 29
+        Me.Label12.Text = "°C"
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label13.ForeColor = System.Drawing.Color.Black
+        Me.Label13.Location = New System.Drawing.Point(53, 110)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(103, 15)
+        Me.Label13.TabIndex = 28
+        Me.Label13.Text = "VR_HOT - Loop A"
+        '
+        'grpLoopB
+        '
+        Me.grpLoopB.Controls.Add(Me.PanelcboLoopBTempSource)
+        Me.grpLoopB.Controls.Add(Me.Label10)
+        Me.grpLoopB.Controls.Add(Me.Label14)
+        Me.grpLoopB.Controls.Add(Me.Label1)
+        Me.grpLoopB.Controls.Add(Me.nudLoopBOtpShutdown)
+        Me.grpLoopB.Controls.Add(Me.nudLoopBVRHOT)
+        Me.grpLoopB.Controls.Add(Me.Label8)
+        Me.grpLoopB.Controls.Add(Me.Label11)
+        Me.grpLoopB.ForeColor = System.Drawing.Color.Blue
+        Me.grpLoopB.Location = New System.Drawing.Point(301, 41)
+        Me.grpLoopB.Name = "grpLoopB"
+        Me.grpLoopB.Size = New System.Drawing.Size(274, 140)
+        Me.grpLoopB.TabIndex = 2
+        Me.grpLoopB.TabStop = False
+        Me.grpLoopB.Text = "Loop B"
+        '
+        'PanelcboLoopBTempSource
+        '
+        Me.PanelcboLoopBTempSource.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelcboLoopBTempSource.Controls.Add(Me.cboLoopBTempSource)
+        Me.PanelcboLoopBTempSource.Location = New System.Drawing.Point(44, 46)
+        Me.PanelcboLoopBTempSource.Name = "PanelcboLoopBTempSource"
+        Me.PanelcboLoopBTempSource.Size = New System.Drawing.Size(198, 23)
+        Me.PanelcboLoopBTempSource.TabIndex = 68
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.ForeColor = System.Drawing.Color.Black
+        Me.Label10.Location = New System.Drawing.Point(227, 81)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(20, 15)
+        Me.Label10.TabIndex = 32
+        Me.Label10.Text = "°C"
+        '
+        'Label14
+        '
+        Me.Label14.AutoSize = True
+        Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.ForeColor = System.Drawing.Color.Black
+        Me.Label14.Location = New System.Drawing.Point(73, 81)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(89, 15)
+        Me.Label14.TabIndex = 31
+        Me.Label14.Text = "OTP Shutdown"
+        '
+        'btnRefresh
+        '
+        Me.btnRefresh.Location = New System.Drawing.Point(197, 308)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(120, 27)
+        Me.btnRefresh.TabIndex = 62
+        Me.btnRefresh.Text = "Read from device"
+        Me.btnRefresh.UseVisualStyleBackColor = True
+        '
+        'btnThermalNTC
+        '
+        Me.btnThermalNTC.Location = New System.Drawing.Point(427, 10)
+        Me.btnThermalNTC.Name = "btnThermalNTC"
+        Me.btnThermalNTC.Size = New System.Drawing.Size(134, 25)
+        Me.btnThermalNTC.TabIndex = 63
+        Me.btnThermalNTC.Text = "Custom NTC Design"
+        Me.btnThermalNTC.UseVisualStyleBackColor = True
+        '
+        'lblLoopBPS1State
+        '
+        Me.lblLoopBPS1State.AutoSize = True
+        Me.lblLoopBPS1State.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLoopBPS1State.ForeColor = System.Drawing.Color.Black
+        Me.lblLoopBPS1State.Location = New System.Drawing.Point(89, 55)
+        Me.lblLoopBPS1State.Name = "lblLoopBPS1State"
+        Me.lblLoopBPS1State.Size = New System.Drawing.Size(73, 15)
+        Me.lblLoopBPS1State.TabIndex = 4
+        Me.lblLoopBPS1State.Text = "Temp Offset"
+        '
+        'nudTsen2Offset
+        '
+        Me.nudTsen2Offset.BackColor = System.Drawing.SystemColors.Window
+        Me.nudTsen2Offset.DecimalPlaces = 2
+        Me.nudTsen2Offset.Location = New System.Drawing.Point(165, 53)
+        Me.nudTsen2Offset.Maximum = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.nudTsen2Offset.Name = "nudTsen2Offset"
+        Me.nudTsen2Offset.Size = New System.Drawing.Size(61, 22)
+        Me.nudTsen2Offset.TabIndex = 1
+        Me.nudTsen2Offset.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudTsen2Offset.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'lblLoopBPS0State
+        '
+        Me.lblLoopBPS0State.AutoSize = True
+        Me.lblLoopBPS0State.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLoopBPS0State.ForeColor = System.Drawing.Color.Black
+        Me.lblLoopBPS0State.Location = New System.Drawing.Point(83, 54)
+        Me.lblLoopBPS0State.Name = "lblLoopBPS0State"
+        Me.lblLoopBPS0State.Size = New System.Drawing.Size(73, 15)
+        Me.lblLoopBPS0State.TabIndex = 2
+        Me.lblLoopBPS0State.Text = "Temp Offset"
+        '
+        'nudTsen1Offset
+        '
+        Me.nudTsen1Offset.BackColor = System.Drawing.SystemColors.Window
+        Me.nudTsen1Offset.DecimalPlaces = 2
+        Me.nudTsen1Offset.Location = New System.Drawing.Point(159, 50)
+        Me.nudTsen1Offset.Maximum = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.nudTsen1Offset.Name = "nudTsen1Offset"
+        Me.nudTsen1Offset.Size = New System.Drawing.Size(61, 22)
+        Me.nudTsen1Offset.TabIndex = 1
+        Me.nudTsen1Offset.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudTsen1Offset.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.PanelcboTsen1Method)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.nudTsen1Offset)
+        Me.GroupBox1.Controls.Add(Me.lblLoopBPS0State)
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 195)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(265, 87)
+        Me.GroupBox1.TabIndex = 65
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "TSEN1"
+        '
+        'PanelcboTsen1Method
+        '
+        Me.PanelcboTsen1Method.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelcboTsen1Method.Controls.Add(Me.cboTsen1Method)
+        Me.PanelcboTsen1Method.Location = New System.Drawing.Point(96, 20)
+        Me.PanelcboTsen1Method.Name = "PanelcboTsen1Method"
+        Me.PanelcboTsen1Method.Size = New System.Drawing.Size(145, 23)
+        Me.PanelcboTsen1Method.TabIndex = 68
+        '
+        'cboTsen1Method
+        '
+        Me.cboTsen1Method.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboTsen1Method.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboTsen1Method.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cboTsen1Method.FormattingEnabled = True
+        Me.cboTsen1Method.Items.AddRange(New Object() {"Disabled", "NTC", "Integrated Tsense"})
+        Me.cboTsen1Method.Location = New System.Drawing.Point(0, 0)
+        Me.cboTsen1Method.Name = "cboTsen1Method"
+        Me.cboTsen1Method.Size = New System.Drawing.Size(143, 23)
+        Me.cboTsen1Method.TabIndex = 18
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.Black
+        Me.Label5.Location = New System.Drawing.Point(224, 53)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(20, 15)
+        Me.Label5.TabIndex = 30
+        Me.Label5.Text = "°C"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Location = New System.Drawing.Point(10, 25)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(87, 15)
+        Me.Label2.TabIndex = 19
+        Me.Label2.Text = "Sense Method"
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.PanelcboTsen2Method)
+        Me.GroupBox2.Controls.Add(Me.Label6)
+        Me.GroupBox2.Controls.Add(Me.Label3)
+        Me.GroupBox2.Controls.Add(Me.nudTsen2Offset)
+        Me.GroupBox2.Controls.Add(Me.lblLoopBPS1State)
+        Me.GroupBox2.Location = New System.Drawing.Point(300, 195)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(274, 87)
+        Me.GroupBox2.TabIndex = 66
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "TSEN2"
+        '
+        'PanelcboTsen2Method
+        '
+        Me.PanelcboTsen2Method.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelcboTsen2Method.Controls.Add(Me.cboTsen2Method)
+        Me.PanelcboTsen2Method.Location = New System.Drawing.Point(103, 17)
+        Me.PanelcboTsen2Method.Name = "PanelcboTsen2Method"
+        Me.PanelcboTsen2Method.Size = New System.Drawing.Size(145, 23)
+        Me.PanelcboTsen2Method.TabIndex = 68
+        '
+        'cboTsen2Method
+        '
+        Me.cboTsen2Method.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboTsen2Method.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboTsen2Method.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cboTsen2Method.FormattingEnabled = True
+        Me.cboTsen2Method.Items.AddRange(New Object() {"Disabled", "NTC", "Integrated Tsense"})
+        Me.cboTsen2Method.Location = New System.Drawing.Point(0, 0)
+        Me.cboTsen2Method.Name = "cboTsen2Method"
+        Me.cboTsen2Method.Size = New System.Drawing.Size(143, 23)
+        Me.cboTsen2Method.TabIndex = 20
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.Black
+        Me.Label6.Location = New System.Drawing.Point(230, 57)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(20, 15)
+        Me.Label6.TabIndex = 30
+        Me.Label6.Text = "°C"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Black
+        Me.Label3.Location = New System.Drawing.Point(16, 21)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(87, 15)
+        Me.Label3.TabIndex = 21
+        Me.Label3.Text = "Sense Method"
+        '
+        'PanelcboShutdownResponse
+        '
+        Me.PanelcboShutdownResponse.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelcboShutdownResponse.Controls.Add(Me.cboShutdownResponse)
+        Me.PanelcboShutdownResponse.Location = New System.Drawing.Point(164, 13)
+        Me.PanelcboShutdownResponse.Name = "PanelcboShutdownResponse"
+        Me.PanelcboShutdownResponse.Size = New System.Drawing.Size(106, 23)
+        Me.PanelcboShutdownResponse.TabIndex = 67
+        '
+        'btnHelp
+        '
+        Me.btnHelp.BackColor = System.Drawing.Color.Transparent
+        Me.btnHelp.BackgroundImage = My.Resources.Resources.HelpFileIcon
+        Me.btnHelp.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnHelp.FlatAppearance.BorderSize = 0
+        Me.btnHelp.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnHelp.Location = New System.Drawing.Point(465, 301)
+        Me.btnHelp.Name = "btnHelp"
+        Me.btnHelp.Size = New System.Drawing.Size(39, 34)
+        Me.btnHelp.TabIndex = 899
+        Me.btnHelp.UseVisualStyleBackColor = False
+        '
+        'SequoiaTempSettings
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Azure
+        Me.ClientSize = New System.Drawing.Size(583, 347)
+        Me.Controls.Add(Me.btnHelp)
+        Me.Controls.Add(Me.PanelcboShutdownResponse)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.btnThermalNTC)
+        Me.Controls.Add(Me.btnRefresh)
+        Me.Controls.Add(Me.grpLoopB)
+        Me.Controls.Add(Me.grpLoopA)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.btnWrite)
+        Me.Controls.Add(Me.lblLoopBFsw)
+        Me.Font = New System.Drawing.Font("Lucida Sans", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.Name = "SequoiaTempSettings"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Temp Settings"
+        CType(Me.nudLoopBOtpShutdown, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudLoopAOtpShutdown, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.WarningProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.errWriteButton, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudLoopBVRHOT, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudLoopAVRHOT, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpLoopA.ResumeLayout(False)
+        Me.grpLoopA.PerformLayout()
+        Me.PanelcboLoopATempSource.ResumeLayout(False)
+        Me.grpLoopB.ResumeLayout(False)
+        Me.grpLoopB.PerformLayout()
+        Me.PanelcboLoopBTempSource.ResumeLayout(False)
+        CType(Me.nudTsen2Offset, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudTsen1Offset, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.PanelcboTsen1Method.ResumeLayout(False)
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.PanelcboTsen2Method.ResumeLayout(False)
+        Me.PanelcboShutdownResponse.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents lblLoopBFsw As System.Windows.Forms.Label
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents cboShutdownResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopATempSource As System.Windows.Forms.ComboBox
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBOtpShutdown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAOtpShutdown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboLoopBTempSource As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBVRHOT As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAVRHOT As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grpLoopB As System.Windows.Forms.GroupBox
+    Friend WithEvents grpLoopA As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents btnThermalNTC As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboTsen2Method As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents nudTsen2Offset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBPS1State As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboTsen1Method As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents nudTsen1Offset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBPS0State As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PanelcboShutdownResponse As System.Windows.Forms.Panel
+    Friend WithEvents PanelcboTsen2Method As System.Windows.Forms.Panel
+    Friend WithEvents PanelcboTsen1Method As System.Windows.Forms.Panel
+    Friend WithEvents PanelcboLoopBTempSource As System.Windows.Forms.Panel
+    Friend WithEvents PanelcboLoopATempSource As System.Windows.Forms.Panel
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+End Class

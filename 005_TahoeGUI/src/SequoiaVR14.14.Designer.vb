@@ -1,0 +1,57 @@
+Partial Class SequoiaVR14
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudPsysWarning1Threshold As System.Windows.Forms.Label
+    Friend WithEvents lblCriticalUnit As System.Windows.Forms.Label
+    Friend WithEvents txtPsysCritical As System.Windows.Forms.TextBox
+    Friend WithEvents chkPsysEnableWrite As System.Windows.Forms.CheckBox
+    Friend WithEvents txtPsysCounter2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label150 As System.Windows.Forms.Label
+    Friend WithEvents Label160 As System.Windows.Forms.Label
+    Friend WithEvents Label151 As System.Windows.Forms.Label
+    Friend WithEvents txtPsysCounter1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label132 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents grpLoopBWp As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBWpTable As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWPTable As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBWpDecay As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWPDecay As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBWpSlow As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWPSlow As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBWpFast As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpFast As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp7 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp7 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp7 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert7 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp6 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert6 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp5 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert5 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp4 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert4 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp3 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert3 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp2 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert2 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp1 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSlewRateWp1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBWpAlert1 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAlertWp0 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBSRWp0 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBWpAlert0 As System.Windows.Forms.Label
+End Class

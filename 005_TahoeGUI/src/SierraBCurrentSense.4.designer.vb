@@ -1,0 +1,54 @@
+Partial Class SierraBCurrentSense
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents tabLoopA As System.Windows.Forms.TabPage
+    Friend WithEvents tabLoopB As System.Windows.Forms.TabPage
+    Friend WithEvents cboLoopACurrentSenseType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopA_CurrentReadingTuning As System.Windows.Forms.GroupBox
+    Friend WithEvents picLoopACurrentSenseCircuit As System.Windows.Forms.PictureBox
+    Friend WithEvents nudLoopAPS3IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAPS1IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAPS2IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAPS0IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAIsenGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopA_DCRTC As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopA_IsenseGainAdjustByIout As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAGainAdjust As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopA_GainAdjust As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ConditionUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopACondition As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopA_Condition As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_DCRTCUnit As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopA_ExistingNetwork As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopAImaxRequirement As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_LoopA_ImaxRequirementUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ImaxRequirement As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ImaxCapabilityUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ImaxCapability As System.Windows.Forms.Label
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents nudLoopAIsenGainTC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtLoopAImaxCapability As System.Windows.Forms.TextBox
+    Friend WithEvents btnCurrentSenseDesignTool As System.Windows.Forms.Button
+    Friend WithEvents grp_LoopB_ExistingNetwork As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopBImaxCapability As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBImaxRequirement As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_LoopB_ImaxRequirementUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ImaxRequirement As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ImaxCapabilityUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ImaxCapability As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopB_CurrentReadingTuning As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBIsenGainTC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grp_LoopB_IsenseGainAdjustByIout As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_LoopB_GainAdjust As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ConditionUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_Condition As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_DCRTCUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_DCRTC As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBPS3IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBPS1IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBPS2IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBPS0IOffset As System.Windows.Forms.NumericUpDown
+End Class

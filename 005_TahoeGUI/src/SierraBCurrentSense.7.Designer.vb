@@ -1,0 +1,55 @@
+Partial Class SierraBCurrentSense
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit2 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit4 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit3 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit6 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit5 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit1 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit7 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopACalIoffsetUnit8 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopACalIoffset8 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopACalIoffset1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkLoopAUpdate0 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopAUpdate1 As System.Windows.Forms.CheckBox
+    Friend WithEvents nudLoopATotalPS1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkLoopAUpdate3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents chkLoopAUpdate2 As System.Windows.Forms.CheckBox
+    Friend WithEvents nudLoopATotalPS0 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopATotalPS3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopATotalPS2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAIOffset3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAIOffset2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit2 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit4 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset6 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit3 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAIoffsetUnit6 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIOffset5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAGain1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAIOffset8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAGain7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit5 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAGain8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit1 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAGain5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit7 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAGain3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAIoffsetUnit8 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAGain6 As System.Windows.Forms.NumericUpDown
+End Class

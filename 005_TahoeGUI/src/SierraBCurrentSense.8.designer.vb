@@ -1,0 +1,57 @@
+Partial Class SierraBCurrentSense
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents nudLoopAIOffset7 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents nudLoopAGain4 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents lblLoopAPh1Offset As System.Windows.Forms.Label
+	Friend WithEvents nudLoopAGain2 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents nudLoopAIOffset1 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents chkLoopAPh5 As System.Windows.Forms.CheckBox
+	Friend WithEvents chkLoopAPh1 As System.Windows.Forms.CheckBox
+	Friend WithEvents chkLoopAPh2 As System.Windows.Forms.CheckBox
+	Friend WithEvents chkLoopAPh4 As System.Windows.Forms.CheckBox
+	Friend WithEvents chkLoopAPh3 As System.Windows.Forms.CheckBox
+	Friend WithEvents grpLoopBCal As System.Windows.Forms.GroupBox
+	Friend WithEvents btnLoopBCopyCal As System.Windows.Forms.Button
+	Friend WithEvents btnLoopBCalibrate As System.Windows.Forms.Button
+	Friend WithEvents Label39 As System.Windows.Forms.Label
+	Friend WithEvents Label40 As System.Windows.Forms.Label
+	Friend WithEvents Label41 As System.Windows.Forms.Label
+	Friend WithEvents Label42 As System.Windows.Forms.Label
+	Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+	Friend WithEvents Label43 As System.Windows.Forms.Label
+	Friend WithEvents Label44 As System.Windows.Forms.Label
+	Friend WithEvents Label45 As System.Windows.Forms.Label
+	Friend WithEvents Label46 As System.Windows.Forms.Label
+	Friend WithEvents txtLoopBTotalPS3 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBTotalPS2 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBTotalPS1 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBTotalPS0 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalGain4 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalGain3 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalGain2 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalGain1 As System.Windows.Forms.TextBox
+	Friend WithEvents Label47 As System.Windows.Forms.Label
+	Friend WithEvents Label48 As System.Windows.Forms.Label
+	Friend WithEvents lblLoopBCalIoffsetUnit2 As System.Windows.Forms.Label
+	Friend WithEvents lblLoopBCalIoffsetUnit4 As System.Windows.Forms.Label
+	Friend WithEvents lblLoopBCalIoffsetUnit3 As System.Windows.Forms.Label
+	Friend WithEvents lblLoopBCalIoffsetUnit1 As System.Windows.Forms.Label
+	Friend WithEvents txtLoopBCalIoffset4 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalIoffset3 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalIoffset2 As System.Windows.Forms.TextBox
+	Friend WithEvents txtLoopBCalIoffset1 As System.Windows.Forms.TextBox
+	Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+	Friend WithEvents chkLoopBUpdate0 As System.Windows.Forms.CheckBox
+	Friend WithEvents chkLoopBUpdate1 As System.Windows.Forms.CheckBox
+	Friend WithEvents nudLoopBIoffset1 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents nudLoopBTotalPS1 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents nudLoopBIoffset3 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents chkLoopBUpdate3 As System.Windows.Forms.CheckBox
+	Friend WithEvents Label57 As System.Windows.Forms.Label
+	Friend WithEvents chkLoopBUpdate2 As System.Windows.Forms.CheckBox
+	Friend WithEvents nudLoopBIoffset4 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents nudLoopBTotalPS0 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents nudLoopBTotalPS3 As System.Windows.Forms.NumericUpDown
+	Friend WithEvents Label58 As System.Windows.Forms.Label
+End Class

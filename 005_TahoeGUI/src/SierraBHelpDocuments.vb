@@ -1,0 +1,21 @@
+Module SierraBHelpDocumentsModule
+#Region "Sierra B Help Topics"
+    ''' <summary>
+    ''' Members are numbered from 0 in order; inserting one shifts later values.
+    ''' </summary>
+    Public Enum SierraBHelpDocuments
+        DeviceInfo
+        FreeRunningMode
+        FreeRunningModeFiles
+        MasterMode
+        MasterModeFiles
+        SlaveMode
+        SlaveModeFiles
+        XproMQ
+        MicFileGenerator
+        I2CHelp
+        ConfigFiles
+        RegisterMap
+    End Enum
+#End Region
+End Module

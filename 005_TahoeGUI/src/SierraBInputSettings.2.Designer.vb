@@ -1,0 +1,62 @@
+Partial Class SierraBInputSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents tabVauxSense As System.Windows.Forms.TabPage
+    Friend WithEvents tabIinSenseInputPower As System.Windows.Forms.TabPage
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents cboVauxEnabledFor As System.Windows.Forms.ComboBox
+    Friend WithEvents lblVauxEnabled As System.Windows.Forms.Label
+    Friend WithEvents cboVauxSource As System.Windows.Forms.ComboBox
+    Friend WithEvents lblVauxSource As System.Windows.Forms.Label
+    Friend WithEvents grpVauxSenseNetwork As System.Windows.Forms.GroupBox
+    Friend WithEvents nudVauxReadingOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVauxC1Unit As System.Windows.Forms.Label
+    Friend WithEvents txtVauxSenseC1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblVauxC1 As System.Windows.Forms.Label
+    Friend WithEvents lblVauxR2Unit As System.Windows.Forms.Label
+    Friend WithEvents lblVauxR2 As System.Windows.Forms.Label
+    Friend WithEvents lblVauxR1Unit As System.Windows.Forms.Label
+    Friend WithEvents lblVauxR1 As System.Windows.Forms.Label
+    Friend WithEvents lblVauxSenseGain As System.Windows.Forms.Label
+    Friend WithEvents tabVinSense As System.Windows.Forms.TabPage
+    Friend WithEvents grpVinSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents lblVinUVPUnit As System.Windows.Forms.Label
+    Friend WithEvents nudVinOn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVinOnUnit As System.Windows.Forms.Label
+    Friend WithEvents nudVinOVP As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblVinUVP As System.Windows.Forms.Label
+    Friend WithEvents lblVinOn As System.Windows.Forms.Label
+    Friend WithEvents lblVinOVPResponse As System.Windows.Forms.Label
+    Friend WithEvents cboVinOVPResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblVinOVP As System.Windows.Forms.Label
+    Friend WithEvents chkClearFaultWhenVinToggle As System.Windows.Forms.CheckBox
+    Friend WithEvents grpVinSenseNetwork As System.Windows.Forms.GroupBox
+    Friend WithEvents nudVinSenseGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudVinReadingOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVinC1Unit As System.Windows.Forms.Label
+    Friend WithEvents lblVinC1 As System.Windows.Forms.Label
+    Friend WithEvents lblVinR2Unit As System.Windows.Forms.Label
+    Friend WithEvents lblVinR2 As System.Windows.Forms.Label
+    Friend WithEvents lblVinR1Unit As System.Windows.Forms.Label
+    Friend WithEvents lblVinR1 As System.Windows.Forms.Label
+    Friend WithEvents lblVinSenseGain As System.Windows.Forms.Label
+    Friend WithEvents lblVinFixedUnit As System.Windows.Forms.Label
+    Friend WithEvents lblVinFixed As System.Windows.Forms.Label
+    Friend WithEvents cboVinSource As System.Windows.Forms.ComboBox
+    Friend WithEvents lblVinSource As System.Windows.Forms.Label
+    Friend WithEvents cboVinSenseType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblVinSenseType As System.Windows.Forms.Label
+    Friend WithEvents nudVauxSenseGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grpVauxSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents cboVauxUVPResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents nudVauxUVP As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVauxUVPUnit As System.Windows.Forms.Label
+    Friend WithEvents nudVauxOn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVauxOnUnit As System.Windows.Forms.Label
+    Friend WithEvents lblVauxUVPResponse As System.Windows.Forms.Label
+    Friend WithEvents lblVauxUVP As System.Windows.Forms.Label
+
+End Class

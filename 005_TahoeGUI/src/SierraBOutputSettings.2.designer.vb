@@ -1,0 +1,57 @@
+Partial Class SierraBOutputSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblLoopBNCLThrUnit As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBMinHiZNCP As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBMinHiZNCP As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBNCLThr As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBP2CL As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBP2clResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBP2CLResponse As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBLEdit As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBP2clInductance As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopBInductanceUnit As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBP2clThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBP2CLThr As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBInductance As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBInstOCP As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBInstOcpThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboLoopBInstOcpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBResponse As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBThr As System.Windows.Forms.Label
+    Friend WithEvents tbcLoopA As System.Windows.Forms.TabControl
+    Friend WithEvents tabVout As System.Windows.Forms.TabPage
+    Friend WithEvents grpLoopAAVPSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopALLSlopeUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopALoadlineSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopALLOffset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopALLSlope As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAVidTable As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAVIDTable As System.Windows.Forms.Label
+    Friend WithEvents tabVoutProtection As System.Windows.Forms.TabPage
+    Friend WithEvents cboLoopADriverFaultResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopADriverFaultReponse As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAHssResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAHSSResponse As System.Windows.Forms.Label
+    Friend WithEvents grpLoopAOUVP As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAOuvpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOUVPResponse As System.Windows.Forms.Label
+    Friend WithEvents cboLoopATrackingOuvpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopATrackingOUVPThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAFixedOuvpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAFixedOUVPThr As System.Windows.Forms.Label
+    Friend WithEvents grpLoopAOOVP As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAOovpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOOVPResponse As System.Windows.Forms.Label
+    Friend WithEvents cboLoopATrackingOovpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopATrackingOOVPThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAFixedOovpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAFixedOOVPThr As System.Windows.Forms.Label
+    Friend WithEvents tabIoutProtection As System.Windows.Forms.TabPage
+    Friend WithEvents lblLoopAImaxDigitizedEdit As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAImaxDigitized As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopAImaxDigitized As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAImaxDigitizedUnit As System.Windows.Forms.Label
+    Friend WithEvents grpLoopAAvgOCWarning As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAOcWarningThr As System.Windows.Forms.NumericUpDown
+End Class

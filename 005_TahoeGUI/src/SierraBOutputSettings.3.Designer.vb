@@ -1,0 +1,55 @@
+Partial Class SierraBOutputSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtLoopAOcWarningTotalThr As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopAPS1OCWThr As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPS1OCWThrUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAOcWarningThr As System.Windows.Forms.Label
+    Friend WithEvents grpLoopAAvgOCP As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAAvgOcpThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPS0OCPThrUnit As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAAvgOcpTotalThr As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopAPS1OCPThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAvgOcpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAPS0OCPThrResponse As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPS0OCPThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAPhaseFaultResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents grpLoopANCL As System.Windows.Forms.GroupBox
+    Friend WithEvents chkLoopANclThr As System.Windows.Forms.CheckBox
+    Friend WithEvents lblLoopANCLThrUnit As System.Windows.Forms.Label
+    Friend WithEvents cboLoopANclMinHiZ As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAMinHiZNCP As System.Windows.Forms.Label
+    Friend WithEvents lblLoopANCLThr As System.Windows.Forms.Label
+    Friend WithEvents grpLoopAP2CL As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAP2clResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAP2CLResponse As System.Windows.Forms.Label
+    Friend WithEvents lblLoopALEdit As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAP2clInductance As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopAInductanceUnit As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAP2CLThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAP2CLThr As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAInductance As System.Windows.Forms.Label
+    Friend WithEvents grpLoopAInstOCP As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAInstOcpThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboLoopAInstOcpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAResponse As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAThr As System.Windows.Forms.Label
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents chkLoopBTrackingOuvpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopBFixedOuvpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopBTrackingOovpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopBFixedOovpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopATrackingOuvpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopAFixedOuvpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopATrackingOovpThr As System.Windows.Forms.CheckBox
+    Friend WithEvents nudLoopANclThreshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBNclThreshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAInstOcpTotalThr As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class SierraBOutputSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents tabLoopA As System.Windows.Forms.TabPage
+    Friend WithEvents tabLoopB As System.Windows.Forms.TabPage
+    Friend WithEvents tbcLoopB As System.Windows.Forms.TabControl
+    Friend WithEvents tabLoopBVout As System.Windows.Forms.TabPage
+    Friend WithEvents grpLoopBAVPSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBLLSlopeUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBLoadlineSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBLLOffset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBLLSlope As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBVidTable As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBVIDTable As System.Windows.Forms.Label
+    Friend WithEvents tabLoopBVoutProtection As System.Windows.Forms.TabPage
+    Friend WithEvents cboLoopBDriverFaultReponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBDriverFaultReponse As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBHssResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBHSSResponse As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBOUVP As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBOuvpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOUVPResponse As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBTrackingOuvpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBTrackingOUVPThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBFixedOuvpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBFixedOUVPThr As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBOOVP As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBOovpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOOVPResponse As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBTrackingOovpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBTrackingOOVPThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBFixedOovpThr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBFixedOOVPThr As System.Windows.Forms.Label
+    Friend WithEvents tabLoopBIoutProtection As System.Windows.Forms.TabPage
+    Friend WithEvents lblLoopBImaxDigitizedEdit As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBImaxDigitized As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopBImaxDigitized As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBImaxDigitizedUnit As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBAvgOCWarning As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBOcWarningThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtLoopBOcWarningTotalThr As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopBPS1OCWThr As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBPS1OCWThrUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBPS0OCWThr As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBAvgOCP As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBAvgOcpThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtLoopBAvgOcpTotalThr As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopBAvgOcpTotalThr As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBPS1OCPThrUnit As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAvgOcpResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBPS0OCPThrResponse As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBAvgOcpThr As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBPhaseFaultResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents grpLoopBNCL As System.Windows.Forms.GroupBox
+    Friend WithEvents chkLoopBNclThr As System.Windows.Forms.CheckBox
+End Class

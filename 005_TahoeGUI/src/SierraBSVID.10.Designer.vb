@@ -1,0 +1,57 @@
+Partial Class SierraBSVID
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents txtMaxInputPower As System.Windows.Forms.TextBox
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents cboInputPowerSensorSVIDAddressOpt1 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox25 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboAllCallSelection As System.Windows.Forms.ComboBox
+    Friend WithEvents Label179 As System.Windows.Forms.Label
+    Friend WithEvents Label180 As System.Windows.Forms.Label
+    Friend WithEvents cboPowerState As System.Windows.Forms.ComboBox
+    Friend WithEvents chkEnableSVIDEmulatorThroughI2C As System.Windows.Forms.CheckBox
+    Friend WithEvents nudPinAlert As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label181 As System.Windows.Forms.Label
+    Friend WithEvents Label182 As System.Windows.Forms.Label
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents nudLoopAI2CIVID3I As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label185 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAI2CIVID2I As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label184 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAI2CIVID1I As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label183 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBI2CIVID3I As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBI2CIVID2I As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBI2CIVID1I As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudMiscLotCode As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudMiscDateCode As System.Windows.Forms.NumericUpDown
+    Friend WithEvents dgvSvidAddress As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Xaddr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LoopA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LoopB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents grpLoopAI2CMultiVRConfig As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAI2CMultiVRConfigBit1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAI2CMultiVRConfigBit0 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBI2CMultiVRConfig As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBI2CMultiVRConfigBit1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CMultiVRConfigBit0 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAI2CVID As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBI2CVID As System.Windows.Forms.TextBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents grpVR13HC As System.Windows.Forms.GroupBox
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+End Class

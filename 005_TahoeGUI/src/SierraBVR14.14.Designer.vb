@@ -1,0 +1,63 @@
+Partial Class SierraBVR14
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAllCallAct As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopAPhshedAct As System.Windows.Forms.ComboBox
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAllCallAct As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBPhshedAct As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBNegvrenAct As System.Windows.Forms.ComboBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents nudMiscConfigID As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysResetCondition As System.Windows.Forms.ComboBox
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents nudPsysVinFullScale As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents txtPsysHighPwr As System.Windows.Forms.TextBox
+    Friend WithEvents txtPsysExpAccuracy As System.Windows.Forms.TextBox
+    Friend WithEvents txtPsysPwrStateSup As System.Windows.Forms.TextBox
+    Friend WithEvents txtPsysExtCapacity As System.Windows.Forms.TextBox
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysAllCallSelection As System.Windows.Forms.ComboBox
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysProtocolID As System.Windows.Forms.ComboBox
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysIccInResolution As System.Windows.Forms.ComboBox
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents nudPsysIccInMax As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysPinMaxResolution As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPsysPin As System.Windows.Forms.ComboBox
+    Friend WithEvents Label143 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysIin As System.Windows.Forms.ComboBox
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+    Friend WithEvents cboPsysVin As System.Windows.Forms.ComboBox
+    Friend WithEvents Label128 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAMaxVidOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label156 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBIccMaxResolution As System.Windows.Forms.ComboBox
+    Friend WithEvents nudLoopBMaxVidOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAVidSettingBehavior As System.Windows.Forms.ComboBox
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopASetVidFastBehavior As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopASetVid0vBehavior As System.Windows.Forms.ComboBox
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents Label179 As System.Windows.Forms.Label
+    Friend WithEvents pnlLoopAWp0 As System.Windows.Forms.Panel
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class SierraInputSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudVauxUVP As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVauxUVPUnit As System.Windows.Forms.Label
+    Friend WithEvents nudVauxOn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVauxOnUnit As System.Windows.Forms.Label
+    Friend WithEvents lblVauxUVPResponse As System.Windows.Forms.Label
+    Friend WithEvents lblVauxUVP As System.Windows.Forms.Label
+    Friend WithEvents lblVauxOn As System.Windows.Forms.Label
+    Friend WithEvents cboIinSource As System.Windows.Forms.ComboBox
+    Friend WithEvents lblIinSource As System.Windows.Forms.Label
+    Friend WithEvents grpIinCurrentSense As System.Windows.Forms.GroupBox
+    Friend WithEvents nudIinSenseGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents blIinSenGainCSA As System.Windows.Forms.Label
+    Friend WithEvents nudIinOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblIinOffsetUnit As System.Windows.Forms.Label
+    Friend WithEvents lblIinOffset As System.Windows.Forms.Label
+    Friend WithEvents grpIinPiMeasurement As System.Windows.Forms.GroupBox
+    Friend WithEvents nudPiVinSenseGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVinSenGain As System.Windows.Forms.Label
+    Friend WithEvents nudPiIinSenseGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblIinSenGainPI As System.Windows.Forms.Label
+    Friend WithEvents lblVinOffsetUnit As System.Windows.Forms.Label
+    Friend WithEvents nudPiVinOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnInputSenseDesignTool As System.Windows.Forms.Button
+    Friend WithEvents grpIinEstimate As System.Windows.Forms.GroupBox
+    Friend WithEvents nudIinEstimateOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblIPOffset As System.Windows.Forms.Label
+    Friend WithEvents nudIinEstimateGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblIPOffsetUnit As System.Windows.Forms.Label
+    Friend WithEvents lblEstimateGain As System.Windows.Forms.Label
+    Friend WithEvents cboPinProtectionResponse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblIPPResponse As System.Windows.Forms.Label
+    Friend WithEvents lblIPPThrUnit As System.Windows.Forms.Label
+    Friend WithEvents nudPinProtectionThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblIPPThr As System.Windows.Forms.Label
+    Friend WithEvents nudIinProtectionThr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblIinProtectionThrUnit As System.Windows.Forms.Label
+    Friend WithEvents lblIinProtectionThr As System.Windows.Forms.Label
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents nudVinFixed As System.Windows.Forms.NumericUpDown
+    Friend WithEvents picVinSenseType As System.Windows.Forms.PictureBox
+    Friend WithEvents nudVinSenseR2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudVinSenseR1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudVauxSenseR2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudVauxSenseR1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cboPiCalibration As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+End Class

@@ -1,0 +1,56 @@
+Partial Class SierraMisc
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents grpLoopBOpenLoop As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBOpenLoopPh4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOpenLoopPh4 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBOpenLoopPh3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOpenLoopPh3 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBOpenLoopPh2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOpenLoopPh2 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBOpenLoopPh1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBOpenLoopBehavior As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBOpenLoopPh1 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAOpenLoopPh8 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh8 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh7 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh7 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh6 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh5 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh4 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh3 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh2 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAOpenLoopPh1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopAOpenLoopBehavior As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopAOpenLoopPh1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cboLsfetOnTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents cboCbootRefreshRate As System.Windows.Forms.ComboBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents cboPwmTriStateType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents grpLoopBDriver As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopBMinHiZ As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class SierraMultiFunction
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,61 @@
+Partial Class SierraNonLinearControl
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopANonLinearNegativeVerror As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopANonLinearPositiveVerror As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox25 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopANonLinearNegativeVerrorKiSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopANonLinearPositiveVerrorKiSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox27 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopANlNegVerrKiDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopANlPosVerrKiDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopANonLinearNegativeVerrorKiActual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopANonLinearPositiveVerrorKiActual As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox28 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopANonLinearFeedForwardKi As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents tbcLoopB As System.Windows.Forms.TabControl
+    Friend WithEvents tbcLoopBATR As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox29 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox30 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrlMinTonTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrlMinCurrent As System.Windows.Forms.ComboBox
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrlMinOffTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrlMaxOnTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBAtrlControlMethod As System.Windows.Forms.ComboBox
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBAtrlHysteresis As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBAtrlOnThreshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents btnLoopBAtrlDefaultHiZSetting As System.Windows.Forms.Button
+    Friend WithEvents GroupBox31 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox32 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopBAtrKpSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBAtrKiSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents cboLoopBAtrPhaseCount As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox33 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopBAtrKpActual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBAtrKiActual As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class SierraOverclocking
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblLoopBIccMax As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBSRFast As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBSRFast As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblLoopBOCMaxVoutUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBOCMaxVout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBManualVidType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOCMaxVout As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBManualMinVIDType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOCTempScaling As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBOCTempScaling As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBOCIoutScaling As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBOCIoutScaling As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBManualPSType As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBFswSSMin As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBFswSSMax As System.Windows.Forms.TextBox
+    Friend WithEvents chkLoopBFswSSEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBFswSSMaxDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBFswSSSweepDuration As System.Windows.Forms.ComboBox
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents chkEnableAutoPhaseDetect As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEnableOverclocking As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopAPhaseDoubler As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLoopBPhaseDoubler As System.Windows.Forms.CheckBox
+    Friend WithEvents lblLoopAVidCode As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAOffset As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopBVidCode As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBVidCode As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBOffset As System.Windows.Forms.Label
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAVout As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBVout As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopAVout As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBVout As System.Windows.Forms.Label
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents lblLoopAPinMaxResolution As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAPinMaxResolution As System.Windows.Forms.ComboBox
+End Class

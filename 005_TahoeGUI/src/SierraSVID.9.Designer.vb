@@ -1,0 +1,57 @@
+Partial Class SierraSVID
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnLoopBLoadlineSlope As System.Windows.Forms.Button
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopBLoadlineSlope As System.Windows.Forms.TextBox
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBVoutMax As System.Windows.Forms.ComboBox
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBVboot As System.Windows.Forms.ComboBox
+    Friend WithEvents nudLoopBTolerance As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBTempMax As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBICCMax As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBSRSlow As System.Windows.Forms.ComboBox
+    Friend WithEvents nudLoopBSRFast As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents tabLoopBSVIDEmulatorThroughI2C As System.Windows.Forms.TabPage
+    Friend WithEvents chkLoopBI2CEnabledWriteFunction As System.Windows.Forms.CheckBox
+    Friend WithEvents cboLoopBI2CIVID3VID As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBI2CIVID2VID As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBI2CIVID1VID As System.Windows.Forms.ComboBox
+    Friend WithEvents grpLoopBI2CWP As System.Windows.Forms.GroupBox
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CWP4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CWP3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CWP2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CWP1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CWP0 As System.Windows.Forms.ComboBox
+    Friend WithEvents nudLoopBI2CPinAlert As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBI2CPinAlertUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBI2CPinAlert As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBI2CVIDOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBI2CVIDOffsetUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBI2CVoutMaxUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBI2CVIDOffset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBI2CPowerState As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CPowerState As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLoopBI2CVoutMax As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBI2CVoutMax As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopBI2CSRSlow As System.Windows.Forms.ComboBox
+End Class

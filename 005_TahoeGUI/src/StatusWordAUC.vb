@@ -1,0 +1,6 @@
+''' <summary>
+''' Indicator box lblLoopAWordN shows bit N; layout lives in the designer partial.
+''' </summary>
+Public Class StatusWordAUC
+
+End Class

@@ -1,0 +1,4 @@
+Public Module TahoeConfigData
+    Public ConfigData(15, 12) As String
+
+End Module

@@ -1,0 +1,57 @@
+Partial Class TahoeCurrentSense
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents tabLoopA As System.Windows.Forms.TabPage
+    Friend WithEvents tabLoopB As System.Windows.Forms.TabPage
+    Friend WithEvents cboLoopACurrentSenseType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopA_CurrentReadingTuning As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_LoopA_IsenGain As System.Windows.Forms.Label
+    Friend WithEvents picLoopACurrentSenseCircuit As System.Windows.Forms.PictureBox
+    Friend WithEvents lblLoopAPh4Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh4IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh4Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPh2Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh2IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh2Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPh3Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh3IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh3Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPh1Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh1IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh1Offset As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAIsenGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopA_DCRTC As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopA_IsenseGainAdjustByIout As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAGainAdjust As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopA_GainAdjust As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ConditionUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopACondition As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopA_Condition As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_DCRTCUnit As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopA_ExistingNetwork As System.Windows.Forms.GroupBox
+    Friend WithEvents lblLoopAPh8Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh8IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh8Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPh6Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh6IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh6Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPh7Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh7IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh7Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopAPh5Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAPh5IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopAPh5Offset As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAImaxRequirement As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_LoopA_ImaxRequirementUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ImaxRequirement As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ImaxCapabilityUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopA_ImaxCapability As System.Windows.Forms.Label
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents nudLoopAIsenGainTC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtLoopAImaxCapability As System.Windows.Forms.TextBox
+    Friend WithEvents btnCurrentSenseDesignTool As System.Windows.Forms.Button
+    Friend WithEvents grp_LoopB_ExistingNetwork As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,62 @@
+Partial Class TahoeCurrentSense
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtLoopBImaxCapability As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBImaxRequirement As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_LoopB_ImaxRequirementUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ImaxRequirement As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ImaxCapabilityUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ImaxCapability As System.Windows.Forms.Label
+    Friend WithEvents grp_LoopB_CurrentReadingTuning As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopBIsenGainTC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grp_LoopB_IsenseGainAdjustByIout As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_LoopB_GainAdjust As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_ConditionUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_Condition As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_DCRTCUnit As System.Windows.Forms.Label
+    Friend WithEvents lbl_LoopB_DCRTC As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBPh4Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBPh4IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBPh4Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBPh2Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBPh2IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBPh2Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBPh3Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBPh3IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBPh3Offset As System.Windows.Forms.Label
+    Friend WithEvents lblLoopBPh1Unit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBPh1IOffset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopBPh1Offset As System.Windows.Forms.Label
+    Friend WithEvents nudLoopBIsenGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_LoopB_IsenGain As System.Windows.Forms.Label
+    Friend WithEvents picLoopBCurrentSenseCircuit As System.Windows.Forms.PictureBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents txtLoopBGainAdjust As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopBCondition As System.Windows.Forms.TextBox
+    Friend WithEvents cboLoopAPowerStage As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopBPowerStage As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents cboLoopBCurrentSenseType As System.Windows.Forms.ComboBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents pnlLoopAControls As System.Windows.Forms.Panel
+    Friend WithEvents pnlLoopBControls As System.Windows.Forms.Panel
+    Friend WithEvents txtLoopAtNetwork As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopADCReff As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_LoopA_CalculatedCharacteristics As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAtLDCR As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopAtMismatchUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopADCReff As System.Windows.Forms.Label
+    Friend WithEvents txtLoopALeff As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoopADCReffUnit As System.Windows.Forms.Label
+    Friend WithEvents lblLoopARcUnit As System.Windows.Forms.Label
+    Friend WithEvents nudLoopARb As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopALeff As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAMismatch As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoopALeffUnit As System.Windows.Forms.Label
+
+End Class

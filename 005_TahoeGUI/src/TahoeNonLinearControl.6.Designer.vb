@@ -1,0 +1,61 @@
+Partial Class TahoeNonLinearControl
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tmrErrorProvider As System.Windows.Forms.Timer
+    Friend WithEvents tabLoopB As System.Windows.Forms.TabPage
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
+    Friend WithEvents tabLoopA As System.Windows.Forms.TabPage
+    Friend WithEvents tbcLoopA As System.Windows.Forms.TabControl
+    Friend WithEvents tabLoopAATR As System.Windows.Forms.TabPage
+    Friend WithEvents tabLoopAFatr As System.Windows.Forms.TabPage
+    Friend WithEvents tabLoopADVID As System.Windows.Forms.TabPage
+    Friend WithEvents WarningProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tabLoopANonLinear As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAAtrh1Control As System.Windows.Forms.ComboBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAAtrh2Threshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrh2Control As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAAtrh1Threshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAAtrPhaseCount As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAAtrKpDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAAtrlKiDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrh2OnTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrh2OffTime As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnLoopAAtrlDefaultHiZSetting As System.Windows.Forms.Button
+    Friend WithEvents txtLoopAAtrKpSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAAtrKiSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAAtrKpActual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAAtrKiActual As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAAtrlOnThreshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrlMaxOnTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrlControlMethod As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,60 @@
+Partial Class TahoeNonLinearControl
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudLoopAAtrlHysteresis As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrlMinCurrent As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrlMinOffTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAAtrlMinTonTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtLoopAFatrDetector1MinFrequency As System.Windows.Forms.TextBox
+    Friend WithEvents nudLoopAFatrDetector1VerrorThreshold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents btnLoopADisableFatr As System.Windows.Forms.Button
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopAFatrKfp2SteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAFatrKfp1SteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAFatrKdSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAFatrKpSteadyState As System.Windows.Forms.TextBox
+    Friend WithEvents cboLoopAFatrPhaseCount As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLoopAFatrKfp2Actual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAFatrKfp1Actual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAFatrKdActual As System.Windows.Forms.TextBox
+    Friend WithEvents txtLoopAFatrKpActual As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudLoopAFatrKfp2Delta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAFatrKfp1Delta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAFatrKdDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudLoopAFatrKpDelta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAFatrAdjustPid As System.Windows.Forms.ComboBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLoopAFatrDisabledAtrh As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLoopAFatrDisabledAtrl As System.Windows.Forms.ComboBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents cboLoopAFatrDisabledAutoPhasing As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents nudLoopAFatrIbalKp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class TahoePowerStateTransition
+    Inherits System.Windows.Forms.Form
+
+End Class
