@@ -282,7 +282,6 @@ Partial Public Class MainForm
 
 #Region "Implement a PropertyChanged Event Handler"
     'http://stackoverflow.com/questions/13278696/implementing-propertychanged
-    Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 #End Region
 
     ''' <summary>

@@ -1,77 +1,7 @@
 Partial Public Class SierraBCurrentSense
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
-    Friend WithEvents cboLoopACurrentSenseType As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopAIsenGain As System.Windows.Forms.NumericUpDown
-    Friend WithEvents btnWrite As System.Windows.Forms.Button
-    Friend WithEvents nudLoopAIsenGainTC As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBIsenGainTC As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBIsenGain As System.Windows.Forms.NumericUpDown
-    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
-    Friend WithEvents cboLoopAPowerStage As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopBPowerStage As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopBCurrentSenseType As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopARb As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAMismatch As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopARc As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopACb As System.Windows.Forms.ComboBox
-    Friend WithEvents chkLoopAUseRc As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopBUseRc As System.Windows.Forms.CheckBox
-    Friend WithEvents nudLoopBRb As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBMismatch As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBRc As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopBCb As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopAVoutIoffsetAdjust As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAVoutGainAdjust As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBVoutIoffsetAdjust As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBVoutGainAdjust As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAPositionAdjust As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBPositionAdjust As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopAIsenGain As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopBIsenGain As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh8 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh7 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh6 As System.Windows.Forms.CheckBox
-    Friend WithEvents nudLoopAGain1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain7 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain8 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain5 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain3 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain6 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain4 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopAGain2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopAPh5 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh1 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh2 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh4 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopAPh3 As System.Windows.Forms.CheckBox
-    Friend WithEvents nudLoopBIoffset1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBIoffset2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBGain1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBGain3 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBGain4 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBGain2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopBPh1 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopBPh2 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopBPh4 As System.Windows.Forms.CheckBox
-    Friend WithEvents chkLoopBPh3 As System.Windows.Forms.CheckBox
 
-#Region " Global Variables "
-
-    ''' <summary>
-    ''' This maps control names to their registers. Every name looked up with Item must be present
-    ''' or that control's refresh fails.
-    ''' </summary>
-    Dim ControlDictionary As Dictionary(Of String, RegisterClass)
-    Dim SelectedDeviceIndex, SelectedGroupIndex As Integer
-    ''' <summary>
-    ''' Indexed from 0. UpdateRegisters reads eight loop A boxes and four loop B boxes.
-    ''' </summary>
-    Dim chkLoopAPh() As CheckBox
-    Dim chkLoopBPh() As CheckBox
-
-#End Region
 
 #Region " Refresh Form "
 

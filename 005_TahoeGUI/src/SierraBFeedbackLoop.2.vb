@@ -5,7 +5,7 @@ Imports System.ComponentModel
 Partial Public Class SierraBFeedbackLoop
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents RegisterUpdate As MainForm
+    Public WithEvents RegisterUpdate As MainForm = MainModule.frmMain
 
     Private Sub RegisterUpdate_Event(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
 

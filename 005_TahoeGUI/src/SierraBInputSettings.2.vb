@@ -145,7 +145,6 @@ Partial Public Class SierraBInputSettings
     End Sub
 
 
-    Dim SelectedGroupIndex As Integer
 
     ''' <summary>
     ''' The timer is stopped for the whole pass and restarted at the end, so the next interval

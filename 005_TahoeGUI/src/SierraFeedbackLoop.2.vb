@@ -6,7 +6,7 @@ Imports TahoeGUI.UsbCommandModule
 Partial Public Class SierraFeedbackLoop
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents RegisterUpdate As MainForm
+    Public WithEvents RegisterUpdate As MainForm = MainModule.frmMain
 
     ' The MainForm will use INotifyPropertyChanged to inform the window if a certain register has been modified.
     ' If the current window contains the register in question, it should refresh - but only if it's visible.

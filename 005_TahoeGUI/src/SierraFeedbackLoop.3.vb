@@ -31,7 +31,6 @@ Partial Public Class SierraFeedbackLoop
     Private fswMax As Single = 1000000
     Private ControlDictionary As New Dictionary(Of String, RegisterClass)
     Private FormLoaded As Boolean = False
-    Private RegisterUpdate As frmMain = MainModule.frmMain
     Private Sub CheckErrors(ByRef controlItem As Control, ByRef formError As Boolean, ByRef tabError As Boolean)
         ' Only TabControl and GroupBox are searched into, and only by exact type. Any other
         ' container, or a subclass of these two, is checked as a single control.

@@ -3,7 +3,7 @@ Partial Public Class SierraSVID
 
     Friend WithEvents ControlDictionary As New Dictionary(Of String, RegisterClass)
     Private FormLoaded As Boolean = False
-    Friend WithEvents RegisterUpdate As frmMain = MainModule.frmMain
+    Friend WithEvents RegisterUpdate As MainForm = MainModule.frmMain
     Private SelectedDeviceIndex As Integer = 0
     Private SelectedGroupIndex As Integer = 0
 

@@ -109,7 +109,6 @@ Partial Public Class TDA38740R1Wizard
     ''' </summary>
     Dim summaryItemLength As Integer = SummaryItem.Length / 5
 
-    Dim btnSaveConfig As New Button
 
     Private Sub BuildRegisterDictionary()
     End Sub

@@ -1,7 +1,6 @@
 Partial Public Class TahoeCurrentSense
     Inherits System.Windows.Forms.Form
 
-    Dim SelectedDeviceIndex As Integer : Dim SelectedGroupIndex As Integer
     '-----------------------------------Loop B Calculations------------------------------------------
     '------------------------------------------------------------------------------------------------
 #Region "Loop B Calcualtions"

@@ -5,8 +5,6 @@ Partial Public Class SierraBFeedbackLoop
     Inherits System.Windows.Forms.Form
 
 #Region "Declarations and Properties"
-    Public Property SelectedDeviceIndex As Integer = 0
-    Public Property SelectedGroupIndex As Integer = 0
     Public numOfPoints As Integer = 301
 
     Public dtBodePlot As New DataTable
@@ -36,10 +34,6 @@ Partial Public Class SierraBFeedbackLoop
 
     Private ControlDictionary As New Dictionary(Of String, RegisterClass)
     Private FormLoaded As Boolean = False
-    ''' <summary>
-    ''' Captured once, when the form is built.
-    ''' </summary>
-    Private RegisterUpdate As Object = MainModule.frmMain
 
 #End Region
 

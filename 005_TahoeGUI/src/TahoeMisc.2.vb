@@ -1,7 +1,6 @@
 Partial Public Class TahoeMisc
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents RegisterUpdate As New MainForm
     ''' <summary>
     ''' Only the "Tahoe" property name triggers a reload. btnWrite_Click raises that same name on
     ''' frmMain.

@@ -13,8 +13,7 @@ Partial Public Class TahoeSVID
 #Region "Register Update Handler"
 
     ''' <summary>
-    ''' Events arrive only after RegisterUpdate is assigned a MainForm. While it is Nothing, this
-    ''' form does not follow the main window's updates.
+    ''' Events arrive from the running main window (frmMain), so this form follows its updates.
     ''' </summary>
     Private Sub RegisterUpdate_Event(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
 

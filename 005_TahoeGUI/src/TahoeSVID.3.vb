@@ -6,7 +6,6 @@ Partial Public Class TahoeSVID
     Private SelectedGroupIndex As Integer = 0
     Private ControlDictionary As New Dictionary(Of String, RegisterClass)
     Private FormLoaded As Boolean = False
-    Private RegisterUpdate As clsUpdateRegisters = frmMain 'Class that can update the registers from an arbitrary class
 
 #End Region
 

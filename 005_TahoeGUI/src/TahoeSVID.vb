@@ -69,7 +69,7 @@ Partial Public Class TahoeSVID
     ''' While this field holds a MainForm, that form's event lists keep this window reachable;
     ''' assigning Nothing detaches every Handles RegisterUpdate handler.
     ''' </summary>
-    Private WithEvents RegisterUpdate As MainForm
+    Private WithEvents RegisterUpdate As MainForm = frmMain 'Class that can update the registers from an arbitrary class
     ' Reference to the selected table index and its device configuration 
 
 End Class

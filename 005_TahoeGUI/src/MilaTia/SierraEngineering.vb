@@ -2,85 +2,11 @@ Option Strict Off
 Option Explicit On
 
 Imports TahoeGUI
-Namespace Global.MilaTia
 Partial Public Class SierraEngineering
     Inherits System.Windows.Forms.Form
 
     'DESCRIPTION: Engineering Control Page
 
-#Region "GUI_CONTROLS"
-    Friend WithEvents btnWrite As System.Windows.Forms.Button
-    Friend WithEvents tbcTopLevel As System.Windows.Forms.TabControl
-    Friend WithEvents nudLoopAPhaseFault As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopAPhaseFault As System.Windows.Forms.CheckBox
-    Friend WithEvents cboLoopAVstart As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopAOuvpDisabled As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopAMaxDuty As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopAVoutLow As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopAPfmStartHigh As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopAPfmTonScaleRatio As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopAPfmTonScaleEn As System.Windows.Forms.CheckBox
-    Friend WithEvents nudLoopAIbalFaultFilter As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopAFaultInteg As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopAIbalFaultThreshold As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopAPhaseLocalDrop As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopAPhaseLocalAdd As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopAPhaseGlobalDrop As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopAPhaseGlobalAdd As System.Windows.Forms.ComboBox
-    Friend WithEvents chkLoopAIgnorIvid As System.Windows.Forms.CheckBox
-    Friend WithEvents cboLoopBPfmStartHigh As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopBPfmTonScaleRatio As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopBPfmTonScaleEn As System.Windows.Forms.CheckBox
-    Friend WithEvents nudLoopBIbalFaultFilter As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopBFaultInteg As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopBIbalFaultThreshold As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudLoopBPhaseFault As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkLoopBPhaseFault As System.Windows.Forms.CheckBox
-    Friend WithEvents cboLoopBPhaseLocalDrop As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopBPhaseLocalAdd As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopBPhaseGlobalDrop As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopBPhaseGlobalAdd As System.Windows.Forms.ComboBox
-    Friend WithEvents chkLoopBIgnorIvid As System.Windows.Forms.CheckBox
-    Friend WithEvents cboLoopBVstart As System.Windows.Forms.ComboBox
-    Friend WithEvents cboLoopBOuvpDisabled As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLoopBMaxDuty As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboLoopBVoutLow As System.Windows.Forms.ComboBox
-    Friend WithEvents nudDataRdyWinStart As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkPfmImmeExit As System.Windows.Forms.CheckBox
-    Friend WithEvents nudSvidWdt As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboTsPulseMode As System.Windows.Forms.ComboBox
-    Friend WithEvents cboFaaultErrorRatio As System.Windows.Forms.ComboBox
-    Friend WithEvents cboCatFault As System.Windows.Forms.ComboBox
-    Friend WithEvents nudLsfetBodyDiode As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboShutdownWait As System.Windows.Forms.ComboBox
-    Friend WithEvents cboFaultLpfNumFsw As System.Windows.Forms.ComboBox
-    Friend WithEvents nudPtatPwlSlope As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudPtat0cCode As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkTmonWaitOK As System.Windows.Forms.CheckBox
-    Friend WithEvents nudPtatMinCode As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboI2cAddrBaseSelection As System.Windows.Forms.ComboBox
-    Friend WithEvents cboI2cResync As System.Windows.Forms.ComboBox
-    Friend WithEvents cboI2cWatchdog As System.Windows.Forms.ComboBox
-    Friend WithEvents chkPfmCompAddEn As System.Windows.Forms.CheckBox
-    Friend WithEvents chkAtrhImmeAddEn As System.Windows.Forms.CheckBox
-    Friend WithEvents cboXaddr2 As System.Windows.Forms.ComboBox
-    Friend WithEvents cboXaddr1 As System.Windows.Forms.ComboBox
-    Friend WithEvents cboI2cLogicLevel As System.Windows.Forms.ComboBox
-    Friend WithEvents txtI2cAddrBaseTrim As System.Windows.Forms.TextBox
-    Friend WithEvents nudI2cAddrBase As System.Windows.Forms.NumericUpDown
-    Friend WithEvents errWriteButton As System.Windows.Forms.ErrorProvider
-    Friend WithEvents nudPowerManagement As System.Windows.Forms.NumericUpDown
-#End Region
-
-#Region "CLASS_VARIABLES"
-    Private SelectedDeviceIndex As Integer
-    Private SelectedGroupIndex As Integer
-    ''' <summary>
-    ''' Keyed by control Name and filled by BuildControlDictionary. Refresh and write both depend on
-    ''' it.
-    ''' </summary>
-    Private ControlDictionary As Dictionary(Of String, RegisterClass)
-#End Region
 
 #Region "REGISTER_DICTIONARY"
     ''' <summary>
@@ -440,4 +366,3 @@ Partial Public Class SierraEngineering
 #End Region
 
 End Class
-End Namespace
