@@ -19,7 +19,7 @@ Partial Public Class TahoeSVID
     ''' once. Disabled controls are skipped when their container is walked, but the control passed
     ''' in at the top is processed even if disabled.
     ''' </summary>
-    Private Sub UpdateRegisters(ByRef controlItem As Control, ByRef commandList As List(Of TahoeRegisterModule.RegisterClass))
+    Private Sub UpdateRegisters(ByRef controlItem As Control, ByRef commandList As List(Of RegisterClass))
         ' The match is on the exact runtime type. A control derived from one of these types, or
         ' any other container or input type, matches no case and is ignored along with all of its
         ' children.
