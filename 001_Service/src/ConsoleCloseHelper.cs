@@ -1,3 +1,4 @@
+using System;
 using System.Runtime.InteropServices;
 using System.ServiceModel;
 
@@ -19,7 +20,11 @@ namespace Service
         {
             _host = host;
             _consoleHandler = ConsoleCtrlCheck;
-            SetConsoleCtrlHandler(_consoleHandler, true);
+            // Kernel32 is only on Windows; elsewhere Ctrl+C closes the host before the process ends.
+            if (Environment.OSVersion.Platform == PlatformID.Win32NT)
+                SetConsoleCtrlHandler(_consoleHandler, true);
+            else
+                Console.CancelKeyPress += (sender, e) => ConsoleCtrlCheck(CtrlTypes.CTRL_C_EVENT);
         }
 
         /// <summary>

@@ -19,7 +19,7 @@ namespace Service
                     // Registered before Open so closing the console window also closes the host
                     // instead of leaving it half open.
                     ConsoleCloseHelper.SetHost(serviceHost);
-                    serviceHost.AddServiceEndpoint(typeof(ICalculator), new WSHttpBinding(), uri);
+                    serviceHost.AddServiceEndpoint(typeof(ICalculator), new WSHttpBinding(SecurityMode.None), uri);
 
                     // Announcements go out over UDP when the host opens and closes; the UDP
                     // discovery endpoint answers clients that probe for ICalculator.
