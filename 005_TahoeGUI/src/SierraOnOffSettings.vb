@@ -273,32 +273,32 @@ Public Class SierraOnOffSettings
         ' Keys are control names. RefreshForm(Control) and UpdateRegisters(Control) look up every
         ' radio button, check box, nud and combo they reach. A name missing here throws
         ' KeyNotFoundException, which is swallowed during refresh but not during write.
-        ControlDictionary.Add(cboVRShutdownOnFault.Name, MODE_SHUTDOWN_FAULT)
-        ControlDictionary.Add(nudConfigDelay.Name, CONFIG_DELAY)
+        ControlDictionary.Add(cboVRShutdownOnFault.Name, Sierra.MODE_SHUTDOWN_FAULT)
+        ControlDictionary.Add(nudConfigDelay.Name, Sierra.CONFIG_DELAY)
 
         ' The rate option combo and the rate index nud both map to SS_RATE; UpdateRegisters()
         ' writes them as one value.
-        ControlDictionary.Add(cboLoopARateOption.Name, LP0_SS_RATE)
+        ControlDictionary.Add(cboLoopARateOption.Name, Sierra.LP0_SS_RATE)
         ' Both shutdown radio buttons map to the same bit with opposite meanings; see
         ' RefreshForm(Control).
-        ControlDictionary.Add(radLoopAHiZShutdown.Name, LP0_HIZ_SHUTDOWN_EN)
-        ControlDictionary.Add(radLoopAProgrammedShutdown.Name, LP0_HIZ_SHUTDOWN_EN)
-        ControlDictionary.Add(chkLoopAOutenActiveHi.Name, LP0_VR_EN_FLIP)
-        ControlDictionary.Add(nudLoopATurnOnDelay.Name, LP0_TON_DELAY)
-        ControlDictionary.Add(nudLoopAStartUpShutdownRateIndex.Name, LP0_SS_RATE)
-        ControlDictionary.Add(nudLoopATurnOffDelay.Name, LP0_TOFF_DELAY)
-        ControlDictionary.Add(cboLoopAStartupRate.Name, LP0_SS_SR_SLOW_SEL)
-        ControlDictionary.Add(cboLoopAVRReadyAssertAt.Name, VR_RDY_MODE_SEL)
-        ControlDictionary.Add(cboLoopAVRReadyAssertFor.Name, VR_RDY_OUT_SEL)
+        ControlDictionary.Add(radLoopAHiZShutdown.Name, Sierra.LP0_HIZ_SHUTDOWN_EN)
+        ControlDictionary.Add(radLoopAProgrammedShutdown.Name, Sierra.LP0_HIZ_SHUTDOWN_EN)
+        ControlDictionary.Add(chkLoopAOutenActiveHi.Name, Sierra.LP0_VR_EN_FLIP)
+        ControlDictionary.Add(nudLoopATurnOnDelay.Name, Sierra.LP0_TON_DELAY)
+        ControlDictionary.Add(nudLoopAStartUpShutdownRateIndex.Name, Sierra.LP0_SS_RATE)
+        ControlDictionary.Add(nudLoopATurnOffDelay.Name, Sierra.LP0_TOFF_DELAY)
+        ControlDictionary.Add(cboLoopAStartupRate.Name, Sierra.LP0_SS_SR_SLOW_SEL)
+        ControlDictionary.Add(cboLoopAVRReadyAssertAt.Name, Sierra.VR_RDY_MODE_SEL)
+        ControlDictionary.Add(cboLoopAVRReadyAssertFor.Name, Sierra.VR_RDY_OUT_SEL)
 
-        ControlDictionary.Add(cboLoopBRateOption.Name, LP1_SS_RATE)
-        ControlDictionary.Add(radLoopBHiZShutdown.Name, LP1_HIZ_SHUTDOWN_EN)
-        ControlDictionary.Add(radLoopBProgrammedShutdown.Name, LP1_HIZ_SHUTDOWN_EN)
-        ControlDictionary.Add(chkLoopBOutenActiveHi.Name, LP1_VR_EN_FLIP)
-        ControlDictionary.Add(nudLoopBTurnOnDelay.Name, LP1_TON_DELAY)
-        ControlDictionary.Add(nudLoopBTurnOffDelay.Name, LP1_TOFF_DELAY)
-        ControlDictionary.Add(nudLoopBStartUpShutdownRateIndex.Name, LP1_SS_RATE)
-        ControlDictionary.Add(cboLoopBStartupRate.Name, LP1_SS_SR_SLOW_SEL)
+        ControlDictionary.Add(cboLoopBRateOption.Name, Sierra.LP1_SS_RATE)
+        ControlDictionary.Add(radLoopBHiZShutdown.Name, Sierra.LP1_HIZ_SHUTDOWN_EN)
+        ControlDictionary.Add(radLoopBProgrammedShutdown.Name, Sierra.LP1_HIZ_SHUTDOWN_EN)
+        ControlDictionary.Add(chkLoopBOutenActiveHi.Name, Sierra.LP1_VR_EN_FLIP)
+        ControlDictionary.Add(nudLoopBTurnOnDelay.Name, Sierra.LP1_TON_DELAY)
+        ControlDictionary.Add(nudLoopBTurnOffDelay.Name, Sierra.LP1_TOFF_DELAY)
+        ControlDictionary.Add(nudLoopBStartUpShutdownRateIndex.Name, Sierra.LP1_SS_RATE)
+        ControlDictionary.Add(cboLoopBStartupRate.Name, Sierra.LP1_SS_SR_SLOW_SEL)
     End Sub
 
     Private Sub cbo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLoopARateOption.SelectedIndexChanged, cboLoopAStartupRate.SelectedIndexChanged, cboVRShutdownOnFault.SelectedIndexChanged, cboLoopAVRReadyAssertAt.SelectedIndexChanged, cboLoopAVRReadyAssertFor.SelectedIndexChanged, cboLoopBRateOption.SelectedIndexChanged, cboLoopBStartupRate.SelectedIndexChanged
@@ -306,11 +306,11 @@ Public Class SierraOnOffSettings
         Dim sError As String = ""
         ' These registers are read on every change, even before FormLoaded, although they are only
         ' used after the check.
-        Dim LA_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PROT_ID)
-        Dim LB_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PROT_ID)
-        Dim GPO_PAD_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL)
-        Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP1_PAD_SEL)
-        Dim PIN_ALERT_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PIN_ALERT_PAD_SEL)
+        Dim LA_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_PROT_ID)
+        Dim LB_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_PROT_ID)
+        Dim GPO_PAD_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP0_PAD_SEL)
+        Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP1_PAD_SEL)
+        Dim PIN_ALERT_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.PIN_ALERT_PAD_SEL)
         ' RefreshForm sets SelectedIndex, which fires this handler. Until Load finishes, this
         ' guard suppresses warnings and the unsaved-changes mark during the first fill.
         If FormLoaded Then
@@ -407,8 +407,8 @@ Public Class SierraOnOffSettings
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
 
-        Dim LA_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_RATE)
-        Dim LB_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SS_RATE)
+        Dim LA_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SS_RATE)
+        Dim LB_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SS_RATE)
 
         If GlobalVariables.Use8BitAddress = True Then
             Me.Text = "On/Off Settings - 0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
@@ -420,7 +420,7 @@ Public Class SierraOnOffSettings
         ' A device with LP1_NPH_MAX 0 shows no Loop B tab. The walks over TabPages then skip Loop
         ' B's controls, so they are not refreshed, checked or written. LP1_SS_RATE is still
         ' written in UpdateRegisters().
-        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) = 0 Then
+        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_NPH_MAX) = 0 Then
             If tbcTopLevel.TabPages.Count = 2 Then
                 tbcTopLevel.TabPages.Remove(tabLoopB)
             End If
@@ -475,25 +475,25 @@ Public Class SierraOnOffSettings
         Try
             ' An out-of-range selector value leaves the combo empty with an error that blocks
             ' writing.
-            cboLoopAStartupRate.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_SR_SLOW_SEL)
+            cboLoopAStartupRate.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SS_SR_SLOW_SEL)
         Catch ex As Exception
             cboLoopAStartupRate.SelectedIndex = -1
             SetError(cboLoopAStartupRate, "Select a valid item")
         End Try
 
         Try
-            cboLoopBStartupRate.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SS_SR_SLOW_SEL)
+            cboLoopBStartupRate.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SS_SR_SLOW_SEL)
         Catch ex As Exception
             cboLoopBStartupRate.SelectedIndex = -1
             SetError(cboLoopBStartupRate, "Select a valid item")
         End Try
 
         Dim ListConfigCommands As List(Of RegisterClass) = New List(Of RegisterClass)
-        ListConfigCommands.Add(LP0_TON_DELAY)
-        ListConfigCommands.Add(LP0_TOFF_DELAY)
+        ListConfigCommands.Add(Sierra.LP0_TON_DELAY)
+        ListConfigCommands.Add(Sierra.LP0_TOFF_DELAY)
 
-        ListConfigCommands.Add(LP1_TON_DELAY)
-        ListConfigCommands.Add(LP1_TOFF_DELAY)
+        ListConfigCommands.Add(Sierra.LP1_TON_DELAY)
+        ListConfigCommands.Add(Sierra.LP1_TOFF_DELAY)
         ' These four delay registers are passed to ReadRegisterList before the walk below fills
         ' the delay nuds from them.
         ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, ListConfigCommands)
@@ -635,11 +635,11 @@ Public Class SierraOnOffSettings
                             End If
                     End Select
                 Case GetType(ComboBox)
-                    Dim LA_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PROT_ID)
-                    Dim LB_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PROT_ID)
-                    Dim GPO_PAD_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL)
-                    Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP1_PAD_SEL)
-                    Dim PIN_ALERT_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PIN_ALERT_PAD_SEL)
+                    Dim LA_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_PROT_ID)
+                    Dim LB_PROT_ID As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_PROT_ID)
+                    Dim GPO_PAD_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP0_PAD_SEL)
+                    Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP1_PAD_SEL)
+                    Dim PIN_ALERT_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.PIN_ALERT_PAD_SEL)
                     Select Case controlItem.Name
                         Case cboLoopAVRReadyAssertAt.Name
                             cbo = controlItem
@@ -706,18 +706,18 @@ Public Class SierraOnOffSettings
         ' SS_RATE 0 means "Follow SR slow setting"; any other value is the programmable rate
         ' index. "Programmable" writes the index, whose minimum is 1 in that mode.
         If cboLoopARateOption.SelectedIndex = 0 Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_RATE, 0)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SS_RATE, 0)
         Else
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_RATE, nudLoopAStartUpShutdownRateIndex.Value)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SS_RATE, nudLoopAStartUpShutdownRateIndex.Value)
         End If
-        lstCommands.Add(LP0_SS_RATE)
+        lstCommands.Add(Sierra.LP0_SS_RATE)
 
         If cboLoopBRateOption.SelectedIndex = 0 Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SS_RATE, 0)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SS_RATE, 0)
         Else
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SS_RATE, nudLoopBStartUpShutdownRateIndex.Value)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SS_RATE, nudLoopBStartUpShutdownRateIndex.Value)
         End If
-        lstCommands.Add(LP1_SS_RATE)
+        lstCommands.Add(Sierra.LP1_SS_RATE)
 
         For Each X As TabPage In tbcTopLevel.TabPages
             For Each C As Control In X.Controls
@@ -831,7 +831,7 @@ Public Class SierraOnOffSettings
     End Sub
 
     Private Sub Action_1_1()
-        Dim LA_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_RATE)
+        Dim LA_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SS_RATE)
 
         ' The text comes from the stored SS_RATE, not the nud. The shown rate is SS_RATE /
         ' 2^selection; 12 with "1/4" (index 2) shows 3.000. With no selection (-1) the text is
@@ -855,8 +855,8 @@ Public Class SierraOnOffSettings
             End Select
         Else
             ' SS_RATE 0 falls back to the same DVID_SR_FAST formula as Action_1_6.
-            Dim LA_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST)
-            Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SR_SLOW_SEL_OTP)
+            Dim LA_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_DVID_SR_FAST)
+            Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SR_SLOW_SEL_OTP)
                 Case 0
                     txtLoopAStartUpRate.Text = Format(LA_DVID_SR_FAST / 2, "0.000")
                 Case 1
@@ -872,7 +872,7 @@ Public Class SierraOnOffSettings
     End Sub
 
     Private Sub Action_2_1()
-        Dim LB_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SS_RATE)
+        Dim LB_SS_RATE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SS_RATE)
 
         If LB_SS_RATE <> 0 Then
             Select Case cboLoopBStartupRate.SelectedIndex
@@ -892,8 +892,8 @@ Public Class SierraOnOffSettings
                     txtLoopBStartUpRate.Text = Format(LB_SS_RATE / 64, "0.000")
             End Select
         Else
-            Dim LB_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_DVID_SR_FAST)
-            Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SR_SLOW_SEL_OTP)
+            Dim LB_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_DVID_SR_FAST)
+            Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SR_SLOW_SEL_OTP)
                 Case 0
                     txtLoopBStartUpRate.Text = Format(LB_DVID_SR_FAST / 2, "0.000")
                 Case 1
@@ -957,11 +957,11 @@ Public Class SierraOnOffSettings
     End Sub
 
     Private Sub Action_1_2()
-        Dim LA_VR_EN_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VR_EN_SEL)
-        Dim GP0_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL)
-        Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP1_PAD_SEL)
-        Dim FAULT1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_PAD_SEL)
-        Dim FAULT2_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_PAD_SEL)
+        Dim LA_VR_EN_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_VR_EN_SEL)
+        Dim GP0_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP0_PAD_SEL)
+        Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP1_PAD_SEL)
+        Dim FAULT1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.FAULT1_PAD_SEL)
+        Dim FAULT2_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.FAULT2_PAD_SEL)
 
         ' Reports the pin that enables the loop. VR_EN_SEL 0 or 1 means AVR_EN. Otherwise the
         ' first pad select equal to 1 wins, checked in the order GP0, GP1, FAULT2, FAULT1.
@@ -982,11 +982,11 @@ Public Class SierraOnOffSettings
     End Sub
 
     Private Sub Action_2_2()
-        Dim LB_VR_EN_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL)
-        Dim GP0_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL)
-        Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP1_PAD_SEL)
-        Dim FAULT1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_PAD_SEL)
-        Dim FAULT2_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_PAD_SEL)
+        Dim LB_VR_EN_SEL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_VR_EN_SEL)
+        Dim GP0_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP0_PAD_SEL)
+        Dim GP1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP1_PAD_SEL)
+        Dim FAULT1_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.FAULT1_PAD_SEL)
+        Dim FAULT2_PAD_SEL_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.FAULT2_PAD_SEL)
 
         ' Loop B uses the same pad priority as loop A; only VR_EN_SEL differs.
         If LB_VR_EN_SEL = 0 Or LB_VR_EN_SEL = 1 Then
@@ -1061,8 +1061,8 @@ Public Class SierraOnOffSettings
         End If
     End Sub
     Private Sub Action_1_6()
-        Dim LA_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST)
-        Dim LA_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SR_SLOW_SEL_OTP)
+        Dim LA_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_DVID_SR_FAST)
+        Dim LA_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SR_SLOW_SEL_OTP)
         ' In follow mode, Minimum must drop to 0 before Value is set to 0, because NumericUpDown
         ' throws when Value is below Minimum.
         If cboLoopARateOption.SelectedIndex = 0 Then
@@ -1097,8 +1097,8 @@ Public Class SierraOnOffSettings
         End If
     End Sub
     Private Sub Action_2_6()
-        Dim LB_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_DVID_SR_FAST)
-        Dim LB_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SR_SLOW_SEL_OTP)
+        Dim LB_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_DVID_SR_FAST)
+        Dim LB_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SR_SLOW_SEL_OTP)
         If cboLoopBRateOption.SelectedIndex = 0 Then
             nudLoopBStartUpShutdownRateIndex.Minimum = 0
             nudLoopBStartUpShutdownRateIndex.Value = 0
@@ -1127,8 +1127,8 @@ Public Class SierraOnOffSettings
         End If
     End Sub
     Private Sub Action_1_6UG()
-        Dim LA_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST)
-        Dim LA_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SR_SLOW_SEL_OTP)
+        Dim LA_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_DVID_SR_FAST)
+        Dim LA_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_SR_SLOW_SEL_OTP)
         If cboLoopARateOption.SelectedIndex = 0 Then
             nudLoopBStartUpShutdownRateIndex.Minimum = 0
             nudLoopBStartUpShutdownRateIndex.Value = 0
@@ -1157,8 +1157,8 @@ Public Class SierraOnOffSettings
         End If
     End Sub
     Private Sub Action_2_6UG()
-        Dim LB_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_DVID_SR_FAST)
-        Dim LB_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SR_SLOW_SEL_OTP)
+        Dim LB_DVID_SR_FAST As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_DVID_SR_FAST)
+        Dim LB_SR_SLOW_SEL_OTP As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_SR_SLOW_SEL_OTP)
         If cboLoopBRateOption.SelectedIndex = 0 Then
             lblLoopBStartUpShutdownRateIndex.Visible = False
             nudLoopBStartUpShutdownRateIndex.Visible = False
