@@ -627,4 +627,122 @@ Partial Public Class MainForm
 
     End Sub
 
+    Private Sub SierraCurrentSense()
+        If frmSierraCurrentSense Is Nothing OrElse frmSierraCurrentSense.IsDisposed Then
+            frmSierraCurrentSense = New SierraCurrentSense
+        End If
+        If frmSierraCurrentSense.Visible Then
+            frmSierraCurrentSense.BringToFront()
+        Else
+            frmSierraCurrentSense.Show()
+        End If
+    End Sub
+
+    Private Sub SierraTelemetry()
+        If frmSierraTelemetry Is Nothing OrElse frmSierraTelemetry.IsDisposed Then
+            frmSierraTelemetry = New SierraTelemetry
+        End If
+        If frmSierraTelemetry.Visible Then
+            frmSierraTelemetry.BringToFront()
+        Else
+            frmSierraTelemetry.Show()
+        End If
+    End Sub
+
+    Private Sub SierraSummary()
+        If frmSierraSummary Is Nothing OrElse frmSierraSummary.IsDisposed Then
+            frmSierraSummary = New SierraSummary
+        End If
+        If frmSierraSummary.Visible Then
+            frmSierraSummary.BringToFront()
+        Else
+            frmSierraSummary.Show()
+        End If
+    End Sub
+
+    Private Sub SierraRegisterTable()
+        If frmSierraRegisterTable Is Nothing OrElse frmSierraRegisterTable.IsDisposed Then
+            frmSierraRegisterTable = New SierraRegisterTable
+        End If
+        If frmSierraRegisterTable.Visible Then
+            frmSierraRegisterTable.BringToFront()
+        Else
+            frmSierraRegisterTable.Show()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The Briveria table lists the register map and the Briveria registers, and looks both up in
+    ''' the one dictionary, so the dictionary holds the instance's registers and a register for
+    ''' each Briveria row.
+    ''' </summary>
+    Private Sub BuildSierraBriveriaRegisterDictionary()
+        BuildSierraRegisterDictionary()
+        For i As Integer = 0 To SierraBriveriaRegisters.GetUpperBound(0)
+            SierraRegisterDictionary(SierraBriveriaRegisters(i, 0)) = NewSierraRegister(SierraBriveriaRegisters, i)
+        Next
+    End Sub
+
+    Private Sub SierraGenerateMicFile(ByVal partNumber As String)
+        ' partNumber is used only when a new window is created. An open window keeps the part it
+        ' was made with and only gets focus.
+        If frmSierraMicFile Is Nothing OrElse frmSierraMicFile.IsDisposed Then
+            frmSierraMicFile = New SierraMicFileGenerator(partNumber)
+            frmSierraMicFile.Show()
+            frmSierraMicFile.Focus()
+        Else
+            frmSierraMicFile.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes one Sierra device in the layout LoadDefaultFile reads: its user properties, then its
+    ''' register words, 16 to a row, for the pages 20h, 21h, 22h and 40h (page buffers 0, 1, 2 and
+    ''' 6). A word never read or set is written as "----", which the loader skips.
+    ''' </summary>
+    Private Sub SierraSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
+        Dim device As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
+        Dim pageBuffers() As Integer = {0, 1, 2, 6}
+        Dim word As String
+
+        Using sw As New System.IO.StreamWriter(fileName)
+            sw.WriteLine("[User Properties]")
+            For prop As Integer = 0 To SierraUserProperties.Length - 1
+                sw.WriteLine(SierraUserProperties(prop) & " = " & device.Item(SierraUserProperties(prop)).ToString)
+            Next
+            sw.WriteLine("[End User Properties]")
+            sw.WriteLine("[Config Data] " & device.PartNumber)
+            sw.WriteLine("Page Register Data")
+            For Each pageIndex As Integer In pageBuffers
+                For row As Integer = 0 To 15
+                    sw.Write(Hex(SierraPages(pageIndex)).PadLeft(2, "0"c) & Hex(row * 16).PadLeft(2, "0"c))
+                    For wrd As Integer = 0 To 15
+                        word = device.PageBuffer(pageIndex, row * 16 + wrd)
+                        If String.IsNullOrEmpty(word) Then
+                            word = "----"
+                        End If
+                        sw.Write(" " & word)
+                    Next
+                    sw.WriteLine()
+                Next
+            Next
+            sw.WriteLine("[End Config Data]")
+        End Using
+    End Sub
+
+    ' adds a new device to the tree view
+    Private Sub AddSierraDevice(ByVal groupIndex As Integer, ByVal partNumber As String, ByVal i2cAddress As Byte)
+        ' Sierra devices are added like SierraB ones; only the PMBus command list differs.
+        AddSierraBDevice(groupIndex, partNumber, i2cAddress)
+        Dim deviceIndex As Integer = Board.Group(groupIndex).NumberOfDevices - 1
+        Try
+            For Each command As GlobalVariables.stPMBusCommand In SierraPMBusCommandList.SierraPMBusCommandByCode
+                Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, command.Code) = "00".PadLeft(command.NumberOfBytes * 2, "0"c)
+                Board.Group(groupIndex).Device(deviceIndex).PMBusData(1, command.Code) = "00".PadLeft(command.NumberOfBytes * 2, "0"c)
+            Next
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
 End Class
