@@ -51,7 +51,7 @@ Partial Public Class MainForm
 
     Private Sub MalibuR1Svid()
         If frmMalibuR1Svid Is Nothing OrElse frmMalibuR1Svid.IsDisposed Then
-            frmMalibuR1Svid = New MalibuR1Svid
+            frmMalibuR1Svid = New MalibuIntelSvid
         End If
 
         If frmMalibuR1Svid.Visible Then
@@ -63,7 +63,7 @@ Partial Public Class MainForm
 
     Private Sub MalibuR2Svid()
         If frmMalibuR2Svid Is Nothing OrElse frmMalibuR2Svid.IsDisposed Then
-            frmMalibuR2Svid = New MalibuR2Svid
+            frmMalibuR2Svid = New MalibuIntelSvid
         End If
 
         If frmMalibuR2Svid.Visible Then
@@ -478,6 +478,245 @@ Partial Public Class MainForm
 
     Private Sub tsmExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmExit.Click
         Close()
+    End Sub
+
+    Private Sub MalibuTelemetry()
+        If frmMalibuTelemetry Is Nothing OrElse frmMalibuTelemetry.IsDisposed Then
+            frmMalibuTelemetry = New MalibuTelemetry
+        End If
+
+        If frmMalibuTelemetry.Visible Then
+            frmMalibuTelemetry.BringToFront()
+        Else
+            frmMalibuTelemetry.Show()
+        End If
+    End Sub
+
+    Private Sub MalibuPMBusCommand()
+        If frmMalibuPMBus Is Nothing OrElse frmMalibuPMBus.IsDisposed Then
+            frmMalibuPMBus = New MalibuPMBus
+        End If
+
+        If frmMalibuPMBus.Visible Then
+            frmMalibuPMBus.BringToFront()
+        Else
+            frmMalibuPMBus.Show()
+        End If
+    End Sub
+
+    Private Sub MalibuR1PMBusCommand()
+        If frmMalibuR1PMBus Is Nothing OrElse frmMalibuR1PMBus.IsDisposed Then
+            frmMalibuR1PMBus = New MalibuR1PMBus
+        End If
+
+        If frmMalibuR1PMBus.Visible Then
+            frmMalibuR1PMBus.BringToFront()
+        Else
+            frmMalibuR1PMBus.Show()
+        End If
+    End Sub
+
+    Private Sub MalibuR2PMBusCommand()
+        If frmMalibuR2PMBus Is Nothing OrElse frmMalibuR2PMBus.IsDisposed Then
+            frmMalibuR2PMBus = New MalibuR2PMBus
+        End If
+
+        If frmMalibuR2PMBus.Visible Then
+            frmMalibuR2PMBus.BringToFront()
+        Else
+            frmMalibuR2PMBus.Show()
+        End If
+    End Sub
+
+    Private Sub MalibuRegisterTable()
+        If frmMalibuRegisterTable Is Nothing OrElse frmMalibuRegisterTable.IsDisposed Then
+            frmMalibuRegisterTable = New MalibuRegisterTable
+        End If
+
+        If frmMalibuRegisterTable.Visible Then
+            frmMalibuRegisterTable.BringToFront()
+        Else
+            frmMalibuRegisterTable.Show()
+        End If
+    End Sub
+
+    Private Sub MalibuR1RegisterTable()
+        If frmMalibuR1RegisterTable Is Nothing OrElse frmMalibuR1RegisterTable.IsDisposed Then
+            frmMalibuR1RegisterTable = New MalibuR1RegisterTable
+        End If
+
+        If frmMalibuR1RegisterTable.Visible Then
+            frmMalibuR1RegisterTable.BringToFront()
+        Else
+            frmMalibuR1RegisterTable.Show()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes one Malibu device as a system file of one device, in the layout of SaveSystemFile.
+    ''' </summary>
+    Private Sub MalibuSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
+        Dim i, j As Integer
+        Dim PacketLines(6000) As String
+        Dim iCounter As Integer = 0
+        Dim SW As System.IO.StreamWriter = Nothing
+        Dim device As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
+        Dim strChecksum As String = MalibuChecksum(groupIndex, deviceIndex)
+        Dim registeredOrganization As String
+
+        Try
+            Dim regKey As Microsoft.Win32.RegistryKey
+            If Environment.Is64BitOperatingSystem Then
+                regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64)
+            Else
+                regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
+            End If
+            registeredOrganization = regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+        Catch ex As Exception
+            registeredOrganization = "Unknown Organization"
+        End Try
+
+        Try
+            Dim enUS As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CreateSpecificCulture("en-us")
+            SW = New System.IO.StreamWriter(fileName)
+
+            PacketLines(iCounter) = "XDP System File Version : 3.0"
+            iCounter += 1
+            PacketLines(iCounter) = "Culture : " & System.Threading.Thread.CurrentThread.CurrentCulture.Name & System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+            iCounter += 1
+            PacketLines(iCounter) = "Created Date : " & Date.Now.ToString("G", enUS)
+            iCounter += 1
+            PacketLines(iCounter) = "GUI Build : " & My.Application.Info.Version.Build.ToString
+            iCounter += 1
+            PacketLines(iCounter) = "Created by : " & SystemInformation.UserName
+            iCounter += 1
+            PacketLines(iCounter) = "Company : " & registeredOrganization
+            iCounter += 1
+            If Use8BitAddress Then
+                PacketLines(iCounter) = "i2c Address Format : 8-Bit"
+            Else
+                PacketLines(iCounter) = "i2c Address Format : 7-Bit"
+            End If
+            iCounter += 1
+
+            PacketLines(iCounter) = "Number of Devices : 1"
+            iCounter += 1
+            PacketLines(iCounter) = device.PartNumber & " - "
+            If Use8BitAddress Then
+                PacketLines(iCounter) &= "0x" & Hex(device.i2cAddress * 2).PadLeft(2, "0"c) & " - "
+            Else
+                PacketLines(iCounter) &= "0x" & Hex(device.i2cAddress).PadLeft(2, "0"c) & " - "
+            End If
+            PacketLines(iCounter) &= "0x" & strChecksum
+            iCounter += 1
+            PacketLines(iCounter) = "//***************************"
+            iCounter += 1
+            PacketLines(iCounter) = "//Group 0 : " & Board.Group(groupIndex).GroupName
+            iCounter += 1
+            PacketLines(iCounter) = "//Device 0 : " & device.DeviceText
+            iCounter += 1
+            PacketLines(iCounter) = "//***************************"
+            iCounter += 1
+            PacketLines(iCounter) = "Part Number : " & device.PartNumber
+            iCounter += 1
+            If Use8BitAddress Then
+                PacketLines(iCounter) = "i2c Address : 0x" & Hex(device.i2cAddress * 2).PadLeft(2, "0"c)
+            Else
+                PacketLines(iCounter) = "i2c Address : 0x" & Hex(device.i2cAddress).PadLeft(2, "0"c)
+            End If
+            iCounter += 1
+            If Use8BitAddress Then
+                PacketLines(iCounter) = "pmb Address : 0x" & Hex(device.LoopNumber(0).PMBusAddress * 2).PadLeft(2, "0"c)
+            Else
+                PacketLines(iCounter) = "pmb Address : 0x" & Hex(device.LoopNumber(0).PMBusAddress).PadLeft(2, "0"c)
+            End If
+            iCounter += 1
+            PacketLines(iCounter) = "Checksum : 0x" & strChecksum
+            iCounter += 1
+
+            PacketLines(iCounter) = "[User Properties]"
+            iCounter += 1
+            For i = 0 To MalibuUserProperties.Length - 1
+                PacketLines(iCounter) = MalibuUserProperties(i) & " = " & device(MalibuUserProperties(i)).ToString
+                iCounter += 1
+            Next
+            PacketLines(iCounter) = "[End User Properties]"
+            iCounter += 1
+
+            PacketLines(iCounter) = "[Config Data] " & device.PartNumber
+            If Use8BitAddress Then
+                PacketLines(iCounter) &= " - 0x" & Hex(device.i2cAddress * 2).PadLeft(2, "0"c)
+            Else
+                PacketLines(iCounter) &= " - 0x" & Hex(device.i2cAddress).PadLeft(2, "0"c)
+            End If
+            iCounter += 1
+
+            For i = 0 To 63
+                PacketLines(iCounter) = Hex(i * 16).PadLeft(4, "0"c) & " "
+                For j = 0 To 14
+                    PacketLines(iCounter) &= device.Buffer(i * 16 + j) & " "
+                Next
+                PacketLines(iCounter) &= device.Buffer(i * 16 + j)
+                iCounter += 1
+            Next
+            PacketLines(iCounter) = "[End Config Data]"
+            iCounter += 1
+            PacketLines(iCounter) = "[End]"
+            iCounter += 1
+
+            SW.WriteLine("//*********************************")
+            SW.WriteLine("// Add comments here.")
+            SW.WriteLine("// Do not edit any line below CRC32")
+            SW.WriteLine("//*********************************")
+            SW.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(PacketLines, iCounter)).PadLeft(8, "0"c))
+            For i = 0 To iCounter - 1
+                SW.WriteLine(PacketLines(i), enUS)
+            Next
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            If SW IsNot Nothing Then SW.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds a Manhattan SVID device and its loop nodes to the board, after AddOpusDevice.
+    ''' </summary>
+    Private Sub AddManhattanSVIDDevice(ByVal groupIndex As Integer, ByVal partNumber As String, ByVal i2cAddress As Byte)
+        Dim SeedVariable As Integer = Generator.Next(1, 10000)
+        Dim newDevice As New DeviceClass(partNumber)
+        Board.Group(groupIndex).Device.Add(newDevice)
+        Dim NodeItem As New TreeNode
+        NodeItem.Name = "Device" & SeedVariable.ToString
+        NodeItem.NodeFont = New Font(trvDeviceMgr.Font, FontStyle.Bold)
+        NodeItem.ImageIndex = 0
+        NodeItem.SelectedImageIndex = 0
+        If Use8BitAddress Then
+            NodeItem.Text = newDevice.DeviceText & " - 0x" & Hex(i2cAddress * 2).PadLeft(2, "0"c) & " (" & newDevice.PartNumber & ")"
+        Else
+            NodeItem.Text = newDevice.DeviceText & " - 0x" & Hex(i2cAddress).PadLeft(2, "0"c) & " (" & newDevice.PartNumber & ")"
+        End If
+        NodeItem.ToolTipText = "Blue : Offline" & vbCrLf & "Green : Online no faults." & vbCrLf & "Red : Online with faults." & vbCrLf & "Yellow : Wrong product ID" & vbCrLf & "Grey : Incorrect i2c address"
+        trvDeviceMgr.Nodes("Board").Nodes(groupIndex).Nodes.Add(NodeItem)
+
+        If newDevice.NumberOfLoops >= 1 Then
+            Dim LoopNodeItem As New TreeNode
+            LoopNodeItem.Name = "LoopA"
+            LoopNodeItem.Text = "Loop A - Vout : 0.000V Iout : 0.00A T : 0°C"
+            LoopNodeItem.ToolTipText = "Blue : Offline" & vbCrLf & "Green : Online no faults." & vbCrLf & "Red : Online with faults." & vbCrLf & "Grey : Incorrect i2c address"
+            trvDeviceMgr.Nodes("Board").Nodes(groupIndex).Nodes(NodeItem.Name).Nodes.Add(LoopNodeItem)
+        End If
+        If newDevice.NumberOfLoops >= 2 Then
+            Dim LoopNodeItem As New TreeNode
+            LoopNodeItem.Name = "LoopB"
+            LoopNodeItem.Text = "Loop B - Vout : 0.000V Iout : 0.00A T : 0°C"
+            LoopNodeItem.ToolTipText = "Blue : Offline" & vbCrLf & "Green : Online no faults." & vbCrLf & "Red : Online with faults." & vbCrLf & "Grey : Incorrect i2c address"
+            trvDeviceMgr.Nodes("Board").Nodes(groupIndex).Nodes(NodeItem.Name).Nodes.Add(LoopNodeItem)
+        End If
+
+        Board.Group(groupIndex).NumberOfDevices = Board.Group(groupIndex).NumberOfDevices + 1
+        TotalDevices = TotalDevices + 1
+        trvDeviceMgr.SelectedNode = trvDeviceMgr.Nodes("Board")
     End Sub
 
 End Class

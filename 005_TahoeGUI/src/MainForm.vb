@@ -258,7 +258,7 @@ Partial Public Class MainForm
     Private frmMalibuR1PMBus As MalibuR1PMBus
     Private frmMalibuR1WizardInitialConfigSelection As MalibuR1WizardInitialConfigSelection
     Private frmMalibuR1Programmer As MalibuR1Programmer
-    Private frmMalibuR1Svid As MalibuR1Svid
+    Private frmMalibuR1Svid As MalibuIntelSvid
     Private frmMalibuR1InputSettings As MalibuR1InputSettings
     Private frmMalibuR1OutputSettings As MalibuR1OutputSettings
     Private frmMalibuR1MicFile As MalibuR1MicFileGenerator
@@ -271,7 +271,7 @@ Partial Public Class MainForm
     Private frmMalibuR2PMBus As MalibuR2PMBus
     Private frmMalibuR2WizardInitialConfigSelection As MalibuR2WizardInitialConfigSelection
     Private frmMalibuR2Programmer As MalibuR2Programmer
-    Private frmMalibuR2Svid As MalibuR2Svid
+    Private frmMalibuR2Svid As MalibuIntelSvid
     Private frmMalibuR2InputSettings As MalibuR2InputSettings
     Private frmMalibuR2OutputSettings As MalibuR2OutputSettings
     Private frmMalibuR2MicFile As MalibuR2MicFileGenerator

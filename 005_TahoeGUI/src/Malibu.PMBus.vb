@@ -19,7 +19,7 @@ Module MalibuModule
         Public Description As String
         Public Signed As Boolean
 
-        Public Sub New(Register As String, Section As String, AccessType As String, TabIndex As Integer, Address As Byte, Start As Integer, Length As Integer, ResetValue As Integer, Description As String, Signed As Boolean)
+        Public Sub New(Register As String, Section As String, AccessType As String, TabIndex As Integer, Address As Byte, Start As Integer, Length As Integer, ResetValue As Integer, Description As String, Optional Signed As Boolean = False)
             Me.Register = Register
             Me.Section = Section
             Me.AccessType = AccessType

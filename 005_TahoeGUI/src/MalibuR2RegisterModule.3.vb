@@ -354,11 +354,11 @@ Partial Module MalibuR2RegisterModule
         ''' </summary>
         Dim I2C_SDA_DEGLITCH_EN As New MalibuRegisterClass("i2c_sda_deglitch_en", "usr", "RW", 2, 66, 0, 2, 3 _
             , "Enable the digital SDA deglitcher. Note: both deglitchers should be set to the same value.", False)
-        Dim SVID_MODE As New MalibuRegisterClass("svid_mode", "usr", "RW", 2, 68, 15, 1, 0 _
+        Public SVID_MODE As New MalibuRegisterClass("svid_mode", "usr", "RW", 2, 68, 15, 1, 0 _
             , "When this bit is 0, VOUT is controlled by PMBus. When this bit is 1, VOUT is controlled by SVID.", False)
-        Dim SVID_VID_RES As New MalibuRegisterClass("svid_vid_res", "usr", "RW", 2, 68, 14, 1, 0 _
+        Public SVID_VID_RES As New MalibuRegisterClass("svid_vid_res", "usr", "RW", 2, 68, 14, 1, 0 _
             , "This register is used to select the VID resolution (0= 5mV, 1= 10mV) in SVID modes that do not define the resolution explicitly.", False)
-        Dim SVID_RES_OVERRIDE_PIN As New MalibuRegisterClass("svid_res_override_pin", "usr", "RW", 2, 68, 13, 1, 0 _
+        Public SVID_RES_OVERRIDE_PIN As New MalibuRegisterClass("svid_res_override_pin", "usr", "RW", 2, 68, 13, 1, 0 _
             , "  Torritix device only: the VID resolution is set by resistor values on the TON/MODE and VBT pins. If this bit is set, the VID resolution" _
             + "is set by a combination of the svid_protocol_id and svid_vid_res registers.", False)
         Dim SVID_PROTOCOL_ID As New MalibuRegisterClass("svid_protocol_id", "usr", "RW", 2, 68, 8, 5, 9 _
@@ -383,7 +383,7 @@ Partial Module MalibuR2RegisterModule
             + "Set this bit to use the svid_local_addresss register instead of the pin value.", False)
         Dim SVID_ALLCALL_ACT As New MalibuRegisterClass("svid_allcall_act", "usr", "RW", 2, 70, 0, 2, 3 _
             , "SVID register 0Fh: all-call response register.  ", False)
-        Dim SVID_VBOOT As New MalibuRegisterClass("svid_vboot", "usr", "RW", 2, 72, 8, 8, 0 _
+        Public SVID_VBOOT As New MalibuRegisterClass("svid_vboot", "usr", "RW", 2, 72, 8, 8, 0 _
             , "  SVID register 26h: the Vboot voltage during start-up. The values 0x00, 0x01 and 0xFF are not allowed." _
             + "0V can be set by using the value 0xFE. Values are in VID resolution.", False)
         Dim SVID_MULTI_VR_CFG As New MalibuRegisterClass("svid_multi_vr_cfg", "usr", "RW", 2, 72, 0, 3, 1 _
@@ -394,7 +394,7 @@ Partial Module MalibuR2RegisterModule
         ''' This is an 8-bit two's complement value: 0xFE is -2 VID steps, and the range is -128 to
         ''' +127.
         ''' </summary>
-        Dim SVID_VID_OFFSET As New MalibuRegisterClass("svid_vid_offset", "usr", "RW", 2, 74, 0, 8, 0 _
+        Public SVID_VID_OFFSET As New MalibuRegisterClass("svid_vid_offset", "usr", "RW", 2, 74, 0, 8, 0 _
             , "SVID register 33h: offset in VID steps added to the VID. 2s complement.", False)
         Dim SVID_VIN_FULLSCALE_SEL As New MalibuRegisterClass("svid_vin_fullscale_sel", "usr", "RW", 2, 76, 14, 2, 3 _
             , "Select a value for the SVID VIN_FULLSCALE_x registers.  ", False)
@@ -406,7 +406,7 @@ Partial Module MalibuR2RegisterModule
         ''' <summary>
         ''' 8 bits at 2 W per LSB reach 510 W.
         ''' </summary>
-        Dim SVID_PWR_IN_MAX As New MalibuRegisterClass("svid_pwr_in_max", "usr", "RW", 2, 76, 0, 8, 0 _
+        Public SVID_PWR_IN_MAX As New MalibuRegisterClass("svid_pwr_in_max", "usr", "RW", 2, 76, 0, 8, 0 _
             , "SVID register 2Eh. Used for SVID input power ratio calculation. 2W/LSB.", False)
         Dim SVID_PIN_ALERT_THRESH As New MalibuRegisterClass("svid_pin_alert_thresh", "usr", "RW", 2, 78, 8, 8, &H80 _
             , "SVID register 2Fh. VR13 or IMPV8 modes only. [u8.-1].", False)
@@ -510,9 +510,9 @@ Partial Module MalibuR2RegisterModule
             , "Select whether to turn on the low side FET in response to a high-side short.", False)
         Dim OV_NEG_CURRENT_LIMIT As New MalibuRegisterClass("ov_neg_current_limit", "usr", "RW", 2, 90, 4, 2, 0 _
             , "Set the limit for negative inductor current below which we turn off the LS FET during an OV event.  ", False)
-        Dim FCCM_MODE As New MalibuRegisterClass("fccm_mode", "usr", "RW", 2, 90, 1, 1, 0 _
+        Public FCCM_MODE As New MalibuRegisterClass("fccm_mode", "usr", "RW", 2, 90, 1, 1, 0 _
             , "Set this to force CCM mode. In Torritix and GM parts, FCCM can be selected via the TON pin.", False)
-        Dim VID_DAC_HIGH_RES As New MalibuRegisterClass("vid_dac_high_res", "usr", "RW", 2, 90, 0, 1, 0 _
+        Public VID_DAC_HIGH_RES As New MalibuRegisterClass("vid_dac_high_res", "usr", "RW", 2, 90, 0, 1, 0 _
             , "High-resolution (0.625 mV) VOUT trim based on the conversion of the VOUT_COMMAND value in PMBus mode.", True)
         Dim RELATIVE_OVP_THRESH_EN As New MalibuRegisterClass("relative_ovp_thresh_en", "usr", "RW", 2, 92, 15, 1, 0 _
             , "Use register relative_ovp_thresh to specify the OVP threshold. This register overrides the PMBus commands.", False)
@@ -532,7 +532,7 @@ Partial Module MalibuR2RegisterModule
         Dim TON_OVERRIDE_PIN As New MalibuRegisterClass("ton_override_pin", "usr", "RW", 2, 92, 4, 1, 0 _
             , "Ignore the TON pin value, use PMBus command FREQUENCY_SWITCH" _
             + "(rounded to the 8 supported frequencies) to set the switching frequency.", False)
-        Dim VBOOT_OVERRIDE_PIN As New MalibuRegisterClass("vboot_override_pin", "usr", "RW", 2, 92, 3, 1, 0 _
+        Public VBOOT_OVERRIDE_PIN As New MalibuRegisterClass("vboot_override_pin", "usr", "RW", 2, 92, 3, 1, 0 _
             , "(torritix, gm) Ignore the VBT pin, use register svid_vboot (torritix/SVID) " _
             + " or the VOUT_COMMAND value (gm/PMBus).  " _
             + "    In SVID mode, the Vboot value reported on the SVID bus will return voltage specified by the VBT pin.  " _
@@ -577,11 +577,11 @@ Partial Module MalibuR2RegisterModule
         ''' zero_1 through zero_4 sit in word 96, and zero_0 sits here in bits 8-10 of word 98.
         ''' Setting lcf_zero_override_pin makes the device use this field instead of the ILIM pin.
         ''' </summary>
-        Dim LOOP_COMPENSATION_FILTER_ZERO_0 As New MalibuRegisterClass("loop_compensation_filter_zero_0", "usr", "RW", 2, 98, 8, 3, 0 _
+        Public LOOP_COMPENSATION_FILTER_ZERO_0 As New MalibuRegisterClass("loop_compensation_filter_zero_0", "usr", "RW", 2, 98, 8, 3, 0 _
             , "One of 5 loop compensation filter zero values that can be selected by the ILIM pin at startup.", False)
-        Dim INPUT_POWER_VIN_SEL As New MalibuRegisterClass("input_power_vin_sel", "usr", "RW", 2, 98, 7, 1, 0 _
+        Public INPUT_POWER_VIN_SEL As New MalibuRegisterClass("input_power_vin_sel", "usr", "RW", 2, 98, 7, 1, 0 _
             , "Select whether the input power calculation uses sensed VIN (0) or fixed 12V VIN (1).", False)
-        Dim IIN_SENSE_PD As New MalibuRegisterClass("iin_sense_pd", "usr", "RW", 2, 98, 6, 1, 0 _
+        Public IIN_SENSE_PD As New MalibuRegisterClass("iin_sense_pd", "usr", "RW", 2, 98, 6, 1, 0 _
             , "VIN Isense: powerdown (disable). Assert for all applications not utilizing sensed input current (for power reduction, SOA parking w/ VCC pin).", False)
         ''' <summary>
         ''' This is a 6-bit field, and 0 turns the feature off.
@@ -589,17 +589,17 @@ Partial Module MalibuR2RegisterModule
         Dim LOW_POWER_WHEN_ENABLE_OFF As New MalibuRegisterClass("low_power_when_enable_off", "usr", "RW", 2, 98, 0, 6, 0 _
             , "Power down analog circuits when the output is not enabled, either by the EN pin or by PMBus command." _
             + "  Set this register to zero to disable the power-down feature.  ", False)
-        Dim IIN_SENSE_MODE As New MalibuRegisterClass("iin_sense_mode", "usr", "RW", 2, 100, 14, 2, 0 _
+        Public IIN_SENSE_MODE As New MalibuRegisterClass("iin_sense_mode", "usr", "RW", 2, 100, 14, 2, 0 _
             , "  Select the source of the reported IIN.   ", False)
         ''' <summary>
         ''' This field and iin_gain_user match the widths of iin_offset_trim (6 bits) and
         ''' iin_gain_trim (4 bits) in word 40.
         ''' </summary>
-        Dim IIN_OFFSET_USER As New MalibuRegisterClass("iin_offset_user", "usr", "RW", 2, 100, 8, 6, 0 _
+        Public IIN_OFFSET_USER As New MalibuRegisterClass("iin_offset_user", "usr", "RW", 2, 100, 8, 6, 0 _
             , "VIN Isense digital gain. User version of  iin_gain_trim .", False)
-        Dim IIN_GAIN_USER As New MalibuRegisterClass("iin_gain_user", "usr", "RW", 2, 100, 4, 4, 0 _
+        Public IIN_GAIN_USER As New MalibuRegisterClass("iin_gain_user", "usr", "RW", 2, 100, 4, 4, 0 _
             , "VIN Isense digital gain. User version of  iin_gain_trim .", False)
-        Dim IIN_RSENSE_VALUE As New MalibuRegisterClass("iin_rsense_value", "usr", "RW", 2, 100, 0, 4, 1 _
+        Public IIN_RSENSE_VALUE As New MalibuRegisterClass("iin_rsense_value", "usr", "RW", 2, 100, 0, 4, 1 _
             , "Select the value of the external sense resistor.  ", False)
         ''' <summary>
         ''' 4 bits at 2^-7: the default 4 gives 0.03125.
@@ -611,7 +611,7 @@ Partial Module MalibuR2RegisterModule
         ''' <summary>
         ''' [u-1.12] is 11 bits at 2^-12. The default 0xED = 237 gives about 0.0579.
         ''' </summary>
-        Dim CURRENT_EST_DT_L As New MalibuRegisterClass("current_est_dt_l", "usr", "RW", 2, 102, 0, 11, &HED _
+        Public CURRENT_EST_DT_L As New MalibuRegisterClass("current_est_dt_l", "usr", "RW", 2, 102, 0, 11, &HED _
             , "dt/L [u-1.12]. dt = 10.4166 ns.", False)
         ''' <summary>
         ''' [u-15.19] is 4 bits at 2^-19. The default 1 gives about 1.9e-6.
@@ -626,11 +626,11 @@ Partial Module MalibuR2RegisterModule
         ''' <summary>
         ''' With this bit set, the loadline range becomes 0-50 mΩ instead of 0-10 mΩ.
         ''' </summary>
-        Dim LOADLINE_RANGE_SEL As New MalibuRegisterClass("loadline_range_sel", "usr", "RW", 2, 104, 6, 1, 0 _
+        Public LOADLINE_RANGE_SEL As New MalibuRegisterClass("loadline_range_sel", "usr", "RW", 2, 104, 6, 1, 0 _
             , "The loadline resistance is 0 - 10 m&#8486; by default. Set this register to extend the resistance by 5X.", False)
         Dim LOADLINE_CURRENT_SEL As New MalibuRegisterClass("loadline_current_sel", "usr", "RW", 2, 104, 4, 2, 0 _
             , "Select the source of the output current for the loadline. ", False)
-        Dim LOADLINE_BANDWIDTH As New MalibuRegisterClass("loadline_bandwidth", "usr", "RW", 2, 104, 0, 4, 7 _
+        Public LOADLINE_BANDWIDTH As New MalibuRegisterClass("loadline_bandwidth", "usr", "RW", 2, 104, 0, 4, 7 _
             , "Loadline bandwidth. [u-4.9]", False)
         Dim UVP_REL_DB_SEL As New MalibuRegisterClass("uvp_rel_db_sel", "usr", "RW", 2, 106, 15, 1, 0 _
             , "Select either 80ns (0) or 640ns (1) debounce delay.", False)
@@ -718,7 +718,7 @@ Partial Module MalibuR2RegisterModule
             , "debounced output of the analog relative UV comparator.", False)
         Dim VIN_OV_FAULT As New MalibuRegisterClass("vin_ov_fault", "ro", "R", 3, 130, 8, 1, 0 _
             , "output of the digital VIN OV comparator.", False)
-        Dim DRV_HIGH_SIDE_SHORT As New MalibuRegisterClass("drv_high_side_short", "ro", "R", 3, 130, 7, 1, 0 _
+        Public DRV_HIGH_SIDE_SHORT As New MalibuRegisterClass("drv_high_side_short", "ro", "R", 3, 130, 7, 1, 0 _
             , "Latched output of the High Side Short detector. Cleared by clear_sticky_codes.", False)
         Dim DRV_HIGH_SIDE_SHORT_RAW As New MalibuRegisterClass("drv_high_side_short_raw", "ro", "R", 3, 130, 6, 1, 0 _
             , "raw unfiltered unlatched output of the comparator to detect high side short.", False)
@@ -818,9 +818,9 @@ Partial Module MalibuR2RegisterModule
             , "The filtered value of the ADDR pin. This value is latched at the end of initialization.", False)
         Dim ILIM_PIN_VALUE As New MalibuRegisterClass("ilim_pin_value", "ro", "R", 3, 160, 8, 4, 0 _
             , "The filtered value of the ILIM pin. This value is latched at the end of initialization.", False)
-        Dim TON_PIN_VALUE As New MalibuRegisterClass("ton_pin_value", "ro", "R", 3, 160, 4, 4, 0 _
+        Public TON_PIN_VALUE As New MalibuRegisterClass("ton_pin_value", "ro", "R", 3, 160, 4, 4, 0 _
             , "The filtered value of the TON pin. This value is latched at the end of initialization.", False)
-        Dim VBOOT_PIN_VALUE As New MalibuRegisterClass("vboot_pin_value", "ro", "R", 3, 160, 0, 4, 0 _
+        Public VBOOT_PIN_VALUE As New MalibuRegisterClass("vboot_pin_value", "ro", "R", 3, 160, 0, 4, 0 _
             , "The filtered value of the VBT pin. This value is latched at the end of initialization.", False)
         Dim PIN_CALC_VOUT_COMMAND As New MalibuRegisterClass("pin_calc_vout_command", "ro", "R", 3, 162, 0, 16, 0 _
             , "value of VOUT_COMMAND calculated from the VBT pin (unless the override is set)." _
@@ -924,19 +924,19 @@ Partial Module MalibuR2RegisterModule
         ''' nvm_ptr_cnfg sits in bits 3-7 and nvm_ptr_trim in bits 0-2. A word 178 value of 0x00FF
         ''' gives 0x1F and 0x7, meaning every image is programmed.
         ''' </summary>
-        Dim NVM_PTR_CNFG As New MalibuRegisterClass("nvm_ptr_cnfg", "ro", "R", 3, 178, 3, 5, 0 _
+        Public NVM_PTR_CNFG As New MalibuRegisterClass("nvm_ptr_cnfg", "ro", "R", 3, 178, 3, 5, 0 _
             , "5-bit bitfield indicating which CNFG images have been programmed. This register will be 0 for a new, unprogrammed part." _
             + "It will be 0x1F when all 5 CNFG images are programmed.", False)
-        Dim NVM_PTR_TRIM As New MalibuRegisterClass("nvm_ptr_trim", "ro", "R", 3, 178, 0, 3, 0 _
+        Public NVM_PTR_TRIM As New MalibuRegisterClass("nvm_ptr_trim", "ro", "R", 3, 178, 0, 3, 0 _
             , "3-bit bitfield indicating which TRIM images have been programmed. This register will be 0 for a new, unprogrammed part." _
             + "It will be 0x7 when all 3 Trim images are programmed.", False)
-        Dim NVM_PTR_USER_MSB As New MalibuRegisterClass("nvm_ptr_user_msb", "ro", "R", 3, 180, 0, 16, 0 _
+        Public NVM_PTR_USER_MSB As New MalibuRegisterClass("nvm_ptr_user_msb", "ro", "R", 3, 180, 0, 16, 0 _
             , "The 16 MSBs of the USER pointer.", False)
         ''' <summary>
         ''' The full pointer is (msb &lt;&lt; 16) Or lsb. Build it in a Long or UInteger, because
         ''' bit 31 set would make an Integer negative.
         ''' </summary>
-        Dim NVM_PTR_USER_LSB As New MalibuRegisterClass("nvm_ptr_user_lsb", "ro", "R", 3, 182, 0, 16, 0 _
+        Public NVM_PTR_USER_LSB As New MalibuRegisterClass("nvm_ptr_user_lsb", "ro", "R", 3, 182, 0, 16, 0 _
             , "The 16 LSBs of the USER pointer, which is a 32-bit bitfield indicating which USER images have been programmed.", False)
         Dim NVM_MRX As New MalibuRegisterClass("nvm_MRx", "ro", "R", 3, 184, 0, 16, 0 _
             , "muxed SiPROM mode registers. ", False)

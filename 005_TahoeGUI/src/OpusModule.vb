@@ -1,0 +1,64 @@
+Imports TahoeGUI.UtilityModule
+
+Module OpusModule
+    ''' <summary>
+    ''' Fault names by bit position, 63 entries (0 to 62), as MainForm and OpusTelemetry index
+    ''' them; "?" marks a position with no name. The Opus fault names are not in the source tree,
+    ''' so every position reads "?".
+    ''' </summary>
+    Public OpusFaults() As String = Enumerable.Repeat("?", 63).ToArray()
+
+    ''' <summary>
+    ''' The words of the Opus register map, one per page and address, in map order.
+    ''' </summary>
+    Private Function OpusWords() As List(Of BufferClass)
+        Dim words As New List(Of BufferClass)
+        For Each register As RegisterClass In OpusRegisterDictionary.Values
+            If Not words.Exists(Function(w) w.PageIndex = register.PageIndex And w.Address = register.Address) Then
+                Dim buffer As New BufferClass
+                buffer.PageIndex = register.PageIndex
+                buffer.Address = register.Address
+                words.Add(buffer)
+            End If
+        Next
+        Return words
+    End Function
+
+    ''' <summary>
+    ''' Reads every register word of the map into the device's page buffer.
+    ''' </summary>
+    Public Function ReadOpus(groupIndex As Integer, deviceIndex As Integer, Optional writePassword As Boolean = False) As Integer
+        Dim bufferList As List(Of BufferClass) = OpusWords()
+        For Each buffer As BufferClass In bufferList
+            buffer.HighByte = "&H" & Board.Group(groupIndex).Device(deviceIndex).PageBuffer(buffer.PageIndex, buffer.Address).Substring(0, 2)
+            buffer.LowByte = "&H" & Board.Group(groupIndex).Device(deviceIndex).PageBuffer(buffer.PageIndex, buffer.Address).Substring(2, 2)
+        Next
+        If bufferList.Count = 0 Then Return 0
+        Return ReadBufferList(groupIndex, deviceIndex, bufferList, True, writePassword)
+    End Function
+
+    ''' <summary>
+    ''' Writes every register word of the map from the device's page buffer.
+    ''' </summary>
+    Public Function WriteOpus(groupIndex As Integer, deviceIndex As Integer, Optional writePassword As Boolean = False) As Integer
+        Dim bufferList As List(Of BufferClass) = OpusWords()
+        For Each buffer As BufferClass In bufferList
+            buffer.HighByte = "&H" & Board.Group(groupIndex).Device(deviceIndex).PageBuffer(buffer.PageIndex, buffer.Address).Substring(0, 2)
+            buffer.LowByte = "&H" & Board.Group(groupIndex).Device(deviceIndex).PageBuffer(buffer.PageIndex, buffer.Address).Substring(2, 2)
+        Next
+        If bufferList.Count = 0 Then Return 0
+        Return WriteBufferList(groupIndex, deviceIndex, bufferList, True, writePassword)
+    End Function
+
+    ''' <summary>
+    ''' The page-buffer words of the map in map order, for the CRC of the configuration. mcfgEn is
+    ''' taken as the siblings take it; Opus has no MCFG_EN register in the map, so it is not used.
+    ''' </summary>
+    Public Function GenerateOpusChecksumArray(ByVal groupIndex As Integer, ByVal deviceIndex As Integer, ByVal mcfgEn As Integer) As List(Of String)
+        Dim DataList As New List(Of String)
+        For Each buffer As BufferClass In OpusWords()
+            DataList.Add(Board.Group(groupIndex).Device(deviceIndex).PageBuffer(buffer.PageIndex, buffer.Address))
+        Next
+        Return DataList
+    End Function
+End Module
