@@ -9,6 +9,14 @@ Public Class MrwClass
     Private _BufferIndex As Integer
     Private _CmdBuffer(2000) As Byte
 
+    ''' <summary>
+    ''' I2C clock speed that a caller asks for; the adapter runs at its own clock.
+    ''' </summary>
+    Public Enum I2CClockSpeed
+        e_100k
+    End Enum
+    Public ClockMode As I2CClockSpeed
+
     Public Sub New()
         _NumberOfCommand = 0
         _NumberOfReadByte = 0

@@ -6,6 +6,16 @@ Public Class MalibuTelemetry
     Private lvwVoltage As FlickerFreeListView
     Private lvwFault As FlickerFreeListView
 
+    ' Bits of the operation status byte (page 0, 0x80) that the fault list shows, as
+    ' MalibuR2Telemetry names them: bit 7 OVP, 6 UVP, 5 Vin OV, 3 OTP, 1 OCP Digital.
+    Private Enum fault1
+        ocpBit = 1
+        otpBit = 3
+        vi = 5
+        uvpBit = 6
+        ovpBit = 7
+    End Enum
+
     ''' <summary>
     ''' Both lists must exist before the timer runs, because each tick writes into them.
     ''' </summary>

@@ -5,9 +5,9 @@ Module ManhattanSvidModule
         Dim i As Integer
         Dim j As Integer
         'create a manhattan svid package inst
-        Dim man = New Tahoe.Devices.MrwClass()
+        Dim man = New MrwClass()
 
-        man.ClockMode = DeviceLibrary.DeviceDetailsClass.I2CClockSpeed.e_100k
+        man.ClockMode = MrwClass.I2CClockSpeed.e_100k
 
         'i2c address declaration
         Dim manI2cAddress As Byte = GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).i2cAddress
@@ -39,8 +39,8 @@ Module ManhattanSvidModule
     End Function
 
     Public Function WriteManhattanSVID(groupIndex As Integer, deviceIndex As Integer, Optional writePassword As Boolean = False) As Integer    'create the manhattan svid package inst
-        Dim man = New Tahoe.Devices.MrwClass
-        man.ClockMode = DeviceLibrary.DeviceDetailsClass.I2CClockSpeed.e_100k
+        Dim man = New MrwClass
+        man.ClockMode = MrwClass.I2CClockSpeed.e_100k
 
         'i2c address declaration
         Dim manI2cAddress As Byte = GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).i2cAddress

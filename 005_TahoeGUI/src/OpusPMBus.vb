@@ -4,6 +4,11 @@
 ''' </summary>
 Public Class OpusPMBus
 
+    ' DeviceClass.i2cOK of a device that answers.
+    Private Enum I2C
+        succeeded = 2
+    End Enum
+
     Private lblWord(2, 15) As Label
     Private lblByte(2, 7) As Label
     Private lblStatusByte(7) As Label

@@ -4,6 +4,11 @@ Imports System.Numerics
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TDA38640R1Wizard
     Inherits System.Windows.Forms.Form
+    ' Tab indexes of tabDesignWizard.
+    Private Enum DesignWizaedInfo
+        BasicSettingsTab
+        ExtendedSettingsTab
+    End Enum
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

@@ -1,6 +1,61 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TDA38640Wizard
     Inherits System.Windows.Forms.Form
+    ' Settings pages, as CONST_BASIC and CONST_EXTENDED.
+    Private Enum SettingMode
+        Basic
+        Extended
+    End Enum
+
+    ' PMBus command codes that the wizard encodes into the device buffer.
+    Private Enum PMBusCommands
+        OPERATION = &H1
+        ON_OFF_CONFIG = &H2
+        VO_MAX = &H24
+        MARGIN_HIGH = &H25
+        MARGIN_LOW = &H26
+        RATE = &H27
+        FREQUENCY_SWITCH = &H33
+        FAULT_RESPONSE_OV_FAULT = &H41
+        FAULT_RESPONSE_UV_FAULT = &H45
+        IOUT_OC_FAULT_LIMIT = &H46
+        IOUT_OC_FAULT_RESPONSE = &H47
+        OT_FAULT = &H4F
+        OT_FAULT_RESPONSE = &H50
+        OT_WARN = &H51
+        TIME_ON_RISE = &H61
+    End Enum
+
+    ' Item indexes of cboExtStartupCondition.
+    Private Enum ExtStartup
+        ENOnlyControl
+        SVIDOnlyControl
+        ENAndSVIDControl
+        ENAndSVIDIgnoreControl
+    End Enum
+
+    ' Item indexes of cboExtENPinBehavior.
+    Private Enum ExtENBehavior
+        Shutdown
+    End Enum
+
+    ' Item indexes of cboExtOperation.
+    Private Enum ExtOperation
+        NoMargin
+        MarginLow
+        MarginHigh
+        ImmediateMarginLow
+        ImmediateMarginHigh
+        SoftOn
+        SoftOff
+    End Enum
+
+    ' Item indexes of the OV/UV fault response boxes.
+    Private Enum ExtFaultResponseType
+        Continue_Without_Regulation
+        Shutdown
+        Retry
+    End Enum
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

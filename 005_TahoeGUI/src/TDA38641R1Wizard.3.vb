@@ -21,7 +21,7 @@ Partial Public Class TDA38641R1Wizard
         EnableDisableControlsInTestMode()
 
         ' Configuration
-        If GetBufferValue(SVID_MODE) = 1 Then
+        If GetBufferValue(MalibuR1.SVID_MODE) = 1 Then
             ' The DeviceMode chosen here decides the VBOOT branch below and where
             ' SaveBasicSettings writes ICC_MAX.
             DeviceInDesign.DeviceMode = "SVID"
@@ -33,9 +33,9 @@ Partial Public Class TDA38641R1Wizard
         nudExtTonRise.Value = DecodeLinear11Value(97)
 
         ' SWITCHING FREQUENCY
-        If GetBufferValue(TON_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 0 Then
             For i = 0 To cboExtFsw.Items.Count - 1
-                If cboExtFsw.Items(i).ToString = pinTONFsw(GetBufferValue(TON_PIN_VALUE)) Then
+                If cboExtFsw.Items(i).ToString = pinTONFsw(GetBufferValue(MalibuR1.TON_PIN_VALUE)) Then
                     cboExtFsw.SelectedIndex = i
                     Exit For
                 End If
@@ -99,7 +99,7 @@ Partial Public Class TDA38641R1Wizard
         UpdateControlResolution()
 
         '' PROTOCOL
-        Select Case GetBufferValue(SVID_PROTOCOL_ID)
+        Select Case GetBufferValue(MalibuR1.SVID_PROTOCOL_ID)
             Case 4
                 radExtVR13.Checked = True
                 vidStep = 0.01
@@ -117,10 +117,10 @@ Partial Public Class TDA38641R1Wizard
         ' VBOOT
         Dim svidVBoot As Integer
         Dim vbootInPMBusMode As Single
-        If GetBufferValue(VBOOT_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.VBOOT_OVERRIDE_PIN) = 0 Then
             'When Vboot is set by pin
             For i = 0 To cboExtVboot.Items.Count - 1
-                If cboExtVboot.Items(i).ToString = pinVBTVboot(GetBufferValue(VBOOT_PIN_VALUE)) Then
+                If cboExtVboot.Items(i).ToString = pinVBTVboot(GetBufferValue(MalibuR1.VBOOT_PIN_VALUE)) Then
                     cboExtVboot.SelectedIndex = i
                     Exit For
                 End If
@@ -128,19 +128,19 @@ Partial Public Class TDA38641R1Wizard
 
             'Table 7 of the datasheet
             ' Get the correct vidstep
-            If GetBufferValue(TON_OVERRIDE_PIN) = 0 Then
+            If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 0 Then
                 ' When the frequency pin also sets the VID step, the step comes from the pin
                 ' tables, chosen by the Vboot just matched. This needs the loop above to have
                 ' selected an item; otherwise SelectedItem is Nothing and ToString throws.
                 Dim tempVbootValue As Single = CSng(cboExtVboot.SelectedItem.ToString)
                 If tempVbootValue < 1.6 Then
-                    vidStep = pinTonVIDMode0To1p5V(GetBufferValue(TON_PIN_VALUE))
+                    vidStep = pinTonVIDMode0To1p5V(GetBufferValue(MalibuR1.TON_PIN_VALUE))
                 Else
-                    vidStep = pinTonVIDMode1p6To1p8V(GetBufferValue(TON_PIN_VALUE))
+                    vidStep = pinTonVIDMode1p6To1p8V(GetBufferValue(MalibuR1.TON_PIN_VALUE))
                 End If
             End If
         ElseIf DeviceInDesign.DeviceMode = "SVID" Then
-            svidVBoot = GetBufferValue(SVID_VBOOT)
+            svidVBoot = GetBufferValue(MalibuR1.SVID_VBOOT)
             If svidVBoot = 254 Then
                 vbootInPMBusMode = 0
             ElseIf svidVBoot <> 0 Then
@@ -218,9 +218,9 @@ Partial Public Class TDA38641R1Wizard
         End Select
 
         ' AOCP
-        If GetBufferValue(ILIM_AOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.ILIM_AOCP_OVERRIDE_PIN) = 0 Then
             For i = 0 To cboExtAOCP.Items.Count - 1
-                If cboExtAOCP.Items(i).ToString = pinILIMAOCP(GetBufferValue(ILIM_PIN_VALUE)) Then
+                If cboExtAOCP.Items(i).ToString = pinILIMAOCP(GetBufferValue(MalibuR1.ILIM_PIN_VALUE)) Then
                     cboExtAOCP.SelectedIndex = i
                     Exit For
                 End If
@@ -229,7 +229,7 @@ Partial Public Class TDA38641R1Wizard
             Dim svidAOCPSetting As Integer
 
             'Get AOCP setting if set by SVID command
-            svidAOCPSetting = GetBufferValue(AOCP_THRESH_SEL)
+            svidAOCPSetting = GetBufferValue(MalibuR1.AOCP_THRESH_SEL)
             ' Any setting above 5 collapses onto index 6, so it does not round-trip.
             If svidAOCPSetting > 5 Then
                 cboExtAOCP.SelectedIndex = 6
@@ -239,14 +239,14 @@ Partial Public Class TDA38641R1Wizard
         End If
 
         ' DOCP
-        If GetBufferValue(ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
             ' Only one of the two DOCP controls is visible at a time. SaveExtendedSettings writes
             ' register 70 from nudExtDOCP in either case.
             nudExtDOCP.Value = DecodeLinear11Value(70)
             cboExtDOCP.Visible = False
             nudExtDOCP.Visible = True
         Else
-            cboExtDOCP.SelectedIndex = GetBufferValue(ILIM_PIN_VALUE)
+            cboExtDOCP.SelectedIndex = GetBufferValue(MalibuR1.ILIM_PIN_VALUE)
             nudExtDOCP.Visible = False
             cboExtDOCP.Visible = True
         End If
@@ -266,26 +266,26 @@ Partial Public Class TDA38641R1Wizard
         ' SMBUS/SVID settings
 
         ' SVID_ADDRESS
-        nudExtSvidAddress.Value = GetBufferValue(SVID_LOCAL_ADDRESS)
+        nudExtSvidAddress.Value = GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS)
 
         ' SVID_ALL_CALL
-        cboExtAllCallAddr.SelectedIndex = GetBufferValue(SVID_ALLCALL_ACT)
+        cboExtAllCallAddr.SelectedIndex = GetBufferValue(MalibuR1.SVID_ALLCALL_ACT)
 
         ' SVID_ICC_MAX
-        nudExtIccMax.Value = GetBufferValue(SVID_ICC_MAX)
+        nudExtIccMax.Value = GetBufferValue(MalibuR1.SVID_ICC_MAX)
 
         ' SVID_POUT_MAX
-        nudExtPinMax.Value = GetBufferValue(SVID_PWR_IN_MAX) * 2
+        nudExtPinMax.Value = GetBufferValue(MalibuR1.SVID_PWR_IN_MAX) * 2
 
         ' SVID_TEMP_MAX
-        nudExtTempMax.Value = GetBufferValue(SVID_TEMP_MAX) + 64
+        nudExtTempMax.Value = GetBufferValue(MalibuR1.SVID_TEMP_MAX) + 64
 
         ' SVID_ALERT_DELAY
-        nudExtAlertDelay.Value = GetBufferValue(SVID_ALERT_DELAY)
+        nudExtAlertDelay.Value = GetBufferValue(MalibuR1.SVID_ALERT_DELAY)
 
         ' SVID_SLEW_RATE
-        cboExtSlewRateFast.SelectedIndex = GetBufferValue(SVID_SLEW_RATE_FAST)
-        cboExtSlewRateSlow.SelectedIndex = GetBufferValue(SVID_SLEW_RATE_SLOW)
+        cboExtSlewRateFast.SelectedIndex = GetBufferValue(MalibuR1.SVID_SLEW_RATE_FAST)
+        cboExtSlewRateSlow.SelectedIndex = GetBufferValue(MalibuR1.SVID_SLEW_RATE_SLOW)
 
         ' Get the VID step
         If vidStep = 0.005 Then
@@ -432,22 +432,22 @@ Partial Public Class TDA38641R1Wizard
 
 
         ' SVID_ICC_MAX/ICC_MAX
-        If GetBufferValue(ILIM_DOCP_OVERRIDE_PIN) = 1 Then
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             ' ICC_MAX is written only when the DOCP override pin is set. In PMBus mode it goes
             ' into register 70, the same code SaveExtendedSettings uses for IOUT_OC_FAULT_LIMIT.
             Select Case DeviceInDesign.DeviceMode
                 Case "SVID"
-                    UpdateBufferValue(SVID_ICC_MAX, CInt(nudIccMax.Value))
+                    UpdateBufferValue(MalibuR1.SVID_ICC_MAX, CInt(nudIccMax.Value))
                 Case "PMBus"
                     EncodeLinear11Value(70, CSng(nudIccMax.Value))
             End Select
         End If
 
         ' SVID_ADDRESS
-        UpdateBufferValue(SVID_LOCAL_ADDRESS, Hex2Int(CStr(nudSvidAddress.Value)))
+        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, Hex2Int(CStr(nudSvidAddress.Value)))
 
         ' SVID_ALL_CALL
-        UpdateBufferValue(SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)
+        UpdateBufferValue(MalibuR1.SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)
 
         ' PROTOCOL
         Dim SVIDProtocol As Integer = 0
@@ -470,26 +470,26 @@ Partial Public Class TDA38641R1Wizard
         ' A value of 0 means no VR radio is checked or the step is neither 5 nor 10 mV; in that
         ' case the stored protocol ID is left as it was.
         If SVIDProtocol <> 0 Then
-            UpdateBufferValue(SVID_PROTOCOL_ID, SVIDProtocol)
+            UpdateBufferValue(MalibuR1.SVID_PROTOCOL_ID, SVIDProtocol)
         End If
 
         ' The remaining fields are written only in test mode, and each only when its override pin
         ' is set, so pin-strapped values are never replaced.
         If isTestMode Then
             ' AOCP
-            If GetBufferValue(ILIM_AOCP_OVERRIDE_PIN) = 1 Then
-                UpdateBufferValue(AOCP_THRESH_SEL, cboAOCP.SelectedIndex)
+            If GetBufferValue(MalibuR1.ILIM_AOCP_OVERRIDE_PIN) = 1 Then
+                UpdateBufferValue(MalibuR1.AOCP_THRESH_SEL, cboAOCP.SelectedIndex)
             End If
 
             ' Zero cycles
-            If GetBufferValue(LCF_ZERO_OVERRIDE_PIN) = 1 Then
-                UpdateBufferValue(LOOP_COMPENSATION_FILTER_ZERO_0, cboZeroSettings.SelectedIndex)
+            If GetBufferValue(MalibuR1.LCF_ZERO_OVERRIDE_PIN) = 1 Then
+                UpdateBufferValue(MalibuR1.LOOP_COMPENSATION_FILTER_ZERO_0, cboZeroSettings.SelectedIndex)
             End If
 
 
             'SVID_VBOOT
 
-            If GetBufferValue(VBOOT_OVERRIDE_PIN) = 1 Then
+            If GetBufferValue(MalibuR1.VBOOT_OVERRIDE_PIN) = 1 Then
                 Dim svidVbootValue As Integer = 0
                 If cboVboot.SelectedIndex = 0 Then       '0V is selected
                     svidVbootValue = 254 'OFF command
@@ -500,35 +500,35 @@ Partial Public Class TDA38641R1Wizard
                     ' Integer.
                     svidVbootValue = CSng(cboVboot.SelectedItem.ToString) / vidStep - 49
                 End If
-                UpdateBufferValue(SVID_VBOOT, svidVbootValue)
+                UpdateBufferValue(MalibuR1.SVID_VBOOT, svidVbootValue)
             End If
 
             ' OVP type
-            If GetBufferValue(ROVP_OVERRIDE_PIN) = 1 Then
-                If GetBufferValue(RELATIVE_OVP_THRESH_EN) <> 0 Then
-                    UpdateBufferValue(RELATIVE_OVP_THRESH, cboROVP.SelectedIndex) 'Relative OVP
+            If GetBufferValue(MalibuR1.ROVP_OVERRIDE_PIN) = 1 Then
+                If GetBufferValue(MalibuR1.RELATIVE_OVP_THRESH_EN) <> 0 Then
+                    UpdateBufferValue(MalibuR1.RELATIVE_OVP_THRESH, cboROVP.SelectedIndex) 'Relative OVP
                 Else
                     EncodeLinear16Value(64, CSng(nudVoutOVFaultLimit.Value))      'Fixed OVP 
                 End If
             End If
 
             ' FOVP
-            If GetBufferValue(FOVP_OVERRIDE_PIN) = 1 Then
-                UpdateBufferValue(FIXED_OVP_THRESH, cboFOVP.SelectedIndex)
+            If GetBufferValue(MalibuR1.FOVP_OVERRIDE_PIN) = 1 Then
+                UpdateBufferValue(MalibuR1.FIXED_OVP_THRESH, cboFOVP.SelectedIndex)
             End If
 
             ' Switching frequency
-            If GetBufferValue(TON_OVERRIDE_PIN) = 1 Then
+            If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CInt(cboFsw.SelectedItem.ToString))
             End If
 
             '=================================================
             ' FCCM
-            If GetBufferValue(FCCM_OVERRIDE_PIN) = 1 Then
+            If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) = 1 Then
                 If radFCCM.Checked Then
-                    UpdateBufferValue(FCCM_MODE, 1)
+                    UpdateBufferValue(MalibuR1.FCCM_MODE, 1)
                 Else
-                    UpdateBufferValue(FCCM_MODE, 0)
+                    UpdateBufferValue(MalibuR1.FCCM_MODE, 0)
                 End If
             End If
         End If
@@ -696,27 +696,27 @@ Partial Public Class TDA38641R1Wizard
         'SMBUS/SVID settings
 
         ' SVID_ADDRESS
-        UpdateBufferValue(SVID_LOCAL_ADDRESS, CInt(nudExtSvidAddress.Value))
+        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, CInt(nudExtSvidAddress.Value))
 
         ' SVID_ALL_CALL
-        UpdateBufferValue(SVID_ALLCALL_ACT, cboExtAllCallAddr.SelectedIndex)
+        UpdateBufferValue(MalibuR1.SVID_ALLCALL_ACT, cboExtAllCallAddr.SelectedIndex)
 
         ' SVID_ICC_MAX/ICC_MAX
 
-        UpdateBufferValue(SVID_ICC_MAX, CInt(nudExtIccMax.Value))
+        UpdateBufferValue(MalibuR1.SVID_ICC_MAX, CInt(nudExtIccMax.Value))
 
         ' SVID_POUT_MAX
-        UpdateBufferValue(SVID_PWR_IN_MAX, CInt(nudExtPinMax.Value / 2))
+        UpdateBufferValue(MalibuR1.SVID_PWR_IN_MAX, CInt(nudExtPinMax.Value / 2))
 
         ' SVID_TEMP_MAX
-        UpdateBufferValue(SVID_TEMP_MAX, CInt(nudExtTempMax.Value - 64))
+        UpdateBufferValue(MalibuR1.SVID_TEMP_MAX, CInt(nudExtTempMax.Value - 64))
 
         ' SVID_ALERT_DELAY
-        UpdateBufferValue(SVID_ALERT_DELAY, CInt(nudExtAlertDelay.Value))
+        UpdateBufferValue(MalibuR1.SVID_ALERT_DELAY, CInt(nudExtAlertDelay.Value))
 
         ' SVID_SLEW_RATE
-        UpdateBufferValue(SVID_SLEW_RATE_FAST, cboExtSlewRateFast.SelectedIndex)
-        UpdateBufferValue(SVID_SLEW_RATE_SLOW, cboExtSlewRateSlow.SelectedIndex)
+        UpdateBufferValue(MalibuR1.SVID_SLEW_RATE_FAST, cboExtSlewRateFast.SelectedIndex)
+        UpdateBufferValue(MalibuR1.SVID_SLEW_RATE_SLOW, cboExtSlewRateSlow.SelectedIndex)
 
         ' PROTOCOL
         Dim SVIDProtocol As Integer = 0
@@ -737,24 +737,24 @@ Partial Public Class TDA38641R1Wizard
             DeviceInDesign.VRMode = "VR14.0"
         End If
         If SVIDProtocol <> 0 Then
-            UpdateBufferValue(SVID_PROTOCOL_ID, SVIDProtocol)
+            UpdateBufferValue(MalibuR1.SVID_PROTOCOL_ID, SVIDProtocol)
         End If
 
         If isTestMode Then
             'Switching frequency
-            If GetBufferValue(TON_OVERRIDE_PIN) = 1 Then
+            If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CSng(cboExtFsw.SelectedItem.ToString))
             End If
 
             ' SVID_VBOOT/VOUT_COMMAND
-            If GetBufferValue(VBOOT_OVERRIDE_PIN) = 1 Then
+            If GetBufferValue(MalibuR1.VBOOT_OVERRIDE_PIN) = 1 Then
                 'THIS IS SVID MODE
                 EncodeLinear16Value(33, CSng(cboExtVboot.SelectedItem.ToString))
             End If
 
             ' AOCP
-            If GetBufferValue(ILIM_AOCP_OVERRIDE_PIN) = 1 Then
-                UpdateBufferValue(AOCP_THRESH_SEL, cboExtAOCP.SelectedIndex)
+            If GetBufferValue(MalibuR1.ILIM_AOCP_OVERRIDE_PIN) = 1 Then
+                UpdateBufferValue(MalibuR1.AOCP_THRESH_SEL, cboExtAOCP.SelectedIndex)
             End If
         End If
     End Sub

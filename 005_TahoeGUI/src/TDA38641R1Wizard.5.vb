@@ -106,7 +106,7 @@ Partial Public Class TDA38641R1Wizard
                                 End If
                             Else
                                 Dim t As Single
-                                t = DecodeLinear16Value(VOUT_COMMAND)
+                                t = DecodeLinear16Value(MalibuR1.VOUT_COMMAND)
                                 lvwDecodeItem(j, 1) = Format(t, "0.000") & " V"
                             End If
                         Case "vid"

@@ -1,6 +1,12 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TDA38641R1Wizard
     Inherits System.Windows.Forms.Form
+    ' PMBus command codes read from the device buffer in linear format.
+    Private Enum LinearRegisters
+        VOUT_MODE = &H20
+        VOUT_OV_FAULT_LIMIT = &H40
+        IOUT_OC_FAULT_LIMIT = &H46
+    End Enum
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

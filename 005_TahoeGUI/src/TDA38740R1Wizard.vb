@@ -1,6 +1,11 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TDA38740R1Wizard
     Inherits System.Windows.Forms.Form
+    ' Settings pages, as CONST_BASIC and CONST_EXTENDED.
+    Private Enum MalibuSettings
+        basic
+        extended
+    End Enum
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -36,6 +41,9 @@ Partial Public Class TDA38740R1Wizard
     Private Const CONST_SUMMARY As Integer = 2
 
     Private vidStep As Single
+    ' VID 1 is 0.25 V on a 5 mV step and 0.5 V on a 10 mV step, so a code plus 49 times the step gives its voltage.
+    Private Const manualVoutAdjustVID000V As Integer = 49
+    Private Const vidSvid5mv As Single = 0.005
     Private voutMode As Single
 
     'Dedine variables creating an array

@@ -672,37 +672,37 @@ Partial Public Class TDA38740R2Wizard
                 intExponent = -3
                 intMantissa = Math.Round(value / (2 ^ intExponent))
                 pmbusCommandByte0 = CInt(intMantissa) Mod 256
-                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
+                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
 
             Case &H61 'TON_RISE
                 intExponent = -1
-                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent) & Int2Bin(0, 3))) + CInt(value) \ 256
+                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(value) \ 256
                 pmbusCommandByte0 = CInt(value) Mod 256
 
             Case &H27 'Vout Tranistion Rate
                 intExponent = -3
                 intMantissa = value / 2 ^ intExponent
-                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
+                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
                 pmbusCommandByte0 = CInt(intMantissa) Mod 256
 
             Case &H46 'IOUT_OC_FAULT_LIMIT
                 intExponent = -4
                 intMantissa = Math.Round(value / (2 ^ intExponent))
                 pmbusCommandByte0 = CInt(intMantissa) Mod 256
-                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
+                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
 
             Case &H55 'VIN_OV_FAULT_LIMIT
                 intExponent = -2
                 intMantissa = Math.Round(value / (2 ^ intExponent))
                 pmbusCommandByte0 = CInt(intMantissa) Mod 256
-                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
+                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
 
             Case &H4F, &H51 ' Exp = 0
 
                 intExponent = 0
                 intMantissa = Math.Round(value / (2 ^ intExponent))
                 pmbusCommandByte0 = CInt(intMantissa) Mod 256
-                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
+                pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
 
         End Select
 

@@ -1,6 +1,16 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TDA38740R2Wizard
     Inherits System.Windows.Forms.Form
+    ' Settings pages, as CONST_BASIC and CONST_EXTENDED.
+    Private Enum SettingOptions
+        oneClick
+        Adnvanced
+    End Enum
+
+    Private Enum VR13ImvpSettings
+        Basic
+        Advanced
+    End Enum
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

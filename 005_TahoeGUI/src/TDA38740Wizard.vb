@@ -6,6 +6,23 @@ Imports TahoeGUI.TDA38740CRCClass
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TDA38740Wizard
     Inherits System.Windows.Forms.Form
+    ' Length of the device image in DeviceInDesign.Buffer, as the system file holds it.
+    Private Const DeviceMemoryLength As Integer = 1024
+
+    ' Index of the loop in DeviceInDesign.LoopNumber.
+    Private Enum Addr
+        LoopA
+    End Enum
+
+    ' PMBus command codes read from the device buffer.
+    Private Enum Data
+        VOUT_MODE = &H20
+        VOUT_COMMAND = &H21
+        VOUT_SCALE_LOOP = &H29
+        FREQUENCY_SWITCH = &H33
+        VOUT_OV_FAULT_LIMIT = &H40
+        IOUT_OC_FAULT_LIMIT = &H46
+    End Enum
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
