@@ -731,4 +731,28 @@ Module MalibuModule
 
     End Function
 
+    ''' <summary>
+    ''' The 1,024 two-digit hex bytes of the first [Config Data] section of a device file, as
+    ''' MalibuSaveDeviceFile writes it (64 lines of an address and 16 bytes), or Nothing when the
+    ''' file holds none.
+    ''' </summary>
+    Public Function ReadMalibuConfigData(ByVal fileName As String) As String()
+        Dim data As New List(Of String)
+        Dim inConfigData As Boolean = False
+        For Each line As String In System.IO.File.ReadAllLines(fileName)
+            If line.StartsWith("[Config Data]") Then
+                inConfigData = True
+            ElseIf line.StartsWith("[End Config Data]") Then
+                Exit For
+            ElseIf inConfigData Then
+                Dim fields() As String = line.Trim.Split(" "c)
+                For i As Integer = 1 To fields.Length - 1
+                    data.Add(fields(i))
+                Next
+            End If
+        Next
+        If data.Count < 1024 Then Return Nothing
+        Return data.ToArray()
+    End Function
+
 End Module
