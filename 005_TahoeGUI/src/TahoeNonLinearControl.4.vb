@@ -281,8 +281,8 @@ Partial Public Class TahoeNonLinearControl
         Dim NoOfPhasesA As Integer
         Dim NoOfPhasesB As Integer
         ' Loop B's count decides below whether its tab is shown; both counts size the phase lists.
-        NoOfPhasesA = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX) 'Modified for AINS support.
-        NoOfPhasesB = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) 'Modifies for AINS support.
+        NoOfPhasesA = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_NPH_MAX) 'Modified for AINS support.
+        NoOfPhasesB = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX) 'Modifies for AINS support.
 
         'Common settings for all Tahoe chips
         If GlobalVariables.Use8BitAddress = True Then
@@ -358,10 +358,10 @@ Partial Public Class TahoeNonLinearControl
         cboLoopBFatrPhaseCount.SelectedIndex = NoOfPhasesB - 1
 
         'Nonlinear Ki steady state values
-        txtLoopANonLinearPositiveVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KI_INDEX_1PH).ToString
-        txtLoopANonLinearNegativeVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KI_INDEX_1PH).ToString
-        txtLoopBNonLinearPositiveVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_KI_INDEX_1PH).ToString
-        txtLoopBNonLinearNegativeVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_KI_INDEX_1PH).ToString
+        txtLoopANonLinearPositiveVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_KI_INDEX_1PH).ToString
+        txtLoopANonLinearNegativeVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_KI_INDEX_1PH).ToString
+        txtLoopBNonLinearPositiveVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_KI_INDEX_1PH).ToString
+        txtLoopBNonLinearNegativeVerrorKiSteadyState.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_KI_INDEX_1PH).ToString
 
         Action_35_2A()
         Action_35_2B()

@@ -23,7 +23,7 @@ Partial Public Class TahoeOverclocking
         ' Loop B is shown only when its LP1_NPH_MAX register is non-zero. The page-count checks
         ' stop the tab being removed or inserted twice, and inserting at index 1 keeps it after
         ' loop A.
-        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) = 0 Then
+        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX) = 0 Then
             If tbcTopLevel.TabPages.Count = 2 Then tbcTopLevel.TabPages.Remove(tabLoopB)
         Else
             If tbcTopLevel.TabPages.Count = 1 Then tbcTopLevel.TabPages.Insert(1, tabLoopB)
@@ -46,8 +46,8 @@ Partial Public Class TahoeOverclocking
         Dim currentRegister As RegisterClass
         Dim mLoopAManVidType As Integer
         Dim mLoopBManVidType As Integer
-        mLoopAManVidType = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_MANUAL_VID_TYPE)
-        mLoopBManVidType = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_MANUAL_VID_TYPE)
+        mLoopAManVidType = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_MANUAL_VID_TYPE)
+        mLoopBManVidType = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_MANUAL_VID_TYPE)
         If mLoopAManVidType = 0 Then
             lblLoopAOffset.Enabled = True
             nudLoopAOffset.Enabled = True
@@ -75,24 +75,24 @@ Partial Public Class TahoeOverclocking
         chkEnableOverclocking.Checked = Int2Bln(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, currentRegister))
         currentRegister = ControlDictionary("chkEnableAutoPhaseDetect")
         chkEnableAutoPhaseDetect.Checked = Int2Bln(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, currentRegister))
-        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, OVERCLOCK_EN) = 1 Then    ' Overclocking enable
+        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.OVERCLOCK_EN) = 1 Then    ' Overclocking enable
             chkEnableOverclocking.Checked = True
 
         Else
             chkEnableOverclocking.Checked = False
 
         End If
-        nudLoopAOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OFFSET_I2C)
-        nudLoopAVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VID_SETTING_I2C)
-        nudLoopBOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OFFSET_I2C)
-        nudLoopBVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VID_SETTING_I2C)
+        nudLoopAOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_OFFSET_I2C)
+        nudLoopAVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_VID_SETTING_I2C)
+        nudLoopBOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_OFFSET_I2C)
+        nudLoopBVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_VID_SETTING_I2C)
 
         ' Each SelectedIndex is assigned before its Action_51_3 call because that action reads the
         ' index. It also replaces the label texts set from the same register above.
-        cboLoopAManualVidType.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_MANUAL_VID_TYPE)
+        cboLoopAManualVidType.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_MANUAL_VID_TYPE)
         Action_51_3A()
         Action_51_5A()
-        cboLoopBManualVidType.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_MANUAL_VID_TYPE)
+        cboLoopBManualVidType.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_MANUAL_VID_TYPE)
         Action_51_3B()
         Action_51_5B()
 
@@ -193,10 +193,10 @@ Partial Public Class TahoeOverclocking
                     Action_51_3B()
                     Action_51_5B()
                 Case cboLoopAVoutMax.Name
-                    Dim auxmaxVid As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VID_TABLE)
+                    Dim auxmaxVid As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_VID_TABLE)
                     PopulateVoutComboBox(currentComboBox, auxmaxVid)
                 Case cboLoopBVoutMax.Name
-                    Dim auxmaxVid As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VID_TABLE)
+                    Dim auxmaxVid As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_VID_TABLE)
                     PopulateVoutComboBox(currentComboBox, auxmaxVid)
                 Case Else
                     Try
@@ -241,11 +241,11 @@ Partial Public Class TahoeOverclocking
 
         ' These two enables are queued ahead of everything the recursive walk adds, so they come
         ' first in the list passed to WriteRegisterList.
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, OVERCLOCK_EN, Bln2Int(chkEnableOverclocking.Checked))
-        commandList.Add(OVERCLOCK_EN)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.OVERCLOCK_EN, Bln2Int(chkEnableOverclocking.Checked))
+        commandList.Add(Tahoe.OVERCLOCK_EN)
 
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, AUTO_PH_DETECT_EN, Bln2Int(chkEnableAutoPhaseDetect.Checked))
-        commandList.Add(AUTO_PH_DETECT_EN)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.AUTO_PH_DETECT_EN, Bln2Int(chkEnableAutoPhaseDetect.Checked))
+        commandList.Add(Tahoe.AUTO_PH_DETECT_EN)
 
         For Each tabPageItem As TabPage In tbcTopLevel.TabPages
             For Each controlItem As Control In tabPageItem.Controls
@@ -360,8 +360,8 @@ Partial Public Class TahoeOverclocking
     ''' to delta gives an infinite or NaN result instead.
     ''' </summary>
     Private Sub Equation_51_1()
-        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX)
-        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OSRATE)
+        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_NPH_MAX)
+        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_OSRATE)
         Dim fsw_ss_max_delta As Single = nudLoopAFswSSMaxDelta.Value
         txtLoopAFswSSMax.Text = Format(50000 / (Nph * (OSC - fsw_ss_max_delta)), "000.0")
     End Sub
@@ -370,21 +370,21 @@ Partial Public Class TahoeOverclocking
     ''' Lower limit uses OSC + delta. With the same numbers, 50000 / 120 gives 416.7.
     ''' </summary>
     Private Sub Equation_51_2()
-        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX)
-        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OSRATE)
+        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_NPH_MAX)
+        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_OSRATE)
         Dim fsw_ss_max_delta As Single = nudLoopAFswSSMaxDelta.Value
         txtLoopAFswSSMin.Text = Format(50000 / (Nph * (OSC + fsw_ss_max_delta)), "000.0")
     End Sub
 
     Private Sub Equation_51_1_1()
-        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX)
-        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OSRATE)
+        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX)
+        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_OSRATE)
         Dim fsw_ss_max_delta As Single = nudLoopBFswSSMaxDelta.Value
         txtLoopBFswSSMax.Text = Format(50000 / (Nph * (OSC - fsw_ss_max_delta)), "000.0")
     End Sub
     Private Sub Equation_51_1_2()
-        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX)
-        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OSRATE)
+        Dim Nph As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX)
+        Dim OSC As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_OSRATE)
         Dim fsw_ss_max_delta As Single = nudLoopBFswSSMaxDelta.Value
         txtLoopBFswSSMin.Text = Format(50000 / (Nph * (OSC + fsw_ss_max_delta)), "000.0")
     End Sub

@@ -114,9 +114,9 @@ Public Class TahoePWM
             If GlobalVariables.Use8BitAddress = True Then
                 ' With 8-bit addressing the 7-bit address is shown doubled; for example, 0x40
                 ' shows as "0x80". PadLeft keeps two digits, so 0x8 shows as "08".
-                Me.Text = "PWM" & ControlChars.Space & "-" & ControlChars.Space & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
+                Me.Text = "PWM" & " "c & "-" & " "c & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
             Else
-                Me.Text = "PWM" & ControlChars.Space & "-" & ControlChars.Space & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
+                Me.Text = "PWM" & " "c & "-" & " "c & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
             End If
         End If
 
@@ -532,9 +532,9 @@ Public Class TahoePWM
 
         'if the user selects a different device from the main window, update the device info at the top of the window
         If GlobalVariables.Use8BitAddress = True Then
-            Me.Text = "nVidia" & ControlChars.Space & "PWM" & ControlChars.Space & "-" & ControlChars.Space & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
+            Me.Text = "nVidia" & " "c & "PWM" & " "c & "-" & " "c & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
         Else
-            Me.Text = "nVidia" & ControlChars.Space & "PWM" & ControlChars.Space & "-" & ControlChars.Space & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
+            Me.Text = "nVidia" & " "c & "PWM" & " "c & "-" & " "c & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
         End If
 
         If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_NPH_MAX) = 0 Then

@@ -192,7 +192,7 @@ Public Class TahoeSVI2
                         Case grpLoopB.Name
                             ' Any nonzero LP1_NPH_MAX enables the Loop B group. Zero disables it.
                             ' This is checked again on every tick, so it follows register changes.
-                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) Then
+                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX) Then
                                 ctrl.Enabled = True
                             Else
                                 ctrl.Enabled = False
@@ -327,15 +327,15 @@ Public Class TahoeSVI2
         ' Me.Controls needs an entry, or RefreshForm and UpdateRegisters throw
         ' KeyNotFoundException. Adding a key twice throws, so this must run only once per form
         ' instance.
-        ControlDictionary.Add(cboHeaderSetting.Name, SVI2_SWAP_LP0_LP1_ADDR)
-        ControlDictionary.Add(chkEnableSVI2.Name, PWM_VID_EN)
-        ControlDictionary.Add(chkEnableLanletraOCP.Name, LANLETRA_OCP_EN)
-        ControlDictionary.Add(nudLoopAVotfcDelay.Name, LP0_SVI2_DVID_DELAY)
-        ControlDictionary.Add(nudLoopADefaultOffset.Name, LP0_SVI2_OFFSET_OTP)
-        ControlDictionary.Add(nudLoopAIccMax.Name, LP0_ICC_MAX)
-        ControlDictionary.Add(nudLoopBVotfcDelay.Name, LP1_SVI2_DVID_DELAY)
-        ControlDictionary.Add(nudLoopBDefaultOffset.Name, LP1_SVI2_OFFSET_OTP)
-        ControlDictionary.Add(nudLoopBIccMax.Name, LP1_ICC_MAX)
+        ControlDictionary.Add(cboHeaderSetting.Name, Tahoe.SVI2_SWAP_LP0_LP1_ADDR)
+        ControlDictionary.Add(chkEnableSVI2.Name, Tahoe.PWM_VID_EN)
+        ControlDictionary.Add(chkEnableLanletraOCP.Name, Tahoe.LANLETRA_OCP_EN)
+        ControlDictionary.Add(nudLoopAVotfcDelay.Name, Tahoe.LP0_SVI2_DVID_DELAY)
+        ControlDictionary.Add(nudLoopADefaultOffset.Name, Tahoe.LP0_SVI2_OFFSET_OTP)
+        ControlDictionary.Add(nudLoopAIccMax.Name, Tahoe.LP0_ICC_MAX)
+        ControlDictionary.Add(nudLoopBVotfcDelay.Name, Tahoe.LP1_SVI2_DVID_DELAY)
+        ControlDictionary.Add(nudLoopBDefaultOffset.Name, Tahoe.LP1_SVI2_OFFSET_OTP)
+        ControlDictionary.Add(nudLoopBIccMax.Name, Tahoe.LP1_ICC_MAX)
     End Sub
     ' ============================================================================
     '   CheckChanged / SelectChanged Event Handlers
@@ -404,7 +404,7 @@ Public Class TahoeSVI2
         End If
         ' This is the same Loop B rule as in the timer tick, applied immediately instead of
         ' waiting up to 500 ms.
-        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) = 0 Then
+        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX) = 0 Then
             grpLoopB.Enabled = False
         Else
             grpLoopB.Enabled = True
@@ -534,10 +534,10 @@ Public Class TahoeSVI2
                 ' commandList so they are written and read back with the rest. When the box is
                 ' unchecked, both tables are left as they are.
                 If chkEnableSVI2.Checked Then
-                    Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VID_TABLE, 2)
-                    Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VID_TABLE, 2)
-                    commandList.Add(LP0_VID_TABLE)
-                    commandList.Add(LP1_VID_TABLE)
+                    Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_VID_TABLE, 2)
+                    Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_VID_TABLE, 2)
+                    commandList.Add(Tahoe.LP0_VID_TABLE)
+                    commandList.Add(Tahoe.LP1_VID_TABLE)
                 End If
             Else
                 Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisRegister, Bln2Int(chkBox.Checked))
