@@ -446,4 +446,278 @@ Partial Public Class MainForm
 
 #End Region
 
+#Region " Tahoe "
+
+    Private Sub TahoeVoutSettings()
+        If frmTahoeOutputSettings Is Nothing OrElse frmTahoeOutputSettings.IsDisposed Then
+            frmTahoeOutputSettings = New TahoeOutputSettings(0)
+        End If
+        If frmTahoeOutputSettings.Visible Then
+            frmTahoeOutputSettings.BringToFront()
+        Else
+            frmTahoeOutputSettings.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeOnOffSettings()
+        If frmTahoeOnOffSettings Is Nothing OrElse frmTahoeOnOffSettings.IsDisposed Then
+            frmTahoeOnOffSettings = New TahoeOnOffSettings
+        End If
+        If frmTahoeOnOffSettings.Visible Then
+            frmTahoeOnOffSettings.BringToFront()
+        Else
+            frmTahoeOnOffSettings.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeCurrentSense()
+        If frmTahoeCurrentSense Is Nothing OrElse frmTahoeCurrentSense.IsDisposed Then
+            frmTahoeCurrentSense = New TahoeCurrentSense(0)
+        End If
+        If frmTahoeCurrentSense.Visible Then
+            frmTahoeCurrentSense.BringToFront()
+        Else
+            frmTahoeCurrentSense.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeTempSettings()
+        If frmTahoeTempSettings Is Nothing OrElse frmTahoeTempSettings.IsDisposed Then
+            frmTahoeTempSettings = New TahoeTempSettings
+        End If
+        If frmTahoeTempSettings.Visible Then
+            frmTahoeTempSettings.BringToFront()
+        Else
+            frmTahoeTempSettings.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeFeedbackLoop()
+        If frmTahoeFeedbackLoop Is Nothing OrElse frmTahoeFeedbackLoop.IsDisposed Then
+            frmTahoeFeedbackLoop = New TahoeFeedbackLoop(0)
+        End If
+        If frmTahoeFeedbackLoop.Visible Then
+            frmTahoeFeedbackLoop.BringToFront()
+        Else
+            frmTahoeFeedbackLoop.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeNonlinearControl()
+        If frmTahoeNonLinearControl Is Nothing OrElse frmTahoeNonLinearControl.IsDisposed Then
+            frmTahoeNonLinearControl = New TahoeNonLinearControl(0)
+        End If
+        If frmTahoeNonLinearControl.Visible Then
+            frmTahoeNonLinearControl.BringToFront()
+        Else
+            frmTahoeNonLinearControl.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeCurrentBalance()
+        If frmTahoeCurrentBalance Is Nothing OrElse frmTahoeCurrentBalance.IsDisposed Then
+            frmTahoeCurrentBalance = New TahoeCurrentBalance
+        End If
+        If frmTahoeCurrentBalance.Visible Then
+            frmTahoeCurrentBalance.BringToFront()
+        Else
+            frmTahoeCurrentBalance.Show()
+        End If
+    End Sub
+
+    Private Sub TahoePowerStateTransition()
+        If frmTahoePowerStateTransition Is Nothing OrElse frmTahoePowerStateTransition.IsDisposed Then
+            frmTahoePowerStateTransition = New TahoePowerStateTransition
+        End If
+        If frmTahoePowerStateTransition.Visible Then
+            frmTahoePowerStateTransition.BringToFront()
+        Else
+            frmTahoePowerStateTransition.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeIntelSVID()
+        If frmTahoeSVID Is Nothing OrElse frmTahoeSVID.IsDisposed Then
+            frmTahoeSVID = New TahoeSVID(0)
+        End If
+        If frmTahoeSVID.Visible Then
+            frmTahoeSVID.BringToFront()
+        Else
+            frmTahoeSVID.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeAMDSVI2()
+        If frmTahoeSVI2 Is Nothing OrElse frmTahoeSVI2.IsDisposed Then
+            frmTahoeSVI2 = New TahoeSVI2
+        End If
+        If frmTahoeSVI2.Visible Then
+            frmTahoeSVI2.BringToFront()
+        Else
+            frmTahoeSVI2.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeNvidiaPWM()
+        If frmTahoePWM Is Nothing OrElse frmTahoePWM.IsDisposed Then
+            frmTahoePWM = New TahoePWM
+        End If
+        If frmTahoePWM.Visible Then
+            frmTahoePWM.BringToFront()
+        Else
+            frmTahoePWM.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeMultiFunction()
+        If frmTahoeMultiFunction Is Nothing OrElse frmTahoeMultiFunction.IsDisposed Then
+            frmTahoeMultiFunction = New TahoeMultiFunction
+        End If
+        If frmTahoeMultiFunction.Visible Then
+            frmTahoeMultiFunction.BringToFront()
+        Else
+            frmTahoeMultiFunction.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeMFRInfo()
+        If frmTahoeMFRInfo Is Nothing OrElse frmTahoeMFRInfo.IsDisposed Then
+            frmTahoeMFRInfo = New TahoeMFRInfo
+        End If
+        If frmTahoeMFRInfo.Visible Then
+            frmTahoeMFRInfo.BringToFront()
+        Else
+            frmTahoeMFRInfo.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeMISC()
+        If frmTahoeMisc Is Nothing OrElse frmTahoeMisc.IsDisposed Then
+            frmTahoeMisc = New TahoeMisc
+        End If
+        If frmTahoeMisc.Visible Then
+            frmTahoeMisc.BringToFront()
+        Else
+            frmTahoeMisc.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeOverclocking()
+        If frmTahoeOverclocking Is Nothing OrElse frmTahoeOverclocking.IsDisposed Then
+            frmTahoeOverclocking = New TahoeOverclocking
+        End If
+        If frmTahoeOverclocking.Visible Then
+            frmTahoeOverclocking.BringToFront()
+        Else
+            frmTahoeOverclocking.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeTelemetry()
+        If frmTahoeTelemetry Is Nothing OrElse frmTahoeTelemetry.IsDisposed Then
+            frmTahoeTelemetry = New TahoeTelemetry
+        End If
+        If frmTahoeTelemetry.Visible Then
+            frmTahoeTelemetry.BringToFront()
+        Else
+            frmTahoeTelemetry.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeVoutControl()
+        If frmTahoeVoutControl Is Nothing OrElse frmTahoeVoutControl.IsDisposed Then
+            frmTahoeVoutControl = New TahoeVoutControl
+        End If
+        If frmTahoeVoutControl.Visible Then
+            frmTahoeVoutControl.BringToFront()
+        Else
+            frmTahoeVoutControl.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeBriveria()
+        If frmTahoeBriveria Is Nothing OrElse frmTahoeBriveria.IsDisposed Then
+            frmTahoeBriveria = New TahoeBriveria
+        End If
+        If frmTahoeBriveria.Visible Then
+            frmTahoeBriveria.BringToFront()
+        Else
+            frmTahoeBriveria.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeRegisterTable()
+        If frmTahoeRegisterTable Is Nothing OrElse frmTahoeRegisterTable.IsDisposed Then
+            frmTahoeRegisterTable = New TahoeRegisterTable
+        End If
+        If frmTahoeRegisterTable.Visible Then
+            frmTahoeRegisterTable.BringToFront()
+        Else
+            frmTahoeRegisterTable.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeSonyRegister()
+        If frmTahoeSonyRegisterTable Is Nothing OrElse frmTahoeSonyRegisterTable.IsDisposed Then
+            frmTahoeSonyRegisterTable = New TahoeSonyRegisterTable
+        End If
+        If frmTahoeSonyRegisterTable.Visible Then
+            frmTahoeSonyRegisterTable.BringToFront()
+        Else
+            frmTahoeSonyRegisterTable.Show()
+        End If
+    End Sub
+
+    Private Sub TahoeNorrano()
+        If frmTahoeNorrano Is Nothing OrElse frmTahoeNorrano.IsDisposed Then
+            frmTahoeNorrano = New TahoeNorrano
+        End If
+        If frmTahoeNorrano.Visible Then
+            frmTahoeNorrano.BringToFront()
+        Else
+            frmTahoeNorrano.Show()
+        End If
+    End Sub
+
+    Public Sub TahoeShowVoutSettings(ByVal Optional LoopNumber As Integer = 0)
+        If frmTahoeOutputSettings Is Nothing OrElse frmTahoeOutputSettings.IsDisposed Then
+            frmTahoeOutputSettings = New TahoeOutputSettings(LoopNumber)
+        End If
+        If frmTahoeOutputSettings.Visible Then
+            frmTahoeOutputSettings.BringToFront()
+            frmTahoeOutputSettings.SetTopLevelTab(LoopNumber)
+        Else
+            frmTahoeOutputSettings.Show()
+            frmTahoeOutputSettings.SetTopLevelTab(LoopNumber)
+        End If
+    End Sub
+
+    Public Sub TahoeShowFeedbackLoop(ByVal Optional LoopNumber As Integer = 0)
+        If frmTahoeFeedbackLoop Is Nothing OrElse frmTahoeFeedbackLoop.IsDisposed Then
+            frmTahoeFeedbackLoop = New TahoeFeedbackLoop(LoopNumber)
+        End If
+        If frmTahoeFeedbackLoop.Visible Then
+            frmTahoeFeedbackLoop.BringToFront()
+            frmTahoeFeedbackLoop.SetTabSelection(LoopNumber)
+        Else
+            frmTahoeFeedbackLoop.Show()
+            frmTahoeFeedbackLoop.SetTabSelection(LoopNumber)
+        End If
+    End Sub
+
+    Public Sub TahoeShowNonLinearControl(ByVal Optional LoopNumber As Integer = 0)
+        If frmTahoeNonLinearControl Is Nothing OrElse frmTahoeNonLinearControl.IsDisposed Then
+            frmTahoeNonLinearControl = New TahoeNonLinearControl(LoopNumber)
+        End If
+        If frmTahoeNonLinearControl.Visible Then
+            frmTahoeNonLinearControl.BringToFront()
+            frmTahoeNonLinearControl.SetTabSelection(LoopNumber)
+        Else
+            frmTahoeNonLinearControl.Show()
+            frmTahoeNonLinearControl.SetTabSelection(LoopNumber)
+        End If
+    End Sub
+
+#End Region
+
 End Class

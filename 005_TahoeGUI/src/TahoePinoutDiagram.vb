@@ -1,0 +1,3 @@
+Public Class TahoePinoutDiagram
+
+End Class
