@@ -2,7 +2,14 @@ Option Explicit On
 Option Infer Off
 
 Partial Public Class TahoeFeedbackLoop
+
     Inherits System.Windows.Forms.Form
+
+    ' The loop number CalculateAPC takes: 0 Loop A, 1 Loop B.
+    Private Enum LoopType
+        LOOP_A = 0
+        LOOP_B = 1
+    End Enum
 
 #Region "Form population"
 

@@ -8,7 +8,14 @@ Imports TahoeGUI.UtilityModule
 Imports TahoeGUI.UsbCommandModule
 
 Partial Public Class TahoeInputSettings
+
     Inherits System.Windows.Forms.Form
+
+    ' The bit width of the extended shutdown-mask byte (bits 23..16) that the Vaux and Pin checks
+    ' read bit by bit.
+    Private Enum GroupBoxIndicator
+        Extended = 8
+    End Enum
 
     ''' <summary>
     ''' Walks tab pages, group boxes and panels recursively and loads each editable control from the
