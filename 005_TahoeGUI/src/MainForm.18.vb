@@ -480,4 +480,86 @@ Partial Public Class MainForm
         Close()
     End Sub
 
+    ''' <summary>
+    ''' Saves one Tahoe device as an XDP system file holding that device alone, in the layout of
+    ''' SaveSystemFile: the header, the device line with its checksum, the device's user properties
+    ''' and its configuration pages (20h, 21h, 22h and 40h), then the CRC32 of the lines.
+    ''' </summary>
+    Private Sub TahoeSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
+        Dim line(6000) As String
+        Dim lineCount As Integer = 0
+        Dim culture As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
+        Dim dev As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
+        Dim address As String = "0x" & Hex(If(Use8BitAddress, dev.i2cAddress * 2, dev.i2cAddress)).PadLeft(2, "0"c)
+        Dim registeredOrganization As String
+        Dim tempRegisterValue As Integer
+
+        Try
+            registeredOrganization = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+        Catch ex As Exception
+            registeredOrganization = "Unknown Organization"
+        End Try
+
+        line(0) = "XDP System File Version : 3.0"
+        line(1) = "Culture : " & Threading.Thread.CurrentThread.CurrentCulture.Name & Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+        line(2) = "Created Date : " & Date.Now.ToString("G", culture)
+        line(3) = "GUI Build : " & My.Application.Info.Version.Build.ToString
+        line(4) = "Created by : " & SystemInformation.UserName
+        line(5) = "Company : " & registeredOrganization
+        line(6) = "i2c Address Format : " & If(Use8BitAddress, "8-Bit", "7-Bit")
+        line(7) = "Number of Devices : 1"
+        line(8) = dev.PartNumber & " - " & address & " - 0x" & Checksum(GenerateTahoeChecksumArray(groupIndex, deviceIndex, 0))
+        line(9) = "//***************************"
+        line(10) = "//Group " & groupIndex.ToString & " : " & Board.Group(groupIndex).GroupName
+        line(11) = "//Device " & deviceIndex.ToString & " : " & dev.DeviceText
+        line(12) = "//***************************"
+        line(13) = "Part Number : " & dev.PartNumber
+        line(14) = "i2c Address : " & address
+        ' As in SaveSystemFile, the checksum and the pages are taken with MCFG_EN at 0, and
+        ' MCFG_EN is put back afterwards.
+        tempRegisterValue = GetRegisterValue(groupIndex, deviceIndex, TahoeRegisterModule.Tahoe.MCFG_EN)
+        UpdateRegisterValue(groupIndex, deviceIndex, TahoeRegisterModule.Tahoe.MCFG_EN, 0)
+        line(15) = "Checksum : 0x" & Checksum(GenerateTahoeChecksumArray(groupIndex, deviceIndex, 0))
+        line(16) = "[User Properties]"
+        lineCount = 17
+        For Each prop As String In TahoeUserProperties
+            line(lineCount) = prop & " = " & dev.Item(prop).ToString
+            lineCount += 1
+        Next
+        line(lineCount) = "[End User Properties]"
+        line(lineCount + 1) = "[Config Data] " & dev.PartNumber & " - " & address
+        lineCount += 2
+
+        ' Each page is written 16 words a line; words outside the page's range are "----".
+        For Each pageInfo As Integer() In {New Integer() {&H20, 0, 56}, New Integer() {&H21, 1, 56}, New Integer() {&H22, 2, 70}, New Integer() {&H40, 6, 46}}
+            For row As Integer = 0 To pageInfo(2) \ 16
+                line(lineCount) = Hex(pageInfo(0)) & Hex(row * 16).PadLeft(2, "0"c)
+                For byteLocation As Integer = row * 16 To row * 16 + 15
+                    If byteLocation >= 1 And byteLocation <= pageInfo(2) Then
+                        line(lineCount) &= " " & dev.PageBuffer(pageInfo(1), byteLocation)
+                    Else
+                        line(lineCount) &= " ----"
+                    End If
+                Next
+                lineCount += 1
+            Next
+        Next
+        UpdateRegisterValue(groupIndex, deviceIndex, TahoeRegisterModule.Tahoe.MCFG_EN, tempRegisterValue)
+
+        line(lineCount) = "[End Config Data]"
+        line(lineCount + 1) = "[End]"
+        lineCount += 2
+
+        Using sw As New IO.StreamWriter(fileName)
+            sw.WriteLine("//*********************************")
+            sw.WriteLine("// Add comments here.")
+            sw.WriteLine("// Do not edit any line below CRC32")
+            sw.WriteLine("//*********************************")
+            sw.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(line, lineCount)).PadLeft(8, "0"c))
+            For i As Integer = 0 To lineCount - 1
+                sw.WriteLine(line(i), culture)
+            Next
+        End Using
+    End Sub
+
 End Class
