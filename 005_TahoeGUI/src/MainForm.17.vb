@@ -718,4 +718,92 @@ Partial Public Class MainForm
     End Sub
 
 
+    Private Sub BuildSequoiaRegisterDictionary()
+        SequoiaRegisterDictionary.Clear()
+
+        Try
+            For i As Integer = 0 To SequoiaRegisterArray.Length / 16 - 1
+                SequoiaRegisterDictionary.Add(SequoiaRegisterArray(i, 0), NewSequoiaRegister(SequoiaRegisterArray, i))
+            Next i
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub BuildSequoiaBriveriaRegisterDictionary()
+        BuildSequoiaRegisterDictionary()
+
+        Try
+            For i As Integer = 0 To SequoiaBriveriaRegisters.Length / 16 - 1
+                SequoiaRegisterDictionary.Add(SequoiaBriveriaRegisters(i, 0), NewSequoiaRegister(SequoiaBriveriaRegisters, i))
+            Next i
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub SequoiaTelemetry()
+        If frmSequoiaTelemetry Is Nothing OrElse frmSequoiaTelemetry.IsDisposed Then
+            frmSequoiaTelemetry = New SequoiaTelemetry()
+        End If
+
+        If frmSequoiaTelemetry.Visible = True Then
+            frmSequoiaTelemetry.BringToFront()
+        Else
+            frmSequoiaTelemetry.Show()
+        End If
+    End Sub
+
+    Private Sub SequoiaSummary()
+        Dim frmSequoiaSummary As New SequoiaSummary()
+        frmSequoiaSummary.Show()
+    End Sub
+
+    Private Sub SonySequoiaSummary()
+        Dim frmSonySequoiaSummary As New SequoiaSonySummary()
+        frmSonySequoiaSummary.Show()
+    End Sub
+
+    Private Sub SequoiaConfigComparator()
+        Dim frmSequoiaComparator As New SequoiaComparator()
+        frmSequoiaComparator.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Saves one Sequoia device in the layout LoadDefaultFile reads: user properties, then one
+    ''' row of 16 words per 16 addresses of each register page in use.
+    ''' </summary>
+    Private Sub SequoiaSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
+        Dim writer As System.IO.StreamWriter = Nothing
+        Dim device As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
+
+        Try
+            writer = New System.IO.StreamWriter(fileName)
+            writer.WriteLine("Part Number : " & device.PartNumber)
+            writer.WriteLine("i2c Address : 0x" & Hex(device.i2cAddress).PadLeft(2, "0"c))
+            writer.WriteLine("[User Properties]")
+            For prop As Integer = 0 To SequoiaUserProperties.Length - 1
+                writer.WriteLine(SequoiaUserProperties(prop) & " = " & device.Item(SequoiaUserProperties(prop)).ToString)
+            Next
+            writer.WriteLine("[End User Properties]")
+            writer.WriteLine("[Config Data] " & device.PartNumber & " - 0x" & Hex(device.i2cAddress).PadLeft(2, "0"c))
+            For pageIndex As Integer = 0 To CInt(SequoiaRegisterArray(SequoiaRegisterArray.GetUpperBound(0), 2))
+                For row As Integer = 0 To 15
+                    Dim line As String = Hex(SequoiaPageList(pageIndex)).PadLeft(2, "0"c) & Hex(row * 16).PadLeft(2, "0"c)
+                    For word As Integer = 0 To 15
+                        line &= " " & device.PageBuffer(pageIndex, row * 16 + word)
+                    Next word
+                    writer.WriteLine(line)
+                Next row
+            Next pageIndex
+            writer.WriteLine("[End Config Data]")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            If writer IsNot Nothing Then writer.Close()
+        End Try
+    End Sub
+
 End Class

@@ -280,43 +280,43 @@ Partial Public Class SequoiaFeedbackLoop
 
         ' To address multiphase stuff, there will be two versions of these in the loops now.
         ' Section 4 - VID Options
-        ControlDictionary.Add(txtLoopANph.Name, LP0_NPH_MAX)
-        ControlDictionary.Add(chkLoopAVinScaleEnable.Name, LP0_PID_SCALE_VIN_EN)
-        ControlDictionary.Add(cboLoopAPidScaling.Name, LP0_PID_NPH_SCALE_STRENGTH)
-        ControlDictionary.Add(nudLoopAIndexKpAVP.Name, LP0_KP_AVP_INDEX_1PH)
+        ControlDictionary.Add(txtLoopANph.Name, Sequoia.LP0_NPH_MAX)
+        ControlDictionary.Add(chkLoopAVinScaleEnable.Name, Sequoia.LP0_PID_SCALE_VIN_EN)
+        ControlDictionary.Add(cboLoopAPidScaling.Name, Sequoia.LP0_PID_NPH_SCALE_STRENGTH)
+        ControlDictionary.Add(nudLoopAIndexKpAVP.Name, Sequoia.LP0_KP_AVP_INDEX_1PH)
 
         ' Section 5 - Compensator Parameters, First PID Gains
         '   - AVP Kp is gain on models, setup lower down.
         '   - The pre-amp gains need more thought before setting up.
-        ControlDictionary.Add(nudLoopAIndexKi.Name, LP0_KI_INDEX_1PH)
-        ControlDictionary.Add(nudLoopAIndexKfp2.Name, LP0_KFP2_INDEX_1PH)
-        ControlDictionary.Add(nudLoopAIndexKfp1.Name, LP0_KFP1_INDEX_1PH)
-        ControlDictionary.Add(nudLoopAIndexKd.Name, LP0_KD_INDEX_1PH)
-        ControlDictionary.Add(nudLoopAIndexKp.Name, LP0_KP_INDEX_1PH)
+        ControlDictionary.Add(nudLoopAIndexKi.Name, Sequoia.LP0_KI_INDEX_1PH)
+        ControlDictionary.Add(nudLoopAIndexKfp2.Name, Sequoia.LP0_KFP2_INDEX_1PH)
+        ControlDictionary.Add(nudLoopAIndexKfp1.Name, Sequoia.LP0_KFP1_INDEX_1PH)
+        ControlDictionary.Add(nudLoopAIndexKd.Name, Sequoia.LP0_KD_INDEX_1PH)
+        ControlDictionary.Add(nudLoopAIndexKp.Name, Sequoia.LP0_KP_INDEX_1PH)
 
         ' This value is range-checked by no handler in this window.
-        ControlDictionary.Add(nudLoopAPidReduction.Name, LP0_KPID_DELTA_SS)
+        ControlDictionary.Add(nudLoopAPidReduction.Name, Sequoia.LP0_KPID_DELTA_SS)
 
         ' Section 6 - Compensator Parameters, second level
         ' External Vsen/Fsen section handled with Offline mode update.
-        ControlDictionary.Add(nudLoopALbuck.Name, LP0_L_DIV_TCLK)
-        ControlDictionary.Add(nudLoopAFeedForwardKp.Name, LP0_KP_FF_LPF)
+        ControlDictionary.Add(nudLoopALbuck.Name, Sequoia.LP0_L_DIV_TCLK)
+        ControlDictionary.Add(nudLoopAFeedForwardKp.Name, Sequoia.LP0_KP_FF_LPF)
 
         ' Setup for B loop.
-        ControlDictionary.Add(txtLoopBNph.Name, LP1_NPH_MAX)
-        ControlDictionary.Add(chkLoopBVinScaleEnable.Name, LP1_PID_SCALE_VIN_EN)
-        ControlDictionary.Add(cboLoopBPidScaling.Name, LP1_PID_NPH_SCALE_STRENGTH)
-        ControlDictionary.Add(nudLoopBIndexKpAvp.Name, LP1_KP_AVP_INDEX_1PH)
-        ControlDictionary.Add(nudLoopBIndexKi.Name, LP1_KI_INDEX_1PH)
-        ControlDictionary.Add(nudLoopBIndexKfp2.Name, LP1_KFP2_INDEX_1PH)
-        ControlDictionary.Add(nudLoopBIndexKfp1.Name, LP1_KFP1_INDEX_1PH)
-        ControlDictionary.Add(nudLoopBIndexKd.Name, LP1_KD_INDEX_1PH)
-        ControlDictionary.Add(nudLoopBIndexKp.Name, LP1_KP_INDEX_1PH)
-        ControlDictionary.Add(nudLoopBPIDReduction.Name, LP1_KPID_DELTA_SS)
+        ControlDictionary.Add(txtLoopBNph.Name, Sequoia.LP1_NPH_MAX)
+        ControlDictionary.Add(chkLoopBVinScaleEnable.Name, Sequoia.LP1_PID_SCALE_VIN_EN)
+        ControlDictionary.Add(cboLoopBPidScaling.Name, Sequoia.LP1_PID_NPH_SCALE_STRENGTH)
+        ControlDictionary.Add(nudLoopBIndexKpAvp.Name, Sequoia.LP1_KP_AVP_INDEX_1PH)
+        ControlDictionary.Add(nudLoopBIndexKi.Name, Sequoia.LP1_KI_INDEX_1PH)
+        ControlDictionary.Add(nudLoopBIndexKfp2.Name, Sequoia.LP1_KFP2_INDEX_1PH)
+        ControlDictionary.Add(nudLoopBIndexKfp1.Name, Sequoia.LP1_KFP1_INDEX_1PH)
+        ControlDictionary.Add(nudLoopBIndexKd.Name, Sequoia.LP1_KD_INDEX_1PH)
+        ControlDictionary.Add(nudLoopBIndexKp.Name, Sequoia.LP1_KP_INDEX_1PH)
+        ControlDictionary.Add(nudLoopBPIDReduction.Name, Sequoia.LP1_KPID_DELTA_SS)
 
 
-        ControlDictionary.Add(nudLoopBLbuck.Name, LP1_L_DIV_TCLK)
-        ControlDictionary.Add(nudLoopBFeedForwardKp.Name, LP1_KP_FF_LPF)
+        ControlDictionary.Add(nudLoopBLbuck.Name, Sequoia.LP1_L_DIV_TCLK)
+        ControlDictionary.Add(nudLoopBFeedForwardKp.Name, Sequoia.LP1_KP_FF_LPF)
 
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class SequoiaFeedbackLoop
             RedrawLoopABodeplot()
             ' The limit is the stored LP0_NPH_MAX register, not the Nph text box. With a maximum
             ' of 4, picking index 4 (5 phases) sets the error.
-            Dim maxphase As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX)
+            Dim maxphase As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_NPH_MAX)
 
             ' The error goes on the combo's parent container, not on the combo itself.
             If cboLoopASelectedPhase.SelectedIndex + 1 > maxphase Then
@@ -683,11 +683,11 @@ Partial Public Class SequoiaFeedbackLoop
         ' Unlike UpdateLoopAPidNph, the phase count and scaling come from the stored LP0 registers
         ' (NPH_MAX), not from the combo boxes. Only the reduction value comes from the form, so
         ' unsaved gain edits don't show here.
-        Nphases = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX)
-        ScaleStrength = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PID_NPH_SCALE_STRENGTH)
-        ActualKpIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KP_INDEX_1PH)
-        ActualKiIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KI_INDEX_1PH)
-        ActualKdIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KD_INDEX_1PH)
+        Nphases = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_NPH_MAX)
+        ScaleStrength = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PID_NPH_SCALE_STRENGTH)
+        ActualKpIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_KP_INDEX_1PH)
+        ActualKiIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_KI_INDEX_1PH)
+        ActualKdIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_KD_INDEX_1PH)
 
         ActualKp1Phase = ActualKpIndex - CalculateSF_SQRTN(ScaleStrength, Nphases)
         ActualKd1Phase = ActualKdIndex - CalculateSF_N(ScaleStrength, Nphases)
@@ -705,10 +705,10 @@ Partial Public Class SequoiaFeedbackLoop
     End Sub
 
     Private Sub UpdateLoopAStartupSlewRate()
-        Dim dvid_fast As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST)
-        Dim ssRate As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_RATE)
-        Dim slowrate As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SR_SLOW_SEL_OTP)
-        Dim SsSrSlow As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SS_SR_SLOW_SEL)
+        Dim dvid_fast As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_DVID_SR_FAST)
+        Dim ssRate As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_SS_RATE)
+        Dim slowrate As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_SR_SLOW_SEL_OTP)
+        Dim SsSrSlow As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_SS_SR_SLOW_SEL)
         ' Startup Slew Rate
         If ssRate = 0 Then
             If slowrate = 0 Then

@@ -32,23 +32,23 @@ Partial Public Class SequoiaInputSettings
 
         ' With the common footprint on, PI_MEAS_EN and IIN_EST_EN are always forced to 0.
         If chkCommonFootprint.Checked = True Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, COMMON_FOOTPRINT_EN, 1)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PI_MEAS_EN, 0)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IIN_EST_EN, 0)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.COMMON_FOOTPRINT_EN, 1)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PI_MEAS_EN, 0)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IIN_EST_EN, 0)
             ' ISYS_SRC_SEL is cleared unless the Isys option is chosen. With nothing selected it
             ' is neither changed nor written. The text must match the list item exactly.
             If cboIinSource.SelectedIndex <> -1 Then
                 If cboIinSource.SelectedItem <> "Iin Sense Amplifier with TSEN2_ISYS_VAUX pin (Isys)" Then
-                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, ISYS_SRC_SEL, 0)
-                    RegList.Add(ISYS_SRC_SEL)
+                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.ISYS_SRC_SEL, 0)
+                    RegList.Add(Sequoia.ISYS_SRC_SEL)
                 End If
             End If
-            RegList.Add(COMMON_FOOTPRINT_EN)
-            RegList.Add(PI_MEAS_EN)
-            RegList.Add(IIN_EST_EN)
+            RegList.Add(Sequoia.COMMON_FOOTPRINT_EN)
+            RegList.Add(Sequoia.PI_MEAS_EN)
+            RegList.Add(Sequoia.IIN_EST_EN)
         Else
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, COMMON_FOOTPRINT_EN, 0)
-            RegList.Add(COMMON_FOOTPRINT_EN)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.COMMON_FOOTPRINT_EN, 0)
+            RegList.Add(Sequoia.COMMON_FOOTPRINT_EN)
         End If
 
         ' Full scale is sent in hundredths, split at 256. For example, 12.34 gives 1234, so MSB is
@@ -56,23 +56,23 @@ Partial Public Class SequoiaInputSettings
         Dim MSB As Integer = (nudVinFullscale.Value * 100) \ 256
         Dim LSB As Integer = (nudVinFullscale.Value * 100) Mod 256
 
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VIN_FULLSCALE_H, MSB)
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VIN_FULLSCALE_L, LSB)
-        RegList.Add(LP0_VIN_FULLSCALE_H)
-        RegList.Add(LP0_VIN_FULLSCALE_L)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIN_FULLSCALE_H, MSB)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIN_FULLSCALE_L, LSB)
+        RegList.Add(Sequoia.LP0_VIN_FULLSCALE_H)
+        RegList.Add(Sequoia.LP0_VIN_FULLSCALE_L)
 
         ' LP1 gets the same bytes as LP0.
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VIN_FULLSCALE_H, MSB)
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VIN_FULLSCALE_L, LSB)
-        RegList.Add(LP1_VIN_FULLSCALE_H)
-        RegList.Add(LP1_VIN_FULLSCALE_L)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VIN_FULLSCALE_H, MSB)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VIN_FULLSCALE_L, LSB)
+        RegList.Add(Sequoia.LP1_VIN_FULLSCALE_H)
+        RegList.Add(Sequoia.LP1_VIN_FULLSCALE_L)
 
         ' The plain VIN_FULLSCALE pair is written only when the common footprint is off.
         If chkCommonFootprint.Checked = False Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, VIN_FULLSCALE_H, MSB)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, VIN_FULLSCALE_L, LSB)
-            RegList.Add(VIN_FULLSCALE_H)
-            RegList.Add(VIN_FULLSCALE_L)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.VIN_FULLSCALE_H, MSB)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.VIN_FULLSCALE_L, LSB)
+            RegList.Add(Sequoia.VIN_FULLSCALE_H)
+            RegList.Add(Sequoia.VIN_FULLSCALE_L)
         End If
 
         ' 0 clears the error, -1 points to the USB cable, and any other value points to the I2C

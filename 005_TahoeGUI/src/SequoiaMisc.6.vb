@@ -14,16 +14,16 @@ Partial Public Class SequoiaMisc
         Dim lp0_force_duty_en As Integer
         Dim lp0_pwm_force_source As Integer
 
-        lp0_force_duty_en = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_FORCE_DUTY_EN)
-        lp0_pwm_force_source = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PWM_FORCE_SOURCE)
+        lp0_force_duty_en = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_FORCE_DUTY_EN)
+        lp0_pwm_force_source = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PWM_FORCE_SOURCE)
 
-        Dim lp0_atrh_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRH_EN)
-        Dim lp0_atrl_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRL_EN)
-        Dim lp0_pd_en_autophase As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PD_EN_AUTOPHASE)
-        Dim lp0_phshed_act_otp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PHSHED_ACT_OTP)
-        Dim lp0_phshed_act As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PHSHED_ACT)
-        Dim lp0_ibal_ki_index As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_IBAL_KI_INDEX)
-        Dim lp0_ibal_kp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_IBAL_KP)
+        Dim lp0_atrh_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ATRH_EN)
+        Dim lp0_atrl_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ATRL_EN)
+        Dim lp0_pd_en_autophase As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PD_EN_AUTOPHASE)
+        Dim lp0_phshed_act_otp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PHSHED_ACT_OTP)
+        Dim lp0_phshed_act As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PHSHED_ACT)
+        Dim lp0_ibal_ki_index As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_IBAL_KI_INDEX)
+        Dim lp0_ibal_kp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_IBAL_KP)
 
         If cboLoopAOpenLoopBehavior.SelectedIndex <> 0 Then
             ' Saving happens only while both force bits read 0, which means loop A is still in
@@ -32,31 +32,31 @@ Partial Public Class SequoiaMisc
             If lp0_force_duty_en = 0 And lp0_pwm_force_source = 0 Then    'if not in automatic mode lp0
                 lp0_atrh_en_previous = lp0_atrh_en
                 lp0_atrl_en_previous = lp0_atrl_en
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRH_EN, 0)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRL_EN, 0)
-                commandList.Add(LP0_ATRH_EN)
-                commandList.Add(LP0_ATRL_EN)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ATRH_EN, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ATRL_EN, 0)
+                commandList.Add(Sequoia.LP0_ATRH_EN)
+                commandList.Add(Sequoia.LP0_ATRL_EN)
 
                 lp0_pd_en_autophase_previous = lp0_pd_en_autophase
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PD_EN_AUTOPHASE, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PD_EN_AUTOPHASE, 0)
 
                 lp0_phshed_act_otp_previous = lp0_phshed_act_otp
                 ' Both phase-shed registers are forced to 2 in open loop. Everything else in this
                 ' group is forced to 0.
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PHSHED_ACT_OTP, 2)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PHSHED_ACT_OTP, 2)
 
                 lp0_phshed_act_previous = lp0_phshed_act
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PHSHED_ACT, 2)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PHSHED_ACT, 2)
                 lp0_ibal_ki_index_previous = lp0_ibal_ki_index
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_IBAL_KI_INDEX, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_IBAL_KI_INDEX, 0)
                 lp0_ibal_kp_previous = lp0_ibal_kp
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_IBAL_KP, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_IBAL_KP, 0)
 
-                commandList.Add(LP0_PD_EN_AUTOPHASE)
-                commandList.Add(LP0_PHSHED_ACT_OTP)
-                commandList.Add(LP0_PHSHED_ACT)
-                commandList.Add(LP0_IBAL_KI_INDEX)
-                commandList.Add(LP0_IBAL_KP)
+                commandList.Add(Sequoia.LP0_PD_EN_AUTOPHASE)
+                commandList.Add(Sequoia.LP0_PHSHED_ACT_OTP)
+                commandList.Add(Sequoia.LP0_PHSHED_ACT)
+                commandList.Add(Sequoia.LP0_IBAL_KI_INDEX)
+                commandList.Add(Sequoia.LP0_IBAL_KP)
             End If
         Else    'after force duty is turned off
             ' The restore runs only if the device was in an open-loop mode before this call. The
@@ -65,31 +65,31 @@ Partial Public Class SequoiaMisc
             If lp0_force_duty_en = 1 Or lp0_pwm_force_source = 1 Then
                 lp0_atrh_en = lp0_atrh_en_previous
                 lp0_atrl_en = lp0_atrl_en_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRH_EN, lp0_atrh_en)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRL_EN, lp0_atrl_en)
-                commandList.Add(LP0_ATRH_EN)
-                commandList.Add(LP0_ATRL_EN)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ATRH_EN, lp0_atrh_en)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ATRL_EN, lp0_atrl_en)
+                commandList.Add(Sequoia.LP0_ATRH_EN)
+                commandList.Add(Sequoia.LP0_ATRL_EN)
 
                 lp0_pd_en_autophase = lp0_pd_en_autophase_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PD_EN_AUTOPHASE, lp0_pd_en_autophase)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PD_EN_AUTOPHASE, lp0_pd_en_autophase)
 
                 lp0_phshed_act_otp = lp0_phshed_act_otp_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PHSHED_ACT_OTP, lp0_phshed_act_otp)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PHSHED_ACT_OTP, lp0_phshed_act_otp)
 
                 lp0_phshed_act = lp0_phshed_act_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PHSHED_ACT, lp0_phshed_act)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PHSHED_ACT, lp0_phshed_act)
 
                 lp0_ibal_ki_index = lp0_ibal_ki_index_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_IBAL_KI_INDEX, lp0_ibal_ki_index)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_IBAL_KI_INDEX, lp0_ibal_ki_index)
 
                 lp0_ibal_kp = lp0_ibal_kp_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_IBAL_KP, lp0_ibal_kp)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_IBAL_KP, lp0_ibal_kp)
 
-                commandList.Add(LP0_PD_EN_AUTOPHASE)
-                commandList.Add(LP0_PHSHED_ACT_OTP)
-                commandList.Add(LP0_PHSHED_ACT)
-                commandList.Add(LP0_IBAL_KI_INDEX)
-                commandList.Add(LP0_IBAL_KP)
+                commandList.Add(Sequoia.LP0_PD_EN_AUTOPHASE)
+                commandList.Add(Sequoia.LP0_PHSHED_ACT_OTP)
+                commandList.Add(Sequoia.LP0_PHSHED_ACT)
+                commandList.Add(Sequoia.LP0_IBAL_KI_INDEX)
+                commandList.Add(Sequoia.LP0_IBAL_KP)
             End If
 
         End If
@@ -98,23 +98,23 @@ Partial Public Class SequoiaMisc
         ' read at the top, which still hold the mode from before this change.
         Select Case cboLoopAOpenLoopBehavior.SelectedIndex
             Case 0
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_FORCE_DUTY_EN, 0)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PWM_FORCE_SOURCE, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_FORCE_DUTY_EN, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PWM_FORCE_SOURCE, 0)
             Case 1
                 ' startup
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_FORCE_DUTY_EN, 0)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PWM_FORCE_SOURCE, 1)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_FORCE_DUTY_EN, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PWM_FORCE_SOURCE, 1)
             Case 2
                 ' constant duty
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_FORCE_DUTY_EN, 1)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PWM_FORCE_SOURCE, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_FORCE_DUTY_EN, 1)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PWM_FORCE_SOURCE, 0)
             ' A SelectedIndex of -1 (nothing selected) is not 0, so the save block above treats it
             ' as open loop. No force bits are written for it, but the two registers below are
             ' still queued with their current values.
             Case Else
         End Select
-        commandList.Add(LP0_FORCE_DUTY_EN)
-        commandList.Add(LP0_PWM_FORCE_SOURCE)
+        commandList.Add(Sequoia.LP0_FORCE_DUTY_EN)
+        commandList.Add(Sequoia.LP0_PWM_FORCE_SOURCE)
     End Sub
 
     ''' <summary>
@@ -125,96 +125,96 @@ Partial Public Class SequoiaMisc
         Dim lp1_force_duty_en As Integer
         Dim lp1_pwm_force_source As Integer
 
-        lp1_force_duty_en = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_FORCE_DUTY_EN)
-        lp1_pwm_force_source = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PWM_FORCE_SOURCE)
+        lp1_force_duty_en = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_FORCE_DUTY_EN)
+        lp1_pwm_force_source = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PWM_FORCE_SOURCE)
 
 
-        Dim lp1_atrh_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRH_EN)
-        Dim lp1_atrl_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRL_EN)
-        Dim lp1_pd_en_autophase As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PD_EN_AUTOPHASE)
-        Dim lp1_phshed_act_otp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PHSHED_ACT_OTP)
-        Dim lp1_phshed_act As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PHSHED_ACT)
-        Dim lp1_ibal_ki_index As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_IBAL_KI_INDEX)
-        Dim lp1_ibal_kp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_IBAL_KP)
+        Dim lp1_atrh_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_ATRH_EN)
+        Dim lp1_atrl_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_ATRL_EN)
+        Dim lp1_pd_en_autophase As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PD_EN_AUTOPHASE)
+        Dim lp1_phshed_act_otp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PHSHED_ACT_OTP)
+        Dim lp1_phshed_act As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PHSHED_ACT)
+        Dim lp1_ibal_ki_index As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_IBAL_KI_INDEX)
+        Dim lp1_ibal_kp As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_IBAL_KP)
 
         If cboLoopBOpenLoopBehavior.SelectedIndex <> 0 Then
             If lp1_force_duty_en = 0 And lp1_pwm_force_source = 0 Then    'if not in automatic mode lp1
                 lp1_atrh_en_previous = lp1_atrh_en
                 lp1_atrl_en_previous = lp1_atrl_en
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRH_EN, 0)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRL_EN, 0)
-                commandList.Add(LP1_ATRH_EN)
-                commandList.Add(LP1_ATRL_EN)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_ATRH_EN, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_ATRL_EN, 0)
+                commandList.Add(Sequoia.LP1_ATRH_EN)
+                commandList.Add(Sequoia.LP1_ATRL_EN)
 
                 lp1_pd_en_autophase_previous = lp1_pd_en_autophase
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PD_EN_AUTOPHASE, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PD_EN_AUTOPHASE, 0)
 
                 lp1_phshed_act_otp_previous = lp1_phshed_act_otp
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PHSHED_ACT_OTP, 2)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PHSHED_ACT_OTP, 2)
 
                 lp1_phshed_act_previous = lp1_phshed_act
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PHSHED_ACT, 2)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PHSHED_ACT, 2)
                 lp1_ibal_ki_index_previous = lp1_ibal_ki_index
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_IBAL_KI_INDEX, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_IBAL_KI_INDEX, 0)
                 lp1_ibal_kp_previous = lp1_ibal_kp
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_IBAL_KP, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_IBAL_KP, 0)
 
-                commandList.Add(LP1_PD_EN_AUTOPHASE)
-                commandList.Add(LP1_PHSHED_ACT_OTP)
-                commandList.Add(LP1_PHSHED_ACT)
-                commandList.Add(LP1_IBAL_KI_INDEX)
-                commandList.Add(LP1_IBAL_KP)
+                commandList.Add(Sequoia.LP1_PD_EN_AUTOPHASE)
+                commandList.Add(Sequoia.LP1_PHSHED_ACT_OTP)
+                commandList.Add(Sequoia.LP1_PHSHED_ACT)
+                commandList.Add(Sequoia.LP1_IBAL_KI_INDEX)
+                commandList.Add(Sequoia.LP1_IBAL_KP)
             End If
 
         Else    'after force duty is turned off
             If lp1_force_duty_en = 1 Or lp1_pwm_force_source = 1 Then
                 lp1_atrh_en = lp1_atrh_en_previous
                 lp1_atrl_en = lp1_atrl_en_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRH_EN, lp1_atrh_en)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRL_EN, lp1_atrl_en)
-                commandList.Add(LP1_ATRH_EN)
-                commandList.Add(LP1_ATRL_EN)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_ATRH_EN, lp1_atrh_en)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_ATRL_EN, lp1_atrl_en)
+                commandList.Add(Sequoia.LP1_ATRH_EN)
+                commandList.Add(Sequoia.LP1_ATRL_EN)
 
                 lp1_pd_en_autophase = lp1_pd_en_autophase_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PD_EN_AUTOPHASE, lp1_pd_en_autophase)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PD_EN_AUTOPHASE, lp1_pd_en_autophase)
 
                 lp1_phshed_act_otp = lp1_phshed_act_otp_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PHSHED_ACT_OTP, lp1_phshed_act_otp)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PHSHED_ACT_OTP, lp1_phshed_act_otp)
 
                 lp1_phshed_act = lp1_phshed_act_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PHSHED_ACT, lp1_phshed_act)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PHSHED_ACT, lp1_phshed_act)
 
                 lp1_ibal_ki_index = lp1_ibal_ki_index_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_IBAL_KI_INDEX, lp1_ibal_ki_index)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_IBAL_KI_INDEX, lp1_ibal_ki_index)
 
                 lp1_ibal_kp = lp1_ibal_kp_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_IBAL_KP, lp1_ibal_kp)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_IBAL_KP, lp1_ibal_kp)
 
-                commandList.Add(LP1_PD_EN_AUTOPHASE)
-                commandList.Add(LP1_PHSHED_ACT_OTP)
-                commandList.Add(LP1_PHSHED_ACT)
-                commandList.Add(LP1_IBAL_KI_INDEX)
-                commandList.Add(LP1_IBAL_KP)
+                commandList.Add(Sequoia.LP1_PD_EN_AUTOPHASE)
+                commandList.Add(Sequoia.LP1_PHSHED_ACT_OTP)
+                commandList.Add(Sequoia.LP1_PHSHED_ACT)
+                commandList.Add(Sequoia.LP1_IBAL_KI_INDEX)
+                commandList.Add(Sequoia.LP1_IBAL_KP)
             End If
 
         End If
 
         Select Case cboLoopBOpenLoopBehavior.SelectedIndex
             Case 0
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_FORCE_DUTY_EN, 0)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PWM_FORCE_SOURCE, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_FORCE_DUTY_EN, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PWM_FORCE_SOURCE, 0)
             Case 1
                 ' startup
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_FORCE_DUTY_EN, 0)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PWM_FORCE_SOURCE, 1)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_FORCE_DUTY_EN, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PWM_FORCE_SOURCE, 1)
             Case 2
                 ' constant duty
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_FORCE_DUTY_EN, 1)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PWM_FORCE_SOURCE, 0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_FORCE_DUTY_EN, 1)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PWM_FORCE_SOURCE, 0)
             Case Else
         End Select
-        commandList.Add(LP1_FORCE_DUTY_EN)
-        commandList.Add(LP1_PWM_FORCE_SOURCE)
+        commandList.Add(Sequoia.LP1_FORCE_DUTY_EN)
+        commandList.Add(Sequoia.LP1_PWM_FORCE_SOURCE)
     End Sub
 
     ''' <summary>
@@ -225,13 +225,13 @@ Partial Public Class SequoiaMisc
     ''' </summary>
     Private Sub Action_19_3(ByRef commandList As List(Of RegisterClass))
 
-        Dim lp0_force_duty_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_FORCE_DUTY_EN)
-        Dim lp1_force_duty_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_FORCE_DUTY_EN)
-        Dim lp0_pwm_force_source As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PWM_FORCE_SOURCE)
-        Dim lp1_pwm_force_source As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PWM_FORCE_SOURCE)
+        Dim lp0_force_duty_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_FORCE_DUTY_EN)
+        Dim lp1_force_duty_en As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_FORCE_DUTY_EN)
+        Dim lp0_pwm_force_source As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PWM_FORCE_SOURCE)
+        Dim lp1_pwm_force_source As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PWM_FORCE_SOURCE)
 
 
-        Dim shutdown_mask_15_0 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SHUTDOWN_MASK_15_0)
+        Dim shutdown_mask_15_0 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SHUTDOWN_MASK_15_0)
         ' Saves and clears only when both loops were closed and at least one combo now asks for
         ' open loop. If one loop is already open and the other is switched, the mask is left as it
         ' is.
@@ -239,8 +239,8 @@ Partial Public Class SequoiaMisc
             If cboLoopAOpenLoopBehavior.SelectedIndex <> 0 Or cboLoopBOpenLoopBehavior.SelectedIndex <> 0 Then
                 shutdown_mask_15_0_previous = shutdown_mask_15_0
                 ' Clears bit 8 and keeps the other bits, e.g. &H0FFF And &HFEFF = &H0EFF.
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SHUTDOWN_MASK_15_0, (shutdown_mask_15_0 And &HFEFF))
-                commandList.Add(SHUTDOWN_MASK_15_0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SHUTDOWN_MASK_15_0, (shutdown_mask_15_0 And &HFEFF))
+                commandList.Add(Sequoia.SHUTDOWN_MASK_15_0)
                 Exit Sub
             End If
         Else
@@ -248,8 +248,8 @@ Partial Public Class SequoiaMisc
             ' loop stays open, bit 8 stays cleared.
             If cboLoopAOpenLoopBehavior.SelectedIndex = 0 And cboLoopBOpenLoopBehavior.SelectedIndex = 0 Then
                 shutdown_mask_15_0 = shutdown_mask_15_0_previous
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SHUTDOWN_MASK_15_0, shutdown_mask_15_0)
-                commandList.Add(SHUTDOWN_MASK_15_0)
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SHUTDOWN_MASK_15_0, shutdown_mask_15_0)
+                commandList.Add(Sequoia.SHUTDOWN_MASK_15_0)
             End If
 
         End If

@@ -39,15 +39,15 @@ Partial Public Class SequoiaMultiFunction
             Case GetType(CheckBox)
                 ' These three values are read for every checkbox before its name is matched. Each
                 ' loop case below then changes one bit of what was read.
-                Dim registerValueLP1 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PS4_OUT_LOOP_EN)
-                Dim registerValue1 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_MASK_LP)
-                Dim registerValue2 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_MASK_LP)
+                Dim registerValueLP1 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PS4_OUT_LOOP_EN)
+                Dim registerValue1 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT1_MASK_LP)
+                Dim registerValue2 As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT2_MASK_LP)
                 Select Case controlItem.Name
                     ' Bit 0 of PS4_OUT_LOOP_EN follows loop A and bit 1 follows loop B. Checking
                     ' sets bit 0. Unchecking keeps only bit 1, which also clears every bit above
                     ' it. With a stored 3 (both loops on), clearing A gives 3 And 2 = 2.
                     Case chkLPMLoopA.Name
-                        Dim targetReg As RegisterClass = PS4_OUT_LOOP_EN
+                        Dim targetReg As RegisterClass = Sequoia.PS4_OUT_LOOP_EN
                         commandList.Add(targetReg)
                         If chkLPMLoopA.Checked Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValueLP1 Or &B1)
@@ -57,7 +57,7 @@ Partial Public Class SequoiaMultiFunction
                     ' Mirror of loop A on bit 1. Unchecking keeps only bit 0, so a stored 3
                     ' becomes 1.
                     Case chkLPMLoopB.Name
-                        Dim targetReg As RegisterClass = PS4_OUT_LOOP_EN
+                        Dim targetReg As RegisterClass = Sequoia.PS4_OUT_LOOP_EN
                         commandList.Add(targetReg)
                         If chkLPMLoopB.Checked Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValueLP1 Or &B10)
@@ -67,7 +67,7 @@ Partial Public Class SequoiaMultiFunction
                     ' FAULT1_MASK_LP uses the same two-bit layout as PS4_OUT_LOOP_EN: bit 0 for
                     ' loop A and bit 1 for loop B.
                     Case chkFault1LoopASelected.Name
-                        Dim targetReg As RegisterClass = FAULT1_MASK_LP
+                        Dim targetReg As RegisterClass = Sequoia.FAULT1_MASK_LP
                         commandList.Add(targetReg)
                         If chkFault1LoopASelected.Checked Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValue1 Or &B1)
@@ -75,7 +75,7 @@ Partial Public Class SequoiaMultiFunction
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValue1 And &B10)
                         End If
                     Case chkFault1LoopBSelected.Name
-                        Dim targetReg As RegisterClass = FAULT1_MASK_LP
+                        Dim targetReg As RegisterClass = Sequoia.FAULT1_MASK_LP
                         commandList.Add(targetReg)
                         If chkFault1LoopBSelected.Checked Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValue1 Or &B10)
@@ -84,7 +84,7 @@ Partial Public Class SequoiaMultiFunction
                         End If
                     ' Same two-bit layout on FAULT2_MASK_LP.
                     Case chkFault2LoopASelected.Name
-                        Dim targetReg As RegisterClass = FAULT2_MASK_LP
+                        Dim targetReg As RegisterClass = Sequoia.FAULT2_MASK_LP
                         commandList.Add(targetReg)
                         If chkFault2LoopASelected.Checked Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValue2 Or &B1)
@@ -92,7 +92,7 @@ Partial Public Class SequoiaMultiFunction
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValue2 And &B10)
                         End If
                     Case chkFault2LoopBSelected.Name
-                        Dim targetReg As RegisterClass = FAULT2_MASK_LP
+                        Dim targetReg As RegisterClass = Sequoia.FAULT2_MASK_LP
                         commandList.Add(targetReg)
                         If chkFault2LoopBSelected.Checked Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, targetReg, registerValue2 Or &B10)
@@ -416,49 +416,49 @@ Partial Public Class SequoiaMultiFunction
                                 ' 101, 110, 1000, 1001, 1100 and 1101.
                                 Select Case subTarget.SelectedIndex
                                     Case 0
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 1
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 2
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B10)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B10)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 3
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B11)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B11)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 4
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B101)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B101)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 5
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B110)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B110)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 6
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1000)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1000)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 7
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1001)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1001)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 8
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1100)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1100)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 9
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1101)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1101)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case Else
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B1)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B1)
                                 End Select
                             ElseIf gpioAssignment = 1 And GlobalVariables.Board.Customer = "Torritix" Then
                                 ' PMB_TORRITIX_EN = 1 with customer "Torritix": eleven pad
@@ -467,105 +467,105 @@ Partial Public Class SequoiaMultiFunction
                                 ' 0/1/1 setting moves to position 11.
                                 Select Case subTarget.SelectedIndex
                                     Case 0
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 1
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 2
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B10)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B10)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 3
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B100)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B100)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 4
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B101)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B101)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 5
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B110)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B110)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 6
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1000)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1000)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 7
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1001)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1001)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 8
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1011)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1011)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 9
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1100)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1100)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 10
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1101)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1101)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case Else
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B1)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B1)
                                 End Select
                             Else
                                 ' Default: nine pad positions with neither &B11 nor &B100, so the
                                 ' 0/1/1 setting starts at position 9.
                                 Select Case subTarget.SelectedIndex
                                     Case 0
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 1
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 2
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B10)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B10)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 3
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B101)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B101)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 4
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B110)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B110)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 5
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1000)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1000)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 6
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1001)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1001)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 7
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1100)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1100)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case 8
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1101)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1101)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B0)
                                     Case Else
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B0)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B1)
-                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B0)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B1)
+                                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL, &B1)
                                 End Select
                             End If
                             ' All three registers are queued after every choice, whichever table
                             ' was used.
-                            commandList.Add(IMON_PAD_SEL)
-                            commandList.Add(MDAC_EN)
-                            commandList.Add(MDAC_IMON_SEL)
+                            commandList.Add(Sequoia.IMON_PAD_SEL)
+                            commandList.Add(Sequoia.MDAC_EN)
+                            commandList.Add(Sequoia.MDAC_IMON_SEL)
                         End If
                     ' Positions map to 0, &B10, &B11, &B101, &B110, &B1000 and &B1001. Every later
                     ' index, and -1, writes &B1010. Codes &B1, &B100 and &B111 cannot be chosen
@@ -617,76 +617,76 @@ Partial Public Class SequoiaMultiFunction
                         If GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE14286A" Then
                             Select Case cboVrEnSelectionLoopB.SelectedIndex
                                 Case 0
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B0)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B0)
                                 Case 1
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL, &B1)
-                                    commandList.Add(GP0_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP0_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.GP0_PAD_SEL)
                                 Case 2
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP1_PAD_SEL, &B1)
-                                    commandList.Add(GP1_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP1_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.GP1_PAD_SEL)
                                 Case 3
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_PAD_SEL, &B1)
-                                    commandList.Add(FAULT2_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT2_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.FAULT2_PAD_SEL)
                                 Case 4
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_PAD_SEL, &B1)
-                                    commandList.Add(FAULT1_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT1_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.FAULT1_PAD_SEL)
                                 Case 5
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
                                     ' IMON_PAD_SEL and MDAC_EN are also written by
                                     ' cboIMONFunction, so whichever of the two controls the walk
                                     ' reaches later sets their final values. MDAC_IMON_SEL is left
                                     ' unchanged here.
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1000)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                    commandList.Add(IMON_PAD_SEL)
-                                    commandList.Add(MDAC_EN)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1000)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                    commandList.Add(Sequoia.IMON_PAD_SEL)
+                                    commandList.Add(Sequoia.MDAC_EN)
                             End Select
                         ElseIf GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE12250B" Or GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE12250C" Then
                             ' XDPE12250B and XDPE12250C offer GP0, GP1 and IMON at positions 1–3.
                             Select Case cboVrEnSelectionLoopB.SelectedIndex
                                 Case 0
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B0)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B0)
                                 Case 1
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL, &B1)
-                                    commandList.Add(GP0_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP0_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.GP0_PAD_SEL)
                                 Case 2
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP1_PAD_SEL, &B1)
-                                    commandList.Add(GP1_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP1_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.GP1_PAD_SEL)
                                 Case 3
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1000)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                    commandList.Add(IMON_PAD_SEL)
-                                    commandList.Add(MDAC_EN)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1000)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                    commandList.Add(Sequoia.IMON_PAD_SEL)
+                                    commandList.Add(Sequoia.MDAC_EN)
                             End Select
                         Else
                             ' Other parts offer GP0, FAULT1 and IMON at positions 1–3.
                             Select Case cboVrEnSelectionLoopB.SelectedIndex
                                 Case 0
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B0)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B0)
                                 Case 1
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, GP0_PAD_SEL, &B1)
-                                    commandList.Add(GP0_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP0_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.GP0_PAD_SEL)
                                 Case 2
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_PAD_SEL, &B1)
-                                    commandList.Add(FAULT1_PAD_SEL)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT1_PAD_SEL, &B1)
+                                    commandList.Add(Sequoia.FAULT1_PAD_SEL)
                                 Case 3
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VR_EN_SEL, &B10)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL, &B1000)
-                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN, &B0)
-                                    commandList.Add(IMON_PAD_SEL)
-                                    commandList.Add(MDAC_EN)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VR_EN_SEL, &B10)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL, &B1000)
+                                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN, &B0)
+                                    commandList.Add(Sequoia.IMON_PAD_SEL)
+                                    commandList.Add(Sequoia.MDAC_EN)
                             End Select
                         End If
-                        commandList.Add(LP1_VR_EN_SEL)
+                        commandList.Add(Sequoia.LP1_VR_EN_SEL)
                     Case Else
                         If ControlDictionary.ContainsKey(controlItem.Name) Then
                             Dim targetReg As RegisterClass = ControlDictionary(controlItem.Name)
@@ -733,17 +733,17 @@ Partial Public Class SequoiaMultiFunction
                         ' Selecting only bit 17 puts the "1" at character 18, so the middle field
                         ' reads 00000000000010 and the other two fields are all zeros.
                         Dim maskValueLsbUI16 As Integer = Bin2Int(tempString.Substring(20, 16), False)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_MASK_15_0, maskValueLsbUI16)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT1_MASK_15_0, maskValueLsbUI16)
 
                         Dim maskValueMsbS14 As Integer = Bin2Int(tempString.Substring(6, 14), False)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_MASK_29_16, maskValueMsbS14)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT1_MASK_29_16, maskValueMsbS14)
 
                         Dim maskValueMsbS6 As Integer = Bin2Int(tempString.Substring(0, 6), False)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT1_MASK_35_30, maskValueMsbS6)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT1_MASK_35_30, maskValueMsbS6)
 
-                        commandList.Add(FAULT1_MASK_15_0)
-                        commandList.Add(FAULT1_MASK_29_16)
-                        commandList.Add(FAULT1_MASK_35_30)
+                        commandList.Add(Sequoia.FAULT1_MASK_15_0)
+                        commandList.Add(Sequoia.FAULT1_MASK_29_16)
+                        commandList.Add(Sequoia.FAULT1_MASK_35_30)
                     Case lstFault2SignalMapping.Name
                         ' Same layout and split as the FAULT1 mask, written to the FAULT2 mask
                         ' registers.
@@ -766,17 +766,17 @@ Partial Public Class SequoiaMultiFunction
                         Next
 
                         Dim maskValueLsbUI16 As Integer = Bin2Int(tempString.Substring(20, 16), False)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_MASK_15_0, maskValueLsbUI16)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT2_MASK_15_0, maskValueLsbUI16)
 
                         Dim maskValueMsbS14 As Integer = Bin2Int(tempString.Substring(6, 14), False)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_MASK_29_16, maskValueMsbS14)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT2_MASK_29_16, maskValueMsbS14)
 
                         Dim maskValueMsbS6 As Integer = Bin2Int(tempString.Substring(0, 6), False)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, FAULT2_MASK_35_30, maskValueMsbS6)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.FAULT2_MASK_35_30, maskValueMsbS6)
 
-                        commandList.Add(FAULT2_MASK_15_0)
-                        commandList.Add(FAULT2_MASK_29_16)
-                        commandList.Add(FAULT2_MASK_35_30)
+                        commandList.Add(Sequoia.FAULT2_MASK_15_0)
+                        commandList.Add(Sequoia.FAULT2_MASK_29_16)
+                        commandList.Add(Sequoia.FAULT2_MASK_35_30)
                 End Select
         End Select
     End Sub

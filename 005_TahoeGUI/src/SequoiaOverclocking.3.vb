@@ -28,7 +28,7 @@ Partial Public Class SequoiaOverclocking
                 Me.Text = "Overclocking - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
             End If
 
-            Dim value As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX)
+            Dim value As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_NPH_MAX)
 
             ' An LP1_NPH_MAX of 0 hides the loop B tab. The count checks keep the tab from being
             ' removed twice or inserted twice.
@@ -45,9 +45,9 @@ Partial Public Class SequoiaOverclocking
             Dim SVI2_EN, PWM_VID_EN, LP0_SPARE5 As Integer
             Dim LP0_SPARE5_Bin As String
 
-            SVI2_EN = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SVI2_ENABLE_CFG)
+            SVI2_EN = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SVI2_ENABLE_CFG)
             PWM_VID_EN = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.PWM_VID_EN)
-            LP0_SPARE5 = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SPARE_CFG5)
+            LP0_SPARE5 = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_SPARE_CFG5)
             LP0_SPARE5_Bin = Int2Bin(LP0_SPARE5, 16)
             ' Keeps the first two characters of the 16-character string from Int2Bin. Both must be
             ' "0" for the Intel groups.
@@ -118,7 +118,7 @@ Partial Public Class SequoiaOverclocking
 
             ' This overrides whatever the ControlDictionary lookup above put in the checkbox. The
             ' OVERCLOCK_EN register always decides its state.
-            overclocking_en = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, OVERCLOCK_EN)
+            overclocking_en = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.OVERCLOCK_EN)
 
             If overclocking_en = 1 Then
                 chkEnableOverclocking.Checked = True
@@ -126,23 +126,23 @@ Partial Public Class SequoiaOverclocking
                 chkEnableOverclocking.Checked = False
             End If
 
-            nudLoopAOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OFFSET_I2C)
-            nudLoopAVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VID_SETTING_I2C)
+            nudLoopAOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_OFFSET_I2C)
+            nudLoopAVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VID_SETTING_I2C)
 
-            nudLoopBOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OFFSET_I2C)
-            nudLoopBVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VID_SETTING_I2C)
+            nudLoopBOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OFFSET_I2C)
+            nudLoopBVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VID_SETTING_I2C)
 
             ' A register value outside the item range makes SelectedIndex throw. The empty Catch
             ' below then ends the refresh silently, and later controls keep their old values.
             cboLoopAManualVidType.SelectedIndex = GetRegisterValue(SelectedGroupIndex, _
                                                                    SelectedDeviceIndex, _
-                                                                    LP0_MANUAL_VID_TYPE)
+                                                                    Sequoia.LP0_MANUAL_VID_TYPE)
             Action_51_3A()
             Action_51_5A()
 
             cboLoopBManualVidType.SelectedIndex = GetRegisterValue(SelectedGroupIndex, _
                                                                   SelectedDeviceIndex, _
-                                                                   LP1_MANUAL_VID_TYPE)
+                                                                   Sequoia.LP1_MANUAL_VID_TYPE)
 
             Action_51_3B()
             Action_51_5B()
@@ -240,7 +240,7 @@ Partial Public Class SequoiaOverclocking
                     Case nudLoopAFswSSMaxDelta.Name
                         Dim OSRATE As Integer
                         Dim value As Integer
-                        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OSRATE)
+                        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_OSRATE)
                         controlNumericUpDown.Minimum = 0
                         ' Capping at OSRATE - 1 keeps OSRATE - delta at 1 or more, so the fsw
                         ' equations never divide by zero or go negative. For example, OSRATE 10
@@ -256,7 +256,7 @@ Partial Public Class SequoiaOverclocking
                     Case nudLoopBFswSSMaxDelta.Name
                         Dim OSRATE As Integer
                         Dim value As Integer
-                        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OSRATE)
+                        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OSRATE)
                         controlNumericUpDown.Minimum = 0
                         controlNumericUpDown.Maximum = Math.Min(15, OSRATE - 1)
                         controlNumericUpDown.Increment = 1
@@ -354,10 +354,10 @@ Partial Public Class SequoiaOverclocking
                 Case txtLoopAPinMax.Name
                     Dim vr14_enable, pin_max_scale, pin_max_by_ten, pin_max As Integer
                     Dim scale_array() As Integer = {2, 4, 8, 16, 32}
-                    vr14_enable = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VR14_ENABLE)
-                    pin_max_scale = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PIN_MAX_SCALE)
-                    pin_max_by_ten = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PIN_MAX_SCALE_EN)
-                    pin_max = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PIN_MAX)
+                    vr14_enable = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VR14_ENABLE)
+                    pin_max_scale = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PIN_MAX_SCALE)
+                    pin_max_by_ten = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PIN_MAX_SCALE_EN)
+                    pin_max = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PIN_MAX)
 
                     If vr14_enable = 1 Then
                         ' The multiplier index is pin_max_scale + pin_max_by_ten and must stay
@@ -394,15 +394,15 @@ Partial Public Class SequoiaOverclocking
         Dim value As Integer
 
         'Hardcode chkEnableOverclocking register
-        Dim enableOverclockingRegister As RegisterClass = OVERCLOCK_EN
+        Dim enableOverclockingRegister As RegisterClass = Sequoia.OVERCLOCK_EN
         ' The overclock and auto-phase enables are always queued first, whatever state their
         ' checkboxes are in.
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, enableOverclockingRegister, _
                             Bln2Int(chkEnableOverclocking.Checked))
         commandList.Add(enableOverclockingRegister)
 
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, AUTO_PH_DETECT_EN, Bln2Int(chkEnableAutoPhaseDetect.Checked))
-        commandList.Add(AUTO_PH_DETECT_EN)
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.AUTO_PH_DETECT_EN, Bln2Int(chkEnableAutoPhaseDetect.Checked))
+        commandList.Add(Sequoia.AUTO_PH_DETECT_EN)
 
         For Each tp As TabPage In tbcTopLevel.TabPages
             For Each c As Control In tp.Controls
@@ -530,8 +530,8 @@ Partial Public Class SequoiaOverclocking
         Dim OSRATE As Single
         Dim FSW_SS_MAX_DELTA As Single
 
-        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX)
-        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OSRATE)
+        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_NPH_MAX)
+        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_OSRATE)
         FSW_SS_MAX_DELTA = CSng(nudLoopAFswSSMaxDelta.Value)
 
         ' fsw max = 50000 / (NPH_MAX * (OSRATE - delta)). For example, NPH_MAX 4, OSRATE 10 and
@@ -545,8 +545,8 @@ Partial Public Class SequoiaOverclocking
         Dim OSRATE As Single
         Dim FSW_SS_MAX_DELTA As Single
 
-        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_NPH_MAX)
-        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OSRATE)
+        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_NPH_MAX)
+        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_OSRATE)
         FSW_SS_MAX_DELTA = CSng(nudLoopAFswSSMaxDelta.Value)
 
         ' fsw min uses OSRATE + delta. With the same numbers, 50000 / 48 shows as 1041.7.
@@ -558,8 +558,8 @@ Partial Public Class SequoiaOverclocking
         Dim OSRATE As Single
         Dim FSW_SS_MAX_DELTA As Single
 
-        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX)
-        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OSRATE)
+        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_NPH_MAX)
+        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OSRATE)
         FSW_SS_MAX_DELTA = CSng(nudLoopBFswSSMaxDelta.Value)
 
         txtLoopBFswSSMax.Text = Format(50000 / (NPH_MAX * (OSRATE - FSW_SS_MAX_DELTA)), "000.0")
@@ -570,8 +570,8 @@ Partial Public Class SequoiaOverclocking
         Dim OSRATE As Single
         Dim FSW_SS_MAX_DELTA As Single
 
-        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX)
-        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_OSRATE)
+        NPH_MAX = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_NPH_MAX)
+        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OSRATE)
         FSW_SS_MAX_DELTA = CSng(nudLoopBFswSSMaxDelta.Value)
 
         txtLoopBFswSSMin.Text = Format(50000 / (NPH_MAX * (OSRATE + FSW_SS_MAX_DELTA)), "000.0")
@@ -580,7 +580,7 @@ Partial Public Class SequoiaOverclocking
     Private Sub nudLoopAFswSSMaxDelta_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoopAFswSSMaxDelta.ValueChanged
         Dim OSRATE As Single
         Dim FSW_SS_MAX_DELTA As Single
-        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_OSRATE)
+        OSRATE = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_OSRATE)
         FSW_SS_MAX_DELTA = CSng(nudLoopAFswSSMaxDelta.Value)
         ' Changes made while the form is still loading are ignored, so neither the equations nor
         ' the pending-write asterisk fire during setup.

@@ -114,18 +114,18 @@ Partial Public Class SequoiaTorritix
             Case GetType(System.Windows.Forms.ComboBox)
                 ' These registers are read for every ComboBox the refresh reaches, including those
                 ' handled by Case Else, because the reads come before the name test.
-                Dim imonPadSel = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, IMON_PAD_SEL)
-                Dim mDACEn = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_EN)
-                Dim mDACimonSel = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IMON_SEL)
-                Dim pmbTorritixEn = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, PMB_TORRITIX_EN)
-                Dim mdacoutsignformat = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_OUT_SIGN_FORMAT)
-                Dim mdacinunsignedformat = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_IN_UNSIGNED_FORMAT)
-                Dim mdacnegignore = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_NEG_IGNORE)
-                Dim mdacshift = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MDAC_SHIFT)
+                Dim imonPadSel = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IMON_PAD_SEL)
+                Dim mDACEn = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_EN)
+                Dim mDACimonSel = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IMON_SEL)
+                Dim pmbTorritixEn = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PMB_TORRITIX_EN)
+                Dim mdacoutsignformat = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_OUT_SIGN_FORMAT)
+                Dim mdacinunsignedformat = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_IN_UNSIGNED_FORMAT)
+                Dim mdacnegignore = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_NEG_IGNORE)
+                Dim mdacshift = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.MDAC_SHIFT)
 
-                Dim tBusBlk = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TBUS_SUBBLK)
-                Dim tBusSubblk = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TBUS_BLK)
-                Dim tBusSel = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TBUS_SEL)
+                Dim tBusBlk = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.TBUS_SUBBLK)
+                Dim tBusSubblk = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.TBUS_BLK)
+                Dim tBusSel = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.TBUS_SEL)
 
                 ' cboImonFunction
                 Select Case controlItem.Name
@@ -236,8 +236,8 @@ Partial Public Class SequoiaTorritix
                         ' The list depends on LOOP_MODE, so it is rebuilt on every refresh and
                         ' must be filled before SelectedIndex is set.
                         cboPhaseSelection.Items.Clear()
-                        Dim entity = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LOOP_MODE)
-                        Dim currentValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TMUXB_SUBBLK)
+                        Dim entity = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LOOP_MODE)
+                        Dim currentValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.TMUXB_SUBBLK)
                         ' This code block fills up the Phase selection combobox with respective values from the LOOP_MODE
                         Select Case entity
                             Case 0 '6+2

@@ -253,8 +253,8 @@ Partial Public Class SequoiaVR14
         ' chosen.
         CheckVIDTableErrors()
         'Calculate new Max Vid offset
-        Dim vid_max_h As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VIDOMAX_H_CAPA) Mod 2
-        Dim vid_max_l As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VIDOMAX_L) Mod 256
+        Dim vid_max_h As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIDOMAX_H_CAPA) Mod 2
+        Dim vid_max_l As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIDOMAX_L) Mod 256
         Dim vidoffset As Single
         ' For selection -1 or 2, vidoffset keeps its default of 0, and 0 is written to the offset
         ' box.
@@ -303,8 +303,8 @@ Partial Public Class SequoiaVR14
 
         CheckVIDTableErrors()
         'Calculate new Max Vid offset
-        Dim vid_max_h As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VIDOMAX_H_CAPA) Mod 2
-        Dim vid_max_l As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VIDOMAX_L) Mod 256
+        Dim vid_max_h As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VIDOMAX_H_CAPA) Mod 2
+        Dim vid_max_l As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VIDOMAX_L) Mod 256
         Dim vidoffset As Single
         If cboLoopBVIDTable.SelectedIndex <> -1 Then
             'COMMENT: THERE IS read-write INPUT FOR nudLoopBMaxVidOffset
@@ -499,32 +499,32 @@ Partial Public Class SequoiaVR14
         'Read in all the Registers for the SVID tab at once and store their values for validation    
         'To improve performance, please remove any registers in this list that don't appear on this tab or 
         'don't appear as an option to write
-        Dim lstAllRegisters() = New RegisterClass() {LP0_VID_SETTING, LP0_DVID_SR_SLOW_SEL, _
-            LP0_VOUT_MAX, _
-            LP0_PWR_STATE, _
-            LP0_OFFSET, _
-            LP0_ALLCALL_ACT, _
-            LP0_PHSHED_ACT, LP0_NEGVREN_ACT, LP0_MULT_VR_CONF, LP0_MULT_VR_CONF, _
-            LP0_WP0, LP0_WP_SLEW_0, LP0_WP_SLEW_0, _
-            LP0_WP1, LP0_WP_SLEW_0, LP0_WP_SLEW_0, _
-            LP0_WP2, LP0_WP_SLEW_1, LP0_WP_SLEW_1, _
-            LP0_WP3, LP0_WP_SLEW_1, LP0_WP_SLEW_1, _
-            LP0_WP4, LP0_WP_SLEW_2, LP0_WP_SLEW_2, _
-            LP0_WP5, LP0_WP_SLEW_2, LP0_WP_SLEW_2, _
-            LP0_WP6, LP0_WP_SLEW_3, LP0_WP_SLEW_3, _
-            LP0_WP7, LP0_WP_SLEW_3, LP0_WP_SLEW_3, _
-            LP0_WP_SLEW_TT, LP1_VID_SETTING, LP1_DVID_SR_SLOW_SEL, LP1_VOUT_MAX, LP1_PWR_STATE, LP1_OFFSET, _
-            LP1_ALLCALL_ACT, LP1_PHSHED_ACT, LP1_NEGVREN_ACT, LP1_MULT_VR_CONF, LP1_MULT_VR_CONF, _
-            LP1_WP0, LP1_WP_SLEW_0, LP1_WP_SLEW_0, _
-            LP1_WP1, LP1_WP_SLEW_0, LP1_WP_SLEW_0, _
-            LP1_WP2, LP1_WP_SLEW_1, LP1_WP_SLEW_1, _
-            LP1_WP3, LP1_WP_SLEW_1, LP1_WP_SLEW_1, _
-            LP1_WP4, LP1_WP_SLEW_2, LP1_WP_SLEW_2, _
-            LP1_WP5, LP1_WP_SLEW_2, LP1_WP_SLEW_2, _
-            LP1_WP6, LP1_WP_SLEW_3, LP1_WP_SLEW_3, _
-            LP1_WP7, LP1_WP_SLEW_3, LP1_WP_SLEW_3, _
-            LP1_WP_SLEW_TT, LP3_PSYS_CR_LVL_H, LP3_PSYS_CR_LVL_L, LP3_PSYS_W1_LVL_H, LP3_PSYS_W1_LVL_L, _
-            LP3_PSYS_W2_LVL_H, LP3_PSYS_W2_LVL_L, LP3_PSYS_WARN1_CNT, LP3_PSYS_WARN2_CNT, LP3_PSYSC_DBC_SET, LP3_PSYSC_DBC_CLR}
+        Dim lstAllRegisters() = New RegisterClass() {Sequoia.LP0_VID_SETTING, Sequoia.LP0_DVID_SR_SLOW_SEL, _
+            Sequoia.LP0_VOUT_MAX, _
+            Sequoia.LP0_PWR_STATE, _
+            Sequoia.LP0_OFFSET, _
+            Sequoia.LP0_ALLCALL_ACT, _
+            Sequoia.LP0_PHSHED_ACT, Sequoia.LP0_NEGVREN_ACT, Sequoia.LP0_MULT_VR_CONF, Sequoia.LP0_MULT_VR_CONF, _
+            Sequoia.LP0_WP0, Sequoia.LP0_WP_SLEW_0, Sequoia.LP0_WP_SLEW_0, _
+            Sequoia.LP0_WP1, Sequoia.LP0_WP_SLEW_0, Sequoia.LP0_WP_SLEW_0, _
+            Sequoia.LP0_WP2, Sequoia.LP0_WP_SLEW_1, Sequoia.LP0_WP_SLEW_1, _
+            Sequoia.LP0_WP3, Sequoia.LP0_WP_SLEW_1, Sequoia.LP0_WP_SLEW_1, _
+            Sequoia.LP0_WP4, Sequoia.LP0_WP_SLEW_2, Sequoia.LP0_WP_SLEW_2, _
+            Sequoia.LP0_WP5, Sequoia.LP0_WP_SLEW_2, Sequoia.LP0_WP_SLEW_2, _
+            Sequoia.LP0_WP6, Sequoia.LP0_WP_SLEW_3, Sequoia.LP0_WP_SLEW_3, _
+            Sequoia.LP0_WP7, Sequoia.LP0_WP_SLEW_3, Sequoia.LP0_WP_SLEW_3, _
+            Sequoia.LP0_WP_SLEW_TT, Sequoia.LP1_VID_SETTING, Sequoia.LP1_DVID_SR_SLOW_SEL, Sequoia.LP1_VOUT_MAX, Sequoia.LP1_PWR_STATE, Sequoia.LP1_OFFSET, _
+            Sequoia.LP1_ALLCALL_ACT, Sequoia.LP1_PHSHED_ACT, Sequoia.LP1_NEGVREN_ACT, Sequoia.LP1_MULT_VR_CONF, Sequoia.LP1_MULT_VR_CONF, _
+            Sequoia.LP1_WP0, Sequoia.LP1_WP_SLEW_0, Sequoia.LP1_WP_SLEW_0, _
+            Sequoia.LP1_WP1, Sequoia.LP1_WP_SLEW_0, Sequoia.LP1_WP_SLEW_0, _
+            Sequoia.LP1_WP2, Sequoia.LP1_WP_SLEW_1, Sequoia.LP1_WP_SLEW_1, _
+            Sequoia.LP1_WP3, Sequoia.LP1_WP_SLEW_1, Sequoia.LP1_WP_SLEW_1, _
+            Sequoia.LP1_WP4, Sequoia.LP1_WP_SLEW_2, Sequoia.LP1_WP_SLEW_2, _
+            Sequoia.LP1_WP5, Sequoia.LP1_WP_SLEW_2, Sequoia.LP1_WP_SLEW_2, _
+            Sequoia.LP1_WP6, Sequoia.LP1_WP_SLEW_3, Sequoia.LP1_WP_SLEW_3, _
+            Sequoia.LP1_WP7, Sequoia.LP1_WP_SLEW_3, Sequoia.LP1_WP_SLEW_3, _
+            Sequoia.LP1_WP_SLEW_TT, Sequoia.LP3_PSYS_CR_LVL_H, Sequoia.LP3_PSYS_CR_LVL_L, Sequoia.LP3_PSYS_W1_LVL_H, Sequoia.LP3_PSYS_W1_LVL_L, _
+            Sequoia.LP3_PSYS_W2_LVL_H, Sequoia.LP3_PSYS_W2_LVL_L, Sequoia.LP3_PSYS_WARN1_CNT, Sequoia.LP3_PSYS_WARN2_CNT, Sequoia.LP3_PSYSC_DBC_SET, Sequoia.LP3_PSYSC_DBC_CLR}
 
         ' Copies the array into a List for ReadRegisterList, keeping both order and duplicates.
         Dim lstConstRegisters As New List(Of RegisterClass)

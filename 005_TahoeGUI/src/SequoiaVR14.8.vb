@@ -87,7 +87,7 @@ Partial Public Class SequoiaVR14
         'b[bit1:0: Decay Timer TC, (serial clock cycles): 0=256,1=512,2=1024,3=2048]]
 
 
-        Dim SelectedVr As Sequoia
+        Dim SelectedVr As SequoiaRegister
         Dim RegLoopAAlertWp0 As Integer
         Dim RegLoopAWpTable As Integer
         Dim RegLoopAWpFast As Integer
@@ -599,7 +599,7 @@ Partial Public Class SequoiaVR14
         'b[bit3:2: Slow Loop Tracking TC, (serial clock cycles): 0=256,1=512,2=1024,3=2048]
         'b[bit1:0: Decay Timer TC, (serial clock cycles): 0=256,1=512,2=1024,3=2048]]
 
-        Dim SelectedVr As Sequoia
+        Dim SelectedVr As SequoiaRegister
         Dim RegLoopBAlertWp0 As Integer
         Dim RegLoopBWpTable As Integer
         Dim RegLoopBWpFast As Integer, RegLoopBWpSlow As Integer, RegLoopBWpDecay As Integer
