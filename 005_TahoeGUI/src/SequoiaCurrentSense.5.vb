@@ -101,8 +101,8 @@ Partial Public Class SequoiaCurrentSense
         'Loop A IsenGain 
         If chkLoopAIsenGain.Checked = True Then
             ' With the checkbox set, the per-phase gains are computed by
-            ' UpdateLoopAIsenseGainRegisters instead of being read from the controls below.
-            UpdateLoopAIsenseGainRegisters(commandList)
+            ' Action_26_1 instead of being read from the controls below.
+            Action_26_1(commandList)
         Else
             For Each item In LoopAIsenGainList
                 ' Hidden phase controls are skipped, so unused phases are neither recomputed nor
@@ -121,7 +121,7 @@ Partial Public Class SequoiaCurrentSense
 
         'LoopB
         If chkLoopBIsenGain.Checked = True Then
-            UpdateLoopBIsenseGainRegisters(commandList)
+            Action_26_1_1(commandList)
         Else
             For Each item In LoopBIsenGainList
                 If item.Visible Then
@@ -419,7 +419,7 @@ Partial Public Class SequoiaCurrentSense
                             commandList.Add(Sequoia.LP0_TRAVELER)
                             ' A power stage change also queues the loop's stage-specific registers
                             ' on the same list.
-                            UpdateLoopAPowerStageRegisters(commandList)
+                            Action_26_12(commandList)
                         Case cboLoopBPowerStage.Name
                             If cboLoopBCurrentSenseType.SelectedIndex = 0 Then '1=Inductor 0=DCR
                                 If cboLoopBPowerStage.SelectedIndex = 0 Then
@@ -437,7 +437,7 @@ Partial Public Class SequoiaCurrentSense
                                 End If
                             End If
                             commandList.Add(Sequoia.LP1_TRAVELER)
-                            UpdateLoopBPowerStageRegisters(commandList)
+                            Action_26_1_12(commandList)
                         Case Else
                             ' Writes the list index as the raw register value, so combo item order
                             ' must match the register encoding. A combo missing from
