@@ -126,7 +126,7 @@ Partial Public Class MainForm
     End Sub
     Private Sub SequoiaRestoreNVMToRegisters()
         ' ShowDialog blocks until the dialog closes, so the device read below runs afterward.
-        Dim Dialog As New SequoiaNVMRestore()
+        Dim Dialog As New NVMRestoreRegisters()
         Dialog.ShowDialog()
         Dialog.Focus()
         ' An orange status label means a read is already running, so this call returns without
@@ -149,7 +149,7 @@ Partial Public Class MainForm
     Private Sub SequoiaSaveRegistersToNVM()
 
         ' This opens as a modal dialog, and nothing is re-read from the devices after it closes.
-        Dim Dialog As New SequoiaNVMSaveRegisters()
+        Dim Dialog As New NVMSaveRegisters()
         Dialog.ShowDialog()
         Dialog.Focus()
 
