@@ -572,22 +572,6 @@ Partial Public Class MainForm
                 regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
             End If
             registeredOrganization = regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
-    ''' <summary>
-    ''' Saves one Tahoe device as an XDP system file holding that device alone, in the layout of
-    ''' SaveSystemFile: the header, the device line with its checksum, the device's user properties
-    ''' and its configuration pages (20h, 21h, 22h and 40h), then the CRC32 of the lines.
-    ''' </summary>
-    Private Sub TahoeSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
-        Dim line(6000) As String
-        Dim lineCount As Integer = 0
-        Dim culture As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
-        Dim dev As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
-        Dim address As String = "0x" & Hex(If(Use8BitAddress, dev.i2cAddress * 2, dev.i2cAddress)).PadLeft(2, "0"c)
-        Dim registeredOrganization As String
-        Dim tempRegisterValue As Integer
-
-        Try
-            registeredOrganization = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
         Catch ex As Exception
             registeredOrganization = "Unknown Organization"
         End Try
@@ -733,6 +717,28 @@ Partial Public Class MainForm
         Board.Group(groupIndex).NumberOfDevices = Board.Group(groupIndex).NumberOfDevices + 1
         TotalDevices = TotalDevices + 1
         trvDeviceMgr.SelectedNode = trvDeviceMgr.Nodes("Board")
+    End Sub
+
+    ''' <summary>
+    ''' Saves one Tahoe device as an XDP system file holding that device alone, in the layout of
+    ''' SaveSystemFile: the header, the device line with its checksum, the device's user properties
+    ''' and its configuration pages (20h, 21h, 22h and 40h), then the CRC32 of the lines.
+    ''' </summary>
+    Private Sub TahoeSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
+        Dim line(6000) As String
+        Dim lineCount As Integer = 0
+        Dim culture As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
+        Dim dev As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
+        Dim address As String = "0x" & Hex(If(Use8BitAddress, dev.i2cAddress * 2, dev.i2cAddress)).PadLeft(2, "0"c)
+        Dim registeredOrganization As String
+        Dim tempRegisterValue As Integer
+
+        Try
+            registeredOrganization = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+        Catch ex As Exception
+            registeredOrganization = "Unknown Organization"
+        End Try
+
         line(0) = "XDP System File Version : 3.0"
         line(1) = "Culture : " & Threading.Thread.CurrentThread.CurrentCulture.Name & Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         line(2) = "Created Date : " & Date.Now.ToString("G", culture)
