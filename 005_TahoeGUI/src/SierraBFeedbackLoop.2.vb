@@ -110,13 +110,13 @@ Partial Public Class SierraBFeedbackLoop
 
         ' The register value is used as an index, so it must be below the item count or the
         ' assignment throws. It is loaded before UpdateLoopAPidNph and the redraw run.
-        cboLoopAPidScaling.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_PID_NPH_SCALE_STRENGTH)
+        cboLoopAPidScaling.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_PID_NPH_SCALE_STRENGTH)
 
         UpdateLoopAPidNph()
 
         RedrawLoopABodeplot()
 
-        cboLoopBPidScaling.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_PID_NPH_SCALE_STRENGTH)
+        cboLoopBPidScaling.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_PID_NPH_SCALE_STRENGTH)
 
         UpdateLoopBPidNph()
 

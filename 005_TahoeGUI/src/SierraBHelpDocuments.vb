@@ -16,6 +16,29 @@ Module SierraBHelpDocumentsModule
         I2CHelp
         ConfigFiles
         RegisterMap
+        Briveria
+        CurrentBalance
+        CurrentSense
+        CurrentSenseDesignTool
+        CurrentSenseEstimator
+        Engineering
+        FeedbackLoop
+        InputSenseDesignTool
+        InputSettings
+        MFRInfo
+        Misc
+        MultiFunction
+        NonLinearControl
+        Norrano
+        OnOffSettings
+        Overclocking
+        PhaseAndFrequency
+        PowerStateTransition
+        SVI2
+        SVID
+        Telemetry
+        TemperatureSettings
+        VoutControl
     End Enum
 #End Region
 End Module

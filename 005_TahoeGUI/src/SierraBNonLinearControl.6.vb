@@ -211,8 +211,8 @@ Partial Public Class SierraBNonLinearControl
                             ' depends on the clamped on-threshold, so the on-threshold must be
                             ' worked out first.
                             Case nudLoopAAtrlOnThreshold.Name, nudLoopAAtrlHysteresis.Name
-                                Dim ATRL2_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRL2_PS01_THR)
-                                Dim ATRL1_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRL1_PS01_THR)
+                                Dim ATRL2_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRL2_PS01_THR)
+                                Dim ATRL1_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRL1_PS01_THR)
                                 Dim ATRL_ON_VAL As Integer
                                 Dim ATRL_HYST_VAL As Integer
                                 Dim ATRL_HYST_MAX_VAL As Integer
@@ -283,8 +283,8 @@ Partial Public Class SierraBNonLinearControl
                             ' This is the loop B copy of the loop A on-threshold and hysteresis
                             ' logic, with the same limits 10–155, 5, and min(30, on - 5).
                             Case nudLoopBAtrlOnThreshold.Name, nudLoopBAtrlHysteresis.Name
-                                Dim ATRL2_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRL2_PS01_THR)
-                                Dim ATRL1_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRL1_PS01_THR)
+                                Dim ATRL2_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRL2_PS01_THR)
+                                Dim ATRL1_PS0_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRL1_PS01_THR)
                                 Dim ATRL_ON_VAL As Integer
                                 Dim ATRL_HYST_VAL As Integer
                                 Dim ATRL_HYST_MAX_VAL As Integer
@@ -491,8 +491,8 @@ Partial Public Class SierraBNonLinearControl
                             ' This keeps only the character at position 1 of the binary text of
                             ' ATRH_EN, padded to the field Length. The String is converted
                             ' implicitly for the comparisons with 0 and 1 below.
-                            Dim ATRH1_EN_VAL As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRH_EN), LP0_ATRH_EN.Length).Substring(1, 1)
-                            Dim ATRH_GAIN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRH1_GAIN)
+                            Dim ATRH1_EN_VAL As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRH_EN), SierraB.LP0_ATRH_EN.Length).Substring(1, 1)
+                            Dim ATRH_GAIN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRH1_GAIN)
 
                             ' A cleared enable selects item 0, and enable with gain 0–3 selects
                             ' items 1–4. Any other combination leaves nothing selected and flags
@@ -513,15 +513,15 @@ Partial Public Class SierraBNonLinearControl
                             End If
 
                         Case cboLoopAAtrh2Control.Name
-                            Dim ATRH2_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRH_EN)
+                            Dim ATRH2_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRH_EN)
                             ' The item index is the enable register divided by 2, so 2 or 3
                             ' selects item 1. A register value beyond the item count throws, and
                             ' the outer handler reports it.
                             cboLoopAAtrh2Control.SelectedIndex = ATRH2_EN_VAL \ 2
 
                         Case cboLoopAAtrlControlMethod.Name
-                            Dim ATRLX_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRL_EN)
-                            Dim ATRLZ_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ATRLZ_EN)
+                            Dim ATRLX_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRL_EN)
+                            Dim ATRLZ_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRLZ_EN)
 
                             ' X = 1 and Z = 1 selects item 0 and is the only state that enables
                             ' the min/max panel. X = 0 selects item 1 whatever Z holds. X = 1 and
@@ -573,8 +573,8 @@ Partial Public Class SierraBNonLinearControl
 
 
                         Case cboLoopALoadline.Name
-                            Dim KLOW_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KLOW_AVP)
-                            Dim KMID_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_KMID_AVP)
+                            Dim KLOW_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_KLOW_AVP)
+                            Dim KMID_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_KMID_AVP)
 
                             ' KLOW = 0 with KMID = 16 means band pass, and the second filter
                             ' setting is enabled. KLOW = 16 with KMID = 0 means low pass, and F2
@@ -599,8 +599,8 @@ Partial Public Class SierraBNonLinearControl
 
 
                         Case cboLoopBAtrh1Control.Name
-                            Dim ATRH1_EN_VAL As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRH_EN), LP1_ATRH_EN.Length).Substring(1, 1)
-                            Dim ATRH_GAIN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRH1_GAIN)
+                            Dim ATRH1_EN_VAL As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRH_EN), SierraB.LP1_ATRH_EN.Length).Substring(1, 1)
+                            Dim ATRH_GAIN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRH1_GAIN)
 
                             If ATRH1_EN_VAL = 0 Then
                                 cboLoopBAtrh1Control.SelectedIndex = 0
@@ -618,12 +618,12 @@ Partial Public Class SierraBNonLinearControl
                             End If
 
                         Case cboLoopBAtrh2Control.Name
-                            Dim ATRH2_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRH_EN)
+                            Dim ATRH2_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRH_EN)
                             cboLoopBAtrh2Control.SelectedIndex = ATRH2_EN_VAL \ 2
 
                         Case cboLoopBAtrlControlMethod.Name
-                            Dim ATRLX_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRL_EN)
-                            Dim ATRLZ_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ATRLZ_EN)
+                            Dim ATRLX_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRL_EN)
+                            Dim ATRLZ_EN_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ATRLZ_EN)
 
                             ' The loop B control method decodes the same way as loop A, but no
                             ' on-time handler is rerun here.
@@ -652,8 +652,8 @@ Partial Public Class SierraBNonLinearControl
 
 
                         Case cboLoopBLoadline.Name
-                            Dim KLOW_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_KLOW_AVP)
-                            Dim KMID_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_KMID_AVP)
+                            Dim KLOW_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_KLOW_AVP)
+                            Dim KMID_AVP_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_KMID_AVP)
 
                             If KLOW_AVP_VAL = 0 And KMID_AVP_VAL = 16 Then
                                 cboLoopBLoadline.SelectedIndex = 0
@@ -699,35 +699,35 @@ Partial Public Class SierraBNonLinearControl
                             'Do Nothing
 
                         Case txtLoopADvidSRFast.Name
-                            txtLoopADvidSRFast.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST).ToString()
+                            txtLoopADvidSRFast.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_DVID_SR_FAST).ToString()
 
                         Case txtLoopADvidSRSlow.Name
                             ' The slow rate is the fast rate divided by 2^(selector + 1). For
                             ' example, a selector of 1 gives a ratio of 4, so a fast rate of 50
                             ' shows as 12.50.
-                            Dim DVID_SR_FAST_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SR_SLOW_SEL_OTP)
+                            Dim DVID_SR_FAST_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_SR_SLOW_SEL_OTP)
                             Dim DVID_SR_FAST_RATIO As Integer = CInt(2 ^ (DVID_SR_FAST_VAL + 1))
-                            Dim DVID_SR_BOOST_VAL As Single = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST)) / CInt(DVID_SR_FAST_RATIO)
+                            Dim DVID_SR_BOOST_VAL As Single = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_DVID_SR_FAST)) / CInt(DVID_SR_FAST_RATIO)
                             txtLoopADvidSRSlow.Text = Format(DVID_SR_BOOST_VAL, "0.00")
 
                         Case txtLoopAAtrKiSteadyState.Name
                             'Do Nothing
 
                         Case txtLoopBDvidSRFast.Name
-                            txtLoopBDvidSRFast.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_DVID_SR_FAST).ToString()
+                            txtLoopBDvidSRFast.Text = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_DVID_SR_FAST).ToString()
 
                         Case txtLoopBDvidSRSlow.Name
                             ' This is the same slow-rate derivation as loop A, read from the LP1
                             ' registers.
-                            Dim DVID_SR_FAST_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SR_SLOW_SEL_OTP)
+                            Dim DVID_SR_FAST_VAL As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_SR_SLOW_SEL_OTP)
                             Dim DVID_SR_FAST_RATIO As Integer = CInt(2 ^ (DVID_SR_FAST_VAL + 1))
-                            Dim DVID_SR_BOOST_VAL As Single = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_DVID_SR_FAST)) / CInt(DVID_SR_FAST_RATIO)
+                            Dim DVID_SR_BOOST_VAL As Single = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_DVID_SR_FAST)) / CInt(DVID_SR_FAST_RATIO)
                             txtLoopBDvidSRSlow.Text = Format(DVID_SR_BOOST_VAL, "0.00")
 
                         Case txtLoopBDvidDecayPowerState.Name
                             ' DECAY_EXIT_PS is not a per-loop register. Zero keeps the power state
                             ' from before the decay, and any nonzero value shows PS2.
-                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, DECAY_EXIT_PS) = 0 Then
+                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.DECAY_EXIT_PS) = 0 Then
                                 txtLoopBDvidDecayPowerState.Text = "Same as Before Decay"
                             Else
                                 txtLoopBDvidDecayPowerState.Text = "PS2"

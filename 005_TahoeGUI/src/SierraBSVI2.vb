@@ -160,7 +160,7 @@ Public Class SierraBSVI2
                             ctl.Enabled = True
                         Case grpLoopB.Name
                             ' Loop B is usable only when LP1_NPH_MAX is nonzero.
-                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) <> 0 Then
+                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_NPH_MAX) <> 0 Then
                                 ctl.Enabled = True
                             Else
                                 ctl.Enabled = False
@@ -280,23 +280,23 @@ Public Class SierraBSVI2
 #Region "Access to TAHOE SPD Registers"
     Private Sub BuildControlDictionary()
 
-        ControlDictionary.Add(cboHeaderSetting.Name, SVI2_SWAP_LP0_LP1_ADDR)
-        ControlDictionary.Add(chkEnableLanletraOCP.Name, LANLETRA_OCP_EN)
-        ControlDictionary.Add(cboVoutMarginDown.Name, SVI2_VID_DOWN_DECAY_EN)
+        ControlDictionary.Add(cboHeaderSetting.Name, SierraB.SVI2_SWAP_LP0_LP1_ADDR)
+        ControlDictionary.Add(chkEnableLanletraOCP.Name, SierraB.LANLETRA_OCP_EN)
+        ControlDictionary.Add(cboVoutMarginDown.Name, SierraB.SVI2_VID_DOWN_DECAY_EN)
 
-        ControlDictionary.Add(nudLoopAVotfcDelay.Name, LP0_SVI2_DVID_DELAY)
-        ControlDictionary.Add(nudLoopADefaultOffset.Name, LP0_SVI2_OFFSET_OTP)
-        ControlDictionary.Add(nudLoopAIccMax.Name, LP0_ICC_MAX)
-        ControlDictionary.Add(cboLoopAVbootSelection.Name, LP0_SVI2_VBOOT_ONLY)
-        ControlDictionary.Add(cboLoopAVboot.Name, LP0_VBOOT)
-        ControlDictionary.Add(nudLoopASlewRate.Name, LP0_DVID_SR_FAST)
+        ControlDictionary.Add(nudLoopAVotfcDelay.Name, SierraB.LP0_SVI2_DVID_DELAY)
+        ControlDictionary.Add(nudLoopADefaultOffset.Name, SierraB.LP0_SVI2_OFFSET_OTP)
+        ControlDictionary.Add(nudLoopAIccMax.Name, SierraB.LP0_ICC_MAX)
+        ControlDictionary.Add(cboLoopAVbootSelection.Name, SierraB.LP0_SVI2_VBOOT_ONLY)
+        ControlDictionary.Add(cboLoopAVboot.Name, SierraB.LP0_VBOOT)
+        ControlDictionary.Add(nudLoopASlewRate.Name, SierraB.LP0_DVID_SR_FAST)
 
-        ControlDictionary.Add(nudLoopBVotfcDelay.Name, LP1_SVI2_DVID_DELAY)
-        ControlDictionary.Add(nudLoopBDefaultOffset.Name, LP1_SVI2_OFFSET_OTP)
-        ControlDictionary.Add(nudLoopBIccMax.Name, LP1_ICC_MAX)
-        ControlDictionary.Add(cboLoopBVbootSelection.Name, LP1_SVI2_VBOOT_ONLY)
-        ControlDictionary.Add(cboLoopBVboot.Name, LP1_VBOOT)
-        ControlDictionary.Add(nudLoopBSlewRate.Name, LP1_DVID_SR_FAST)
+        ControlDictionary.Add(nudLoopBVotfcDelay.Name, SierraB.LP1_SVI2_DVID_DELAY)
+        ControlDictionary.Add(nudLoopBDefaultOffset.Name, SierraB.LP1_SVI2_OFFSET_OTP)
+        ControlDictionary.Add(nudLoopBIccMax.Name, SierraB.LP1_ICC_MAX)
+        ControlDictionary.Add(cboLoopBVbootSelection.Name, SierraB.LP1_SVI2_VBOOT_ONLY)
+        ControlDictionary.Add(cboLoopBVboot.Name, SierraB.LP1_VBOOT)
+        ControlDictionary.Add(nudLoopBSlewRate.Name, SierraB.LP1_DVID_SR_FAST)
 
     End Sub
 
@@ -352,7 +352,7 @@ Public Class SierraBSVI2
             ' Both loops are re-evaluated whichever combo raised the event. Switching to Config
             ' Register reloads the Vboot choice from the stored register value, not from the
             ' previous selection. Selection 0 (SVI2 pin) disables the Vboot list.
-            Dim vbootRegister As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VBOOT)
+            Dim vbootRegister As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VBOOT)
             If cboLoopAVbootSelection.SelectedIndex = 0 Then
                 cboLoopAVboot.Enabled = False
             Else
@@ -365,7 +365,7 @@ Public Class SierraBSVI2
                 End If
             End If
 
-            vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VBOOT)
+            vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VBOOT)
             If cboLoopBVbootSelection.SelectedIndex = 0 Then
                 cboLoopBVboot.Enabled = False
             Else
@@ -443,7 +443,7 @@ Public Class SierraBSVI2
 
                 ' The same NPH_MAX rule as the timer, applied at once so Loop B is correct before
                 ' the next tick.
-                If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_NPH_MAX) = 0 Then
+                If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_NPH_MAX) = 0 Then
                     grpLoopB.Enabled = False
                 Else
                     grpLoopB.Enabled = True
@@ -459,9 +459,9 @@ Public Class SierraBSVI2
                 ' The selection index is the register value. Setting it fires
                 ' cboVbootSelection_SelectedIndexChanged once FormLoaded is True. The Vboot combos
                 ' are filled here rather than in RefreshForm(ctl), which skips them.
-                cboLoopAVbootSelection.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_SVI2_VBOOT_ONLY)
+                cboLoopAVbootSelection.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_SVI2_VBOOT_ONLY)
 
-                vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VBOOT)
+                vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VBOOT)
                 If cboLoopAVbootSelection.SelectedIndex = 0 Then
                     cboLoopAVboot.Enabled = False
                 Else
@@ -474,8 +474,8 @@ Public Class SierraBSVI2
                     End If
                 End If
 
-                cboLoopBVbootSelection.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_SVI2_VBOOT_ONLY)
-                vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VBOOT)
+                cboLoopBVbootSelection.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_SVI2_VBOOT_ONLY)
+                vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VBOOT)
                 If cboLoopBVbootSelection.SelectedIndex = 0 Then
                     cboLoopBVboot.Enabled = False
                 Else
@@ -533,7 +533,7 @@ Public Class SierraBSVI2
                         ' Icc Max register is adjusted by the Icc Max Scale register. We need to read from both
                         ' registers to populate the Loop A Icc Max control.
                         '**************************************
-                        Dim iccMaxScale_ As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ICC_MAX_SCALE) Mod 3
+                        Dim iccMaxScale_ As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ICC_MAX_SCALE) Mod 3
                         ' The increment follows the scale so the spinner only offers values that
                         ' the current scale can represent exactly.
                         nudControlItem.Increment = 2 ^ iccMaxScale_
@@ -544,7 +544,7 @@ Public Class SierraBSVI2
                         ' Icc Max register is adjusted by the Icc Max Scale register. We need to read from both
                         ' registers to populate the Loop B Icc Max control.
                         '**************************************
-                        Dim iccMaxScale_ As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ICC_MAX_SCALE) Mod 3
+                        Dim iccMaxScale_ As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ICC_MAX_SCALE) Mod 3
                         nudControlItem.Increment = 2 ^ iccMaxScale_
                         nudLoopBIccMax.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlRegister) * 2 ^ iccMaxScale_
 
@@ -702,10 +702,10 @@ Public Class SierraBSVI2
                         ' list. Exit Sub skips the general path below, which would otherwise add
                         ' this register a second time with an unscaled value.
                         registerValue = CInt(Convert.ToDouble(nudLoopAIccMax.Value) / 2 ^ iccMaxScale_)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ICC_MAX, registerValue)
-                        commandList.Add(LP0_ICC_MAX)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_ICC_MAX_SCALE, iccMaxScale_)
-                        commandList.Add(LP0_ICC_MAX_SCALE)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ICC_MAX, registerValue)
+                        commandList.Add(SierraB.LP0_ICC_MAX)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ICC_MAX_SCALE, iccMaxScale_)
+                        commandList.Add(SierraB.LP0_ICC_MAX_SCALE)
                         Exit Sub
 
                     Case nudLoopBIccMax.Name
@@ -720,10 +720,10 @@ Public Class SierraBSVI2
                             iccMaxScale_ = 0
                         End If
                         registerValue = CInt(Convert.ToDouble(nudLoopBIccMax.Value) / 2 ^ iccMaxScale_)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ICC_MAX, registerValue)
-                        commandList.Add(LP1_ICC_MAX)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_ICC_MAX_SCALE, iccMaxScale_)
-                        commandList.Add(LP1_ICC_MAX_SCALE)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ICC_MAX, registerValue)
+                        commandList.Add(SierraB.LP1_ICC_MAX)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_ICC_MAX_SCALE, iccMaxScale_)
+                        commandList.Add(SierraB.LP1_ICC_MAX_SCALE)
                         Exit Sub
 
                     Case nudLoopASlewRate.Name
@@ -731,15 +731,15 @@ Public Class SierraBSVI2
                         commandList.Add(controlRegister)
                         ' The fast slew rate and its OVRCLK counterpart always receive the same
                         ' value from this one control.
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_DVID_SR_FAST_OVRCLK, Convert.ToInt32(nudLoopASlewRate.Value))
-                        commandList.Add(LP0_DVID_SR_FAST_OVRCLK)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_DVID_SR_FAST_OVRCLK, Convert.ToInt32(nudLoopASlewRate.Value))
+                        commandList.Add(SierraB.LP0_DVID_SR_FAST_OVRCLK)
                         Exit Sub
 
                     Case nudLoopBSlewRate.Name
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlRegister, Convert.ToInt32(nudControlItem.Value))
                         commandList.Add(controlRegister)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_DVID_SR_FAST_OVRCLK, Convert.ToInt32(nudLoopBSlewRate.Value))
-                        commandList.Add(LP1_DVID_SR_FAST_OVRCLK)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_DVID_SR_FAST_OVRCLK, Convert.ToInt32(nudLoopBSlewRate.Value))
+                        commandList.Add(SierraB.LP1_DVID_SR_FAST_OVRCLK)
                         Exit Sub
                 End Select
 

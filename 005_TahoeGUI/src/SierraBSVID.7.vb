@@ -13,18 +13,18 @@ Partial Public Class SierraBSVID
         Dim i2cRegister As RegisterClass
         Select Case txtBoxName
             Case "txtLoopAI2CWP0"
-                i2cRegister = LP0_WP0
+                i2cRegister = SierraB.LP0_WP0
             Case "txtLoopAI2CWP1"
-                i2cRegister = LP0_WP1
+                i2cRegister = SierraB.LP0_WP1
             Case "txtLoopAI2CWP2"
-                i2cRegister = LP0_WP2
+                i2cRegister = SierraB.LP0_WP2
             Case "txtLoopAI2CWP3"
-                i2cRegister = LP0_WP3
+                i2cRegister = SierraB.LP0_WP3
             Case "txtLoopAI2CWP4"
-                i2cRegister = LP0_WP4
+                i2cRegister = SierraB.LP0_WP4
             ' Any unrecognised box name falls back to working point 0.
             Case Else
-                i2cRegister = LP0_WP0
+                i2cRegister = SierraB.LP0_WP0
         End Select
 
         ' This tests the stored working-point register, not the register argument, so a stored
@@ -36,7 +36,7 @@ Partial Public Class SierraBSVID
         ' Each step is worth 10 mV when the loop's VID table setting is 0 (code 100 gives 1.49 V)
         ' and 5 mV when it is 1 (code 100 gives 0.745 V). Any other setting uses 10 mV steps with
         ' a 0.19 offset (code 100 gives 1.19 V).
-        Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP0_VID_TABLE)
+        Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VID_TABLE)
             Case 0
                 Return (register * 0.01 + 0.49).ToString
             Case 1
@@ -53,17 +53,17 @@ Partial Public Class SierraBSVID
         Dim i2cRegister As RegisterClass
         Select Case txtBoxName
             Case "txtLoopBI2CWP0"
-                i2cRegister = LP1_WP0
+                i2cRegister = SierraB.LP1_WP0
             Case "txtLoopBI2CWP1"
-                i2cRegister = LP1_WP1
+                i2cRegister = SierraB.LP1_WP1
             Case "txtLoopBI2CWP2"
-                i2cRegister = LP1_WP2
+                i2cRegister = SierraB.LP1_WP2
             Case "txtLoopBI2CWP3"
-                i2cRegister = LP1_WP3
+                i2cRegister = SierraB.LP1_WP3
             Case "txtLoopBI2CWP4"
-                i2cRegister = LP1_WP4
+                i2cRegister = SierraB.LP1_WP4
             Case Else
-                i2cRegister = LP1_WP0
+                i2cRegister = SierraB.LP1_WP0
         End Select
 
         If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, i2cRegister) = 0 Then
@@ -71,7 +71,7 @@ Partial Public Class SierraBSVID
         End If
 
         ' Loop B uses the same three scales as loop A, but chosen by its own VID table setting.
-        Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, LP1_VID_TABLE)
+        Select Case GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VID_TABLE)
             Case 0
                 Return (register * 0.01 + 0.49).ToString
             Case 1
@@ -106,18 +106,18 @@ Partial Public Class SierraBSVID
         ' SelectedIndex is -1 when nothing is chosen, so only picked entries 0 to 15 are stored
         ' and queued. The index itself becomes the register value.
         If cboInputPowerSensorSVIDAddressOpt1.SelectedIndex >= 0 And cboInputPowerSensorSVIDAddressOpt1.SelectedIndex <= 15 Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, XV_SPS_ADDR1, cboInputPowerSensorSVIDAddressOpt1.SelectedIndex)
-            lstWriteValues.Add(XV_SPS_ADDR1)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.XV_SPS_ADDR1, cboInputPowerSensorSVIDAddressOpt1.SelectedIndex)
+            lstWriteValues.Add(SierraB.XV_SPS_ADDR1)
         End If
 
         If cboInputPowerSensorSVIDAddressOpt2.SelectedIndex >= 0 And cboInputPowerSensorSVIDAddressOpt2.SelectedIndex <= 15 Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, XV_SPS_ADDR2, cboInputPowerSensorSVIDAddressOpt2.SelectedIndex)
-            lstWriteValues.Add(XV_SPS_ADDR2)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.XV_SPS_ADDR2, cboInputPowerSensorSVIDAddressOpt2.SelectedIndex)
+            lstWriteValues.Add(SierraB.XV_SPS_ADDR2)
         End If
 
         If cboInputPowerSensorSVIDAddressOpt3.SelectedIndex >= 0 And cboInputPowerSensorSVIDAddressOpt3.SelectedIndex <= 15 Then
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, XV_SPS_ADDR3, cboInputPowerSensorSVIDAddressOpt3.SelectedIndex)
-            lstWriteValues.Add(XV_SPS_ADDR3)
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.XV_SPS_ADDR3, cboInputPowerSensorSVIDAddressOpt3.SelectedIndex)
+            lstWriteValues.Add(SierraB.XV_SPS_ADDR3)
         End If
 
         'Write all of the modified registers back to the device in a list.
