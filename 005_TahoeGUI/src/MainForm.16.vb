@@ -1,6 +1,7 @@
 Imports TahoeGUI.GlobalVariables
 Imports TahoeGUI.UsbCommandModule
 Imports System.Math
+Imports System.Globalization
 
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
@@ -370,6 +371,159 @@ Partial Public Class MainForm
         Else
             frmSierraBPMBusConfiguration.Show()
         End If
+    End Sub
+
+    Private Sub SierraBCurrentSense()
+        If frmSierraBCurrentSense Is Nothing OrElse frmSierraBCurrentSense.IsDisposed Then
+            frmSierraBCurrentSense = New SierraBCurrentSense(0)
+        End If
+        If frmSierraBCurrentSense.Visible Then
+            frmSierraBCurrentSense.BringToFront()
+        Else
+            frmSierraBCurrentSense.Show()
+        End If
+    End Sub
+    Private Sub SierraBTelemetry()
+        If frmSierraBTelemetry Is Nothing OrElse frmSierraBTelemetry.IsDisposed Then
+            frmSierraBTelemetry = New SierraBTelemetry()
+        End If
+        If frmSierraBTelemetry.Visible Then
+            frmSierraBTelemetry.BringToFront()
+        Else
+            frmSierraBTelemetry.Show()
+        End If
+    End Sub
+    Private Sub SierraBSummary()
+        If frmSierraBSummary Is Nothing OrElse frmSierraBSummary.IsDisposed Then
+            frmSierraBSummary = New SierraBSummaryExcel()
+        End If
+        If frmSierraBSummary.Visible Then
+            frmSierraBSummary.BringToFront()
+        Else
+            frmSierraBSummary.Show()
+        End If
+    End Sub
+    Private Sub SierraBConfigComparator()
+        If frmSierraBComparator Is Nothing OrElse frmSierraBComparator.IsDisposed Then
+            frmSierraBComparator = New SierraBComparatorExcel()
+        End If
+        If frmSierraBComparator.Visible Then
+            frmSierraBComparator.BringToFront()
+        Else
+            frmSierraBComparator.Show()
+        End If
+    End Sub
+    Private Sub SierraBRegisterTable()
+        If frmSierraBRegisterTable Is Nothing OrElse frmSierraBRegisterTable.IsDisposed Then
+            ' The dictionary is filled before the form is constructed, as for the Sony table.
+            BuildSierraBRegisterDictionary()
+            frmSierraBRegisterTable = New SierraBRegisterTable()
+        End If
+        If frmSierraBRegisterTable.Visible Then
+            frmSierraBRegisterTable.BringToFront()
+        Else
+            frmSierraBRegisterTable.Show()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Fills SierraBRegisterDictionary with the general register table and the rows of the
+    ''' customer table given.
+    ''' </summary>
+    Private Sub BuildSierraBRegisterDictionary(Optional ByVal customerTable As String(,) = Nothing)
+        SierraBRegisterModule.SierraBRegisterDictionary.Clear()
+
+        Try
+            For Each table As String(,) In If(customerTable Is Nothing, {SierraBRegisterArray}, {SierraBRegisterArray, customerTable})
+                For i As Integer = 0 To CInt(table.Length / 16 - 1)
+                    SierraBRegisterDictionary.Add(table(i, 0), New RegisterClass(table(i, 0), table(i, 1), table(i, 2), table(i, 3), table(i, 4), table(i, 5), table(i, 6), table(i, 7), table(i, 8), table(i, 9), table(i, 10), table(i, 11), table(i, 12), table(i, 13), table(i, 14), table(i, 15)))
+                Next
+            Next
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Briveria table lists the general registers and the Briveria rows, so both are looked up.
+    ''' </summary>
+    Private Sub BuildSierraBBriveriaRegisterDictionary()
+        BuildSierraBRegisterDictionary(SierraBBriveriaRegisters)
+    End Sub
+
+    ''' <summary>
+    ''' Writes one SierraB device to an .xsf file in the layout of SaveSystemFile: header, the device
+    ''' block with its checksum, [User Properties], [Config Data] and the CRC32 line.
+    ''' </summary>
+    Private Sub SierraBSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
+        Dim line As New List(Of String)
+        Dim culture As CultureInfo = CultureInfo.CreateSpecificCulture("en-us")
+        Dim dev As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
+        Dim address As String
+        Dim tempRegisterValue As Integer
+        Dim sw As System.IO.StreamWriter = Nothing
+
+        If Use8BitAddress Then
+            address = "0x" & Hex(dev.i2cAddress * 2).PadLeft(2, "0"c)
+        Else
+            address = "0x" & Hex(dev.i2cAddress).PadLeft(2, "0"c)
+        End If
+
+        Try
+            sw = New System.IO.StreamWriter(fileName)
+            line.Add("XDP System File Version : 3.0")
+            line.Add("Culture : " & Threading.Thread.CurrentThread.CurrentCulture.Name & CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+            line.Add("Created Date : " & Date.Now.ToString("G", culture))
+            line.Add("GUI Build : " & My.Application.Info.Version.Build.ToString)
+            line.Add("Created by : " & SystemInformation.UserName)
+            line.Add("i2c Address Format : " & If(Use8BitAddress, "8-Bit", "7-Bit"))
+            line.Add("Number of Devices : 1")
+            line.Add(dev.PartNumber & " - " & address & " - 0x" & Checksum(GenerateSierraBChecksumArray(groupIndex, deviceIndex, 0)))
+            line.Add("//***************************")
+            line.Add("//Group " & groupIndex.ToString & " : " & Board.Group(groupIndex).GroupName)
+            line.Add("//Device " & deviceIndex.ToString & " : " & dev.DeviceText)
+            line.Add("//***************************")
+            line.Add("Part Number : " & dev.PartNumber)
+            line.Add("i2c Address : " & address)
+            ' As in SaveSystemFile, the config pages are written with MCFG_EN cleared, and the cached
+            ' value is put back afterwards.
+            tempRegisterValue = GetRegisterValue(groupIndex, deviceIndex, SierraB.MCFG_EN)
+            UpdateRegisterValue(groupIndex, deviceIndex, SierraB.MCFG_EN, 0)
+            line.Add("Checksum : 0x" & Checksum(GenerateSierraBChecksumArray(groupIndex, deviceIndex, 0)))
+            line.Add("[User Properties]")
+            For Each prop As String In SierraBUserProperties
+                line.Add(prop & " = " & dev.Item(prop).ToString)
+            Next
+            line.Add("[End User Properties]")
+            line.Add("[Config Data] " & dev.PartNumber & " - " & address)
+            ' Page prefix, page index and last address held, as SaveSystemFile writes them.
+            For Each pageInfo As Integer() In {New Integer() {&H20, 0, 88}, New Integer() {&H21, 1, 88}, New Integer() {&H22, 2, 94}, New Integer() {&H40, 6, 46}}
+                For row As Integer = 0 To pageInfo(2) \ 16
+                    Dim words As New List(Of String)
+                    For byteLocation As Integer = 0 To 15
+                        Dim addr As Integer = row * 16 + byteLocation
+                        words.Add(If(addr >= 1 And addr <= pageInfo(2), dev.PageBuffer(pageInfo(1), addr), "----"))
+                    Next
+                    line.Add(Hex(pageInfo(0)) & Hex(row * 16).PadLeft(2, "0"c) & " " & String.Join(" ", words))
+                Next
+            Next
+            UpdateRegisterValue(groupIndex, deviceIndex, SierraB.MCFG_EN, tempRegisterValue)
+            line.Add("[End Config Data]")
+            line.Add("[End]")
+
+            sw.WriteLine("//*********************************")
+            sw.WriteLine("// Add comments here.")
+            sw.WriteLine("// Do not edit any line below CRC32")
+            sw.WriteLine("//*********************************")
+            sw.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(line.ToArray, line.Count)).PadLeft(8, "0"c))
+            For Each l As String In line
+                sw.WriteLine(l, culture)
+            Next
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            If sw IsNot Nothing Then sw.Close()
+        End Try
     End Sub
 
 #End Region
