@@ -383,6 +383,20 @@ Partial Public Class MainForm
             frmSierraBCurrentSense.Show()
         End If
     End Sub
+    ''' <summary>
+    ''' Same reuse rule as SierraBShowSVID: the loop tab is reselected even when the form exists.
+    ''' </summary>
+    Public Sub SierraBShowCurrentSense(Optional LoopNumber As Integer = 0)
+        If frmSierraBCurrentSense Is Nothing OrElse frmSierraBCurrentSense.IsDisposed Then
+            frmSierraBCurrentSense = New SierraBCurrentSense(LoopNumber)
+        End If
+        If frmSierraBCurrentSense.Visible Then
+            frmSierraBCurrentSense.BringToFront()
+        Else
+            frmSierraBCurrentSense.Show()
+        End If
+        frmSierraBCurrentSense.SetTopLevelTab(LoopNumber)
+    End Sub
     Private Sub SierraBTelemetry()
         If frmSierraBTelemetry Is Nothing OrElse frmSierraBTelemetry.IsDisposed Then
             frmSierraBTelemetry = New SierraBTelemetry()

@@ -287,11 +287,11 @@ Partial Public Class SierraBCurrentSense
                             Else
                                 Select Case cboLoopBPowerStage.SelectedIndex
                                     Case 0 'Traveler/Voyager
-                                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_TRAVELER, 1)
+                                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_TRAVELER, 1)
                                     Case 1 'BIG_ROCK 
-                                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_TRAVELER, 2)
+                                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_TRAVELER, 2)
                                     Case Else 'Denali 
-                                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_TRAVELER, 4)
+                                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_TRAVELER, 4)
                                 End Select
                             End If
                             ' Loop B's follow-up initialization runs after LP1_TRAVELER is queued.

@@ -235,9 +235,9 @@ Partial Public Class SierraBCurrentSense
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_PWMWIN_DLY, 1)
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_PWMWIN_TR_DLY, 3)
 
-        commandList.Add(SierraRegisterModule.Sierra.LP0_KSLOPE_CORR)
-        commandList.Add(SierraRegisterModule.Sierra.LP0_PWMWIN_DLY)
-        commandList.Add(SierraRegisterModule.Sierra.LP0_PWMWIN_TR_DLY)
+        commandList.Add(SierraBRegisterModule.SierraB.LP0_KSLOPE_CORR)
+        commandList.Add(SierraBRegisterModule.SierraB.LP0_PWMWIN_DLY)
+        commandList.Add(SierraBRegisterModule.SierraB.LP0_PWMWIN_TR_DLY)
     End Sub
 
     Private Sub Action_26_15()

@@ -667,11 +667,11 @@ Partial Public Class SierraBMultiFunction
                                     UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.FAULT1_PAD_SEL, 1)
                                     commandList.Add(SierraBRegisterModule.SierraB.FAULT1_PAD_SEL)
                                 Case 5
-                                    UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_VR_EN_SEL, 2)
-                                    UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.IMON_PAD_SEL, 8)
-                                    UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.[Sierra].MDAC_EN, 0)
-                                    commandList.Add(SierraRegisterModule.Sierra.IMON_PAD_SEL)
-                                    commandList.Add(SierraRegisterModule.[Sierra].MDAC_EN)
+                                    UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_VR_EN_SEL, 2)
+                                    UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.IMON_PAD_SEL, 8)
+                                    UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.MDAC_EN, 0)
+                                    commandList.Add(SierraBRegisterModule.SierraB.IMON_PAD_SEL)
+                                    commandList.Add(SierraBRegisterModule.SierraB.MDAC_EN)
                             End Select
                         ElseIf GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE12250B" Or GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE12250C" Then
                             Select Case cboVrEnSelectionLoopB.SelectedIndex

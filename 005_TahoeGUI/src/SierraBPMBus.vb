@@ -2312,9 +2312,9 @@ Public Class SierraBPMBus
         Dim defLoopADecode As String
         Dim defLoopBData As String
         Dim defLoopBDecode As String
-        Dim PMB_TORRITIX_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.PMB_TORRITIX_EN)
-        Dim PMB_HP_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.PMB_HP_EN)
-        Dim LP1_NPH_MAX As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_NPH_MAX)
+        Dim PMB_TORRITIX_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.PMB_TORRITIX_EN)
+        Dim PMB_HP_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.PMB_HP_EN)
+        Dim LP1_NPH_MAX As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_NPH_MAX)
 
         Dim choose As New SaveFileDialog
         With choose

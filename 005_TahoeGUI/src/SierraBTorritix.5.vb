@@ -51,9 +51,9 @@ Partial Public Class SierraBTorritix
                 Select Case controlItem.Name
                     Case chkEnableDriverID.Name
                         UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, Bln2Int(ckbBox.Checked))
-                        ' The same checked state also goes to Sierra.DRIVER_ID_EN. Only reg is
+                        ' The same checked state also goes to SierraB.DRIVER_ID_EN. Only reg is
                         ' appended to commandList in this branch.
-                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.DRIVER_ID_EN, Bln2Int(chkEnableDriverID.Checked))
+                        UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.DRIVER_ID_EN, Bln2Int(chkEnableDriverID.Checked))
                     Case chkDriverId0V.Name
                         ' Each driver ID checkbox owns one bit of its register. It does a
                         ' read-modify-write on the value read before the update. &HFFFFFFFE is the
