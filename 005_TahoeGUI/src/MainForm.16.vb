@@ -397,6 +397,16 @@ Partial Public Class MainForm
         End If
         frmSierraBCurrentSense.SetTopLevelTab(LoopNumber)
     End Sub
+    Private Sub SierraBPhaseAndFrequency()
+        If frmSierraBPhaseAndFrequency Is Nothing OrElse frmSierraBPhaseAndFrequency.IsDisposed Then
+            frmSierraBPhaseAndFrequency = New SierraBPhaseAndFrequency()
+        End If
+        If frmSierraBPhaseAndFrequency.Visible Then
+            frmSierraBPhaseAndFrequency.BringToFront()
+        Else
+            frmSierraBPhaseAndFrequency.Show()
+        End If
+    End Sub
     Private Sub SierraBTelemetry()
         If frmSierraBTelemetry Is Nothing OrElse frmSierraBTelemetry.IsDisposed Then
             frmSierraBTelemetry = New SierraBTelemetry()
