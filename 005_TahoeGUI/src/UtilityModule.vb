@@ -141,6 +141,7 @@ Module UtilityModule
     End Function
 
     'Convert Logic to Integer
+    <System.Runtime.CompilerServices.Extension()>
     Public Function Bln2Int(ByVal logic As Boolean) As Integer
         If logic Then
             Return 1
@@ -614,6 +615,7 @@ Module UtilityModule
     End Function
 
     'Convert Signed to Unsigned Integer without range constraint
+    <System.Runtime.CompilerServices.Extension()>
     Public Function Int2UInt(ByVal value As Integer, ByVal length As Integer) As Integer
         ' Adds 2^length to negative values: -3 with length 8 gives 253. The result is not checked
         ' against the range.
@@ -1723,6 +1725,12 @@ Module UtilityModule
     End Function
 
     'This function verifies if the value is within the minimum and maximum values of the user control.
+    'The same check for a value of any numeric type, as SetValue(Of Single)(nud, value).
+    Public Function SetValue(Of T)(ByRef nud As NumericUpDown, ByVal value As T) As String
+        Return SetValue(nud, Convert.ToSingle(value))
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()>
     Public Function SetValue(ByRef nud As NumericUpDown, ByVal value As Single) As String
         ' Out-of-range values are clamped to the nearest limit and a message is returned. An
         ' in-range value returns Nothing, while the ComboBox overload returns "" on success, so a
