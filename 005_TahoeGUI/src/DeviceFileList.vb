@@ -5,7 +5,7 @@ Public Class DeviceFileList
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        For Each device In deviceList
+        For Each device As String In deviceList
             cboFileList.Items.Add(device)
         Next
 
