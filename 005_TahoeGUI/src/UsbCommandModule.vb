@@ -37,6 +37,8 @@ Partial Module UsbCommandModule
     Public CheckBoardStatus As Boolean = True
     Public CheckDeviceStatus As Boolean = False
     Public ForceI2cPMBusOk As Boolean = False
+    ' Set, GetDeviceStatus sends its request and reads no reply.
+    Public BlockRead As Boolean = False
     Public ReadPMBus As Boolean = False
     Public ProgrammerOn As Boolean = False
     Public TelemetryChartOn As Boolean = False
