@@ -165,62 +165,13 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub tsmI2cDebugger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmI2cDebugger.Click
-        ShowChildForm(frmTahoeI2CBusDebugger)
-    End Sub
-
-    Private Sub tsbLinearFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbLinearFormat.Click
-        ShowChildForm(frmLinearFormatCalculator)
-    End Sub
-
-    Private Sub tsmHighSpeedI2cMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmHighSpeedI2cMaster.Click
-        ShowChildForm(frmHighSpeedI2CMaster)
-    End Sub
-
-    Private Sub tsmPwmEmulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmPwmEmulator.Click
-        ShowChildForm(frmnPwmEmulator)
-    End Sub
-
-    Private Sub tsmSvi2Emulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvi2Emulator.Click
-        ShowChildForm(frmLanletraSvi2)
-    End Sub
-
-    Private Sub tsmSvi3Emulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvi3Emulator.Click
-        ShowChildForm(frmLanletraSvi3)
-    End Sub
-
-    Private Sub tsmSvidEmulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvidEmulator.Click
-        ShowChildForm(frmIntelSVIDEmulator)
-    End Sub
-
     Private Sub tsmShowCRC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmShowCRC.Click
-        ShowChildForm(frmRegisterCRC)
-    End Sub
-
-    Private Sub tsmCustomerLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmCustomerLogin.Click
-        Dim login As New CustomerLogin
-        login.ShowDialog()
-        login.Dispose()
-    End Sub
-
-    Private Sub tsmFirmwareUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmFirmwareUpdate.Click
-        Timer1.Stop()
-        Dim download As New DownloadForm
-        download.ShowDialog()
-        download.Dispose()
-        Timer1.Start()
-    End Sub
-
-    ''' <summary>
-    ''' Opens one window of a tool, or brings the open one forward.
-    ''' </summary>
-    Private Sub ShowChildForm(Of T As {Form, New})(ByRef frm As T)
-        If frm Is Nothing OrElse frm.IsDisposed Then
-            frm = New T
-            frm.Show()
-            frm.Focus()
+        If frmRegisterCRC Is Nothing OrElse frmRegisterCRC.IsDisposed Then
+            frmRegisterCRC = New RegisterCRCForm
+            frmRegisterCRC.Show()
+            frmRegisterCRC.Focus()
         Else
-            frm.Focus()
+            frmRegisterCRC.Focus()
         End If
     End Sub
 
