@@ -1,0 +1,203 @@
+' Stand-in for the USB-to-I2C/PMBus adapter (the dongle with its firmware) and the devices on its
+' bus, which can't be had here. It answers the frames the program sends ([len lo, len hi, cmd,
+' payload...]) from an in-memory register image per I2C address and PMBus page: writes store bytes,
+' reads return what is stored (zero until written). It is turned on by the environment variable
+' TAHOEGUI_ADAPTER, which lists the devices on the bus as hex 7-bit addresses, each optionally
+' with product ID, two PMBus addresses and silicon version: "40:1E,42" or "40:1E:41:00:02".
+' Any value (even "on") makes the adapter present; unset, the program sees no adapter.
+
+Option Strict Off
+Option Explicit On
+
+Friend Class UsbAdapterStandIn
+
+    ' Firmware the program takes as current (major 59, minor 9) on a USB005 dongle.
+    Public ReadOnly SerialNumber As String = "usb2bl1"
+    Private Const FirmwareMajor As Integer = 59
+    Private Const FirmwareMinor As Integer = 9
+    Private Const DongleType As Byte = 1
+
+    Private Shared Current As UsbAdapterStandIn
+    Private Shared CurrentSetting As String
+
+    ' Listed devices: address -> product ID, PMBus address 1, PMBus address 2, silicon version.
+    Private ReadOnly Devices As New Dictionary(Of Integer, Byte())
+    ' Register image: (address, page, register) -> the bytes last written there.
+    Private ReadOnly Registers As New Dictionary(Of Integer, Byte())
+    Private ReadOnly Page As New Dictionary(Of Integer, Byte)
+    Private ReadOnly Pointer As New Dictionary(Of Integer, Byte)
+    Private EnableLevel As Byte
+    Private I2cClock As Byte
+    Private PendingReply As New List(Of Byte)
+
+    ' The adapter named by the setting, kept while the setting stays the same.
+    Public Shared Function FromSetting() As UsbAdapterStandIn
+        Dim setting As String = Environment.GetEnvironmentVariable("TAHOEGUI_ADAPTER")
+        If String.IsNullOrEmpty(setting) Then
+            Current = Nothing
+        ElseIf Current Is Nothing Or setting <> CurrentSetting Then
+            Current = New UsbAdapterStandIn(setting)
+        End If
+        CurrentSetting = setting
+        Return Current
+    End Function
+
+    Private Sub New(ByVal setting As String)
+        For Each entry As String In setting.Split(","c)
+            Dim fields() As String = entry.Trim().Split(":"c)
+            Dim value As Integer
+            If Not Integer.TryParse(fields(0), Globalization.NumberStyles.HexNumber, Nothing, value) OrElse value > 127 Then Continue For
+            Dim info(3) As Byte
+            For i = 1 To Math.Min(fields.Length - 1, 4)
+                info(i - 1) = Convert.ToByte(fields(i), 16)
+            Next
+            Devices(value) = info
+        Next
+    End Sub
+
+    Public Sub FlushReply()
+        PendingReply.Clear()
+    End Sub
+
+    Public Function Reply(ByVal count As Integer) As Byte()
+        Dim n As Integer = Math.Min(count, PendingReply.Count)
+        Dim bytes() As Byte = PendingReply.GetRange(0, n).ToArray()
+        PendingReply.RemoveRange(0, n)
+        Return bytes
+    End Function
+
+    ' Runs one frame and queues its reply. Commands no job sends get no reply.
+    Public Sub Receive(ByVal frame() As Byte)
+        If frame.Length < 3 Then Exit Sub
+        Dim length As Integer = Math.Min(frame(0) + 256 * frame(1), frame.Length - 2)
+        Dim payload(length - 2) As Byte
+        Array.Copy(frame, 3, payload, 0, length - 1)
+
+        Select Case frame(2)
+            Case &H0 ' I2C clock
+                I2cClock = payload(0)
+                PendingReply.Add(0)
+            Case &H1 ' version
+                PendingReply.AddRange({FirmwareMajor Mod 256, FirmwareMajor \ 256, DongleType, 0, FirmwareMinor Mod 256, FirmwareMinor \ 256})
+            Case &H3 ' I2C write [addr<<1, n, reg, data...]
+                PendingReply.Add(Write(payload(0) \ 2, Slice(payload, 2, payload(1))))
+            Case &H4 ' SMBus receive [addr<<1|1, n]
+                Dim address As Integer = payload(0) \ 2
+                PendingReply.Add(Status(address))
+                PendingReply.AddRange(Read(address, CurrentPointer(address), payload(1)))
+            Case &H5 ' write-then-read [addr<<1, nWrite, nRead, reg...]
+                Dim address As Integer = payload(0) \ 2
+                PendingReply.Add(Status(address))
+                PendingReply.AddRange(Read(address, payload(3), payload(2)))
+            Case &H7 ' board status poll
+                BoardStatus(payload)
+            Case &H9 ' scheduled multi-transfer
+                MultiTransfer(payload)
+            Case &HB ' address scan: five planes of 128 bytes
+                Dim scan(639) As Byte
+                For Each listed In Devices
+                    scan(listed.Key) = 1
+                    For plane = 0 To 3
+                        scan(128 * (plane + 1) + listed.Key) = listed.Value(plane)
+                    Next
+                Next
+                PendingReply.AddRange(scan)
+            Case &H1F ' status: bit 7 is the Enable pin
+                PendingReply.Add(EnableLevel * 128)
+            Case &H22 ' with 2 bytes: set the Enable pin
+                If payload.Length = 1 Then
+                    EnableLevel = If(payload(0) <> 0, 1, 0)
+                    PendingReply.Add(0)
+                End If
+        End Select
+    End Sub
+
+    Private Sub MultiTransfer(ByVal payload() As Byte)
+        Dim index As Integer = 2
+        Dim result As Byte = 0
+        Dim data As New List(Of Byte)
+        While index + 1 < payload.Length
+            Dim address As Integer = payload(index) \ 2
+            Dim isRead As Boolean = (payload(index) And 1) = 1
+            Dim count As Integer = payload(index + 1)
+            Dim bytes() As Byte = Slice(payload, index + 2, count)
+            index += 2 + count
+            If isRead Then
+                Dim readCount As Integer = payload(index)
+                index += 1
+                result = result Or Status(address)
+                data.AddRange(Read(address, If(count > 0, bytes(0), CurrentPointer(address)), readCount))
+            Else
+                result = result Or Write(address, bytes)
+            End If
+        End While
+        PendingReply.Add(result)
+        PendingReply.AddRange(data)
+    End Sub
+
+    ' Per device record sent: family code, product ID, addr<<1 and (per family) more bytes; the
+    ' reply per device starts with i2cOK (2 = responding) followed by telemetry and fault bytes.
+    Private Sub BoardStatus(ByVal payload() As Byte)
+        Dim index As Integer = 1
+        For d = 1 To payload(0)
+            If index + 2 >= payload.Length Then Exit For
+            Dim requestLength As Integer = 3, replyLength As Integer = 37
+            Select Case payload(index)
+                Case 17 ' Opus
+                    requestLength = 5 : replyLength = 55
+                Case 8 ' ManhattanSVID
+                    requestLength = 5 : replyLength = 16
+                Case 18 ' Malibu
+                    requestLength = 4 : replyLength = 18
+            End Select
+            Dim record(replyLength - 1) As Byte
+            record(0) = If(Devices.ContainsKey(payload(index + 2) \ 2), 2, 0)
+            PendingReply.AddRange(record)
+            index += requestLength
+        Next
+    End Sub
+
+    Private Function Status(ByVal address As Integer) As Byte
+        Return If(Devices.ContainsKey(address), 0, 1)
+    End Function
+
+    Private Function CurrentPointer(ByVal address As Integer) As Byte
+        Return If(Pointer.ContainsKey(address), Pointer(address), 0)
+    End Function
+
+    Private Function Key(ByVal address As Integer, ByVal register As Byte) As Integer
+        ' PMBus PAGE (register 0) is kept once per address; other registers per page.
+        Dim pageOf As Integer = If(register = 0 Or Not Page.ContainsKey(address), 0, Page(address))
+        Return (address << 16) Or (pageOf << 8) Or register
+    End Function
+
+    ' bytes(0) is the register, the rest its data, least significant byte first.
+    Private Function Write(ByVal address As Integer, ByVal bytes() As Byte) As Byte
+        If Not Devices.ContainsKey(address) Then Return 1
+        If bytes.Length = 0 Then Return 0
+        Pointer(address) = bytes(0)
+        If bytes.Length > 1 Then
+            Registers(Key(address, bytes(0))) = Slice(bytes, 1, bytes.Length - 1)
+            If bytes(0) = 0 Then Page(address) = bytes(1)
+        End If
+        Return 0
+    End Function
+
+    Private Function Read(ByVal address As Integer, ByVal register As Byte, ByVal count As Integer) As Byte()
+        Dim bytes(count - 1) As Byte
+        Pointer(address) = register
+        Dim stored() As Byte = Nothing
+        If Devices.ContainsKey(address) AndAlso Registers.TryGetValue(Key(address, register), stored) Then
+            Array.Copy(stored, bytes, Math.Min(count, stored.Length))
+        End If
+        Return bytes
+    End Function
+
+    Private Shared Function Slice(ByVal bytes() As Byte, ByVal start As Integer, ByVal count As Integer) As Byte()
+        count = Math.Max(0, Math.Min(count, bytes.Length - start))
+        Dim part(count - 1) As Byte
+        Array.Copy(bytes, start, part, 0, count)
+        Return part
+    End Function
+
+End Class
