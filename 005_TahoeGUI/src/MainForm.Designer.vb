@@ -864,7 +864,7 @@ Partial Public Class MainForm
         '
         Me.ToolStrip1.BackColor = System.Drawing.SystemColors.GradientActiveCaption
         Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAutoPopulate, Me.tsbNewDesign, Me.tsbSummary, Me.tsbLinearFormat, Me.tsbRegisterTable, Me.tsbInputSettings, Me.tsbOnOffSettings, Me.tsbPhaseFrequency, Me.tsbTempSettings, Me.tsbCurrentSense, Me.tsbFeedbackLoop, Me.tsbNonlinearControl, Me.tsbVoutSettings, Me.tsbTelemetry, Me.tsbIntelSVID, Me.tsbPowerStateTransition})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAutoPopulate, Me.tsbNewDesign, Me.tsbSummary, Me.tsbLinearFormat, Me.tsbRegisterTable, Me.tsbInputSettings, Me.tsbOnOffSettings, Me.tsbPhaseFrequency, Me.tsbTempSettings, Me.tsbCurrentSense, Me.tsbFeedbackLoop, Me.tsbNonlinearControl, Me.tsbVoutSettings, Me.tsbTelemetry, Me.tsbIntelSVID, Me.tsbPowerStateTransition, Me.tsbConfigComparator})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0, 0, 2, 0)

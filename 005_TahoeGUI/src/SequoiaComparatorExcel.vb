@@ -1018,7 +1018,7 @@ Public Class SequoiaComparatorExcel
 
         Dim wb As Microsoft.Office.Interop.Excel.Workbook
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet
-        Dim myCurrentDirectory As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+        Dim myCurrentDirectory As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
         Dim xlRow As Integer = 1
 

@@ -649,7 +649,7 @@ Public Class SequoiaSummaryExcel
         ' ranges.
         Dim nCount As Integer = 1
         Dim rangeIndex As Microsoft.Office.Interop.Excel.Range
-        strPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+        strPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         ' The suffix has the form " yyyy_MMdd_HHmmss" with a leading space, so the file name holds
         ' "Config_Summary_ " followed by the stamp. Two runs in the same second produce the same
         ' name.

@@ -325,7 +325,7 @@ Public Class SierraBComparatorExcel
 
     Private Sub CompareConfigFiles()
 
-        Dim outputFolder As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+        Dim outputFolder As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         Dim cr As String() = {"Loop A", "Loop B", "Common"}
         Dim currGroup As String = ""
         Dim currList As List(Of List(Of String))

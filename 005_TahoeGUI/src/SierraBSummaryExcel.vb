@@ -1301,7 +1301,7 @@ ByVal wParam As Integer, ByVal lParam As Integer) As Integer
         Dim strDate As String
         Dim strFilename As String
 
-        strAppPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+        strAppPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
         ' intFile counts sheet rows, not files. Starting it at 1 reserves row 1 for the header.
         intFile = 1
