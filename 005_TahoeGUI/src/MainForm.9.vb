@@ -584,6 +584,116 @@ Partial Public Class MainForm
         End If
     End Sub
 
+    Private Sub tsmI2cDebugger_Click(sender As Object, e As EventArgs) Handles tsmI2cDebugger.Click
+        ' The debugger works on the bus, not on one device. Each family keeps its own window; with no
+        ' device selected, or for another family, the Tahoe one is used.
+        Dim family As String = ""
+        If SelectedDeviceIndex <> -1 Then
+            family = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
+        End If
+        Select Case family
+            Case "Sierra"
+                ShowToolForm(frmSierraI2CBusDebugger)
+            Case "SierraB"
+                ShowToolForm(frmSierraBI2CBusDebugger)
+            Case "Sequoia"
+                ShowToolForm(frmSequoiaI2CBusDebugger)
+            Case Else
+                ShowToolForm(frmTahoeI2CBusDebugger)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Shows a modeless tool window, creating it again once the user has closed (disposed) it.
+    ''' </summary>
+    Private Sub ShowToolForm(Of T As {Form, New})(ByRef frm As T)
+        If frm Is Nothing OrElse frm.IsDisposed Then
+            frm = New T
+        End If
+        If frm.Visible = True Then
+            frm.BringToFront()
+        Else : frm.Show()
+        End If
+    End Sub
+
+    Private Sub tsbLinearFormat_Click(sender As Object, e As EventArgs) Handles tsbLinearFormat.Click
+        ShowToolForm(frmLinearFormatCalculator)
+    End Sub
+
+    Private Sub tsmSvi2Emulator_Click(sender As Object, e As EventArgs) Handles tsmSvi2Emulator.Click
+        ShowToolForm(frmLanletraSvi2)
+    End Sub
+
+    Private Sub tsmSvi3Emulator_Click(sender As Object, e As EventArgs) Handles tsmSvi3Emulator.Click
+        ShowToolForm(frmLanletraSvi3)
+    End Sub
+
+    Private Sub tsmSvidEmulator_Click(sender As Object, e As EventArgs) Handles tsmSvidEmulator.Click
+        ShowToolForm(frmIntelSVIDEmulator)
+    End Sub
+
+    Private Sub tsmPwmEmulator_Click(sender As Object, e As EventArgs) Handles tsmPwmEmulator.Click
+        ShowToolForm(frmnPwmEmulator)
+    End Sub
+
+    Private Sub tsmHighSpeedI2cMaster_Click(sender As Object, e As EventArgs) Handles tsmHighSpeedI2cMaster.Click
+        ShowToolForm(frmHighSpeedI2CMaster)
+    End Sub
+
+    Private Sub tsmFirmwareUpdate_Click(sender As Object, e As EventArgs) Handles tsmFirmwareUpdate.Click
+        ' The same hex file Timer1_Tick offers for an old dongle: <StartupPath>\<DonglePN>_GardeTo.hex.
+        Dim DownloadAlert As New TahoeGUI.DownloadForm
+        DongleHexFile = Windows.Forms.Application.StartupPath & "\" & DonglePN & "_GardeTo.hex"
+        DownloadAlert.SetHexFile = DongleHexFile
+        If File.Exists(DongleHexFile) Then
+            DownloadAlert.ShowDialog()
+        Else
+            MsgBox(DonglePN & "_GardeTo.hex is missing", MsgBoxStyle.Critical)
+        End If
+    End Sub
+
+    Private Sub tsmCustomerLogin_Click(sender As Object, e As EventArgs) Handles tsmCustomerLogin.Click
+        ' The customer menus shown are those LoadOptions shows for the same Board.Customer.
+        Using login As New CustomerLogin
+            If login.ShowDialog() = DialogResult.OK Then
+                Select Case Board.Customer
+                    Case "BRIVERIA"
+                        tsmBriveria.Visible = True
+                        tsmBriveriaRegisterTable.Visible = True
+                    Case "NORRANO"
+                        tsmNorrano.Visible = True
+                    Case "Sony"
+                        tsmSonyRegisterTable.Visible = True
+                    Case "Torritix"
+                        tsmTorritix.Visible = True
+                End Select
+            End If
+        End Using
+    End Sub
+
+    Private Sub tsmPelrebexUserLogin_Click(sender As Object, e As EventArgs) Handles tsmPelrebexUserLogin.Click
+        ' MOUNTAIN and POWERUSER reveal what LoadOptions reveals for them.
+        Using login As New PelrebexUserLogin
+            If login.ShowDialog() = DialogResult.OK AndAlso (Board.UserLevel = "MOUNTAIN" Or Board.UserLevel = "POWERUSER") Then
+                tsmBriveria.Visible = True
+                tsmBriveriaRegisterTable.Visible = True
+                tsmNorrano.Visible = True
+                tsmSonyRegisterTable.Visible = True
+                tsmTorritix.Visible = True
+                tsmSvi2Emulator.Visible = True
+                tsmSvi3Emulator.Visible = True
+                tsmSvidEmulator.Visible = True
+                tsmPwmEmulator.Visible = True
+                mnuEngineering.Visible = True
+                mnuEngineering.Enabled = True
+                tsbRegisterTable.Visible = True
+                tsmOpus.Visible = True
+                tsmManhattanSVID.Visible = True
+                tsmSequoia.Visible = True
+            End If
+        End Using
+    End Sub
+
 #End Region
 
 End Class
