@@ -26,6 +26,8 @@ Friend Class UsbAdapterStandIn
     Private ReadOnly Registers As New Dictionary(Of Integer, Byte())
     Private ReadOnly Page As New Dictionary(Of Integer, Byte)
     Private ReadOnly Pointer As New Dictionary(Of Integer, Byte)
+    ' The adapter's own FPGA registers (emulators, high-speed master).
+    Private ReadOnly FpgaRegisters(255) As Byte
     Private EnableLevel As Byte
     Private I2cClock As Byte
     Private PendingReply As New List(Of Byte)
@@ -76,7 +78,6 @@ Friend Class UsbAdapterStandIn
         Select Case frame(2)
             Case &H0 ' I2C clock
                 I2cClock = payload(0)
-                PendingReply.Add(0)
             Case &H1 ' version
                 PendingReply.AddRange({FirmwareMajor Mod 256, FirmwareMajor \ 256, DongleType, 0, FirmwareMinor Mod 256, FirmwareMinor \ 256})
             Case &H3 ' I2C write [addr<<1, n, reg, data...]
@@ -93,6 +94,8 @@ Friend Class UsbAdapterStandIn
                 BoardStatus(payload)
             Case &H9 ' scheduled multi-transfer
                 MultiTransfer(payload)
+            Case &H23 ' with 11 bytes: the same transfers through the FPGA scheduler (Malibu pages)
+                If payload.Length = 10 Then MultiTransfer(payload)
             Case &HB ' address scan: five planes of 128 bytes
                 Dim scan(639) As Byte
                 For Each listed In Devices
@@ -102,6 +105,10 @@ Friend Class UsbAdapterStandIn
                     Next
                 Next
                 PendingReply.AddRange(scan)
+            Case &H11 ' FPGA register write [fpga<<1, reg, data]
+                FpgaRegisters(payload(1)) = payload(2)
+            Case &H12 ' FPGA register read [fpga<<1, reg]
+                PendingReply.Add(FpgaRegisters(payload(1)))
             Case &H1F ' status: bit 7 is the Enable pin
                 PendingReply.Add(EnableLevel * 128)
             Case &H22 ' with 2 bytes: set the Enable pin
@@ -166,8 +173,8 @@ Friend Class UsbAdapterStandIn
     End Function
 
     Private Function Key(ByVal address As Integer, ByVal register As Byte) As Integer
-        ' PMBus PAGE (register 0) is kept once per address; other registers per page.
-        Dim pageOf As Integer = If(register = 0 Or Not Page.ContainsKey(address), 0, Page(address))
+        ' The page register (PMBus PAGE 00h, Malibu FFh) is kept once per address; others per page.
+        Dim pageOf As Integer = If(register = 0 Or register = &HFF Or Not Page.ContainsKey(address), 0, Page(address))
         Return (address << 16) Or (pageOf << 8) Or register
     End Function
 
@@ -178,7 +185,7 @@ Friend Class UsbAdapterStandIn
         Pointer(address) = bytes(0)
         If bytes.Length > 1 Then
             Registers(Key(address, bytes(0))) = Slice(bytes, 1, bytes.Length - 1)
-            If bytes(0) = 0 Then Page(address) = bytes(1)
+            If bytes(0) = 0 Or bytes(0) = &HFF Then Page(address) = bytes(1)
         End If
         Return 0
     End Function
