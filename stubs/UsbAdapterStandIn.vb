@@ -11,8 +11,13 @@ Option Explicit On
 
 Friend Class UsbAdapterStandIn
 
-    ' Firmware the program takes as current (major 59, minor 9) on a USB005 dongle.
-    Public ReadOnly SerialNumber As String = "usb2bl1"
+    ' Firmware the program takes as current (major 59, minor 9) on a USB005 dongle; in bootloader
+    ' mode the serial number ends in "~".
+    Public ReadOnly Property SerialNumber As String
+        Get
+            Return If(Bootloader, "usb2bl1~", "usb2bl1")
+        End Get
+    End Property
     Private Const FirmwareMajor As Integer = 59
     Private Const FirmwareMinor As Integer = 9
     Private Const DongleType As Byte = 1
@@ -31,6 +36,14 @@ Friend Class UsbAdapterStandIn
     Private EnableLevel As Byte
     Private I2cClock As Byte
     Private PendingReply As New List(Of Byte)
+
+    ' Bootloader: flash pages of 512 bytes, the page selected, the flash keys and the signature.
+    Private Bootloader As Boolean
+    Private ReadOnly Flash As New Dictionary(Of Integer, Byte())
+    Private FlashPage As Integer
+    Private FlashKeys As Integer
+    Private Signature As Integer = &HFFFF
+    Private Const SignaturePage As Integer = 124
 
     ' The adapter named by the setting, kept while the setting stays the same.
     Public Shared Function FromSetting() As UsbAdapterStandIn
@@ -70,6 +83,10 @@ Friend Class UsbAdapterStandIn
 
     ' Runs one frame and queues its reply. Commands no job sends get no reply.
     Public Sub Receive(ByVal frame() As Byte)
+        If Bootloader Then
+            BootloaderCommand(frame)
+            Exit Sub
+        End If
         If frame.Length < 3 Then Exit Sub
         Dim length As Integer = Math.Min(frame(0) + 256 * frame(1), frame.Length - 2)
         Dim payload(length - 2) As Byte
@@ -105,6 +122,8 @@ Friend Class UsbAdapterStandIn
                     Next
                 Next
                 PendingReply.AddRange(scan)
+            Case &HA ' switch to the bootloader
+                Bootloader = True
             Case &H11 ' FPGA register write [fpga<<1, reg, data]
                 FpgaRegisters(payload(1)) = payload(2)
             Case &H12 ' FPGA register read [fpga<<1, reg]
@@ -115,6 +134,63 @@ Friend Class UsbAdapterStandIn
                 If payload.Length = 1 Then
                     EnableLevel = If(payload(0) <> 0, 1, 0)
                     PendingReply.Add(0)
+                End If
+        End Select
+    End Sub
+
+    ' Bootloader commands are raw: [cmd, arguments...] with a one-byte result (0 = OK).
+    Private Sub BootloaderCommand(ByVal command() As Byte)
+        Const Ok As Byte = 0, Failed As Byte = 1, SignatureNotErased As Byte = 3, KeysNotSet As Byte = 4
+        Dim unlocked As Boolean = (FlashKeys = &HA5F1)
+        Select Case command(0)
+            Case &H0 ' device information
+                PendingReply.AddRange({1, 0, &H40, &H0, FirmwareMajor, FirmwareMinor, Signature \ 256, Signature Mod 256, DongleType})
+            Case &H1 ' set page
+                FlashPage = command(1)
+                PendingReply.Add(Ok)
+            Case &H2 ' erase page
+                If unlocked Then
+                    Flash.Remove(FlashPage)
+                    If FlashPage = SignaturePage Then Signature = &HFFFF
+                End If
+                PendingReply.Add(If(unlocked, Ok, KeysNotSet))
+            Case &H3 ' write half a page [3, half, 256 bytes]; after the second half, the page CRC
+                If Not unlocked Or command.Length < 258 Then
+                    PendingReply.AddRange({Failed, Failed})
+                    Exit Select
+                End If
+                If Not Flash.ContainsKey(FlashPage) Then
+                    Dim erased(511) As Byte
+                    For i = 0 To 511
+                        erased(i) = &HFF
+                    Next
+                    Flash(FlashPage) = erased
+                End If
+                Array.Copy(command, 2, Flash(FlashPage), 256 * command(1), 256)
+                PendingReply.AddRange({Ok, Ok})
+                If command(1) = 1 Then
+                    Dim crc As Integer = 0
+                    For Each value As Byte In Flash(FlashPage)
+                        crc = crc Xor value
+                        For bit = 0 To 7
+                            crc = If((crc And 1) = 1, (crc >> 1) Xor &H8408, crc >> 1)
+                        Next
+                    Next
+                    PendingReply.AddRange({crc \ 256, crc Mod 256})
+                End If
+            Case &H5 ' software reset: back to the application
+                Bootloader = False
+            Case &H6 ' flash keys
+                FlashKeys = command(1) * 256 + command(2)
+                PendingReply.Add(Ok)
+            Case &H7 ' write signature
+                If Signature <> &HFFFF Then
+                    PendingReply.Add(SignatureNotErased)
+                ElseIf unlocked Then
+                    Signature = command(1) + 256 * command(2)
+                    PendingReply.Add(Ok)
+                Else
+                    PendingReply.Add(KeysNotSet)
                 End If
         End Select
     End Sub
