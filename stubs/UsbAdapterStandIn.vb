@@ -45,6 +45,13 @@ Friend Class UsbAdapterStandIn
     Private Signature As Integer = &HFFFF
     Private Const SignaturePage As Integer = 124
 
+    ' Sniffer: the i2c frames the adapter puts on the bus while it runs, 6 bytes each (address
+    ' byte, count, up to 3 data bytes, stop), in a circular buffer of 256, and its trigger.
+    Private Sniffing As Boolean
+    Private SnifferTrigger(5) As Byte
+    Private ReadOnly SnifferFrames As New List(Of Byte())
+    Private SnifferTriggerFrame As Integer = -1
+
     ' The adapter named by the setting, kept while the setting stays the same.
     Public Shared Function FromSetting() As UsbAdapterStandIn
         Dim setting As String = Environment.GetEnvironmentVariable("TAHOEGUI_ADAPTER")
@@ -113,6 +120,7 @@ Friend Class UsbAdapterStandIn
                 MultiTransfer(payload)
             Case &H23 ' with 11 bytes: the same transfers through the FPGA scheduler (Malibu pages)
                 If payload.Length = 10 Then MultiTransfer(payload)
+                If payload.Length = 0 Then SnifferBuffer()
             Case &HB ' address scan: five planes of 128 bytes
                 Dim scan(639) As Byte
                 For Each listed In Devices
@@ -128,6 +136,17 @@ Friend Class UsbAdapterStandIn
                 FpgaRegisters(payload(1)) = payload(2)
             Case &H12 ' FPGA register read [fpga<<1, reg]
                 PendingReply.Add(FpgaRegisters(payload(1)))
+            Case &H21 ' with 2 bytes: sniffer on/off
+                If payload.Length = 1 Then Sniffing = Sniffing And payload(0) <> 0
+            Case &H22 ' with 7 bytes: sniffer trigger (condition mask, position, address, 3 bytes) and run
+                If payload.Length = 6 Then
+                    SnifferTrigger = payload
+                    SnifferFrames.Clear()
+                    SnifferTriggerFrame = -1
+                    Sniffing = True
+                End If
+            Case &H24 ' sniffer status: 0 idle, 1 waiting for trigger, 2 triggered and filling, 3 full
+                PendingReply.Add(If(Not Sniffing, 0, If(SnifferTriggerFrame < 0, 1, If(SnifferFrames.Count >= 256, 3, 2))))
             Case &H1F ' status: bit 7 is the Enable pin
                 PendingReply.Add(EnableLevel * 128)
             Case &H22 ' with 2 bytes: set the Enable pin
@@ -240,6 +259,41 @@ Friend Class UsbAdapterStandIn
         Next
     End Sub
 
+    ' 256 frames of 6 bytes, then: triggered, last frame index, overflow, trigger frame, 0.
+    Private Sub SnifferBuffer()
+        Dim buffer(1540) As Byte
+        Dim first As Integer = Math.Max(0, SnifferFrames.Count - 256)
+        For i = first To SnifferFrames.Count - 1
+            Array.Copy(SnifferFrames(i), 0, buffer, (i Mod 256) * 6, 6)
+        Next
+        buffer(1536) = If(SnifferTriggerFrame >= 0, 1, 0)
+        buffer(1537) = CByte((SnifferFrames.Count + 255) Mod 256)
+        buffer(1538) = If(SnifferFrames.Count > 256, 1, 0)
+        buffer(1539) = CByte(Math.Max(SnifferTriggerFrame, 0) Mod 256)
+        PendingReply.AddRange(buffer)
+        Sniffing = False
+    End Sub
+
+    Private Sub Sniff(ByVal addressByte As Integer, ByVal data() As Byte)
+        If Not Sniffing Then Exit Sub
+        Dim frame(5) As Byte
+        frame(0) = CByte(addressByte)
+        frame(1) = CByte(data.Length)
+        Array.Copy(data, 0, frame, 2, Math.Min(3, data.Length))
+        frame(5) = 1
+        SnifferFrames.Add(frame)
+        If SnifferTriggerFrame < 0 Then
+            ' Each bit of the condition compares one field: address (7-bit), data bytes 1 to 3.
+            Dim match As Boolean = True
+            For bit = 0 To 3
+                If (SnifferTrigger(0) And (1 << bit)) <> 0 Then
+                    match = match And If(bit = 0, addressByte \ 2 = SnifferTrigger(2), data.Length >= bit AndAlso data(bit - 1) = SnifferTrigger(2 + bit))
+                End If
+            Next
+            If match Then SnifferTriggerFrame = SnifferFrames.Count - 1
+        End If
+    End Sub
+
     Private Function Status(ByVal address As Integer) As Byte
         Return If(Devices.ContainsKey(address), 0, 1)
     End Function
@@ -256,6 +310,7 @@ Friend Class UsbAdapterStandIn
 
     ' bytes(0) is the register, the rest its data, least significant byte first.
     Private Function Write(ByVal address As Integer, ByVal bytes() As Byte) As Byte
+        Sniff(address * 2, bytes)
         If Not Devices.ContainsKey(address) Then Return 1
         If bytes.Length = 0 Then Return 0
         Pointer(address) = bytes(0)
@@ -273,6 +328,8 @@ Friend Class UsbAdapterStandIn
         If Devices.ContainsKey(address) AndAlso Registers.TryGetValue(Key(address, register), stored) Then
             Array.Copy(stored, bytes, Math.Min(count, stored.Length))
         End If
+        Sniff(address * 2, {register})
+        Sniff(address * 2 + 1, bytes)
         Return bytes
     End Function
 
