@@ -104,6 +104,12 @@ Friend Class UsbAdapterStandIn
                 I2cClock = payload(0)
             Case &H1 ' version
                 PendingReply.AddRange({FirmwareMajor Mod 256, FirmwareMajor \ 256, DongleType, 0, FirmwareMinor Mod 256, FirmwareMinor \ 256})
+            Case &H2 ' dump the 256 registers of one device [device code, addr<<1]
+                Dim address As Integer = payload(1) \ 2
+                PendingReply.Add(Status(address))
+                For register = 0 To 255
+                    PendingReply.Add(Read(address, CByte(register), 1)(0))
+                Next
             Case &H3 ' I2C write [addr<<1, n, reg, data...]
                 PendingReply.Add(Write(payload(0) \ 2, Slice(payload, 2, payload(1))))
             Case &H4 ' SMBus receive [addr<<1|1, n]
