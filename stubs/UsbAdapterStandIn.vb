@@ -96,6 +96,7 @@ Friend Class UsbAdapterStandIn
         End If
         If frame.Length < 3 Then Exit Sub
         Dim length As Integer = Math.Min(frame(0) + 256 * frame(1), frame.Length - 2)
+        If length < 1 Then Exit Sub
         Dim payload(length - 2) As Byte
         Array.Copy(frame, 3, payload, 0, length - 1)
 
