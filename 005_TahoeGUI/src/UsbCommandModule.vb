@@ -36,6 +36,7 @@ Partial Module UsbCommandModule
     Public EnableLoopReadPMBus() As Boolean = {True, True, True, True, True}
     Public CheckBoardStatus As Boolean = True
     Public CheckDeviceStatus As Boolean = False
+    Public BlockRead As Boolean = False
     Public ForceI2cPMBusOk As Boolean = False
     Public ReadPMBus As Boolean = False
     Public ProgrammerOn As Boolean = False
