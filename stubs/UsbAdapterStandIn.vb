@@ -159,7 +159,6 @@ Friend Class UsbAdapterStandIn
             Case &H22 ' with 2 bytes: set the Enable pin
                 If payload.Length = 1 Then
                     EnableLevel = If(payload(0) <> 0, 1, 0)
-                    PendingReply.Add(0)
                 End If
         End Select
     End Sub
