@@ -5,6 +5,8 @@
 ' TAHOEGUI_ADAPTER, which lists the devices on the bus as hex 7-bit addresses, each optionally
 ' with product ID, two PMBus addresses and silicon version: "40:1E,42" or "40:1E:41:00:02".
 ' Any value (even "on") makes the adapter present; unset, the program sees no adapter.
+' It also keeps the adapter's FPGA registers, its sniffer (which records the adapter's own bus
+' frames) and the bootloader the dongle update programs.
 
 Option Strict Off
 Option Explicit On
