@@ -584,11 +584,6 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub tssOnline_Click(sender As Object, e As EventArgs) Handles tssOnline.Click
-        ' Switches between working on the adapter and working offline; Timer1_Tick shows the mode.
-        StatusBarOnlineMode = Not StatusBarOnlineMode
-    End Sub
-
     Private Sub tsmI2cDebugger_Click(sender As Object, e As EventArgs) Handles tsmI2cDebugger.Click
         ' The debugger works on the bus, not on one device. Each family keeps its own window; with no
         ' device selected, or for another family, the Tahoe one is used.

@@ -36,7 +36,6 @@ Partial Module UsbCommandModule
     Public EnableLoopReadPMBus() As Boolean = {True, True, True, True, True}
     Public CheckBoardStatus As Boolean = True
     Public CheckDeviceStatus As Boolean = False
-    Public BlockRead As Boolean = False
     Public ForceI2cPMBusOk As Boolean = False
     ' Set, GetDeviceStatus sends its request and reads no reply.
     Public BlockRead As Boolean = False
