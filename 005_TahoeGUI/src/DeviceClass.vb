@@ -3,7 +3,7 @@
 ''' written to it, the telemetry last read and the user properties of the design tools.
 ''' </summary>
 Public Class DeviceClass
-    Public PartNumber As String = ""
+    Public Property PartNumber As String = ""
     Public Family As String = ""
     Public DeviceText As String = ""
     Public DeviceMode As String = ""

@@ -720,4 +720,45 @@ Partial Public Class MainForm
 
 #End Region
 
+    Private Sub TahoePhaseAndFrequency()
+        If frmTahoePhaseAndFrequency Is Nothing OrElse frmTahoePhaseAndFrequency.IsDisposed Then
+            frmTahoePhaseAndFrequency = New TahoePhaseAndFrequency
+        End If
+        If frmTahoePhaseAndFrequency.Visible Then
+            frmTahoePhaseAndFrequency.BringToFront()
+        Else
+            frmTahoePhaseAndFrequency.Show()
+        End If
+    End Sub
+    Private Sub TahoeInputSettings()
+        If frmTahoeInputSettings Is Nothing OrElse frmTahoeInputSettings.IsDisposed Then
+            frmTahoeInputSettings = New TahoeInputSettings
+        End If
+        If frmTahoeInputSettings.Visible Then
+            frmTahoeInputSettings.BringToFront()
+        Else
+            frmTahoeInputSettings.Show()
+        End If
+    End Sub
+    Private Sub TahoeEngineering()
+        If frmTahoeEngineering Is Nothing OrElse frmTahoeEngineering.IsDisposed Then
+            frmTahoeEngineering = New TahoeEngineering
+        End If
+        If frmTahoeEngineering.Visible Then
+            frmTahoeEngineering.BringToFront()
+        Else
+            frmTahoeEngineering.Show()
+        End If
+    End Sub
+    Private Sub TahoeCurrentSenseEstimator()
+        If frmTahoeCurrentSenseEstimator Is Nothing OrElse frmTahoeCurrentSenseEstimator.IsDisposed Then
+            frmTahoeCurrentSenseEstimator = New TahoeCurrentSenseEstimator
+        End If
+        If frmTahoeCurrentSenseEstimator.Visible Then
+            frmTahoeCurrentSenseEstimator.BringToFront()
+        Else
+            frmTahoeCurrentSenseEstimator.Show()
+        End If
+    End Sub
+
 End Class

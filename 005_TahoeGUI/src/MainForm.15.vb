@@ -745,4 +745,25 @@ Partial Public Class MainForm
         End Try
     End Sub
 
+    Private Sub SierraPhaseAndFrequency()
+        If frmSierraPhaseAndFrequency Is Nothing OrElse frmSierraPhaseAndFrequency.IsDisposed Then
+            frmSierraPhaseAndFrequency = New SierraPhaseAndFrequency
+        End If
+        If frmSierraPhaseAndFrequency.Visible Then
+            frmSierraPhaseAndFrequency.BringToFront()
+        Else
+            frmSierraPhaseAndFrequency.Show()
+        End If
+    End Sub
+    Private Sub SierraEngineering()
+        If frmSierraEngineering Is Nothing OrElse frmSierraEngineering.IsDisposed Then
+            frmSierraEngineering = New SierraEngineering
+        End If
+        If frmSierraEngineering.Visible Then
+            frmSierraEngineering.BringToFront()
+        Else
+            frmSierraEngineering.Show()
+        End If
+    End Sub
+
 End Class

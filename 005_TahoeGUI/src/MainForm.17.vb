@@ -806,4 +806,15 @@ Partial Public Class MainForm
         End Try
     End Sub
 
+    Private Sub SequoiaPhaseAndFrequency()
+        If frmSequoiaPhaseAndFrequency Is Nothing OrElse frmSequoiaPhaseAndFrequency.IsDisposed Then
+            frmSequoiaPhaseAndFrequency = New SequoiaPhaseAndFrequency
+        End If
+        If frmSequoiaPhaseAndFrequency.Visible Then
+            frmSequoiaPhaseAndFrequency.BringToFront()
+        Else
+            frmSequoiaPhaseAndFrequency.Show()
+        End If
+    End Sub
+
 End Class

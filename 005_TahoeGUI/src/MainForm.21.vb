@@ -117,8 +117,6 @@ Partial Public Class MainForm
     Private Sub tsmSetTrimPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSetTrimPassword.Click
         If SelectedDeviceIndex <> -1 Then
             Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
-                Case "Tahoe"
-                    TahoeSetTrimPassword()
                 Case "Sierra"
                     SierraSetTrimPassword()
                 Case "SierraB"
@@ -134,8 +132,6 @@ Partial Public Class MainForm
     Private Sub tsmSetNvmPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSetNvmPassword.Click
         If SelectedDeviceIndex <> -1 Then
             Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
-                Case "Tahoe"
-                    TahoeSetNvmPassword()
                 Case "Sierra"
                     SierraSetNvmPassword()
                 Case "SierraB"
@@ -151,8 +147,6 @@ Partial Public Class MainForm
     Private Sub tsmSetRegPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSetRegPassword.Click
         If SelectedDeviceIndex <> -1 Then
             Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
-                Case "Tahoe"
-                    TahoeSetRegPassword()
                 Case "Sierra"
                     SierraSetRegPassword()
                 Case "SierraB"

@@ -9,6 +9,13 @@ Module OpusModule
     Public OpusFaults() As String = Enumerable.Repeat("?", 63).ToArray()
 
     ''' <summary>
+    ''' The PAGE value of each page index, as SaveSystemFile writes the Opus pages: indexes 0 to 4
+    ''' are pages 20h, 21h, 22h, 23h and 2Fh, index 10 is page 4Fh. Indexes 5 to 9 are not named
+    ''' anywhere in the source tree and stay 0.
+    ''' </summary>
+    Public OpusPages() As Byte = {&H20, &H21, &H22, &H23, &H2F, &H0, &H0, &H0, &H0, &H0, &H4F}
+
+    ''' <summary>
     ''' The words of the Opus register map, one per page and address, in map order.
     ''' </summary>
     Private Function OpusWords() As List(Of BufferClass)
