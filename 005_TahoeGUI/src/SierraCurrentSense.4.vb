@@ -581,10 +581,7 @@ Partial Public Class SierraCurrentSense
         End If
     End Sub
 
-    ''' <summary>
-    ''' This handler has no Handles clause, so it runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub chkLoopBUseRc_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkLoopBUseRc_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLoopBUseRc.CheckedChanged
         If FormLoaded Then
             Action_26_1_7()
             Action_26_1_11()
