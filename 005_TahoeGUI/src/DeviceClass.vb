@@ -149,6 +149,12 @@ Public Class DeviceClass
         For i As Integer = 0 To MAXLOOPS
             LoopNumber(i) = New LoopClass
         Next
+        ' The device image starts cleared: every register word reads 0 until it is loaded or written.
+        For page As Integer = 0 To PageBuffer.GetUpperBound(0)
+            For address As Integer = 0 To PageBuffer.GetUpperBound(1)
+                PageBuffer(page, address) = "0000"
+            Next
+        Next
         Select Case partNumber
             Case PN_XDPE10250A, PN_XDPE10251A, PN_XDPE10280A, PN_XDPE10281A, PN_XDPE10282A, PN_XDPE10283A
                 Family = DEVICE_TAHOE

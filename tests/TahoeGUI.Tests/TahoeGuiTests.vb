@@ -1,0 +1,68 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The GUI's jobs behind the licence gate: the main form is the program's own (MainModule.frmMain),
+''' and each step calls the routine that its menu item calls.
+''' </summary>
+Public Class TahoeGuiTests
+
+    Private Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Dim method = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public,
+                                                Nothing, args.Select(Function(a) a.GetType()).ToArray(), Nothing)
+        Return method.Invoke(target, args)
+    End Function
+
+    ''' <summary>A board of one group with one device of the part, added as Add Device adds it.</summary>
+    Private Shared Function BoardWith(partNumber As String) As MainForm
+        Dim frm = MainModule.frmMain
+        GlobalVariables.Board.Group.Clear()
+        Run(frm, "InitializeDevMgr")
+        Run(frm, "AddGroup")
+        Run(frm, "AddDevice", 0, partNumber, CByte(&H40))
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub LicenceGateRefusesAnyKey()
+        Assert.False(New LicenseKey().TestKey("0000-0000-0000-0000", "user"))
+    End Sub
+
+    <Fact>
+    Public Sub AddDeviceGivesTheFamilyOfThePart()
+        BoardWith("XDPE12284B")
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal("SierraB", device.Family)
+        Assert.Equal("XDPE12284B", device.PartNumber)
+    End Sub
+
+    <Theory>
+    <InlineData("XDPE10280")>
+    <InlineData("XDPE12284A")>
+    <InlineData("XDPE12284B")>
+    <InlineData("XDPE14284A")>
+    Public Sub OfflineRegisterWriteReadsBack(partNumber As String)
+        BoardWith(partNumber)
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Dim register As RegisterClass
+        Select Case device.Family
+            Case "Tahoe" : register = TahoeRegisterModule.Tahoe.LP0_NPH_MAX
+            Case "Sierra" : register = SierraRegisterModule.Sierra.LP0_NPH_MAX
+            Case "SierraB" : register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
+            Case Else : register = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
+        End Select
+        UsbCommandModule.UpdateRegisterValue(0, 0, register, 5)
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, register))
+    End Sub
+
+    <Fact>
+    Public Sub NoAdapterMeansNoDevice()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        Dim count As Integer = -1
+        Assert.Equal(USBXpressModule.SI_SUCCESS, USBXpressModule.SI_GetNumDevices(count))
+        Assert.Equal(0, count)
+    End Sub
+
+End Class
