@@ -30,6 +30,7 @@ Module SierraHelpDocumentsModule
         Telemetry
         TemperatureSettings
         VoutControl
+        NonLinearControl
     End Enum
 #End Region
 End Module
