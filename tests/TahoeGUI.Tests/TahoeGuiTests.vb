@@ -65,4 +65,21 @@ Public Class TahoeGuiTests
         Assert.Equal(0, count)
     End Sub
 
+    <Fact>
+    Public Sub AdapterIsFoundWhenConfigured()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Assert.True(UsbCommandModule.UsbOk)
+        Finally
+            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+        End Try
+    End Sub
+
 End Class
