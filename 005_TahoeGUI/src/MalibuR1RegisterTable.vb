@@ -17,6 +17,14 @@ Public Class MalibuR1RegisterTable
     Private tabRegisterPage(5) As TabPage
     Private lbxRegisterPage(5) As ListBox
     Dim SelectedRegister As MalibuRegisterClass
+    ''' <summary>
+    ''' The register set the table shows, MalibuR1's here; MalibuRegisterTable and
+    ''' MalibuR2RegisterTable show their family's set through the same form.
+    ''' </summary>
+    Friend RegisterDictionary As Dictionary(Of String, MalibuRegisterClass) = MalibuR1RegisterDictionary
+    Friend RegisterArray(,) As String = MalibuR1RegisterArray
+    Friend RegisterSet As Object = MalibuR1
+    Friend RegisterSetName As String = "MalibuR1"
 
     ' Declare and initialize the event handler
     Public WithEvents RegisterUpdate As MainForm = frmMain
@@ -27,7 +35,7 @@ Public Class MalibuR1RegisterTable
         Handles RegisterUpdate.PropertyChanged
 
         ' Refresh the form when the register data of this device changes.
-        If e.PropertyName = "MalibuR1" Then
+        If e.PropertyName = RegisterSetName Then
             RefreshForm()
         End If
     End Sub
@@ -132,7 +140,7 @@ Public Class MalibuR1RegisterTable
         ' selected.
         If curRegisterListBox.SelectedItem <> "" Then
             Dim selectedRegisterKey As String = curRegisterListBox.SelectedItem.ToString
-            Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(selectedRegisterKey)
+            Dim curRegister As MalibuRegisterClass = RegisterDictionary(selectedRegisterKey)
             nudRegisterValue.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, curRegister)
             btnWriteRegister.Text = "Write"
         End If
@@ -156,7 +164,7 @@ Public Class MalibuR1RegisterTable
     Private Sub AddRegisterToListBox()
         Try
             ' The order of these names is the page index. It is stored in Tag and matches column 3
-            ' of MalibuR1RegisterArray.
+            ' of RegisterArray.
             Dim PageName() As String = {"CNFG", "Trim", "User", "Read Only", "Read Write", "User RO"}
 
             For i = 0 To PageName.Length - 1
@@ -180,12 +188,12 @@ Public Class MalibuR1RegisterTable
                 AddHandler lbxRegisterPage(i).DoubleClick, AddressOf lbxRegisterPage_DoubleClick
             Next
 
-            ' MalibuR1RegisterArray is two-dimensional with ten columns, so Length / 10 is the row
+            ' RegisterArray is two-dimensional with ten columns, so Length / 10 is the row
             ' count. For example, 1200 elements give rows 0 to 119. Column 0 holds the register
             ' key and column 3 its page index (0 to 5), which picks the list box.
-            For r = 0 To CInt(MalibuR1RegisterArray.Length / 10 - 1)
-                Dim curRegister As String = MalibuR1RegisterArray(r, 0)
-                Dim curPage As Integer = MalibuR1RegisterArray(r, 3)
+            For r = 0 To CInt(RegisterArray.Length / 10 - 1)
+                Dim curRegister As String = RegisterArray(r, 0)
+                Dim curPage As Integer = RegisterArray(r, 3)
                 lbxRegisterPage(curPage).Items.Add(curRegister)
             Next
         Catch ex As Exception
@@ -242,32 +250,32 @@ Public Class MalibuR1RegisterTable
 
                 ' The ranges are tested in ascending order, so the Com* bounds must ascend. Gaps
                 ' between ranges are WhiteSmoke, and everything above 0xFF is treated as PMBus.
-                If temp <= MalibuR1.ComCnfgEnd Then
+                If temp <= RegisterSet.ComCnfgEnd Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.Aquamarine
                     dgvRegisterTable(j, i).ToolTipText = "Configuration Registers"
-                ElseIf temp < MalibuR1.ComTrimStart Then
+                ElseIf temp < RegisterSet.ComTrimStart Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.WhiteSmoke
-                ElseIf temp <= MalibuR1.ComTrimEnd Then
+                ElseIf temp <= RegisterSet.ComTrimEnd Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.Khaki
                     dgvRegisterTable(j, i).ToolTipText = "Trim Registers"
-                ElseIf temp < MalibuR1.ComUserStart Then
+                ElseIf temp < RegisterSet.ComUserStart Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.WhiteSmoke
-                ElseIf temp <= MalibuR1.ComUserEnd Then
+                ElseIf temp <= RegisterSet.ComUserEnd Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.PeachPuff
                     dgvRegisterTable(j, i).ToolTipText = "User Registers"
-                ElseIf temp < MalibuR1.ComROStart Then
+                ElseIf temp < RegisterSet.ComROStart Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.WhiteSmoke
-                ElseIf temp <= MalibuR1.ComROEnd Then
+                ElseIf temp <= RegisterSet.ComROEnd Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.BurlyWood
                     dgvRegisterTable(j, i).ToolTipText = "Read Only Registers"
-                ElseIf temp < MalibuR1.ComRWStart Then
+                ElseIf temp < RegisterSet.ComRWStart Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.WhiteSmoke
-                ElseIf temp <= MalibuR1.ComRWEnd Then
+                ElseIf temp <= RegisterSet.ComRWEnd Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.LightSteelBlue
                     dgvRegisterTable(j, i).ToolTipText = "Read/Write Registers"
-                ElseIf temp < MalibuR1.ComUserROStart Then
+                ElseIf temp < RegisterSet.ComUserROStart Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.WhiteSmoke
-                ElseIf temp <= MalibuR1.ComUserROEnd Then
+                ElseIf temp <= RegisterSet.ComUserROEnd Then
                     dgvRegisterTable(j, i).Style.BackColor = Color.BurlyWood
                     dgvRegisterTable(j, i).ToolTipText = "User Read Only Registers"
                 ElseIf temp <= &HFF Then
@@ -325,7 +333,7 @@ Public Class MalibuR1RegisterTable
         ' nothing.
         If curListBox.SelectedItem <> "" Then
             Dim selectedRegisterKey As String = curListBox.SelectedItem.ToString
-            Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(selectedRegisterKey)
+            Dim curRegister As MalibuRegisterClass = RegisterDictionary(selectedRegisterKey)
 
             ' SelectedRegister must be set before Maximum and SetValue. A lower Maximum clamps
             ' Value, which raises ValueChanged, and that handler decodes SelectedRegister.
@@ -351,7 +359,7 @@ Public Class MalibuR1RegisterTable
 
         Dim selectedPageIndex As Integer = tbcRegister.SelectedIndex
         Dim selectedRegisterKey As String = lbxRegisterPage(selectedPageIndex).SelectedItem.ToString
-        Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(selectedRegisterKey)
+        Dim curRegister As MalibuRegisterClass = RegisterDictionary(selectedRegisterKey)
 
         curRow.Cells(0).Value = curRegister.Register
         curRow.Cells(1).Value = Hex(curRegister.Address).PadLeft(2, "0")
@@ -372,7 +380,7 @@ Public Class MalibuR1RegisterTable
         Dim selectedRowIndex As Integer = e.RowIndex
         If selectedRowIndex <> -1 Then
             Dim selectedRegisterKey As String = dgvGroupCommand(0, selectedRowIndex).Value.ToString
-            Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(selectedRegisterKey)
+            Dim curRegister As MalibuRegisterClass = RegisterDictionary(selectedRegisterKey)
             txtGroupDesription.Text = curRegister.Description
         End If
     End Sub
@@ -391,8 +399,8 @@ Public Class MalibuR1RegisterTable
     Private Sub txtKeyWord_TextChanged(sender As Object, e As EventArgs) Handles txtKeyWord.TextChanged
         Dim key As String, i As Integer
         lbxSearchResult.Items.Clear()
-        For i = 0 To MalibuR1RegisterArray.GetUpperBound(0)
-            key = MalibuR1RegisterArray(i, 0)
+        For i = 0 To RegisterArray.GetUpperBound(0)
+            key = RegisterArray(i, 0)
             ' Contains is case-sensitive. The keyword is lowercased, and the key is compared as
             ' stored.
             If key.Contains(txtKeyWord.Text.ToLower) Then
@@ -405,7 +413,7 @@ Public Class MalibuR1RegisterTable
         If lbxSearchResult.SelectedItem <> "" Then
             ' The register's TabIndex is used as the page index for both tbcRegister and
             ' lbxRegisterPage.
-            Dim newPageIndex As Integer = MalibuR1RegisterDictionary(lbxSearchResult.SelectedItem.ToString).TabIndex
+            Dim newPageIndex As Integer = RegisterDictionary(lbxSearchResult.SelectedItem.ToString).TabIndex
             tbcRegister.SelectedIndex = newPageIndex
             ' Setting SelectedItem raises SelectedIndexChanged, which fills the value panel.
             ' TopIndex then scrolls the item to the top.
@@ -417,7 +425,7 @@ Public Class MalibuR1RegisterTable
 
     Private Sub btnGoToRegister_Click(sender As Object, e As EventArgs)
         If lbxSearchResult.SelectedItems.Count > 0 Then
-            Dim newPageIndex As Integer = MalibuR1RegisterDictionary(lbxSearchResult.SelectedItem.ToString).TabIndex
+            Dim newPageIndex As Integer = RegisterDictionary(lbxSearchResult.SelectedItem.ToString).TabIndex
             tbcRegister.SelectedIndex = newPageIndex
             lbxRegisterPage(newPageIndex).SelectedItem = lbxSearchResult.SelectedItem
             lbxRegisterPage(newPageIndex).TopIndex = lbxRegisterPage(newPageIndex).SelectedIndex
@@ -431,7 +439,7 @@ Public Class MalibuR1RegisterTable
             Dim newRowIndex As Integer = dgvGroupCommand.Rows.Add()
             Dim curRow As DataGridViewRow = dgvGroupCommand.Rows(newRowIndex)
             Dim selectedRegisterKey As String = lbxSearchResult.SelectedItem.ToString
-            Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(selectedRegisterKey)
+            Dim curRegister As MalibuRegisterClass = RegisterDictionary(selectedRegisterKey)
 
             curRow.Cells(0).Value = curRegister.Register
             curRow.Cells(1).Value = Hex(curRegister.Address).PadLeft(2, "0")
@@ -518,7 +526,7 @@ Public Class MalibuR1RegisterTable
         btnWriteRegister.Text = "Write"
         ' This form handles frmMain's PropertyChanged in RegisterUpdate_Event. When this
         ' notification raises it, RefreshForm re-reads the selected register here as well.
-        frmMain.NotifyPropertyChanged("MalibuR1")
+        frmMain.NotifyPropertyChanged(RegisterSetName)
     End Sub
 
     Private Sub btnGroupWrite_Click(sender As Object, e As EventArgs) Handles btnGroupWrite.Click
@@ -528,7 +536,7 @@ Public Class MalibuR1RegisterTable
         Dim curRegisterList As New List(Of MalibuRegisterClass)
 
         For i = 0 To dgvGroupCommand.RowCount - 1
-            curRegister = MalibuR1RegisterDictionary(dgvGroupCommand.Rows(i).Cells(0).Value)
+            curRegister = RegisterDictionary(dgvGroupCommand.Rows(i).Cells(0).Value)
             ' The ValHex cell is parsed as hex, so "1F" becomes 31. Text that is not valid hex
             ' throws here, before anything is written.
             curValue = "&H" & dgvGroupCommand.Rows(i).Cells(2).Value
@@ -546,7 +554,7 @@ Public Class MalibuR1RegisterTable
         Else
             errWriteButton.SetError(btnGroupWrite, "There was an interruption on the I2C bus during communication. Please make sure that the I2C communication has no interruption, then click the Refresh button to update the GUI.")
         End If
-        frmMain.NotifyPropertyChanged("MalibuR1")
+        frmMain.NotifyPropertyChanged(RegisterSetName)
     End Sub
 
     Private Sub btnGroupRead_Click(sender As Object, e As EventArgs) Handles btnGroupRead.Click
@@ -556,14 +564,14 @@ Public Class MalibuR1RegisterTable
         Dim curRegisterList As New List(Of MalibuRegisterClass)
 
         For i = 0 To dgvGroupCommand.RowCount - 1
-            curRegister = MalibuR1RegisterDictionary(dgvGroupCommand.Rows(i).Cells(0).Value)
+            curRegister = RegisterDictionary(dgvGroupCommand.Rows(i).Cells(0).Value)
             curRegisterList.Add(curRegister)
         Next
         rtnrqt = ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, curRegisterList)
 
         If rtnrqt = ReturnInfo.AllOK Then
             For i = 0 To dgvGroupCommand.RowCount - 1
-                curRegister = MalibuR1RegisterDictionary(dgvGroupCommand.Rows(i).Cells(0).Value)
+                curRegister = RegisterDictionary(dgvGroupCommand.Rows(i).Cells(0).Value)
                 curValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, curRegister)
                 ' Values are shown from Buffer only after the whole list has been read
                 ' successfully.
@@ -658,7 +666,7 @@ Public Class MalibuR1RegisterTable
         Else
             errWriteButton.SetError(btnWordWrite, "There was an interruption on the I2C bus during communication. Please make sure that the I2C communication has no interruption, then click the Refresh button to update the GUI.")
         End If
-        frmMain.NotifyPropertyChanged("MalibuR1")
+        frmMain.NotifyPropertyChanged(RegisterSetName)
         btnWriteRegister.Text = "Write"
     End Sub
 
@@ -666,7 +674,7 @@ Public Class MalibuR1RegisterTable
         Dim headerText As String = dgvGroupCommand.Columns(e.ColumnIndex).HeaderText
         Dim curRowIndex As Integer = dgvGroupCommand.CurrentCell.RowIndex
         Dim curColIndex As Integer = dgvGroupCommand.CurrentCell.ColumnIndex
-        Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(dgvGroupCommand.Rows(curRowIndex).Cells(0).Value)
+        Dim curRegister As MalibuRegisterClass = RegisterDictionary(dgvGroupCommand.Rows(curRowIndex).Cells(0).Value)
         Dim maxValue As Integer = 2 ^ curRegister.Length - 1
 
         ' Check for the string "Value" on the cell to be validated.
@@ -757,7 +765,7 @@ Public Class MalibuR1RegisterTable
         ' selected cell.
         If dgvGroupCommand.SelectedCells.Count = 1 Then
             Dim srowind As Integer = dgvGroupCommand.SelectedCells.Item(0).RowIndex
-            Dim curRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(dgvGroupCommand.Rows(srowind).Cells(0).Value.ToString())
+            Dim curRegister As MalibuRegisterClass = RegisterDictionary(dgvGroupCommand.Rows(srowind).Cells(0).Value.ToString())
             tbcRegister.SelectedIndex = curRegister.TabIndex
             lbxRegisterPage(curRegister.TabIndex).SelectedItem = dgvGroupCommand.Rows(srowind).Cells(0).Value
             lbxRegisterPage(curRegister.TabIndex).TopIndex = lbxRegisterPage(curRegister.TabIndex).SelectedIndex
@@ -957,7 +965,7 @@ Public Class MalibuR1RegisterTable
         AddRowNumbers()
 
         ' The grid must hold at least one row here, because the first row's description is shown.
-        Dim firstRegister As MalibuRegisterClass = MalibuR1RegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
+        Dim firstRegister As MalibuRegisterClass = RegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
         txtGroupDesription.Text = firstRegister.Description
     End Sub
 

@@ -66,7 +66,7 @@ Public Class TahoeGuiTests
     End Sub
 
     <Fact>
-    Public Sub AdapterIsFoundWhenConfigured()
+    Public Sub AdapterKeepsWhatTheDeviceIsWritten()
         Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
         UsbCommandModule.InitializeUsbTimer()
         Try
@@ -74,12 +74,32 @@ Public Class TahoeGuiTests
                 UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
             Next
             Assert.True(UsbCommandModule.UsbOk)
+            BoardWith("XDPE12284B")
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.i2cOK = 2
+            Dim register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 6)
+            Assert.Equal(0, UsbCommandModule.WriteRegister(0, 0, register))
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
+            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
+            Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
             Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
             For tick As Integer = 1 To 10
                 UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
             Next
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub RegisterMapOpensWithTheFamilysRegisters()
+        Dim frm = MainModule.frmMain
+        Run(frm, "MalibuRegisterTable")
+        Dim table = Application.OpenForms.OfType(Of MalibuRegisterTable)().Single()
+        Assert.Equal("Malibu Register Map", table.Text.Substring(0, 19))
+        Assert.Same(MalibuRegisterModule.MalibuRegisterDictionary, table.RegisterDictionary)
+        table.Close()
     End Sub
 
 End Class
