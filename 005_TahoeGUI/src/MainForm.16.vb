@@ -113,7 +113,7 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub SierraBSaveRegistersToNVM()
-        Dim OTPProgramForm As New SierraBNVMSaveRegisters
+        Dim OTPProgramForm As New NVMSaveRegisters
 
         OTPProgramForm.ShowDialog()
         OTPProgramForm.Focus()
