@@ -129,7 +129,7 @@ Partial Public Class MainForm
     ''' Only top-level controls are disabled, which also disables their children. The menu strip
     ''' itself stays enabled, but every item except Help is turned off.
     ''' </summary>
-    Private Sub DisableControls(ByRef containerControl As Form.ControlCollection)
+    Private Sub DisableControls(ByRef containerControl As Control.ControlCollection)
         If containerControl.Count > 0 Then
             For Each c As Control In containerControl
                 If c.Name <> Me.MenuStrip1.Name Then
