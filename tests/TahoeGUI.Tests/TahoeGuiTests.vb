@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports TahoeGUI
 
@@ -8,22 +6,6 @@ Imports TahoeGUI
 ''' and each step calls the routine that its menu item calls.
 ''' </summary>
 Public Class TahoeGuiTests
-
-    Private Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
-        Dim method = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public,
-                                                Nothing, args.Select(Function(a) a.GetType()).ToArray(), Nothing)
-        Return method.Invoke(target, args)
-    End Function
-
-    ''' <summary>A board of one group with one device of the part, added as Add Device adds it.</summary>
-    Private Shared Function BoardWith(partNumber As String) As MainForm
-        Dim frm = MainModule.frmMain
-        GlobalVariables.Board.Group.Clear()
-        Run(frm, "InitializeDevMgr")
-        Run(frm, "AddGroup")
-        Run(frm, "AddDevice", 0, partNumber, CByte(&H40))
-        Return frm
-    End Function
 
     <Fact>
     Public Sub LicenceGateRefusesAnyKey()

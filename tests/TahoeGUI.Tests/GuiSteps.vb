@@ -1,0 +1,77 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+' The WinForms tests share the program's one main form: they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Steps the tests take as a user would: the main form is the program's own (MainModule.frmMain),
+''' and each step calls the routine or handler that its menu item calls.
+''' </summary>
+Friend Module GuiSteps
+
+    Friend Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Dim method = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public,
+                                                Nothing, args.Select(Function(a) a.GetType()).ToArray(), Nothing)
+        Return method.Invoke(target, args)
+    End Function
+
+    ''' <summary>Clicks a menu item or button of the form, as its Click event does.</summary>
+    Friend Sub Click(target As Object, handlerName As String)
+        Run(target, handlerName, target, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>A board of one group with one device of the part, added as Add Device adds it, and selected.</summary>
+    Friend Function BoardWith(partNumber As String) As MainForm
+        Dim frm = MainModule.frmMain
+        For Each page In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
+            page.Close()
+        Next
+        GlobalVariables.Board.Group.Clear()
+        Run(frm, "InitializeDevMgr")
+        Run(frm, "AddGroup")
+        Run(frm, "AddDevice", 0, partNumber, CByte(&H40))
+        SelectDevice(0, 0)
+        Return frm
+    End Function
+
+    ''' <summary>Selects a device in the tree, as a click on its node does.</summary>
+    Friend Sub SelectDevice(group As Integer, device As Integer)
+        Dim frm = MainModule.frmMain
+        frm.trvDeviceMgr.SelectedNode = frm.trvDeviceMgr.Nodes(0).Nodes(group).Nodes(device)
+        GlobalVariables.SelectedGroupIndex = group
+        GlobalVariables.SelectedDeviceIndex = device
+    End Sub
+
+    ''' <summary>The open page of the type, as the program opened it.</summary>
+    Friend Function OpenPage(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    Private ReadOnly Answers As New Queue(Of DialogResult)
+    Friend ReadOnly Messages As New List(Of String)
+    Private WithEvents DialogWatch As Timer
+
+    ''' <summary>
+    ''' Answers the message boxes that the next steps show, in turn (then OK), and keeps their texts in Messages.
+    ''' </summary>
+    Friend Sub AnswerMessages(ParamArray results() As DialogResult)
+        Messages.Clear()
+        Answers.Clear()
+        For Each result In results
+            Answers.Enqueue(result)
+        Next
+        If DialogWatch Is Nothing Then DialogWatch = New Timer With {.Interval = 200}
+        DialogWatch.Start()
+    End Sub
+
+    Private Sub DialogWatch_Tick(sender As Object, e As EventArgs) Handles DialogWatch.Tick
+        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
+            box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+        Next
+    End Sub
+
+End Module
