@@ -131,7 +131,8 @@ Namespace Global.Microsoft.Office.Interop.Excel
                 Return Cells_.FirstCell().Value.ToString()
             End Get
             Set(ByVal value As Object)
-                Cells_.Value = XLCellValue.FromObject(value)
+                ' An empty text leaves the cell blank, as in Excel, so sorting puts it last.
+                Cells_.Value = XLCellValue.FromObject(If(TypeOf value Is String AndAlso value = "", Nothing, value))
             End Set
         End Property
 

@@ -757,8 +757,14 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub SequoiaSummary()
-        Dim frmSequoiaSummary As New SequoiaSummary()
-        frmSequoiaSummary.Show()
+        If frmSequoiaSummary Is Nothing OrElse frmSequoiaSummary.IsDisposed Then
+            frmSequoiaSummary = New SequoiaSummaryExcel()
+        End If
+        If frmSequoiaSummary.Visible Then
+            frmSequoiaSummary.BringToFront()
+        Else
+            frmSequoiaSummary.Show()
+        End If
     End Sub
 
     Private Sub SonySequoiaSummary()
@@ -767,8 +773,14 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub SequoiaConfigComparator()
-        Dim frmSequoiaComparator As New SequoiaComparator()
-        frmSequoiaComparator.Show()
+        If frmSequoiaComparator Is Nothing OrElse frmSequoiaComparator.IsDisposed Then
+            frmSequoiaComparator = New SequoiaComparatorExcel()
+        End If
+        If frmSequoiaComparator.Visible Then
+            frmSequoiaComparator.BringToFront()
+        Else
+            frmSequoiaComparator.Show()
+        End If
     End Sub
 
     ''' <summary>
