@@ -613,7 +613,7 @@ Public Class SequoiaSummaryExcel
     ''' <summary>
     ''' Builds the register-to-dialog map and reads every General register on pages 32 to 34. It
     ''' writes one row per mapped dialog field, then formats, sorts and saves the workbook under the
-    ''' directory taken from the assembly CodeBase, using a timestamped name.
+    ''' program's own folder (the assembly's Location), using a timestamped name.
     ''' </summary>
     Private Sub GenerateSummary()
         Dim i As Integer

@@ -80,6 +80,7 @@ Public Class ExcelTests
                                      Next
                                  End Sub
         chooser.Start()
+        Assert.Contains(frm.tsbConfigComparator, frm.ToolStrip1.Items.Cast(Of ToolStripItem)())
         Click(frm, "tsbConfigComparator_Click")
         Dim page = ExcelPage("ComparatorExcel")
         For config As Integer = 0 To 1
@@ -95,6 +96,17 @@ Public Class ExcelTests
             Assert.Equal(registers.OrderBy(Function(n) n), shown.Select(Function(r) r.Cell(8).GetString()).Distinct().OrderBy(Function(n) n))
             Assert.All(shown, Sub(r) Assert.Equal({"0x1", "0x2"}, {r.Cell(4).GetString(), r.Cell(6).GetString()}))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ComparatorAsksForTwoConfigurations()
+        BoardWith("XDPE12284B")
+        Run(MainModule.frmMain, "SierraBConfigComparator")
+        Dim page = ExcelPage("ComparatorExcel")
+        AnswerMessages()
+        PressOK(page)
+        Assert.Equal({"Please load a configuration file or read from a selected device."}, Messages)
+        Assert.True(page.Visible)
     End Sub
 
 End Class
