@@ -257,7 +257,7 @@ Partial Public Class TahoeFeedbackLoop
     ''' indexer raises KeyNotFoundException, while TryGetValue returns False instead. Keys are
     ''' compared case-sensitively by default.
     ''' </summary>
-    Private ControlDictionary As Dictionary(Of String, RegisterClass)
+    Private ControlDictionary As New Dictionary(Of String, RegisterClass)
     ''' <summary>
     ''' Starts False when the form object is created and changes only when code in this class sets
     ''' it.

@@ -69,7 +69,7 @@ Partial Public Class TahoeNonLinearControl
 #Region "Declarations"
 
     'Dictionary containers
-    Dim ControlDictionary As Dictionary(Of String, RegisterClass)
+    Dim ControlDictionary As New Dictionary(Of String, RegisterClass)
 
     ''' <summary>
     ''' Boolean fields start as False and Integer fields start as 0 until assigned, so every flag

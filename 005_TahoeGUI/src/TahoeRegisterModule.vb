@@ -634,7 +634,16 @@ Partial Module TahoeRegisterModule
         {"IC_SERIAL_15_0", "&H62", "10", "101", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
         {"IC_SERIAL_31_16", "&H62", "10", "102", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
         {"USER_DATA0", "&H62", "10", "103", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"USER_DATA1", "&H62", "10", "104", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""}
+        {"USER_DATA1", "&H62", "10", "104", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_READ_WRITE_07_ADDR", "&H62", "10", "84", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_08_ADDR", "&H62", "10", "85", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_09_ADDR", "&H62", "10", "86", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_0A_ADDR", "&H62", "10", "87", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_0B_ADDR", "&H62", "10", "88", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_0C_ADDR", "&H62", "10", "89", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_0D_ADDR", "&H62", "10", "90", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_0E_ADDR", "&H62", "10", "91", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"PG70_STATUS_0F_ADDR", "&H62", "10", "92", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""}
 }
 
     Public TahoeBriveriaRegisters(,) As String = New String(,) {
@@ -659,16 +668,8 @@ Partial Module TahoeRegisterModule
         {"GIG_PWM_FAN_SS_EN", "&H62", "10", "82", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
         {"GIG_PWM_FAN_IMAX", "&H62", "10", "83", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""}}
 
-    Public TahoeSonyRegisters(,) As String = New String(,) {
-        {"PG70_READ_WRITE_07_ADDR", "&H62", "10", "84", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_08_ADDR", "&H62", "10", "85", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_09_ADDR", "&H62", "10", "86", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_0A_ADDR", "&H62", "10", "87", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_0B_ADDR", "&H62", "10", "88", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_0C_ADDR", "&H62", "10", "89", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_0D_ADDR", "&H62", "10", "90", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_0E_ADDR", "&H62", "10", "91", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"PG70_STATUS_0F_ADDR", "&H62", "10", "92", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""}}
+    ' The Sony register table lists the whole map, as the Sierra and Sequoia ones do.
+    Public TahoeSonyRegisters(,) As String = TahoeRegisterArray
 
     Public TahoeRegisterDictionary As New Dictionary(Of String, RegisterClass)
 
@@ -677,10 +678,10 @@ Partial Module TahoeRegisterModule
 
     Partial Public Class TahoeRegister
 
-        ' Each row of the four tables makes its field's RegisterClass, set on the field of the
+        ' Each row of the three tables makes its field's RegisterClass, set on the field of the
         ' same name and added to TahoeRegisterDictionary under that name.
         Public Sub New()
-            For Each table As String(,) In {TahoeRegisterArray, TahoeBriveriaRegisters, TahoeNorranoRegisters, TahoeSonyRegisters}
+            For Each table As String(,) In {TahoeRegisterArray, TahoeBriveriaRegisters, TahoeNorranoRegisters}
                 For i As Integer = 0 To table.GetUpperBound(0)
                     Dim reg As New RegisterClass(table(i, 0), CByte(table(i, 1)), CInt(table(i, 2)), CByte(table(i, 3)), CInt(table(i, 4)), CInt(table(i, 5)), table(i, 6), CInt(table(i, 7)), table(i, 8), CBool(table(i, 9)), CSng(table(i, 10)), CSng(table(i, 11)), CSng(table(i, 12)), CSng(table(i, 13)), table(i, 14))
                     GetType(TahoeRegister).GetField(reg.Register).SetValue(Me, reg)

@@ -319,6 +319,9 @@ Public Class TahoeRegisterTable
     Private Sub tbcRegister_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbcRegister.SelectedIndexChanged
         Dim index As Integer = Me.tbcRegister.SelectedIndex
         Dim selectedByte As Integer = 0
+        ' Mono raises this event as AddRegisterToListBox adds the first tab, before AddRegisterMap
+        ' has made the grids.
+        If dgvRegisterMap(index) Is Nothing Then Return
         ' All 12 grids share one location on the Register Map tab; bringing one to the front shows
         ' that page.
         Me.dgvRegisterMap(index).BringToFront()

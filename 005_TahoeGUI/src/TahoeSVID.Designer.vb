@@ -1564,8 +1564,6 @@ Partial Class TahoeSVID
         'chkLoopAI2CEnabledWriteFunction
         '
         Me.chkLoopAI2CEnabledWriteFunction.AutoSize = True
-        Me.chkLoopAI2CEnabledWriteFunction.Checked = True
-        Me.chkLoopAI2CEnabledWriteFunction.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkLoopAI2CEnabledWriteFunction.Location = New System.Drawing.Point(128, 350)
         Me.chkLoopAI2CEnabledWriteFunction.Name = "chkLoopAI2CEnabledWriteFunction"
         Me.chkLoopAI2CEnabledWriteFunction.Size = New System.Drawing.Size(137, 17)
@@ -2751,8 +2749,6 @@ Partial Class TahoeSVID
         Me.Label56.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         'chkLoopBI2CEnabledWriteFunction
         Me.chkLoopBI2CEnabledWriteFunction.AutoSize = True
-        Me.chkLoopBI2CEnabledWriteFunction.Checked = True
-        Me.chkLoopBI2CEnabledWriteFunction.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkLoopBI2CEnabledWriteFunction.Location = New System.Drawing.Point(85, 348)
         Me.chkLoopBI2CEnabledWriteFunction.Name = "chkLoopBI2CEnabledWriteFunction"
         Me.chkLoopBI2CEnabledWriteFunction.Size = New System.Drawing.Size(137, 17)

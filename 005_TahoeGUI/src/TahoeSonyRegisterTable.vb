@@ -253,6 +253,9 @@ Public Class TahoeSonyRegisterTable
     Private Sub tbcRegister_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tbcRegister.SelectedIndexChanged
         Dim addr As Integer
         Dim iPage = tbcRegister.SelectedIndex
+        ' Mono raises this event as AddRegisterToListBox adds the first tab, before AddRegisterMap
+        ' has made the grids.
+        If dgvRegisterMap(iPage) Is Nothing Then Return
         dgvRegisterMap(iPage).BringToFront()
 
         For i = 1 To 16
