@@ -26,7 +26,7 @@ Public Class TahoeOutputSettings
     End Sub
 
     Private Sub RegisterUpdate_Event(ByVal sender As System.Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
-        If e.PropertyName = "Tahoe" Then RefreshForm()
+        If e.PropertyName = "Tahoe" AndAlso Not IsDisposed Then RefreshForm()
     End Sub
 
     Private Sub RefreshForm()
