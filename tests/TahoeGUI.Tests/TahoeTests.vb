@@ -1,0 +1,78 @@
+Imports System.Windows.Forms
+Imports TahoeGUI
+Imports TahoeGUI.TahoeRegisterModule
+
+''' <summary>
+''' The Tahoe family's jobs, each started as its menu item starts it, for a device added through Add Device.
+''' </summary>
+Public Class TahoeTests
+
+    ''' <summary>
+    ''' A board with one XDPE10280, as Add Device leaves it, with 4 + 2 phases at 1250 and 1389 kHz
+    ''' (the blank default image has no phases), and the screen scale that the main form's Load sets.
+    ''' </summary>
+    Private Function TahoeBoard() As MainForm
+        Dim frm = BoardWith("XDPE10280")
+        GlobalVariables.Xscale = frm.Width / 712
+        GlobalVariables.Yscale = frm.Height / 556
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_OSRATE, 10)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP1_NPH_MAX, 2)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP1_OSRATE, 18)
+        GlobalVariables.Board.Customer = ""
+        Return frm
+    End Function
+
+    Private Function ShownPage(frm As MainForm) As Form
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
+    End Function
+
+    ''' <summary>Sets the control to another value, as a user would.</summary>
+    Private Sub Change(control As Control)
+        If TypeOf control Is NumericUpDown Then
+            Dim nud = DirectCast(control, NumericUpDown)
+            nud.Value = If(nud.Value = nud.Maximum, nud.Minimum, nud.Maximum)
+        ElseIf TypeOf control Is ComboBox Then
+            Dim cbo = DirectCast(control, ComboBox)
+            cbo.SelectedIndex = If(cbo.SelectedIndex = cbo.Items.Count - 1, 0, cbo.Items.Count - 1)
+        Else
+            DirectCast(control, CheckBox).Checked = Not DirectCast(control, CheckBox).Checked
+        End If
+    End Sub
+
+    <Theory>
+    <InlineData("tsmPhaseFrequency_Click", "cboLoopAFsw", "LP0_OSRATE")>
+    <InlineData("tsmInputSettings_Click", "cboVinSource", "VIN_SRC_SEL")>
+    <InlineData("tsmCurrentSense_Click", "cboLoopACurrentSenseType", "LP0_DCR_MODE")>
+    <InlineData("tsmTempSettings_Click", "nudLoopATempOffset", "ATSEN_TEMP_TRIM")>
+    <InlineData("tsmOnOffSettings_Click", "cboVRShutdownOnFault", "MODE_SHUTDOWN_FAULT")>
+    <InlineData("tsmNonlinearControl_Click", "nudLoopAAtrh1Threshold", "LP0_ATRH1_PS01_THR")>
+    <InlineData("tsmCurrentBalance_Click", "nudLoopAKp", "LP0_IBAL_KP")>
+    <InlineData("tsmPowerStateTransition_Click", "chkLoopAIgnoreSetPS", "PD_IGNORE_PS")>
+    <InlineData("tsmIntelSVID_Click", "nudLoopASRFast", "LP0_DVID_SR_FAST")>
+    <InlineData("tsmAMDSVI2_Click", "cboHeaderSetting", "SVI2_SWAP_LP0_LP1_ADDR")>
+    <InlineData("tsmNvidiaPWM_Click", "cboVbootSelection", "PWM_VID_VBOOT_VID_SEL")>
+    <InlineData("tsmTelemetry_Click", "nudLoopASlowFilter", "LP0_KFP_SLOW_INDEX")>
+    <InlineData("tsmMultiFunction_Click", "cboBVRREADYFunction", "GP0_PAD_SEL")>
+    <InlineData("tsmMISC_Click", "nudLoopADutyCycle", "LP0_FORCE_DUTY")>
+    <InlineData("tsmOverclocking_Click", "chkEnableOverclocking", "OVERCLOCK_EN")>
+    <InlineData("tsmEngineering_Click", "cboLoopAPfmStartHigh", "LP0_PFM_EN_START_HIGH")>
+    <InlineData("tsmCurrentSenseEstimator_Click", "cboLoopAPwmwinTrDly", "LP0_PWMWIN_TR_DLY")>
+    <InlineData("tsmBriveria_Click", "cboLoopBPowerStateType", "LP1_GAMER_PS_EN")>
+    <InlineData("tsmNorrano_Click", "cboFanFrequency", "GIG_PWM_FAN_SEL")>
+    Public Sub DesignPageWritesTheChangedValue(handler As String, controlName As String, registerName As String)
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, handler)
+        Dim page = ShownPage(frm)
+        Dim register = TahoeRegisterDictionary(registerName)
+        Dim before = UsbCommandModule.GetRegisterValue(0, 0, register)
+        Change(page.Controls.Find(controlName, True).Single())
+        Click(page, "btnWrite_Click")
+        Application.DoEvents()
+        Assert.NotEqual(before, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Assert.Empty(Messages)
+    End Sub
+
+End Class
