@@ -75,4 +75,62 @@ Public Class TahoeTests
         Assert.Empty(Messages)
     End Sub
 
+    <Theory>
+    <InlineData("tsmVoutSettings_Click", "LP0_VOUT_MAX")>
+    <InlineData("tsmMFRInfo_Click", "MFR_REVISION")>
+    Public Sub RegisterGridPageWritesTheEditedRow(handler As String, registerName As String)
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, handler)
+        Dim page = ShownPage(frm)
+        Dim grid = DirectCast(page.Controls.Find("dgvLoopA", True).Single(), DataGridView)
+        grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = registerName).Cells(1).Value = 7
+        Click(page, "btnWrite_Click")
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, TahoeRegisterDictionary(registerName)))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>
+    ''' The register tables, each for the customer that its menu item is shown to (the Briveria item
+    ''' opens the Register Map with the customer's registers listed).
+    ''' </summary>
+    <Theory>
+    <InlineData("tsmBriveriaRegisterTable_Click", "BRIVERIA", "LP0_GAMER_VID")>
+    <InlineData("tsmSonyRegisterTable_Click", "Sony", "PG70_STATUS_08_ADDR")>
+    Public Sub RegisterTableWritesTheSelectedField(handler As String, customer As String, registerName As String)
+        Dim frm = TahoeBoard()
+        GlobalVariables.Board.Customer = customer
+        AnswerMessages()
+        Click(frm, handler)
+        Dim table = ShownPage(frm)
+        Dim register = TahoeRegisterDictionary(registerName)
+        Dim pages = DirectCast(table.Controls.Find("tbcRegister", True).Single(), TabControl)
+        pages.SelectedIndex = register.PageIndex
+        DirectCast(pages.TabPages(register.PageIndex).Controls(0), ListBox).SelectedItem = registerName
+        DirectCast(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 3
+        Click(table, "btnWriteRegister_Click")
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>
+    ''' Save Device File writes the .xsf that the programming-file generator takes in (their file
+    ''' dialogs are left out: the routines behind them take the path).
+    ''' </summary>
+    <Fact>
+    Public Sub SavedDeviceFileLoadsIntoTheProgrammingFileGenerator()
+        Dim frm = TahoeBoard()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tahoe-device-test.xsf")
+        Run(frm, "TahoeSaveDeviceFile", file, 0, 0)
+        Assert.Contains("Part Number : XDPE10280", IO.File.ReadAllText(file))
+        Dim address = IO.File.ReadAllLines(file).First(Function(l) l.StartsWith("i2c Address : ")).Substring(14)
+        AnswerMessages()
+        Run(frm, "TahoeGenerateMicFile", "XDPE10280")
+        Dim generator = OpenPage(Of TahoeMicFileGenerator)()
+        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, {file, address})
+        Assert.True(Messages.Count = 0, String.Join(" | ", Messages))
+        Assert.Equal("tahoe-device-test.xsf", generator.Controls.Find("lblConfigFile0", False).Single().Text)
+        generator.Close()
+    End Sub
+
 End Class
