@@ -133,4 +133,48 @@ Public Class TahoeTests
         generator.Close()
     End Sub
 
+    ''' <summary>Device menu › Add Device › Tahoe › XDPE10280, with DCR sense picked in the dialog that follows.</summary>
+    <Fact>
+    Public Sub AddDeviceMenuAddsTheTahoePart()
+        Dim frm = TahoeBoard()
+        Dim dialogWatch As New Timer With {.Interval = 200}
+        AddHandler dialogWatch.Tick, Sub()
+                                         For Each dialog In Application.OpenForms.OfType(Of IntelDcrOrIntegrated)().Where(Function(f) f.Visible).ToList()
+                                             dialog.radIntelDcr.Checked = True
+                                             dialog.btnOK.PerformClick()
+                                         Next
+                                     End Sub
+        dialogWatch.Start()
+        Run(frm, "tsmAddDevice_Click", frm.tsmXDPE10280, EventArgs.Empty)
+        dialogWatch.Stop()
+        Dim device = GlobalVariables.Board.Group(0).Device(1)
+        Assert.Equal("Tahoe", device.Family)
+        Assert.Equal("XDPE10280", device.PartNumber)
+    End Sub
+
+    ''' <summary>Write All Devices, then Read All Registers from Device, through the adapter stand-in.</summary>
+    <Fact>
+    Public Sub TahoeDeviceIsWrittenAndReadBackThroughTheAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Dim frm = TahoeBoard()
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.i2cOK = 2
+            Click(frm, "tsmWriteAllDevices_Click")
+            UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_NPH_MAX, 0)
+            Click(frm, "tsmReadDevice_Click")
+            Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_NPH_MAX))
+        Finally
+            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+        End Try
+    End Sub
+
 End Class
