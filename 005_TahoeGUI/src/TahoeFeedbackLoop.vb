@@ -190,59 +190,54 @@ Partial Public Class TahoeFeedbackLoop
     Dim SelectedGroupIndex As Integer
 
     ''' <summary>
-    ''' Starts at 0, so a loop from 0 to numOfPoints - 1 runs zero times until this is set.
+    ''' The number of points of each Bode plot, as on the Sierra and SierraB pages.
     ''' </summary>
-    Dim numOfPoints As Integer
+    Dim numOfPoints As Integer = 301
 
+    Dim dtBodePlot As New DataTable
     ''' <summary>
-    ''' The table, arrays and lists below all start as Nothing. Each must be created with New, ReDim
-    ''' or an assignment before use, or the first access raises NullReferenceException.
+    ''' Field initialisers run in order, so numOfPoints is already set and the array has one entry
+    ''' per point.
     ''' </summary>
-    Dim dtBodePlot As DataTable
-    ''' <summary>
-    ''' Declared without bounds, so its length is fixed only when the array is created or assigned.
-    ''' </summary>
-    Dim frequencyPoints() As Single
+    Dim frequencyPoints(numOfPoints - 1) As Single
     ''' <summary>
     ''' Each entry is a separate Single array, so entries may differ in length. Nothing here keeps
     ''' them the same length as frequencyPoints.
     ''' </summary>
-    Dim lstLoopAPhasePoints As List(Of Single())
-    Dim lstLoopAGainPoints As List(Of Single())
+    Dim lstLoopAPhasePoints As New List(Of Single())
+    Dim lstLoopAGainPoints As New List(Of Single())
 
-    Dim lstLoopBPhasePoints As List(Of Single())
-    Dim lstLoopBGainPoints As List(Of Single())
-
-    ''' <summary>
-    ''' The six margin arrays follow the same rule: they are Nothing until created, and their
-    ''' lengths are not tied to each other or to the point lists by these declarations.
-    ''' </summary>
-    Dim loopAgainMargin() As Single 'List of gain margin for each bode plot available
-    Dim loopAphaseMargin() As Single    'List of phase margin for each bode plot available
-    Dim loopAcrossFsw() As Single   'Frequency at which Phase angle is -180 deg (Only for poles)
-    Dim loopBgainMargin() As Single 'List of gain margin for each bode plot available
-    Dim loopBphaseMargin() As Single    'List of phase margin for each bode plot available
-    Dim loopBcrossFsw() As Single   'Frequency at which Phase angle is -180 deg (Only for poles)
+    Dim lstLoopBPhasePoints As New List(Of Single())
+    Dim lstLoopBGainPoints As New List(Of Single())
 
     ''' <summary>
-    ''' These are Integer fields rather than constants, so every one starts at 0, the same value as
-    ''' BODETYPE_NONE. They must be given distinct values before comparisons between them can tell
-    ''' one plot type from another, and they cannot be used as Case labels that require constants.
+    ''' One entry per Bode plot type, BODETYPE_NONE to BODETYPE_ZOUT_NOAVP.
     ''' </summary>
-    Private BODETYPE_NONE As Integer
-    Private BODETYPE_OUTPUTMODEL As Integer
-    Private BODETYPE_LOOPGAIN_AVP As Integer
-    Private BODETYPE_LOOPGAIN_NOAVP As Integer
-    Private BODETYPE_COMPENSATOR As Integer
-    Private BODETYPE_ZOUT_AVP As Integer
-    Private BODETYPE_ZOUT_NOAVP As Integer
+    Dim loopAgainMargin(6) As Single 'List of gain margin for each bode plot available
+    Dim loopAphaseMargin(6) As Single    'List of phase margin for each bode plot available
+    Dim loopAcrossFsw(6) As Single   'Frequency at which Phase angle is -180 deg (Only for poles)
+    Dim loopBgainMargin(6) As Single 'List of gain margin for each bode plot available
+    Dim loopBphaseMargin(6) As Single    'List of phase margin for each bode plot available
+    Dim loopBcrossFsw(6) As Single   'Frequency at which Phase angle is -180 deg (Only for poles)
 
     ''' <summary>
-    ''' Integer fields hold whole numbers only, so frequency limits with a fractional part cannot be
-    ''' stored exactly. Both start at 0, which makes the range empty until they are set.
+    ''' These are Integer fields rather than constants, so they cannot be used as Case labels that
+    ''' require constants. Each plot type's value is its index in the point lists.
     ''' </summary>
-    Dim fswMin As Integer
-    Dim fswMax As Integer
+    Private BODETYPE_NONE As Integer = 0
+    Private BODETYPE_OUTPUTMODEL As Integer = 1
+    Private BODETYPE_LOOPGAIN_AVP As Integer = 2
+    Private BODETYPE_LOOPGAIN_NOAVP As Integer = 3
+    Private BODETYPE_COMPENSATOR As Integer = 4
+    Private BODETYPE_ZOUT_AVP As Integer = 5
+    Private BODETYPE_ZOUT_NOAVP As Integer = 6
+
+    ''' <summary>
+    ''' The frequency range of the Bode plots, 1 kHz to 1 MHz. Integer fields hold whole numbers
+    ''' only, so frequency limits with a fractional part cannot be stored exactly.
+    ''' </summary>
+    Dim fswMin As Integer = 1000
+    Dim fswMax As Integer = 1000000
 
     ''' <summary>
     ''' As constants, these can appear in Select Case labels. Their values 0 and 1 also let them

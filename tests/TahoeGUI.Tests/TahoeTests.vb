@@ -47,6 +47,7 @@ Public Class TahoeTests
     <InlineData("tsmCurrentSense_Click", "cboLoopACurrentSenseType", "LP0_DCR_MODE")>
     <InlineData("tsmTempSettings_Click", "nudLoopATempOffset", "ATSEN_TEMP_TRIM")>
     <InlineData("tsmOnOffSettings_Click", "cboVRShutdownOnFault", "MODE_SHUTDOWN_FAULT")>
+    <InlineData("tsmFeedbackLoop_Click", "chkLoopAVinScaleEnable", "LP0_PID_SCALE_VIN_EN")>
     <InlineData("tsmNonlinearControl_Click", "nudLoopAAtrh1Threshold", "LP0_ATRH1_PS01_THR")>
     <InlineData("tsmCurrentBalance_Click", "nudLoopAKp", "LP0_IBAL_KP")>
     <InlineData("tsmPowerStateTransition_Click", "chkLoopAIgnoreSetPS", "PD_IGNORE_PS")>
