@@ -178,4 +178,27 @@ Public Class TahoeTests
         End Try
     End Sub
 
+    ''' <summary>Manual VID Control: loop B's voltage is sent as its VID code, counted down from 1.55 V in 10 mV steps.</summary>
+    <Fact>
+    Public Sub ManualVidControlWritesTheLoopBVidCode()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, "tsmManualVIDControl_Click")
+        Dim page = OpenPage(Of TahoeVoutControl)()
+        DirectCast(page.Controls.Find("cboLoopBVout", True).Single(), ComboBox).SelectedItem = "0.010"
+        Click(page, "btnWrite_Click")
+        Assert.Equal(154, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP1_VID_SETTING_I2C))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>The toolbar's Summary has no Tahoe summary: it says so.</summary>
+    <Fact>
+    Public Sub SummaryIsNotOfferedForTahoe()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, "tsbSummary_Click")
+        Application.DoEvents()
+        Assert.Equal({"Not a supported device"}, Messages)
+    End Sub
+
 End Class
