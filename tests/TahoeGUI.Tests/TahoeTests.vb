@@ -23,6 +23,17 @@ Public Class TahoeTests
         Return frm
     End Function
 
+    ''' <summary>
+    ''' Drops a Register Map left hidden by an earlier test, so that the next one lists the registers
+    ''' of the customer then logged in, as at the program's start.
+    ''' </summary>
+    Private Sub DropRegisterMap()
+        For Each table In Application.OpenForms.OfType(Of TahoeRegisterTable)().ToList()
+            table.RegisterUpdate = Nothing
+            table.Dispose()
+        Next
+    End Sub
+
     Private Function ShownPage(frm As MainForm) As Form
         Application.DoEvents()
         Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
@@ -101,6 +112,7 @@ Public Class TahoeTests
     Public Sub RegisterTableWritesTheSelectedField(handler As String, customer As String, registerName As String)
         Dim frm = TahoeBoard()
         GlobalVariables.Board.Customer = customer
+        DropRegisterMap()
         AnswerMessages()
         Click(frm, handler)
         Dim table = ShownPage(frm)
@@ -146,8 +158,14 @@ Public Class TahoeTests
                                          Next
                                      End Sub
         dialogWatch.Start()
-        Run(frm, "tsmAddDevice_Click", frm.tsmXDPE10280, EventArgs.Empty)
-        dialogWatch.Stop()
+        Try
+            Run(frm, "tsmAddDevice_Click", frm.tsmXDPE10280, EventArgs.Empty)
+        Finally
+            ' Add Device starts the main form's status timer and the USB timer: the other tests run without them.
+            dialogWatch.Stop()
+            frm.Timer1.Stop()
+            UsbCommandModule.StopUsbTimer()
+        End Try
         Dim device = GlobalVariables.Board.Group(0).Device(1)
         Assert.Equal("Tahoe", device.Family)
         Assert.Equal("XDPE10280", device.PartNumber)
@@ -199,6 +217,43 @@ Public Class TahoeTests
         Click(frm, "tsbSummary_Click")
         Application.DoEvents()
         Assert.Equal({"Not a supported device"}, Messages)
+    End Sub
+
+    Private Function RegisterMap(frm As MainForm) As TahoeRegisterTable
+        DropRegisterMap()
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = OpenPage(Of TahoeRegisterTable)()
+        table.tbcRegister.SelectedIndex = 0
+        Return table
+    End Function
+
+    ''' <summary>Register Map: a register double-clicked into the group list, its value edited, and Write Group.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesACommandGroup()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Dim table = RegisterMap(frm)
+        Dim list = DirectCast(table.tbcRegister.TabPages(0).Controls(0), ListBox)
+        list.SelectedItem = "LP0_KAVP"
+        table.dgvGroupCommand.Rows.Clear()
+        Run(table, "lbxRegisterPage_DoubleClick", list, EventArgs.Empty)
+        table.dgvGroupCommand.Rows(0).Cells(3).Value = "1F"
+        Click(table, "btnGroupWrite_Click")
+        Assert.Equal(31, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>Register Map: a raw word written by page and address lands in the field at that word.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesAWord()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Dim table = RegisterMap(frm)
+        table.txtWordAddress.Text = "2005"
+        table.txtWordData.Text = "0006"
+        Click(table, "btnWordWrite_Click")
+        Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
+        Assert.Empty(Messages)
     End Sub
 
 End Class
