@@ -149,10 +149,20 @@ Public Class DeviceClass
         For i As Integer = 0 To MAXLOOPS
             LoopNumber(i) = New LoopClass
         Next
-        ' The device image starts cleared: every register word reads 0 until it is loaded or written.
+        ' The device image starts cleared: every register word, every byte of the byte image
+        ' (Malibu and Manhattan) and every PMBus command's data (up to a word; the Malibu status
+        ' entries 7Ah-7Eh hold mask and status) reads 0 until it is loaded or written.
         For page As Integer = 0 To PageBuffer.GetUpperBound(0)
             For address As Integer = 0 To PageBuffer.GetUpperBound(1)
                 PageBuffer(page, address) = "0000"
+            Next
+        Next
+        For address As Integer = 0 To Buffer.GetUpperBound(0)
+            Buffer(address) = "00"
+        Next
+        For page As Integer = 0 To PMBusData.GetUpperBound(0)
+            For code As Integer = 0 To PMBusData.GetUpperBound(1)
+                PMBusData(page, code) = "0000"
             Next
         Next
         Select Case partNumber

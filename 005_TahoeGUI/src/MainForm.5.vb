@@ -96,6 +96,9 @@ Partial Public Class MainForm
                 AddOpusDevice(groupIndex, partNumber, i2cAddress)
             Case "IR38163", "IR38165", "IR38263", "IR38265", "IR38363", "IR38365"
                 AddManhattanSVIDDevice(groupIndex, partNumber, i2cAddress)
+            Case DeviceClassConstants.PN_TDA38640, DeviceClassConstants.PN_TDA38641, DeviceClassConstants.PN_TDA38740, DeviceClassConstants.PN_TDA38640R1, DeviceClassConstants.PN_TDA38641R1, DeviceClassConstants.PN_TDA38740R1, DeviceClassConstants.PN_TDA38640R2, DeviceClassConstants.PN_TDA38641R2, DeviceClassConstants.PN_TDA38740R2
+                ' Malibu parts are one-loop devices like the Manhattan ones and are added the same way.
+                AddManhattanSVIDDevice(groupIndex, partNumber, i2cAddress)
             Case "XDPE14283A", "XDPE14284A", "XDPE14286A", "XDPE14243A", "XDPE18284A", "XDPE18287A"
                 AddSierraBDevice(groupIndex, partNumber, i2cAddress)
             Case Else

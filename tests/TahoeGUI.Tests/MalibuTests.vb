@@ -1,0 +1,89 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' Malibu R1/R2, Opus and Manhattan SVID devices behind the licence gate, each job started from
+''' the main form as its menu item starts it.
+''' </summary>
+Public Class MalibuTests
+
+    <Fact>
+    Public Sub SystemFileWithMalibuR2AndOpusLoads()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim path = System.IO.Path.GetTempFileName()
+        File.WriteAllLines(path, {
+            "XDP System File Version : 3.0", "i2c Address Format : 7-Bit", "Number of Devices : 2",
+            "//Group 0 : Rail", "//Device 0 : Core",
+            "Part Number : TDA38640R2", "i2c Address : 0x40", "pmb Address : 0x10",
+            "[User Properties]", "[End User Properties]",
+            "[Config Data] TDA38640R2 - 0x40", "0040 12 34", "[End Config Data]",
+            "//Group 0 : Rail", "//Device 1 : Memory",
+            "Part Number : PXE1610C", "i2c Address : 0x60",
+            "[User Properties]", "[End User Properties]",
+            "[Config Data] PXE1610C - 0x60", "2F00 ---- 0042", "[End Config Data]", "[End]"})
+        Run(frm, "LoadSystemFile", path, False)
+        File.Delete(path)
+        Dim devices = GlobalVariables.Board.Group(0).Device
+        Assert.Equal({"MalibuR2", "Opus"}, devices.Select(Function(d) d.Family).ToArray())
+        Assert.Equal(&H60, devices(1).i2cAddress)
+        Assert.Equal("34", devices(0).Buffer(&H41))
+        Assert.Equal("0042", devices(1).PageBuffer(4, 1))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2InputSettingsWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R2")
+        Click(frm, "tsmInputSettings_Click")
+        Dim page = OpenPage(Of MalibuR2InputSettings)()
+        page.nudIinSenseGain.Value = 7
+        page.btnWrite.PerformClick()
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER))
+    End Sub
+
+    <Theory>
+    <InlineData("tsmVoutSettings_Click", "MalibuR2OutputSettings")>
+    <InlineData("tsmTelemetry_Click", "MalibuR2Telemetry")>
+    <InlineData("tsmIntelSVID_Click", "MalibuIntelSvid")>
+    <InlineData("tsmPMBus_Click", "MalibuR2PMBus")>
+    Public Sub MalibuR2PageOpens(handler As String, pageType As String)
+        Dim frm = BoardWith("TDA38640R2")
+        Click(frm, handler)
+        Application.DoEvents()
+        Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1RegisterTableWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R1")
+        ' The scale the tables size their columns by, as the main form's Load sets it at start
+        ' (that Load calls user32, which the tests' folder lacks).
+        GlobalVariables.Xscale = frm.Size.Width / 712
+        GlobalVariables.Yscale = frm.Size.Height / 556
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = OpenPage(Of MalibuR1RegisterTable)()
+        table.txtKeyWord.Text = "iin_gain_user"
+        table.lbxSearchResult.SelectedItem = "iin_gain_user"
+        Click(table, "lbxSearchResult_Click")
+        table.nudRegisterValue.Value = 9
+        table.btnWriteRegister.PerformClick()
+        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
+    End Sub
+
+    <Fact>
+    Public Sub OpusTelemetryClearsFaults()
+        Dim frm = BoardWith("PXE1610C")
+        Click(frm, "tsmTelemetry_Click")
+        Dim page = OpenPage(Of OpusTelemetry)()
+        page.btnClearFaults.PerformClick()
+        Assert.True(page.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ManhattanTelemetryOpens()
+        Dim frm = BoardWith("IR38163")
+        Click(frm, "tsmTelemetry_Click")
+        Assert.True(OpenPage(Of ManhattanSVIDTelemetry)().Visible)
+    End Sub
+
+End Class
