@@ -530,6 +530,8 @@ Partial Public Class MainForm
 
     Private Sub MalibuRegisterTable()
         If frmMalibuRegisterTable Is Nothing OrElse frmMalibuRegisterTable.IsDisposed Then
+            ' The dictionary is filled before the form is constructed, as for SierraB.
+            BuildMalibuRegisterDictionary(MalibuRegisterModule.MalibuRegisterDictionary, MalibuRegisterModule.MalibuRegisterArray)
             frmMalibuRegisterTable = New MalibuRegisterTable
         End If
 
@@ -542,6 +544,7 @@ Partial Public Class MainForm
 
     Private Sub MalibuR1RegisterTable()
         If frmMalibuR1RegisterTable Is Nothing OrElse frmMalibuR1RegisterTable.IsDisposed Then
+            BuildMalibuRegisterDictionary(MalibuR1RegisterModule.MalibuR1RegisterDictionary, MalibuR1RegisterModule.MalibuR1RegisterArray)
             frmMalibuR1RegisterTable = New MalibuR1RegisterTable
         End If
 
@@ -550,6 +553,17 @@ Partial Public Class MainForm
         Else
             frmMalibuR1RegisterTable.Show()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Fills a Malibu register dictionary with one register per row of its table, whose ten
+    ''' columns are the arguments of the MalibuRegisterClass constructor in order.
+    ''' </summary>
+    Private Sub BuildMalibuRegisterDictionary(ByVal dictionary As Dictionary(Of String, MalibuModule.MalibuRegisterClass), ByVal table As String(,))
+        dictionary.Clear()
+        For i As Integer = 0 To table.GetUpperBound(0)
+            dictionary(table(i, 0)) = New MalibuModule.MalibuRegisterClass(table(i, 0), table(i, 1), table(i, 2), table(i, 3), table(i, 4), table(i, 5), table(i, 6), table(i, 7), table(i, 8), table(i, 9))
+        Next
     End Sub
 
     ''' <summary>
