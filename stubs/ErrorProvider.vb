@@ -61,7 +61,9 @@ Namespace Global.System.Windows.Forms
                 Return Shown.BlinkRate
             End Get
             Set(value As Integer)
-                Shown.BlinkRate = value
+                ' Mono's provider gives this rate to its blink timer as the interval, which must be
+                ' above 0; a rate of 0 means no blinking, as in the framework.
+                If value = 0 Then Shown.BlinkStyle = ErrorBlinkStyle.NeverBlink Else Shown.BlinkRate = value
             End Set
         End Property
 

@@ -71,6 +71,43 @@ Public Class MalibuTests
     End Sub
 
     <Fact>
+    Public Sub DesignWizardWalksToSummaryAndWritesToTheGui()
+        Dim frm = BoardWith("TDA38640")
+        ' The wizard's pages are modal; timers step through them as a user would (a Mono timer
+        ' does not tick again inside its own tick, so each page has its own).
+        Dim selectionStep As New Timer With {.Interval = 300}
+        Dim wizardStep As New Timer With {.Interval = 300}
+        AddHandler selectionStep.Tick,
+            Sub()
+                Dim selection = Application.OpenForms.OfType(Of MalibuWizardInitialConfigSelection)().FirstOrDefault(Function(f) f.Visible)
+                If selection Is Nothing Then Exit Sub
+                selectionStep.Stop()
+                wizardStep.Start()
+                Click(selection, "btnNext_Click")
+            End Sub
+        AddHandler wizardStep.Tick,
+            Sub()
+                Dim wizard = Application.OpenForms.OfType(Of TDA38640Wizard)().FirstOrDefault(Function(f) f.Visible)
+                If wizard Is Nothing Then Exit Sub
+                wizardStep.Stop()
+                wizard.nudI2cAddress.Value = &H45
+                wizard.btnSettingOptions.PerformClick()
+                ' A blank image holds no switching frequency of the list: pick one, as a user must.
+                wizard.cboExtFsw.SelectedIndex = 0
+                wizard.btnWriteToDevice.PerformClick()
+                Assert.Equal(2, wizard.tabDesignWizard.SelectedIndex)
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.Close()
+            End Sub
+        selectionStep.Start()
+        AnswerMessages(DialogResult.Yes)
+        Click(frm, "tsmMalibuDesignWizard_Click")
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal(&H45, device.i2cAddress)
+        Assert.Equal(DeviceClassConstants.PN_TDA38640, device.PartNumber)
+    End Sub
+
+    <Fact>
     Public Sub OpusTelemetryClearsFaults()
         Dim frm = BoardWith("PXE1610C")
         Click(frm, "tsmTelemetry_Click")
