@@ -127,9 +127,8 @@ Friend Class UsbAdapterStandIn
                 BoardStatus(payload)
             Case &H9 ' scheduled multi-transfer
                 MultiTransfer(payload)
-            Case &H23 ' with 11 bytes: the same transfers through the FPGA scheduler (Malibu pages)
-                If payload.Length = 10 Then MultiTransfer(payload)
-                If payload.Length = 0 Then SnifferBuffer()
+            Case &H23 ' the same transfers through the FPGA scheduler (Malibu, Manhattan and Opus batches); empty: the sniffer buffer
+                If payload.Length = 0 Then SnifferBuffer() Else MultiTransfer(payload)
             Case &HB ' address scan: five planes of 128 bytes
                 Dim scan(639) As Byte
                 For Each listed In Devices

@@ -108,6 +108,83 @@ Public Class MalibuTests
     End Sub
 
     <Fact>
+    Public Sub OpusPMBusCommandWriteReadsBack()
+        Dim frm = BoardWith("PXE1610C")
+        Click(frm, "tsmPMBus_Click")
+        Dim page = OpenPage(Of OpusPMBus)()
+        page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of String)().First(Function(item) item.EndsWith(" TON_DELAY"))
+        CType(page.Controls.Find("nudLoopA", True).First(Function(c) c.Visible), NumericUpDown).Value = 4
+        page.btnWrite.PerformClick()
+        ' TON_DELAY is Linear with exponent -4: 4 ms is 64 counts, 0xE040.
+        Assert.Equal("E040", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H60))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2WriteAndReadGoThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER, 5)
+                Click(frm, "tsmWriteDevice_Click")
+                UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER, 0)
+                Click(frm, "tsmReadDevice_Click")
+                Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER))
+            End Sub, "TDA38640R2")
+    End Sub
+
+    <Fact>
+    Public Sub ManhattanWriteAndReadGoThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                device.Buffer(&H30) = "5A"
+                ' The device manager's sync writes, then reads, every device that answers.
+                GlobalVariables.DoThisforAllDevices = 2
+                Run(frm, "UpdateTreeView")
+                device.Buffer(&H30) = "00"
+                GlobalVariables.DoThisforAllDevices = 1
+                frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).ImageIndex = 0
+                Run(frm, "UpdateTreeView")
+                Assert.Equal("5A", device.Buffer(&H30))
+            End Sub, "IR38163")
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1TrimPatchProgramsThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmTrimPatch_Click")
+                Dim page = OpenPage(Of MalibuR1TrimPatch)()
+                page.btnProgram.PerformClick()
+                Assert.False(page.btnProgram.Enabled)
+                Assert.NotNull(page.picWrite.Image)
+            End Sub, "TDA38640R1")
+    End Sub
+
+    ''' <summary>
+    ''' A board of one device of the part at 0x40, answering through the adapter stand-in.
+    ''' </summary>
+    Private Sub WithAdapter(steps As Action(Of MainForm, DeviceClass), partNumber As String)
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Dim frm = BoardWith(partNumber)
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.LoopNumber(0).PMBusAddress = &H40
+            device.i2cOK = 2
+            steps(frm, device)
+        Finally
+            GlobalVariables.DoThisforAllDevices = 0
+            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpusTelemetryClearsFaults()
         Dim frm = BoardWith("PXE1610C")
         Click(frm, "tsmTelemetry_Click")
