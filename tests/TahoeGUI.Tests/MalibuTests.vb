@@ -41,11 +41,36 @@ Public Class MalibuTests
         Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER))
     End Sub
 
+    <Fact>
+    Public Sub MalibuR2OutputSettingsWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R2")
+        Click(frm, "tsmVoutSettings_Click")
+        Dim page = OpenPage(Of MalibuR2OutputSettings)()
+        page.cboLoopZero.SelectedIndex = 3
+        page.btnWrite.PerformClick()
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.LOOP_COMPENSATION_FILTER_ZERO_0))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2PMBusCommandWriteReadsBackThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmPMBus_Click")
+                Dim page = OpenPage(Of MalibuR2PMBus)()
+                page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of String)().First(Function(item) item.EndsWith(" TON_DELAY"))
+                Dim delay = CType(page.Controls.Find("nudLoop", True).First(Function(c) c.Visible), NumericUpDown)
+                delay.Value = 4
+                page.btnWrite.PerformClick()
+                device.PMBusData(0, &H60) = "0000"
+                delay.Value = 0
+                page.btnRead.PerformClick()
+                Assert.Equal(4D, delay.Value)
+            End Sub, "TDA38640R2")
+    End Sub
+
     <Theory>
-    <InlineData("tsmVoutSettings_Click", "MalibuR2OutputSettings")>
     <InlineData("tsmTelemetry_Click", "MalibuR2Telemetry")>
     <InlineData("tsmIntelSVID_Click", "MalibuIntelSvid")>
-    <InlineData("tsmPMBus_Click", "MalibuR2PMBus")>
     Public Sub MalibuR2PageOpens(handler As String, pageType As String)
         Dim frm = BoardWith("TDA38640R2")
         Click(frm, handler)
@@ -165,10 +190,11 @@ Public Class MalibuTests
     End Sub
 
     ''' <summary>
-    ''' A board of one device of the part at 0x40, answering through the adapter stand-in.
+    ''' A board of one device of the part at I2C address 0x40 and PMBus address 0x10, answering
+    ''' through the adapter stand-in.
     ''' </summary>
     Private Sub WithAdapter(steps As Action(Of MainForm, DeviceClass), partNumber As String)
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40,10")
         UsbCommandModule.InitializeUsbTimer()
         Try
             For tick As Integer = 1 To 10
@@ -177,7 +203,7 @@ Public Class MalibuTests
             Dim frm = BoardWith(partNumber)
             Dim device = GlobalVariables.Board.Group(0).Device(0)
             device.i2cAddress = &H40
-            device.LoopNumber(0).PMBusAddress = &H40
+            device.LoopNumber(0).PMBusAddress = &H10
             device.i2cOK = 2
             steps(frm, device)
         Finally
