@@ -69,10 +69,15 @@ Public Class MalibuTests
     End Sub
 
     <Theory>
-    <InlineData("tsmTelemetry_Click", "MalibuR2Telemetry")>
-    <InlineData("tsmIntelSVID_Click", "MalibuIntelSvid")>
-    Public Sub MalibuR2PageOpens(handler As String, pageType As String)
-        Dim frm = BoardWith("TDA38640R2")
+    <InlineData("TDA38640R2", "tsmTelemetry_Click", "MalibuR2Telemetry")>
+    <InlineData("TDA38640R2", "tsmIntelSVID_Click", "MalibuIntelSvid")>
+    <InlineData("TDA38640R1", "tsmTelemetry_Click", "MalibuR1Telemetry")>
+    <InlineData("TDA38640R1", "tsmVoutSettings_Click", "MalibuR1OutputSettings")>
+    <InlineData("TDA38640R1", "tsmPMBus_Click", "MalibuR1PMBus")>
+    <InlineData("TDA38640", "tsmTelemetry_Click", "MalibuTelemetry")>
+    <InlineData("TDA38640", "tsmPMBus_Click", "MalibuPMBus")>
+    Public Sub MalibuPageOpens(partNumber As String, handler As String, pageType As String)
+        Dim frm = BoardWith(partNumber)
         Click(frm, handler)
         Application.DoEvents()
         Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
