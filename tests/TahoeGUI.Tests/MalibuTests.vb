@@ -220,20 +220,21 @@ Public Class MalibuTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub OpusTelemetryClearsFaults()
-        Dim frm = BoardWith("PXE1610C")
+    <Theory>
+    <InlineData("tsmPXE1610C", "Opus", "OpusTelemetry")>
+    <InlineData("tsmIR38163", "ManhattanSVID", "ManhattanSVIDTelemetry")>
+    Public Sub AddDeviceThenTelemetryOpens(menuItem As String, family As String, pageType As String)
+        Dim frm = BoardWith("XDPE12284B")
+        Dim item = frm.GetType().GetField("_" & menuItem, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm)
+        Run(frm, "tsmAddDevice_Click", item, EventArgs.Empty)
+        ' Add Device starts the main form's timers again; the tests drive the form themselves.
+        frm.Timer1.Stop()
+        UsbCommandModule.StopUsbTimer()
+        SelectDevice(0, 1)
+        Assert.Equal(family, GlobalVariables.Board.Group(0).Device(1).Family)
         Click(frm, "tsmTelemetry_Click")
-        Dim page = OpenPage(Of OpusTelemetry)()
-        page.btnClearFaults.PerformClick()
-        Assert.True(page.Visible)
-    End Sub
-
-    <Fact>
-    Public Sub ManhattanTelemetryOpens()
-        Dim frm = BoardWith("IR38163")
-        Click(frm, "tsmTelemetry_Click")
-        Assert.True(OpenPage(Of ManhattanSVIDTelemetry)().Visible)
+        Application.DoEvents()
+        Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
     End Sub
 
 End Class
