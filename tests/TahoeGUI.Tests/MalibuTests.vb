@@ -92,7 +92,8 @@ Public Class MalibuTests
         GlobalVariables.Yscale = frm.Size.Height / 556
         Try
             Click(frm, "tsbRegisterTable_Click")
-            Dim table = OpenPage(Of MalibuR1RegisterTable)()
+            ' The Malibu map's table is a MalibuR1RegisterTable too: the R1 table is the one of its own type.
+            Dim table = Application.OpenForms.OfType(Of MalibuR1RegisterTable)().Single(Function(f) f.GetType() Is GetType(MalibuR1RegisterTable))
             table.txtKeyWord.Text = "iin_gain_user"
             table.lbxSearchResult.SelectedItem = "iin_gain_user"
             Click(table, "lbxSearchResult_Click")
