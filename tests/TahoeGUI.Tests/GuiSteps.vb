@@ -22,9 +22,14 @@ Friend Module GuiSteps
         Run(target, handlerName, target, EventArgs.Empty)
     End Sub
 
-    ''' <summary>A board of one group with one device of the part, added as Add Device adds it, and selected.</summary>
+    ''' <summary>
+    ''' A board of one group with one device of the part, added as Add Device adds it, and selected; the
+    ''' screen scale the pages size their controls by is the one the main form's Load sets at start.
+    ''' </summary>
     Friend Function BoardWith(partNumber As String) As MainForm
         Dim frm = MainModule.frmMain
+        GlobalVariables.Xscale = frm.Size.Width / 712
+        GlobalVariables.Yscale = frm.Size.Height / 556
         For Each page In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
             page.Close()
         Next

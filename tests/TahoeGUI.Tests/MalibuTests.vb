@@ -86,24 +86,15 @@ Public Class MalibuTests
     <Fact>
     Public Sub MalibuR1RegisterTableWriteReadsBack()
         Dim frm = BoardWith("TDA38640R1")
-        ' The scale the tables size their columns by, as the main form's Load sets it at start
-        ' (that Load calls user32, which the tests' folder lacks); the other tests run without it.
-        GlobalVariables.Xscale = frm.Size.Width / 712
-        GlobalVariables.Yscale = frm.Size.Height / 556
-        Try
-            Click(frm, "tsbRegisterTable_Click")
-            ' The Malibu map's table is a MalibuR1RegisterTable too: the R1 table is the one of its own type.
-            Dim table = Application.OpenForms.OfType(Of MalibuR1RegisterTable)().Single(Function(f) f.GetType() Is GetType(MalibuR1RegisterTable))
-            table.txtKeyWord.Text = "iin_gain_user"
-            table.lbxSearchResult.SelectedItem = "iin_gain_user"
-            Click(table, "lbxSearchResult_Click")
-            table.nudRegisterValue.Value = 9
-            table.btnWriteRegister.PerformClick()
-            Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
-        Finally
-            GlobalVariables.Xscale = 0
-            GlobalVariables.Yscale = 0
-        End Try
+        Click(frm, "tsbRegisterTable_Click")
+        ' The Malibu map's table is a MalibuR1RegisterTable too: the R1 table is the one of its own type.
+        Dim table = Application.OpenForms.OfType(Of MalibuR1RegisterTable)().Single(Function(f) f.GetType() Is GetType(MalibuR1RegisterTable))
+        table.txtKeyWord.Text = "iin_gain_user"
+        table.lbxSearchResult.SelectedItem = "iin_gain_user"
+        Click(table, "lbxSearchResult_Click")
+        table.nudRegisterValue.Value = 9
+        table.btnWriteRegister.PerformClick()
+        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
     End Sub
 
     <Fact>

@@ -76,11 +76,11 @@ Public Class TahoeGuiTests
 
     <Fact>
     Public Sub RegisterMapOpensWithTheFamilysRegisters()
-        Dim frm = MainModule.frmMain
-        Run(frm, "MalibuRegisterTable")
-        Dim table = Application.OpenForms.OfType(Of MalibuRegisterTable)().Single()
-        Assert.Equal("Malibu Register Map", table.Text.Substring(0, 19))
+        Dim frm = BoardWith("TDA38640")
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = OpenPage(Of MalibuRegisterTable)()
         Assert.Same(MalibuRegisterModule.MalibuRegisterDictionary, table.RegisterDictionary)
+        Assert.NotEmpty(table.RegisterDictionary)
         table.Close()
     End Sub
 

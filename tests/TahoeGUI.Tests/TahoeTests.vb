@@ -9,12 +9,10 @@ Public Class TahoeTests
 
     ''' <summary>
     ''' A board with one XDPE10280, as Add Device leaves it, with 4 + 2 phases at 1250 and 1389 kHz
-    ''' (the blank default image has no phases), and the screen scale that the main form's Load sets.
+    ''' (the blank default image has no phases).
     ''' </summary>
     Private Function TahoeBoard() As MainForm
         Dim frm = BoardWith("XDPE10280")
-        GlobalVariables.Xscale = frm.Width / 712
-        GlobalVariables.Yscale = frm.Height / 556
         UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_NPH_MAX, 4)
         UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_OSRATE, 10)
         UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP1_NPH_MAX, 2)
