@@ -186,6 +186,22 @@ Public Class MalibuTests
             End Sub, "TDA38640R1")
     End Sub
 
+    <Fact>
+    Public Sub OpusClearFaultsSendsTheCommandThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmTelemetry_Click")
+                Dim page = OpenPage(Of OpusTelemetry)()
+                GlobalVariables.OnLineMode = True ' as the status poll sets it while the adapter is online
+                UsbCommandModule.UpdateRegisterValue(0, 0, OpusRegisterModule.Opus.CLR_FAULTS_SEND_BYTE, 3)
+                page.btnClearFaults.PerformClick()
+                UsbCommandModule.UpdateRegisterValue(0, 0, OpusRegisterModule.Opus.CLR_FAULTS_SEND_BYTE, 0)
+                UsbCommandModule.ReadRegister(0, 0, OpusRegisterModule.Opus.CLR_FAULTS_SEND_BYTE)
+                ' GetRegisterValue gives 0 for any Opus field; the word read back stands in the page buffer.
+                Assert.Equal("0003", device.PageBuffer(0, OpusRegisterModule.Opus.CLR_FAULTS_SEND_BYTE.Address))
+            End Sub, "PXE1610C")
+    End Sub
+
     ''' <summary>
     ''' A board of one device of the part at I2C address 0x40 and PMBus address 0x10, answering
     ''' through the adapter stand-in.
