@@ -448,6 +448,17 @@ Partial Public Class MainForm
 
 #Region " Tahoe "
 
+    Private Sub TahoeSummary()
+        If frmTahoeSummary Is Nothing OrElse frmTahoeSummary.IsDisposed Then
+            frmTahoeSummary = New TahoeSummary
+        End If
+        If frmTahoeSummary.Visible Then
+            frmTahoeSummary.BringToFront()
+        Else
+            frmTahoeSummary.Show()
+        End If
+    End Sub
+
     Private Sub TahoeVoutSettings()
         If frmTahoeOutputSettings Is Nothing OrElse frmTahoeOutputSettings.IsDisposed Then
             frmTahoeOutputSettings = New TahoeOutputSettings(0)

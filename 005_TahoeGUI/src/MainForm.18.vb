@@ -183,6 +183,8 @@ Partial Public Class MainForm
         Try
             If SelectedDeviceIndex <> -1 Then
                 Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
+                    Case "Tahoe"
+                        TahoeSummary()
                     Case "Sierra"
                         SierraSummary()
                     Case "SierraB"

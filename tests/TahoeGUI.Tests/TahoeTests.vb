@@ -207,14 +207,12 @@ Public Class TahoeTests
         Assert.Empty(Messages)
     End Sub
 
-    ''' <summary>The toolbar's Summary has no Tahoe summary: it says so.</summary>
     <Fact>
-    Public Sub SummaryIsNotOfferedForTahoe()
+    Public Sub SummaryListsTheRegisterValues()
         Dim frm = TahoeBoard()
-        AnswerMessages()
         Click(frm, "tsbSummary_Click")
-        Application.DoEvents()
-        Assert.Equal({"Not a supported device"}, Messages)
+        Dim summary = OpenPage(Of TahoeSummary)().Controls.OfType(Of ListView)().Single()
+        Assert.Equal("0x4", summary.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "LP0_NPH_MAX").SubItems(3).Text)
     End Sub
 
     Private Function RegisterMap(frm As MainForm) As TahoeRegisterTable
