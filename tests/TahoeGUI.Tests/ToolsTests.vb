@@ -7,7 +7,7 @@ Imports TahoeGUI
 ''' </summary>
 Public Class ToolsTests
 
-    ''' <summary>Connects the adapter stand-in with a device at 40h, as the USB timer finds it.</summary>
+    ''' <summary>Connects the adapter stand-in with the devices listed, as the USB timer finds it.</summary>
     Private Shared Sub ConnectAdapter(setting As String)
         Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
         UsbCommandModule.InitializeUsbTimer()
@@ -22,6 +22,18 @@ Public Class ToolsTests
             UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
         Next
         UsbCommandModule.StopUsbTimer()
+    End Sub
+
+    ''' <summary>Fills in and accepts the next dialog of the type the steps show, as a user would.</summary>
+    Private Shared Sub AnswerDialog(Of T As Form)(fill As Action(Of T))
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If dialog Is Nothing OrElse Not dialog.Visible Then Exit Sub
+                                   watch.Stop()
+                                   fill(dialog)
+                               End Sub
+        watch.Start()
     End Sub
 
     <Fact>
@@ -51,6 +63,73 @@ Public Class ToolsTests
             page.TextBox2.Text = "23"
             page.Button1.PerformClick()
             Assert.Equal("53", page.TextBox3.Text)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LinearCalculatorTurnsOnePointFiveVoltsIntoBytesAndBack()
+        Dim frm = BoardWith("XDPE12284B")
+        Click(frm, "tsbLinearFormat_Click")
+        Dim page = OpenPage(Of LinearFormatCalculator)()
+        page.nudVout.Value = 1.5D
+        page.btnVout2Byte.PerformClick()
+        Assert.Equal({"01", "80"}, {page.txtVoutCommandHigh.Text, page.txtVoutCommandLow.Text})
+        page.nudVout.Value = 0
+        page.btnByte2Vout.PerformClick()
+        Assert.Equal(1.5D, page.nudVout.Value)
+        page.txtValue.Text = "1.5"
+        page.nudExponent.Value = -2
+        page.btnValueToLinear.PerformClick()
+        page.btnLinearToByte.PerformClick()
+        Assert.Equal({"F0", "06"}, {page.txtHighByte.Text, page.txtLowByte.Text})
+        page.txtValue.Text = "0"
+        page.btnByteToLinear.PerformClick()
+        page.btnLinearToValue.PerformClick()
+        Assert.Equal("1.5", page.txtValue.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerCodeShowsItsMenu()
+        Dim frm = BoardWith("XDPE12284B")
+        frm.tsmNorrano.Visible = False
+        AnswerDialog(Of CustomerLogin)(Sub(login)
+                                           login.txtCustomer.Text = "norrano88"
+                                           login.btnOK.PerformClick()
+                                       End Sub)
+        Click(frm, "tsmCustomerLogin_Click")
+        Assert.Equal("NORRANO", GlobalVariables.Board.Customer)
+        Assert.True(frm.tsmNorrano.Available)
+    End Sub
+
+    <Fact>
+    Public Sub PelrebexUserLevelShowsTheEmulators()
+        Dim frm = BoardWith("XDPE12284B")
+        frm.tsmSvi2Emulator.Visible = False
+        AnswerDialog(Of PelrebexUserLogin)(Sub(login)
+                                               login.txtUSerLevel.Text = "mountain"
+                                               login.btnOK.PerformClick()
+                                           End Sub)
+        Click(frm, "tsmPelrebexUserLogin_Click")
+        Assert.Equal("MOUNTAIN", GlobalVariables.Board.UserLevel)
+        Assert.True(frm.tsmSvi2Emulator.Available)
+    End Sub
+
+    <Fact>
+    Public Sub OracleFixesTheProductIdTrim()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE14283A")
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.i2cOK = 2
+            Click(frm, "tsmOracle_Click")
+            OpenPage(Of Oracle)().btnFxiProductID.PerformClick()
+            Dim trim = SequoiaRegisterModule.Sequoia.SPARE_EXTRA_TRIM5
+            UsbCommandModule.UpdateRegisterValue(0, 0, trim.PageIndex, trim.Address, 0)
+            UsbCommandModule.ReadRegister(0, 0, trim.PageIndex, trim.Address)
+            Assert.Equal(&H86, UsbCommandModule.GetRegisterValue(0, 0, trim.PageIndex, trim.Address))
         Finally
             DisconnectAdapter()
         End Try
