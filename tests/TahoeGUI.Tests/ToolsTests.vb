@@ -68,6 +68,78 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    <Theory>
+    <InlineData("tsmSvi2Emulator_Click", "LanletraSvi2Emulator")>
+    <InlineData("tsmSvi3Emulator_Click", "LanletraSvi3Emulator")>
+    <InlineData("tsmSvidEmulator_Click", "SvidMFEmulator")>
+    <InlineData("tsmPwmEmulator_Click", "nVidiaPwmEmulator")>
+    <InlineData("tsmHighSpeedI2cMaster_Click", "HighSpeedI2CMaster")>
+    Public Sub EmulatorOpensFromItsMenu(handler As String, page As String)
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, handler)
+            Application.DoEvents()
+            Assert.Single(Application.OpenForms.Cast(Of Form)(), Function(f) f.GetType().Name = page AndAlso f.Visible)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Svi2EmulatorScriptTakesAFrame()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmSvi2Emulator_Click")
+            Dim page = OpenPage(Of LanletraSvi2Emulator)()
+            page.TabControl1.SelectedTab = page.TabControl1.TabPages.Cast(Of TabPage)().First(Function(t) t.Contains(page.btnS2Add))
+            page.btnS2Add.PerformClick()
+            page.nudS2Vid.Value = &H5A
+            page.btnS2Add.PerformClick()
+            Assert.Equal("Add", page.btnS2Add.Text)
+            Assert.Equal("5A", page.lvwLanletraSvi2.Items.Cast(Of ListViewItem)().Single().SubItems(5).Text)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PwmEmulatorSendsTheVoutToTheAdapter()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmPwmEmulator_Click")
+            Dim page = OpenPage(Of nVidiaPwmEmulator)()
+            page.nudNVout.Value = 35
+            page.btnNVoutSend.PerformClick()
+            UsbCommandModule.ReadFpgaReg(0)
+            Assert.Equal(35, UsbCommandModule.FpgaRxData(0))
+            UsbCommandModule.ReadFpgaReg(1)
+            Assert.Equal(3, UsbCommandModule.FpgaRxData(0))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HighSpeedMasterStartsItsTransfer()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmHighSpeedI2cMaster_Click")
+            Dim page = OpenPage(Of HighSpeedI2CMaster)()
+            page.txtaddress.Text = "40"
+            page.Button22.PerformClick()
+            UsbCommandModule.ReadFpgaReg(1)
+            Assert.Equal(&H80, UsbCommandModule.FpgaRxData(0))
+            UsbCommandModule.ReadFpgaReg(0)
+            Assert.Equal(1, UsbCommandModule.FpgaRxData(0))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LinearCalculatorTurnsOnePointFiveVoltsIntoBytesAndBack()
         Dim frm = BoardWith("XDPE12284B")
