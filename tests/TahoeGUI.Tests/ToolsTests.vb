@@ -141,6 +141,49 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub AddressScannerListsTheDevicesOnTheBus()
+        ConnectAdapter("40:63:41")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            frm.tsmUse8BitAddress.Checked = False
+            Click(frm, "tsmUse8BitAddress_Click")
+            Click(frm, "tsmScanAddress_Click")
+            Dim page = OpenPage(Of i2cBusForm)()
+            page.rad400KHz.Checked = True
+            page.btnScanSMBus.PerformClick()
+            Dim found = CType(page.Controls("lvwSummary"), ListView).Items.Cast(Of ListViewItem)().Single()
+            Assert.Equal({"0x40", "0x41", "IR38163"}, {found.Text, found.SubItems(1).Text, found.SubItems(2).Text})
+            Assert.Equal(0.25, UsbCommandModule.DelayFactor)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SnifferCapturesTheTrafficAfterItsTrigger()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            frm.tsmI2cSniffer.Checked = True
+            Click(frm, "tsmI2cSniffer_Click")
+            Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
+            sniffer.chkSnifferAddress.Checked = True
+            sniffer.txtSnifferAddress.Text = "40"
+            Click(sniffer, "btnSnifferRun_Click")
+            Assert.Equal("Stop", sniffer.btnSnifferRun.Text)
+            UsbCommandModule.i2cWriteRegister(CByte(&H40), CByte(&H21), CByte(&H55))
+            Click(sniffer, "btnSnifferRun_Click")
+            Dim frame = sniffer.lvwSniffer.Items.Cast(Of ListViewItem)().First()
+            Assert.Contains("55", frame.SubItems(2).Text)
+            frm.tsmI2cSniffer.Checked = False
+            Click(frm, "tsmI2cSniffer_Click")
+            Assert.Empty(frm.Controls.OfType(Of i2cSnifferUC)())
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LinearCalculatorTurnsOnePointFiveVoltsIntoBytesAndBack()
         Dim frm = BoardWith("XDPE12284B")
         Click(frm, "tsbLinearFormat_Click")
