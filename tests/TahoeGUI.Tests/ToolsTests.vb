@@ -24,14 +24,18 @@ Public Class ToolsTests
         UsbCommandModule.StopUsbTimer()
     End Sub
 
-    ''' <summary>Fills in and accepts the next dialog of the type the steps show, as a user would.</summary>
-    Private Shared Sub AnswerDialog(Of T As Form)(fill As Action(Of T))
+    ''' <summary>Answers the next dialog of the type the steps show, as a user would, until it closes.</summary>
+    Private Shared Sub AnswerDialog(Of T As Form)(answer As Action(Of T))
         Dim watch As New Timer With {.Interval = 200}
+        Dim seen As Boolean
         AddHandler watch.Tick, Sub()
                                    Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                   If dialog Is Nothing OrElse Not dialog.Visible Then Exit Sub
-                                   watch.Stop()
-                                   fill(dialog)
+                                   If dialog IsNot Nothing AndAlso dialog.Visible Then
+                                       seen = True
+                                       answer(dialog)
+                                   ElseIf seen Then
+                                       watch.Stop()
+                                   End If
                                End Sub
         watch.Start()
     End Sub
@@ -179,6 +183,37 @@ Public Class ToolsTests
             Click(frm, "tsmI2cSniffer_Click")
             Assert.Empty(frm.Controls.OfType(Of i2cSnifferUC)())
         Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>An Intel hex record of 16 bytes at the address, with its checksum.</summary>
+    Private Shared Function HexRecord(address As Integer, value As Byte) As String
+        Dim bytes = New Byte() {16, CByte(address \ 256), CByte(address Mod 256), 0}.Concat(Enumerable.Repeat(value, 16)).ToArray()
+        Dim checksum = CByte((256 - bytes.Sum(Function(b) CInt(b)) Mod 256) Mod 256)
+        Return ":" & String.Concat(bytes.Concat({checksum}).Select(Function(b) b.ToString("X2")))
+    End Function
+
+    <Fact>
+    Public Sub DongleUpdateSendsThePagesOfTheHexFile()
+        ConnectAdapter("40")
+        Dim frm = BoardWith("XDPE12284B")
+        Dim hexFile = Path.Combine(Application.StartupPath, UsbCommandModule.DonglePN & "_GardeTo.hex")
+        File.WriteAllLines(hexFile, {HexRecord(&H1400, &H11), HexRecord(&H1410, &H22), HexRecord(&H1600, &H33), ":00000001FF"})
+        Try
+            Dim progress As String = Nothing
+            AnswerDialog(Of DownloadForm)(Sub(download)
+                                              If download.btnExit.Enabled Then
+                                                  progress = download.lblProgress.Text
+                                                  download.btnExit.PerformClick()
+                                              End If
+                                          End Sub)
+            AnswerMessages()
+            Click(frm, "tsmFirmwareUpdate_Click")
+            Assert.Empty(Messages)
+            Assert.Equal("Firmware update completed. Click Exit to quit.", progress)
+        Finally
+            File.Delete(hexFile)
             DisconnectAdapter()
         End Try
     End Sub
