@@ -101,7 +101,7 @@ Partial Public Class I2CBusDebugger
             ' The loop leaves usbDataIdx at the data count, so this is the byte after the last
             ' data byte.
             lblReceivedPEC.Text = Hex(UsbIOBuffer(usbDataIdx + 1)).PadLeft(2, "0"c)
-            lblExpectedPEC.Text = Hex(CRC8(dataToPEC, nudNoRxData.Value + 1)).PadLeft(2, "0"c)
+            lblExpectedPEC.Text = CRC8(dataToPEC, nudNoRxData.Value + 1)
         Else
             picReceive.Image = My.Resources.Close
         End If

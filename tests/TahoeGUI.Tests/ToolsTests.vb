@@ -72,6 +72,49 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DebuggerSendsRawBytesAndReceivesThemBack()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim page = OpenPage(Of I2CBusDebugger)()
+            page.TabControl1.SelectedTab = page.TabPage1
+            page.txtSlaveAddress.Text = "40"
+            page.nudNoTxData.Value = 3
+            page.txtTxData1.Text = "21"
+            page.txtTxData2.Text = "55"
+            page.txtTxData3.Text = "01"
+            page.btnWrite.PerformClick()
+            page.nudNoRxData.Value = 2
+            page.btnReceiveOnly.PerformClick()
+            Assert.Equal({"55", "01"}, {page.txtRxData1.Text, page.txtRxData2.Text})
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DebuggerPmbusWordIsWrittenAndReadBack()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim page = OpenPage(Of I2CBusDebugger)()
+            page.TabControl1.SelectedTab = page.TabPage4
+            page.nudPmbAddress.Value = &H40
+            page.nudPmbCmdCode.Value = &H21
+            page.cboPmbType.SelectedIndex = 2
+            page.txtPmbWD1.Text = "34"
+            page.txtPmbWD2.Text = "12"
+            page.btnPmbWrite.PerformClick()
+            page.btnPmbRead.PerformClick()
+            Assert.Equal({"34", "12", ""}, {page.txtPmbRD1.Text, page.txtPmbRD2.Text, page.txtPmbRD3.Text})
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("tsmSvi2Emulator_Click", "LanletraSvi2Emulator")>
     <InlineData("tsmSvi3Emulator_Click", "LanletraSvi3Emulator")>
