@@ -286,27 +286,37 @@ Public Class ToolsTests
     <Fact>
     Public Sub CustomerCodeShowsItsMenu()
         Dim frm = BoardWith("XDPE12284B")
+        Dim customer = GlobalVariables.Board.Customer
         frm.tsmNorrano.Visible = False
-        AnswerDialog(Of CustomerLogin)(Sub(login)
-                                           login.txtCustomer.Text = "norrano88"
-                                           login.btnOK.PerformClick()
-                                       End Sub)
-        Click(frm, "tsmCustomerLogin_Click")
-        Assert.Equal("NORRANO", GlobalVariables.Board.Customer)
-        Assert.True(frm.tsmNorrano.Available)
+        Try
+            AnswerDialog(Of CustomerLogin)(Sub(login)
+                                               login.txtCustomer.Text = "norrano88"
+                                               login.btnOK.PerformClick()
+                                           End Sub)
+            Click(frm, "tsmCustomerLogin_Click")
+            Assert.Equal("NORRANO", GlobalVariables.Board.Customer)
+            Assert.True(frm.tsmNorrano.Available)
+        Finally
+            GlobalVariables.Board.Customer = customer
+        End Try
     End Sub
 
     <Fact>
     Public Sub PelrebexUserLevelShowsTheEmulators()
         Dim frm = BoardWith("XDPE12284B")
+        Dim level = GlobalVariables.Board.UserLevel
         frm.tsmSvi2Emulator.Visible = False
-        AnswerDialog(Of PelrebexUserLogin)(Sub(login)
-                                               login.txtUSerLevel.Text = "mountain"
-                                               login.btnOK.PerformClick()
-                                           End Sub)
-        Click(frm, "tsmPelrebexUserLogin_Click")
-        Assert.Equal("MOUNTAIN", GlobalVariables.Board.UserLevel)
-        Assert.True(frm.tsmSvi2Emulator.Available)
+        Try
+            AnswerDialog(Of PelrebexUserLogin)(Sub(login)
+                                                   login.txtUSerLevel.Text = "mountain"
+                                                   login.btnOK.PerformClick()
+                                               End Sub)
+            Click(frm, "tsmPelrebexUserLogin_Click")
+            Assert.Equal("MOUNTAIN", GlobalVariables.Board.UserLevel)
+            Assert.True(frm.tsmSvi2Emulator.Available)
+        Finally
+            GlobalVariables.Board.UserLevel = level
+        End Try
     End Sub
 
     <Fact>
