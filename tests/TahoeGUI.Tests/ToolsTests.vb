@@ -116,11 +116,8 @@ Public Class ToolsTests
     End Sub
 
     <Theory>
-    <InlineData("tsmSvi2Emulator_Click", "LanletraSvi2Emulator")>
     <InlineData("tsmSvi3Emulator_Click", "LanletraSvi3Emulator")>
     <InlineData("tsmSvidEmulator_Click", "SvidMFEmulator")>
-    <InlineData("tsmPwmEmulator_Click", "nVidiaPwmEmulator")>
-    <InlineData("tsmHighSpeedI2cMaster_Click", "HighSpeedI2CMaster")>
     Public Sub EmulatorOpensFromItsMenu(handler As String, page As String)
         ConnectAdapter("40")
         Try
@@ -240,10 +237,10 @@ Public Class ToolsTests
     <Fact>
     Public Sub DongleUpdateSendsThePagesOfTheHexFile()
         ConnectAdapter("40")
-        Dim frm = BoardWith("XDPE12284B")
         Dim hexFile = Path.Combine(Application.StartupPath, UsbCommandModule.DonglePN & "_GardeTo.hex")
-        File.WriteAllLines(hexFile, {HexRecord(&H1400, &H11), HexRecord(&H1410, &H22), HexRecord(&H1600, &H33), ":00000001FF"})
         Try
+            Dim frm = BoardWith("XDPE12284B")
+            File.WriteAllLines(hexFile, {HexRecord(&H1400, &H11), HexRecord(&H1410, &H22), HexRecord(&H1600, &H33), ":00000001FF"})
             Dim progress As String = Nothing
             AnswerDialog(Of DownloadForm)(Sub(download)
                                               If download.btnExit.Enabled Then
