@@ -1,0 +1,338 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The tools of the i2c Bus, Engineering, Emulators, Customers and Help menus, each opened from MainForm.
+''' </summary>
+Public Class ToolsTests
+
+    ''' <summary>Connects the adapter stand-in with the devices listed, as the USB timer finds it.</summary>
+    Private Shared Sub ConnectAdapter(setting As String)
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    Private Shared Sub DisconnectAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        UsbCommandModule.StopUsbTimer()
+    End Sub
+
+    ''' <summary>Answers the next dialog of the type the steps show, as a user would, until it closes.</summary>
+    Private Shared Sub AnswerDialog(Of T As Form)(answer As Action(Of T))
+        Dim watch As New Timer With {.Interval = 200}
+        Dim seen As Boolean
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If dialog IsNot Nothing AndAlso dialog.Visible Then
+                                       seen = True
+                                       answer(dialog)
+                                   ElseIf seen Then
+                                       watch.Stop()
+                                   End If
+                               End Sub
+        watch.Start()
+    End Sub
+
+    <Fact>
+    Public Sub DebuggerGroupOfThreeIsSavedLoadedAndSent()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim page = OpenPage(Of I2CBusDebugger)()
+            page.TabControl1.SelectedTab = page.tabGroupCommand
+            For Each code In {"21", "22", "23"}
+                page.txtGroupCmdAddress.Text = "40"
+                page.txtGroupCmdCommand.Text = code
+                page.txtGroupCmdLowByte.Text = "5" & code.Substring(1)
+                page.txtGroupCmdHighByte.Text = "01"
+                page.btnGroupCmdAdd.PerformClick()
+            Next
+            Dim file = Path.Combine(Path.GetTempPath(), "tools-group.cmd")
+            page.SaveGroupCommands(file)
+            page.lvwGroupCmd.Items.Clear()
+            page.LoadGroupCommands(file)
+            Assert.Equal(3, page.lvwGroupCmd.Items.Count)
+            page.btnGroupCmdSend.PerformClick()
+            Assert.Equal("Group command sent", page.tssMessage.Text)
+            page.TabControl1.SelectedTab = page.TabPage3
+            page.TextBox1.Text = "40"
+            page.TextBox2.Text = "23"
+            page.Button1.PerformClick()
+            Assert.Equal("53", page.TextBox3.Text)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DebuggerSendsRawBytesAndReceivesThemBack()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim page = OpenPage(Of I2CBusDebugger)()
+            page.TabControl1.SelectedTab = page.TabPage1
+            page.txtSlaveAddress.Text = "40"
+            page.nudNoTxData.Value = 3
+            page.txtTxData1.Text = "21"
+            page.txtTxData2.Text = "55"
+            page.txtTxData3.Text = "01"
+            page.btnWrite.PerformClick()
+            page.nudNoRxData.Value = 2
+            page.btnReceiveOnly.PerformClick()
+            Assert.Equal({"55", "01"}, {page.txtRxData1.Text, page.txtRxData2.Text})
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DebuggerPmbusWordIsWrittenAndReadBack()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim page = OpenPage(Of I2CBusDebugger)()
+            page.TabControl1.SelectedTab = page.TabPage4
+            page.nudPmbAddress.Value = &H40
+            page.nudPmbCmdCode.Value = &H21
+            page.cboPmbType.SelectedIndex = 2
+            page.txtPmbWD1.Text = "34"
+            page.txtPmbWD2.Text = "12"
+            page.btnPmbWrite.PerformClick()
+            page.btnPmbRead.PerformClick()
+            Assert.Equal({"34", "12", ""}, {page.txtPmbRD1.Text, page.txtPmbRD2.Text, page.txtPmbRD3.Text})
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("tsmSvi3Emulator_Click", "LanletraSvi3Emulator")>
+    <InlineData("tsmSvidEmulator_Click", "SvidMFEmulator")>
+    Public Sub EmulatorOpensFromItsMenu(handler As String, page As String)
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, handler)
+            Application.DoEvents()
+            Assert.Single(Application.OpenForms.Cast(Of Form)(), Function(f) f.GetType().Name = page AndAlso f.Visible)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Svi2EmulatorScriptTakesAFrame()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmSvi2Emulator_Click")
+            Dim page = OpenPage(Of LanletraSvi2Emulator)()
+            page.TabControl1.SelectedTab = page.TabControl1.TabPages.Cast(Of TabPage)().First(Function(t) t.Contains(page.btnS2Add))
+            page.btnS2Add.PerformClick()
+            page.nudS2Vid.Value = &H5A
+            page.btnS2Add.PerformClick()
+            Assert.Equal("Add", page.btnS2Add.Text)
+            Assert.Equal("5A", page.lvwLanletraSvi2.Items.Cast(Of ListViewItem)().Single().SubItems(5).Text)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PwmEmulatorSendsTheVoutToTheAdapter()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmPwmEmulator_Click")
+            Dim page = OpenPage(Of nVidiaPwmEmulator)()
+            page.nudNVout.Value = 35
+            page.btnNVoutSend.PerformClick()
+            UsbCommandModule.ReadFpgaReg(0)
+            Assert.Equal(35, UsbCommandModule.FpgaRxData(0))
+            UsbCommandModule.ReadFpgaReg(1)
+            Assert.Equal(3, UsbCommandModule.FpgaRxData(0))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HighSpeedMasterStartsItsTransfer()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmHighSpeedI2cMaster_Click")
+            Dim page = OpenPage(Of HighSpeedI2CMaster)()
+            page.txtaddress.Text = "40"
+            page.Button22.PerformClick()
+            UsbCommandModule.ReadFpgaReg(1)
+            Assert.Equal(&H80, UsbCommandModule.FpgaRxData(0))
+            UsbCommandModule.ReadFpgaReg(0)
+            Assert.Equal(1, UsbCommandModule.FpgaRxData(0))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AddressScannerListsTheDevicesOnTheBus()
+        ConnectAdapter("40:63:41")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            frm.tsmUse8BitAddress.Checked = False
+            Click(frm, "tsmUse8BitAddress_Click")
+            Click(frm, "tsmScanAddress_Click")
+            Dim page = OpenPage(Of i2cBusForm)()
+            page.rad400KHz.Checked = True
+            page.btnScanSMBus.PerformClick()
+            Dim found = CType(page.Controls("lvwSummary"), ListView).Items.Cast(Of ListViewItem)().Single()
+            Assert.Equal({"0x40", "0x41", "IR38163"}, {found.Text, found.SubItems(1).Text, found.SubItems(2).Text})
+            Assert.Equal(0.25, UsbCommandModule.DelayFactor)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SnifferCapturesTheTrafficAfterItsTrigger()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            frm.tsmI2cSniffer.Checked = True
+            Click(frm, "tsmI2cSniffer_Click")
+            Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
+            sniffer.chkSnifferAddress.Checked = True
+            sniffer.txtSnifferAddress.Text = "40"
+            Click(sniffer, "btnSnifferRun_Click")
+            Assert.Equal("Stop", sniffer.btnSnifferRun.Text)
+            UsbCommandModule.i2cWriteRegister(CByte(&H40), CByte(&H21), CByte(&H55))
+            Click(sniffer, "btnSnifferRun_Click")
+            Dim frame = sniffer.lvwSniffer.Items.Cast(Of ListViewItem)().First()
+            Assert.Contains("55", frame.SubItems(2).Text)
+            frm.tsmI2cSniffer.Checked = False
+            Click(frm, "tsmI2cSniffer_Click")
+            Assert.Empty(frm.Controls.OfType(Of i2cSnifferUC)())
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>An Intel hex record of 16 bytes at the address, with its checksum.</summary>
+    Private Shared Function HexRecord(address As Integer, value As Byte) As String
+        Dim bytes = New Byte() {16, CByte(address \ 256), CByte(address Mod 256), 0}.Concat(Enumerable.Repeat(value, 16)).ToArray()
+        Dim checksum = CByte((256 - bytes.Sum(Function(b) CInt(b)) Mod 256) Mod 256)
+        Return ":" & String.Concat(bytes.Concat({checksum}).Select(Function(b) b.ToString("X2")))
+    End Function
+
+    <Fact>
+    Public Sub DongleUpdateSendsThePagesOfTheHexFile()
+        ConnectAdapter("40")
+        Dim hexFile = Path.Combine(Application.StartupPath, UsbCommandModule.DonglePN & "_GardeTo.hex")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            File.WriteAllLines(hexFile, {HexRecord(&H1400, &H11), HexRecord(&H1410, &H22), HexRecord(&H1600, &H33), ":00000001FF"})
+            Dim progress As String = Nothing
+            AnswerDialog(Of DownloadForm)(Sub(download)
+                                              If download.btnExit.Enabled Then
+                                                  progress = download.lblProgress.Text
+                                                  download.btnExit.PerformClick()
+                                              End If
+                                          End Sub)
+            AnswerMessages()
+            Click(frm, "tsmFirmwareUpdate_Click")
+            Assert.Empty(Messages)
+            Assert.Equal("Firmware update completed. Click Exit to quit.", progress)
+        Finally
+            File.Delete(hexFile)
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LinearCalculatorTurnsOnePointFiveVoltsIntoBytesAndBack()
+        Dim frm = BoardWith("XDPE12284B")
+        Click(frm, "tsbLinearFormat_Click")
+        Dim page = OpenPage(Of LinearFormatCalculator)()
+        page.nudVout.Value = 1.5D
+        page.btnVout2Byte.PerformClick()
+        Assert.Equal({"01", "80"}, {page.txtVoutCommandHigh.Text, page.txtVoutCommandLow.Text})
+        page.nudVout.Value = 0
+        page.btnByte2Vout.PerformClick()
+        Assert.Equal(1.5D, page.nudVout.Value)
+        page.txtValue.Text = "1.5"
+        page.nudExponent.Value = -2
+        page.btnValueToLinear.PerformClick()
+        page.btnLinearToByte.PerformClick()
+        Assert.Equal({"F0", "06"}, {page.txtHighByte.Text, page.txtLowByte.Text})
+        page.txtValue.Text = "0"
+        page.btnByteToLinear.PerformClick()
+        page.btnLinearToValue.PerformClick()
+        Assert.Equal("1.5", page.txtValue.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerCodeShowsItsMenu()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim customer = GlobalVariables.Board.Customer
+        frm.tsmNorrano.Visible = False
+        Try
+            AnswerDialog(Of CustomerLogin)(Sub(login)
+                                               login.txtCustomer.Text = "norrano88"
+                                               login.btnOK.PerformClick()
+                                           End Sub)
+            Click(frm, "tsmCustomerLogin_Click")
+            Assert.Equal("NORRANO", GlobalVariables.Board.Customer)
+            Assert.True(frm.tsmNorrano.Available)
+        Finally
+            GlobalVariables.Board.Customer = customer
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PelrebexUserLevelShowsTheEmulators()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim level = GlobalVariables.Board.UserLevel
+        frm.tsmSvi2Emulator.Visible = False
+        Try
+            AnswerDialog(Of PelrebexUserLogin)(Sub(login)
+                                                   login.txtUSerLevel.Text = "mountain"
+                                                   login.btnOK.PerformClick()
+                                               End Sub)
+            Click(frm, "tsmPelrebexUserLogin_Click")
+            Assert.Equal("MOUNTAIN", GlobalVariables.Board.UserLevel)
+            Assert.True(frm.tsmSvi2Emulator.Available)
+        Finally
+            GlobalVariables.Board.UserLevel = level
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OracleFixesTheProductIdTrim()
+        ConnectAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE14283A")
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.i2cOK = 2
+            Click(frm, "tsmOracle_Click")
+            OpenPage(Of Oracle)().btnFxiProductID.PerformClick()
+            Dim trim = SequoiaRegisterModule.Sequoia.SPARE_EXTRA_TRIM5
+            UsbCommandModule.UpdateRegisterValue(0, 0, trim.PageIndex, trim.Address, 0)
+            UsbCommandModule.ReadRegister(0, 0, trim.PageIndex, trim.Address)
+            Assert.Equal(&H86, UsbCommandModule.GetRegisterValue(0, 0, trim.PageIndex, trim.Address))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+End Class
