@@ -247,6 +247,8 @@ Public Class SierraBBriveriaRegisterTable
     Private Sub tbcRegister_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbcRegister.SelectedIndexChanged
         Dim selIndex As Integer = tbcRegister.SelectedIndex
         Dim address As Integer = 0
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(selIndex) Is Nothing Then Exit Sub
         dgvRegisterMap(selIndex).BringToFront()
         Dim RowIndex As Integer
         Dim ColIndex As Integer

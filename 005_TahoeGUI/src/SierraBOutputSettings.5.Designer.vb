@@ -281,6 +281,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopACatFaultResponse.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopACatFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopACatFaultResponse.Name = "cboLoopACatFaultResponse"
+        Me.cboLoopACatFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.Label37.Location = New System.Drawing.Point(10, 20)
         Me.Label37.Size = New System.Drawing.Size(180, 21)
         Me.Label37.Name = "Label37"
@@ -290,6 +291,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBCatFaultResponse.Location = New System.Drawing.Point(200, 46)
         Me.cboLoopBCatFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBCatFaultResponse.Name = "cboLoopBCatFaultResponse"
+        Me.cboLoopBCatFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.Label38.Location = New System.Drawing.Point(10, 46)
         Me.Label38.Size = New System.Drawing.Size(180, 21)
         Me.Label38.Name = "Label38"
@@ -375,6 +377,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBDriverFaultReponse.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopBDriverFaultReponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBDriverFaultReponse.Name = "cboLoopBDriverFaultReponse"
+        Me.cboLoopBDriverFaultReponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBDriverFaultReponse.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopBDriverFaultReponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBDriverFaultReponse.Text = "Driver Fault Reponse"
@@ -382,6 +385,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBHssResponse.Location = New System.Drawing.Point(10, 98)
         Me.cboLoopBHssResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBHssResponse.Name = "cboLoopBHssResponse"
+        Me.cboLoopBHssResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBHSSResponse.Location = New System.Drawing.Point(200, 98)
         Me.lblLoopBHSSResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBHSSResponse.Text = "HSSResponse"
@@ -393,6 +397,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBOuvpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBOuvpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBOuvpResponse.Name = "cboLoopBOuvpResponse"
+        Me.cboLoopBOuvpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBOUVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopBOUVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBOUVPResponse.Text = "OUVPResponse"
@@ -418,6 +423,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBOovpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBOovpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBOovpResponse.Name = "cboLoopBOovpResponse"
+        Me.cboLoopBOovpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBOOVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopBOOVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBOOVPResponse.Text = "OOVPResponse"
@@ -493,6 +499,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBAvgOcpResponse.Location = New System.Drawing.Point(200, 46)
         Me.cboLoopBAvgOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBAvgOcpResponse.Name = "cboLoopBAvgOcpResponse"
+        Me.cboLoopBAvgOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBPS0OCPThrResponse.Location = New System.Drawing.Point(200, 86)
         Me.lblLoopBPS0OCPThrResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBPS0OCPThrResponse.Text = "PS0 OCPThr Response"
@@ -504,6 +511,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBPhaseFaultResponse.Location = New System.Drawing.Point(10, 176)
         Me.cboLoopBPhaseFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBPhaseFaultResponse.Name = "cboLoopBPhaseFaultResponse"
+        Me.cboLoopBPhaseFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.grpLoopBNCL.Location = New System.Drawing.Point(410, 180)
         Me.grpLoopBNCL.Size = New System.Drawing.Size(390, 104)
         Me.grpLoopBNCL.Text = "NCL"
@@ -534,6 +542,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBP2clResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBP2clResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBP2clResponse.Name = "cboLoopBP2clResponse"
+        Me.cboLoopBP2clResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBP2CLResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopBP2CLResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBP2CLResponse.Text = "P2 CLResponse"
@@ -570,6 +579,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBInstOcpResponse.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopBInstOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBInstOcpResponse.Name = "cboLoopBInstOcpResponse"
+        Me.cboLoopBInstOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBResponse.Location = New System.Drawing.Point(10, 112)
         Me.lblLoopBResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBResponse.Text = "Response"
@@ -607,6 +617,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopADriverFaultResponse.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopADriverFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopADriverFaultResponse.Name = "cboLoopADriverFaultResponse"
+        Me.cboLoopADriverFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopADriverFaultReponse.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopADriverFaultReponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopADriverFaultReponse.Text = "Driver Fault Reponse"
@@ -614,6 +625,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAHssResponse.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopAHssResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAHssResponse.Name = "cboLoopAHssResponse"
+        Me.cboLoopAHssResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAHSSResponse.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopAHSSResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAHSSResponse.Text = "HSSResponse"
@@ -625,6 +637,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAOuvpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopAOuvpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAOuvpResponse.Name = "cboLoopAOuvpResponse"
+        Me.cboLoopAOuvpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAOUVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopAOUVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAOUVPResponse.Text = "OUVPResponse"
@@ -650,6 +663,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAOovpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopAOovpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAOovpResponse.Name = "cboLoopAOovpResponse"
+        Me.cboLoopAOovpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAOOVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopAOOVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAOOVPResponse.Text = "OOVPResponse"
@@ -726,6 +740,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAAvgOcpResponse.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopAAvgOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAAvgOcpResponse.Name = "cboLoopAAvgOcpResponse"
+        Me.cboLoopAAvgOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAPS0OCPThrResponse.Location = New System.Drawing.Point(200, 86)
         Me.lblLoopAPS0OCPThrResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAPS0OCPThrResponse.Text = "PS0 OCPThr Response"
@@ -737,6 +752,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAPhaseFaultResponse.Location = New System.Drawing.Point(10, 150)
         Me.cboLoopAPhaseFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAPhaseFaultResponse.Name = "cboLoopAPhaseFaultResponse"
+        Me.cboLoopAPhaseFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.grpLoopANCL.Location = New System.Drawing.Point(10, 96)
         Me.grpLoopANCL.Size = New System.Drawing.Size(390, 104)
         Me.grpLoopANCL.Text = "NCL"
@@ -767,6 +783,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAP2clResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopAP2clResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAP2clResponse.Name = "cboLoopAP2clResponse"
+        Me.cboLoopAP2clResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAP2CLResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopAP2CLResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAP2CLResponse.Text = "P2 CLResponse"
@@ -806,6 +823,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAInstOcpResponse.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopAInstOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAInstOcpResponse.Name = "cboLoopAInstOcpResponse"
+        Me.cboLoopAInstOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAResponse.Location = New System.Drawing.Point(200, 112)
         Me.lblLoopAResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAResponse.Text = "Response"

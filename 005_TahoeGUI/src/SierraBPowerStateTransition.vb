@@ -41,7 +41,7 @@ Partial Public Class SierraBPowerStateTransition
     ''' and reading a missing key through the indexer throws KeyNotFoundException, so check with
     ''' TryGetValue or ContainsKey where a key may be absent.
     ''' </summary>
-    Private ControlDictionary As Dictionary(Of String, RegisterClass)
+    Private ControlDictionary As New Dictionary(Of String, RegisterClass)
     Private ErrorDetected As Boolean
     Private FormLoaded As Boolean
 

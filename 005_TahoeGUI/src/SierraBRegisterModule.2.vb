@@ -917,10 +917,13 @@ Partial Module SierraBRegisterModule
         {"LP1_VID_FAST_TO_SLOW", "&H61", "9", "&H2F", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", "", ""}
     }
     ''' <summary>
-    ''' Customer register tables with the same 16 columns. Their rows are not in this source tree,
-    ''' so they hold none.
+    ''' The Sony register table shows the whole SierraB map.
     ''' </summary>
-    Public SierraBSonyRegisters(,) As String = New String(-1, 15) {}
+    Public SierraBSonyRegisters(,) As String = SierraBRegisterArray
+    ''' <summary>
+    ''' Registers listed only for the Briveria and Norrano customers. SierraBRegister declares none
+    ''' beyond those in SierraBRegisterArray, so these hold no rows.
+    ''' </summary>
     Public SierraBBriveriaRegisters(,) As String = New String(-1, 15) {}
     Public SierraBNorranoRegisters(,) As String = New String(-1, 15) {}
     Public SierraBRegisterDictionary As New Dictionary(Of String, RegisterClass)

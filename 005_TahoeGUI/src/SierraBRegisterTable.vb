@@ -354,6 +354,8 @@ Public Class SierraBRegisterTable
         Dim Page, Address As Integer
         Address = 0
         Page = tbcRegister.SelectedIndex
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(Page) Is Nothing Then Exit Sub
         dgvRegisterMap(Page).BringToFront()
 
         For col As Integer = 1 To 16

@@ -234,6 +234,8 @@ Public Class SierraBSonyRegisterTable
 
         ' Cells are filled straight from PageBuffer as stored and every highlight is cleared, so a
         ' page switch never shows changes.
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(pageindex) Is Nothing Then Exit Sub
         dgvRegisterMap(pageindex).BringToFront()
         For i = 1 To 16 ' Column 1 - 16
             For j = 0 To 15 ' Row 0 - 15
