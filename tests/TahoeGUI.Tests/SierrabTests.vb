@@ -41,9 +41,34 @@ Public Class SierrabTests
         End If
     End Sub
 
+    ''' <summary>Clicks Write once the page's timer has enabled it, as a user waits for it.</summary>
     Private Shared Sub Write(page As Form)
-        CType(page.Controls.Find("btnWrite", True).Single(), Button).PerformClick()
+        Dim button = CType(page.Controls.Find("btnWrite", True).Single(), Button)
+        For wait As Integer = 1 To 100
+            If button.Enabled Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        button.PerformClick()
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>The adapter stand-in found and the device answering at its address, as TmrUsb_tick and the first read leave them.</summary>
+    Private Shared Sub ConnectAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
+        GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+    End Sub
+
+    Private Shared Sub DisconnectAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
     End Sub
 
     <Theory>
@@ -65,7 +90,7 @@ Public Class SierrabTests
     <InlineData("tsmMFRInfo_Click", "SierraBMFRInfo", "txtMfrID", "MFR_ID")>
     <InlineData("tsmMISC_Click", "SierraBMisc", "nudLoopADutyCycle", "LP0_FORCE_DUTY")>
     <InlineData("tsmOverclocking_Click", "SierraBOverclocking", "cboLoopAVoutMax", "LP0_VOUT_MAX_OVRCLK")>
-    <InlineData("tsmManualVIDControl_Click", "SierraBVoutControl", "cboLoopAVout", "LP0_VID_SETTING_I2C")>
+    <InlineData("tsmManualVIDControl_Click", "SierraBVoutControl", "cboLoopBVout", "LP1_VID_SETTING_I2C")>
     <InlineData("tsmPMBusConfiguration_Click", "SierraBPMBusConfiguration", "cboLoopAOperation", "LP0_OPERATION")>
     <InlineData("tsmEngineering_Click", "SierraBEngineering", "chkLoopAPfmTonScaleEn", "LP0_PFM_TON_SCALE_EN")>
     <InlineData("tsmCurrentSenseEstimator_Click", "SierraBCurrentSenseEstimator", "cboLoopAPwmwinDly", "LP0_PWMWIN_DLY")>
@@ -75,15 +100,20 @@ Public Class SierrabTests
     Public Sub DesignPageWritesTheRegisterItsControlNames(handler As String, pageType As String, controlName As String, registerName As String)
         Dim frm = BoardWith("XDPE12284B")
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
-        AnswerMessages()
-        Click(frm, handler)
-        Dim designPage = Page(pageType)
-        Assert.True(designPage.Visible)
-        If controlName = "" Then Return
-        Dim before = Value(registerName)
-        Change(designPage, controlName)
-        Write(designPage)
-        Assert.NotEqual(before, Value(registerName))
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, handler)
+            Dim designPage = Page(pageType)
+            Assert.True(designPage.Visible)
+            If controlName = "" Then Return
+            Dim before = Value(registerName)
+            Change(designPage, controlName)
+            Write(designPage)
+            Assert.NotEqual(before, Value(registerName))
+        Finally
+            DisconnectAdapter()
+        End Try
     End Sub
 
 End Class
