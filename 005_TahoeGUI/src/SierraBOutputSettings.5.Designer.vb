@@ -269,6 +269,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBAssertioninOnTime.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBAssertioninOnTime.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBAssertioninOnTime.Name = "cboLoopBAssertioninOnTime"
+        Me.cboLoopBAssertioninOnTime.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.cboLoopBAssertionFilter.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopBAssertionFilter.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBAssertionFilter.Name = "cboLoopBAssertionFilter"
@@ -405,6 +406,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBTrackingOuvpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopBTrackingOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBTrackingOuvpThr.Name = "cboLoopBTrackingOuvpThr"
+        Me.cboLoopBTrackingOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBTrackingOUVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopBTrackingOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBTrackingOUVPThr.Text = "Tracking OUVPThr"
@@ -412,6 +414,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBFixedOuvpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopBFixedOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBFixedOuvpThr.Name = "cboLoopBFixedOuvpThr"
+        Me.cboLoopBFixedOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBFixedOUVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopBFixedOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBFixedOUVPThr.Text = "Fixed OUVPThr"
@@ -431,6 +434,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBTrackingOovpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopBTrackingOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBTrackingOovpThr.Name = "cboLoopBTrackingOovpThr"
+        Me.cboLoopBTrackingOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBTrackingOOVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopBTrackingOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBTrackingOOVPThr.Text = "Tracking OOVPThr"
@@ -438,6 +442,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBFixedOovpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopBFixedOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBFixedOovpThr.Name = "cboLoopBFixedOovpThr"
+        Me.cboLoopBFixedOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBFixedOOVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopBFixedOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBFixedOOVPThr.Text = "Fixed OOVPThr"
@@ -527,6 +532,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBMinHiZNCP.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopBMinHiZNCP.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBMinHiZNCP.Name = "cboLoopBMinHiZNCP"
+        Me.cboLoopBMinHiZNCP.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBMinHiZNCP.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopBMinHiZNCP.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBMinHiZNCP.Text = "Min Hi ZNCP"
@@ -561,6 +567,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBP2clThr.Location = New System.Drawing.Point(200, 72)
         Me.cboLoopBP2clThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBP2clThr.Name = "cboLoopBP2clThr"
+        Me.cboLoopBP2clThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBP2CLThr.Location = New System.Drawing.Point(10, 98)
         Me.lblLoopBP2CLThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBP2CLThr.Text = "P2 CLThr"
@@ -645,6 +652,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopATrackingOuvpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopATrackingOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopATrackingOuvpThr.Name = "cboLoopATrackingOuvpThr"
+        Me.cboLoopATrackingOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopATrackingOUVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopATrackingOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopATrackingOUVPThr.Text = "Tracking OUVPThr"
@@ -652,6 +660,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAFixedOuvpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopAFixedOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAFixedOuvpThr.Name = "cboLoopAFixedOuvpThr"
+        Me.cboLoopAFixedOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAFixedOUVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopAFixedOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAFixedOUVPThr.Text = "Fixed OUVPThr"
@@ -671,6 +680,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopATrackingOovpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopATrackingOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopATrackingOovpThr.Name = "cboLoopATrackingOovpThr"
+        Me.cboLoopATrackingOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopATrackingOOVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopATrackingOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopATrackingOOVPThr.Text = "Tracking OOVPThr"
@@ -678,6 +688,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAFixedOovpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopAFixedOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAFixedOovpThr.Name = "cboLoopAFixedOovpThr"
+        Me.cboLoopAFixedOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAFixedOOVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopAFixedOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAFixedOOVPThr.Text = "Fixed OOVPThr"
@@ -768,6 +779,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopANclMinHiZ.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopANclMinHiZ.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopANclMinHiZ.Name = "cboLoopANclMinHiZ"
+        Me.cboLoopANclMinHiZ.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAMinHiZNCP.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopAMinHiZNCP.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAMinHiZNCP.Text = "Min Hi ZNCP"
@@ -802,6 +814,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAP2CLThr.Location = New System.Drawing.Point(200, 72)
         Me.cboLoopAP2CLThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAP2CLThr.Name = "cboLoopAP2CLThr"
+        Me.cboLoopAP2CLThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAP2CLThr.Location = New System.Drawing.Point(10, 98)
         Me.lblLoopAP2CLThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAP2CLThr.Text = "P2 CLThr"
@@ -910,6 +923,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopASlowSR.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopASlowSR.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopASlowSR.Name = "cboLoopASlowSR"
+        Me.cboLoopASlowSR.Items.AddRange(New Object() {"1/2 of SR-Fast", "1/4 of SR-Fast", "1/8 of SR-Fast", "1/16 of SR-Fast"})
         Me.Label11.Location = New System.Drawing.Point(200, 306)
         Me.Label11.Size = New System.Drawing.Size(180, 21)
         Me.Label11.Name = "Label11"
@@ -925,6 +939,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBSlowSR.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBSlowSR.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBSlowSR.Name = "cboLoopBSlowSR"
+        Me.cboLoopBSlowSR.Items.AddRange(New Object() {"1/2 of SR-Fast", "1/4 of SR-Fast", "1/8 of SR-Fast", "1/16 of SR-Fast"})
         Me.Label14.Location = New System.Drawing.Point(10, 358)
         Me.Label14.Size = New System.Drawing.Size(180, 21)
         Me.Label14.Name = "Label14"
@@ -1062,6 +1077,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAAssertionMinOnTime.Location = New System.Drawing.Point(200, 150)
         Me.cboLoopAAssertionMinOnTime.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAAssertionMinOnTime.Name = "cboLoopAAssertionMinOnTime"
+        Me.cboLoopAAssertionMinOnTime.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.cboLoopAAssertionFilter.Location = New System.Drawing.Point(10, 176)
         Me.cboLoopAAssertionFilter.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAAssertionFilter.Name = "cboLoopAAssertionFilter"

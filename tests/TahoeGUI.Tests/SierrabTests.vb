@@ -116,4 +116,148 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>Acts on the dialog of the type once the next step shows it modally.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   watch.Stop()
+                                   act(dialog)
+                               End Sub
+        watch.Start()
+    End Sub
+
+    <Fact>
+    Public Sub OutputSettingsOpensForLoopBFromTheVR14PageAndWritesLoopB()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmIntelVR14_Click")
+            Click(Page("SierraBVR14"), "btnLoopBLoadlineSlope_Click")
+            Dim output = OpenPage(Of SierraBOutputSettings)()
+            Assert.Same(output.tabLoopB, output.tbcTopLevel.SelectedTab)
+            output.nudLoopBVidCode.Value = 100
+            Write(output)
+            Assert.Equal(100, Value("LP1_VID_SETTING_I2C"))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OutputSettingsLatchOffSetsTheShutdownBitAndClearsTheHiccupBit()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("HICCUP_SHUTDOWN_MASK_15_0"), &H80)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmVoutSettings_Click")
+            Dim output = OpenPage(Of SierraBOutputSettings)()
+            output.tbcLoopA.SelectedTab = output.tabVoutProtection
+            output.cboLoopAOovpResponse.SelectedIndex = 2
+            Write(output)
+            Assert.Equal(&H80, Value("SHUTDOWN_MASK_15_0") And &H80)
+            Assert.Equal(0, Value("HICCUP_SHUTDOWN_MASK_15_0") And &H80)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CurrentBalanceAsksForTheSwitchingFrequencyWhenLoopBHasPhases()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        AnswerMessages()
+        Click(frm, "tsmCurrentBalance_Click")
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of SierraBCurrentBalance)().Where(Function(f) f.Visible))
+        Assert.Equal({"Please go to Phase and Frequency design tool to set Fsw"}, Messages)
+    End Sub
+
+    <Theory>
+    <InlineData("tsbRegisterTable_Click", "SierraBRegisterTable", "")>
+    <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
+    Public Sub RegisterTableWritesTheSelectedRegister(handler As String, pageType As String, customer As String)
+        Dim frm = BoardWith("XDPE12284B")
+        GlobalVariables.Board.Customer = customer
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, handler)
+            Dim table = Page(pageType)
+            Dim list = CType(CType(table.Controls.Find("tbcRegister", True).Single(), TabControl).TabPages(0).Controls(0), ListBox)
+            list.SelectedItem = "LP0_KAVP"
+            CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 321
+            CType(table.Controls.Find("btnWriteRegister", True).Single(), Button).PerformClick()
+            Assert.Equal(321, Value("LP0_KAVP"))
+            Assert.Empty(Messages)
+        Finally
+            GlobalVariables.Board.Customer = ""
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CopyLoopAToLoopBCopiesTheLoopSettings()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_KAVP"), 77)
+        AnswerMessages()
+        Click(frm, "tsmCopyLoopAToLoopB_Click")
+        Assert.Equal(77, Value("LP1_KAVP"))
+        Assert.Equal({"Loop A design is copied to Loop B."}, Messages)
+    End Sub
+
+    <Theory>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", &HED59)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", &H8A1)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", &H742B)>
+    Public Sub PasswordItemWritesItsCodeToTheDevice(handler As String, registerName As String, code As Integer)
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            Click(frm, handler)
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(registerName), 0)
+            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, Register(registerName)))
+            Assert.Equal(code, Value(registerName))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProgrammingFileGeneratorTakesTheSavedDeviceFile()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "sierrab-test.xsf")
+        Run(frm, "SierraBSaveDeviceFile", file, 0, 0)
+        AnswerMessages()
+        WhenShown(Of SelectDevice)(Sub(dialog)
+                                       dialog.radSierraB.Checked = True
+                                       dialog.cboSierraB.SelectedItem = "XDPE12284B"
+                                       dialog.btnOK.PerformClick()
+                                   End Sub)
+        Click(frm, "tsmGenerateConfigFile_Click")
+        Dim generator = OpenPage(Of SierraBMicFileGenerator)()
+        ' The address is the one the file names, as Browse reads it; LoadDeviceFile takes the path by reference, which GuiSteps.Run does not match.
+        Dim address = IO.File.ReadAllLines(file).First(Function(line) line.StartsWith("i2c Address :")).Substring(14)
+        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, {file, address})
+        Assert.Empty(Messages)
+        Assert.True(generator.Controls.Cast(Of Control)().Any(Function(c) c.Text = "sierrab-test.xsf"))
+    End Sub
+
+    <Fact>
+    Public Sub NvmSaveListsTheSierraBDevice()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim rail As String = Nothing
+        WhenShown(Of NVMSaveRegisters)(Sub(dialog)
+                                           rail = CStr(dialog.dgvRailList.Rows(0).Cells(1).Value)
+                                           dialog.Close()
+                                       End Sub)
+        Click(frm, "tsmSaveRegistersToNVM_Click")
+        Assert.Equal("Sierra B/C", rail)
+    End Sub
+
 End Class
