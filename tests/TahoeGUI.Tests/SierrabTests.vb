@@ -201,14 +201,16 @@ Public Class SierrabTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub CopyLoopAToLoopBCopiesTheLoopSettings()
+    <Theory>
+    <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_KAVP", "LP1_KAVP", "Loop A design is copied to Loop B.")>
+    <InlineData("tsmCopyLoopBToLoopA_Click", "LP1_KAVP", "LP0_KAVP", "Loop B design is copied to Loop A.")>
+    Public Sub CopyLoopCopiesTheLoopSettings(handler As String, fromRegister As String, toRegister As String, message As String)
         Dim frm = BoardWith("XDPE12284B")
-        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_KAVP"), 77)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register(fromRegister), 77)
         AnswerMessages()
-        Click(frm, "tsmCopyLoopAToLoopB_Click")
-        Assert.Equal(77, Value("LP1_KAVP"))
-        Assert.Equal({"Loop A design is copied to Loop B."}, Messages)
+        Click(frm, handler)
+        Assert.Equal(77, Value(toRegister))
+        Assert.Equal({message}, Messages)
     End Sub
 
     <Theory>
@@ -258,6 +260,27 @@ Public Class SierrabTests
                                        End Sub)
         Click(frm, "tsmSaveRegistersToNVM_Click")
         Assert.Equal("Sierra B/C", rail)
+    End Sub
+
+    <Fact>
+    Public Sub PMBusCommandWrittenReadsBackFromTheDevice()
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmPMBus_Click")
+            Dim pmbus = OpenPage(Of SierraBPMBus)()
+            Dim command = SierraBPMBusCommandList.SierraBPMBusCommandByCode.First(Function(c) c.Command = "OT_WARN_LIMIT")
+            pmbus.cboPMBcommand.SelectedItem = pmbus.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) CByte("&H" & item.ToString().Substring(0, 2)) = command.Code)
+            Dim editor = CType(pmbus.GetType().GetField("nudLoop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(pmbus), NumericUpDown())(0)
+            editor.Value = editor.Minimum + editor.Increment
+            Dim before = GlobalVariables.Board.Group(0).Device(0).PMBusData(0, command.Code)
+            pmbus.btnWrite.PerformClick()
+            Assert.NotEqual(before, GlobalVariables.Board.Group(0).Device(0).PMBusData(0, command.Code))
+            Assert.Empty(Messages)
+        Finally
+            DisconnectAdapter()
+        End Try
     End Sub
 
 End Class
