@@ -78,6 +78,7 @@ Public Class SierrabTests
     <InlineData("tsmCurrentSense_Click", "SierraBCurrentSense", "cboLoopACurrentSenseType", "LP0_DCR_MODE")>
     <InlineData("tsmTempSettings_Click", "SierraBTempSettings", "nudLoopAOtpShutdown", "LP0_TEMP_SHUT_THR")>
     <InlineData("tsmOnOffSettings_Click", "SierraBOnOffSettings", "cboVRShutdownOnFault", "MODE_SHUTDOWN_FAULT")>
+    <InlineData("tsmFeedbackLoop_Click", "SierraBFeedbackLoop", "chkLoopAVinScaleEnable", "LP0_PID_SCALE_VIN_EN")>
     <InlineData("tsmNonlinearControl_Click", "SierraBNonLinearControl", "cboLoopAAtrh2OffTime", "LP0_ATRH3_TOFF")>
     <InlineData("tsmCurrentBalance_Click", "SierraBCurrentBalance", "cboLoopADetectionDuration", "LP0_IBAL_NFSW_CYCLE_DETECT")>
     <InlineData("tsmPowerStateTransition_Click", "SierraBPowerStateTransition", "chkLoopAIgnoreSetPS", "PD_IGNORE_PS")>
