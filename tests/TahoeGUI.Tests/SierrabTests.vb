@@ -7,11 +7,6 @@ Imports TahoeGUI
 ''' </summary>
 Public Class SierrabTests
 
-    Public Sub New()
-        ' MainForm's Load sets the scale the register tables size their grids by; the tests never show MainForm.
-        GlobalVariables.Xscale = 1 : GlobalVariables.Yscale = 1
-    End Sub
-
     Private Shared Function Register(name As String) As RegisterClass
         Return CType(GetType(SierraBRegisterModule.SierraBRegister).GetField(name).GetValue(SierraBRegisterModule.SierraB), RegisterClass)
     End Function
@@ -191,7 +186,7 @@ Public Class SierrabTests
             Click(frm, handler)
             Dim table = Page(pageType)
             Dim list = CType(CType(table.Controls.Find("tbcRegister", True).Single(), TabControl).TabPages(0).Controls(0), ListBox)
-            list.SelectedItem = "LP0_KAVP"
+            list.SelectedItem = "lp0_kavp"
             CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 321
             CType(table.Controls.Find("btnWriteRegister", True).Single(), Button).PerformClick()
             Assert.Equal(321, Value("LP0_KAVP"))
@@ -292,7 +287,7 @@ Public Class SierrabTests
         Dim summary As New SierraBSummary()
         summary.Show()
         Dim list = CType(summary.GetType().GetField("_lvwSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(summary), ListView)
-        Assert.Contains(list.Items.Cast(Of ListViewItem)(), Function(row) row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(cell) cell.Text = "LP0_KAVP"))
+        Assert.Contains(list.Items.Cast(Of ListViewItem)(), Function(row) row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(cell) cell.Text = "lp0_kavp"))
         summary.Close()
     End Sub
 
@@ -308,7 +303,7 @@ Public Class SierrabTests
         Click(comparator, "btnReadRegister2_Click")
         Dim lists = CType(comparator.GetType().GetField("_compareSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(comparator), IEnumerable).Cast(Of ListView)()
         Dim rows = lists.SelectMany(Function(l) l.Items.Cast(Of ListViewItem)()).Select(Function(row) row.SubItems(1).Text).ToList()
-        Assert.Equal({"LP0_KAVP"}, rows)
+        Assert.Equal({"lp0_kavp"}, rows)
         comparator.Close()
     End Sub
 

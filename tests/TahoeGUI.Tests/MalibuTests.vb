@@ -1,0 +1,232 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' Malibu R1/R2, Opus and Manhattan SVID devices behind the licence gate, each job started from
+''' the main form as its menu item starts it.
+''' </summary>
+Public Class MalibuTests
+
+    <Fact>
+    Public Sub SystemFileWithMalibuR2AndOpusLoads()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim path = System.IO.Path.GetTempFileName()
+        File.WriteAllLines(path, {
+            "XDP System File Version : 3.0", "i2c Address Format : 7-Bit", "Number of Devices : 2",
+            "//Group 0 : Rail", "//Device 0 : Core",
+            "Part Number : TDA38640R2", "i2c Address : 0x40", "pmb Address : 0x10",
+            "[User Properties]", "[End User Properties]",
+            "[Config Data] TDA38640R2 - 0x40", "0040 12 34", "[End Config Data]",
+            "//Group 0 : Rail", "//Device 1 : Memory",
+            "Part Number : PXE1610C", "i2c Address : 0x60",
+            "[User Properties]", "[End User Properties]",
+            "[Config Data] PXE1610C - 0x60", "2F00 ---- 0042", "[End Config Data]", "[End]"})
+        Run(frm, "LoadSystemFile", path, False)
+        File.Delete(path)
+        Dim devices = GlobalVariables.Board.Group(0).Device
+        Assert.Equal({"MalibuR2", "Opus"}, devices.Select(Function(d) d.Family).ToArray())
+        Assert.Equal(&H60, devices(1).i2cAddress)
+        Assert.Equal("34", devices(0).Buffer(&H41))
+        Assert.Equal("0042", devices(1).PageBuffer(4, 1))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2InputSettingsWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R2")
+        Click(frm, "tsmInputSettings_Click")
+        Dim page = OpenPage(Of MalibuR2InputSettings)()
+        page.nudIinSenseGain.Value = 7
+        page.btnWrite.PerformClick()
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2OutputSettingsWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R2")
+        Click(frm, "tsmVoutSettings_Click")
+        Dim page = OpenPage(Of MalibuR2OutputSettings)()
+        page.cboLoopZero.SelectedIndex = 3
+        page.btnWrite.PerformClick()
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.LOOP_COMPENSATION_FILTER_ZERO_0))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2PMBusCommandWriteReadsBackThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmPMBus_Click")
+                Dim page = OpenPage(Of MalibuR2PMBus)()
+                page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of String)().First(Function(item) item.EndsWith(" TON_DELAY"))
+                Dim delay = CType(page.Controls.Find("nudLoop", True).First(Function(c) c.Visible), NumericUpDown)
+                delay.Value = 4
+                page.btnWrite.PerformClick()
+                device.PMBusData(0, &H60) = "0000"
+                delay.Value = 0
+                page.btnRead.PerformClick()
+                Assert.Equal(4D, delay.Value)
+            End Sub, "TDA38640R2")
+    End Sub
+
+    <Theory>
+    <InlineData("TDA38640R2", "tsmTelemetry_Click", "MalibuR2Telemetry")>
+    <InlineData("TDA38640R2", "tsmIntelSVID_Click", "MalibuIntelSvid")>
+    <InlineData("TDA38640R1", "tsmTelemetry_Click", "MalibuR1Telemetry")>
+    <InlineData("TDA38640R1", "tsmVoutSettings_Click", "MalibuR1OutputSettings")>
+    <InlineData("TDA38640R1", "tsmPMBus_Click", "MalibuR1PMBus")>
+    <InlineData("TDA38640", "tsmTelemetry_Click", "MalibuTelemetry")>
+    <InlineData("TDA38640", "tsmPMBus_Click", "MalibuPMBus")>
+    Public Sub MalibuPageOpens(partNumber As String, handler As String, pageType As String)
+        Dim frm = BoardWith(partNumber)
+        Click(frm, handler)
+        Application.DoEvents()
+        Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1RegisterTableWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R1")
+        Click(frm, "tsbRegisterTable_Click")
+        ' The Malibu map's table is a MalibuR1RegisterTable too: the R1 table is the one of its own type.
+        Dim table = Application.OpenForms.OfType(Of MalibuR1RegisterTable)().Single(Function(f) f.GetType() Is GetType(MalibuR1RegisterTable))
+        table.txtKeyWord.Text = "iin_gain_user"
+        table.lbxSearchResult.SelectedItem = "iin_gain_user"
+        Click(table, "lbxSearchResult_Click")
+        table.nudRegisterValue.Value = 9
+        table.btnWriteRegister.PerformClick()
+        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
+    End Sub
+
+    <Fact>
+    Public Sub DesignWizardWalksToSummaryAndWritesToTheGui()
+        Dim frm = BoardWith("TDA38640")
+        ' The wizard's pages are modal; timers step through them as a user would (a Mono timer
+        ' does not tick again inside its own tick, so each page has its own).
+        Dim selectionStep As New Timer With {.Interval = 300}
+        Dim wizardStep As New Timer With {.Interval = 300}
+        AddHandler selectionStep.Tick,
+            Sub()
+                Dim selection = Application.OpenForms.OfType(Of MalibuWizardInitialConfigSelection)().FirstOrDefault(Function(f) f.Visible)
+                If selection Is Nothing Then Exit Sub
+                selectionStep.Stop()
+                wizardStep.Start()
+                Click(selection, "btnNext_Click")
+            End Sub
+        AddHandler wizardStep.Tick,
+            Sub()
+                Dim wizard = Application.OpenForms.OfType(Of TDA38640Wizard)().FirstOrDefault(Function(f) f.Visible)
+                If wizard Is Nothing Then Exit Sub
+                wizardStep.Stop()
+                wizard.nudI2cAddress.Value = &H45
+                wizard.btnSettingOptions.PerformClick()
+                ' A blank image holds no switching frequency of the list: pick one, as a user must.
+                wizard.cboExtFsw.SelectedIndex = 0
+                wizard.btnWriteToDevice.PerformClick()
+                Assert.Equal(2, wizard.tabDesignWizard.SelectedIndex)
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.Close()
+            End Sub
+        selectionStep.Start()
+        AnswerMessages(DialogResult.Yes)
+        Click(frm, "tsmMalibuDesignWizard_Click")
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal(&H45, device.i2cAddress)
+        Assert.Equal(DeviceClassConstants.PN_TDA38640, device.PartNumber)
+    End Sub
+
+    <Fact>
+    Public Sub OpusPMBusCommandWriteReadsBack()
+        Dim frm = BoardWith("PXE1610C")
+        Click(frm, "tsmPMBus_Click")
+        Dim page = OpenPage(Of OpusPMBus)()
+        page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of String)().First(Function(item) item.EndsWith(" TON_DELAY"))
+        CType(page.Controls.Find("nudLoopA", True).First(Function(c) c.Visible), NumericUpDown).Value = 4
+        page.btnWrite.PerformClick()
+        ' TON_DELAY is Linear with exponent -4: 4 ms is 64 counts, 0xE040.
+        Assert.Equal("E040", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H60))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2WriteAndReadGoThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER, 5)
+                Click(frm, "tsmWriteDevice_Click")
+                UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER, 0)
+                Click(frm, "tsmReadDevice_Click")
+                Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER))
+            End Sub, "TDA38640R2")
+    End Sub
+
+    <Fact>
+    Public Sub ManhattanWriteAndReadGoThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                device.Buffer(&H30) = "5A"
+                ' The device manager's sync writes, then reads, every device that answers.
+                GlobalVariables.DoThisforAllDevices = 2
+                Run(frm, "UpdateTreeView")
+                device.Buffer(&H30) = "00"
+                GlobalVariables.DoThisforAllDevices = 1
+                frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).ImageIndex = 0
+                Run(frm, "UpdateTreeView")
+                Assert.Equal("5A", device.Buffer(&H30))
+            End Sub, "IR38163")
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1TrimPatchProgramsThroughTheAdapter()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmTrimPatch_Click")
+                Dim page = OpenPage(Of MalibuR1TrimPatch)()
+                page.btnProgram.PerformClick()
+                Assert.False(page.btnProgram.Enabled)
+                Assert.NotNull(page.picWrite.Image)
+            End Sub, "TDA38640R1")
+    End Sub
+
+    ''' <summary>
+    ''' A board of one device of the part at I2C address 0x40 and PMBus address 0x10, answering
+    ''' through the adapter stand-in.
+    ''' </summary>
+    Private Sub WithAdapter(steps As Action(Of MainForm, DeviceClass), partNumber As String)
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40,10")
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Dim frm = BoardWith(partNumber)
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.LoopNumber(0).PMBusAddress = &H10
+            device.i2cOK = 2
+            steps(frm, device)
+        Finally
+            GlobalVariables.DoThisforAllDevices = 0
+            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("tsmPXE1610C", "Opus", "OpusTelemetry")>
+    <InlineData("tsmIR38163", "ManhattanSVID", "ManhattanSVIDTelemetry")>
+    Public Sub AddDeviceThenTelemetryOpens(menuItem As String, family As String, pageType As String)
+        Dim frm = BoardWith("XDPE12284B")
+        Dim item = frm.GetType().GetField("_" & menuItem, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm)
+        Run(frm, "tsmAddDevice_Click", item, EventArgs.Empty)
+        ' Add Device starts the main form's timers again; the tests drive the form themselves.
+        frm.Timer1.Stop()
+        UsbCommandModule.StopUsbTimer()
+        SelectDevice(0, 1)
+        Assert.Equal(family, GlobalVariables.Board.Group(0).Device(1).Family)
+        Click(frm, "tsmTelemetry_Click")
+        Application.DoEvents()
+        Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
+    End Sub
+
+End Class
