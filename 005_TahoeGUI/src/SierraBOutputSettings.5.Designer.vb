@@ -269,6 +269,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBAssertioninOnTime.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBAssertioninOnTime.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBAssertioninOnTime.Name = "cboLoopBAssertioninOnTime"
+        Me.cboLoopBAssertioninOnTime.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.cboLoopBAssertionFilter.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopBAssertionFilter.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBAssertionFilter.Name = "cboLoopBAssertionFilter"
@@ -281,6 +282,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopACatFaultResponse.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopACatFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopACatFaultResponse.Name = "cboLoopACatFaultResponse"
+        Me.cboLoopACatFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.Label37.Location = New System.Drawing.Point(10, 20)
         Me.Label37.Size = New System.Drawing.Size(180, 21)
         Me.Label37.Name = "Label37"
@@ -290,6 +292,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBCatFaultResponse.Location = New System.Drawing.Point(200, 46)
         Me.cboLoopBCatFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBCatFaultResponse.Name = "cboLoopBCatFaultResponse"
+        Me.cboLoopBCatFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.Label38.Location = New System.Drawing.Point(10, 46)
         Me.Label38.Size = New System.Drawing.Size(180, 21)
         Me.Label38.Name = "Label38"
@@ -375,6 +378,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBDriverFaultReponse.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopBDriverFaultReponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBDriverFaultReponse.Name = "cboLoopBDriverFaultReponse"
+        Me.cboLoopBDriverFaultReponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBDriverFaultReponse.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopBDriverFaultReponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBDriverFaultReponse.Text = "Driver Fault Reponse"
@@ -382,6 +386,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBHssResponse.Location = New System.Drawing.Point(10, 98)
         Me.cboLoopBHssResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBHssResponse.Name = "cboLoopBHssResponse"
+        Me.cboLoopBHssResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBHSSResponse.Location = New System.Drawing.Point(200, 98)
         Me.lblLoopBHSSResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBHSSResponse.Text = "HSSResponse"
@@ -393,6 +398,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBOuvpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBOuvpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBOuvpResponse.Name = "cboLoopBOuvpResponse"
+        Me.cboLoopBOuvpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBOUVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopBOUVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBOUVPResponse.Text = "OUVPResponse"
@@ -400,6 +406,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBTrackingOuvpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopBTrackingOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBTrackingOuvpThr.Name = "cboLoopBTrackingOuvpThr"
+        Me.cboLoopBTrackingOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBTrackingOUVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopBTrackingOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBTrackingOUVPThr.Text = "Tracking OUVPThr"
@@ -407,6 +414,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBFixedOuvpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopBFixedOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBFixedOuvpThr.Name = "cboLoopBFixedOuvpThr"
+        Me.cboLoopBFixedOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBFixedOUVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopBFixedOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBFixedOUVPThr.Text = "Fixed OUVPThr"
@@ -418,6 +426,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBOovpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBOovpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBOovpResponse.Name = "cboLoopBOovpResponse"
+        Me.cboLoopBOovpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBOOVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopBOOVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBOOVPResponse.Text = "OOVPResponse"
@@ -425,6 +434,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBTrackingOovpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopBTrackingOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBTrackingOovpThr.Name = "cboLoopBTrackingOovpThr"
+        Me.cboLoopBTrackingOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBTrackingOOVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopBTrackingOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBTrackingOOVPThr.Text = "Tracking OOVPThr"
@@ -432,6 +442,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBFixedOovpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopBFixedOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBFixedOovpThr.Name = "cboLoopBFixedOovpThr"
+        Me.cboLoopBFixedOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBFixedOOVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopBFixedOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBFixedOOVPThr.Text = "Fixed OOVPThr"
@@ -493,6 +504,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBAvgOcpResponse.Location = New System.Drawing.Point(200, 46)
         Me.cboLoopBAvgOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBAvgOcpResponse.Name = "cboLoopBAvgOcpResponse"
+        Me.cboLoopBAvgOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBPS0OCPThrResponse.Location = New System.Drawing.Point(200, 86)
         Me.lblLoopBPS0OCPThrResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBPS0OCPThrResponse.Text = "PS0 OCPThr Response"
@@ -504,6 +516,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBPhaseFaultResponse.Location = New System.Drawing.Point(10, 176)
         Me.cboLoopBPhaseFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBPhaseFaultResponse.Name = "cboLoopBPhaseFaultResponse"
+        Me.cboLoopBPhaseFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.grpLoopBNCL.Location = New System.Drawing.Point(410, 180)
         Me.grpLoopBNCL.Size = New System.Drawing.Size(390, 104)
         Me.grpLoopBNCL.Text = "NCL"
@@ -519,6 +532,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBMinHiZNCP.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopBMinHiZNCP.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBMinHiZNCP.Name = "cboLoopBMinHiZNCP"
+        Me.cboLoopBMinHiZNCP.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBMinHiZNCP.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopBMinHiZNCP.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBMinHiZNCP.Text = "Min Hi ZNCP"
@@ -534,6 +548,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBP2clResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBP2clResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBP2clResponse.Name = "cboLoopBP2clResponse"
+        Me.cboLoopBP2clResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBP2CLResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopBP2CLResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBP2CLResponse.Text = "P2 CLResponse"
@@ -552,6 +567,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBP2clThr.Location = New System.Drawing.Point(200, 72)
         Me.cboLoopBP2clThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBP2clThr.Name = "cboLoopBP2clThr"
+        Me.cboLoopBP2clThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopBP2CLThr.Location = New System.Drawing.Point(10, 98)
         Me.lblLoopBP2CLThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBP2CLThr.Text = "P2 CLThr"
@@ -570,6 +586,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBInstOcpResponse.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopBInstOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBInstOcpResponse.Name = "cboLoopBInstOcpResponse"
+        Me.cboLoopBInstOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopBResponse.Location = New System.Drawing.Point(10, 112)
         Me.lblLoopBResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopBResponse.Text = "Response"
@@ -607,6 +624,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopADriverFaultResponse.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopADriverFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopADriverFaultResponse.Name = "cboLoopADriverFaultResponse"
+        Me.cboLoopADriverFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopADriverFaultReponse.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopADriverFaultReponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopADriverFaultReponse.Text = "Driver Fault Reponse"
@@ -614,6 +632,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAHssResponse.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopAHssResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAHssResponse.Name = "cboLoopAHssResponse"
+        Me.cboLoopAHssResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAHSSResponse.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopAHSSResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAHSSResponse.Text = "HSSResponse"
@@ -625,6 +644,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAOuvpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopAOuvpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAOuvpResponse.Name = "cboLoopAOuvpResponse"
+        Me.cboLoopAOuvpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAOUVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopAOUVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAOUVPResponse.Text = "OUVPResponse"
@@ -632,6 +652,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopATrackingOuvpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopATrackingOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopATrackingOuvpThr.Name = "cboLoopATrackingOuvpThr"
+        Me.cboLoopATrackingOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopATrackingOUVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopATrackingOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopATrackingOUVPThr.Text = "Tracking OUVPThr"
@@ -639,6 +660,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAFixedOuvpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopAFixedOuvpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAFixedOuvpThr.Name = "cboLoopAFixedOuvpThr"
+        Me.cboLoopAFixedOuvpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAFixedOUVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopAFixedOUVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAFixedOUVPThr.Text = "Fixed OUVPThr"
@@ -650,6 +672,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAOovpResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopAOovpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAOovpResponse.Name = "cboLoopAOovpResponse"
+        Me.cboLoopAOovpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAOOVPResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopAOOVPResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAOOVPResponse.Text = "OOVPResponse"
@@ -657,6 +680,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopATrackingOovpThr.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopATrackingOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopATrackingOovpThr.Name = "cboLoopATrackingOovpThr"
+        Me.cboLoopATrackingOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopATrackingOOVPThr.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopATrackingOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopATrackingOOVPThr.Text = "Tracking OOVPThr"
@@ -664,6 +688,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAFixedOovpThr.Location = New System.Drawing.Point(10, 72)
         Me.cboLoopAFixedOovpThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAFixedOovpThr.Name = "cboLoopAFixedOovpThr"
+        Me.cboLoopAFixedOovpThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAFixedOOVPThr.Location = New System.Drawing.Point(200, 72)
         Me.lblLoopAFixedOOVPThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAFixedOOVPThr.Text = "Fixed OOVPThr"
@@ -726,6 +751,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAAvgOcpResponse.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopAAvgOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAAvgOcpResponse.Name = "cboLoopAAvgOcpResponse"
+        Me.cboLoopAAvgOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAPS0OCPThrResponse.Location = New System.Drawing.Point(200, 86)
         Me.lblLoopAPS0OCPThrResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAPS0OCPThrResponse.Text = "PS0 OCPThr Response"
@@ -737,6 +763,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAPhaseFaultResponse.Location = New System.Drawing.Point(10, 150)
         Me.cboLoopAPhaseFaultResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAPhaseFaultResponse.Name = "cboLoopAPhaseFaultResponse"
+        Me.cboLoopAPhaseFaultResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.grpLoopANCL.Location = New System.Drawing.Point(10, 96)
         Me.grpLoopANCL.Size = New System.Drawing.Size(390, 104)
         Me.grpLoopANCL.Text = "NCL"
@@ -752,6 +779,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopANclMinHiZ.Location = New System.Drawing.Point(10, 46)
         Me.cboLoopANclMinHiZ.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopANclMinHiZ.Name = "cboLoopANclMinHiZ"
+        Me.cboLoopANclMinHiZ.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAMinHiZNCP.Location = New System.Drawing.Point(200, 46)
         Me.lblLoopAMinHiZNCP.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAMinHiZNCP.Text = "Min Hi ZNCP"
@@ -767,6 +795,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAP2clResponse.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopAP2clResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAP2clResponse.Name = "cboLoopAP2clResponse"
+        Me.cboLoopAP2clResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAP2CLResponse.Location = New System.Drawing.Point(200, 20)
         Me.lblLoopAP2CLResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAP2CLResponse.Text = "P2 CLResponse"
@@ -785,6 +814,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAP2CLThr.Location = New System.Drawing.Point(200, 72)
         Me.cboLoopAP2CLThr.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAP2CLThr.Name = "cboLoopAP2CLThr"
+        Me.cboLoopAP2CLThr.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.lblLoopAP2CLThr.Location = New System.Drawing.Point(10, 98)
         Me.lblLoopAP2CLThr.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAP2CLThr.Text = "P2 CLThr"
@@ -806,6 +836,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAInstOcpResponse.Location = New System.Drawing.Point(200, 20)
         Me.cboLoopAInstOcpResponse.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAInstOcpResponse.Name = "cboLoopAInstOcpResponse"
+        Me.cboLoopAInstOcpResponse.Items.AddRange(New Object() {"Disable", "Hiccup", "Latch-off"})
         Me.lblLoopAResponse.Location = New System.Drawing.Point(200, 112)
         Me.lblLoopAResponse.Size = New System.Drawing.Size(180, 21)
         Me.lblLoopAResponse.Text = "Response"
@@ -892,6 +923,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopASlowSR.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopASlowSR.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopASlowSR.Name = "cboLoopASlowSR"
+        Me.cboLoopASlowSR.Items.AddRange(New Object() {"1/2 of SR-Fast", "1/4 of SR-Fast", "1/8 of SR-Fast", "1/16 of SR-Fast"})
         Me.Label11.Location = New System.Drawing.Point(200, 306)
         Me.Label11.Size = New System.Drawing.Size(180, 21)
         Me.Label11.Name = "Label11"
@@ -907,6 +939,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopBSlowSR.Location = New System.Drawing.Point(10, 20)
         Me.cboLoopBSlowSR.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopBSlowSR.Name = "cboLoopBSlowSR"
+        Me.cboLoopBSlowSR.Items.AddRange(New Object() {"1/2 of SR-Fast", "1/4 of SR-Fast", "1/8 of SR-Fast", "1/16 of SR-Fast"})
         Me.Label14.Location = New System.Drawing.Point(10, 358)
         Me.Label14.Size = New System.Drawing.Size(180, 21)
         Me.Label14.Name = "Label14"
@@ -1044,6 +1077,7 @@ Partial Class SierraBOutputSettings
         Me.cboLoopAAssertionMinOnTime.Location = New System.Drawing.Point(200, 150)
         Me.cboLoopAAssertionMinOnTime.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAAssertionMinOnTime.Name = "cboLoopAAssertionMinOnTime"
+        Me.cboLoopAAssertionMinOnTime.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
         Me.cboLoopAAssertionFilter.Location = New System.Drawing.Point(10, 176)
         Me.cboLoopAAssertionFilter.Size = New System.Drawing.Size(180, 21)
         Me.cboLoopAAssertionFilter.Name = "cboLoopAAssertionFilter"

@@ -1,0 +1,322 @@
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The SierraB (XDPE12284B) jobs behind the licence gate, each started by the handler its menu item
+''' calls, for a device added as Add Device adds it, on the offline register image.
+''' </summary>
+Public Class SierrabTests
+
+    Private Shared Function Register(name As String) As RegisterClass
+        Return CType(GetType(SierraBRegisterModule.SierraBRegister).GetField(name).GetValue(SierraBRegisterModule.SierraB), RegisterClass)
+    End Function
+
+    Private Shared Function Value(name As String) As Integer
+        Return UsbCommandModule.GetRegisterValue(0, 0, Register(name))
+    End Function
+
+    Private Shared Function Page(typeName As String) As Form
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = typeName)
+    End Function
+
+    ''' <summary>Changes the control as a user would: the other end of its range, the last item, the other state, a new text.</summary>
+    Private Shared Sub Change(page As Form, controlName As String)
+        Dim c = page.Controls.Find(controlName, True).Single()
+        If TypeOf c Is NumericUpDown Then
+            Dim n = CType(c, NumericUpDown)
+            n.Value = If(n.Value <> n.Maximum, n.Maximum, n.Minimum)
+        ElseIf TypeOf c Is ComboBox Then
+            Dim cb = CType(c, ComboBox)
+            cb.SelectedIndex = If(cb.SelectedIndex <> cb.Items.Count - 1, cb.Items.Count - 1, 0)
+        ElseIf TypeOf c Is CheckBox Then
+            CType(c, CheckBox).Checked = Not CType(c, CheckBox).Checked
+        Else
+            c.Text = "1234"
+        End If
+    End Sub
+
+    ''' <summary>Clicks Write once the page's timer has enabled it, as a user waits for it.</summary>
+    Private Shared Sub Write(page As Form)
+        Dim button = CType(page.Controls.Find("btnWrite", True).Single(), Button)
+        For wait As Integer = 1 To 100
+            If button.Enabled Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        button.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The adapter stand-in found and the device answering at its address, as TmrUsb_tick and the first read leave them.</summary>
+    Private Shared Sub ConnectAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
+        GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+    End Sub
+
+    Private Shared Sub DisconnectAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    <Theory>
+    <InlineData("tsmPhaseFrequency_Click", "SierraBPhaseAndFrequency", "cboLoopAFsw", "LP0_OSRATE")>
+    <InlineData("tsmInputSettings_Click", "SierraBInputSettings", "cboVinSource", "VIN_SRC_SEL")>
+    <InlineData("tsmVoutSettings_Click", "SierraBOutputSettings", "nudLoopAVidCode", "LP0_VID_SETTING_I2C")>
+    <InlineData("tsmCurrentSense_Click", "SierraBCurrentSense", "cboLoopACurrentSenseType", "LP0_DCR_MODE")>
+    <InlineData("tsmTempSettings_Click", "SierraBTempSettings", "nudLoopAOtpShutdown", "LP0_TEMP_SHUT_THR")>
+    <InlineData("tsmOnOffSettings_Click", "SierraBOnOffSettings", "cboVRShutdownOnFault", "MODE_SHUTDOWN_FAULT")>
+    <InlineData("tsmFeedbackLoop_Click", "SierraBFeedbackLoop", "chkLoopAVinScaleEnable", "LP0_PID_SCALE_VIN_EN")>
+    <InlineData("tsmNonlinearControl_Click", "SierraBNonLinearControl", "cboLoopAAtrh2OffTime", "LP0_ATRH3_TOFF")>
+    <InlineData("tsmCurrentBalance_Click", "SierraBCurrentBalance", "cboLoopADetectionDuration", "LP0_IBAL_NFSW_CYCLE_DETECT")>
+    <InlineData("tsmPowerStateTransition_Click", "SierraBPowerStateTransition", "chkLoopAIgnoreSetPS", "PD_IGNORE_PS")>
+    <InlineData("tsmIntelSVID_Click", "SierraBSVID", "cboLoopASRSlow", "LP0_SR_SLOW_SEL_OTP")>
+    <InlineData("tsmIntelVR14_Click", "SierraBVR14", "", "")>
+    <InlineData("tsmAMDSVI2_Click", "SierraBSVI2", "cboHeaderSetting", "SVI2_SWAP_LP0_LP1_ADDR")>
+    <InlineData("tsmNvidiaPWM_Click", "SierraBPWM", "nudStandbyVout", "VAUX_VID_STDBY")>
+    <InlineData("tsmTelemetry_Click", "SierraBTelemetry", "nudLoopASlowFilter", "LP0_KFP_SLOW_INDEX")>
+    <InlineData("tsmMultiFunction_Click", "SierraBMultiFunction", "cboBvrReadyFunction", "GP0_PAD_SEL")>
+    <InlineData("tsmMFRInfo_Click", "SierraBMFRInfo", "txtMfrID", "MFR_ID")>
+    <InlineData("tsmMISC_Click", "SierraBMisc", "nudLoopADutyCycle", "LP0_FORCE_DUTY")>
+    <InlineData("tsmOverclocking_Click", "SierraBOverclocking", "cboLoopAVoutMax", "LP0_VOUT_MAX_OVRCLK")>
+    <InlineData("tsmManualVIDControl_Click", "SierraBVoutControl", "cboLoopBVout", "LP1_VID_SETTING_I2C")>
+    <InlineData("tsmPMBusConfiguration_Click", "SierraBPMBusConfiguration", "cboLoopAOperation", "LP0_OPERATION")>
+    <InlineData("tsmEngineering_Click", "SierraBEngineering", "chkLoopAPfmTonScaleEn", "LP0_PFM_TON_SCALE_EN")>
+    <InlineData("tsmCurrentSenseEstimator_Click", "SierraBCurrentSenseEstimator", "cboLoopAPwmwinDly", "LP0_PWMWIN_DLY")>
+    <InlineData("tsmBriveria_Click", "SierraBBriveria", "chkLoopAEnableGamerPin", "LP0_GAMER_PIN_EN")>
+    <InlineData("tsmNorrano_Click", "SierraBNorrano", "cboFanFrequency", "GIG_PWM_FAN_SEL")>
+    <InlineData("tsmTorritix_Click", "SierraBTorritix", "nudLoopAIoffset", "IOFFSET_ALT")>
+    Public Sub DesignPageWritesTheRegisterItsControlNames(handler As String, pageType As String, controlName As String, registerName As String)
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, handler)
+            Dim designPage = Page(pageType)
+            Assert.True(designPage.Visible)
+            If controlName = "" Then Return
+            Dim before = Value(registerName)
+            Change(designPage, controlName)
+            Write(designPage)
+            Assert.NotEqual(before, Value(registerName))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>Acts on the dialog of the type once the next step shows it modally.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   watch.Stop()
+                                   act(dialog)
+                               End Sub
+        watch.Start()
+    End Sub
+
+    <Fact>
+    Public Sub OutputSettingsOpensForLoopBFromTheVR14PageAndWritesLoopB()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmIntelVR14_Click")
+            Click(Page("SierraBVR14"), "btnLoopBLoadlineSlope_Click")
+            Dim output = OpenPage(Of SierraBOutputSettings)()
+            Assert.Same(output.tabLoopB, output.tbcTopLevel.SelectedTab)
+            output.nudLoopBVidCode.Value = 100
+            Write(output)
+            Assert.Equal(100, Value("LP1_VID_SETTING_I2C"))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OutputSettingsLatchOffSetsTheShutdownBitAndClearsTheHiccupBit()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("HICCUP_SHUTDOWN_MASK_15_0"), &H80)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmVoutSettings_Click")
+            Dim output = OpenPage(Of SierraBOutputSettings)()
+            output.tbcLoopA.SelectedTab = output.tabVoutProtection
+            output.cboLoopAOovpResponse.SelectedIndex = 2
+            Write(output)
+            Assert.Equal(&H80, Value("SHUTDOWN_MASK_15_0") And &H80)
+            Assert.Equal(0, Value("HICCUP_SHUTDOWN_MASK_15_0") And &H80)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CurrentBalanceAsksForTheSwitchingFrequencyWhenLoopBHasPhases()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        AnswerMessages()
+        Click(frm, "tsmCurrentBalance_Click")
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of SierraBCurrentBalance)().Where(Function(f) f.Visible))
+        Assert.Equal({"Please go to Phase and Frequency design tool to set Fsw"}, Messages)
+    End Sub
+
+    <Theory>
+    <InlineData("tsbRegisterTable_Click", "SierraBRegisterTable", "")>
+    <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
+    Public Sub RegisterTableWritesTheSelectedRegister(handler As String, pageType As String, customer As String)
+        Dim frm = BoardWith("XDPE12284B")
+        GlobalVariables.Board.Customer = customer
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, handler)
+            Dim table = Page(pageType)
+            Dim list = CType(CType(table.Controls.Find("tbcRegister", True).Single(), TabControl).TabPages(0).Controls(0), ListBox)
+            list.SelectedItem = "lp0_kavp"
+            CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 321
+            CType(table.Controls.Find("btnWriteRegister", True).Single(), Button).PerformClick()
+            Assert.Equal(321, Value("LP0_KAVP"))
+            Assert.Empty(Messages)
+        Finally
+            GlobalVariables.Board.Customer = ""
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_KAVP", "LP1_KAVP", "Loop A design is copied to Loop B.")>
+    <InlineData("tsmCopyLoopBToLoopA_Click", "LP1_KAVP", "LP0_KAVP", "Loop B design is copied to Loop A.")>
+    Public Sub CopyLoopCopiesTheLoopSettings(handler As String, fromRegister As String, toRegister As String, message As String)
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register(fromRegister), 77)
+        AnswerMessages()
+        Click(frm, handler)
+        Assert.Equal(77, Value(toRegister))
+        Assert.Equal({message}, Messages)
+    End Sub
+
+    <Theory>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", &HED59)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", &H8A1)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", &H742B)>
+    Public Sub PasswordItemWritesItsCodeToTheDevice(handler As String, registerName As String, code As Integer)
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            Click(frm, handler)
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(registerName), 0)
+            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, Register(registerName)))
+            Assert.Equal(code, Value(registerName))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProgrammingFileGeneratorTakesTheSavedDeviceFile()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "sierrab-test.xsf")
+        Run(frm, "SierraBSaveDeviceFile", file, 0, 0)
+        AnswerMessages()
+        WhenShown(Of SelectDevice)(Sub(dialog)
+                                       dialog.radSierraB.Checked = True
+                                       dialog.cboSierraB.SelectedItem = "XDPE12284B"
+                                       dialog.btnOK.PerformClick()
+                                   End Sub)
+        Click(frm, "tsmGenerateConfigFile_Click")
+        Dim generator = OpenPage(Of SierraBMicFileGenerator)()
+        ' The address is the one the file names, as Browse reads it; LoadDeviceFile takes the path by reference, which GuiSteps.Run does not match.
+        Dim address = IO.File.ReadAllLines(file).First(Function(line) line.StartsWith("i2c Address :")).Substring(14)
+        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, {file, address})
+        Assert.Empty(Messages)
+        Assert.True(generator.Controls.Cast(Of Control)().Any(Function(c) c.Text = "sierrab-test.xsf"))
+    End Sub
+
+    <Fact>
+    Public Sub NvmSaveUploadsTheSierraBDevice()
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            ' The device has NVM attempts left.
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register("B1_MTP_REM_S"), 5)
+            UsbCommandModule.WriteRegister(0, 0, Register("B1_MTP_REM_S"))
+            Dim rail As String = Nothing, status As String = Nothing
+            WhenShown(Of NVMSaveRegisters)(Sub(dialog)
+                                               rail = CStr(dialog.dgvRailList.Rows(0).Cells(1).Value)
+                                               WhenShown(Of NVMUploadWarning)(Sub(warning) warning.btnOK.PerformClick())
+                                               dialog.btnUpload.PerformClick()
+                                               status = dialog.tssMessage.Text
+                                               dialog.Close()
+                                           End Sub)
+            Click(frm, "tsmSaveRegistersToNVM_Click")
+            Assert.Equal("Sierra B/C", rail)
+            Assert.Equal("NVM upload succeeded", status)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PMBusCommandWrittenReadsBackFromTheDevice()
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmPMBus_Click")
+            Dim pmbus = OpenPage(Of SierraBPMBus)()
+            Dim command = SierraBPMBusCommandList.SierraBPMBusCommandByCode.First(Function(c) c.Command = "OT_WARN_LIMIT")
+            pmbus.cboPMBcommand.SelectedItem = pmbus.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) CByte("&H" & item.ToString().Substring(0, 2)) = command.Code)
+            Dim editor = CType(pmbus.GetType().GetField("nudLoop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(pmbus), NumericUpDown())(0)
+            editor.Value = editor.Minimum + editor.Increment
+            Dim before = GlobalVariables.Board.Group(0).Device(0).PMBusData(0, command.Code)
+            pmbus.btnWrite.PerformClick()
+            Assert.NotEqual(before, GlobalVariables.Board.Group(0).Device(0).PMBusData(0, command.Code))
+            Assert.Empty(Messages)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ' MainForm opens the Excel summary and comparator for SierraB (its fields are typed so); the
+    ' CSV summary and the list-view comparator below are opened as those would be.
+    <Fact>
+    Public Sub SummaryListsTheConfigurationRegisters()
+        BoardWith("XDPE12284B")
+        Dim summary As New SierraBSummary()
+        summary.Show()
+        Dim list = CType(summary.GetType().GetField("_lvwSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(summary), ListView)
+        Assert.Contains(list.Items.Cast(Of ListViewItem)(), Function(row) row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(cell) cell.Text = "lp0_kavp"))
+        summary.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ComparatorListsTheRegisterThatDiffersBetweenTwoReads()
+        BoardWith("XDPE12284B")
+        Dim comparator As New SierraBComparator()
+        comparator.Show()
+        Click(comparator, "btnReadRegister1_Click")
+        ' Side 1 keeps the image it read; the device's image then changes in one register.
+        GlobalVariables.Board.Group(0).Device(0).PageBuffer = CType(GlobalVariables.Board.Group(0).Device(0).PageBuffer.Clone(), String(,))
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_KAVP"), 9)
+        Click(comparator, "btnReadRegister2_Click")
+        Dim lists = CType(comparator.GetType().GetField("_compareSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(comparator), IEnumerable).Cast(Of ListView)()
+        Dim rows = lists.SelectMany(Function(l) l.Items.Cast(Of ListViewItem)()).Select(Function(row) row.SubItems(1).Text).ToList()
+        Assert.Equal({"lp0_kavp"}, rows)
+        comparator.Close()
+    End Sub
+
+End Class
