@@ -23,15 +23,17 @@ Friend Module GuiSteps
     End Sub
 
     ''' <summary>
-    ''' A board of one group with one device of the part, added as Add Device adds it, and selected; the
-    ''' screen scale the pages size their controls by is the one the main form's Load sets at start.
+    ''' No page open, and a board of one group with one device of the part, added as Add Device adds it,
+    ''' and selected; the screen scale the pages size their controls by is the one the main form's
+    ''' Load sets at start.
     ''' </summary>
     Friend Function BoardWith(partNumber As String) As MainForm
         Dim frm = MainModule.frmMain
         GlobalVariables.Xscale = frm.Size.Width / 712
         GlobalVariables.Yscale = frm.Size.Height / 556
+        ' Pages hide rather than close; disposing them stops their timers, as ending the program does.
         For Each page In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
-            page.Close()
+            page.Dispose()
         Next
         GlobalVariables.Board.Group.Clear()
         Run(frm, "InitializeDevMgr")

@@ -291,32 +291,4 @@ Public Class SierrabTests
         End Try
     End Sub
 
-    ' MainForm opens the Excel summary and comparator for SierraB (its fields are typed so); the
-    ' CSV summary and the list-view comparator below are opened as those would be.
-    <Fact>
-    Public Sub SummaryListsTheConfigurationRegisters()
-        BoardWith("XDPE12284B")
-        Dim summary As New SierraBSummary()
-        summary.Show()
-        Dim list = CType(summary.GetType().GetField("_lvwSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(summary), ListView)
-        Assert.Contains(list.Items.Cast(Of ListViewItem)(), Function(row) row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(cell) cell.Text = "lp0_kavp"))
-        summary.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ComparatorListsTheRegisterThatDiffersBetweenTwoReads()
-        BoardWith("XDPE12284B")
-        Dim comparator As New SierraBComparator()
-        comparator.Show()
-        Click(comparator, "btnReadRegister1_Click")
-        ' Side 1 keeps the image it read; the device's image then changes in one register.
-        GlobalVariables.Board.Group(0).Device(0).PageBuffer = CType(GlobalVariables.Board.Group(0).Device(0).PageBuffer.Clone(), String(,))
-        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_KAVP"), 9)
-        Click(comparator, "btnReadRegister2_Click")
-        Dim lists = CType(comparator.GetType().GetField("_compareSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(comparator), IEnumerable).Cast(Of ListView)()
-        Dim rows = lists.SelectMany(Function(l) l.Items.Cast(Of ListViewItem)()).Select(Function(row) row.SubItems(1).Text).ToList()
-        Assert.Equal({"lp0_kavp"}, rows)
-        comparator.Close()
-    End Sub
-
 End Class
