@@ -242,6 +242,8 @@ Partial Class SequoiaBriveriaRegisterTable
         Dim pageIndex As Integer
         Dim regIndex As Integer = 0
         pageIndex = tbcRegister.SelectedIndex
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(pageIndex) Is Nothing Then Exit Sub
         dgvRegisterMap(pageIndex).BringToFront()
 
         For colIndex As Integer = 1 To 16 Step 1

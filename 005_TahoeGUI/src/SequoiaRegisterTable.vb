@@ -317,6 +317,8 @@ Partial Public Class SequoiaRegisterTable
 
         ' All twelve grids sit at the same place on the Register Map tab. Bringing this one to the
         ' front is what makes it the visible page.
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(selectedTab) Is Nothing Then Exit Sub
         dgvRegisterMap(selectedTab).BringToFront()
 
         For x As Integer = 1 To 16

@@ -246,6 +246,8 @@ Public Class SequoiaSonyRegisterTable
 
         thisRegister = tbcRegister.SelectedIndex
         k = 0
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(thisRegister) Is Nothing Then Exit Sub
         dgvRegisterMap(thisRegister).BringToFront()
         For j = 1 To 16
             For i = 0 To 15
