@@ -121,32 +121,31 @@ Partial Public Class SequoiaCurrentSense
     Dim dr_nl_gain_previous As Integer
 
     ''' <summary>
-    ''' These control arrays are Nothing until assigned. Indexing one before that throws
-    ''' NullReferenceException. Once filled, their lengths follow the loop's own phase or
+    ''' BuildControlArray fills these control arrays. Their lengths follow the loop's own phase or
     ''' power-state count.
     ''' </summary>
-    Private lblLoopACalIoffsetUnit As Label()
-    Private lblLoopAIOffsetUnit As Label()
-    Private txtLoopACalIoffset As TextBox()
-    Private txtLoopACalGain As TextBox()
-    Private txtLoopATotalPS As TextBox()
-    Private nudLoopAIoffset As NumericUpDown()
-    Private nudLoopAGain As NumericUpDown()
-    Private chkLoopAUpdate As CheckBox()
-    Private nudLoopATotalPS As NumericUpDown()
+    Private lblLoopACalIoffsetUnit(7) As Label
+    Private lblLoopAIOffsetUnit(7) As Label
+    Private txtLoopACalIoffset(7) As TextBox
+    Private txtLoopACalGain(7) As TextBox
+    Private txtLoopATotalPS(3) As TextBox
+    Private nudLoopAIoffset(7) As NumericUpDown
+    Private nudLoopAGain(7) As NumericUpDown
+    Private chkLoopAUpdate(3) As CheckBox
+    Private nudLoopATotalPS(3) As NumericUpDown
     ''' <summary>
     ''' Loop A's per-phase arrays need eight entries, one per slot.
     ''' </summary>
-    Private chkLoopAPh As CheckBox()
+    Private chkLoopAPh(7) As CheckBox
     Private txtLoopAIoffset As TextBox()
     Private txtLoopAGain As TextBox()
 
     ''' <summary>
     ''' Loop B's per-phase arrays need four entries, one per slot.
     ''' </summary>
-    Private chkLoopBPh As CheckBox()
-    Private lblLoopBCalIoffsetUnit As Label()
-    Private lblLoopBIoffsetUnit As Label()
+    Private chkLoopBPh(3) As CheckBox
+    Private lblLoopBCalIoffsetUnit(3) As Label
+    Private lblLoopBIoffsetUnit(3) As Label
     Private txtLoopBIoffset As TextBox()
     Private txtLoopBGain As TextBox()
 
@@ -164,15 +163,15 @@ Partial Public Class SequoiaCurrentSense
     Dim lp1_dcr_tcomp_previous As Integer
 
     ''' <summary>
-    ''' Loop B's calibration and power-state arrays follow the same Nothing-until-assigned rule as
-    ''' loop A's. The power-state arrays hold four entries, indices 0 to 3.
+    ''' Loop B's calibration and power-state arrays are filled like loop A's. The power-state
+    ''' arrays hold four entries, indices 0 to 3.
     ''' </summary>
-    Private txtLoopBCalIoffset As TextBox()
-    Private txtLoopBCalGain As TextBox()
-    Private txtLoopBTotalPS As TextBox()
-    Private nudLoopBIoffset As NumericUpDown()
-    Private nudLoopBGain As NumericUpDown()
-    Private chkLoopBUpdate As CheckBox()
-    Private nudLoopBTotalPS As NumericUpDown()
+    Private txtLoopBCalIoffset(3) As TextBox
+    Private txtLoopBCalGain(3) As TextBox
+    Private txtLoopBTotalPS(3) As TextBox
+    Private nudLoopBIoffset(3) As NumericUpDown
+    Private nudLoopBGain(3) As NumericUpDown
+    Private chkLoopBUpdate(3) As CheckBox
+    Private nudLoopBTotalPS(3) As NumericUpDown
 
 End Class

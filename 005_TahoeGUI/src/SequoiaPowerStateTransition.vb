@@ -29,10 +29,9 @@ Partial Public Class SequoiaPowerStateTransition
 #Region " -- Global Declarations -- "
     ''' <summary>
     ''' The indexer throws KeyNotFoundException for a key that was never added, and Add throws on a
-    ''' duplicate key, so each string key maps to exactly one RegisterClass. The field stays Nothing
-    ''' until a dictionary is assigned.
+    ''' duplicate key, so each string key maps to exactly one RegisterClass.
     ''' </summary>
-    Private ControlDictionary As Dictionary(Of String, RegisterClass)
+    Private ControlDictionary As New Dictionary(Of String, RegisterClass)
     ''' <summary>
     ''' Starts False for each new instance of the form; nothing carries over from an earlier
     ''' instance.

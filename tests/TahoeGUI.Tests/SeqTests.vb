@@ -1,0 +1,66 @@
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The Sequoia family's jobs, each from MainForm for an XDPE14284A added as Add Device adds it.
+''' </summary>
+Public Class SeqTests
+
+    Private Shared Function Register(name As String) As RegisterClass
+        Return CType(SequoiaRegisterModule.Sequoia.GetType().GetField(name).GetValue(SequoiaRegisterModule.Sequoia), RegisterClass)
+    End Function
+
+    Private Shared Function Page(typeName As String) As Form
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = typeName)
+    End Function
+
+    Private Shared Sub SetAsAUserWould(control As Control, value As String)
+        If TypeOf control Is NumericUpDown Then
+            CType(control, NumericUpDown).Value = CDec(value)
+        ElseIf TypeOf control Is ComboBox Then
+            CType(control, ComboBox).SelectedIndex = CInt(value)
+        ElseIf TypeOf control Is CheckBox Then
+            CType(control, CheckBox).Checked = (value = "1")
+        Else
+            control.Text = value
+            control.GetType().GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+        End If
+    End Sub
+
+    ''' <summary>Each design page opens from its menu item; a value set on it and written reads back in the register image.</summary>
+    <Theory>
+    <InlineData("tsmPhaseFrequency_Click", "SequoiaPhaseAndFrequency", "chkAutoPhaseDetect", "1", "AUTO_PH_DETECT_EN", 1)>
+    <InlineData("tsmInputSettings_Click", "SequoiaInputSettings", "nudVinFixed", "1", "VIN_FIX", 1)>
+    <InlineData("tsmCurrentSense_Click", "SequoiaCurrentSense", "nudLoopAPositionAdjust", "0", "LP0_PWMCNT_ADJ", 4)>
+    <InlineData("tsmTempSettings_Click", "SequoiaTempSettings", "cboLoopATempSource", "1", "LP0_TEMP_SRC", 1)>
+    <InlineData("tsmOnOffSettings_Click", "SequoiaOnOffSettings", "cboVRShutdownOnFault", "1", "MODE_SHUTDOWN_FAULT", 1)>
+    <InlineData("tsmNonlinearControl_Click", "SequoiaNonLinearControl", "nudLoopAAtrh1Threshold", "6", "LP0_ATRH1_PS01_THR", 6)>
+    <InlineData("tsmCurrentBalance_Click", "SequoiaCurrentBalance", "nudLoopAKp", "1", "LP0_IBAL_KP", 1)>
+    <InlineData("tsmPowerStateTransition_Click", "SequoiaPowerStateTransition", "chkLoopAIgnoreSetPS", "1", "PD_IGNORE_PS", 1)>
+    <InlineData("tsmIntelSVID_Click", "SequoiaVR14", "nudLoopASRFast", "1", "LP0_DVID_SR_FAST", 1)>
+    <InlineData("tsmAMDSVI2_Click", "SequoiaSVI2", "cboHeaderSetting", "1", "SVI2_SWAP_LP0_LP1_ADDR", 1)>
+    <InlineData("tsmNvidiaPWM_Click", "SequoiaPWM", "chkLowPerformanceMode", "1", "PWM_VID_V12_AUX_EN", 1)>
+    <InlineData("tsmTelemetry_Click", "SequoiaTelemetry", "nudLoopASlowFilter", "2", "LP0_KFP_SLOW_INDEX", 2)>
+    <InlineData("tsmMultiFunction_Click", "SequoiaMultiFunction", "cboBvrReadyFunction", "1", "GP0_PAD_SEL", 1)>
+    <InlineData("tsmMFRInfo_Click", "SequoiaMFRInfo", "txtUserData0", "1234", "USER_DATA0", &H1234)>
+    <InlineData("tsmMISC_Click", "SequoiaMisc", "chkLoopAAutoPhaseStartup", "1", "LP0_AUTOPHASE_STARTUP", 1)>
+    <InlineData("tsmOverclocking_Click", "SequoiaOverclocking", "chkEnableOverclocking", "1", "OVERCLOCK_EN", 1)>
+    <InlineData("tsmPMBusConfiguration_Click", "SequoiaPMBusConfiguration", "cboLoopAMarginHigh", "1", "LP0_VOUT_MARGIN_HIGH", 1)>
+    <InlineData("tsmEngineering_Click", "SequoiaEngineering", "cboLoopAPfmStartHigh", "1", "LP0_PFM_EN_START_HIGH", 1)>
+    <InlineData("tsmCurrentSenseEstimator_Click", "SequoiaCurrentSenseEstimator", "cboLoopAPwmwinTrDly", "1", "LP0_PWMWIN_TR_DLY", 1)>
+    <InlineData("tsmBriveria_Click", "SequoiaBriveria", "chkLoopBEnableGamerPin", "1", "LP1_GAMER_PIN_EN", 1)>
+    <InlineData("tsmNorrano_Click", "SequoiaNorrano", "cboFanFrequency", "1", "GIG_PWM_FAN_SEL", 1)>
+    <InlineData("tsmTorritix_Click", "SequoiaTorritix", "nudLoopAIoffset", "1", "IOFFSET_ALT", 1)>
+    Public Sub DesignPageWritesWhatIsSetOnIt(menuHandler As String, pageType As String, controlName As String, value As String, registerName As String, expected As Integer)
+        Dim frm = BoardWith("XDPE14284A")
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 10)
+        Click(frm, menuHandler)
+        Dim designPage = Page(pageType)
+        SetAsAUserWould(designPage.Controls.Find(controlName, True).Single(), value)
+        Click(designPage, "btnWrite_Click")
+        Assert.Equal(expected, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
+    End Sub
+
+End Class
