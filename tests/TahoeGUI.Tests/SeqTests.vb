@@ -6,6 +6,14 @@ Imports TahoeGUI
 ''' </summary>
 Public Class SeqTests
 
+    ''' <summary>A board with one XDPE14284A, and the layout scale that the main form's Load sets.</summary>
+    Private Shared Function SequoiaBoard() As MainForm
+        Dim frm = BoardWith("XDPE14284A")
+        GlobalVariables.Xscale = frm.Size.Width / 712
+        GlobalVariables.Yscale = frm.Size.Height / 556
+        Return frm
+    End Function
+
     Private Shared Function Register(name As String) As RegisterClass
         Return CType(SequoiaRegisterModule.Sequoia.GetType().GetField(name).GetValue(SequoiaRegisterModule.Sequoia), RegisterClass)
     End Function
@@ -53,7 +61,7 @@ Public Class SeqTests
     <InlineData("tsmNorrano_Click", "SequoiaNorrano", "cboFanFrequency", "1", "GIG_PWM_FAN_SEL", 1)>
     <InlineData("tsmTorritix_Click", "SequoiaTorritix", "nudLoopAIoffset", "1", "IOFFSET_ALT", 1)>
     Public Sub DesignPageWritesWhatIsSetOnIt(menuHandler As String, pageType As String, controlName As String, value As String, registerName As String, expected As Integer)
-        Dim frm = BoardWith("XDPE14284A")
+        Dim frm = SequoiaBoard()
         UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
         UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 10)
         Click(frm, menuHandler)
@@ -61,6 +69,46 @@ Public Class SeqTests
         SetAsAUserWould(designPage.Controls.Find(controlName, True).Single(), value)
         Click(designPage, "btnWrite_Click")
         Assert.Equal(expected, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
+    End Sub
+
+    ''' <summary>A register table opened from its menu item writes the field selected in its page list.</summary>
+    <Theory>
+    <InlineData("tsbRegisterTable_Click", "SequoiaRegisterTable")>
+    <InlineData("tsmSonyRegisterTable_Click", "SequoiaSonyRegisterTable")>
+    Public Sub RegisterTableWritesTheSelectedField(menuHandler As String, tableType As String)
+        Dim frm = SequoiaBoard()
+        Dim level = GlobalVariables.Board.UserLevel
+        Using login As New PelrebexUserLogin
+            login.txtUSerLevel.Text = "MOUNTAIN"
+            Click(login, "btnOK_Click")
+        End Using
+        Click(frm, menuHandler)
+        GlobalVariables.Board.UserLevel = level
+        Dim table = Page(tableType)
+        Dim field = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
+        Dim pageList = CType(table.GetType().GetField("lbxRegisterPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(table), ListBox())
+        pageList(field.PageIndex).SelectedItem = field.Register
+        CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 3
+        Click(table, "btnWriteRegister_Click")
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, field))
+    End Sub
+
+    ''' <summary>The Register Map writes a whole word by page and address, and a group of registers from its group grid.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesAWordAndAGroup()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = OpenPage(Of SequoiaRegisterTable)()
+        Dim field = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
+        table.tbcRegister.SelectedIndex = field.PageIndex
+        table.txtWordAddress.Text = Hex(field.Address)
+        table.txtWordData.Text = "0005"
+        Click(table, "btnWordWrite_Click")
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, field))
+
+        table.dgvGroupCommand.Rows.Add(field.Register, "", "", "7")
+        Click(table, "btnGroupWrite_Click")
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, field))
     End Sub
 
 End Class
