@@ -111,4 +111,62 @@ Public Class SeqTests
         Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, field))
     End Sub
 
+    ''' <summary>Copy Loop A to B (and B to A) carries the loop's settings over, then says so.</summary>
+    <Theory>
+    <InlineData("tsmCopyLoopAToLoopB_Click", "ATSEN_TEMP_TRIM", "BTSEN_TEMP_TRIM")>
+    <InlineData("tsmCopyLoopBToLoopA_Click", "IOFFSET_ALT_LP1", "IOFFSET_ALT")>
+    Public Sub CopyLoopCarriesTheSettingsOver(menuHandler As String, fromRegister As String, toRegister As String)
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register(fromRegister), 9)
+        AnswerMessages()
+        Click(frm, menuHandler)
+        Application.DoEvents()
+        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, Register(toRegister)))
+        Assert.Contains("copied", Messages.Single())
+    End Sub
+
+    ''' <summary>The summaries list each register of the loop and global configuration pages with its value.</summary>
+    <Theory>
+    <InlineData("tsbSummary_Click", "SequoiaSummary")>
+    <InlineData("tsmSonySequoiaSummary_Click", "SequoiaSonySummary")>
+    Public Sub SummaryListsTheRegisterValues(menuHandler As String, summaryType As String)
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        Click(frm, menuHandler)
+        Dim list = CType(Page(summaryType).Controls.Find("lvwSummary", True).Single(), ListView)
+        Dim row = list.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = "lp0_nph_max")
+        Assert.Equal("0x4", row.SubItems(3).Text)
+    End Sub
+
+    ''' <summary>The comparator reads two devices' registers and lists where they differ.</summary>
+    <Fact>
+    Public Sub ComparatorListsTheDifferencesOfTwoDevices()
+        Dim frm = SequoiaBoard()
+        Run(frm, "AddDevice", 0, "XDPE14284A", CByte(&H42))
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 1, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 2)
+        Run(frm, "SequoiaConfigComparator")
+        Dim comparator = OpenPage(Of SequoiaComparator)()
+        SelectDevice(0, 0)
+        Click(comparator, "btnReadRegister1_Click")
+        SelectDevice(0, 1)
+        Click(comparator, "btnReadRegister2_Click")
+        comparator.radShowAll.Checked = False
+        Dim lists = CType(comparator.GetType().GetField("_compareSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(comparator), List(Of FlickerFreeListView))
+        Dim rows = lists.SelectMany(Function(l) l.Items.Cast(Of ListViewItem)()).ToList()
+        Dim row = rows.Single(Function(item) item.SubItems(1).Text = "lp0_nph_max")
+        Assert.Equal({"0x04", "0x02"}, {row.SubItems(2).Text, row.SubItems(4).Text})
+    End Sub
+
+    ''' <summary>Set Trim / NVM / Reg Password write the unlock code into the device's password register.</summary>
+    <Theory>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", &HED59)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", &H8A1)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", &H742B)>
+    Public Sub SetPasswordWritesTheUnlockCode(menuHandler As String, registerName As String, code As Integer)
+        Dim frm = SequoiaBoard()
+        Click(frm, menuHandler)
+        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
+    End Sub
+
 End Class
