@@ -43,6 +43,7 @@ Public Class SeqTests
     <InlineData("tsmCurrentSense_Click", "SequoiaCurrentSense", "nudLoopAPositionAdjust", "0", "LP0_PWMCNT_ADJ", 4)>
     <InlineData("tsmTempSettings_Click", "SequoiaTempSettings", "cboLoopATempSource", "1", "LP0_TEMP_SRC", 1)>
     <InlineData("tsmOnOffSettings_Click", "SequoiaOnOffSettings", "cboVRShutdownOnFault", "1", "MODE_SHUTDOWN_FAULT", 1)>
+    <InlineData("tsmFeedbackLoop_Click", "SequoiaFeedbackLoop", "chkLoopAVinScaleEnable", "1", "LP0_PID_SCALE_VIN_EN", 1)>
     <InlineData("tsmNonlinearControl_Click", "SequoiaNonLinearControl", "nudLoopAAtrh1Threshold", "6", "LP0_ATRH1_PS01_THR", 6)>
     <InlineData("tsmCurrentBalance_Click", "SequoiaCurrentBalance", "nudLoopAKp", "1", "LP0_IBAL_KP", 1)>
     <InlineData("tsmPowerStateTransition_Click", "SequoiaPowerStateTransition", "chkLoopAIgnoreSetPS", "1", "PD_IGNORE_PS", 1)>
