@@ -326,8 +326,8 @@ Public Class SequoiaVoutControl
                         End If
                     Next
                 Next
-            Case GetType(GroupBox)
-                Dim targetGroup As GroupBox = CType(controlItem, GroupBox)
+            Case GetType(GroupBox), GetType(Panel)
+                Dim targetGroup As Control = controlItem
                 For Each ctrl As Control In targetGroup.Controls
                     If ctrl.Enabled Then
                         RefreshForm(ctrl)
@@ -461,8 +461,8 @@ Public Class SequoiaVoutControl
                         End If
                     Next
                 Next
-            Case GetType(System.Windows.Forms.GroupBox)
-                Dim targetGroup As GroupBox = CType(controlItem, GroupBox)
+            Case GetType(System.Windows.Forms.GroupBox), GetType(Panel)
+                Dim targetGroup As Control = controlItem
                 For Each ctrl As Control In targetGroup.Controls
                     If ctrl.Enabled Then
                         UpdateRegisters(ctrl, commandList)

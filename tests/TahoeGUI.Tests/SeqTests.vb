@@ -55,6 +55,7 @@ Public Class SeqTests
     <InlineData("tsmMFRInfo_Click", "SequoiaMFRInfo", "txtUserData0", "1234", "USER_DATA0", &H1234)>
     <InlineData("tsmMISC_Click", "SequoiaMisc", "chkLoopAAutoPhaseStartup", "1", "LP0_AUTOPHASE_STARTUP", 1)>
     <InlineData("tsmOverclocking_Click", "SequoiaOverclocking", "chkEnableOverclocking", "1", "OVERCLOCK_EN", 1)>
+    <InlineData("tsmManualVIDControl_Click", "SequoiaVoutControl", "cboLoopBVout", "100", "LP1_VID_SETTING_I2C", 55)>
     <InlineData("tsmPMBusConfiguration_Click", "SequoiaPMBusConfiguration", "cboLoopAMarginHigh", "1", "LP0_VOUT_MARGIN_HIGH", 1)>
     <InlineData("tsmEngineering_Click", "SequoiaEngineering", "cboLoopAPfmStartHigh", "1", "LP0_PFM_EN_START_HIGH", 1)>
     <InlineData("tsmCurrentSenseEstimator_Click", "SequoiaCurrentSenseEstimator", "cboLoopAPwmwinTrDly", "1", "LP0_PWMWIN_TR_DLY", 1)>
