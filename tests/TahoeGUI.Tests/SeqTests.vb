@@ -171,4 +171,17 @@ Public Class SeqTests
         Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
     End Sub
 
+    ''' <summary>PMBus Commands: a command picked from the list and given a value is encoded into the device's PMBus data on Write.</summary>
+    <Fact>
+    Public Sub PMBusCommandEncodesTheValueSet()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmPMBus_Click")
+        Dim pmbus = OpenPage(Of SequoiaPMBus)()
+        pmbus.cboPMBcommand.SelectedItem = pmbus.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) item.ToString().StartsWith("4F OT_FAULT_LIMIT"))
+        Dim loopValues = CType(pmbus.GetType().GetField("nudLoop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(pmbus), NumericUpDown())
+        loopValues(0).Value = 100
+        Click(pmbus, "btnWrite_Click")
+        Assert.Equal("0064", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H4F))
+    End Sub
+
 End Class
