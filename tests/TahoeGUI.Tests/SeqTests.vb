@@ -184,4 +184,23 @@ Public Class SeqTests
         Assert.Equal("0064", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H4F))
     End Sub
 
+    ''' <summary>
+    ''' The programming-file generator takes a device from a system file the program saved (what Browse does once its
+    ''' file dialog has a file): the image slot names the file and holds the device's configuration rows.
+    ''' </summary>
+    <Fact>
+    Public Sub MicFileGeneratorTakesADeviceFromASystemFile()
+        Dim frm = SequoiaBoard()
+        Dim systemFile = IO.Path.Combine(IO.Path.GetTempPath(), "seqtests.xsf")
+        Run(frm, "SaveSystemFile", systemFile)
+        Run(frm, "SequoiaGenerateMicFile", "XDPE14284A")
+        Dim generator = OpenPage(Of SequoiaMicFileGenerator)()
+        Dim address = "0x" & Hex(GlobalVariables.Board.Group(0).Device(0).i2cAddress).PadLeft(2, "0"c)
+        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, New Object() {systemFile, address})
+        Assert.Equal("seqtests.xsf", generator.Controls.Find("lblConfigFile0", True).Single().Text)
+        Dim configData = CType(generator.GetType().GetField("ConfigData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(generator), String(,))
+        Assert.StartsWith("2000 ----", configData(0, 0))
+        IO.File.Delete(systemFile)
+    End Sub
+
 End Class
