@@ -203,4 +203,20 @@ Public Class SeqTests
         IO.File.Delete(systemFile)
     End Sub
 
+    ''' <summary>A Write on one page refreshes the other open pages that show the same register.</summary>
+    <Fact>
+    Public Sub WriteRefreshesTheOtherOpenPages()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 10)
+        Click(frm, "tsmMISC_Click")
+        Dim misc = OpenPage(Of SequoiaMisc)()
+        Assert.False(misc.chkEnableAutoPhaseDetect.Checked)
+        Click(frm, "tsmPhaseFrequency_Click")
+        Dim phaseAndFrequency = OpenPage(Of SequoiaPhaseAndFrequency)()
+        phaseAndFrequency.chkAutoPhaseDetect.Checked = True
+        Click(phaseAndFrequency, "btnWrite_Click")
+        Assert.True(misc.chkEnableAutoPhaseDetect.Checked)
+    End Sub
+
 End Class
