@@ -62,7 +62,7 @@ Public Class NVMSaveRegisters
                             ReadRegister(group, j, SierraB.B1_MTP_REM_S)
                             datagridrow.Cells.Item(2).Value = GetRegisterValue(group, j, SierraB.B1_MTP_REM_S).ToString
                         Case "Sequoia"
-                            ReadRegister(group, j, SierraB.B1_MTP_REM_S)
+                            ReadRegister(group, j, Sequoia.B1_MTP_REM_S)
                             datagridrow.Cells.Item(2).Value = GetRegisterValue(group, j, Sequoia.B1_MTP_REM_S).ToString
                     End Select
 

@@ -219,4 +219,82 @@ Public Class SeqTests
         Assert.True(misc.chkEnableAutoPhaseDetect.Checked)
     End Sub
 
+    ''' <summary>Runs the step on the dialog of the type once the program shows it (modally).</summary>
+    Private Shared Sub WhenShown(Of T As Form)(takeStep As Action(Of T))
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   watch.Stop()
+                                   takeStep(dialog)
+                               End Sub
+        watch.Start()
+    End Sub
+
+    ''' <summary>A board of one Sequoia device on the adapter stand-in at 0x40, online.</summary>
+    Private Shared Function OnlineSequoiaBoard() As MainForm
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        Dim frm = SequoiaBoard()
+        GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
+        GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+        Return frm
+    End Function
+
+    Private Shared Sub Offline()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Save Registers to NVM lists the device with the attempts it has left, read from it, and uploads once the
+    ''' warning is accepted.
+    ''' </summary>
+    <Fact>
+    Public Sub NvmSaveUploadsTheDevice()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Dim attempts = SequoiaRegisterModule.Sequoia.B1_MTP_REM_S
+            UsbCommandModule.UpdateRegisterValue(0, 0, attempts, 5)
+            UsbCommandModule.WriteRegister(0, 0, attempts)
+            UsbCommandModule.UpdateRegisterValue(0, 0, attempts, 0)
+            Dim listed As Object = Nothing, status As String = Nothing
+            WhenShown(Of NVMSaveRegisters)(Sub(dialog)
+                                               listed = dialog.dgvRailList.Rows(0).Cells(2).Value
+                                               WhenShown(Of NVMUploadWarning)(Sub(warning) warning.DialogResult = DialogResult.OK)
+                                               Click(dialog, "btnUpload_Click")
+                                               status = dialog.tssMessage.Text
+                                               dialog.Close()
+                                           End Sub)
+            Click(frm, "tsmSaveRegistersToNVM_Click")
+            Assert.Equal({"5", "NVM upload succeeded"}, {CStr(listed), status})
+        Finally
+            Offline()
+        End Try
+    End Sub
+
+    ''' <summary>Restore Registers from NVM sends the restore command to the device, then reads it again.</summary>
+    <Fact>
+    Public Sub NvmRestoreRestoresTheDevice()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Dim status As String = Nothing
+            WhenShown(Of NVMRestoreRegisters)(Sub(dialog)
+                                                  Click(dialog, "btnOK_Click")
+                                                  status = dialog.tssMessage.Text
+                                                  dialog.Close()
+                                              End Sub)
+            Click(frm, "tsmRestoreNVMToRegisters_Click")
+            Assert.Equal("Restore NVM to register succeeded", status)
+            Assert.Equal("Ready", frm.tssMessage.Text)
+        Finally
+            Offline()
+        End Try
+    End Sub
+
 End Class
