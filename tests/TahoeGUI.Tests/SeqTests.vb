@@ -297,4 +297,22 @@ Public Class SeqTests
         End Try
     End Sub
 
+    ''' <summary>Online, a page's Write sends the value to the device: it reads back from the device.</summary>
+    <Fact>
+    Public Sub DesignPageWritesToTheDeviceOnline()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Click(frm, "tsmInputSettings_Click")
+            Dim inputSettings = OpenPage(Of SequoiaInputSettings)()
+            inputSettings.nudVinFixed.Value = 3
+            Click(inputSettings, "btnWrite_Click")
+            Dim vinFixed = SequoiaRegisterModule.Sequoia.VIN_FIX
+            UsbCommandModule.UpdateRegisterValue(0, 0, vinFixed, 0)
+            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, vinFixed))
+            Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, vinFixed))
+        Finally
+            Offline()
+        End Try
+    End Sub
+
 End Class
