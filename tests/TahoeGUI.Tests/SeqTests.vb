@@ -14,6 +14,21 @@ Public Class SeqTests
         Return frm
     End Function
 
+    ''' <summary>Answers the next file dialog the program shows with the file name, as a user typing it and pressing Save would.</summary>
+    Private Shared Sub AnswerFileDialog(fileName As String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                                   If form Is Nothing Then Return
+                                   watch.Stop()
+                                   Dim dialog = form.GetType().GetField("owner", flags).GetValue(form)
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = fileName
+                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+                               End Sub
+        watch.Start()
+    End Sub
+
     Private Shared Function Register(name As String) As RegisterClass
         Return CType(SequoiaRegisterModule.Sequoia.GetType().GetField(name).GetValue(SequoiaRegisterModule.Sequoia), RegisterClass)
     End Function
@@ -127,17 +142,24 @@ Public Class SeqTests
         Assert.Contains("copied", Messages.Single())
     End Sub
 
-    ''' <summary>The summaries list each register of the loop and global configuration pages with its value.</summary>
+    ''' <summary>The summaries list each register of the loop and global configuration pages with its value, and export the list as CSV.</summary>
     <Theory>
     <InlineData("tsbSummary_Click", "SequoiaSummary")>
     <InlineData("tsmSonySequoiaSummary_Click", "SequoiaSonySummary")>
-    Public Sub SummaryListsTheRegisterValues(menuHandler As String, summaryType As String)
+    Public Sub SummaryListsAndExportsTheRegisterValues(menuHandler As String, summaryType As String)
         Dim frm = SequoiaBoard()
         UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
         Click(frm, menuHandler)
-        Dim list = CType(Page(summaryType).Controls.Find("lvwSummary", True).Single(), ListView)
+        Dim summary = Page(summaryType)
+        Dim list = CType(summary.Controls.Find("lvwSummary", True).Single(), ListView)
         Dim row = list.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = "lp0_nph_max")
         Assert.Equal("0x4", row.SubItems(3).Text)
+
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), summaryType & ".csv")
+        AnswerFileDialog(csv)
+        Click(summary, "btnExportExcel_Click")
+        Assert.Contains(IO.File.ReadAllLines(csv), Function(line) line.StartsWith("lp0_nph_max,0x22,") AndAlso line.Contains(",0x4,"))
+        IO.File.Delete(csv)
     End Sub
 
     ''' <summary>The comparator reads two devices' registers and lists where they differ.</summary>
