@@ -110,7 +110,7 @@ Public Class SeqTests
         Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, field))
     End Sub
 
-    ''' <summary>The Register Map writes a whole word by page and address, and a group of registers from its group grid.</summary>
+    ''' <summary>The Register Map writes a whole word by page and address, and a saved group of registers (.cmd) once loaded.</summary>
     <Fact>
     Public Sub RegisterMapWritesAWordAndAGroup()
         Dim frm = SequoiaBoard()
@@ -123,9 +123,13 @@ Public Class SeqTests
         Click(table, "btnWordWrite_Click")
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, field))
 
-        table.dgvGroupCommand.Rows.Add(field.Register, "", "", "7")
+        Dim group = IO.Path.Combine(IO.Path.GetTempPath(), "seqtests.cmd")
+        IO.File.WriteAllText(group, field.Register & "," & Hex(field.Page) & "," & Hex(field.Address) & ",7" & vbCrLf)
+        AnswerFileDialog(group)
+        Click(table, "btnGroupLoad_Click")
         Click(table, "btnGroupWrite_Click")
         Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, field))
+        IO.File.Delete(group)
     End Sub
 
     ''' <summary>Copy Loop A to B (and B to A) carries the loop's settings over, then says so.</summary>
