@@ -341,4 +341,18 @@ Public Class SeqTests
         End Try
     End Sub
 
+    ''' <summary>The current sense design tool copies its design onto the Current Sense page, whose Write then sends it.</summary>
+    <Fact>
+    Public Sub CurrentSenseDesignToolCopiesItsDesignToThePage()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = OpenPage(Of SequoiaCurrentSense)()
+        Click(currentSense, "btnCurrentSenseDesignTool_Click")
+        Dim tool = OpenPage(Of SequoiaCurrentSenseDesignTool)()
+        tool.cboCurrentSenseType.SelectedItem = "Sapphire/Denali"
+        Click(tool, "btnCoppyLoopA_Click")
+        Click(currentSense, "btnWrite_Click")
+        Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_TRAVELER))
+    End Sub
+
 End Class
