@@ -31,8 +31,10 @@ Friend Module GuiSteps
         Dim frm = MainModule.frmMain
         GlobalVariables.Xscale = frm.Size.Width / 712
         GlobalVariables.Yscale = frm.Size.Height / 556
-        ' Pages hide rather than close; disposing them stops their timers, as ending the program does.
+        ' Pages hide rather than close; disposing them stops their timers, and unhooking them from the
+        ' main form's PropertyChanged keeps them from refreshing, as ending the program does.
         For Each page In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
+            page.GetType().GetProperty("RegisterUpdate", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)?.SetValue(page, Nothing)
             page.Dispose()
         Next
         GlobalVariables.Board.Group.Clear()

@@ -1,0 +1,337 @@
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The Sequoia family's jobs, each from MainForm for an XDPE14284A added as Add Device adds it.
+''' </summary>
+Public Class SeqTests
+
+    ''' <summary>A board with one XDPE14284A, and the layout scale that the main form's Load sets.</summary>
+    Private Shared Function SequoiaBoard() As MainForm
+        Dim frm = BoardWith("XDPE14284A")
+        GlobalVariables.Xscale = frm.Size.Width / 712
+        GlobalVariables.Yscale = frm.Size.Height / 556
+        Return frm
+    End Function
+
+    ''' <summary>Answers the next file dialog the program shows with the file name, as a user typing it and pressing Save would.</summary>
+    Private Shared Sub AnswerFileDialog(fileName As String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                                   If form Is Nothing Then Return
+                                   watch.Stop()
+                                   Dim dialog = form.GetType().GetField("owner", flags).GetValue(form)
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = fileName
+                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+                               End Sub
+        watch.Start()
+    End Sub
+
+    Private Shared Function Register(name As String) As RegisterClass
+        Return CType(SequoiaRegisterModule.Sequoia.GetType().GetField(name).GetValue(SequoiaRegisterModule.Sequoia), RegisterClass)
+    End Function
+
+    Private Shared Function Page(typeName As String) As Form
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = typeName)
+    End Function
+
+    Private Shared Sub SetAsAUserWould(control As Control, value As String)
+        If TypeOf control Is NumericUpDown Then
+            CType(control, NumericUpDown).Value = CDec(value)
+        ElseIf TypeOf control Is ComboBox Then
+            CType(control, ComboBox).SelectedIndex = CInt(value)
+        ElseIf TypeOf control Is CheckBox Then
+            CType(control, CheckBox).Checked = (value = "1")
+        Else
+            control.Text = value
+            control.GetType().GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+        End If
+    End Sub
+
+    ''' <summary>Each design page opens from its menu item; a value set on it and written reads back in the register image.</summary>
+    <Theory>
+    <InlineData("tsmPhaseFrequency_Click", "SequoiaPhaseAndFrequency", "chkAutoPhaseDetect", "1", "AUTO_PH_DETECT_EN", 1)>
+    <InlineData("tsmInputSettings_Click", "SequoiaInputSettings", "nudVinFixed", "1", "VIN_FIX", 1)>
+    <InlineData("tsmCurrentSense_Click", "SequoiaCurrentSense", "nudLoopAPositionAdjust", "0", "LP0_PWMCNT_ADJ", 4)>
+    <InlineData("tsmTempSettings_Click", "SequoiaTempSettings", "cboLoopATempSource", "1", "LP0_TEMP_SRC", 1)>
+    <InlineData("tsmOnOffSettings_Click", "SequoiaOnOffSettings", "cboVRShutdownOnFault", "1", "MODE_SHUTDOWN_FAULT", 1)>
+    <InlineData("tsmFeedbackLoop_Click", "SequoiaFeedbackLoop", "chkLoopAVinScaleEnable", "1", "LP0_PID_SCALE_VIN_EN", 1)>
+    <InlineData("tsmNonlinearControl_Click", "SequoiaNonLinearControl", "nudLoopAAtrh1Threshold", "6", "LP0_ATRH1_PS01_THR", 6)>
+    <InlineData("tsmCurrentBalance_Click", "SequoiaCurrentBalance", "nudLoopAKp", "1", "LP0_IBAL_KP", 1)>
+    <InlineData("tsmPowerStateTransition_Click", "SequoiaPowerStateTransition", "chkLoopAIgnoreSetPS", "1", "PD_IGNORE_PS", 1)>
+    <InlineData("tsmIntelSVID_Click", "SequoiaVR14", "nudLoopASRFast", "1", "LP0_DVID_SR_FAST", 1)>
+    <InlineData("tsmAMDSVI2_Click", "SequoiaSVI2", "cboHeaderSetting", "1", "SVI2_SWAP_LP0_LP1_ADDR", 1)>
+    <InlineData("tsmNvidiaPWM_Click", "SequoiaPWM", "chkLowPerformanceMode", "1", "PWM_VID_V12_AUX_EN", 1)>
+    <InlineData("tsmTelemetry_Click", "SequoiaTelemetry", "nudLoopASlowFilter", "2", "LP0_KFP_SLOW_INDEX", 2)>
+    <InlineData("tsmMultiFunction_Click", "SequoiaMultiFunction", "cboBvrReadyFunction", "1", "GP0_PAD_SEL", 1)>
+    <InlineData("tsmMFRInfo_Click", "SequoiaMFRInfo", "txtUserData0", "1234", "USER_DATA0", &H1234)>
+    <InlineData("tsmMISC_Click", "SequoiaMisc", "chkLoopAAutoPhaseStartup", "1", "LP0_AUTOPHASE_STARTUP", 1)>
+    <InlineData("tsmOverclocking_Click", "SequoiaOverclocking", "chkEnableOverclocking", "1", "OVERCLOCK_EN", 1)>
+    <InlineData("tsmManualVIDControl_Click", "SequoiaVoutControl", "cboLoopBVout", "100", "LP1_VID_SETTING_I2C", 55)>
+    <InlineData("tsmPMBusConfiguration_Click", "SequoiaPMBusConfiguration", "cboLoopAMarginHigh", "1", "LP0_VOUT_MARGIN_HIGH", 1)>
+    <InlineData("tsmEngineering_Click", "SequoiaEngineering", "cboLoopAPfmStartHigh", "1", "LP0_PFM_EN_START_HIGH", 1)>
+    <InlineData("tsmCurrentSenseEstimator_Click", "SequoiaCurrentSenseEstimator", "cboLoopAPwmwinTrDly", "1", "LP0_PWMWIN_TR_DLY", 1)>
+    <InlineData("tsmBriveria_Click", "SequoiaBriveria", "chkLoopBEnableGamerPin", "1", "LP1_GAMER_PIN_EN", 1)>
+    <InlineData("tsmNorrano_Click", "SequoiaNorrano", "cboFanFrequency", "1", "GIG_PWM_FAN_SEL", 1)>
+    <InlineData("tsmTorritix_Click", "SequoiaTorritix", "nudLoopAIoffset", "1", "IOFFSET_ALT", 1)>
+    Public Sub DesignPageWritesWhatIsSetOnIt(menuHandler As String, pageType As String, controlName As String, value As String, registerName As String, expected As Integer)
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 10)
+        Click(frm, menuHandler)
+        Dim designPage = Page(pageType)
+        SetAsAUserWould(designPage.Controls.Find(controlName, True).Single(), value)
+        Click(designPage, "btnWrite_Click")
+        Assert.Equal(expected, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
+    End Sub
+
+    ''' <summary>A register table opened from its menu item writes the field selected in its page list.</summary>
+    <Theory>
+    <InlineData("tsbRegisterTable_Click", "SequoiaRegisterTable")>
+    <InlineData("tsmSonyRegisterTable_Click", "SequoiaSonyRegisterTable")>
+    Public Sub RegisterTableWritesTheSelectedField(menuHandler As String, tableType As String)
+        Dim frm = SequoiaBoard()
+        Dim level = GlobalVariables.Board.UserLevel
+        Using login As New PelrebexUserLogin
+            login.txtUSerLevel.Text = "MOUNTAIN"
+            Click(login, "btnOK_Click")
+        End Using
+        Click(frm, menuHandler)
+        GlobalVariables.Board.UserLevel = level
+        Dim table = Page(tableType)
+        Dim field = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
+        Dim pageList = CType(table.GetType().GetField("lbxRegisterPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(table), ListBox())
+        pageList(field.PageIndex).SelectedItem = field.Register
+        CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 3
+        Click(table, "btnWriteRegister_Click")
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, field))
+    End Sub
+
+    ''' <summary>The Register Map writes a whole word by page and address, and a saved group of registers (.cmd) once loaded.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesAWordAndAGroup()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = OpenPage(Of SequoiaRegisterTable)()
+        Dim field = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
+        table.tbcRegister.SelectedIndex = field.PageIndex
+        table.txtWordAddress.Text = Hex(field.Address)
+        table.txtWordData.Text = "0005"
+        Click(table, "btnWordWrite_Click")
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, field))
+
+        Dim group = IO.Path.Combine(IO.Path.GetTempPath(), "seqtests.cmd")
+        IO.File.WriteAllText(group, field.Register & "," & Hex(field.Page) & "," & Hex(field.Address) & ",7" & vbCrLf)
+        AnswerFileDialog(group)
+        Click(table, "btnGroupLoad_Click")
+        Click(table, "btnGroupWrite_Click")
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, field))
+        IO.File.Delete(group)
+    End Sub
+
+    ''' <summary>Copy Loop A to B (and B to A) carries the loop's settings over, then says so.</summary>
+    <Theory>
+    <InlineData("tsmCopyLoopAToLoopB_Click", "ATSEN_TEMP_TRIM", "BTSEN_TEMP_TRIM")>
+    <InlineData("tsmCopyLoopBToLoopA_Click", "IOFFSET_ALT_LP1", "IOFFSET_ALT")>
+    Public Sub CopyLoopCarriesTheSettingsOver(menuHandler As String, fromRegister As String, toRegister As String)
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register(fromRegister), 9)
+        AnswerMessages()
+        Click(frm, menuHandler)
+        Application.DoEvents()
+        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, Register(toRegister)))
+        Assert.Contains("copied", Messages.Single())
+    End Sub
+
+    ''' <summary>The Sony summary lists each register of the loop and global configuration pages with its value, and exports the list as CSV.</summary>
+    <Fact>
+    Public Sub SonySummaryListsAndExportsTheRegisterValues()
+        Const summaryType = "SequoiaSonySummary"
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        Click(frm, "tsmSonySequoiaSummary_Click")
+        Dim summary = Page(summaryType)
+        Dim list = CType(summary.Controls.Find("lvwSummary", True).Single(), ListView)
+        Dim row = list.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = "lp0_nph_max")
+        Assert.Equal("0x4", row.SubItems(3).Text)
+
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), summaryType & ".csv")
+        AnswerFileDialog(csv)
+        Click(summary, "btnExportExcel_Click")
+        Assert.Contains(IO.File.ReadAllLines(csv), Function(line) line.StartsWith("lp0_nph_max,0x22,") AndAlso line.Contains(",0x4,"))
+        IO.File.Delete(csv)
+    End Sub
+
+    ''' <summary>Set Trim / NVM / Reg Password write the unlock code into the device's password register.</summary>
+    <Theory>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", &HED59)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", &H8A1)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", &H742B)>
+    Public Sub SetPasswordWritesTheUnlockCode(menuHandler As String, registerName As String, code As Integer)
+        Dim frm = SequoiaBoard()
+        Click(frm, menuHandler)
+        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
+    End Sub
+
+    ''' <summary>PMBus Commands: a command picked from the list and given a value is encoded into the device's PMBus data on Write.</summary>
+    <Fact>
+    Public Sub PMBusCommandEncodesTheValueSet()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmPMBus_Click")
+        Dim pmbus = OpenPage(Of SequoiaPMBus)()
+        pmbus.cboPMBcommand.SelectedItem = pmbus.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) item.ToString().StartsWith("4F OT_FAULT_LIMIT"))
+        Dim loopValues = CType(pmbus.GetType().GetField("nudLoop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(pmbus), NumericUpDown())
+        loopValues(0).Value = 100
+        Click(pmbus, "btnWrite_Click")
+        Assert.Equal("0064", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H4F))
+    End Sub
+
+    ''' <summary>
+    ''' The programming-file generator takes a device from a system file the program saved (what Browse does once its
+    ''' file dialog has a file): the image slot names the file and holds the device's configuration rows.
+    ''' </summary>
+    <Fact>
+    Public Sub MicFileGeneratorTakesADeviceFromASystemFile()
+        Dim frm = SequoiaBoard()
+        Dim systemFile = IO.Path.Combine(IO.Path.GetTempPath(), "seqtests.xsf")
+        Run(frm, "SaveSystemFile", systemFile)
+        Run(frm, "SequoiaGenerateMicFile", "XDPE14284A")
+        Dim generator = OpenPage(Of SequoiaMicFileGenerator)()
+        Dim address = "0x" & Hex(GlobalVariables.Board.Group(0).Device(0).i2cAddress).PadLeft(2, "0"c)
+        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, New Object() {systemFile, address})
+        Assert.Equal("seqtests.xsf", generator.Controls.Find("lblConfigFile0", True).Single().Text)
+        Dim configData = CType(generator.GetType().GetField("ConfigData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(generator), String(,))
+        Assert.StartsWith("2000 ----", configData(0, 0))
+        IO.File.Delete(systemFile)
+    End Sub
+
+    ''' <summary>A Write on one page refreshes the other open pages that show the same register.</summary>
+    <Fact>
+    Public Sub WriteRefreshesTheOtherOpenPages()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 10)
+        Click(frm, "tsmMISC_Click")
+        Dim misc = OpenPage(Of SequoiaMisc)()
+        Assert.False(misc.chkEnableAutoPhaseDetect.Checked)
+        Click(frm, "tsmPhaseFrequency_Click")
+        Dim phaseAndFrequency = OpenPage(Of SequoiaPhaseAndFrequency)()
+        phaseAndFrequency.chkAutoPhaseDetect.Checked = True
+        Click(phaseAndFrequency, "btnWrite_Click")
+        Assert.True(misc.chkEnableAutoPhaseDetect.Checked)
+    End Sub
+
+    ''' <summary>Runs the step on the dialog of the type once the program shows it (modally).</summary>
+    Private Shared Sub WhenShown(Of T As Form)(takeStep As Action(Of T))
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   watch.Stop()
+                                   takeStep(dialog)
+                               End Sub
+        watch.Start()
+    End Sub
+
+    ''' <summary>A board of one Sequoia device on the adapter stand-in at 0x40, online.</summary>
+    Private Shared Function OnlineSequoiaBoard() As MainForm
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        Dim frm = SequoiaBoard()
+        GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
+        GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+        Return frm
+    End Function
+
+    Private Shared Sub Offline()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Save Registers to NVM lists the device with the attempts it has left, read from it, and uploads once the
+    ''' warning is accepted.
+    ''' </summary>
+    <Fact>
+    Public Sub NvmSaveUploadsTheDevice()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Dim attempts = SequoiaRegisterModule.Sequoia.B1_MTP_REM_S
+            UsbCommandModule.UpdateRegisterValue(0, 0, attempts, 5)
+            UsbCommandModule.WriteRegister(0, 0, attempts)
+            UsbCommandModule.UpdateRegisterValue(0, 0, attempts, 0)
+            Dim listed As Object = Nothing, status As String = Nothing
+            WhenShown(Of NVMSaveRegisters)(Sub(dialog)
+                                               listed = dialog.dgvRailList.Rows(0).Cells(2).Value
+                                               WhenShown(Of NVMUploadWarning)(Sub(warning) warning.DialogResult = DialogResult.OK)
+                                               Click(dialog, "btnUpload_Click")
+                                               status = dialog.tssMessage.Text
+                                               dialog.Close()
+                                           End Sub)
+            Click(frm, "tsmSaveRegistersToNVM_Click")
+            Assert.Equal({"5", "NVM upload succeeded"}, {CStr(listed), status})
+        Finally
+            Offline()
+        End Try
+    End Sub
+
+    ''' <summary>Restore Registers from NVM sends the restore command to the device, then reads it again.</summary>
+    <Fact>
+    Public Sub NvmRestoreRestoresTheDevice()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Dim status As String = Nothing
+            WhenShown(Of NVMRestoreRegisters)(Sub(dialog)
+                                                  Click(dialog, "btnOK_Click")
+                                                  status = dialog.tssMessage.Text
+                                                  dialog.Close()
+                                              End Sub)
+            Click(frm, "tsmRestoreNVMToRegisters_Click")
+            Assert.Equal("Restore NVM to register succeeded", status)
+            Assert.Equal("Ready", frm.tssMessage.Text)
+        Finally
+            Offline()
+        End Try
+    End Sub
+
+    ''' <summary>Online, a page's Write sends the value to the device: it reads back from the device.</summary>
+    <Fact>
+    Public Sub DesignPageWritesToTheDeviceOnline()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Click(frm, "tsmInputSettings_Click")
+            Dim inputSettings = OpenPage(Of SequoiaInputSettings)()
+            inputSettings.nudVinFixed.Value = 3
+            Click(inputSettings, "btnWrite_Click")
+            Dim vinFixed = SequoiaRegisterModule.Sequoia.VIN_FIX
+            UsbCommandModule.UpdateRegisterValue(0, 0, vinFixed, 0)
+            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, vinFixed))
+            Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, vinFixed))
+        Finally
+            Offline()
+        End Try
+    End Sub
+
+    ''' <summary>The current sense design tool copies its design onto the Current Sense page, whose Write then sends it.</summary>
+    <Fact>
+    Public Sub CurrentSenseDesignToolCopiesItsDesignToThePage()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = OpenPage(Of SequoiaCurrentSense)()
+        Click(currentSense, "btnCurrentSenseDesignTool_Click")
+        Dim tool = OpenPage(Of SequoiaCurrentSenseDesignTool)()
+        tool.cboCurrentSenseType.SelectedItem = "Sapphire/Denali"
+        Click(tool, "btnCoppyLoopA_Click")
+        Click(currentSense, "btnWrite_Click")
+        Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_TRAVELER))
+    End Sub
+
+End Class
