@@ -162,10 +162,11 @@ Partial Public Class MainForm
     Private Sub tsmShowCRC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmShowCRC.Click
         If frmRegisterCRC Is Nothing OrElse frmRegisterCRC.IsDisposed Then
             frmRegisterCRC = New RegisterCRCForm
-            frmRegisterCRC.Show()
-            frmRegisterCRC.Focus()
+        End If
+        If frmRegisterCRC.Visible Then
+            frmRegisterCRC.BringToFront()
         Else
-            frmRegisterCRC.Focus()
+            frmRegisterCRC.Show()
         End If
     End Sub
 

@@ -80,9 +80,11 @@ Partial Public Class MainForm
     End Sub
     ''' <summary>
     ''' Chooses the device class by part family. The B and C suffixes and the XDPE14/18 parts all
-    ''' share AddSierraBDevice. A part number that matches no case adds nothing.
+    ''' share AddSierraBDevice. A part number that matches no case adds nothing. The device added
+    ''' takes the address its node shows.
     ''' </summary>
     Private Sub AddDevice(ByVal groupIndex As Integer, ByVal partNumber As String, Optional ByVal i2cAddress As Byte = 62)
+        Dim count As Integer = Board.Group(groupIndex).Device.Count
         Select Case partNumber
             Case "XDPE10250", "XDPE10251", "XDPE10280", "XDPE10281", "XDPE10282", "XDPE10283"
                 AddTahoeDevice(groupIndex, partNumber, i2cAddress)
@@ -101,6 +103,7 @@ Partial Public Class MainForm
             Case Else
 
         End Select
+        If Board.Group(groupIndex).Device.Count > count Then Board.Group(groupIndex).Device(count).i2cAddress = i2cAddress
     End Sub
     Private Sub cmsDeleteGroup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmsDeleteGroup.Click
         ' Level 1 is a group node, because the board node is level 0.

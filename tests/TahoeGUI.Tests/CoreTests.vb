@@ -1,0 +1,416 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The core jobs of the main form behind the licence gate (issue 4) and the USB adapter stand-in
+''' (issue 5): the main form is the program's own, and each step calls what its menu item calls.
+''' </summary>
+Public Class CoreTests
+
+    ''' <summary>Runs the action on the modal dialog of the type once the next step shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   If dialog Is Nothing Then Exit Sub
+                                   watch.Stop()
+                                   action(dialog)
+                               End Sub
+        watch.Start()
+    End Sub
+
+    ''' <summary>The adapter stand-in plugged in with the devices of the setting, found as the USB timer finds it.</summary>
+    Private Shared Sub PlugAdapter(setting As String)
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    Private Shared Sub UnplugAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        UsbCommandModule.StopUsbTimer()
+    End Sub
+
+    ''' <summary>Clicks the node as the left mouse button does.</summary>
+    Private Shared Sub ClickNode(node As TreeNode)
+        Dim frm = MainModule.frmMain
+        Dim at = node.Bounds.Location + New Size(2, 2)
+        Run(frm, "trvDeviceMgr_MouseDown", frm.trvDeviceMgr, New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0))
+    End Sub
+
+    ''' <summary>A board of two groups: a SierraB device in group 1, a Sequoia and a SierraB C device in group 2, added from the menu.</summary>
+    Private Shared Function TwoGroupBoard() As MainForm
+        UsbCommandModule.InitializeUsbTimer()
+        UsbCommandModule.StopUsbTimer()
+        Dim frm = BoardWith("XDPE12284B")
+        Click(frm, "tsmAddGroup_Click")
+        ClickNode(frm.trvDeviceMgr.Nodes(0).Nodes(1))
+        Run(frm, "tsmAddDevice_Click", frm.tsmXDPE14284A, EventArgs.Empty)
+        ClickNode(frm.trvDeviceMgr.Nodes(0).Nodes(1))
+        Run(frm, "tsmAddDevice_Click", frm.tsmXDPE12284C, EventArgs.Empty)
+        frm.Timer1.Stop()
+        Return frm
+    End Function
+
+    ' Job 1: the start without a licence: the program says how to activate one and leaves Help alone enabled.
+    <Fact>
+    Public Sub StartWithoutLicenceLeavesOnlyHelp()
+        Dim frm = MainModule.frmMain
+        AnswerMessages(DialogResult.OK)
+        Run(frm, "Form1_Load", frm, EventArgs.Empty)
+        Run(frm, "MainForm_Shown", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        Try
+            Assert.Contains("Help => Activate License", Messages.Single())
+            Dim enabled = frm.MenuStrip1.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Enabled)
+            Assert.Equal({frm.mnuHelp.Name}, enabled.Select(Function(i) i.Name))
+            Assert.False(GlobalVariables.ValidLicense)
+        Finally
+            For Each c As Control In frm.Controls
+                c.Enabled = True
+            Next
+            For Each item As ToolStripItem In frm.MenuStrip1.Items
+                item.Enabled = True
+            Next
+        End Try
+    End Sub
+
+    ' Job 2: groups and devices added from the menus, a device deleted, then its group.
+    <Fact>
+    Public Sub BoardTreeAddsAndDeletesGroupsAndDevices()
+        Dim frm = TwoGroupBoard()
+        Dim board = GlobalVariables.Board
+        Assert.Equal({1, 2}, board.Group.Select(Function(g) g.Device.Count))
+        Assert.Equal({"Sequoia", "SierraB"}, board.Group(1).Device.Select(Function(d) d.Family))
+        frm.trvDeviceMgr.SelectedNode = frm.trvDeviceMgr.Nodes(0).Nodes(1).Nodes(0)
+        Click(frm, "tsmDeleteDevice_Click")
+        Assert.Equal("XDPE12284C", board.Group(1).Device.Single().PartNumber)
+        ClickNode(frm.trvDeviceMgr.Nodes(0).Nodes(1))
+        Click(frm, "cmsDeleteGroup_Click")
+        Assert.Equal(1, board.Group.Count)
+        Assert.Equal(1, frm.trvDeviceMgr.Nodes(0).Nodes.Count)
+    End Sub
+
+    ' Job 2: a double click on a device opens the DeviceEditor; OK keeps the address and the description.
+    <Fact>
+    Public Sub DeviceEditorChangesAddressAndDescription()
+        Dim frm = BoardWith("XDPE12284B")
+        ClickNode(frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0))
+        WhenShown(Of DeviceEditor)(Sub(editor)
+                                       editor.nudI2cAddress.Value = If(GlobalVariables.Use8BitAddress, &H8A, &H45)
+                                       editor.txtDescription.Text = "VCORE"
+                                       editor.DialogResult = DialogResult.OK
+                                   End Sub)
+        Dim node = frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0)
+        Run(frm, "trvDeviceMgr_NodeMouseDoubleClick", frm.trvDeviceMgr, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0))
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal(&H45, CInt(device.i2cAddress))
+        Assert.Equal("VCORE", device.DeviceText)
+    End Sub
+
+    ' Job 2: a device dragged onto another group moves there, in the tree and on the board.
+    <Fact>
+    Public Sub DragMovesDeviceToAnotherGroup()
+        Dim frm = TwoGroupBoard()
+        Dim tree = frm.trvDeviceMgr
+        Dim dragged = tree.Nodes(0).Nodes(1).Nodes(0)
+        Dim moved = GlobalVariables.Board.Group(1).Device(0)
+        Dim drop = tree.PointToScreen(tree.Nodes(0).Nodes(0).Bounds.Location + New Size(2, 2))
+        Run(frm, "trvDeviceMgr_DragDrop", tree, New DragEventArgs(New DataObject(dragged), 0, drop.X, drop.Y, DragDropEffects.Move, DragDropEffects.Move))
+        Assert.Same(moved, GlobalVariables.Board.Group(0).Device(1))
+        Assert.Same(dragged, tree.Nodes(0).Nodes(0).Nodes(1))
+        Assert.Equal(1, GlobalVariables.Board.Group(1).Device.Count)
+    End Sub
+
+    ' Job 2: selecting a device of another family closes the pages of the one selected before.
+    <Fact>
+    Public Sub SelectingAnotherFamilyClosesItsPages()
+        Dim frm = TwoGroupBoard()
+        ClickNode(frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0))
+        Click(frm, "tsmShowCRC_Click")
+        Assert.NotNull(OpenPage(Of RegisterCRCForm)())
+        ClickNode(frm.trvDeviceMgr.Nodes(0).Nodes(1).Nodes(0))
+        Assert.Empty(Application.OpenForms.OfType(Of RegisterCRCForm)())
+        Assert.Equal(1, GlobalVariables.SelectedGroupIndex)
+        Assert.Equal(0, GlobalVariables.SelectedDeviceIndex)
+    End Sub
+
+    ' Job 3: a board of two groups and three devices saved to an .xsf, listed in the MRU list and loaded back from it equal.
+    <Fact>
+    Public Sub SystemFileLoadsBackEqualFromRecentFiles()
+        Dim frm = TwoGroupBoard()
+        Dim board = GlobalVariables.Board
+        board.Group(1).Device(1).DeviceText = "VDDQ"
+        UsbCommandModule.UpdateRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN, 5)
+        Dim before = board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "core-board.xsf")
+        Run(frm, "SaveSystemFile", path)
+        Run(frm, "Form1_Load", frm, EventArgs.Empty)
+        Dim mru = frm.GetType().GetField("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
+        mru.Add(path)
+        BoardWith("XDPE10280")
+        AnswerMessages(DialogResult.No)
+        frm.tsmMruSystemFiles.DropDownItems(0).PerformClick()
+        frm.Timer1.Stop()
+        Assert.Equal(before, board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList())
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
+    End Sub
+
+    ' Job 3: with Append CRC and Time Stamp checked, the saved file is named after its checksum and time.
+    <Fact>
+    Public Sub AppendCrcNamesTheSavedFile()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "core-crc")).FullName
+        For Each old In Directory.GetFiles(folder)
+            File.Delete(old)
+        Next
+        frm.tsmAppendCRC.Checked = True
+        Try
+            Run(frm, "SaveSystemFile", Path.Combine(folder, "board.xsf"))
+        Finally
+            frm.tsmAppendCRC.Checked = False
+        End Try
+        Assert.Matches("^board_[0-9A-F]{8}_[0-9]{8}_[0-9]{6}\.xsf$", Path.GetFileName(Directory.GetFiles(folder).Single()))
+    End Sub
+
+    ' Job 3: Save Device File writes the selected device; Load Device File adds it to the selected group.
+    <Fact>
+    Public Sub DeviceFileLoadsIntoTheSelectedGroup()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN, 3)
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "core-device.xsf")
+        Run(frm, "SierraBSaveDeviceFile", path, 0, 0)
+        Run(frm, "LoadDevices", File.ReadAllLines(path), 0)
+        Dim loaded = GlobalVariables.Board.Group(0).Device(1)
+        Assert.Equal("XDPE12284B", loaded.PartNumber)
+        Assert.Equal(&H40, CInt(loaded.i2cAddress))
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
+    End Sub
+
+    ' Job 3: DefaultSystem.xsf and DefaultOptions.txt written at exit are read at the next start.
+    <Fact>
+    Public Sub DefaultSystemAndOptionsComeBackAtStart()
+        Dim frm = BoardWith("XDPE12284B")
+        frm.tsmAppendCRC.Checked = True
+        Run(frm, "SaveDefaultSystem")
+        Run(frm, "SaveOptions")
+        frm.tsmAppendCRC.Checked = False
+        BoardWith("XDPE10280")
+        Run(frm, "LoadDefaultSystem")
+        Run(frm, "LoadOptions")
+        frm.Timer1.Stop()
+        Assert.Equal("XDPE12284B", GlobalVariables.Board.Group(0).Device.Single().PartNumber)
+        Assert.True(frm.tsmAppendCRC.Checked)
+        frm.tsmAppendCRC.Checked = False
+    End Sub
+
+    ' Job 4: Write All Devices puts the image into the device, Read All Devices brings it back.
+    <Fact>
+    Public Sub WriteAllThenReadAllThroughTheAdapter()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Dim register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 6)
+            Click(frm, "tsmWriteAllDevices_Click")
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
+            Click(frm, "tsmReadAllDevices_Click")
+            Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 4: Clear All Faults sends to the families that have the command and names the others.
+    <Fact>
+    Public Sub ClearFaultsRefusesAPartWithoutTheCommand()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Run(frm, "AddDevice", 0, DeviceClassConstants.PN_PXE1610C, CByte(&H41))
+            AnswerMessages(DialogResult.OK)
+            Click(frm, "tsmClearAllFaults_Click")
+            Assert.Equal({"Not a supported device"}, Messages)
+            Assert.Equal(Color.White, frm.tssMessage.BackColor)
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 4: Set Enable High and Low drive the board's Enable pin; the label shows the level read back.
+    <Fact>
+    Public Sub EnableHighAndLowDriveThePin()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmEnableHigh_Click")
+            Assert.Equal("EN H", frm.tssEnable.Text)
+            Click(frm, "tsmEnableLow_Click")
+            Assert.Equal("EN L", frm.tssEnable.Text)
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 4: the status poll finds the device the adapter lists and the tree shows it online.
+    <Fact>
+    Public Sub StatusPollTurnsTheListedDeviceGreen()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Run(frm, "AddDevice", 0, "XDPE12284B", CByte(&H41))
+            GlobalVariables.Board.Group(0).Device(1).i2cAddress = &H41
+            UsbCommandModule.CheckBoardStatus = True
+            For tick As Integer = 1 To 20
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+            frm.Timer1.Stop()
+            Assert.Equal({2, 0}, GlobalVariables.Board.Group(0).Device.Select(Function(d) CInt(d.i2cOK)))
+            Assert.Equal(2, frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).ImageIndex)
+        Finally
+            UsbCommandModule.CheckBoardStatus = True
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 4 and issue 5: with the adapter the status bar shows it online; a click on the label works offline.
+    <Fact>
+    Public Sub OnlineLabelShowsTheAdapterAndToggles()
+        PlugAdapter("40")
+        Dim frm = BoardWith("XDPE12284B")
+        Try
+            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+            Assert.Equal("Online", frm.tssOnline.Text)
+            Assert.Equal("USB005 v59.9", frm.tssHardware.Text)
+            Click(frm, "tssOnline_Click")
+            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+            Assert.Equal("Offline", frm.tssOnline.Text)
+        Finally
+            Click(frm, "tssOnline_Click")
+            frm.Timer1.Stop()
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Issue 5: without the setting the status bar shows Offline.
+    <Fact>
+    Public Sub WithoutTheSettingTheStatusBarShowsOffline()
+        UnplugAdapter()
+        Dim frm = BoardWith("XDPE12284B")
+        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        Assert.Equal("Offline", frm.tssOnline.Text)
+        Assert.False(UsbCommandModule.UsbOk)
+    End Sub
+
+    ' Job 4: Auto Populate builds a group of the devices the scan finds; without a licence only the demo parts.
+    <Fact>
+    Public Sub AutoPopulateTakesTheDemoPartsWithoutLicence()
+        PlugAdapter("40:87,42:63")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            frm.tssOnline.Text = "Online"
+            frm.Timer1.Start()
+            AnswerMessages(DialogResult.No, DialogResult.OK, DialogResult.OK)
+            Click(frm, "tsbPopulateDevice_Click")
+            frm.Timer1.Stop()
+            Dim device = GlobalVariables.Board.Group.Single().Device.Single()
+            Assert.Equal("IR38163", device.PartNumber)
+            Assert.Equal(&H42, CInt(device.i2cAddress))
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 4: Auto Populate is refused while the status bar shows Offline.
+    <Fact>
+    Public Sub AutoPopulateIsRefusedOffline()
+        UnplugAdapter()
+        Dim frm = BoardWith("XDPE12284B")
+        frm.tssOnline.Text = "Offline"
+        AnswerMessages(DialogResult.OK)
+        Click(frm, "tsbPopulateDevice_Click")
+        Assert.Equal({"Please uncheck the offline mode first."}, Messages)
+        Assert.Equal("XDPE12284B", GlobalVariables.Board.Group(0).Device.Single().PartNumber)
+    End Sub
+
+    ' Job 5: Save Registers to NVM uploads the checked rails and shows the attempts left.
+    <Fact>
+    Public Sub SaveToNvmUploadsTheRail()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.B1_MTP_REM_S, 7)
+            UsbCommandModule.WriteRegister(0, 0, SierraBRegisterModule.SierraB.B1_MTP_REM_S)
+            Dim rows As String = ""
+            WhenShown(Of NVMSaveRegisters)(Sub(page)
+                                               WhenShown(Of NVMUploadWarning)(Sub(warning) warning.DialogResult = DialogResult.OK)
+                                               page.btnUpload.PerformClick()
+                                               rows = page.dgvRailList.Rows(0).Cells(0).Value & " " & page.dgvRailList.Rows(0).Cells(2).Value
+                                               page.Close()
+                                           End Sub)
+            Click(frm, "tsmSaveRegistersToNVM_Click")
+            Assert.Equal("U1(0x40) 7", rows)
+            Assert.Equal("NVM upload succeeded", frm.tssMessage.Text)
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 5: Restore Registers from NVM sends the restore to the checked rails and reads the board again.
+    <Fact>
+    Public Sub RestoreFromNvmReadsTheBoardAgain()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+            Dim register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 4)
+            UsbCommandModule.WriteRegister(0, 0, register)
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
+            WhenShown(Of NVMRestoreRegisters)(Sub(page)
+                                                  page.btnOK.PerformClick()
+                                                  page.Close()
+                                              End Sub)
+            Click(frm, "tsmRestoreNVMToRegisters_Click")
+            Assert.Equal("Ready", frm.tssMessage.Text)
+            Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ' Job 5: Show OTP and Register CRC lists the device with the CRC read from its OTP registers.
+    <Fact>
+    Public Sub RegisterCrcShowsTheStoredCrc()
+        PlugAdapter("40")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+            GlobalVariables.Board.Group(0).Device(0).DeviceText = "VCORE"
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1, &H3A)
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_0, &H7F)
+            UsbCommandModule.WriteRegister(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1)
+            UsbCommandModule.WriteRegister(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_0)
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1, 0)
+            Click(frm, "tsmShowCRC_Click")
+            Dim row = OpenPage(Of RegisterCRCForm)().dgvRegisterCRC.Rows(0)
+            Assert.Equal("VCORE - 0x40", row.Cells(0).Value)
+            Assert.Equal("3A7F", row.Cells(2).Value)
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+End Class
