@@ -147,21 +147,19 @@ Friend Class UsbAdapterStandIn
                 PendingReply.Add(FpgaRegisters(payload(1)))
             Case &H21 ' with 2 bytes: sniffer on/off
                 If payload.Length = 1 Then Sniffing = Sniffing And payload(0) <> 0
-            Case &H22 ' with 7 bytes: sniffer trigger (condition mask, position, address, 3 bytes) and run
+            Case &H22 ' with 7 bytes: sniffer trigger (condition mask, position, address, 3 bytes) and run; with 2 bytes: set the Enable pin
                 If payload.Length = 6 Then
                     SnifferTrigger = payload
                     SnifferFrames.Clear()
                     SnifferTriggerFrame = -1
                     Sniffing = True
+                ElseIf payload.Length = 1 Then
+                    EnableLevel = If(payload(0) <> 0, 1, 0)
                 End If
             Case &H24 ' sniffer status: 0 idle, 1 waiting for trigger, 2 triggered and filling, 3 full
                 PendingReply.Add(If(Not Sniffing, 0, If(SnifferTriggerFrame < 0, 1, If(SnifferFrames.Count >= 256, 3, 2))))
             Case &H1F ' status: bit 7 is the Enable pin
                 PendingReply.Add(EnableLevel * 128)
-            Case &H22 ' with 2 bytes: set the Enable pin
-                If payload.Length = 1 Then
-                    EnableLevel = If(payload(0) <> 0, 1, 0)
-                End If
         End Select
     End Sub
 

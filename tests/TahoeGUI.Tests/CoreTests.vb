@@ -22,21 +22,32 @@ Public Class CoreTests
         watch.Start()
     End Sub
 
-    ''' <summary>The adapter stand-in plugged in with the devices of the setting, found as the USB timer finds it.</summary>
+    ''' <summary>
+    ''' The adapter stand-in plugged in with the devices of the setting: the USB timer finds it and
+    ''' the status bar's timer sets the online mode, as on a licensed start, and the status poll
+    ''' finds the devices; both timers then rest.
+    ''' </summary>
     Private Shared Sub PlugAdapter(setting As String)
         Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
-        UsbCommandModule.InitializeUsbTimer()
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
+        Ticks()
     End Sub
 
     Private Shared Sub UnplugAdapter()
         Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        Ticks()
+    End Sub
+
+    Private Shared Sub Ticks()
+        Dim frm = MainModule.frmMain
+        UsbCommandModule.InitializeUsbTimer()
         For tick As Integer = 1 To 10
             UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
         Next
-        UsbCommandModule.StopUsbTimer()
+        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        For tick As Integer = 1 To 20
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
     End Sub
 
     ''' <summary>Clicks the node as the left mouse button does.</summary>
@@ -154,7 +165,7 @@ Public Class CoreTests
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "core-board.xsf")
         Run(frm, "SaveSystemFile", path)
         Run(frm, "Form1_Load", frm, EventArgs.Empty)
-        Dim mru = frm.GetType().GetField("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
+        Dim mru = frm.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
         mru.Add(path)
         BoardWith("XDPE10280")
         AnswerMessages(DialogResult.No)
@@ -215,10 +226,10 @@ Public Class CoreTests
     ' Job 4: Write All Devices puts the image into the device, Read All Devices brings it back.
     <Fact>
     Public Sub WriteAllThenReadAllThroughTheAdapter()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
-            Dim register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
+            Dim register = SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 6)
             Click(frm, "tsmWriteAllDevices_Click")
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
@@ -232,9 +243,9 @@ Public Class CoreTests
     ' Job 4: Clear All Faults sends to the families that have the command and names the others.
     <Fact>
     Public Sub ClearFaultsRefusesAPartWithoutTheCommand()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
             Run(frm, "AddDevice", 0, DeviceClassConstants.PN_PXE1610C, CByte(&H41))
             AnswerMessages(DialogResult.OK)
             Click(frm, "tsmClearAllFaults_Click")
@@ -248,9 +259,9 @@ Public Class CoreTests
     ' Job 4: Set Enable High and Low drive the board's Enable pin; the label shows the level read back.
     <Fact>
     Public Sub EnableHighAndLowDriveThePin()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
             Click(frm, "tsmEnableHigh_Click")
             Assert.Equal("EN H", frm.tssEnable.Text)
             Click(frm, "tsmEnableLow_Click")
@@ -263,21 +274,17 @@ Public Class CoreTests
     ' Job 4: the status poll finds the device the adapter lists and the tree shows it online.
     <Fact>
     Public Sub StatusPollTurnsTheListedDeviceGreen()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
             Run(frm, "AddDevice", 0, "XDPE12284B", CByte(&H41))
             GlobalVariables.Board.Group(0).Device(1).i2cAddress = &H41
-            UsbCommandModule.CheckBoardStatus = True
-            For tick As Integer = 1 To 20
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
+            WhenShown(Of GuiDeviceSync)(Sub(sync) sync.btnRead.PerformClick())
             Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
             frm.Timer1.Stop()
             Assert.Equal({2, 0}, GlobalVariables.Board.Group(0).Device.Select(Function(d) CInt(d.i2cOK)))
             Assert.Equal(2, frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).ImageIndex)
         Finally
-            UsbCommandModule.CheckBoardStatus = True
             UnplugAdapter()
         End Try
     End Sub
@@ -285,10 +292,9 @@ Public Class CoreTests
     ' Job 4 and issue 5: with the adapter the status bar shows it online; a click on the label works offline.
     <Fact>
     Public Sub OnlineLabelShowsTheAdapterAndToggles()
-        PlugAdapter("40")
         Dim frm = BoardWith("XDPE12284B")
+        PlugAdapter("40")
         Try
-            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
             Assert.Equal("Online", frm.tssOnline.Text)
             Assert.Equal("USB005 v59.9", frm.tssHardware.Text)
             Click(frm, "tssOnline_Click")
@@ -296,7 +302,6 @@ Public Class CoreTests
             Assert.Equal("Offline", frm.tssOnline.Text)
         Finally
             Click(frm, "tssOnline_Click")
-            frm.Timer1.Stop()
             UnplugAdapter()
         End Try
     End Sub
@@ -304,10 +309,8 @@ Public Class CoreTests
     ' Issue 5: without the setting the status bar shows Offline.
     <Fact>
     Public Sub WithoutTheSettingTheStatusBarShowsOffline()
-        UnplugAdapter()
         Dim frm = BoardWith("XDPE12284B")
-        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
-        frm.Timer1.Stop()
+        UnplugAdapter()
         Assert.Equal("Offline", frm.tssOnline.Text)
         Assert.False(UsbCommandModule.UsbOk)
     End Sub
@@ -315,10 +318,9 @@ Public Class CoreTests
     ' Job 4: Auto Populate builds a group of the devices the scan finds; without a licence only the demo parts.
     <Fact>
     Public Sub AutoPopulateTakesTheDemoPartsWithoutLicence()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40:87,42:63")
         Try
-            Dim frm = BoardWith("XDPE12284B")
-            frm.tssOnline.Text = "Online"
             frm.Timer1.Start()
             AnswerMessages(DialogResult.No, DialogResult.OK, DialogResult.OK)
             Click(frm, "tsbPopulateDevice_Click")
@@ -334,9 +336,8 @@ Public Class CoreTests
     ' Job 4: Auto Populate is refused while the status bar shows Offline.
     <Fact>
     Public Sub AutoPopulateIsRefusedOffline()
-        UnplugAdapter()
         Dim frm = BoardWith("XDPE12284B")
-        frm.tssOnline.Text = "Offline"
+        UnplugAdapter()
         AnswerMessages(DialogResult.OK)
         Click(frm, "tsbPopulateDevice_Click")
         Assert.Equal({"Please uncheck the offline mode first."}, Messages)
@@ -346,23 +347,22 @@ Public Class CoreTests
     ' Job 5: Save Registers to NVM uploads the checked rails and shows the attempts left.
     <Fact>
     Public Sub SaveToNvmUploadsTheRail()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
-            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
-            Dim device = GlobalVariables.Board.Group(0).Device(0)
             UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.B1_MTP_REM_S, 7)
             UsbCommandModule.WriteRegister(0, 0, SierraBRegisterModule.SierraB.B1_MTP_REM_S)
-            Dim rows As String = ""
+            Dim rows As String = "", message As String = ""
             WhenShown(Of NVMSaveRegisters)(Sub(page)
                                                WhenShown(Of NVMUploadWarning)(Sub(warning) warning.DialogResult = DialogResult.OK)
                                                page.btnUpload.PerformClick()
                                                rows = page.dgvRailList.Rows(0).Cells(0).Value & " " & page.dgvRailList.Rows(0).Cells(2).Value
+                                               message = page.tssMessage.Text
                                                page.Close()
                                            End Sub)
             Click(frm, "tsmSaveRegistersToNVM_Click")
-            Assert.Equal("U1(0x40) 7", rows)
-            Assert.Equal("NVM upload succeeded", frm.tssMessage.Text)
+            Assert.Equal(If(GlobalVariables.Use8BitAddress, "U1(0x80) 7", "U1(0x40) 7"), rows)
+            Assert.Equal("NVM upload succeeded", message)
         Finally
             UnplugAdapter()
         End Try
@@ -371,20 +371,21 @@ Public Class CoreTests
     ' Job 5: Restore Registers from NVM sends the restore to the checked rails and reads the board again.
     <Fact>
     Public Sub RestoreFromNvmReadsTheBoardAgain()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
-            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
-            Dim register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
+            Dim register = SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 4)
             UsbCommandModule.WriteRegister(0, 0, register)
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
+            Dim message As String = ""
             WhenShown(Of NVMRestoreRegisters)(Sub(page)
                                                   page.btnOK.PerformClick()
+                                                  message = page.tssMessage.Text
                                                   page.Close()
                                               End Sub)
             Click(frm, "tsmRestoreNVMToRegisters_Click")
-            Assert.Equal("Ready", frm.tssMessage.Text)
+            Assert.Equal("Restore NVM to register succeeded", message)
             Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
             UnplugAdapter()
@@ -394,20 +395,19 @@ Public Class CoreTests
     ' Job 5: Show OTP and Register CRC lists the device with the CRC read from its OTP registers.
     <Fact>
     Public Sub RegisterCrcShowsTheStoredCrc()
+        Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim frm = BoardWith("XDPE12284B")
-            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
             GlobalVariables.Board.Group(0).Device(0).DeviceText = "VCORE"
-            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1, &H3A)
-            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_0, &H7F)
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1, &H1234)
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_0, &H5678)
             UsbCommandModule.WriteRegister(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1)
             UsbCommandModule.WriteRegister(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_0)
             UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.DOWNLOAD_CONFIG_0_CRC_1, 0)
             Click(frm, "tsmShowCRC_Click")
             Dim row = OpenPage(Of RegisterCRCForm)().dgvRegisterCRC.Rows(0)
-            Assert.Equal("VCORE - 0x40", row.Cells(0).Value)
-            Assert.Equal("3A7F", row.Cells(2).Value)
+            Assert.Equal(If(GlobalVariables.Use8BitAddress, "VCORE - 0x80", "VCORE - 0x40"), row.Cells(0).Value)
+            Assert.Equal("12345678", row.Cells(2).Value)
         Finally
             UnplugAdapter()
         End Try
