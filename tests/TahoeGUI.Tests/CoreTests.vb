@@ -1,6 +1,7 @@
 Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
+Imports System.Threading
 Imports System.Windows.Forms
 Imports TahoeGUI
 
@@ -12,7 +13,7 @@ Public Class CoreTests
 
     ''' <summary>Runs the action on the modal dialog of the type once the next step shows it.</summary>
     Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
-        Dim watch As New Timer With {.Interval = 200}
+        Dim watch As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler watch.Tick, Sub()
                                    Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                    If dialog Is Nothing Then Exit Sub
@@ -91,6 +92,29 @@ Public Class CoreTests
             For Each item As ToolStripItem In frm.MenuStrip1.Items
                 item.Enabled = True
             Next
+        End Try
+    End Sub
+
+    ' Job 1: a second start while the first one holds the single-instance mutex says so and ends.
+    <Fact>
+    Public Sub SecondStartIsRefused()
+        Dim held As New ManualResetEvent(False), done As New ManualResetEvent(False)
+        Dim holder As New Thread(Sub()
+                                     Using m As New Mutex(True, "Tahoe GUI")
+                                         held.Set()
+                                         done.WaitOne()
+                                         m.ReleaseMutex()
+                                     End Using
+                                 End Sub)
+        holder.Start()
+        held.WaitOne()
+        Try
+            AnswerMessages(DialogResult.OK)
+            MainModule.Main()
+            Assert.Contains("Only one instance of Tahoe GUI can be run at a time.", Messages.Single())
+        Finally
+            done.Set()
+            holder.Join()
         End Try
     End Sub
 
@@ -221,6 +245,26 @@ Public Class CoreTests
         Assert.Equal("XDPE12284B", GlobalVariables.Board.Group(0).Device.Single().PartNumber)
         Assert.True(frm.tsmAppendCRC.Checked)
         frm.tsmAppendCRC.Checked = False
+    End Sub
+
+    ' Job 4: with Use 8-bit i2c Address unchecked the files carry 7-bit addresses and load back the same.
+    <Fact>
+    Public Sub SevenBitAddressesSaveAndLoadBack()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "core-7bit.xsf")
+        frm.tsmUse8BitAddress.Checked = False
+        Try
+            Click(frm, "tsmUse8BitAddress_Click")
+            Run(frm, "SaveSystemFile", path)
+            Run(frm, "LoadSystemFile", path, False)
+            frm.Timer1.Stop()
+            Assert.Equal("7-Bit", frm.tss8BitAddress.Text)
+            Assert.Contains("i2c Address : 0x40", File.ReadAllLines(path))
+            Assert.Equal(&H40, CInt(GlobalVariables.Board.Group(0).Device.Single().i2cAddress))
+        Finally
+            frm.tsmUse8BitAddress.Checked = True
+            Click(frm, "tsmUse8BitAddress_Click")
+        End Try
     End Sub
 
     ' Job 4: Write All Devices puts the image into the device, Read All Devices brings it back.
