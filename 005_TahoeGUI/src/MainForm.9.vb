@@ -426,6 +426,7 @@ Partial Public Class MainForm
                     nSourceIndex = targetNode.Index
                     tmpDeviceClass = GlobalVariables.Board.Group(draggedNode.Parent.Index).Device(draggedNode.Index)
                     GlobalVariables.Board.Group(draggedNode.Parent.Index).Device.RemoveAt(draggedNode.Index)
+                    GlobalVariables.Board.Group(draggedNode.Parent.Index).NumberOfDevices -= 1
                     draggedNode.Remove()
                     targetNode.Nodes.Add(draggedNode)
 
@@ -433,6 +434,7 @@ Partial Public Class MainForm
                     ' indices aligned. Dropping a device on its own group therefore moves it to
                     ' the end.
                     GlobalVariables.Board.Group(nSourceIndex).Device.Add(tmpDeviceClass)
+                    GlobalVariables.Board.Group(nSourceIndex).NumberOfDevices += 1
                 ElseIf e.Effect = DragDropEffects.Copy Then
                     ' ItemDrag offers only Move, and DragEnter passes AllowedEffect through, so
                     ' this branch is not reached. It would add a tree node with no matching model

@@ -163,6 +163,8 @@ Public Class CoreTests
         Assert.Same(moved, GlobalVariables.Board.Group(0).Device(1))
         Assert.Same(dragged, tree.Nodes(0).Nodes(0).Nodes(1))
         Assert.Equal(1, GlobalVariables.Board.Group(1).Device.Count)
+        Click(frm, "tsmReadAllDevices_Click")
+        Assert.Equal("Ready", frm.tssMessage.Text)
     End Sub
 
     ' Job 2: selecting a device of another family closes the pages of the one selected before.
