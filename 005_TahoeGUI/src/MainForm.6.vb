@@ -389,10 +389,9 @@ Partial Public Class MainForm
                 ' while loading is reported by the first Catch.
                 .CheckFileExists = False
                 If recentlyLoadedRegMap <> "" Then
-                    ' This expects a path that contains "\". For example, C:\cfg\board.xsf gives
-                    ' the folder C:\cfg and the name board.xsf.
-                    .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                    .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                    ' For example, C:\cfg\board.xsf gives the folder C:\cfg and the name board.xsf.
+                    .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                    .FileName = Path.GetFileName(recentlyLoadedRegMap)
                 End If
             End With
 

@@ -16,12 +16,11 @@ Partial Public Class MainForm
                     .OverwritePrompt = True
                     .Title = "Save File"
                     ' With no recently loaded file the dialog keeps its defaults; otherwise it
-                    ' opens in that file's folder with that file name, split at the last
-                    ' backslash.
+                    ' opens in that file's folder with that file name.
                     If recentlyLoadedRegMap = "" Then
                     Else
-                        .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                        .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                        .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                        .FileName = Path.GetFileName(recentlyLoadedRegMap)
                     End If
                 End With
 

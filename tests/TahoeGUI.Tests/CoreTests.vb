@@ -15,7 +15,7 @@ Public Class CoreTests
     Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
         Dim watch As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler watch.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f IsNot MainModule.frmMain)
                                    If dialog Is Nothing Then Exit Sub
                                    watch.Stop()
                                    action(dialog)
@@ -199,6 +199,14 @@ Public Class CoreTests
         frm.Timer1.Stop()
         Assert.Equal(before, board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList())
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
+        ' Load System File opens its dialog on the file just loaded.
+        Dim title As String = Nothing
+        WhenShown(Of Form)(Sub(dialog)
+                               title = dialog.Text
+                               dialog.DialogResult = DialogResult.Cancel
+                           End Sub)
+        Click(frm, "tsmLoadSystemFile_Click")
+        Assert.Equal("Open File", title)
     End Sub
 
     ' Job 3: with Append CRC and Time Stamp checked, the saved file is named after its checksum and time.
