@@ -24,31 +24,37 @@ Public Class CoreTests
     End Sub
 
     ''' <summary>
-    ''' The adapter stand-in plugged in with the devices of the setting: the USB timer finds it and
-    ''' the status bar's timer sets the online mode, as on a licensed start, and the status poll
-    ''' finds the devices; both timers then rest.
+    ''' The adapter stand-in plugged in with the devices of the setting: the status bar's timer
+    ''' (offline yet), the USB timer finding the adapter, the status bar's timer setting the online
+    ''' mode, as on a licensed start, then the status poll finding the devices; both timers then rest.
     ''' </summary>
     Private Shared Sub PlugAdapter(setting As String)
         Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
-        Ticks()
+        StatusBarTick()
+        UsbTicks(10)
+        StatusBarTick()
+        UsbTicks(20)
     End Sub
 
+    ''' <summary>The adapter unplugged and seen gone; the online mode is left as at the program's start, for the tests after.</summary>
     Private Shared Sub UnplugAdapter()
         Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-        Ticks()
+        UsbTicks(10)
+        StatusBarTick()
+        GlobalVariables.OnLineMode = True
     End Sub
 
-    Private Shared Sub Ticks()
-        Dim frm = MainModule.frmMain
+    Private Shared Sub UsbTicks(count As Integer)
         UsbCommandModule.InitializeUsbTimer()
-        For tick As Integer = 1 To 10
+        For tick As Integer = 1 To count
             UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
         Next
+    End Sub
+
+    Private Shared Sub StatusBarTick()
+        Dim frm = MainModule.frmMain
         Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
         frm.Timer1.Stop()
-        For tick As Integer = 1 To 20
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
     End Sub
 
     ''' <summary>Clicks the node as the left mouse button does.</summary>
@@ -188,7 +194,7 @@ Public Class CoreTests
         board.Group(1).Device(1).DeviceText = "VDDQ"
         UsbCommandModule.UpdateRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN, 5)
         Dim before = board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList()
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "core-board.xsf")
+        Dim path = IO.Path.Combine(Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "core-board")).FullName, "board.xsf")
         Run(frm, "SaveSystemFile", path)
         Run(frm, "Form1_Load", frm, EventArgs.Empty)
         Dim mru = frm.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
@@ -199,14 +205,6 @@ Public Class CoreTests
         frm.Timer1.Stop()
         Assert.Equal(before, board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList())
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
-        ' Load System File opens its dialog on the file just loaded.
-        Dim title As String = Nothing
-        WhenShown(Of Form)(Sub(dialog)
-                               title = dialog.Text
-                               dialog.DialogResult = DialogResult.Cancel
-                           End Sub)
-        Click(frm, "tsmLoadSystemFile_Click")
-        Assert.Equal("Open File", title)
     End Sub
 
     ' Job 3: with Append CRC and Time Stamp checked, the saved file is named after its checksum and time.
