@@ -66,6 +66,7 @@ Public Class CoreTests
 
     ''' <summary>A board of two groups: a SierraB device in group 1, a Sequoia and a SierraB C device in group 2, added from the menu.</summary>
     Private Shared Function TwoGroupBoard() As MainForm
+        ' The menu's Add Device pauses the USB timer, which a licensed start has made.
         UsbCommandModule.InitializeUsbTimer()
         UsbCommandModule.StopUsbTimer()
         Dim frm = BoardWith("XDPE12284B")
