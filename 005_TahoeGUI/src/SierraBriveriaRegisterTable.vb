@@ -232,6 +232,8 @@ Public Class SierraBriveriaRegisterTable
     Private Sub tbcRegister_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tbcRegister.SelectedIndexChanged
         Dim Page As Integer = tbcRegister.SelectedIndex
         Dim Index As Integer = 0
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(Page) Is Nothing Then Exit Sub
         dgvRegisterMap(tbcRegister.SelectedIndex).BringToFront()
 
         ' Initialize Register Map

@@ -289,6 +289,8 @@ Public Class SierraRegisterTable
     Private Sub tbcRegister_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbcRegister.SelectedIndexChanged
         Dim RegIndex As Integer = tbcRegister.SelectedIndex
         Dim Address As Integer = 0
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(RegIndex) Is Nothing Then Exit Sub
         dgvRegisterMap(RegIndex).BringToFront()
         For Page = 1 To 16
             For Addr = 0 To 15

@@ -301,6 +301,8 @@ Public Class SierraSonyRegisterTable
         pageIndex = tbcRegister.SelectedIndex
         ' All twelve grids sit at the same spot on tabRegisterMap, so the one in front is the one
         ' shown.
+        ' Mono raises this while the tabs are added, before the grids exist.
+        If dgvRegisterMap(pageIndex) Is Nothing Then Exit Sub
         dgvRegisterMap(pageIndex).BringToFront()
 
         For column As Integer = 1 To 16
