@@ -1,0 +1,108 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports TahoeGUI
+
+''' <summary>
+''' The Sierra family's jobs, each started from the main form's menu handler for an XDPE12284A
+''' added through Add Device, on the offline device image.
+''' </summary>
+Public Class SierraTests
+
+    Private Const Part As String = "XDPE12284A"
+
+    <Fact>
+    Public Sub AddDeviceMakesASierraDevice()
+        Dim frm = BoardWith(Part)
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal("Sierra", device.Family)
+        Assert.EndsWith("(" & Part & ")", frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Each design page opens from its menu item, shows the register of one of its controls, and
+    ''' its Write puts the value set on that control into the register, which the page shows again.
+    ''' </summary>
+    <Theory>
+    <InlineData("tsmPhaseFrequency_Click", "SierraPhaseAndFrequency", "chkAutoPhaseDetect")>
+    <InlineData("tsmInputSettings_Click", "SierraInputSettings", "nudVinFixed")>
+    <InlineData("tsmTempSettings_Click", "SierraTempSettings", "nudTsen1Offset")>
+    <InlineData("tsmOnOffSettings_Click", "SierraOnOffSettings", "nudConfigDelay")>
+    <InlineData("tsmNonlinearControl_Click", "SierraNonLinearControl", "nudLoopAAtrh1Threshold")>
+    <InlineData("tsmCurrentBalance_Click", "SierraCurrentBalance", "cboLoopADetectionDuration")>
+    <InlineData("tsmPowerStateTransition_Click", "SierraPowerStateTransition", "nudLoopARebalancingTime")>
+    <InlineData("tsmAMDSVI2_Click", "SierraSVI2", "chkEnableLanletraOCP")>
+    <InlineData("tsmNvidiaPWM_Click", "SierraPWM", "nudLoopAPhaseCount")>
+    <InlineData("tsmMultiFunction_Click", "SierraMultiFunction", "cboBvrReadyPolarity")>
+    <InlineData("tsmMISC_Click", "SierraMisc", "nudLoopADutyCycle")>
+    <InlineData("tsmOverclocking_Click", "SierraOverclocking", "chkEnableOverclocking")>
+    <InlineData("tsmPMBusConfiguration_Click", "SierraPMBusConfiguration", "cboLoopAMarginLow")>
+    <InlineData("tsmEngineering_Click", "SierraEngineering", "cboLoopAPfmStartHigh")>
+    <InlineData("tsmCurrentSenseEstimator_Click", "SierraCurrentSenseEstimator", "cboLoopAPwmwinTrDly")>
+    <InlineData("tsmBriveria_Click", "SierraBriveria", "chkLoopAEnableGamerPin")>
+    <InlineData("tsmNorrano_Click", "SierraNorrano", "cboFanFrequency")>
+    <InlineData("tsmTorritix_Click", "SierraTorritix", "nudIoffset")>
+    Public Sub DesignPageWritesTheRegisterOfItsControl(handler As String, pageName As String, controlName As String)
+        Dim frm = BoardWith(Part)
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        ' Four phases at an OSRATE that the four-phase frequency table holds; Loop B has no phases.
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_OSRATE, 9)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_OSRATE, 9)
+        Click(frm, handler)
+        Dim page = VisiblePage(pageName)
+        Dim register = ControlRegister(page, controlName)
+        Dim control = page.Controls.Find(controlName, True).Single()
+        Dim before = UsbCommandModule.GetRegisterValue(0, 0, register)
+
+        Dim shown = ChangeAsAUser(control)
+        WriteButton(page).PerformClick()
+
+        Assert.NotEqual(before, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Assert.Equal(shown, ValueOf(control))
+    End Sub
+
+    ''' <summary>The page's Write button, once its error check has enabled it.</summary>
+    Private Function WriteButton(page As Form) As Button
+        Dim button = CType(page.Controls.Find("btnWrite", True).Single(), Button)
+        Dim until = DateTime.Now.AddSeconds(5)
+        While Not button.Enabled AndAlso DateTime.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(button.Enabled, "Write stays disabled")
+        Return button
+    End Function
+
+    Private Function VisiblePage(typeName As String) As Form
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = typeName AndAlso f.Visible)
+    End Function
+
+    Private Function ControlRegister(page As Form, controlName As String) As RegisterClass
+        Dim dictionary = page.GetType().GetField("ControlDictionary", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Return CType(dictionary.GetValue(page), Dictionary(Of String, RegisterClass))(controlName)
+    End Function
+
+    ''' <summary>Sets the control to another value, as a user would, and gives that value.</summary>
+    Private Function ChangeAsAUser(control As Control) As Decimal
+        If TypeOf control Is NumericUpDown Then
+            Dim nud = CType(control, NumericUpDown)
+            nud.Value = If(nud.Value = nud.Maximum, nud.Minimum, nud.Maximum)
+        ElseIf TypeOf control Is ComboBox Then
+            Dim cbo = CType(control, ComboBox)
+            cbo.SelectedIndex = If(cbo.SelectedIndex = cbo.Items.Count - 1, 0, cbo.Items.Count - 1)
+        Else
+            Dim chk = CType(control, CheckBox)
+            chk.Checked = Not chk.Checked
+        End If
+        Application.DoEvents()
+        Return ValueOf(control)
+    End Function
+
+    Private Function ValueOf(control As Control) As Decimal
+        If TypeOf control Is NumericUpDown Then Return CType(control, NumericUpDown).Value
+        If TypeOf control Is ComboBox Then Return CType(control, ComboBox).SelectedIndex
+        Return If(CType(control, CheckBox).Checked, 1, 0)
+    End Function
+
+End Class
