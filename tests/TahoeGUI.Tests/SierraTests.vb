@@ -32,7 +32,7 @@ Public Class SierraTests
     <InlineData("tsmPowerStateTransition_Click", "SierraPowerStateTransition", "nudLoopARebalancingTime")>
     <InlineData("tsmAMDSVI2_Click", "SierraSVI2", "chkEnableLanletraOCP")>
     <InlineData("tsmNvidiaPWM_Click", "SierraPWM", "nudLoopAPhaseCount")>
-    <InlineData("tsmMultiFunction_Click", "SierraMultiFunction", "cboBvrReadyPolarity")>
+    <InlineData("tsmMultiFunction_Click", "SierraMultiFunction", "cboBvrReadyFunction")>
     <InlineData("tsmMISC_Click", "SierraMisc", "nudLoopADutyCycle")>
     <InlineData("tsmOverclocking_Click", "SierraOverclocking", "chkEnableOverclocking")>
     <InlineData("tsmPMBusConfiguration_Click", "SierraPMBusConfiguration", "cboLoopAMarginLow")>
@@ -42,7 +42,7 @@ Public Class SierraTests
     <InlineData("tsmNorrano_Click", "SierraNorrano", "cboFanFrequency")>
     <InlineData("tsmTorritix_Click", "SierraTorritix", "nudIoffset")>
     Public Sub DesignPageWritesTheRegisterOfItsControl(handler As String, pageName As String, controlName As String)
-        Dim frm = BoardWith(Part)
+        Dim frm = OfflineBoard()
         GlobalVariables.Board.UserLevel = "MOUNTAIN"
         ' Four phases at an OSRATE that the four-phase frequency table holds; Loop B has no phases.
         UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_NPH_MAX, 4)
@@ -60,6 +60,18 @@ Public Class SierraTests
         Assert.NotEqual(before, UsbCommandModule.GetRegisterValue(0, 0, register))
         Assert.Equal(shown, ValueOf(control))
     End Sub
+
+    ''' <summary>
+    ''' A board with the part on it, offline as the main form's timer leaves it when no adapter
+    ''' answers: the pages then write to the device image.
+    ''' </summary>
+    Private Function OfflineBoard() As MainForm
+        Dim frm = BoardWith(Part)
+        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        SelectDevice(0, 0)
+        Return frm
+    End Function
 
     ''' <summary>The page's Write button, once its error check has enabled it.</summary>
     Private Function WriteButton(page As Form) As Button
