@@ -62,6 +62,38 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
+    ''' On the Current Sense page every number box shown for Loop A writes the register that the page
+    ''' names for it, and the sense type and power stage write LP0_DCR_MODE and LP0_TRAVELER.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseControlsChangeTheRegistersTheyName()
+        Dim frm = OfflineBoard()
+        ' DCR sensing on the normal power stage.
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_DCR_MODE, 1)
+        Click(frm, "tsmCurrentSense_Click")
+        Dim page = CType(VisiblePage("SierraCurrentSense"), SierraCurrentSense)
+        page.cboLoopACurrentSenseType.SelectedIndex = 1
+        page.cboLoopAPowerStage.SelectedIndex = 1
+        WriteButton(page)
+        Dim boxes = AllControls(page.tabLoopA).OfType(Of NumericUpDown)().
+            Where(Function(n) n.Visible AndAlso n.Enabled AndAlso ControlRegisterOrNothing(page, n.Name) IsNot Nothing).ToList()
+        Assert.NotEmpty(boxes)
+        Dim shown As New Dictionary(Of NumericUpDown, Decimal)
+        For Each box In boxes
+            box.Value = Math.Min(box.Maximum, box.Value + 3 * box.Increment)
+            shown(box) = box.Value
+        Next
+        WriteButton(page).PerformClick()
+
+        For Each box In boxes
+            Assert.True(UsbCommandModule.GetRegisterValue(0, 0, ControlRegister(page, box.Name)) <> 0, box.Name)
+            Assert.Equal(shown(box), box.Value)
+        Next
+        Assert.Equal(0, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_DCR_MODE))
+        Assert.Equal(2, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_TRAVELER))
+    End Sub
+
+    ''' <summary>
     ''' A board with the part on it, offline as the main form's timer leaves it when no adapter
     ''' answers: the pages then write to the device image.
     ''' </summary>
@@ -93,6 +125,17 @@ Public Class SierraTests
     Private Function ControlRegister(page As Form, controlName As String) As RegisterClass
         Dim dictionary = page.GetType().GetField("ControlDictionary", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
         Return CType(dictionary.GetValue(page), Dictionary(Of String, RegisterClass))(controlName)
+    End Function
+
+    Private Function ControlRegisterOrNothing(page As Form, controlName As String) As RegisterClass
+        Dim register As RegisterClass = Nothing
+        Dim dictionary = page.GetType().GetField("ControlDictionary", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        CType(dictionary.GetValue(page), Dictionary(Of String, RegisterClass)).TryGetValue(controlName, register)
+        Return register
+    End Function
+
+    Private Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
     ''' <summary>Sets the control to another value, as a user would, and gives that value.</summary>
