@@ -94,6 +94,41 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
+    ''' The Register Map and the Sony register table write the value set for the register picked in
+    ''' a page's list, and their map grid then shows the word.
+    ''' </summary>
+    <Theory>
+    <InlineData("tsbRegisterTable_Click", "SierraRegisterTable")>
+    <InlineData("tsmSonyRegisterTable_Click", "SierraSonyRegisterTable")>
+    Public Sub RegisterTableWritesThePickedRegister(handler As String, tableName As String)
+        Dim frm = OfflineBoard()
+        ' The level at which the tables list the registers.
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, handler)
+        Dim table = VisiblePage(tableName)
+        Dim pageList = CType(Member(table, "lbxRegisterPage"), ListBox())(0)
+        pageList.SelectedIndex = 2
+        Dim register = SierraRegisterModule.SierraRegisterDictionary(CStr(pageList.SelectedItem))
+        CType(Member(table, "nudRegisterValue"), NumericUpDown).Value = 1234
+        CType(Member(table, "btnWriteRegister"), Button).PerformClick()
+
+        Assert.Equal(1234, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Dim grid = CType(Member(table, "dgvRegisterMap"), DataGridView())(0)
+        Assert.Equal("04D2", CStr(grid(register.Address Mod 16 + 1, register.Address \ 16).Value))
+    End Sub
+
+    ''' <summary>Each password item writes its unlock code into its password register.</summary>
+    <Theory>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", 60761)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", 2209)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", 29739)>
+    Public Sub PasswordItemWritesItsCode(handler As String, registerName As String, code As Integer)
+        Dim frm = OfflineBoard()
+        Click(frm, handler)
+        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(registerName)))
+    End Sub
+
+    ''' <summary>
     ''' A board with the part on it, offline as the main form's timer leaves it when no adapter
     ''' answers: the pages then write to the device image.
     ''' </summary>
@@ -102,6 +137,9 @@ Public Class SierraTests
         Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
         frm.Timer1.Stop()
         SelectDevice(0, 0)
+        ' The scale the tables size their columns by, as the main form's Load sets it at start.
+        GlobalVariables.Xscale = frm.Size.Width / 712
+        GlobalVariables.Yscale = frm.Size.Height / 556
         Return frm
     End Function
 
@@ -132,6 +170,13 @@ Public Class SierraTests
         Dim dictionary = page.GetType().GetField("ControlDictionary", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
         CType(dictionary.GetValue(page), Dictionary(Of String, RegisterClass)).TryGetValue(controlName, register)
         Return register
+    End Function
+
+    ''' <summary>A field or control of the form, whatever its access.</summary>
+    Private Function Member(target As Object, name As String) As Object
+        Const Flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim control = target.GetType().GetProperty(name, Flags)
+        Return If(control IsNot Nothing, control.GetValue(target), target.GetType().GetField(name, Flags).GetValue(target))
     End Function
 
     Private Function AllControls(parent As Control) As IEnumerable(Of Control)
