@@ -30,6 +30,7 @@ Public Class SierraTests
     <InlineData("tsmNonlinearControl_Click", "SierraNonLinearControl", "nudLoopAAtrh1Threshold")>
     <InlineData("tsmCurrentBalance_Click", "SierraCurrentBalance", "cboLoopADetectionDuration")>
     <InlineData("tsmPowerStateTransition_Click", "SierraPowerStateTransition", "nudLoopARebalancingTime")>
+    <InlineData("tsmIntelSVID_Click", "SierraSVID", "nudLoopATempMax")>
     <InlineData("tsmAMDSVI2_Click", "SierraSVI2", "chkEnableLanletraOCP")>
     <InlineData("tsmNvidiaPWM_Click", "SierraPWM", "nudLoopAPhaseCount")>
     <InlineData("tsmMultiFunction_Click", "SierraMultiFunction", "cboBvrReadyFunction")>
@@ -117,6 +118,33 @@ Public Class SierraTests
         Assert.Equal("04D2", CStr(grid(register.Address Mod 16 + 1, register.Address \ 16).Value))
     End Sub
 
+    ''' <summary>The Manufacturer Info page writes the hex typed into its MFR_ID box.</summary>
+    <Fact>
+    Public Sub MfrInfoWritesTheTypedHex()
+        Dim frm = OfflineBoard()
+        Click(frm, "tsmMFRInfo_Click")
+        Dim page = CType(VisiblePage("SierraMFRInfo"), SierraMFRInfo)
+        page.txtMfrID.Text = "1A2B"
+        WriteButton(page).PerformClick()
+        Assert.Equal(&H1A2B, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.MFR_ID))
+    End Sub
+
+    ''' <summary>
+    ''' Manual VID Control writes the VID of the output voltage picked for Loop B. (Loop A writes by
+    ''' the device's DeviceMode, which nothing sets for a Sierra device.)
+    ''' </summary>
+    <Fact>
+    Public Sub ManualVidControlWritesThePickedVoltage()
+        Dim frm = OfflineBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_NPH_MAX, 2)
+        Click(frm, "tsmManualVIDControl_Click")
+        Dim page = CType(VisiblePage("SierraVoutControl"), SierraVoutControl)
+        Dim before = UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_VID_SETTING_I2C)
+        page.cboLoopBVout.SelectedIndex = page.cboLoopBVout.Items.Count - 1
+        WriteButton(page).PerformClick()
+        Assert.NotEqual(before, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_VID_SETTING_I2C))
+    End Sub
+
     ''' <summary>Each password item writes its unlock code into its password register.</summary>
     <Theory>
     <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", 60761)>
@@ -161,14 +189,12 @@ Public Class SierraTests
     End Function
 
     Private Function ControlRegister(page As Form, controlName As String) As RegisterClass
-        Dim dictionary = page.GetType().GetField("ControlDictionary", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Return CType(dictionary.GetValue(page), Dictionary(Of String, RegisterClass))(controlName)
+        Return CType(Member(page, "ControlDictionary"), Dictionary(Of String, RegisterClass))(controlName)
     End Function
 
     Private Function ControlRegisterOrNothing(page As Form, controlName As String) As RegisterClass
         Dim register As RegisterClass = Nothing
-        Dim dictionary = page.GetType().GetField("ControlDictionary", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        CType(dictionary.GetValue(page), Dictionary(Of String, RegisterClass)).TryGetValue(controlName, register)
+        CType(Member(page, "ControlDictionary"), Dictionary(Of String, RegisterClass)).TryGetValue(controlName, register)
         Return register
     End Function
 
