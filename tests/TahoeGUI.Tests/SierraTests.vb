@@ -145,6 +145,27 @@ Public Class SierraTests
         Assert.NotEqual(before, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_VID_SETTING_I2C))
     End Sub
 
+    ''' <summary>
+    ''' The programming-file generator opened for the part takes in the device of a saved system file
+    ''' at its address. (Its Create asks for the output file in a dialog.)
+    ''' </summary>
+    <Fact>
+    Public Sub ProgrammingFileGeneratorTakesTheSavedDevice()
+        Dim frm = OfflineBoard()
+        ' The address the device's properties give it.
+        GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
+        Dim systemFile = IO.Path.Combine(IO.Path.GetTempPath(), "sierra-test.xsf")
+        Run(frm, "SaveSystemFile", systemFile)
+        Run(frm, "SierraGenerateMicFile", Part)
+        Dim generator = OpenPage(Of SierraMicFileGenerator)()
+        AnswerMessages()
+        ' The routine the Browse button calls with the file it picked (its path is passed by reference).
+        generator.GetType().GetMethod("LoadDeviceFile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(generator, {systemFile, If(GlobalVariables.Use8BitAddress, "0x80", "0x40")})
+        Assert.True(Messages.Count = 0, String.Join("|", Messages))
+        Assert.Equal("sierra-test.xsf", CType(Member(generator, "lblConfigFile"), Label())(0).Text)
+        generator.Close()
+    End Sub
+
     ''' <summary>Each password item writes its unlock code into its password register.</summary>
     <Theory>
     <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", 60761)>
