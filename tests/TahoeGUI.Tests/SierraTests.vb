@@ -63,6 +63,59 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
+    ''' The pages that show the device rather than set it open from their menu items: the Output
+    ''' Settings page (its register controls are not in this tree), Telemetry, the configuration
+    ''' Summary (its CSV export asks for the file in a dialog) and PMBus Commands.
+    ''' </summary>
+    <Theory>
+    <InlineData("tsmVoutSettings_Click", "SierraOutputSettings")>
+    <InlineData("tsmTelemetry_Click", "SierraTelemetry")>
+    <InlineData("tsbSummary_Click", "SierraSummary")>
+    <InlineData("tsmPMBus_Click", "SierraPMBus")>
+    Public Sub ViewPageOpensFromItsMenuItem(handler As String, pageName As String)
+        Dim frm = OfflineBoard()
+        AnswerMessages()
+        Click(frm, handler)
+        VisiblePage(pageName)
+        Assert.True(Messages.Count = 0, String.Join("|", Messages))
+    End Sub
+
+    ''' <summary>
+    ''' With the adapter, a design page's Write reaches the device: the register reads back from it.
+    ''' </summary>
+    <Fact>
+    Public Sub DesignPageWriteReachesTheDeviceThroughTheAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Dim frm = BoardWith(Part)
+            ' The main form's timer finds the adapter and works online.
+            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+            frm.Timer1.Stop()
+            SelectDevice(0, 0)
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.i2cOK = 2
+            Click(frm, "tsmOnOffSettings_Click")
+            Dim page = VisiblePage("SierraOnOffSettings")
+            Dim register = ControlRegister(page, "nudConfigDelay")
+            CType(page.Controls.Find("nudConfigDelay", True).Single(), NumericUpDown).Value = 7
+            WriteButton(page).PerformClick()
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
+            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
+            Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Finally
+            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' On the Current Sense page every number box shown for Loop A writes the register that the page
     ''' names for it, and the sense type and power stage write LP0_DCR_MODE and LP0_TRAVELER.
     ''' </summary>
