@@ -7,8 +7,15 @@ Imports TahoeGUI
 ''' added through Add Device, on the offline device image.
 ''' </summary>
 Public Class SierraTests
+    Implements IDisposable
 
     Private Const Part As String = "XDPE12284A"
+    Private ReadOnly OnLineAtStart As Boolean = GlobalVariables.OnLineMode
+
+    ''' <summary>The other tests find the online mode as it was before this one.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GlobalVariables.OnLineMode = OnLineAtStart
+    End Sub
 
     <Fact>
     Public Sub AddDeviceMakesASierraDevice()
