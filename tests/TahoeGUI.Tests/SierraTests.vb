@@ -92,20 +92,8 @@ Public Class SierraTests
     ''' </summary>
     <Fact>
     Public Sub DesignPageWriteReachesTheDeviceThroughTheAdapter()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
-        UsbCommandModule.InitializeUsbTimer()
+        Dim frm = OnlineBoard()
         Try
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
-            Dim frm = BoardWith(Part)
-            ' The main form's timer finds the adapter and works online.
-            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
-            frm.Timer1.Stop()
-            SelectDevice(0, 0)
-            Dim device = GlobalVariables.Board.Group(0).Device(0)
-            device.i2cAddress = &H40
-            device.i2cOK = 2
             Click(frm, "tsmOnOffSettings_Click")
             Dim page = VisiblePage("SierraOnOffSettings")
             Dim register = ControlRegister(page, "nudConfigDelay")
@@ -115,10 +103,81 @@ Public Class SierraTests
             Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
             Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
-            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
+            Unplug()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Save Registers to NVM lists the Sierra rail with the attempts the device has left, and its
+    ''' Upload, once confirmed, commits the registers and reports success.
+    ''' </summary>
+    <Fact>
+    Public Sub NvmSaveCommitsTheSierraRail()
+        Dim frm = OnlineBoard()
+        Try
+            UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.B1_MTP_REM_S, 5)
+            UsbCommandModule.WriteRegister(0, 0, SierraRegisterModule.Sierra.B1_MTP_REM_S)
+            Dim rail As String = Nothing, status As String = Nothing
+            ' Two timers, as a timer waits for its own tick: one answers the save dialog, the other
+            ' the warning that its Upload shows.
+            Dim steps As New Timer With {.Interval = 200}
+            AddHandler steps.Tick,
+                Sub()
+                    For Each save In Application.OpenForms.OfType(Of NVMSaveRegisters)().Where(Function(f) rail Is Nothing).ToList()
+                        rail = save.dgvRailList.Rows(0).Cells(1).Value & " " & save.dgvRailList.Rows(0).Cells(2).Value
+                        save.btnUpload.PerformClick()
+                        status = save.tssMessage.Text
+                        save.Close()
+                    Next
+                End Sub
+            Dim confirm As New Timer With {.Interval = 200}
+            AddHandler confirm.Tick,
+                Sub()
+                    For Each warning In Application.OpenForms.OfType(Of NVMUploadWarning)().ToList()
+                        warning.btnOK.PerformClick()
+                    Next
+                End Sub
+            steps.Start()
+            confirm.Start()
+            Click(frm, "tsmSaveRegistersToNVM_Click")
+            steps.Stop()
+            confirm.Stop()
+            Assert.Equal("Sierra 5", rail)
+            Assert.Equal("NVM upload succeeded", status)
+        Finally
+            Unplug()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Restore Registers from NVM sends the restore to the Sierra rail and then reads the device
+    ''' again, so the image holds what the device holds.
+    ''' </summary>
+    <Fact>
+    Public Sub NvmRestoreRereadsTheSierraDevice()
+        Dim frm = OnlineBoard()
+        Try
+            Dim register = SierraRegisterModule.Sierra.LP0_VR_EN_SEL
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 3)
+            UsbCommandModule.WriteRegister(0, 0, register)
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
+            Dim status As String = Nothing
+            Dim steps As New Timer With {.Interval = 200}
+            AddHandler steps.Tick,
+                Sub()
+                    For Each restore In Application.OpenForms.OfType(Of NVMRestoreRegisters)().Where(Function(f) status Is Nothing).ToList()
+                        restore.btnOK.PerformClick()
+                        status = restore.tssMessage.Text
+                        restore.Close()
+                    Next
+                End Sub
+            steps.Start()
+            Click(frm, "tsmRestoreNVMToRegisters_Click")
+            steps.Stop()
+            Assert.Equal("Restore NVM to register succeeded", status)
+            Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Finally
+            Unplug()
         End Try
     End Sub
 
@@ -251,6 +310,33 @@ Public Class SierraTests
         GlobalVariables.Yscale = frm.Size.Height / 556
         Return frm
     End Function
+
+    ''' <summary>
+    ''' A board with the part on it behind the adapter stand-in, online as the main form's timer
+    ''' leaves it when the adapter answers; the device is at 40h and answering.
+    ''' </summary>
+    Private Function OnlineBoard() As MainForm
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+        Dim frm = BoardWith(Part)
+        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        SelectDevice(0, 0)
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        device.i2cAddress = &H40
+        device.i2cOK = 2
+        Return frm
+    End Function
+
+    Private Sub Unplug()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
 
     ''' <summary>The page's Write button, once its error check has enabled it.</summary>
     Private Function WriteButton(page As Form) As Button
