@@ -71,14 +71,13 @@ Public Class SierraTests
 
     ''' <summary>
     ''' The pages that show the device rather than set it open from their menu items: the Output
-    ''' Settings page (its register controls are not in this tree), Telemetry, the configuration
-    ''' Summary (its CSV export asks for the file in a dialog) and PMBus Commands.
+    ''' Settings page (its register controls are not in this tree), Telemetry and the configuration
+    ''' Summary (its CSV export asks for the file in a dialog).
     ''' </summary>
     <Theory>
     <InlineData("tsmVoutSettings_Click", "SierraOutputSettings")>
     <InlineData("tsmTelemetry_Click", "SierraTelemetry")>
     <InlineData("tsbSummary_Click", "SierraSummary")>
-    <InlineData("tsmPMBus_Click", "SierraPMBus")>
     Public Sub ViewPageOpensFromItsMenuItem(handler As String, pageName As String)
         Dim frm = OfflineBoard()
         AnswerMessages()
@@ -102,6 +101,27 @@ Public Class SierraTests
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
             Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
             Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Finally
+            Unplug()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' PMBus Commands writes the value set for a command to the device, and a Read brings it back.
+    ''' </summary>
+    <Fact>
+    Public Sub PmbusCommandWritesAndReadsBack()
+        Dim frm = OnlineBoard()
+        Try
+            Click(frm, "tsmPMBus_Click")
+            Dim page = CType(VisiblePage("SierraPMBus"), SierraPMBus)
+            page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) CStr(item).StartsWith("27"))
+            Dim loopA = CType(Member(page, "nudLoop"), NumericUpDown())(0)
+            loopA.Value = 10
+            page.btnWrite.PerformClick()
+            GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H27) = "0000"
+            page.btnRead.PerformClick()
+            Assert.Equal(10, loopA.Value)
         Finally
             Unplug()
         End Try
