@@ -257,6 +257,40 @@ Public Class SierraTests
         Assert.Equal("04D2", CStr(grid(register.Address Mod 16 + 1, register.Address \ 16).Value))
     End Sub
 
+    ''' <summary>
+    ''' The Register Map's command group writes the value of each row: a register double-clicked in
+    ''' a page's list becomes a row. (Saving and loading a group as .cmd asks for the file in a
+    ''' dialog.)
+    ''' </summary>
+    <Fact>
+    Public Sub RegisterMapCommandGroupWritesItsRows()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
+        Dim pageList = CType(Member(table, "lbxRegisterPage"), ListBox())(0)
+        pageList.SelectedIndex = 3
+        Run(table, "lbxRegisterPage_DoubleClick", pageList, EventArgs.Empty)
+        Dim row = table.dgvGroupCommand.Rows(table.dgvGroupCommand.RowCount - 1)
+        row.Cells(3).Value = "2A"
+        table.tabRegMapOrGrpCommand.SelectedTab = table.tabGroupCommand
+        table.btnGroupWrite.PerformClick()
+        Assert.Equal(&H2A, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(CStr(row.Cells(0).Value))))
+    End Sub
+
+    ''' <summary>The Register Map's word write puts the word typed in at the address typed in.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesAWord()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
+        table.txtWordAddress.Text = "0005"
+        table.txtWordData.Text = "abcd"
+        table.btnWordWrite.PerformClick()
+        Assert.Equal(&HABCD, UsbCommandModule.GetRegisterValue(0, 0, 0, 5))
+    End Sub
+
     ''' <summary>The Manufacturer Info page writes the hex typed into its MFR_ID box.</summary>
     <Fact>
     Public Sub MfrInfoWritesTheTypedHex()
