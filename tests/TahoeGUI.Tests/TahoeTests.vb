@@ -1,0 +1,255 @@
+Imports System.Windows.Forms
+Imports TahoeGUI
+Imports TahoeGUI.TahoeRegisterModule
+
+''' <summary>
+''' The Tahoe family's jobs, each started as its menu item starts it, for a device added through Add Device.
+''' </summary>
+Public Class TahoeTests
+
+    ''' <summary>
+    ''' A board with one XDPE10280, as Add Device leaves it, with 4 + 2 phases at 1250 and 1389 kHz
+    ''' (the blank default image has no phases).
+    ''' </summary>
+    Private Function TahoeBoard() As MainForm
+        Dim frm = BoardWith("XDPE10280")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_OSRATE, 10)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP1_NPH_MAX, 2)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP1_OSRATE, 18)
+        GlobalVariables.Board.Customer = ""
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' Drops a Register Map left hidden by an earlier test, so that the next one lists the registers
+    ''' of the customer then logged in, as at the program's start.
+    ''' </summary>
+    Private Sub DropRegisterMap()
+        For Each table In Application.OpenForms.OfType(Of TahoeRegisterTable)().ToList()
+            table.RegisterUpdate = Nothing
+            table.Dispose()
+        Next
+    End Sub
+
+    Private Function ShownPage(frm As MainForm) As Form
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
+    End Function
+
+    ''' <summary>Sets the control to another value, as a user would.</summary>
+    Private Sub Change(control As Control)
+        If TypeOf control Is NumericUpDown Then
+            Dim nud = DirectCast(control, NumericUpDown)
+            nud.Value = If(nud.Value = nud.Maximum, nud.Minimum, nud.Maximum)
+        ElseIf TypeOf control Is ComboBox Then
+            Dim cbo = DirectCast(control, ComboBox)
+            cbo.SelectedIndex = If(cbo.SelectedIndex = cbo.Items.Count - 1, 0, cbo.Items.Count - 1)
+        Else
+            DirectCast(control, CheckBox).Checked = Not DirectCast(control, CheckBox).Checked
+        End If
+    End Sub
+
+    <Theory>
+    <InlineData("tsmPhaseFrequency_Click", "cboLoopAFsw", "LP0_OSRATE")>
+    <InlineData("tsmInputSettings_Click", "cboVinSource", "VIN_SRC_SEL")>
+    <InlineData("tsmCurrentSense_Click", "cboLoopACurrentSenseType", "LP0_DCR_MODE")>
+    <InlineData("tsmTempSettings_Click", "nudLoopATempOffset", "ATSEN_TEMP_TRIM")>
+    <InlineData("tsmOnOffSettings_Click", "cboVRShutdownOnFault", "MODE_SHUTDOWN_FAULT")>
+    <InlineData("tsmFeedbackLoop_Click", "chkLoopAVinScaleEnable", "LP0_PID_SCALE_VIN_EN")>
+    <InlineData("tsmNonlinearControl_Click", "nudLoopAAtrh1Threshold", "LP0_ATRH1_PS01_THR")>
+    <InlineData("tsmCurrentBalance_Click", "nudLoopAKp", "LP0_IBAL_KP")>
+    <InlineData("tsmPowerStateTransition_Click", "chkLoopAIgnoreSetPS", "PD_IGNORE_PS")>
+    <InlineData("tsmIntelSVID_Click", "nudLoopASRFast", "LP0_DVID_SR_FAST")>
+    <InlineData("tsmAMDSVI2_Click", "cboHeaderSetting", "SVI2_SWAP_LP0_LP1_ADDR")>
+    <InlineData("tsmNvidiaPWM_Click", "cboVbootSelection", "PWM_VID_VBOOT_VID_SEL")>
+    <InlineData("tsmTelemetry_Click", "nudLoopASlowFilter", "LP0_KFP_SLOW_INDEX")>
+    <InlineData("tsmMultiFunction_Click", "cboBVRREADYFunction", "GP0_PAD_SEL")>
+    <InlineData("tsmMISC_Click", "nudLoopADutyCycle", "LP0_FORCE_DUTY")>
+    <InlineData("tsmOverclocking_Click", "chkEnableOverclocking", "OVERCLOCK_EN")>
+    <InlineData("tsmEngineering_Click", "cboLoopAPfmStartHigh", "LP0_PFM_EN_START_HIGH")>
+    <InlineData("tsmCurrentSenseEstimator_Click", "cboLoopAPwmwinTrDly", "LP0_PWMWIN_TR_DLY")>
+    <InlineData("tsmBriveria_Click", "cboLoopBPowerStateType", "LP1_GAMER_PS_EN")>
+    <InlineData("tsmNorrano_Click", "cboFanFrequency", "GIG_PWM_FAN_SEL")>
+    Public Sub DesignPageWritesTheChangedValue(handler As String, controlName As String, registerName As String)
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, handler)
+        Dim page = ShownPage(frm)
+        Dim register = TahoeRegisterDictionary(registerName)
+        Dim before = UsbCommandModule.GetRegisterValue(0, 0, register)
+        Change(page.Controls.Find(controlName, True).Single())
+        Click(page, "btnWrite_Click")
+        Application.DoEvents()
+        Assert.NotEqual(before, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Theory>
+    <InlineData("tsmVoutSettings_Click", "LP0_VOUT_MAX")>
+    <InlineData("tsmMFRInfo_Click", "MFR_REVISION")>
+    Public Sub RegisterGridPageWritesTheEditedRow(handler As String, registerName As String)
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, handler)
+        Dim page = ShownPage(frm)
+        Dim grid = DirectCast(page.Controls.Find("dgvLoopA", True).Single(), DataGridView)
+        grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = registerName).Cells(1).Value = 7
+        Click(page, "btnWrite_Click")
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, TahoeRegisterDictionary(registerName)))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>
+    ''' The register tables, each for the customer that its menu item is shown to (the Briveria item
+    ''' opens the Register Map with the customer's registers listed).
+    ''' </summary>
+    <Theory>
+    <InlineData("tsmBriveriaRegisterTable_Click", "BRIVERIA", "LP0_GAMER_VID")>
+    <InlineData("tsmSonyRegisterTable_Click", "Sony", "PG70_STATUS_08_ADDR")>
+    Public Sub RegisterTableWritesTheSelectedField(handler As String, customer As String, registerName As String)
+        Dim frm = TahoeBoard()
+        GlobalVariables.Board.Customer = customer
+        DropRegisterMap()
+        AnswerMessages()
+        Click(frm, handler)
+        Dim table = ShownPage(frm)
+        Dim register = TahoeRegisterDictionary(registerName)
+        Dim pages = DirectCast(table.Controls.Find("tbcRegister", True).Single(), TabControl)
+        pages.SelectedIndex = register.PageIndex
+        DirectCast(pages.TabPages(register.PageIndex).Controls(0), ListBox).SelectedItem = registerName
+        DirectCast(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 3
+        Click(table, "btnWriteRegister_Click")
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>
+    ''' Save Device File writes the .xsf that the programming-file generator takes in (their file
+    ''' dialogs are left out: the routines behind them take the path).
+    ''' </summary>
+    <Fact>
+    Public Sub SavedDeviceFileLoadsIntoTheProgrammingFileGenerator()
+        Dim frm = TahoeBoard()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tahoe-device-test.xsf")
+        Run(frm, "TahoeSaveDeviceFile", file, 0, 0)
+        Assert.Contains("Part Number : XDPE10280", IO.File.ReadAllText(file))
+        Dim address = IO.File.ReadAllLines(file).First(Function(l) l.StartsWith("i2c Address : ")).Substring(14)
+        AnswerMessages()
+        Run(frm, "TahoeGenerateMicFile", "XDPE10280")
+        Dim generator = OpenPage(Of TahoeMicFileGenerator)()
+        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, {file, address})
+        Assert.True(Messages.Count = 0, String.Join(" | ", Messages))
+        Assert.Equal("tahoe-device-test.xsf", generator.Controls.Find("lblConfigFile0", False).Single().Text)
+        generator.Close()
+    End Sub
+
+    ''' <summary>Device menu › Add Device › Tahoe › XDPE10280, with DCR sense picked in the dialog that follows.</summary>
+    <Fact>
+    Public Sub AddDeviceMenuAddsTheTahoePart()
+        Dim frm = TahoeBoard()
+        Dim dialogWatch As New Timer With {.Interval = 200}
+        AddHandler dialogWatch.Tick, Sub()
+                                         For Each dialog In Application.OpenForms.OfType(Of IntelDcrOrIntegrated)().Where(Function(f) f.Visible).ToList()
+                                             dialog.radIntelDcr.Checked = True
+                                             dialog.btnOK.PerformClick()
+                                         Next
+                                     End Sub
+        dialogWatch.Start()
+        Try
+            Run(frm, "tsmAddDevice_Click", frm.tsmXDPE10280, EventArgs.Empty)
+        Finally
+            ' Add Device starts the main form's status timer and the USB timer: the other tests run without them.
+            dialogWatch.Stop()
+            frm.Timer1.Stop()
+            UsbCommandModule.StopUsbTimer()
+        End Try
+        Dim device = GlobalVariables.Board.Group(0).Device(1)
+        Assert.Equal("Tahoe", device.Family)
+        Assert.Equal("XDPE10280", device.PartNumber)
+    End Sub
+
+    ''' <summary>Write All Devices, then Read All Registers from Device, through the adapter stand-in.</summary>
+    <Fact>
+    Public Sub TahoeDeviceIsWrittenAndReadBackThroughTheAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+            Dim frm = TahoeBoard()
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.i2cAddress = &H40
+            device.i2cOK = 2
+            Click(frm, "tsmWriteAllDevices_Click")
+            UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_NPH_MAX, 0)
+            Click(frm, "tsmReadDevice_Click")
+            Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_NPH_MAX))
+        Finally
+            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+            For tick As Integer = 1 To 10
+                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Manual VID Control: loop B's voltage is sent as its VID code, counted down from 1.55 V in 10 mV steps.</summary>
+    <Fact>
+    Public Sub ManualVidControlWritesTheLoopBVidCode()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, "tsmManualVIDControl_Click")
+        Dim page = OpenPage(Of TahoeVoutControl)()
+        DirectCast(page.Controls.Find("cboLoopBVout", True).Single(), ComboBox).SelectedItem = "0.010"
+        Click(page, "btnWrite_Click")
+        Assert.Equal(154, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP1_VID_SETTING_I2C))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub SummaryListsTheRegisterValues()
+        Dim frm = TahoeBoard()
+        Click(frm, "tsbSummary_Click")
+        Dim summary = OpenPage(Of TahoeSummary)().Controls.OfType(Of ListView)().Single()
+        Assert.Equal("0x4", summary.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "LP0_NPH_MAX").SubItems(3).Text)
+    End Sub
+
+    Private Function RegisterMap(frm As MainForm) As TahoeRegisterTable
+        DropRegisterMap()
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = OpenPage(Of TahoeRegisterTable)()
+        table.tbcRegister.SelectedIndex = 0
+        Return table
+    End Function
+
+    ''' <summary>Register Map: a register double-clicked into the group list, its value edited, and Write Group.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesACommandGroup()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Dim table = RegisterMap(frm)
+        Dim list = DirectCast(table.tbcRegister.TabPages(0).Controls(0), ListBox)
+        list.SelectedItem = "LP0_KAVP"
+        table.dgvGroupCommand.Rows.Clear()
+        Run(table, "lbxRegisterPage_DoubleClick", list, EventArgs.Empty)
+        table.dgvGroupCommand.Rows(0).Cells(3).Value = "1F"
+        Click(table, "btnGroupWrite_Click")
+        Assert.Equal(31, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>Register Map: a raw word written by page and address lands in the field at that word.</summary>
+    <Fact>
+    Public Sub RegisterMapWritesAWord()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Dim table = RegisterMap(frm)
+        table.txtWordAddress.Text = "2005"
+        table.txtWordData.Text = "0006"
+        Click(table, "btnWordWrite_Click")
+        Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
+        Assert.Empty(Messages)
+    End Sub
+
+End Class
