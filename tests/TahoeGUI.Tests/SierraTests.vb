@@ -34,6 +34,7 @@ Public Class SierraTests
     <InlineData("tsmInputSettings_Click", "SierraInputSettings", "nudVinFixed")>
     <InlineData("tsmTempSettings_Click", "SierraTempSettings", "nudTsen1Offset")>
     <InlineData("tsmOnOffSettings_Click", "SierraOnOffSettings", "nudConfigDelay")>
+    <InlineData("tsmFeedbackLoop_Click", "SierraFeedbackLoop", "chkLoopAVinScaleEnable")>
     <InlineData("tsmNonlinearControl_Click", "SierraNonLinearControl", "nudLoopAAtrh1Threshold")>
     <InlineData("tsmCurrentBalance_Click", "SierraCurrentBalance", "cboLoopADetectionDuration")>
     <InlineData("tsmPowerStateTransition_Click", "SierraPowerStateTransition", "nudLoopARebalancingTime")>
