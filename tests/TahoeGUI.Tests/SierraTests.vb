@@ -4,17 +4,19 @@ Imports TahoeGUI
 
 ''' <summary>
 ''' The Sierra family's jobs, each started from the main form's menu handler for an XDPE12284A
-''' added through Add Device, on the offline device image.
+''' added through Add Device, on the offline device image or through the adapter stand-in.
 ''' </summary>
 Public Class SierraTests
     Implements IDisposable
 
     Private Const Part As String = "XDPE12284A"
     Private ReadOnly OnLineAtStart As Boolean = GlobalVariables.OnLineMode
+    Private ReadOnly LevelAtStart As String = GlobalVariables.Board.UserLevel
 
-    ''' <summary>The other tests find the online mode as it was before this one.</summary>
+    ''' <summary>The other tests find the online mode and user level as they were before this one.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         GlobalVariables.OnLineMode = OnLineAtStart
+        GlobalVariables.Board.UserLevel = LevelAtStart
     End Sub
 
     <Fact>
