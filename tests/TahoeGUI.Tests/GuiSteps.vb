@@ -53,6 +53,23 @@ Friend Module GuiSteps
         GlobalVariables.SelectedDeviceIndex = device
     End Sub
 
+    ''' <summary>The adapter stand-in plugged in with the devices of the setting, as the USB timer finds it.</summary>
+    Friend Sub ConnectAdapter(setting As String)
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
+        UsbCommandModule.InitializeUsbTimer()
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    ''' <summary>The adapter stand-in unplugged, as the USB timer sees it gone.</summary>
+    Friend Sub DisconnectAdapter()
+        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
+        For tick As Integer = 1 To 10
+            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
     ''' <summary>The open page of the type, as the program opened it.</summary>
     Friend Function OpenPage(Of T As Form)() As T
         Application.DoEvents()

@@ -207,12 +207,8 @@ Public Class MalibuTests
     ''' through the adapter stand-in.
     ''' </summary>
     Private Sub WithAdapter(steps As Action(Of MainForm, DeviceClass), partNumber As String)
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40,10")
-        UsbCommandModule.InitializeUsbTimer()
+        ConnectAdapter("40,10")
         Try
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
             Dim frm = BoardWith(partNumber)
             Dim device = GlobalVariables.Board.Group(0).Device(0)
             device.i2cAddress = &H40
@@ -221,10 +217,7 @@ Public Class MalibuTests
             steps(frm, device)
         Finally
             GlobalVariables.DoThisforAllDevices = 0
-            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
+            DisconnectAdapter()
         End Try
     End Sub
 

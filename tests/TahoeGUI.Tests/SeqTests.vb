@@ -200,7 +200,8 @@ Public Class SeqTests
         Run(frm, "SaveSystemFile", systemFile)
         Run(frm, "SequoiaGenerateMicFile", "XDPE14284A")
         Dim generator = OpenPage(Of SequoiaMicFileGenerator)()
-        Dim address = "0x" & Hex(GlobalVariables.Board.Group(0).Device(0).i2cAddress).PadLeft(2, "0"c)
+        ' The address as the system file shows it (8-bit unless the board is set to 7-bit).
+        Dim address = "0x" & Hex(GlobalVariables.Board.Group(0).Device(0).i2cAddress * If(GlobalVariables.Use8BitAddress, 2, 1)).PadLeft(2, "0"c)
         generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, New Object() {systemFile, address})
         Assert.Equal("seqtests.xsf", generator.Controls.Find("lblConfigFile0", True).Single().Text)
         Dim configData = CType(generator.GetType().GetField("ConfigData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(generator), String(,))
@@ -238,23 +239,12 @@ Public Class SeqTests
 
     ''' <summary>A board of one Sequoia device on the adapter stand-in at 0x40, online.</summary>
     Private Shared Function OnlineSequoiaBoard() As MainForm
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
-        UsbCommandModule.InitializeUsbTimer()
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
+        ConnectAdapter("40")
         Dim frm = SequoiaBoard()
         GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
         GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
         Return frm
     End Function
-
-    Private Shared Sub Offline()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
-    End Sub
 
     ''' <summary>
     ''' Save Registers to NVM lists the device with the attempts it has left, read from it, and uploads once the
@@ -279,7 +269,7 @@ Public Class SeqTests
             Click(frm, "tsmSaveRegistersToNVM_Click")
             Assert.Equal({"5", "NVM upload succeeded"}, {CStr(listed), status})
         Finally
-            Offline()
+            DisconnectAdapter()
         End Try
     End Sub
 
@@ -298,7 +288,7 @@ Public Class SeqTests
             Assert.Equal("Restore NVM to register succeeded", status)
             Assert.Equal("Ready", frm.tssMessage.Text)
         Finally
-            Offline()
+            DisconnectAdapter()
         End Try
     End Sub
 
@@ -316,7 +306,7 @@ Public Class SeqTests
             Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, vinFixed))
             Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, vinFixed))
         Finally
-            Offline()
+            DisconnectAdapter()
         End Try
     End Sub
 

@@ -105,7 +105,7 @@ Public Class SierraTests
             Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
             Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
-            Unplug()
+            DisconnectAdapter()
         End Try
     End Sub
 
@@ -126,7 +126,7 @@ Public Class SierraTests
             page.btnRead.PerformClick()
             Assert.Equal(10, loopA.Value)
         Finally
-            Unplug()
+            DisconnectAdapter()
         End Try
     End Sub
 
@@ -168,7 +168,7 @@ Public Class SierraTests
             Assert.Equal("Sierra 5", rail)
             Assert.Equal("NVM upload succeeded", status)
         Finally
-            Unplug()
+            DisconnectAdapter()
         End Try
     End Sub
 
@@ -200,7 +200,7 @@ Public Class SierraTests
             Assert.Equal("Restore NVM to register succeeded", status)
             Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
-            Unplug()
+            DisconnectAdapter()
         End Try
     End Sub
 
@@ -373,11 +373,7 @@ Public Class SierraTests
     ''' leaves it when the adapter answers; the device is at 40h and answering.
     ''' </summary>
     Private Function OnlineBoard() As MainForm
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
-        UsbCommandModule.InitializeUsbTimer()
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
+        ConnectAdapter("40")
         Dim frm = BoardWith(Part)
         Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
         frm.Timer1.Stop()
@@ -387,13 +383,6 @@ Public Class SierraTests
         device.i2cOK = 2
         Return frm
     End Function
-
-    Private Sub Unplug()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
-    End Sub
 
     ''' <summary>The page's Write button, once its error check has enabled it.</summary>
     Private Function WriteButton(page As Form) As Button

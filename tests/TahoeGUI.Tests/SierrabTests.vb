@@ -50,20 +50,9 @@ Public Class SierrabTests
 
     ''' <summary>The adapter stand-in found and the device answering at its address, as TmrUsb_tick and the first read leave them.</summary>
     Private Shared Sub ConnectAdapter()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
-        UsbCommandModule.InitializeUsbTimer()
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
+        GuiSteps.ConnectAdapter("40")
         GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
         GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
-    End Sub
-
-    Private Shared Sub DisconnectAdapter()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
     End Sub
 
     <Theory>

@@ -49,12 +49,8 @@ Public Class TahoeGuiTests
 
     <Fact>
     Public Sub AdapterKeepsWhatTheDeviceIsWritten()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
-        UsbCommandModule.InitializeUsbTimer()
+        ConnectAdapter("40")
         Try
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
             Assert.True(UsbCommandModule.UsbOk)
             BoardWith("XDPE12284B")
             Dim device = GlobalVariables.Board.Group(0).Device(0)
@@ -67,10 +63,7 @@ Public Class TahoeGuiTests
             Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
             Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
-            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
+            DisconnectAdapter()
         End Try
     End Sub
 

@@ -172,12 +172,8 @@ Public Class TahoeTests
     ''' <summary>Write All Devices, then Read All Registers from Device, through the adapter stand-in.</summary>
     <Fact>
     Public Sub TahoeDeviceIsWrittenAndReadBackThroughTheAdapter()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", "40")
-        UsbCommandModule.InitializeUsbTimer()
+        ConnectAdapter("40")
         Try
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
             Dim frm = TahoeBoard()
             Dim device = GlobalVariables.Board.Group(0).Device(0)
             device.i2cAddress = &H40
@@ -187,10 +183,7 @@ Public Class TahoeTests
             Click(frm, "tsmReadDevice_Click")
             Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_NPH_MAX))
         Finally
-            Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-            For tick As Integer = 1 To 10
-                UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-            Next
+            DisconnectAdapter()
         End Try
     End Sub
 

@@ -7,20 +7,8 @@ Imports TahoeGUI
 ''' </summary>
 Public Class ToolsTests
 
-    ''' <summary>Connects the adapter stand-in with the devices listed, as the USB timer finds it.</summary>
-    Private Shared Sub ConnectAdapter(setting As String)
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", setting)
-        UsbCommandModule.InitializeUsbTimer()
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
-    End Sub
-
     Private Shared Sub DisconnectAdapter()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-        For tick As Integer = 1 To 10
-            UsbCommandModule.TmrUsb_tick(Nothing, EventArgs.Empty)
-        Next
+        GuiSteps.DisconnectAdapter()
         UsbCommandModule.StopUsbTimer()
     End Sub
 
