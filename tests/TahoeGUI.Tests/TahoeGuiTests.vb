@@ -77,4 +77,15 @@ Public Class TahoeGuiTests
         table.Close()
     End Sub
 
+    ''' <summary>Auto Populate disposes every open page: a disposed page's timers stop with it.</summary>
+    <Fact>
+    Public Sub DisposedPageStopsItsTimers()
+        Dim frm = BoardWith("XDPE14284A")
+        Click(frm, "tsmIntelSVID_Click")
+        Dim page = OpenPage(Of SequoiaVR14)()
+        Assert.True(page.timerSVIDTelemetry.Enabled)
+        page.Dispose()
+        Assert.False(page.timerSVIDTelemetry.Enabled)
+    End Sub
+
 End Class
