@@ -183,6 +183,9 @@ Public Class MalibuTests
                 page.btnProgram.PerformClick()
                 Assert.False(page.btnProgram.Enabled)
                 Assert.NotNull(page.picWrite.Image)
+                ' Exit puts the status poll back on, which the trim patch item turned off.
+                page.btnExit.PerformClick()
+                Assert.True(UsbCommandModule.CheckBoardStatus)
             End Sub, "TDA38640R1")
     End Sub
 
