@@ -39,7 +39,6 @@ namespace System.ServiceModel.Discovery
             ContractTypeNames.Add(new XmlQualifiedName(contract.Name, contract.Namespace));
         }
         public Collection<XmlQualifiedName> ContractTypeNames { get; } = new Collection<XmlQualifiedName>();
-        public TimeSpan Duration { get; set; } = TimeSpan.FromSeconds(2);
     }
 
     public class FindResponse
@@ -84,7 +83,7 @@ namespace System.ServiceModel.Discovery
             {
                 udp.EnableBroadcast = true;
                 Udp.Send(udp, endpoint.UdpEndPoint, "Probe", null, criteria.ContractTypeNames);
-                var end = DateTime.Now + criteria.Duration;
+                var end = DateTime.Now + TimeSpan.FromSeconds(2);
                 while (DateTime.Now < end)
                 {
                     udp.Client.ReceiveTimeout = Math.Max(1, (int)(end - DateTime.Now).TotalMilliseconds);

@@ -26,12 +26,9 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
     Public Enum XlSortOrder
         xlAscending = 1
-        xlDescending = 2
     End Enum
 
     Public Enum XlYesNoGuess
-        xlGuess = 0
-        xlYes = 1
         xlNo = 2
     End Enum
 
@@ -212,7 +209,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
         Public Function Sort(ByVal Key1 As Range, Optional ByVal Order1 As XlSortOrder = XlSortOrder.xlAscending, Optional ByVal Key2 As Object = Nothing, Optional ByVal Type As Object = Nothing, Optional ByVal Order2 As Object = Nothing, Optional ByVal Key3 As Object = Nothing, Optional ByVal Order3 As Object = Nothing, Optional ByVal Header As Object = Nothing, Optional ByVal OrderCustom As Object = Nothing, Optional ByVal MatchCase As Object = Nothing, Optional ByVal Orientation As Object = Nothing, Optional ByVal SortMethod As Object = Nothing, Optional ByVal DataOption1 As Object = Nothing, Optional ByVal DataOption2 As Object = Nothing, Optional ByVal DataOption3 As Object = Nothing) As Object
             Dim column As Integer = Key1.Cells_.FirstColumn().ColumnNumber() - Cells_.FirstColumn().ColumnNumber() + 1
-            Cells_.Sort(column, If(Order1 = XlSortOrder.xlDescending, ClosedXML.Excel.XLSortOrder.Descending, ClosedXML.Excel.XLSortOrder.Ascending))
+            Cells_.Sort(column, ClosedXML.Excel.XLSortOrder.Ascending)
             Return Nothing
         End Function
     End Class

@@ -1,7 +1,6 @@
-/* Stand-in for the three calls that TahoeGUI makes to the Windows window manager (user32.dll),
+/* Stand-in for the two calls that TahoeGUI makes to the Windows window manager (user32.dll),
    which Mono on Linux does not have. App.config maps user32.dll here. The window styles are kept
-   per window handle in a small table, so GetWindowLong returns what SetWindowLong stored; messages
-   posted to another program's window (PostMessageA) have no receiver here and are reported sent. */
+   per window handle in a small table, so GetWindowLong returns what SetWindowLong stored. */
 #include <stdint.h>
 
 #define SLOTS 64
@@ -32,9 +31,4 @@ int SetWindowLong(intptr_t hwnd, int index, intptr_t value)
     int previous = (int)values[i];
     values[i] = value;
     return previous;
-}
-
-int PostMessageA(int hwnd, int msg, int wparam, int lparam)
-{
-    return 1;
 }

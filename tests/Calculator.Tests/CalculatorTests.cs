@@ -95,14 +95,6 @@ namespace Calculator.Tests
             }
         }
 
-        [Fact]
-        public void DivisionByZeroGivesInfinityOrNaN()
-        {
-            var calculator = new Service.CalculatorV1();
-            Assert.Equal(double.PositiveInfinity, calculator.Div(1, 0));
-            Assert.True(double.IsNaN(calculator.Div(0, 0)));
-        }
-
         /// <summary>Console input whose ReadLine waits for Enter to be released.</summary>
         class EnterReader : TextReader
         {

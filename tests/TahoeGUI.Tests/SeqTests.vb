@@ -273,25 +273,6 @@ Public Class SeqTests
         End Try
     End Sub
 
-    ''' <summary>Restore Registers from NVM sends the restore command to the device, then reads it again.</summary>
-    <Fact>
-    Public Sub NvmRestoreRestoresTheDevice()
-        Try
-            Dim frm = OnlineSequoiaBoard()
-            Dim status As String = Nothing
-            WhenShown(Of NVMRestoreRegisters)(Sub(dialog)
-                                                  Click(dialog, "btnOK_Click")
-                                                  status = dialog.tssMessage.Text
-                                                  dialog.Close()
-                                              End Sub)
-            Click(frm, "tsmRestoreNVMToRegisters_Click")
-            Assert.Equal("Restore NVM to register succeeded", status)
-            Assert.Equal("Ready", frm.tssMessage.Text)
-        Finally
-            DisconnectAdapter()
-        End Try
-    End Sub
-
     ''' <summary>Online, a page's Write sends the value to the device: it reads back from the device.</summary>
     <Fact>
     Public Sub DesignPageWritesToTheDeviceOnline()

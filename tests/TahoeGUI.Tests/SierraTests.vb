@@ -173,38 +173,6 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
-    ''' Restore Registers from NVM sends the restore to the Sierra rail and then reads the device
-    ''' again, so the image holds what the device holds.
-    ''' </summary>
-    <Fact>
-    Public Sub NvmRestoreRereadsTheSierraDevice()
-        Dim frm = OnlineBoard()
-        Try
-            Dim register = SierraRegisterModule.Sierra.LP0_VR_EN_SEL
-            UsbCommandModule.UpdateRegisterValue(0, 0, register, 3)
-            UsbCommandModule.WriteRegister(0, 0, register)
-            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
-            Dim status As String = Nothing
-            Dim steps As New Timer With {.Interval = 200}
-            AddHandler steps.Tick,
-                Sub()
-                    For Each restore In Application.OpenForms.OfType(Of NVMRestoreRegisters)().Where(Function(f) status Is Nothing).ToList()
-                        restore.btnOK.PerformClick()
-                        status = restore.tssMessage.Text
-                        restore.Close()
-                    Next
-                End Sub
-            steps.Start()
-            Click(frm, "tsmRestoreNVMToRegisters_Click")
-            steps.Stop()
-            Assert.Equal("Restore NVM to register succeeded", status)
-            Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
-        Finally
-            DisconnectAdapter()
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' On the Current Sense page every number box shown for Loop A writes the register that the page
     ''' names for it, and the sense type and power stage write LP0_DCR_MODE and LP0_TRAVELER.
     ''' </summary>

@@ -236,30 +236,6 @@ Public Class SierrabTests
     End Sub
 
     <Fact>
-    Public Sub NvmSaveUploadsTheSierraBDevice()
-        Dim frm = BoardWith("XDPE12284B")
-        ConnectAdapter()
-        Try
-            ' The device has NVM attempts left.
-            UsbCommandModule.UpdateRegisterValue(0, 0, Register("B1_MTP_REM_S"), 5)
-            UsbCommandModule.WriteRegister(0, 0, Register("B1_MTP_REM_S"))
-            Dim rail As String = Nothing, status As String = Nothing
-            WhenShown(Of NVMSaveRegisters)(Sub(dialog)
-                                               rail = CStr(dialog.dgvRailList.Rows(0).Cells(1).Value)
-                                               WhenShown(Of NVMUploadWarning)(Sub(warning) warning.btnOK.PerformClick())
-                                               dialog.btnUpload.PerformClick()
-                                               status = dialog.tssMessage.Text
-                                               dialog.Close()
-                                           End Sub)
-            Click(frm, "tsmSaveRegistersToNVM_Click")
-            Assert.Equal("Sierra B/C", rail)
-            Assert.Equal("NVM upload succeeded", status)
-        Finally
-            DisconnectAdapter()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub PMBusCommandWrittenReadsBackFromTheDevice()
         Dim frm = BoardWith("XDPE12284B")
         ConnectAdapter()

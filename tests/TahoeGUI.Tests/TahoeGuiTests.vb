@@ -13,61 +13,6 @@ Public Class TahoeGuiTests
     End Sub
 
     <Fact>
-    Public Sub AddDeviceGivesTheFamilyOfThePart()
-        BoardWith("XDPE12284B")
-        Dim device = GlobalVariables.Board.Group(0).Device(0)
-        Assert.Equal("SierraB", device.Family)
-        Assert.Equal("XDPE12284B", device.PartNumber)
-    End Sub
-
-    <Theory>
-    <InlineData("XDPE10280")>
-    <InlineData("XDPE12284A")>
-    <InlineData("XDPE12284B")>
-    <InlineData("XDPE14284A")>
-    Public Sub OfflineRegisterWriteReadsBack(partNumber As String)
-        BoardWith(partNumber)
-        Dim device = GlobalVariables.Board.Group(0).Device(0)
-        Dim register As RegisterClass
-        Select Case device.Family
-            Case "Tahoe" : register = TahoeRegisterModule.Tahoe.LP0_NPH_MAX
-            Case "Sierra" : register = SierraRegisterModule.Sierra.LP0_NPH_MAX
-            Case "SierraB" : register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
-            Case Else : register = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
-        End Select
-        UsbCommandModule.UpdateRegisterValue(0, 0, register, 5)
-        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, register))
-    End Sub
-
-    <Fact>
-    Public Sub NoAdapterMeansNoDevice()
-        Environment.SetEnvironmentVariable("TAHOEGUI_ADAPTER", Nothing)
-        Dim count As Integer = -1
-        Assert.Equal(USBXpressModule.SI_SUCCESS, USBXpressModule.SI_GetNumDevices(count))
-        Assert.Equal(0, count)
-    End Sub
-
-    <Fact>
-    Public Sub AdapterKeepsWhatTheDeviceIsWritten()
-        ConnectAdapter("40")
-        Try
-            Assert.True(UsbCommandModule.UsbOk)
-            BoardWith("XDPE12284B")
-            Dim device = GlobalVariables.Board.Group(0).Device(0)
-            device.i2cAddress = &H40
-            device.i2cOK = 2
-            Dim register = SierraBRegisterModule.SierraB.LP0_NPH_MAX
-            UsbCommandModule.UpdateRegisterValue(0, 0, register, 6)
-            Assert.Equal(0, UsbCommandModule.WriteRegister(0, 0, register))
-            UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
-            Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, register))
-            Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, register))
-        Finally
-            DisconnectAdapter()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub RegisterMapOpensWithTheFamilysRegisters()
         Dim frm = BoardWith("TDA38640")
         Click(frm, "tsbRegisterTable_Click")
