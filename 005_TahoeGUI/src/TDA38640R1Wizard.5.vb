@@ -475,7 +475,7 @@ Partial Public Class TDA38640R1Wizard
     Private Overloads Function GetBufferValue(ByVal register As MalibuRegisterClass) As Integer
         Dim AlignedAddress = register.Address - (register.Address Mod 2)
         Dim binValue As String = Hex2Bin(DeviceInDesign.Buffer(AlignedAddress + 1)) & Hex2Bin(DeviceInDesign.Buffer(AlignedAddress))
-        Dim valueString As String = binValue.Substring(register.Start, register.Length)
+        Dim valueString As String = binValue.Substring(16 - (register.Start + register.Length), register.Length)
         Return Bin2Int(valueString)
     End Function
 
@@ -488,7 +488,7 @@ Partial Public Class TDA38640R1Wizard
             registerValue = 2 ^ register.Length
         End If
 
-        binValue = binValue.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & binValue.Substring(register.Start + register.Length)
+        binValue = binValue.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & binValue.Substring(16 - register.Start)
         DeviceInDesign.Buffer(AlignedAddress) = Bin2Hex(binValue.Substring(8, 8))
         DeviceInDesign.Buffer(AlignedAddress + 1) = Bin2Hex(binValue.Substring(0, 8))
     End Sub

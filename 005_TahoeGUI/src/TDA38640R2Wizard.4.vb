@@ -440,7 +440,7 @@ Partial Public Class TDA38640R2Wizard
 
         Dim bufStartIdx As Integer = register.Address - register.Address Mod 2
         Dim bufString As String = Hex2Bin(DeviceInDesign.Buffer(bufStartIdx + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(bufStartIdx), -1)
-        Dim ibin As String = bufString.Substring(register.Start, register.Length)
+        Dim ibin As String = bufString.Substring(16 - (register.Start + register.Length), register.Length)
         Return Bin2Int(ibin, False)
 
     End Function
@@ -450,7 +450,7 @@ Partial Public Class TDA38640R2Wizard
         Dim bufStartIdx As Integer = register.Address - register.Address Mod 2
         Dim bufString As String = Hex2Bin(DeviceInDesign.Buffer(bufStartIdx + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(bufStartIdx), -1)
         If registerValue > (2 ^ register.Length) Then registerValue = 2 ^ register.Length
-        bufString = bufString.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & bufString.Substring(register.Start + register.Length)
+        bufString = bufString.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & bufString.Substring(16 - register.Start)
 
         DeviceInDesign.Buffer(bufStartIdx) = Bin2Hex(bufString.Substring(8, 8))
         DeviceInDesign.Buffer(bufStartIdx + 1) = Bin2Hex(bufString.Substring(0, 8))

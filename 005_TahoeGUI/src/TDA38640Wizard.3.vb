@@ -463,9 +463,9 @@ Partial Public Class TDA38640Wizard
         ' Get the register address that corresponds to even address byte.
         tempAddress = register.Address - (register.Address Mod 2)
 
-        ' Combine the odd and even address byte, get the sub string as specified by the Start and Length parameters, and
+        ' Combine the odd and even address byte, get the sub string as specified by the Start (counted from bit 0) and Length parameters, and
         ' convert that sub string to its integer equivalent.
-        GetBufferValue = Bin2Int((Hex2Bin(DeviceInDesign.Buffer(tempAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(tempAddress), -1)).Substring(register.Start, register.Length), False)
+        GetBufferValue = Bin2Int((Hex2Bin(DeviceInDesign.Buffer(tempAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(tempAddress), -1)).Substring(16 - (register.Start + register.Length), register.Length), False)
     End Function
 
     Private Sub UpdateBufferValue(register As MalibuModule.MalibuRegisterClass, registerValue As Integer)
@@ -482,7 +482,7 @@ Partial Public Class TDA38640Wizard
         End If
         ' Replace the applicable sub-string with the new value of the specified register, then break the new string into two 8-bit values.
         ' Convert each of them to its hexadecimal equivalent and save in the buffer.
-        tempString = tempString.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & tempString.Substring(register.Start + register.Length)
+        tempString = tempString.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & tempString.Substring(16 - register.Start)
         DeviceInDesign.Buffer(tempAddress) = Bin2Hex(tempString.Substring(8, 8))
         DeviceInDesign.Buffer(tempAddress + 1) = Bin2Hex(tempString.Substring(0, 8))
     End Sub

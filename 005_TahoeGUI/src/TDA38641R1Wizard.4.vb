@@ -101,7 +101,7 @@ Partial Public Class TDA38641R1Wizard
 
         Return UtilityModule.Bin2Int(
             (UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress + 1), -1) &
-            UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress), -1)).Substring(register.Start,
+            UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress), -1)).Substring(16 - (register.Start + register.Length),
             register.Length), False)
 
     End Function
@@ -112,7 +112,7 @@ Partial Public Class TDA38641R1Wizard
 
         textBuffer = UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress + 1), -1) & UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress), -1)
         If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
-        textBuffer = textBuffer.Substring(0, register.Start) & UtilityModule.Int2Bin(registerValue, register.Length) & textBuffer.Substring(register.Start + register.Length)
+        textBuffer = textBuffer.Substring(0, 16 - (register.Start + register.Length)) & UtilityModule.Int2Bin(registerValue, register.Length) & textBuffer.Substring(16 - register.Start)
         DeviceInDesign.Buffer(byteAddress) = UtilityModule.Bin2Hex(textBuffer.Substring(8, 8))
         DeviceInDesign.Buffer(byteAddress + 1) = UtilityModule.Bin2Hex(textBuffer.Substring(0, 8))
 

@@ -127,7 +127,7 @@ Partial Public Class TDA38641R2Wizard
     Private Function GetBufferValue(ByVal register As MalibuModule.MalibuRegisterClass) As Integer
         Dim bufferAddress As Integer = register.Address - (register.Address Mod 2)
         Dim bufferBin As String = Hex2Bin(DeviceInDesign.Buffer(bufferAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(bufferAddress), -1)
-        Return Bin2Int(bufferBin.Substring(register.Start, register.Length), False)
+        Return Bin2Int(bufferBin.Substring(16 - (register.Start + register.Length), register.Length), False)
     End Function
 
     Private Sub UpdateBufferValue(ByVal register As MalibuModule.MalibuRegisterClass, ByVal registerValue As Integer)
@@ -135,7 +135,7 @@ Partial Public Class TDA38641R2Wizard
         Dim bufferBin As String = Hex2Bin(DeviceInDesign.Buffer(bufferAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(bufferAddress), -1)
 
         If registerValue > 2 ^ register.Length Then registerValue = CInt(2 ^ register.Length)
-        bufferBin = bufferBin.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & bufferBin.Substring(register.Start + register.Length)
+        bufferBin = bufferBin.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & bufferBin.Substring(16 - register.Start)
         DeviceInDesign.Buffer(bufferAddress) = Bin2Hex(bufferBin.Substring(8, 8))
         DeviceInDesign.Buffer(bufferAddress + 1) = Bin2Hex(bufferBin.Substring(0, 8))
     End Sub

@@ -149,7 +149,7 @@ Partial Public Class TDA38641Wizard
         ' Get data from buffer base on start and length
         addr = register.Address - (register.Address Mod 2)
         value = Hex2Bin(DeviceInDesign.Buffer(addr + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(addr), -1)
-        Return Bin2Int(value.Substring(register.Start, register.Length), False)
+        Return Bin2Int(value.Substring(16 - (register.Start + register.Length), register.Length), False)
     End Function
 
     Private Sub UpdateBufferValue(ByVal register As MalibuRegisterClass, ByVal registerValue As Integer)
@@ -161,7 +161,7 @@ Partial Public Class TDA38641Wizard
         value = Hex2Bin(DeviceInDesign.Buffer(addr + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(addr), -1)
 
         If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
-        value = value.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & value.Substring(register.Start + register.Length)
+        value = value.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & value.Substring(16 - register.Start)
 
         DeviceInDesign.Buffer(addr) = Bin2Hex(value.Substring(8, 8))
         DeviceInDesign.Buffer(addr + 1) = Bin2Hex(value.Substring(0, 8))

@@ -532,7 +532,7 @@ Partial Public Class TDA38740R1Wizard
         ' Calculate 16 bits as string
         ' Swap bytes (LSB, MSB)
         Return Bin2Int((Hex2Bin(DeviceInDesign.Buffer(writeAddress + 1), -1) + _
-        Hex2Bin(DeviceInDesign.Buffer(writeAddress), -1)).Substring(register.Start, register.Length), False)
+        Hex2Bin(DeviceInDesign.Buffer(writeAddress), -1)).Substring(16 - (register.Start + register.Length), register.Length), False)
 
     End Function
 
@@ -553,9 +553,9 @@ Partial Public Class TDA38740R1Wizard
 
         ' Replace the string with the new register value
         buffer =
-           buffer.Substring(0, register.Start) &
+           buffer.Substring(0, 16 - (register.Start + register.Length)) &
            Int2Bin(registerValue, register.Length) &
-           buffer.Substring(register.Start + register.Length)
+           buffer.Substring(16 - register.Start)
 
         ' Split the string
         ' Swap Bytes (LSB, MSB)

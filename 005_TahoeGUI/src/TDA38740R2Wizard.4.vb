@@ -572,7 +572,7 @@ Partial Public Class TDA38740R2Wizard
 
         'Convert a string, then convert to binary and extract the length and start bits as a string
         Dim strregisterValueBin As String = Hex2Bin(DeviceInDesign.Buffer(address + 1)) & Hex2Bin(DeviceInDesign.Buffer(address))
-        strregisterValueBin = strregisterValueBin.Substring(register.Start, register.Length)
+        strregisterValueBin = strregisterValueBin.Substring(16 - (register.Start + register.Length), register.Length)
 
         'Convert the binary string to an integer
         Return Bin2Int(strregisterValueBin, False)
@@ -591,7 +591,7 @@ Partial Public Class TDA38740R2Wizard
         End If
         'Convert registerValue to binary string, length dependent
         'Overwrite the value to the appropriate spot in registerBin (bits overwritten dependent on length)
-        registerBin = registerBin.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & registerBin.Substring(register.Start + register.Length)
+        registerBin = registerBin.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & registerBin.Substring(16 - register.Start)
 
         'Write the new registerBin to the buffer
         DeviceInDesign.Buffer(address) = Bin2Hex(registerBin.Substring(8, 8))

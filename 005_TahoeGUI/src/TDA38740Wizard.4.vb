@@ -407,7 +407,7 @@ Partial Public Class TDA38740Wizard
         Dim RegStartIndex As Integer = register.Address - (register.Address Mod 2)
         Dim DoubleBuffer As String = Hex2Bin(DeviceInDesign.Buffer(RegStartIndex + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(RegStartIndex), -1)
 
-        GetBufferValue = Bin2Int(DoubleBuffer.Substring(register.Start, register.Length), False)
+        GetBufferValue = Bin2Int(DoubleBuffer.Substring(16 - (register.Start + register.Length), register.Length), False)
 
     End Function
 
@@ -420,7 +420,7 @@ Partial Public Class TDA38740Wizard
         If registerValue > 2 ^ register.Length Then registerValue = CInt(2 ^ (register.Length))
 
         'Update Temporary Buffer
-        DoubleBuffer = DoubleBuffer.Substring(0, register.Start) & Int2Bin(registerValue, register.Length) & DoubleBuffer.Substring(register.Start + register.Length)
+        DoubleBuffer = DoubleBuffer.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & DoubleBuffer.Substring(16 - register.Start)
 
         'Write to Buffer
         DeviceInDesign.Buffer(RegStartIndex) = Bin2Hex(DoubleBuffer.Substring(8, 8))
