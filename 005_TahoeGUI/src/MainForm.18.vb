@@ -22,6 +22,18 @@ Partial Public Class MainForm
         End If
     End Sub
 
+    Private Sub MalibuR1InputSettings()
+        If frmMalibuR1InputSettings Is Nothing OrElse frmMalibuR1InputSettings.IsDisposed Then
+            frmMalibuR1InputSettings = New MalibuR1InputSettings
+        End If
+
+        If frmMalibuR1InputSettings.Visible Then
+            frmMalibuR1InputSettings.BringToFront()
+        Else
+            frmMalibuR1InputSettings.Show()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Same single-instance pattern as the input settings window.
     ''' </summary>
@@ -554,6 +566,19 @@ Partial Public Class MainForm
             frmMalibuR1RegisterTable.BringToFront()
         Else
             frmMalibuR1RegisterTable.Show()
+        End If
+    End Sub
+
+    Private Sub MalibuR2RegisterTable()
+        If frmMalibuR2RegisterTable Is Nothing OrElse frmMalibuR2RegisterTable.IsDisposed Then
+            BuildMalibuRegisterDictionary(MalibuR2RegisterModule.MalibuR2RegisterDictionary, MalibuR2RegisterModule.MalibuR2RegisterArray)
+            frmMalibuR2RegisterTable = New MalibuR2RegisterTable
+        End If
+
+        If frmMalibuR2RegisterTable.Visible Then
+            frmMalibuR2RegisterTable.BringToFront()
+        Else
+            frmMalibuR2RegisterTable.Show()
         End If
     End Sub
 

@@ -159,7 +159,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub tsmBriveriaRegisterTable_Click(sender As System.Object, e As System.EventArgs) Handles tsmBriveriaRegisterTable.Click
+    Private Sub tsmBriveriaRegisterTable_Click(sender As System.Object, e As System.EventArgs) Handles tsmBriveriaRegisterTable.Click, tsbRegisterTable.Click
         If SelectedDeviceIndex <> -1 Then
             Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
                 Case "Tahoe"
@@ -174,6 +174,8 @@ Partial Public Class MainForm
                     MalibuRegisterTable()
                 Case "MalibuR1"
                     MalibuR1RegisterTable()
+                Case "MalibuR2"
+                    MalibuR2RegisterTable()
                 Case Else
                     MsgBox("Not a supported device")
             End Select
@@ -600,6 +602,12 @@ Partial Public Class MainForm
                         Exit Sub
                     End If
                     MalibuR1DesignWizard()
+                Case "MalibuR2"
+                    If MsgBox("WARNING: Disable the device before continuing. Leaving the device enabled while using the Design Wizard may cause issues. Do you wish to continue?", _
+                              MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                        Exit Sub
+                    End If
+                    MalibuR2DesignWizard()
 
                 Case Else
                     MsgBox("Invalid Device Selected")

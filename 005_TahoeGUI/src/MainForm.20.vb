@@ -19,6 +19,15 @@ Partial Public Class MainForm
         Else : frmMalibuR1WizardInitialConfigSelection.ShowDialog()
         End If
     End Sub
+    Private Sub MalibuR2DesignWizard()
+        If frmMalibuR2WizardInitialConfigSelection Is Nothing OrElse frmMalibuR2WizardInitialConfigSelection.IsDisposed Then
+            frmMalibuR2WizardInitialConfigSelection = New MalibuR2WizardInitialConfigSelection(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber)
+        End If
+        If frmMalibuR2WizardInitialConfigSelection.Visible Then
+            frmMalibuR2WizardInitialConfigSelection.BringToFront()
+        Else : frmMalibuR2WizardInitialConfigSelection.ShowDialog()
+        End If
+    End Sub
     Private Sub tsmOracle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmOracle.Click
         ' A shown form is disposed when closed, so a fresh one is created in that case.
         If frmOracle Is Nothing OrElse frmOracle.IsDisposed Then

@@ -39,6 +39,8 @@ Partial Public Class MainForm
                         SierraBInputSettings()
                     Case "Sequoia"
                         SequoiaInputSettings()
+                    Case "MalibuR1"
+                        MalibuR1InputSettings()
                     Case "MalibuR2"
                         MalibuR2InputSettings()
                     Case Else
@@ -47,29 +49,6 @@ Partial Public Class MainForm
             End If
         Catch ex As Exception
         End Try
-    End Sub
-
-    Private Sub tsbRegisterTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRegisterTable.Click
-        If SelectedDeviceIndex <> -1 Then
-            Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family
-                Case "Tahoe"
-                    TahoeRegisterTable()
-                Case "Sierra"
-                    SierraRegisterTable()
-                Case "SierraB"
-                    SierraBRegisterTable()
-                Case "Sequoia"
-                    SequoiaRegisterTable()
-                Case "Malibu"
-                    MalibuRegisterTable()
-                Case "MalibuR1"
-                    MalibuR1RegisterTable()
-                Case Else
-                    MsgBox("Not a supported device")
-            End Select
-        Else
-            MsgBox("Please select a valid device first in the tree view device manager and then launch this tool")
-        End If
     End Sub
 
     Private Sub tsmEngineering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEngineering.Click

@@ -42,6 +42,16 @@ Public Class MalibuTests
     End Sub
 
     <Fact>
+    Public Sub MalibuR1InputSettingsWriteReadsBack()
+        Dim frm = BoardWith("TDA38640R1")
+        Click(frm, "tsmInputSettings_Click")
+        Dim page = OpenPage(Of MalibuR1InputSettings)()
+        page.nudIinSenseGain.Value = 7
+        page.btnWrite.PerformClick()
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
+    End Sub
+
+    <Fact>
     Public Sub MalibuR2OutputSettingsWriteReadsBack()
         Dim frm = BoardWith("TDA38640R2")
         Click(frm, "tsmVoutSettings_Click")
@@ -83,40 +93,28 @@ Public Class MalibuTests
         Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
     End Sub
 
-    <Fact>
-    Public Sub MalibuR1RegisterTableWriteReadsBack()
-        Dim frm = BoardWith("TDA38640R1")
-        Click(frm, "tsbRegisterTable_Click")
-        ' The Malibu map's table is a MalibuR1RegisterTable too: the R1 table is the one of its own type.
-        Dim table = Application.OpenForms.OfType(Of MalibuR1RegisterTable)().Single(Function(f) f.GetType() Is GetType(MalibuR1RegisterTable))
+    <Theory>
+    <InlineData("TDA38640R1", "MalibuR1RegisterTable")>
+    <InlineData("TDA38640R2", "MalibuR2RegisterTable")>
+    Public Sub MalibuRegisterTableWriteReadsBack(partNumber As String, tableType As String)
+        Dim frm = BoardWith(partNumber)
+        Click(frm, "tsmBriveriaRegisterTable_Click")
+        ' The Malibu and R2 tables are MalibuR1RegisterTables too: each is the one of its own type.
+        Dim table = Application.OpenForms.OfType(Of MalibuR1RegisterTable)().Single(Function(f) f.GetType().Name = tableType)
         table.txtKeyWord.Text = "iin_gain_user"
         table.lbxSearchResult.SelectedItem = "iin_gain_user"
-        Click(table, "lbxSearchResult_Click")
+        ' The click handler is the base form's: Click looks only at the table's own type.
+        GetType(MalibuR1RegisterTable).GetMethod("lbxSearchResult_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(table, {table, EventArgs.Empty})
         table.nudRegisterValue.Value = 9
         table.btnWriteRegister.PerformClick()
-        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
+        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, If(partNumber.EndsWith("R1"), MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER)))
     End Sub
 
     <Fact>
     Public Sub DesignWizardWalksToSummaryAndWritesToTheGui()
         Dim frm = BoardWith("TDA38640")
-        ' The wizard's pages are modal; timers step through them as a user would (a Mono timer
-        ' does not tick again inside its own tick, so each page has its own).
-        Dim selectionStep As New Timer With {.Interval = 300}
-        Dim wizardStep As New Timer With {.Interval = 300}
-        AddHandler selectionStep.Tick,
-            Sub()
-                Dim selection = Application.OpenForms.OfType(Of MalibuWizardInitialConfigSelection)().FirstOrDefault(Function(f) f.Visible)
-                If selection Is Nothing Then Exit Sub
-                selectionStep.Stop()
-                wizardStep.Start()
-                Click(selection, "btnNext_Click")
-            End Sub
-        AddHandler wizardStep.Tick,
-            Sub()
-                Dim wizard = Application.OpenForms.OfType(Of TDA38640Wizard)().FirstOrDefault(Function(f) f.Visible)
-                If wizard Is Nothing Then Exit Sub
-                wizardStep.Stop()
+        InDesignWizard(Of TDA38640Wizard)(frm,
+            Sub(wizard)
                 wizard.nudI2cAddress.Value = &H45
                 wizard.btnSettingOptions.PerformClick()
                 ' A blank image holds no switching frequency of the list: pick one, as a user must.
@@ -124,14 +122,65 @@ Public Class MalibuTests
                 wizard.btnWriteToDevice.PerformClick()
                 Assert.Equal(2, wizard.tabDesignWizard.SelectedIndex)
                 wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal(&H45, device.i2cAddress)
+        Assert.Equal(DeviceClassConstants.PN_TDA38640, device.PartNumber)
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1DesignWizardCountsBitsAsTheRegisterTableDoes()
+        Dim frm = BoardWith("TDA38640R1")
+        ' Protocol 7 (bits 12:8 of 44h) is VR13 at 5 mV: read from other bits, the wizard takes 10 mV.
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_PROTOCOL_ID, 7)
+        InDesignWizard(Of TDA38640R1Wizard)(frm,
+            Sub(wizard)
+                wizard.nudVboot.Value = 1D
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        ' 1 V at 5 mV is VID code 151, in the top byte of 48h.
+        Assert.Equal(151, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_VBOOT))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2DesignWizardOpensFromTheMenu()
+        Dim frm = BoardWith("TDA38640R2")
+        Dim opened As Boolean
+        InDesignWizard(Of TDA38640R2Wizard)(frm, Sub(wizard) opened = True)
+        Assert.True(opened)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
+    ''' timers step through them as a user would (a Mono timer does not tick again inside its own
+    ''' tick, so each page has its own): Next on the first page, then the steps on the wizard, which
+    ''' is closed after them.
+    ''' </summary>
+    Private Sub InDesignWizard(Of TWizard As Form)(frm As MainForm, steps As Action(Of TWizard))
+        Dim selectionStep As New Timer With {.Interval = 300}
+        Dim wizardStep As New Timer With {.Interval = 300}
+        AddHandler selectionStep.Tick,
+            Sub()
+                Dim selection = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name.EndsWith("WizardInitialConfigSelection"))
+                If selection Is Nothing Then Exit Sub
+                selectionStep.Stop()
+                wizardStep.Start()
+                Click(selection, "btnNext_Click")
+            End Sub
+        AddHandler wizardStep.Tick,
+            Sub()
+                Dim wizard = Application.OpenForms.OfType(Of TWizard)().FirstOrDefault(Function(f) f.Visible)
+                If wizard Is Nothing Then Exit Sub
+                wizardStep.Stop()
+                steps(wizard)
                 wizard.Close()
             End Sub
         selectionStep.Start()
         AnswerMessages(DialogResult.Yes)
         Click(frm, "tsmMalibuDesignWizard_Click")
-        Dim device = GlobalVariables.Board.Group(0).Device(0)
-        Assert.Equal(&H45, device.i2cAddress)
-        Assert.Equal(DeviceClassConstants.PN_TDA38640, device.PartNumber)
+        selectionStep.Dispose()
+        wizardStep.Dispose()
     End Sub
 
     <Fact>

@@ -90,7 +90,7 @@ Public Class SeqTests
 
     ''' <summary>A register table opened from its menu item writes the field selected in its page list.</summary>
     <Theory>
-    <InlineData("tsbRegisterTable_Click", "SequoiaRegisterTable")>
+    <InlineData("tsmBriveriaRegisterTable_Click", "SequoiaRegisterTable")>
     <InlineData("tsmSonyRegisterTable_Click", "SequoiaSonyRegisterTable")>
     Public Sub RegisterTableWritesTheSelectedField(menuHandler As String, tableType As String)
         Dim frm = SequoiaBoard()
@@ -114,7 +114,7 @@ Public Class SeqTests
     <Fact>
     Public Sub RegisterMapWritesAWordAndAGroup()
         Dim frm = SequoiaBoard()
-        Click(frm, "tsbRegisterTable_Click")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
         Dim table = OpenPage(Of SequoiaRegisterTable)()
         Dim field = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
         table.tbcRegister.SelectedIndex = field.PageIndex

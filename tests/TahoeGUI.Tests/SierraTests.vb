@@ -241,7 +241,7 @@ Public Class SierraTests
     ''' a page's list, and their map grid then shows the word.
     ''' </summary>
     <Theory>
-    <InlineData("tsbRegisterTable_Click", "SierraRegisterTable")>
+    <InlineData("tsmBriveriaRegisterTable_Click", "SierraRegisterTable")>
     <InlineData("tsmSonyRegisterTable_Click", "SierraSonyRegisterTable")>
     Public Sub RegisterTableWritesThePickedRegister(handler As String, tableName As String)
         Dim frm = OfflineBoard()
@@ -269,7 +269,7 @@ Public Class SierraTests
     Public Sub RegisterMapCommandGroupWritesItsRows()
         Dim frm = OfflineBoard()
         GlobalVariables.Board.UserLevel = "MOUNTAIN"
-        Click(frm, "tsbRegisterTable_Click")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
         Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
         Dim pageList = CType(Member(table, "lbxRegisterPage"), ListBox())(0)
         pageList.SelectedIndex = 3
@@ -286,7 +286,7 @@ Public Class SierraTests
     Public Sub RegisterMapWritesAWord()
         Dim frm = OfflineBoard()
         GlobalVariables.Board.UserLevel = "MOUNTAIN"
-        Click(frm, "tsbRegisterTable_Click")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
         Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
         table.txtWordAddress.Text = "0005"
         table.txtWordData.Text = "abcd"

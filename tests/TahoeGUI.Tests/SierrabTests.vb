@@ -164,7 +164,7 @@ Public Class SierrabTests
     End Sub
 
     <Theory>
-    <InlineData("tsbRegisterTable_Click", "SierraBRegisterTable", "")>
+    <InlineData("tsmBriveriaRegisterTable_Click", "SierraBRegisterTable", "")>
     <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
     Public Sub RegisterTableWritesTheSelectedRegister(handler As String, pageType As String, customer As String)
         Dim frm = BoardWith("XDPE12284B")

@@ -70,7 +70,7 @@ Public Class TahoeGuiTests
     <Fact>
     Public Sub RegisterMapOpensWithTheFamilysRegisters()
         Dim frm = BoardWith("TDA38640")
-        Click(frm, "tsbRegisterTable_Click")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
         Dim table = OpenPage(Of MalibuRegisterTable)()
         Assert.Same(MalibuRegisterModule.MalibuRegisterDictionary, table.RegisterDictionary)
         Assert.NotEmpty(table.RegisterDictionary)

@@ -210,7 +210,7 @@ Public Class TahoeTests
 
     Private Function RegisterMap(frm As MainForm) As TahoeRegisterTable
         DropRegisterMap()
-        Click(frm, "tsbRegisterTable_Click")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
         Dim table = OpenPage(Of TahoeRegisterTable)()
         table.tbcRegister.SelectedIndex = 0
         Return table
