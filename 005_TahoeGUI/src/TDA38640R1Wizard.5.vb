@@ -118,6 +118,7 @@ Partial Public Class TDA38640R1Wizard
 
         'Switching Frequency
         EncodeLinear11Value(51, CInt(cboFsw.SelectedItem))
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboFsw.SelectedItem)
 
         'FCCM
         If radFCCM.Checked = True Then

@@ -8,7 +8,7 @@ Partial Public Class TDA38640R2Wizard
     Private deviceName As String = ""
     Private loopName As String = ""
 
-    Private DeviceInDesign As DeviceClass = New DeviceClass(DeviceClassConstants.PN_TDA38640R1)
+    Private DeviceInDesign As DeviceClass = New DeviceClass(DeviceClassConstants.PN_TDA38640R2)
 
     'check device's I2c dress, we can not add any module into modules in this list
     Private lstInvalidAddress As List(Of Integer) = New List(Of Integer)(New Integer() {0, 1, 2, 3, 4, 5, 6, 7, 8, 12, 40, 55, 97, 120, 121, 122, 123, 124, 125, 126, 127})

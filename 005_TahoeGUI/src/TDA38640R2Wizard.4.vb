@@ -109,6 +109,7 @@ Partial Public Class TDA38640R2Wizard
         UpdateBufferValue(MalibuR1.FIXED_OVP_THRESH, cboFOVP.SelectedIndex)
 
         EncodeLinear11Value(51, CInt(cboFsw.SelectedItem))
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboFsw.SelectedItem)
         If radFCCM.Checked Then
             UpdateBufferValue(MalibuR1.FCCM_MODE, 1)
         Else

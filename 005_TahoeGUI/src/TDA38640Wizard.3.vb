@@ -101,6 +101,7 @@ Partial Public Class TDA38640Wizard
         UpdateBufferValue(Malibu.RELATIVE_OVP_THRESH, cboROVP.SelectedIndex)
         UpdateBufferValue(Malibu.FIXED_OVP_THRESH, cboFOVP.SelectedIndex)
         EncodeLinear11Value(PMBusCommands.FREQUENCY_SWITCH, CInt(cboFsw.SelectedItem))
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboFsw.SelectedItem)
         If radFCCM.Checked = True Then
             UpdateBufferValue(Malibu.FCCM_MODE, 1)
         Else

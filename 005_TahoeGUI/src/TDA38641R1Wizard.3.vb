@@ -520,6 +520,7 @@ Partial Public Class TDA38641R1Wizard
             ' Switching frequency
             If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CInt(cboFsw.SelectedItem.ToString))
+                DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboFsw.SelectedItem.ToString)
             End If
 
             '=================================================

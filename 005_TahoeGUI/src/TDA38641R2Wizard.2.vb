@@ -9,7 +9,7 @@ Partial Public Class TDA38641R2Wizard
 
     Private deviceName As String = ""          'To save the current device text/name
     Private loopName As String = ""            'To Save the current rail text/name
-    Private DeviceInDesign As New DeviceClass(DeviceClassConstants.PN_TDA38641R1)    'Save the current device's configuration
+    Private DeviceInDesign As New DeviceClass(DeviceClassConstants.PN_TDA38641R2)    'Save the current device's configuration
     Private isTestMode As Boolean = False       'If true, we'll disable some controls manually
 
     Private lstInvalidAddress As New List(Of Integer) _

@@ -521,6 +521,7 @@ Partial Public Class TDA38641R2Wizard
             'Fsw frequency
             If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CInt(cboFsw.SelectedItem.ToString))
+                DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboFsw.SelectedItem.ToString)
 
             End If
 

@@ -594,6 +594,7 @@ Partial Public Class TDA38641Wizard
             'Ton pin
             If GetBufferValue(Malibu.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CType(cboFsw.SelectedItem.ToString, Integer))
+                DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboFsw.SelectedItem.ToString)
             End If
 
             'FCCM

@@ -3,7 +3,7 @@ Partial Public Class TDA38740R2Wizard
 
     Private deviceName As String = ""
     Private loopName As String = ""
-    Private DeviceInDesign As DeviceClass = New DeviceClass(DeviceClassConstants.PN_TDA38740R1)
+    Private DeviceInDesign As DeviceClass = New DeviceClass(DeviceClassConstants.PN_TDA38740R2)
     Private lstInvalidAddress As New List(Of Integer) From {0, 1, 2, 3, 4, 5, 6, 7, 8, 12, 40, 55, 97, 120, 121, 122, 123, 124, 125, 126, 127}
     ''' <summary>
     ''' The pin tables below hold 16 entries, indexed by a pin value read from the buffer. A pin

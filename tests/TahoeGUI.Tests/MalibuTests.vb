@@ -144,11 +144,17 @@ Public Class MalibuTests
     End Sub
 
     <Fact>
-    Public Sub MalibuR2DesignWizardOpensFromTheMenu()
+    Public Sub MalibuR2DesignWizardWritesAnR2Device()
         Dim frm = BoardWith("TDA38640R2")
-        Dim opened As Boolean
-        InDesignWizard(Of TDA38640R2Wizard)(frm, Sub(wizard) opened = True)
-        Assert.True(opened)
+        InDesignWizard(Of TDA38640R2Wizard)(frm,
+            Sub(wizard)
+                wizard.cboFsw.SelectedItem = wizard.cboFsw.Items(1)
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal("TDA38640R2", device.PartNumber)
+        Assert.NotEqual(0, device.LoopNumber(0).SwitchFrequency)
     End Sub
 
     ''' <summary>
