@@ -121,7 +121,7 @@ Partial Public Class MainForm
                                 Next
                             End If
                         Case "Opus"
-                            ' Opus fault tables have 63 entries (0 to 62), unlike the 96 used by
+                            ' Opus faults are counted over entries 0 to 62, unlike the 96 used by
                             ' the other families.
                             For LoopA = 0 To 62
                                 If OpusModule.OpusFaults(LoopA) <> "?" Then

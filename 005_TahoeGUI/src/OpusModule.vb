@@ -2,11 +2,11 @@ Imports TahoeGUI.UtilityModule
 
 Module OpusModule
     ''' <summary>
-    ''' Fault names by bit position, 63 entries (0 to 62), as MainForm and OpusTelemetry index
-    ''' them; "?" marks a position with no name. The Opus fault names are not in the source tree,
-    ''' so every position reads "?".
+    ''' Fault names by bit position, 83 entries (0 to 82), as OpusTelemetry indexes them (MainForm
+    ''' counts 0 to 62); "?" marks a position with no name. The Opus fault names are not in the
+    ''' source tree, so every position reads "?".
     ''' </summary>
-    Public OpusFaults() As String = Enumerable.Repeat("?", 63).ToArray()
+    Public OpusFaults() As String = Enumerable.Repeat("?", 83).ToArray()
 
     ''' <summary>
     ''' The PAGE value of each page index, as SaveSystemFile writes the Opus pages: indexes 0 to 4

@@ -260,6 +260,21 @@ Public Class MalibuTests
             End Sub, "PXE1610C")
     End Sub
 
+    <Fact>
+    Public Sub OpusTelemetryListsTheFaultsTickAfterTick()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmTelemetry_Click")
+                Dim page = OpenPage(Of OpusTelemetry)()
+                device.LoopAFault(107) = 1
+                For tick = 1 To 3
+                    UsbCommandModule.GetBoardStatus()
+                    Run(page, "timerTelemetry_Tick", page, EventArgs.Empty)
+                Next
+                Assert.Equal({"Driver is not Ready"}, page.lstLoopAFaults.Items.Cast(Of String)())
+            End Sub, "PXE1610C")
+    End Sub
+
     ''' <summary>
     ''' A board of one device of the part at I2C address 0x40 and PMBus address 0x10, answering
     ''' through the adapter stand-in.
