@@ -469,6 +469,11 @@ Partial Public Class MainForm
                 End If
 
         End Select
+
+        ' The dragged device stays selected, where it now stands.
+        trvDeviceMgr.SelectedNode = draggedNode
+        GlobalVariables.SelectedGroupIndex = draggedNode.Parent.Index
+        GlobalVariables.SelectedDeviceIndex = draggedNode.Index
     End Sub
 
     ' Determine whether one node is a parent 

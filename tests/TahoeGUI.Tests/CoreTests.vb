@@ -158,18 +158,25 @@ Public Class CoreTests
         Assert.Equal("VCORE", device.DeviceText)
     End Sub
 
-    ' Job 2: a device dragged onto another group moves there, in the tree and on the board.
+    ' Job 2: the selected device dragged onto another group moves there, in the tree and on the
+    ' board, and stays selected there: clicks and the status bar's timer go on.
     <Fact>
     Public Sub DragMovesDeviceToAnotherGroup()
         Dim frm = TwoGroupBoard()
         Dim tree = frm.trvDeviceMgr
-        Dim dragged = tree.Nodes(0).Nodes(1).Nodes(0)
-        Dim moved = GlobalVariables.Board.Group(1).Device(0)
+        Dim dragged = tree.Nodes(0).Nodes(1).Nodes(1)
+        Dim moved = GlobalVariables.Board.Group(1).Device(1)
+        ClickNode(dragged)
         Dim drop = tree.PointToScreen(tree.Nodes(0).Nodes(0).Bounds.Location + New Size(2, 2))
         Run(frm, "trvDeviceMgr_DragDrop", tree, New DragEventArgs(New DataObject(dragged), 0, drop.X, drop.Y, DragDropEffects.Move, DragDropEffects.Move))
         Assert.Same(moved, GlobalVariables.Board.Group(0).Device(1))
         Assert.Same(dragged, tree.Nodes(0).Nodes(0).Nodes(1))
         Assert.Equal(1, GlobalVariables.Board.Group(1).Device.Count)
+        Assert.Equal({0, 1}, {GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex})
+        Dim online = GlobalVariables.OnLineMode
+        StatusBarTick()
+        GlobalVariables.OnLineMode = online
+        ClickNode(tree.Nodes(0).Nodes(1).Nodes(0))
         Click(frm, "tsmReadAllDevices_Click")
         Assert.Equal("Ready", frm.tssMessage.Text)
     End Sub
