@@ -173,9 +173,10 @@ Partial Public Class MainForm
             If recentlyLoadedRegMap <> "" Then .FileName = recentlyLoadedRegMap
         End With
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            SaveSystemFile(SaveFileDialog1.FileName)
-            recentlyLoadedRegMap = SaveFileDialog1.FileName
-            m_MruList.Add(SaveFileDialog1.FileName)
+            ' The file may have been renamed (Append CRC and Time Stamp): list the name it was saved under.
+            Dim savedFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(SaveFileDialog1.FileName), SaveSystemFile(SaveFileDialog1.FileName))
+            recentlyLoadedRegMap = savedFile
+            m_MruList.Add(savedFile)
             Me.Text = Me.Text.Replace("*", "")
         End If
         SaveFileDialog1.Dispose()

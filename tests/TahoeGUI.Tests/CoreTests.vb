@@ -215,9 +215,13 @@ Public Class CoreTests
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
     End Sub
 
-    ' Job 3: with Append CRC and Time Stamp checked, the saved file is named after its checksum and time.
+    ' Job 3: with Append CRC and Time Stamp checked, Save Whole System As names the file after its
+    ' checksum and time, and the recent-files item opens that file.
     <Fact>
     Public Sub AppendCrcNamesTheSavedFile()
+        UsbCommandModule.InitializeUsbTimer()
+        UsbCommandModule.StopUsbTimer()
+        Run(MainModule.frmMain, "Form1_Load", MainModule.frmMain, EventArgs.Empty)
         Dim frm = BoardWith("XDPE12284B")
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "core-crc")).FullName
         For Each old In Directory.GetFiles(folder)
@@ -225,11 +229,18 @@ Public Class CoreTests
         Next
         frm.tsmAppendCRC.Checked = True
         Try
-            Run(frm, "SaveSystemFile", Path.Combine(folder, "board.xsf"))
+            AnswerFileDialog(Path.Combine(folder, "board.xsf"))
+            Click(frm, "tsmSaveSystemFile_Click")
         Finally
             frm.tsmAppendCRC.Checked = False
         End Try
         Assert.Matches("^board_[0-9A-F]{8}_[0-9]{8}_[0-9]{6}\.xsf$", Path.GetFileName(Directory.GetFiles(folder).Single()))
+        BoardWith("XDPE10280")
+        AnswerMessages(DialogResult.No)
+        frm.tsmMruSystemFiles.DropDownItems(0).PerformClick()
+        frm.Timer1.Stop()
+        UsbCommandModule.StopUsbTimer()
+        Assert.Equal("XDPE12284B", GlobalVariables.Board.Group(0).Device(0).PartNumber)
     End Sub
 
     ' Job 3: Save Device File writes the selected device; Load Device File adds it to the selected group.
