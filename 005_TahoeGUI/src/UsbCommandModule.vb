@@ -47,7 +47,7 @@ Partial Module UsbCommandModule
     Public UsbIOBuffer(2000) As Byte
     Public ScanBuffer(639) As Byte
     Public UsbError As Integer
-    Private i2cTxRxBusy As Boolean = False
+    Public i2cTxRxBusy As Boolean = False
     Private UsbWriteRequest As Integer
     Private UsbReadRequest As Integer
     Private UsbWriteDelay As Integer

@@ -32,6 +32,7 @@ Public Class i2cSnifferUC
 
                 'Set Sniffer State
                 SnifferState = "Run"
+                tmrStatus.Start()
                 If chkSnifferAddress.Checked Or chkSnifferByte1.Checked Or chkSnifferByte2.Checked Or chkSnifferByte3.Checked Then
                     lblSnifferState.Text = "Waiting for trigger..."
                 Else
@@ -272,6 +273,9 @@ Public Class i2cSnifferUC
     Private Sub tmrStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStatus.Tick
         Dim ILock As Integer
         Dim Status As Byte
+        ' While another transfer waits in UsbIOBuffer, the status request would overwrite it: the
+        ' timer stays on and asks on a later tick.
+        If i2cTxRxBusy Then Exit Sub
         ' Disabled during the request so ticks cannot overlap while the USB call runs.
         tmrStatus.Enabled = False
         'Check Status

@@ -215,6 +215,37 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SnifferStatusShowsTheTriggerOfADebuggerFrame()
+        ConnectAdapter("40")
+        Dim frm = BoardWith("XDPE12284B")
+        Try
+            frm.tsmI2cSniffer.Checked = True
+            Click(frm, "tsmI2cSniffer_Click")
+            Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
+            sniffer.chkSnifferAddress.Checked = True
+            sniffer.txtSnifferAddress.Text = "40"
+            Click(sniffer, "btnSnifferRun_Click")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim debugger = OpenPage(Of I2CBusDebugger)()
+            debugger.TabControl1.SelectedTab = debugger.TabPage1
+            debugger.txtSlaveAddress.Text = "40"
+            debugger.nudNoTxData.Value = 2
+            debugger.txtTxData1.Text = "21"
+            debugger.txtTxData2.Text = "55"
+            debugger.btnWrite.PerformClick()
+            Dim timeout = DateTime.Now.AddSeconds(3)
+            While sniffer.lblSnifferState.Text <> "Triggered. Filling buffer..." AndAlso DateTime.Now < timeout
+                Application.DoEvents()
+            End While
+            Assert.Equal("Triggered. Filling buffer...", sniffer.lblSnifferState.Text)
+        Finally
+            frm.tsmI2cSniffer.Checked = False
+            Click(frm, "tsmI2cSniffer_Click")
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>An Intel hex record of 16 bytes at the address, with its checksum.</summary>
     Private Shared Function HexRecord(address As Integer, value As Byte) As String
         Dim bytes = New Byte() {16, CByte(address \ 256), CByte(address Mod 256), 0}.Concat(Enumerable.Repeat(value, 16)).ToArray()
