@@ -4,25 +4,33 @@
 ' reads return what is stored (zero until written). It is turned on by the environment variable
 ' TAHOEGUI_ADAPTER, which lists the devices on the bus as hex 7-bit addresses, each optionally
 ' with product ID, two PMBus addresses and silicon version: "40:1E,42" or "40:1E:41:00:02".
+' An entry "svid", optionally followed by hex SVID addresses ("svid:0:1"), makes it the SVID
+' dongle with voltage regulators at those addresses on its SVID bus.
 ' Any value (even "on") makes the adapter present; unset, the program sees no adapter.
 ' It also keeps the adapter's FPGA registers, its sniffer (which records the adapter's own bus
 ' frames) and the bootloader the dongle update programs.
+' Each device starts as a new part, with NVM attempts left; an upload saves its registers to
+' its NVM and lowers the count, and a restore loads them back.
 
 Option Strict Off
 Option Explicit On
 
 Friend Class UsbAdapterStandIn
 
-    ' Firmware the program takes as current (major 59, minor 9) on a USB005 dongle; in bootloader
-    ' mode the serial number ends in "~".
+    ' Firmware the program takes as current (major 59, minor 9) on a USB005 dongle, or on the
+    ' SVID002 dongle; in bootloader mode the serial number ends in "~".
     Public ReadOnly Property SerialNumber As String
         Get
-            Return If(Bootloader, "usb2bl1~", "usb2bl1")
+            Return If(SvidDongle, "svidbl1", "usb2bl1") & If(Bootloader, "~", "")
         End Get
     End Property
     Private Const FirmwareMajor As Integer = 59
     Private Const FirmwareMinor As Integer = 9
-    Private Const DongleType As Byte = 1
+    Private ReadOnly Property DongleType As Byte
+        Get
+            Return If(SvidDongle, 2, 1)
+        End Get
+    End Property
 
     Private Shared Current As UsbAdapterStandIn
     Private Shared CurrentSetting As String
@@ -38,6 +46,19 @@ Friend Class UsbAdapterStandIn
     Private EnableLevel As Byte
     Private I2cClock As Byte
     Private PendingReply As New List(Of Byte)
+
+    ' SVID dongle: the frames the emulators load into its FPGA (9 bytes each, by index), the
+    ' replies its receiver collects, and the 256 registers of each voltage regulator on its bus.
+    Private SvidDongle As Boolean
+    Private ReadOnly FpgaFrames(255)() As Byte
+    Private ReadOnly FpgaRxData As New List(Of Byte)
+    Private ReadOnly SvidRegulators As New Dictionary(Of Integer, Byte())
+
+    ' NVM: the remaining-attempts count a new part starts with, where each family's register
+    ' module places that register, and per address the registers the last upload saved.
+    Private Const NvmAttempts As Integer = 10
+    Private ReadOnly AttemptsRegisters() As RegisterClass = {TahoeRegisterModule.Tahoe.B1_MTP_REM_S, SierraRegisterModule.Sierra.B1_MTP_REM_S, SierraBRegisterModule.SierraB.B1_MTP_REM_S, SequoiaRegisterModule.Sequoia.B1_MTP_REM_S}
+    Private ReadOnly Nvm As New Dictionary(Of Integer, Dictionary(Of Integer, Byte()))
 
     ' Bootloader: flash pages of 512 bytes, the page selected, the flash keys and the signature.
     Private Bootloader As Boolean
@@ -70,12 +91,22 @@ Friend Class UsbAdapterStandIn
         For Each entry As String In setting.Split(","c)
             Dim fields() As String = entry.Trim().Split(":"c)
             Dim value As Integer
+            If fields(0).ToLower() = "svid" Then
+                SvidDongle = True
+                For i = 1 To fields.Length - 1
+                    SvidRegulators(Convert.ToInt32(fields(i), 16)) = New Byte(255) {}
+                Next
+                Continue For
+            End If
             If Not Integer.TryParse(fields(0), Globalization.NumberStyles.HexNumber, Nothing, value) OrElse value > 127 Then Continue For
             Dim info(3) As Byte
             For i = 1 To Math.Min(fields.Length - 1, 4)
                 info(i - 1) = Convert.ToByte(fields(i), 16)
             Next
             Devices(value) = info
+            For Each attempts In AttemptsRegisters
+                Registers(AttemptsKey(value, attempts)) = {CByte(NvmAttempts), CByte(0)}
+            Next
         Next
     End Sub
 
@@ -140,8 +171,19 @@ Friend Class UsbAdapterStandIn
                 PendingReply.AddRange(scan)
             Case &HA ' switch to the bootloader
                 Bootloader = True
+            Case &HF ' SVID dongle: load a frame [fpga<<1, 9 bytes, index]
+                FpgaFrames(payload(10)) = Slice(payload, 1, 9)
+            Case &H10 ' SVID dongle: 64 bytes of what the receiver collected [fpga<<1]
+                Dim rx(63) As Byte
+                FpgaRxData.CopyTo(0, rx, 0, Math.Min(64, FpgaRxData.Count))
+                FpgaRxData.RemoveRange(0, Math.Min(64, FpgaRxData.Count))
+                PendingReply.AddRange(rx)
             Case &H11 ' FPGA register write [fpga<<1, reg, data]
                 FpgaRegisters(payload(1)) = payload(2)
+                ' On the SVID dongle, register 10 set to 1 sends frames 0 to register 14 onto the
+                ' bus, and set to 2 takes the SVI2 telemetry.
+                If SvidDongle And payload(1) = 10 And payload(2) = 1 Then SendFrames()
+                If SvidDongle And payload(1) = 10 And payload(2) = 2 Then Svi2Telemetry()
             Case &H12 ' FPGA register read [fpga<<1, reg]
                 PendingReply.Add(FpgaRegisters(payload(1)))
             Case &H21 ' with 2 bytes: sniffer on/off
@@ -242,6 +284,60 @@ Friend Class UsbAdapterStandIn
         PendingReply.AddRange(data)
     End Sub
 
+    ' Each frame is 24 bits, byte 2 first. SVID: start 010, address (4), command (5), data (8),
+    ' parity, end (3); each gets a reply of 2 bytes, ACK 10 and 8 data bits, from the regulator
+    ' at its address (none there: zeros). SVI2: start 11000, VDD, VDDNB, 0, PSI0, VID (8), PSI1,
+    ' TFN, load line (3), offset (2); a VID frame sets the VID of the rails it names, the
+    ' regulators at SVID addresses 0 (VDD) and 1 (VDDNB).
+    Private Sub SendFrames()
+        FpgaRxData.Clear()
+        For index = 0 To FpgaRegisters(14)
+            If FpgaFrames(index) Is Nothing Then Continue For
+            Dim frame As Integer = (CInt(FpgaFrames(index)(2)) << 16) Or (CInt(FpgaFrames(index)(1)) << 8) Or FpgaFrames(index)(0)
+            If frame >> 21 = 2 Then
+                Dim registers() As Byte = Nothing
+                Dim data As Integer = (frame >> 4) And &HFF
+                Dim reply As Integer = 0
+                If SvidRegulators.TryGetValue((frame >> 17) And &HF, registers) Then
+                    reply = SvidCommand(registers, (frame >> 12) And &H1F, data) Or &H200
+                End If
+                FpgaRxData.AddRange({CByte(reply >> 2), CByte((reply And 3) << 6)})
+            ElseIf frame >> 19 = &H18 And (frame And &H20) = 0 Then
+                For Each rail In {0, 1}
+                    If (frame And (&H40000 >> rail)) <> 0 And SvidRegulators.ContainsKey(rail) Then SvidRegulators(rail)(&H31) = CByte((frame >> 7) And &HFF)
+                Next
+            End If
+        Next
+    End Sub
+
+    ' The registers the emulator's own checks read: 31h the VID, 32h the power state, 35h the
+    ' register that SetRegDAT writes. Returns the data of the reply.
+    Private Function SvidCommand(ByVal registers() As Byte, ByVal command As Integer, ByVal data As Integer) As Integer
+        Select Case command
+            Case 1, 2, 3 ' SetVID fast, slow, decay
+                registers(&H31) = CByte(data)
+            Case 4 ' SetPS
+                registers(&H32) = CByte(data)
+            Case 5 ' SetRegADR
+                registers(&H35) = CByte(data)
+            Case 6 ' SetRegDAT
+                registers(registers(&H35)) = CByte(data)
+            Case 7 ' GetReg
+                Return registers(data)
+        End Select
+        Return 0
+    End Function
+
+    ' Voltage and current of VDD (bytes 0-2, mode 00) and VDDNB (bytes 3-5, mode 01): the
+    ' voltage as the inverted 9-bit code of 255 - VID (6.25 mV steps), the current 0.
+    Private Sub Svi2Telemetry()
+        FpgaRxData.Clear()
+        For Each rail In {0, 1}
+            Dim code As Integer = 511 - If(SvidRegulators.ContainsKey(rail), 255 - SvidRegulators(rail)(&H31), 0)
+            FpgaRxData.AddRange({CByte(0), CByte((code And &H7F) << 1), CByte((rail << 2) Or (code >> 7))})
+        Next
+    End Sub
+
     ' Per device record sent: family code, product ID, addr<<1 and (per family) more bytes; the
     ' reply per device starts with i2cOK (2 = responding) followed by telemetry and fault bytes.
     Private Sub BoardStatus(ByVal payload() As Byte)
@@ -319,11 +415,39 @@ Friend Class UsbAdapterStandIn
         If Not Devices.ContainsKey(address) Then Return 1
         If bytes.Length = 0 Then Return 0
         Pointer(address) = bytes(0)
+        If bytes.Length = 1 And Page.ContainsKey(address) AndAlso Page(address) = &H32 Then NvmCommand(address, bytes(0))
         If bytes.Length > 1 Then
             Registers(Key(address, bytes(0))) = Slice(bytes, 1, bytes.Length - 1)
             If bytes(0) = 0 Or bytes(0) = &HFF Then Page(address) = bytes(1)
         End If
         Return 0
+    End Function
+
+    ' On page 32h, 24h saves the registers to NVM while attempts are left and lowers the count;
+    ' 22h restores the registers the last upload saved.
+    Private Sub NvmCommand(ByVal address As Integer, ByVal command As Byte)
+        Dim own As List(Of Integer) = Registers.Keys.Where(Function(k) k >> 16 = address).ToList()
+        If command = &H24 Then
+            Dim left As Boolean = False
+            For Each attempts In AttemptsRegisters
+                Dim stored() As Byte = Registers(AttemptsKey(address, attempts))
+                Dim count As Integer = stored(0) + 256 * stored(1)
+                If count > 0 Then Registers(AttemptsKey(address, attempts)) = {CByte((count - 1) Mod 256), CByte((count - 1) \ 256)}
+                left = left Or count > 0
+            Next
+            If left Then Nvm(address) = own.ToDictionary(Function(k) k, Function(k) Registers(k))
+        ElseIf command = &H22 And Nvm.ContainsKey(address) Then
+            For Each k In own
+                Registers.Remove(k)
+            Next
+            For Each saved In Nvm(address)
+                Registers(saved.Key) = saved.Value
+            Next
+        End If
+    End Sub
+
+    Private Shared Function AttemptsKey(ByVal address As Integer, ByVal attempts As RegisterClass) As Integer
+        Return (address << 16) Or (CInt(attempts.Page) << 8) Or attempts.Address
     End Function
 
     Private Function Read(ByVal address As Integer, ByVal register As Byte, ByVal count As Integer) As Byte()

@@ -414,7 +414,7 @@ Public Class CoreTests
                                                page.Close()
                                            End Sub)
             Click(frm, "tsmSaveRegistersToNVM_Click")
-            Assert.Equal(If(GlobalVariables.Use8BitAddress, "U1(0x80) 7", "U1(0x40) 7"), rows)
+            Assert.Equal(If(GlobalVariables.Use8BitAddress, "U1(0x80) 6", "U1(0x40) 6"), rows)
             Assert.Equal("NVM upload succeeded", message)
         Finally
             UnplugAdapter()

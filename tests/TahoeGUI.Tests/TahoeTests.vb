@@ -187,6 +187,55 @@ Public Class TahoeTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Save Registers to NVM programs the new part through the adapter stand-in: its attempts left drop by one, and
+    ''' after a later change Restore Registers from NVM reads back the saved value.
+    ''' </summary>
+    <Fact>
+    Public Sub NvmSaveProgramsTheTahoeDeviceAndRestoreLoadsItBack()
+        ConnectAdapter("40")
+        Dim steps As New Timer With {.Interval = 200}, confirm As New Timer With {.Interval = 200}
+        Try
+            Dim frm = TahoeBoard()
+            GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
+            UsbCommandModule.WriteRegister(0, 0, Tahoe.LP0_NPH_MAX)
+            Dim attempts As String = Nothing, status As String = Nothing
+            ' Two timers, as a timer waits for its own tick: one answers the dialogs, the other the warning.
+            AddHandler steps.Tick,
+                Sub()
+                    For Each save In Application.OpenForms.OfType(Of NVMSaveRegisters)().Where(Function(f) f.Visible).ToList()
+                        attempts = CStr(save.dgvRailList.Rows(0).Cells(2).Value)
+                        save.btnUpload.PerformClick()
+                        attempts &= " " & CStr(save.dgvRailList.Rows(0).Cells(2).Value)
+                        status = save.tssMessage.Text
+                        save.Close()
+                    Next
+                    For Each restore In Application.OpenForms.OfType(Of NVMRestoreRegisters)().Where(Function(f) f.Visible).ToList()
+                        restore.btnOK.PerformClick()
+                        restore.Close()
+                    Next
+                End Sub
+            AddHandler confirm.Tick,
+                Sub()
+                    For Each warning In Application.OpenForms.OfType(Of NVMUploadWarning)().ToList()
+                        warning.btnOK.PerformClick()
+                    Next
+                End Sub
+            steps.Start()
+            confirm.Start()
+            Click(frm, "tsmSaveRegistersToNVM_Click")
+            UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_NPH_MAX, 2)
+            UsbCommandModule.WriteRegister(0, 0, Tahoe.LP0_NPH_MAX)
+            Click(frm, "tsmRestoreNVMToRegisters_Click")
+            Assert.Equal({"10 9", "NVM upload succeeded"}, {attempts, status})
+            Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_NPH_MAX))
+        Finally
+            steps.Stop()
+            confirm.Stop()
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>Manual VID Control: loop B's voltage is sent as its VID code, counted down from 1.55 V in 10 mV steps.</summary>
     <Fact>
     Public Sub ManualVidControlWritesTheLoopBVidCode()

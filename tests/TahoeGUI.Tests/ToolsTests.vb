@@ -105,7 +105,6 @@ Public Class ToolsTests
 
     <Theory>
     <InlineData("tsmSvi3Emulator_Click", "LanletraSvi3Emulator")>
-    <InlineData("tsmSvidEmulator_Click", "SvidMFEmulator")>
     Public Sub EmulatorOpensFromItsMenu(handler As String, page As String)
         ConnectAdapter("40")
         Try
@@ -118,19 +117,56 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The SVI2 script of two frames, one to VDD and one to VDDNB, runs on the SVID dongle; the telemetry the
+    ''' regulators then send shows each rail at its frame's VID.
+    ''' </summary>
     <Fact>
-    Public Sub Svi2EmulatorScriptTakesAFrame()
-        ConnectAdapter("40")
+    Public Sub Svi2EmulatorRunsItsScriptOnTheBus()
+        ConnectAdapter("svid:0:1")
         Try
             Dim frm = BoardWith("XDPE12284B")
             Click(frm, "tsmSvi2Emulator_Click")
             Dim page = OpenPage(Of LanletraSvi2Emulator)()
             page.TabControl1.SelectedTab = page.TabControl1.TabPages.Cast(Of TabPage)().First(Function(t) t.Contains(page.btnS2Add))
-            page.btnS2Add.PerformClick()
-            page.nudS2Vid.Value = &H5A
-            page.btnS2Add.PerformClick()
-            Assert.Equal("Add", page.btnS2Add.Text)
-            Assert.Equal("5A", page.lvwLanletraSvi2.Items.Cast(Of ListViewItem)().Single().SubItems(5).Text)
+            For Each frame In {(True, &H58), (False, &H28)}
+                page.chkS2Vdd.Checked = frame.Item1
+                page.chkS2Vddnb.Checked = Not frame.Item1
+                page.nudS2Vid.Value = frame.Item2
+                page.btnS2Add.PerformClick()
+                page.btnS2Add.PerformClick()
+            Next
+            page.btnS2Run.PerformClick()
+            page.chkS2Tfn.Checked = True
+            For tick = 1 To 11
+                Click(page, "Timer1_Tick")
+            Next
+            Assert.Equal({"1.000 V", "1.300 V"}, {page.lblS2VddV.Text, page.lblS2VddnbV.Text})
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Intel SVID on the SVID dongle: Set Cmd's SetVID changes the regulator's VID register, which GetReg then
+    ''' reads, and Scan lists the regulators on the bus.
+    ''' </summary>
+    <Fact>
+    Public Sub SvidEmulatorSetsTheRegulatorAndScansTheBus()
+        ConnectAdapter("svid:0:1")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Click(frm, "tsmSvidEmulator_Click")
+            Dim page = OpenPage(Of SvidMFEmulator)()
+            page.nudStQkAddress.Value = 1
+            page.nudStQkCmd.Value = 1
+            page.txtStQkData.Text = "5A"
+            page.btnStSetCmd.PerformClick()
+            page.txtStQkReg.Text = "31"
+            page.btnStGetReg.PerformClick()
+            Assert.Equal("5A", page.txtStQkRxData.Text)
+            page.btnScanSvidBus.PerformClick()
+            Assert.Equal({"0x0", "0x1"}, page.txtScanSvidBus.Lines.Where(Function(line) line <> "").ToArray())
         Finally
             DisconnectAdapter()
         End Try
