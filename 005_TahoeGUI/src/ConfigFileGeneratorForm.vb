@@ -173,7 +173,7 @@ Public Class ConfigFileGeneratorForm
 
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim WriteFile As New IO.StreamWriter(SaveFileDialog1.FileName)
-            Me.Text = SaveFileDialog1.FileName.Substring(SaveFileDialog1.FileName.LastIndexOf("\") + 1)
+            Me.Text = IO.Path.GetFileName(SaveFileDialog1.FileName)
 
             Dim enus = CultureInfo.CreateSpecificCulture("en-us")
 

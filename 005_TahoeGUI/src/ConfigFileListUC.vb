@@ -37,9 +37,9 @@ Public Class ConfigFileListUC
             fileOpenedDlg.CheckFileExists = False
 
             If (fileOpenedDlg.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
-                ' Only the part after the last backslash is shown, e.g. "C:\cfg\a.xsf" shows as
+                ' Only the file name is shown, e.g. "C:\cfg\a.xsf" shows as
                 ' "a.xsf".
-                lblConfigFile.Text = fileOpenedDlg.FileName.Substring(fileOpenedDlg.FileName.LastIndexOf("\") + 1)
+                lblConfigFile.Text = IO.Path.GetFileName(fileOpenedDlg.FileName)
 
                 _configFile = fileOpenedDlg.FileName
                 'Now that the file has been selected,if the file has the CRC32 code, read the file and checkCRC32

@@ -78,8 +78,8 @@ Public Class MalibuR1MicFileGenerator
             .CheckFileExists = False
 
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 
@@ -260,7 +260,7 @@ Public Class MalibuR1MicFileGenerator
 
         If sfdRegmap.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NewFile As New StreamWriter(sfdRegmap.FileName)
-            Me.Text = sfdRegmap.FileName.Substring(sfdRegmap.FileName.LastIndexOf("\") + 1)
+            Me.Text = Path.GetFileName(sfdRegmap.FileName)
 
             Dim cultureInfo As Globalization.CultureInfo
             cultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")

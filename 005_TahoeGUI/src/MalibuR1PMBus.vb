@@ -2181,11 +2181,10 @@ Public Class MalibuR1PMBus
             .FilterIndex = 1
             .OverwritePrompt = True
             .Title = "Save File"
-            ' The previous path must contain a backslash: the part before the last one becomes the
-            ' folder and the rest becomes the file name.
+            ' The previous path gives the folder and the file name.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 

@@ -805,7 +805,7 @@ Public Class MalibuR1RegisterTable
                 streamWriter.WriteLine(str)
             Next
             streamWriter.Close()
-            Dim newGroupCmd As String = dlgSaveFile.FileName.Substring(dlgSaveFile.FileName.LastIndexOf("\") + 1)
+            Dim newGroupCmd As String = Path.GetFileName(dlgSaveFile.FileName)
             ' The list entry is the file name up to its first dot, so "a.b.cmd" is listed as "a".
             newGroupCmd = newGroupCmd.Substring(0, newGroupCmd.IndexOf("."))
             lbxGroupCommand.Items.Add(newGroupCmd)

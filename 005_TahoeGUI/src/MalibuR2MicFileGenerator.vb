@@ -83,8 +83,8 @@ Public Class MalibuR2MicFileGenerator
             .CheckFileExists = False
 
             If (recentlyLoadedRegMap <> "") Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 
@@ -258,7 +258,7 @@ Public Class MalibuR2MicFileGenerator
 
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim streamWriter As New StreamWriter(dlg.FileName)
-            Me.Text = dlg.FileName.Substring(dlg.FileName.LastIndexOf("\") + 1)
+            Me.Text = Path.GetFileName(dlg.FileName)
             Dim cultureInfo As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
 
             strLine(index) = "mic File Version : 1.0"

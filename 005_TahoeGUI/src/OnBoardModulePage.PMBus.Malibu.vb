@@ -2197,11 +2197,10 @@ Public Class MalibuPMBus
             .FilterIndex = 1
             .OverwritePrompt = True
             .Title = "Save File"
-            ' The dialog starts in the folder of recentlyLoadedRegMap when it is set, so that path
-            ' must contain a backslash.
+            ' The dialog starts in the folder of recentlyLoadedRegMap when it is set.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 

@@ -902,7 +902,7 @@ Public Class OpusRegisterTable
                 objWriter.Close()
 
                 'Add file name to the listbox
-                Dim filename = objFile.FileName.Substring(objFile.FileName.LastIndexOf("\") + 1)
+                Dim filename = Path.GetFileName(objFile.FileName)
                 ' The name is cut at the first dot, so "a.b.cmd" is listed as "a" and loading it
                 ' by name looks for "a.cmd". Saving over an existing file adds its name to the
                 ' list a second time.

@@ -792,7 +792,7 @@ Partial Class SequoiaBriveriaRegisterTable
             ' The list name is the file name up to its first dot. For example, "boost.v2.cmd"
             ' lists as "boost". Saving over an existing file adds the name to the list a second
             ' time.
-            fileName = dlg.FileName.Substring(dlg.FileName.LastIndexOf("\") + 1)
+            fileName = IO.Path.GetFileName(dlg.FileName)
             fileName = fileName.Substring(0, fileName.IndexOf("."))
             lbxGroupCommand.Items.Add(fileName)
         End If

@@ -819,11 +819,10 @@ Public Class SequoiaComparator
             .OverwritePrompt = True
             .Title = "Save File"
 
-            ' recentlyLoadedExcel must be a full path containing a backslash. It is split there
-            ' into folder and file name.
+            ' recentlyLoadedExcel gives the folder and the file name.
             If recentlyLoadedExcel <> "" Then
-                .InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-                .FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedExcel)
+                .FileName = Path.GetFileName(recentlyLoadedExcel)
             End If
         End With
         If openFileDialog1.ShowDialog() = DialogResult.OK Then

@@ -753,7 +753,7 @@ Public Class SequoiaComparatorExcel
             LoadDeviceFile(openFileDlg.FileName, configBuffer1)
 
             If Not configBuffer1 Is Nothing Then
-                txtConfigPath1.Text = openFileDlg.FileName.Substring(openFileDlg.FileName.LastIndexOf("\") + 1)
+                txtConfigPath1.Text = IO.Path.GetFileName(openFileDlg.FileName)
             End If
 
             openFileDlg.Dispose()
@@ -792,7 +792,7 @@ Public Class SequoiaComparatorExcel
             LoadDeviceFile(openFileDlg.FileName, configBuffer2)
 
             If Not configBuffer2 Is Nothing Then
-                txtConfigPath2.Text = openFileDlg.FileName.Substring(openFileDlg.FileName.LastIndexOf("\") + 1)
+                txtConfigPath2.Text = IO.Path.GetFileName(openFileDlg.FileName)
             End If
 
             openFileDlg.Dispose()

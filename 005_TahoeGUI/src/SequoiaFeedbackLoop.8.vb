@@ -298,8 +298,8 @@ Partial Public Class SequoiaFeedbackLoop
             .Title = "Save File"
             ' The dialog opens beside the last loaded register map and offers its file name.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
         If bodePointStreamer.ShowDialog() = Windows.Forms.DialogResult.OK Then

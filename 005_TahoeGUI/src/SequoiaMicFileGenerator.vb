@@ -92,8 +92,8 @@ Public Class SequoiaMicFileGenerator
             .Title = "Open File"
             .CheckFileExists = False
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 
@@ -304,7 +304,7 @@ Public Class SequoiaMicFileGenerator
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim sw As StreamWriter = New StreamWriter(SaveFileDialog1.FileName)
 
-            Text = SaveFileDialog1.FileName.Substring(SaveFileDialog1.FileName.LastIndexOf("\") + 1)
+            Text = Path.GetFileName(SaveFileDialog1.FileName)
 
             Dim ciEnUs As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CreateSpecificCulture("en-us")
 

@@ -2534,8 +2534,8 @@ Public Class SequoiaPMBus
             If recentlyLoadedRegMap <> "" Then
                 ' The dialog opens in the folder of recentlyLoadedRegMap with its file name, and
                 ' is left at its defaults when that is empty.
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 

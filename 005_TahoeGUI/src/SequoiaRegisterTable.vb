@@ -879,10 +879,10 @@ Partial Public Class SequoiaRegisterTable
                     sw.WriteLine(str)
                 Next
                 sw.Close()
-                ' The list name is the text after the last backslash up to the first dot, so
+                ' The list name is the file name up to the first dot, so
                 ' "a.b.cmd" is listed as "a". Saving over an existing file adds its name to the
                 ' list again.
-                shortname = savedgvg.FileName.Substring(savedgvg.FileName.LastIndexOf("\") + 1)
+                shortname = IO.Path.GetFileName(savedgvg.FileName)
                 shortname = shortname.Substring(0, shortname.IndexOf("."))
                 lbxGroupCommand.Items.Add(shortname)
             End If

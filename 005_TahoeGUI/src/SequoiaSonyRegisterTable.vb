@@ -758,9 +758,9 @@ Public Class SequoiaSonyRegisterTable
                 sw.WriteLine(Line)
             Next
             sw.Close()
-            ' The listed name is the text after the last backslash up to the first dot. For
+            ' The listed name is the file name up to the first dot. For
             ' example, "a.b.cmd" is listed as "a".
-            filename = saveFilename.FileName.Substring(saveFilename.FileName.LastIndexOf("\") + 1)
+            filename = IO.Path.GetFileName(saveFilename.FileName)
             filename = filename.Substring(0, filename.IndexOf("."))
             lbxGroupCommand.Items.Add(filename)
         End If

@@ -159,11 +159,10 @@ Public Class SequoiaSonySummary
             .OverwritePrompt = True
             .Title = "Save File"
 
-            ' This expects a full path containing a backslash, split into folder and file name at
-            ' the last one.
+            ' The last path gives the folder and the file name.
             If recentlyLoadedExcel <> "" Then
-                .InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-                .FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedExcel)
+                .FileName = Path.GetFileName(recentlyLoadedExcel)
             End If
         End With
         If saveFileDialog.ShowDialog() = DialogResult.OK Then

@@ -169,13 +169,10 @@ Public Class SequoiaSummary
             .OverwritePrompt = True
             .Title = "Save File"
 
-            ' Reuses the last path as the starting folder and file name, split at the last
-            ' backslash.
+            ' Reuses the last path as the starting folder and file name.
             If recentlyLoadedExcel <> "" Then
-                ' The path must contain a backslash, because LastIndexOf returns -1 otherwise and
-                ' Substring(0, -1) throws.
-                .InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-                .FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedExcel)
+                .FileName = IO.Path.GetFileName(recentlyLoadedExcel)
             End If
         End With
 

@@ -750,7 +750,7 @@ Public Class SierraBBriveriaRegisterTable
             Dim fileName As String = sfd.FileName
             ' The list shows the name without folder or extension, cut at the first dot, so
             ' "boot.v2.cmd" appears as "boot", the same rule as AddGroupCommands.
-            fileName = fileName.Substring(fileName.LastIndexOf("\") + 1)
+            fileName = Path.GetFileName(fileName)
             fileName = fileName.Substring(0, fileName.IndexOf("."))
             lbxGroupCommand.Items.Add(fileName)
         End If

@@ -1020,10 +1020,9 @@ Public Class SierraBComparator
         dialog.Title = "Save File"
 
         If recentlyLoadedExcel <> "" Then
-            ' The previous path is split at its last backslash into the folder and file name for
-            ' the dialog.
-            dialog.InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-            dialog.FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+            ' The previous path gives the folder and file name for the dialog.
+            dialog.InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedExcel)
+            dialog.FileName = IO.Path.GetFileName(recentlyLoadedExcel)
         End If
 
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -122,9 +122,9 @@ Public Class SierraBComparatorExcel
 
             ' The path box is what btnOK checks, so filling it marks this slot as loaded.
             If configBuffer1 IsNot Nothing Then
-                ' Only the file name after the last backslash is kept. It also appears in the
+                ' Only the file name is kept. It also appears in the
                 ' sheet header.
-                txtConfigPath1.Text = dlgOpen.FileName.Substring(dlgOpen.FileName.LastIndexOf("\") + 1)
+                txtConfigPath1.Text = Path.GetFileName(dlgOpen.FileName)
             End If
             dlgOpen.Dispose()
             dlgOpen = Nothing
@@ -160,7 +160,7 @@ Public Class SierraBComparatorExcel
             LoadDeviceFile(dlgOpen.FileName, configBuffer2)
 
             If configBuffer2 IsNot Nothing Then
-                txtConfigPath2.Text = dlgOpen.FileName.Substring(dlgOpen.FileName.LastIndexOf("\") + 1)
+                txtConfigPath2.Text = Path.GetFileName(dlgOpen.FileName)
             End If
             dlgOpen.Dispose()
             dlgOpen = Nothing

@@ -33,11 +33,10 @@ Partial Public Class SierraBFeedbackLoop
       .FilterIndex = 1
       .OverwritePrompt = True
       .Title = "Save File"
-      ' The register map path must contain a backslash, otherwise Substring receives -1 and
-      ' throws. The file name is prefilled from the map, which makes OverwritePrompt matter.
+      ' The file name is prefilled from the map, which makes OverwritePrompt matter.
       If recentlyLoadedRegMap <> "" Then
-        .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-        .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+        .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+        .FileName = Path.GetFileName(recentlyLoadedRegMap)
       End If
     End With
     If saveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -106,8 +106,8 @@ Public Class SierraBMicFileGenerator
             .Title = "Open File"
             .CheckFileExists = False
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 
@@ -282,7 +282,7 @@ ExitMe:
         ' Save File to selected location.
         If saveFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim SW As New StreamWriter(saveFile.FileName)
-            Me.Text = saveFile.FileName.Substring(saveFile.FileName.LastIndexOf("\") + 1)
+            Me.Text = Path.GetFileName(saveFile.FileName)
             '' Write header info
             Dim cultureInfo As CultureInfo = CultureInfo.CreateSpecificCulture("en-us")
             data(i) = "XCF File Version : 1.0" : i += 1

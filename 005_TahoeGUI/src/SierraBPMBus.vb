@@ -2326,8 +2326,8 @@ Public Class SierraBPMBus
             If recentlyLoadedRegMap <> "" Then
                 ' When a file path is remembered, the dialog opens in its folder with its file
                 ' name filled in.
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
 
             End If
         End With

@@ -947,7 +947,7 @@ Public Class SierraBRegisterTable
             sw.Close()
 
             ' Add GroupCommand's filename to listbox
-            ListText = SaveFileDialog1.FileName.Substring(SaveFileDialog1.FileName.LastIndexOf("\") + 1)
+            ListText = IO.Path.GetFileName(SaveFileDialog1.FileName)
             ListText = ListText.Substring(0, ListText.IndexOf("."))
             lbxGroupCommand.Items.Add(ListText)
         End If

@@ -686,7 +686,7 @@ Public Class SierraBSonyRegisterTable
         Next
         sw.Close()
 
-        Dim cmdname As String = sfdSaveDialog.FileName.Substring(sfdSaveDialog.FileName.LastIndexOf("\") + 1)
+        Dim cmdname As String = IO.Path.GetFileName(sfdSaveDialog.FileName)
         ' The list name is the file name up to its first dot, so "boot.v2.cmd" is listed as
         ' "boot". Later load, delete and rename look for that name in the Group Commands folder.
         cmdname = cmdname.Substring(0, cmdname.IndexOf("."))

@@ -1338,12 +1338,11 @@ Public Class SierraBSummary
             .OverwritePrompt = True
             .Title = "Save File"
             ' An unassigned string compares equal to "" in Visual Basic, so Nothing also skips
-            ' this block. When a path is set it must contain a backslash, because LastIndexOf
-            ' returns -1 otherwise and Substring(0, -1) throws. For example, "C:\data\regs.csv"
-            ' splits into the folder "C:\data" and the file name "regs.csv".
+            ' this block. For example, "C:\data\regs.csv" gives the folder "C:\data" and the file
+            ' name "regs.csv".
             If recentlyLoadedExcel <> "" Then
-                .InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-                .FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedExcel)
+                .FileName = Path.GetFileName(recentlyLoadedExcel)
             End If
         End With
 

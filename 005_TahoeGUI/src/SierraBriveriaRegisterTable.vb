@@ -752,7 +752,7 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
             sw.Close()
 
             Dim filename As String
-            filename = sfd.FileName.Substring(sfd.FileName.LastIndexOf("\") + 1)
+            filename = IO.Path.GetFileName(sfd.FileName)
             ' The name is cut at its first dot, so "a.b.cmd" is listed as "a". Overwriting an
             ' existing file adds a second entry.
             filename = filename.Substring(0, filename.IndexOf("."))

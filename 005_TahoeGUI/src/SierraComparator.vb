@@ -1024,10 +1024,9 @@ Public Class SierraComparator
         'use the recent path for the dialog box
         If recentlyLoadedExcel <> "" Then
 
-            ' The recent path is split at the last backslash into folder and file name, so
-            ' "a\b.csv" gives "a" and "b.csv". The path must contain a backslash.
-            saveFileDialog.InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-            saveFileDialog.FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+            ' The recent path gives the folder and file name, so "a\b.csv" gives "a" and "b.csv".
+            saveFileDialog.InitialDirectory = Path.GetDirectoryName(recentlyLoadedExcel)
+            saveFileDialog.FileName = Path.GetFileName(recentlyLoadedExcel)
         End If
 
         If saveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -96,8 +96,8 @@ Partial Public Class SierraFeedbackLoop
             ' When a register map has been loaded, the dialog starts in its folder with its file
             ' name.
             If Not recentlyLoadedRegMap = "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 

@@ -98,8 +98,8 @@ Public Class SierraMicFileGenerator
             'If tehre is no recently loaded regmap, user wants to browse file, else
             '   file location in file dialog box is set to directory containing recently loaded regmap
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 
@@ -335,7 +335,7 @@ Public Class SierraMicFileGenerator
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             Dim SaveToFile As New StreamWriter(SaveFileDialog1.FileName)
             ' show the file name on the form.
-            Me.Text = SaveFileDialog1.FileName.Substring(SaveFileDialog1.FileName.LastIndexOf("\") + 1)
+            Me.Text = Path.GetFileName(SaveFileDialog1.FileName)
 
             Dim fmt As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
 

@@ -2603,12 +2603,10 @@ Public Class SierraPMBus
             .FilterIndex = 1
             .OverwritePrompt = True
             .Title = "Save File"
-            ' A Nothing string compares equal to "" in VB, so an unset path skips this. A set path
-            ' must contain a backslash, since LastIndexOf otherwise returns -1 and Substring(0,
-            ' -1) throws.
+            ' A Nothing string compares equal to "" in VB, so an unset path skips this.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 

@@ -769,7 +769,7 @@ Public Class SierraRegisterTable
             objWriter.Close()
             ' The list name is the file name up to its first dot, e.g. "boot.cmd" becomes "boot".
             ' Saving over an existing file still adds another entry with that name.
-            groupname = dlgSave.FileName.Substring(dlgSave.FileName.LastIndexOf("\") + 1)
+            groupname = IO.Path.GetFileName(dlgSave.FileName)
             groupname = groupname.Substring(0, groupname.IndexOf("."))
             lbxGroupCommand.Items.Add(groupname)
         End If

@@ -862,7 +862,7 @@ Public Class SierraSonyRegisterTable
             sw.Close()
 
             ' List name is the file name up to its first dot; "a.b.cmd" shows as "a".
-            formsName = saveFileDialog1.FileName.Substring((saveFileDialog1.FileName.LastIndexOf("\")) + 1)
+            formsName = IO.Path.GetFileName(saveFileDialog1.FileName)
             formsName = formsName.Substring(0, formsName.IndexOf("."))
 
             lbxGroupCommand.Items.Add(formsName)

@@ -174,8 +174,8 @@ Public Class SierraSummary
             If recentlyLoadedExcel <> "" Then
 
 
-                .InitialDirectory = recentlyLoadedExcel.Substring(0, recentlyLoadedExcel.LastIndexOf("\"))
-                .FileName = recentlyLoadedExcel.Substring(recentlyLoadedExcel.LastIndexOf("\") + 1)
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedExcel)
+                .FileName = IO.Path.GetFileName(recentlyLoadedExcel)
 
             End If
 

@@ -850,7 +850,7 @@ Public Class TahoeBriveriaRegisterTable
             Dim strFilePath As String
             strFilePath = SaveFilePath.FileName
 
-            strLbxItem = strFilePath.Substring(strFilePath.LastIndexOf("\") + 1)
+            strLbxItem = Path.GetFileName(strFilePath)
             ' The list entry is the file name up to its first dot. For example, "a.b.cmd" is
             ' listed as "a".
             strLbxItem = strLbxItem.Substring(0, strLbxItem.IndexOf("."))

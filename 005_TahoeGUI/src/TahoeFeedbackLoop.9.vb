@@ -117,10 +117,8 @@ Partial Public Class TahoeFeedbackLoop
             .Title = "Save File"
 
             If recentlyLoadedRegMap <> "" Then
-                ' Needs a backslash in the path. Without one, LastIndexOf returns -1 and
-                ' Substring(0, -1) throws.
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
             End If
         End With
 

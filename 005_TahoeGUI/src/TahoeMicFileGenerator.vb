@@ -80,8 +80,8 @@ Public Class TahoeMicFileGenerator
             .Title = "Open File"
             .CheckFileExists = False
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-                .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+                .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
+                .FileName = Path.GetFileName(recentlyLoadedRegMap)
             End If
 
         End With
@@ -260,7 +260,7 @@ Public Class TahoeMicFileGenerator
         If SaveFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
             Dim systemFileWriter As New StreamWriter(SaveFile.FileName)
-            Me.Text = SaveFile.FileName.Substring(SaveFile.FileName.LastIndexOf("\") + 1)
+            Me.Text = Path.GetFileName(SaveFile.FileName)
             Dim UStimeFormat As CultureInfo = CultureInfo.CreateSpecificCulture("en-us")
 
             fileData(index) = "XCF File Version" & " : " & "1.0"

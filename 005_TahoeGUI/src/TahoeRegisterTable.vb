@@ -874,7 +874,7 @@ Public Class TahoeRegisterTable
             streamWriter.Close()
 
             fileName = saveFileDialog.FileName
-            fileName = fileName.Substring(fileName.LastIndexOf("\") + 1)
+            fileName = Path.GetFileName(fileName)
             ' The listed name is the text before the first dot. Later load, rename and delete
             ' rebuild the path as that name & ".cmd" inside the Group Commands folder.
             fileName = fileName.Substring(0, fileName.IndexOf("."))

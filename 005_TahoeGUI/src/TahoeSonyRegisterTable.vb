@@ -789,7 +789,7 @@ Public Class TahoeSonyRegisterTable
 
             ' The list shows the file name up to its first dot, so "init.v2.cmd" is listed as
             ' "init". Overwriting an existing file adds its name to the list again.
-            targetFilename = sfdGroupCommand.FileName.Substring(sfdGroupCommand.FileName.LastIndexOf("\") + 1)
+            targetFilename = IO.Path.GetFileName(sfdGroupCommand.FileName)
             targetFilename = targetFilename.Substring(0, targetFilename.IndexOf("."))
             lbxGroupCommand.Items.Add(targetFilename)
 

@@ -76,6 +76,21 @@ Friend Module GuiSteps
         Return Application.OpenForms.OfType(Of T)().Single()
     End Function
 
+    ''' <summary>Answers the next file dialog the program shows with the file name, as a user typing it and pressing Save would.</summary>
+    Friend Sub AnswerFileDialog(fileName As String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                                   If form Is Nothing Then Return
+                                   watch.Stop()
+                                   Dim dialog = form.GetType().GetField("owner", flags).GetValue(form)
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = fileName
+                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+                               End Sub
+        watch.Start()
+    End Sub
+
     Private ReadOnly Answers As New Queue(Of DialogResult)
     Friend ReadOnly Messages As New List(Of String)
     Private WithEvents DialogWatch As Timer

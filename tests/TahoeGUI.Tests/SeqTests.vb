@@ -14,21 +14,6 @@ Public Class SeqTests
         Return frm
     End Function
 
-    ''' <summary>Answers the next file dialog the program shows with the file name, as a user typing it and pressing Save would.</summary>
-    Private Shared Sub AnswerFileDialog(fileName As String)
-        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        Dim watch As New Timer With {.Interval = 200}
-        AddHandler watch.Tick, Sub()
-                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-                                   If form Is Nothing Then Return
-                                   watch.Stop()
-                                   Dim dialog = form.GetType().GetField("owner", flags).GetValue(form)
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = fileName
-                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
-                               End Sub
-        watch.Start()
-    End Sub
-
     Private Shared Function Register(name As String) As RegisterClass
         Return CType(SequoiaRegisterModule.Sequoia.GetType().GetField(name).GetValue(SequoiaRegisterModule.Sequoia), RegisterClass)
     End Function

@@ -125,8 +125,8 @@ Public Class TahoeTests
     End Sub
 
     ''' <summary>
-    ''' Save Device File writes the .xsf that the programming-file generator takes in (their file
-    ''' dialogs are left out: the routines behind them take the path).
+    ''' Save Device File writes the .xsf that the programming-file generator takes in, through Add file
+    ''' (Browse) into two image slots: the second file dialog opens at the file added first.
     ''' </summary>
     <Fact>
     Public Sub SavedDeviceFileLoadsIntoTheProgrammingFileGenerator()
@@ -134,13 +134,16 @@ Public Class TahoeTests
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tahoe-device-test.xsf")
         Run(frm, "TahoeSaveDeviceFile", file, 0, 0)
         Assert.Contains("Part Number : XDPE10280", IO.File.ReadAllText(file))
-        Dim address = IO.File.ReadAllLines(file).First(Function(l) l.StartsWith("i2c Address : ")).Substring(14)
         AnswerMessages()
         Run(frm, "TahoeGenerateMicFile", "XDPE10280")
         Dim generator = OpenPage(Of TahoeMicFileGenerator)()
-        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, {file, address})
+        AnswerFileDialog(file)
+        Click(generator, "btnBrowse_Click")
+        Run(generator, "lblConfigFile_Click", generator.Controls("lblConfigFile1"), EventArgs.Empty)
+        AnswerFileDialog(file)
+        Click(generator, "btnBrowse_Click")
         Assert.True(Messages.Count = 0, String.Join(" | ", Messages))
-        Assert.Equal("tahoe-device-test.xsf", generator.Controls.Find("lblConfigFile0", False).Single().Text)
+        Assert.Equal({"tahoe-device-test.xsf", "tahoe-device-test.xsf"}, {generator.Controls("lblConfigFile0").Text, generator.Controls("lblConfigFile1").Text})
         generator.Close()
     End Sub
 
