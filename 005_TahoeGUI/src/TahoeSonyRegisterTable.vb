@@ -68,8 +68,9 @@ Public Class TahoeSonyRegisterTable
         Dim iPage = tbcRegister.SelectedIndex
 
 
-        ' Needs an item selected on the current page. With none, SelectedItem is Nothing and
-        ' ToString throws.
+        ' A page the user turned to has no item selected until one is clicked (and "70 PWM" has
+        ' none to select): SelectedItem is then Nothing, which compares equal to "".
+        If lbxRegisterPage(iPage).SelectedItem = "" Then Exit Sub
         RegisterName = lbxRegisterPage(iPage).SelectedItem.ToString()
         If TahoeRegisterDictionary.ContainsKey(RegisterName) Then
             Dim reg = TahoeRegisterDictionary(RegisterName)

@@ -125,6 +125,35 @@ Public Class TahoeTests
     End Sub
 
     ''' <summary>
+    ''' The Sony register table writes a word; turned to a page with no register picked and closed (it
+    ''' hides), it stays quiet while another page writes and refreshes the open pages.
+    ''' </summary>
+    <Fact>
+    Public Sub SonyTableWritesAWordAndLetsOtherPagesWrite()
+        Dim frm = TahoeBoard()
+        GlobalVariables.Board.Customer = "Sony"
+        Try
+            AnswerMessages()
+            Click(frm, "tsmSonyRegisterTable_Click")
+            Dim table = OpenPage(Of TahoeSonyRegisterTable)()
+            table.txtWordAddress.Text = "0005"
+            table.txtWordData.Text = "0006"
+            Click(table, "btnWordWrite_Click")
+            Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
+            table.tbcRegister.SelectedIndex = 2
+            table.Close()
+            Click(frm, "tsmManualVIDControl_Click")
+            Dim page = OpenPage(Of TahoeVoutControl)()
+            DirectCast(page.Controls.Find("cboLoopBVout", True).Single(), ComboBox).SelectedItem = "0.010"
+            Click(page, "btnWrite_Click")
+            Assert.Equal(154, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP1_VID_SETTING_I2C))
+            Assert.Empty(Messages)
+        Finally
+            GlobalVariables.Board.Customer = ""
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Save Device File writes the .xsf that the programming-file generator takes in, through Add file
     ''' (Browse) into two image slots: the second file dialog opens at the file added first.
     ''' </summary>
