@@ -70,21 +70,6 @@ Friend Module GuiSteps
         Next
     End Sub
 
-    ''' <summary>Answers the next file dialog the program shows with the file name, as a user typing it and pressing Save would.</summary>
-    Friend Sub AnswerFileDialog(fileName As String)
-        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        Dim watch As New Timer With {.Interval = 200}
-        AddHandler watch.Tick, Sub()
-                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-                                   If form Is Nothing Then Return
-                                   watch.Stop()
-                                   Dim dialog = form.GetType().GetField("owner", flags).GetValue(form)
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = fileName
-                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
-                               End Sub
-        watch.Start()
-    End Sub
-
     ''' <summary>The open page of the type, as the program opened it.</summary>
     Friend Function OpenPage(Of T As Form)() As T
         Application.DoEvents()
