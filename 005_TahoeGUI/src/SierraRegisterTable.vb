@@ -386,8 +386,7 @@ Public Class SierraRegisterTable
         For i = 0 To SierraRegisterArray.GetUpperBound(0)
             registername = SierraRegisterArray(i, 0)
             ' Only the base register array is searched; customer-specific registers added to the
-            ' page lists do not appear. The keyword is lower-cased but the names are not, so
-            ' matching is against the names exactly as stored.
+            ' page lists do not appear. The keyword is lower-cased, as the names are.
             If registername.Contains(txtKeyWord.Text.ToLower) Then
                 lbxSearchResult.Items.Add(registername)
             End If
