@@ -32,10 +32,10 @@ Public Class TahoeOutputSettings
     Private Sub RefreshForm()
         If SelectedDeviceIndex = -1 Then Exit Sub
         For Each dgv As DataGridView In {dgvLoopA, dgvLoopB}
-            Dim prefix As String = If(dgv Is dgvLoopA, "LP0_", "LP1_")
+            Dim prefix As String = If(dgv Is dgvLoopA, "lp0_", "lp1_")
             dgv.Rows.Clear()
             For Each reg As RegisterClass In TahoeRegisterDictionary.Values
-                If reg.Register.StartsWith(prefix) AndAlso (reg.Register.Contains("VOUT") Or reg.Register.Contains("VID")) Then
+                If reg.Register.StartsWith(prefix) AndAlso (reg.Register.Contains("vout") Or reg.Register.Contains("vid")) Then
                     dgv.Rows.Add(reg.Register, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
                 End If
             Next

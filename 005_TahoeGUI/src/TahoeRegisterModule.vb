@@ -15,7 +15,8 @@ Partial Module TahoeRegisterModule
     ' maximum of its number box (one of 10000 or more counts as none), the bits a page splits its
     ' value into (Int2Bin), the keys of the switching-frequency tables for OSRATE; a field written
     ' and read as a whole word (by page and address) 16 bits, one whose name gives its bits (_15_0)
-    ' those; fields that a routine copies one into another (sensor A and B, X and X_LP1, the
+    ' those, a PMBus command byte (OPERATION, ON_OFF_CONFIG, VOUT_COMMAND, VOUT_MARGIN_HIGH/LOW) 8
+    ' bits; fields that a routine copies one into another (sensor A and B, X and X_LP1, the
     ' channels, the drop thresholds) the same width. A field with no such value takes, if its name
     ' marks a flag (ending _EN, _DIS, _FLIP ...), 1 bit, if it names a VID, voltage, current,
     ' threshold, limit, offset or duty 8 bits, an NPH count 4, and otherwise an even share of the
