@@ -936,7 +936,12 @@ Partial Module SierraBRegisterModule
         {"lp1_fatr_offset_sel", "&H21", "1", "&H54", "2", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", "", "General"},
         {"lp1_apc_delta_fsw1", "&H21", "1", "&H19", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", "", "General"},
         {"lp1_vid0_decay_only_n", "&H21", "1", "&H56", "0", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},
-        {"lp1_vid_fast_to_slow", "&H21", "1", "&H56", "1", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"}
+        {"lp1_vid_fast_to_slow", "&H21", "1", "&H56", "1", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},
+        {"lp1_fh_fault_1", "&H21", "1", "&H57", "11", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},
+        {"lp1_ibal_offset_pct_ph5", "&H21", "1", "&H41", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", "", "General"},
+        {"lp1_ibal_offset_pct_ph6", "&H21", "1", "&H42", "0", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", "", "General"},
+        {"lp1_ibal_offset_pct_ph7", "&H21", "1", "&H42", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", "", "General"},
+        {"lp1_ibal_offset_pct_ph8", "&H21", "1", "&H42", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", "", "General"}
     }
     ''' <summary>
     ''' The Sony register table shows the whole SierraB map.
