@@ -193,7 +193,7 @@ Public Class CoreTests
         Dim frm = TwoGroupBoard()
         Dim board = GlobalVariables.Board
         board.Group(1).Device(1).DeviceText = "VDDQ"
-        UsbCommandModule.UpdateRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN, 5)
+        UsbCommandModule.UpdateRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_VBOOT, 5)
         Dim before = board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList()
         Dim path = IO.Path.Combine(Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "core-board")).FullName, "board.xsf")
         Run(frm, "SaveSystemFile", path)
@@ -205,7 +205,7 @@ Public Class CoreTests
         frm.tsmMruSystemFiles.DropDownItems(0).PerformClick()
         frm.Timer1.Stop()
         Assert.Equal(before, board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList())
-        Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_VBOOT))
     End Sub
 
     ' Job 3: with Append CRC and Time Stamp checked, the saved file is named after its checksum and time.
@@ -229,14 +229,14 @@ Public Class CoreTests
     <Fact>
     Public Sub DeviceFileLoadsIntoTheSelectedGroup()
         Dim frm = BoardWith("XDPE12284B")
-        UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN, 3)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraBRegisterModule.SierraB.LP0_VBOOT, 3)
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "core-device.xsf")
         Run(frm, "SierraBSaveDeviceFile", path, 0, 0)
         Run(frm, "LoadDevices", File.ReadAllLines(path), 0)
         Dim loaded = GlobalVariables.Board.Group(0).Device(1)
         Assert.Equal("XDPE12284B", loaded.PartNumber)
         Assert.Equal(&H40, CInt(loaded.i2cAddress))
-        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 1, SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN))
+        Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 1, SierraBRegisterModule.SierraB.LP0_VBOOT))
     End Sub
 
     ' Job 3: DefaultSystem.xsf and DefaultOptions.txt written at exit are read at the next start.
@@ -282,7 +282,7 @@ Public Class CoreTests
         Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim register = SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN
+            Dim register = SierraBRegisterModule.SierraB.LP0_VBOOT
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 6)
             Click(frm, "tsmWriteAllDevices_Click")
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
@@ -427,7 +427,7 @@ Public Class CoreTests
         Dim frm = BoardWith("XDPE12284B")
         PlugAdapter("40")
         Try
-            Dim register = SierraBRegisterModule.SierraB.LP0_HIZ_SHUTDOWN_EN
+            Dim register = SierraBRegisterModule.SierraB.LP0_VBOOT
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 4)
             UsbCommandModule.WriteRegister(0, 0, register)
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)

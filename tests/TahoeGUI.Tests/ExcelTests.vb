@@ -40,14 +40,14 @@ Public Class ExcelTests
     <InlineData("XDPE14284A")>
     Public Sub SummaryListsTheDevicesRegistersAndValues(partNumber As String)
         Dim frm = BoardWith(partNumber)
-        UsbCommandModule.UpdateRegisterValue(0, 0, Register("ch1_ioffset"), &H1234)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("ch1_ioffset"), &H12)
         Dim since = DateTime.UtcNow.AddSeconds(-1)
         Click(frm, "tsbSummary_Click")
         PressOK(ExcelPage("SummaryExcel"))
         Using book = WrittenBook("Config_Summary_*.xlsx", since)
             Dim row = book.Worksheet(1).RowsUsed().Single(Function(r) r.Cell(5).GetString() = "ch1_ioffset")
             Assert.Equal("Phase 1 Ioffset - Loop A", row.Cell(3).GetString())
-            Assert.Equal("0x1234", row.Cell(8).GetString())
+            Assert.Equal("0x12", row.Cell(8).GetString())
         End Using
     End Sub
 
@@ -65,7 +65,7 @@ Public Class ExcelTests
         Dim files(1) As String
         For config As Integer = 0 To 1
             For Each name In registers
-                UsbCommandModule.UpdateRegisterValue(0, 0, Register(name), config + 1)
+                UsbCommandModule.UpdateRegisterValue(0, 0, Register(name), config)
             Next
             Dim saved = CStr(Run(frm, "SaveSystemFile", Path.Combine(FileFolder, $"config{config + 1}.xsf")))
             files(config) = Path.Combine(FileFolder, Path.GetFileName(saved))
@@ -94,7 +94,7 @@ Public Class ExcelTests
         Using book = WrittenBook("Config_Comparison_*.xlsx", since)
             Dim shown = book.Worksheet(1).RowsUsed().Skip(1).Where(Function(r) Not r.IsHidden).ToList()
             Assert.Equal(registers.OrderBy(Function(n) n), shown.Select(Function(r) r.Cell(8).GetString()).Distinct().OrderBy(Function(n) n))
-            Assert.All(shown, Sub(r) Assert.Equal({"0x1", "0x2"}, {r.Cell(4).GetString(), r.Cell(6).GetString()}))
+            Assert.All(shown, Sub(r) Assert.Equal({"0x0", "0x1"}, {r.Cell(4).GetString(), r.Cell(6).GetString()}))
         End Using
     End Sub
 

@@ -45,6 +45,31 @@ Friend Module GuiSteps
         Return frm
     End Function
 
+    ''' <summary>
+    ''' Sets every field that the register table names, on device 0 of group 0, to a value of its own that
+    ''' its width holds (or to the value given for it); returns each field's value by the name the
+    ''' register class declares it under.
+    ''' </summary>
+    Friend Function SetEveryField(table As String(,), registers As Object, Optional given As Dictionary(Of String, Integer) = Nothing) As Dictionary(Of String, Integer)
+        Dim values As New Dictionary(Of String, Integer)
+        For i As Integer = 0 To table.GetUpperBound(0)
+            Dim name = table(i, 0).ToUpper
+            Dim register = FieldOf(registers, name)
+            values(name) = If(given IsNot Nothing AndAlso given.ContainsKey(name), given(name), (i * 37 + 11) Mod (1 << register.Length))
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, values(name))
+        Next
+        Return values
+    End Function
+
+    ''' <summary>The value each named field holds on device 0 of group 0.</summary>
+    Friend Function ValuesOf(registers As Object, names As IEnumerable(Of String)) As Dictionary(Of String, Integer)
+        Return names.ToDictionary(Function(name) name, Function(name) UsbCommandModule.GetRegisterValue(0, 0, FieldOf(registers, name)))
+    End Function
+
+    Friend Function FieldOf(registers As Object, name As String) As RegisterClass
+        Return CType(registers.GetType().GetField(name).GetValue(registers), RegisterClass)
+    End Function
+
     ''' <summary>Selects a device in the tree, as a click on its node does.</summary>
     Friend Sub SelectDevice(group As Integer, device As Integer)
         Dim frm = MainModule.frmMain

@@ -119,7 +119,7 @@ Public Class SeqTests
         Dim field = SequoiaRegisterModule.Sequoia.LP0_NPH_MAX
         table.tbcRegister.SelectedIndex = field.PageIndex
         table.txtWordAddress.Text = Hex(field.Address)
-        table.txtWordData.Text = "0005"
+        table.txtWordData.Text = Hex(5 << field.Start).PadLeft(4, "0"c)
         Click(table, "btnWordWrite_Click")
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, field))
 
@@ -132,18 +132,47 @@ Public Class SeqTests
         IO.File.Delete(group)
     End Sub
 
-    ''' <summary>Copy Loop A to B (and B to A) carries the loop's settings over, then says so.</summary>
+    ''' <summary>
+    ''' Copy Loop A to B (B to A), with a value of its own in every field: each loop B (A) field then
+    ''' holds its loop A (B) twin's value, and so do the fields the routine copies one by one; no other
+    ''' field changes. Loop mode 1 pairs no channels, and fault masks of 0 stay as they are.
+    ''' </summary>
     <Theory>
-    <InlineData("tsmCopyLoopAToLoopB_Click", "ATSEN_TEMP_TRIM", "BTSEN_TEMP_TRIM")>
-    <InlineData("tsmCopyLoopBToLoopA_Click", "IOFFSET_ALT_LP1", "IOFFSET_ALT")>
-    Public Sub CopyLoopCarriesTheSettingsOver(menuHandler As String, fromRegister As String, toRegister As String)
+    <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_", "LP1_", "ATSEN_", "BTSEN_", "", "_LP1", "Loop A design is copied to Loop B.")>
+    <InlineData("tsmCopyLoopBToLoopA_Click", "LP1_", "LP0_", "BTSEN_", "ATSEN_", "_LP1", "", "Loop B design is copied to Loop A.")>
+    Public Sub CopyLoopCopiesTheLoopSettings(handler As String, fromLoop As String, toLoop As String, fromSensor As String, toSensor As String, fromSuffix As String, toSuffix As String, message As String)
         Dim frm = SequoiaBoard()
-        UsbCommandModule.UpdateRegisterValue(0, 0, Register(fromRegister), 9)
+        Dim values = SetEveryField(SequoiaRegisterModule.SequoiaRegisterArray, SequoiaRegisterModule.Sequoia,
+                                   New Dictionary(Of String, Integer) From {{"LOOP_MODE", 1}, {"FAULT1_MASK_LP", 0}, {"FAULT2_MASK_LP", 0}})
+        Dim expected = values.ToDictionary(Function(v) v.Key, Function(v) If(v.Key.StartsWith(toLoop) AndAlso values.ContainsKey(fromLoop & v.Key.Substring(4)), values(fromLoop & v.Key.Substring(4)), v.Value))
+        For Each name In {"TEMP_TRIM", "MEAS_EN", "TEMP_SOURCE_TYPE"}
+            expected(toSensor & name) = values(fromSensor & name)
+        Next
+        For Each name In {"DR_NL_GAIN", "DR_NL_KNEE", "DR_NL_GAIN_ALT", "DR_NL_KNEE_ALT", "IOFFSET_ALT"}
+            expected(name & toSuffix) = values(name & fromSuffix)
+        Next
         AnswerMessages()
-        Click(frm, menuHandler)
-        Application.DoEvents()
-        Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, Register(toRegister)))
-        Assert.Contains("copied", Messages.Single())
+        Click(frm, handler)
+        Dim copied = ValuesOf(SequoiaRegisterModule.Sequoia, values.Keys)
+        Assert.Empty(values.Keys.Where(Function(name) copied(name) <> expected(name)))
+        Assert.Equal({message}, Messages)
+    End Sub
+
+    ''' <summary>
+    ''' A board saved as a system file and loaded back holds every field's value; MCFG_EN the program
+    ''' saves as 0, as the checksum is taken.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedBoardLoadsBackWithEveryFieldsValue()
+        Dim frm = SequoiaBoard()
+        Dim values = SetEveryField(SequoiaRegisterModule.SequoiaRegisterArray, SequoiaRegisterModule.Sequoia, New Dictionary(Of String, Integer) From {{"MCFG_EN", 0}})
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "sequoia-board.xsf")
+        Run(frm, "SaveSystemFile", path)
+        Run(frm, "LoadSystemFile", path, False)
+        frm.Timer1.Stop()
+        SelectDevice(0, 0)
+        Assert.Equal(values, ValuesOf(SequoiaRegisterModule.Sequoia, values.Keys))
+        IO.File.Delete(path)
     End Sub
 
     ''' <summary>The Sony summary lists each register of the loop and global configuration pages with its value, and exports the list as CSV.</summary>
@@ -161,7 +190,7 @@ Public Class SeqTests
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), summaryType & ".csv")
         AnswerFileDialog(csv)
         Click(summary, "btnExportExcel_Click")
-        Assert.Contains(IO.File.ReadAllLines(csv), Function(line) line.StartsWith("lp0_nph_max,0x22,") AndAlso line.Contains(",0x4,"))
+        Assert.Contains(IO.File.ReadAllLines(csv), Function(line) line.StartsWith("lp0_nph_max,0x" & Hex(SequoiaRegisterModule.Sequoia.LP0_NPH_MAX.Page) & ",") AndAlso line.Contains(",0x4,"))
         IO.File.Delete(csv)
     End Sub
 

@@ -181,7 +181,7 @@ Public Class SierraTests
         Dim frm = OnlineBoard()
         Try
             Dim register = SierraRegisterModule.Sierra.LP0_VR_EN_SEL
-            UsbCommandModule.UpdateRegisterValue(0, 0, register, 3)
+            UsbCommandModule.UpdateRegisterValue(0, 0, register, 1)
             UsbCommandModule.WriteRegister(0, 0, register)
             UsbCommandModule.UpdateRegisterValue(0, 0, register, 0)
             Dim status As String = Nothing
@@ -198,7 +198,7 @@ Public Class SierraTests
             Click(frm, "tsmRestoreNVMToRegisters_Click")
             steps.Stop()
             Assert.Equal("Restore NVM to register succeeded", status)
-            Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
+            Assert.Equal(1, UsbCommandModule.GetRegisterValue(0, 0, register))
         Finally
             DisconnectAdapter()
         End Try
@@ -281,6 +281,17 @@ Public Class SierraTests
         Assert.Equal(&H2A, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(CStr(row.Cells(0).Value))))
     End Sub
 
+    ''' <summary>The Register Map's search lists the registers whose names hold the keyword typed.</summary>
+    <Fact>
+    Public Sub RegisterMapSearchFindsTheTypedName()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
+        table.txtKeyWord.Text = "nph_max"
+        Assert.Contains("lp0_nph_max", table.lbxSearchResult.Items.Cast(Of String)())
+    End Sub
+
     ''' <summary>The Register Map's word write puts the word typed in at the address typed in.</summary>
     <Fact>
     Public Sub RegisterMapWritesAWord()
@@ -350,7 +361,7 @@ Public Class SierraTests
     Public Sub PasswordItemWritesItsCode(handler As String, registerName As String, code As Integer)
         Dim frm = OfflineBoard()
         Click(frm, handler)
-        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(registerName)))
+        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(registerName.ToLower)))
     End Sub
 
     ''' <summary>

@@ -176,9 +176,9 @@ Public Class SierrabTests
             Dim table = Page(pageType)
             Dim list = CType(CType(table.Controls.Find("tbcRegister", True).Single(), TabControl).TabPages(0).Controls(0), ListBox)
             list.SelectedItem = "lp0_kavp"
-            CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 321
+            CType(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 123
             CType(table.Controls.Find("btnWriteRegister", True).Single(), Button).PerformClick()
-            Assert.Equal(321, Value("LP0_KAVP"))
+            Assert.Equal(123, Value("LP0_KAVP"))
             Assert.Empty(Messages)
         Finally
             GlobalVariables.Board.Customer = ""
@@ -186,16 +186,47 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Copy Loop A to B (B to A), with a value of its own in every field: each loop B (A) field then
+    ''' holds its loop A (B) twin's value, and so do the fields the routine copies one by one; no other
+    ''' field changes. Loop mode 1 pairs no channels, and fault masks of 0 stay as they are.
+    ''' </summary>
     <Theory>
-    <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_KAVP", "LP1_KAVP", "Loop A design is copied to Loop B.")>
-    <InlineData("tsmCopyLoopBToLoopA_Click", "LP1_KAVP", "LP0_KAVP", "Loop B design is copied to Loop A.")>
-    Public Sub CopyLoopCopiesTheLoopSettings(handler As String, fromRegister As String, toRegister As String, message As String)
+    <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_", "LP1_", "ATSEN_", "BTSEN_", "", "_LP1", "Loop A design is copied to Loop B.")>
+    <InlineData("tsmCopyLoopBToLoopA_Click", "LP1_", "LP0_", "BTSEN_", "ATSEN_", "_LP1", "", "Loop B design is copied to Loop A.")>
+    Public Sub CopyLoopCopiesTheLoopSettings(handler As String, fromLoop As String, toLoop As String, fromSensor As String, toSensor As String, fromSuffix As String, toSuffix As String, message As String)
         Dim frm = BoardWith("XDPE12284B")
-        UsbCommandModule.UpdateRegisterValue(0, 0, Register(fromRegister), 77)
+        Dim values = SetEveryField(SierraBRegisterModule.SierraBRegisterArray, SierraBRegisterModule.SierraB,
+                                   New Dictionary(Of String, Integer) From {{"LOOP_MODE", 1}, {"FAULT1_MASK_LP", 0}, {"FAULT2_MASK_LP", 0}})
+        Dim expected = values.ToDictionary(Function(v) v.Key, Function(v) If(v.Key.StartsWith(toLoop) AndAlso values.ContainsKey(fromLoop & v.Key.Substring(4)), values(fromLoop & v.Key.Substring(4)), v.Value))
+        For Each name In {"TEMP_TRIM", "MEAS_EN", "TEMP_SOURCE_TYPE"}
+            expected(toSensor & name) = values(fromSensor & name)
+        Next
+        For Each name In {"DR_NL_GAIN", "DR_NL_KNEE", "DR_NL_GAIN_ALT", "DR_NL_KNEE_ALT", "IOFFSET_ALT"}
+            expected(name & toSuffix) = values(name & fromSuffix)
+        Next
         AnswerMessages()
         Click(frm, handler)
-        Assert.Equal(77, Value(toRegister))
+        Dim copied = ValuesOf(SierraBRegisterModule.SierraB, values.Keys)
+        Assert.Empty(values.Keys.Where(Function(name) copied(name) <> expected(name)))
         Assert.Equal({message}, Messages)
+    End Sub
+
+    ''' <summary>
+    ''' A board saved as a system file and loaded back holds every field's value; MCFG_EN the program
+    ''' saves as 0, as the checksum is taken.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedBoardLoadsBackWithEveryFieldsValue()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim values = SetEveryField(SierraBRegisterModule.SierraBRegisterArray, SierraBRegisterModule.SierraB, New Dictionary(Of String, Integer) From {{"MCFG_EN", 0}})
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "sierrab-board.xsf")
+        Run(frm, "SaveSystemFile", path)
+        Run(frm, "LoadSystemFile", path, False)
+        frm.Timer1.Stop()
+        SelectDevice(0, 0)
+        Assert.Equal(values, ValuesOf(SierraBRegisterModule.SierraB, values.Keys))
+        IO.File.Delete(path)
     End Sub
 
     <Theory>

@@ -76,7 +76,7 @@ Public Class TahoeTests
         AnswerMessages()
         Click(frm, handler)
         Dim page = ShownPage(frm)
-        Dim register = TahoeRegisterDictionary(registerName)
+        Dim register = TahoeRegisterDictionary(registerName.ToLower)
         Dim before = UsbCommandModule.GetRegisterValue(0, 0, register)
         Change(page.Controls.Find(controlName, True).Single())
         Click(page, "btnWrite_Click")
@@ -94,9 +94,9 @@ Public Class TahoeTests
         Click(frm, handler)
         Dim page = ShownPage(frm)
         Dim grid = DirectCast(page.Controls.Find("dgvLoopA", True).Single(), DataGridView)
-        grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = registerName).Cells(1).Value = 7
+        grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = registerName.ToLower).Cells(1).Value = 7
         Click(page, "btnWrite_Click")
-        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, TahoeRegisterDictionary(registerName)))
+        Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, TahoeRegisterDictionary(registerName.ToLower)))
         Assert.Empty(Messages)
     End Sub
 
@@ -114,10 +114,10 @@ Public Class TahoeTests
         AnswerMessages()
         Click(frm, handler)
         Dim table = ShownPage(frm)
-        Dim register = TahoeRegisterDictionary(registerName)
+        Dim register = TahoeRegisterDictionary(registerName.ToLower)
         Dim pages = DirectCast(table.Controls.Find("tbcRegister", True).Single(), TabControl)
         pages.SelectedIndex = register.PageIndex
-        DirectCast(pages.TabPages(register.PageIndex).Controls(0), ListBox).SelectedItem = registerName
+        DirectCast(pages.TabPages(register.PageIndex).Controls(0), ListBox).SelectedItem = registerName.ToLower
         DirectCast(table.Controls.Find("nudRegisterValue", True).Single(), NumericUpDown).Value = 3
         Click(table, "btnWriteRegister_Click")
         Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, register))
@@ -205,7 +205,7 @@ Public Class TahoeTests
         Dim frm = TahoeBoard()
         Click(frm, "tsbSummary_Click")
         Dim summary = OpenPage(Of TahoeSummary)().Controls.OfType(Of ListView)().Single()
-        Assert.Equal("0x4", summary.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "LP0_NPH_MAX").SubItems(3).Text)
+        Assert.Equal("0x4", summary.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "lp0_nph_max").SubItems(3).Text)
     End Sub
 
     Private Function RegisterMap(frm As MainForm) As TahoeRegisterTable
@@ -216,6 +216,14 @@ Public Class TahoeTests
         Return table
     End Function
 
+    ''' <summary>Register Map: the keyword typed in the search box lists the registers whose names hold it.</summary>
+    <Fact>
+    Public Sub RegisterMapSearchFindsTheTypedName()
+        Dim table = RegisterMap(TahoeBoard())
+        table.txtKeyWord.Text = "nph_max"
+        Assert.Contains("lp0_nph_max", table.lbxSearchResult.Items.Cast(Of String)())
+    End Sub
+
     ''' <summary>Register Map: a register double-clicked into the group list, its value edited, and Write Group.</summary>
     <Fact>
     Public Sub RegisterMapWritesACommandGroup()
@@ -223,7 +231,7 @@ Public Class TahoeTests
         AnswerMessages()
         Dim table = RegisterMap(frm)
         Dim list = DirectCast(table.tbcRegister.TabPages(0).Controls(0), ListBox)
-        list.SelectedItem = "LP0_KAVP"
+        list.SelectedItem = "lp0_kavp"
         table.dgvGroupCommand.Rows.Clear()
         Run(table, "lbxRegisterPage_DoubleClick", list, EventArgs.Empty)
         table.dgvGroupCommand.Rows(0).Cells(3).Value = "1F"
@@ -238,8 +246,8 @@ Public Class TahoeTests
         Dim frm = TahoeBoard()
         AnswerMessages()
         Dim table = RegisterMap(frm)
-        table.txtWordAddress.Text = "2005"
-        table.txtWordData.Text = "0006"
+        table.txtWordAddress.Text = Hex(Tahoe.LP0_KAVP.Page) & Hex(Tahoe.LP0_KAVP.Address).PadLeft(2, "0"c)
+        table.txtWordData.Text = Hex(6 << Tahoe.LP0_KAVP.Start).PadLeft(4, "0"c)
         Click(table, "btnWordWrite_Click")
         Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
         Assert.Empty(Messages)
