@@ -249,6 +249,17 @@ Public Class SierraTests
         Assert.Equal(&H2A, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(CStr(row.Cells(0).Value))))
     End Sub
 
+    ''' <summary>The Register Map's search lists the registers whose names hold the keyword typed.</summary>
+    <Fact>
+    Public Sub RegisterMapSearchFindsTheTypedName()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, "tsbRegisterTable_Click")
+        Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
+        table.txtKeyWord.Text = "nph_max"
+        Assert.Contains("lp0_nph_max", table.lbxSearchResult.Items.Cast(Of String)())
+    End Sub
+
     ''' <summary>The Register Map's word write puts the word typed in at the address typed in.</summary>
     <Fact>
     Public Sub RegisterMapWritesAWord()
@@ -318,7 +329,7 @@ Public Class SierraTests
     Public Sub PasswordItemWritesItsCode(handler As String, registerName As String, code As Integer)
         Dim frm = OfflineBoard()
         Click(frm, handler)
-        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(registerName)))
+        Assert.Equal(code, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(registerName.ToLower)))
     End Sub
 
     ''' <summary>
