@@ -28,6 +28,42 @@ Friend Module GuiSteps
     ''' Load sets at start.
     ''' </summary>
     Friend Function BoardWith(partNumber As String) As MainForm
+        Dim frm = BoardOfOneGroup()
+        Run(frm, "AddDevice", 0, partNumber, CByte(&H40))
+        SelectDevice(0, 0)
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' As BoardWith, the device added by its Device menu item, which loads the part's default image;
+    ''' a dialog the part asks first is answered with OK, and a message the loading shows fails the test.
+    ''' </summary>
+    Friend Function BoardFromMenu(item As ToolStripMenuItem) As MainForm
+        Dim frm = BoardOfOneGroup()
+        AnswerMessages()
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.GetType().Name <> "MessageBoxForm").ToList()
+                                        dialog.DialogResult = DialogResult.OK
+                                    Next
+                                End Sub
+        answer.Start()
+        ' Add Device pauses and restarts the main form's status timer and the USB timer: the tests run without them.
+        UsbCommandModule.InitializeUsbTimer()
+        Try
+            Run(frm, "tsmAddDevice_Click", item, EventArgs.Empty)
+        Finally
+            answer.Stop()
+            frm.Timer1.Stop()
+            UsbCommandModule.StopUsbTimer()
+        End Try
+        ' The default image loads without a message (LoadDefaultFile shows what fails).
+        Assert.Empty(Messages)
+        SelectDevice(0, 0)
+        Return frm
+    End Function
+
+    Private Function BoardOfOneGroup() As MainForm
         Dim frm = MainModule.frmMain
         GlobalVariables.Xscale = frm.Size.Width / 712
         GlobalVariables.Yscale = frm.Size.Height / 556
@@ -40,9 +76,55 @@ Friend Module GuiSteps
         GlobalVariables.Board.Group.Clear()
         Run(frm, "InitializeDevMgr")
         Run(frm, "AddGroup")
-        Run(frm, "AddDevice", 0, partNumber, CByte(&H40))
-        SelectDevice(0, 0)
         Return frm
+    End Function
+
+    ''' <summary>
+    ''' Opens each page of the Design menu for the selected device and clicks its Write, as a user
+    ''' would; gives what went wrong: an exception, a validation mark, Write disabled (a page that refuses
+    ''' to open, as coded, says why in a message).
+    ''' </summary>
+    Friend Function DesignPageFaults(frm As MainForm) As List(Of String)
+        Dim faults As New List(Of String)
+        ' Offline, as the main form's status timer leaves it when no adapter answers.
+        Dim onLine = GlobalVariables.OnLineMode
+        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        For Each item In frm.mnuDesignTool.DropDownItems.OfType(Of ToolStripMenuItem)()
+            If {"tsmPMBus", "tsmCopyLoopAToLoopB", "tsmCopyLoopBtoLoopA", "tsmMalibuDesignWizard"}.Contains(item.Name) Then Continue For
+            AnswerMessages()
+            Dim page As Form = Nothing
+            Try
+                Run(frm, item.Name & "_Click", item, EventArgs.Empty)
+                page = Application.OpenForms.Cast(Of Form)().SingleOrDefault(Function(f) f IsNot frm AndAlso f.Visible)
+                If page IsNot Nothing Then
+                    ' The pages' error timers enable Write once they find no error (up to half a second).
+                    Dim write = page.Controls.Find("btnWrite", True).OfType(Of Button)().FirstOrDefault()
+                    For wait As Integer = 1 To 50
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(20)
+                        If wait > 10 AndAlso (write Is Nothing OrElse write.Enabled) Then Exit For
+                    Next
+                    For Each provider In page.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) f.FieldType.Name = "ErrorProvider")
+                        Dim marks = CType(provider.FieldType.GetField("Errors", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(provider.GetValue(page)), Dictionary(Of Control, String))
+                        faults.AddRange(marks.Where(Function(m) m.Value <> "").Select(Function(m) item.Name & ": mark on " & m.Key.Name & ": " & m.Value))
+                    Next
+                    If write IsNot Nothing Then
+                        If Not write.Enabled Then faults.Add(item.Name & ": Write disabled")
+                        Run(page, "btnWrite_Click", write, EventArgs.Empty)
+                        Application.DoEvents()
+                    End If
+                End If
+            Catch ex As Exception
+                faults.Add(item.Name & ": " & ex.ToString())
+            Finally
+                page?.GetType().GetProperty("RegisterUpdate", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)?.SetValue(page, Nothing)
+                page?.Dispose()
+            End Try
+            faults.AddRange(Messages.Where(Function(m) m.Contains("Exception")).Select(Function(m) item.Name & ": " & m))
+        Next
+        GlobalVariables.OnLineMode = onLine
+        Return faults
     End Function
 
     ''' <summary>Selects a device in the tree, as a click on its node does.</summary>

@@ -324,4 +324,13 @@ Public Class SeqTests
         Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_TRAVELER))
     End Sub
 
+    ''' <summary>
+    ''' A new XDPE14284A from the Device menu, on its default image: each Design page opens and
+    ''' its Write writes with no exception and no validation mark.
+    ''' </summary>
+    <Fact>
+    Public Sub NewDeviceDesignPagesOpenAndWrite()
+        Assert.Empty(DesignPageFaults(BoardFromMenu(MainModule.frmMain.tsmXDPE14284A)))
+    End Sub
+
 End Class

@@ -444,4 +444,13 @@ Public Class SierraTests
         Return If(CType(control, CheckBox).Checked, 1, 0)
     End Function
 
+    ''' <summary>
+    ''' A new XDPE12284A from the Device menu, on its default image: each Design page opens and
+    ''' its Write writes with no exception and no validation mark.
+    ''' </summary>
+    <Fact>
+    Public Sub NewDeviceDesignPagesOpenAndWrite()
+        Assert.Empty(DesignPageFaults(BoardFromMenu(MainModule.frmMain.tsmXDPE12284A)))
+    End Sub
+
 End Class

@@ -280,4 +280,13 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A new XDPE12284C from the Device menu, on its default image: each Design page opens and
+    ''' its Write writes with no exception and no validation mark.
+    ''' </summary>
+    <Fact>
+    Public Sub NewDeviceDesignPagesOpenAndWrite()
+        Assert.Empty(DesignPageFaults(BoardFromMenu(MainModule.frmMain.tsmXDPE12284C)))
+    End Sub
+
 End Class

@@ -245,4 +245,13 @@ Public Class TahoeTests
         Assert.Empty(Messages)
     End Sub
 
+    ''' <summary>
+    ''' A new XDPE10280 from the Device menu (DCR sense, the dialog's first choice), on its default image: each Design page opens and
+    ''' its Write writes with no exception and no validation mark.
+    ''' </summary>
+    <Fact>
+    Public Sub NewDeviceDesignPagesOpenAndWrite()
+        Assert.Empty(DesignPageFaults(BoardFromMenu(MainModule.frmMain.tsmXDPE10280)))
+    End Sub
+
 End Class
