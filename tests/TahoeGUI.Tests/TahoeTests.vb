@@ -9,7 +9,7 @@ Public Class TahoeTests
 
     ''' <summary>
     ''' A board with one XDPE10280, as Add Device leaves it, with 4 + 2 phases at 1250 and 1389 kHz
-    ''' (the blank default image has no phases).
+    ''' (AddDevice alone loads no default image, so it has no phases).
     ''' </summary>
     Private Function TahoeBoard() As MainForm
         Dim frm = BoardWith("XDPE10280")
@@ -246,8 +246,8 @@ Public Class TahoeTests
     End Sub
 
     ''' <summary>
-    ''' A new XDPE10280 from the Device menu (DCR sense, the dialog's first choice), on its default image: each Design page opens and
-    ''' its Write writes with no exception and no validation mark.
+    ''' A new XDPE10280 from the Device menu (DCR sense, the dialog's first choice), on its default
+    ''' image: each Design page opens and its Write writes with no exception and no validation mark.
     ''' </summary>
     <Fact>
     Public Sub NewDeviceDesignPagesOpenAndWrite()
