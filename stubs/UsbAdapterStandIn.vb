@@ -429,10 +429,11 @@ Friend Class UsbAdapterStandIn
         Dim own As List(Of Integer) = Registers.Keys.Where(Function(k) k >> 16 = address).ToList()
         If command = &H24 Then
             Dim left As Boolean = False
-            For Each attempts In AttemptsRegisters
-                Dim stored() As Byte = Registers(AttemptsKey(address, attempts))
+            ' Families whose maps place the register alike share one count.
+            For Each place In AttemptsRegisters.Select(Function(attempts) AttemptsKey(address, attempts)).Distinct()
+                Dim stored() As Byte = Registers(place)
                 Dim count As Integer = stored(0) + 256 * stored(1)
-                If count > 0 Then Registers(AttemptsKey(address, attempts)) = {CByte((count - 1) Mod 256), CByte((count - 1) \ 256)}
+                If count > 0 Then Registers(place) = {CByte((count - 1) Mod 256), CByte((count - 1) \ 256)}
                 left = left Or count > 0
             Next
             If left Then Nvm(address) = own.ToDictionary(Function(k) k, Function(k) Registers(k))

@@ -69,7 +69,9 @@ Friend Module GuiSteps
         GlobalVariables.Yscale = frm.Size.Height / 556
         ' Pages hide rather than close; disposing them stops their timers, and unhooking them from the
         ' main form's PropertyChanged keeps them from refreshing, as ending the program does.
-        For Each page In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
+        ' A hidden page may be out of OpenForms under Mono; the main form's fields still hold it.
+        Dim held = GetType(MainForm).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) GetType(Form).IsAssignableFrom(f.FieldType)).Select(Function(f) CType(f.GetValue(frm), Form))
+        For Each page In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).Union(held.Where(Function(f) f IsNot Nothing AndAlso Not f.IsDisposed)).ToList()
             page.GetType().GetProperty("RegisterUpdate", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)?.SetValue(page, Nothing)
             page.Dispose()
         Next

@@ -254,7 +254,7 @@ Public Class SierraTests
     Public Sub RegisterMapSearchFindsTheTypedName()
         Dim frm = OfflineBoard()
         GlobalVariables.Board.UserLevel = "MOUNTAIN"
-        Click(frm, "tsbRegisterTable_Click")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
         Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
         table.txtKeyWord.Text = "nph_max"
         Assert.Contains("lp0_nph_max", table.lbxSearchResult.Items.Cast(Of String)())

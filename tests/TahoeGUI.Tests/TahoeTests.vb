@@ -136,10 +136,10 @@ Public Class TahoeTests
             AnswerMessages()
             Click(frm, "tsmSonyRegisterTable_Click")
             Dim table = OpenPage(Of TahoeSonyRegisterTable)()
-            table.txtWordAddress.Text = "0005"
-            table.txtWordData.Text = "0006"
+            table.txtWordAddress.Text = Hex(Tahoe.LP0_KAVP.Address).PadLeft(4, "0"c)
+            table.txtWordData.Text = Hex(1 << Tahoe.LP0_KAVP.Start).PadLeft(4, "0"c)
             Click(table, "btnWordWrite_Click")
-            Assert.Equal(6, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
+            Assert.Equal(1, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_KAVP))
             table.tbcRegister.SelectedIndex = 2
             table.Close()
             Click(frm, "tsmManualVIDControl_Click")
