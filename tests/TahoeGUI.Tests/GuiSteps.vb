@@ -75,6 +75,8 @@ Friend Module GuiSteps
             page.GetType().GetProperty("RegisterUpdate", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)?.SetValue(page, Nothing)
             page.Dispose()
         Next
+        ' A page no field or list holds any more still hears the main form until it is collected.
+        GetType(MainForm).GetField("PropertyChangedEvent", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, Nothing)
         GlobalVariables.Board.Group.Clear()
         Run(frm, "InitializeDevMgr")
         Run(frm, "AddGroup")
