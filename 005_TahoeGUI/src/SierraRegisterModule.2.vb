@@ -10,20 +10,22 @@
 ''' All leaves that page out, and the program sets none of them. Each field has the width the
 ''' program writes into it, enough bits for the largest value a page or routine writes: a literal
 ''' value, a Mod limit, 1 for a check box, the items of its combo box (those a page adds at run time
-''' counted, 8 bits where a loop of unknown length adds them), the maximum of its number box (one of
-''' 10000 or more counts as none), the bits a page splits its value into (Int2Bin), the keys of the
-''' switching-frequency tables for OSRATE; a field written and read as a whole word (by page and
-''' address) 16 bits, one whose name gives its bits (_15_0) those, a PMBus command byte (OPERATION,
-''' ON_OFF_CONFIG, VOUT_COMMAND, VOUT_MARGIN_HIGH/LOW) 8 bits; fields that a routine copies one into
-''' another (sensor A and B, X and X_LP1, the channels, the drop thresholds) the same width. A field
-''' with no such value takes, if its name marks a flag (ending _EN, _DIS, _FLIP ...), 1 bit, if it
-''' names a VID, voltage, current, threshold, limit, offset or duty 8 bits, an NPH count 4, and
-''' otherwise an even share of the bits left over in its range (7 bits on pages 20h-22h, 5 on page
-''' 40h). The fields are packed, widest first, into the first 16-bit word with room (none crosses a
-''' word); the maximum is the largest value the width holds and the reset value is 0. The columns
-''' follow the RegisterClass constructor: 0 name, 1 page, 2 page index, 3 address, 4 start bit, 5
-''' length, 6 access, 7 reset value, 8 description, 9 signed, 10 delta, 11 offset, 12 max, 13 min,
-''' 14 unit.
+''' counted, 8 bits where a loop of unknown length adds them), the largest value its number box
+''' takes, in the designer or from the page's code, and the value the designer gives the box (a
+''' maximum of 10000 or more counts as none), the bits a page splits its value into (Int2Bin), the
+''' keys of the switching-frequency tables for OSRATE; a field written and read as a whole word (by
+''' page and address) 16 bits, one whose name gives its bits (_15_0) those, a PMBus command byte
+''' (OPERATION, ON_OFF_CONFIG, VOUT_COMMAND, VOUT_MARGIN_HIGH/LOW) 8 bits; fields that a routine
+''' copies one into another (sensor A and B, X and X_LP1, the channels, the drop thresholds) the
+''' same width. A field with no such value takes, if its name marks a flag (ending _EN, _DIS, _FLIP
+''' ...), 1 bit, if it names a VID, voltage, current, threshold, limit, offset or duty 8 bits, an
+''' NPH count 4, and otherwise an even share of the bits left over in its range (7 bits on pages
+''' 20h-22h, 5 on page 40h). The fields are packed, widest first, into the first 16-bit word with
+''' room (none crosses a word); a field whose width changed later went to the first room its width
+''' finds, and the narrower fields it displaced were placed the same way. The maximum is the largest
+''' value the width holds and the reset value is 0. The columns follow the RegisterClass
+''' constructor: 0 name, 1 page, 2 page index, 3 address, 4 start bit, 5 length, 6 access, 7 reset
+''' value, 8 description, 9 signed, 10 delta, 11 offset, 12 max, 13 min, 14 unit.
 ''' </summary>
 Partial Module SierraRegisterModule
 
@@ -35,8 +37,8 @@ Partial Module SierraRegisterModule
         {"lp0_l_div_tclk", "&H20", "0", "&H1F", "0", "13", "RW_2", "0", "", "False", "1", "0", "8191", "0", ""},
         {"lp0_vr_en_sel", "&H22", "2", "&H16", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_kp_avp_delta_atr", "&H20", "0", "&H21", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
-        {"lp0_fatr1_tmax", "&H20", "0", "&H28", "9", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
-        {"lp0_fatr2_tmax", "&H20", "0", "&H29", "9", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
+        {"lp0_fatr1_tmax", "&H22", "2", "&H56", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
+        {"lp0_fatr2_tmax", "&H22", "2", "&H56", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_drfault_en", "&H22", "2", "&H16", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_duty_limit", "&H20", "0", "&H33", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_dvid_sr_fast", "&H20", "0", "&H33", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
@@ -115,7 +117,7 @@ Partial Module SierraRegisterModule
         {"lp0_dcr_mode", "&H22", "2", "&H1B", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_kslope_corr", "&H21", "1", "&H3C", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp0_pwmwin_tr_dly", "&H21", "1", "&H42", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
-        {"lp0_atrh1_gain", "&H21", "1", "&H43", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
+        {"lp0_atrh1_gain", "&H20", "0", "&H28", "9", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp0_temp_src", "&H22", "2", "&H1C", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_icc_max", "&H20", "0", "&H3B", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_vr_tol", "&H20", "0", "&H3B", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
@@ -238,8 +240,8 @@ Partial Module SierraRegisterModule
         {"lp1_l_div_tclk", "&H20", "0", "&H20", "0", "13", "RW_2", "0", "", "False", "1", "0", "8191", "0", ""},
         {"lp1_vr_en_sel", "&H40", "6", "&H12", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"lp1_kp_avp_delta_atr", "&H22", "2", "&H43", "9", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
-        {"lp1_fatr1_tmax", "&H21", "1", "&H43", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
-        {"lp1_fatr2_tmax", "&H21", "1", "&H43", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
+        {"lp1_fatr1_tmax", "&H21", "1", "&H43", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
+        {"lp1_fatr2_tmax", "&H21", "1", "&H43", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_drfault_en", "&H22", "2", "&H24", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_duty_limit", "&H20", "0", "&H48", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_dvid_sr_fast", "&H20", "0", "&H48", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
@@ -340,7 +342,7 @@ Partial Module SierraRegisterModule
         {"lp1_ki_delta_nl_pos", "&H22", "2", "&H45", "8", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp1_bif_vs_step", "&H22", "2", "&H05", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp1_bif_vs_step_lim", "&H22", "2", "&H06", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
-        {"lp1_verr_big_thr", "&H22", "2", "&H0A", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
+        {"lp1_verr_big_thr", "&H22", "2", "&H55", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp1_pid_nph_scale_strength", "&H22", "2", "&H0B", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp1_bif_vs_step_lim_en", "&H22", "2", "&H48", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_bif_vs_step_en", "&H22", "2", "&H48", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
@@ -443,7 +445,7 @@ Partial Module SierraRegisterModule
         {"ch5_ioffset", "&H22", "2", "&H40", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"ch7_ioffset", "&H22", "2", "&H41", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"ch8_ioffset", "&H22", "2", "&H41", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
-        {"config_delay", "&H22", "2", "&H0A", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
+        {"config_delay", "&H22", "2", "&H0A", "7", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"pi_vin_pwl_offset", "&H21", "1", "&H17", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"vaux_on_thr", "&H21", "1", "&H17", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"vaux_iuvp_thr", "&H21", "1", "&H18", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},

@@ -12,7 +12,8 @@ Partial Module TahoeRegisterModule
     ' field has the width the program writes into it, enough bits for the largest value a page or
     ' routine writes: a literal value, a Mod limit, 1 for a check box, the items of its combo box
     ' (those a page adds at run time counted, 8 bits where a loop of unknown length adds them), the
-    ' maximum of its number box (one of 10000 or more counts as none), the bits a page splits its
+    ' largest value its number box takes, in the designer or from the page's code, and the value the
+    ' designer gives the box (a maximum of 10000 or more counts as none), the bits a page splits its
     ' value into (Int2Bin), the keys of the switching-frequency tables for OSRATE; a field written
     ' and read as a whole word (by page and address) 16 bits, one whose name gives its bits (_15_0)
     ' those, a PMBus command byte (OPERATION, ON_OFF_CONFIG, VOUT_COMMAND, VOUT_MARGIN_HIGH/LOW) 8
@@ -21,8 +22,10 @@ Partial Module TahoeRegisterModule
     ' marks a flag (ending _EN, _DIS, _FLIP ...), 1 bit, if it names a VID, voltage, current,
     ' threshold, limit, offset or duty 8 bits, an NPH count 4, and otherwise an even share of the
     ' bits left over in its range (7 bits on pages 20h-22h, 8 on page 40h). The fields are packed,
-    ' widest first, into the first 16-bit word with room (none crosses a word); the maximum is the
-    ' largest value the width holds and the reset value is 0.
+    ' widest first, into the first 16-bit word with room (none crosses a word); a field whose width
+    ' changed later went to the first room its width finds, and the narrower fields it displaced
+    ' were placed the same way. The maximum is the largest value the width holds and the reset value
+    ' is 0.
     Public TahoeRegisterArray(,) As String = New String(,) {
         {"lp0_ibal_ki_index", "&H20", "0", "22", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_ibal_fault_thresh", "&H20", "0", "17", "9", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -382,7 +385,7 @@ Partial Module TahoeRegisterModule
         {"ch6_ioffset", "&H22", "2", "41", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"ch7_ioffset", "&H22", "2", "41", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"ch8_ioffset", "&H22", "2", "42", "0", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
-        {"config_delay", "&H22", "2", "1", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
+        {"config_delay", "&H22", "2", "68", "1", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"pi_vin_pwl_offset", "&H20", "0", "55", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"vaux_on_thr", "&H20", "0", "55", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"vaux_iuvp_thr", "&H20", "0", "56", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},

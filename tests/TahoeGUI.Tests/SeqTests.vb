@@ -118,9 +118,10 @@ Public Class SeqTests
     End Sub
 
     ''' <summary>
-    ''' Copy Loop A to B (B to A), with a value of its own in every field: each loop B (A) field then
-    ''' holds its loop A (B) twin's value, and so do the fields the routine copies one by one; no other
-    ''' field changes. Loop mode 1 pairs no channels, and fault masks of 0 stay as they are.
+    ''' Copy Loop A to B (B to A), with a value of its own in every field: each loop B (A) field on its
+    ''' loop page then holds its loop A (B) twin's value, and so do the fields the routine copies one by
+    ''' one; no other field changes (the loops' telemetry on page 40h neither). Loop mode 1 pairs no
+    ''' channels, and fault masks of 0 stay as they are.
     ''' </summary>
     <Theory>
     <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_", "LP1_", "ATSEN_", "BTSEN_", "", "_LP1", "Loop A design is copied to Loop B.")>

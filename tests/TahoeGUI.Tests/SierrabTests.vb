@@ -187,9 +187,10 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
-    ''' Copy Loop A to B (B to A), with a value of its own in every field: each loop B (A) field then
-    ''' holds its loop A (B) twin's value, and so do the fields the routine copies one by one; no other
-    ''' field changes. Loop mode 1 pairs no channels, and fault masks of 0 stay as they are.
+    ''' Copy Loop A to B (B to A), with a value of its own in every field: each loop B (A) field on its
+    ''' loop page then holds its loop A (B) twin's value, and so do the fields the routine copies one by
+    ''' one; no other field changes (the loops' telemetry on page 40h neither). Loop mode 1 pairs no
+    ''' channels, and fault masks of 0 stay as they are.
     ''' </summary>
     <Theory>
     <InlineData("tsmCopyLoopAToLoopB_Click", "LP0_", "LP1_", "ATSEN_", "BTSEN_", "", "_LP1", "Loop A design is copied to Loop B.")>
@@ -198,7 +199,7 @@ Public Class SierrabTests
         Dim frm = BoardWith("XDPE12284B")
         Dim values = SetEveryField(SierraBRegisterModule.SierraBRegisterArray, SierraBRegisterModule.SierraB,
                                    New Dictionary(Of String, Integer) From {{"LOOP_MODE", 1}, {"FAULT1_MASK_LP", 0}, {"FAULT2_MASK_LP", 0}})
-        Dim expected = values.ToDictionary(Function(v) v.Key, Function(v) If(v.Key.StartsWith(toLoop) AndAlso values.ContainsKey(fromLoop & v.Key.Substring(4)), values(fromLoop & v.Key.Substring(4)), v.Value))
+        Dim expected = values.ToDictionary(Function(v) v.Key, Function(v) If(v.Key.StartsWith(toLoop) AndAlso FieldOf(SierraBRegisterModule.SierraB, v.Key).Page <> &H40 AndAlso values.ContainsKey(fromLoop & v.Key.Substring(4)), values(fromLoop & v.Key.Substring(4)), v.Value))
         For Each name In {"TEMP_TRIM", "MEAS_EN", "TEMP_SOURCE_TYPE"}
             expected(toSensor & name) = values(fromSensor & name)
         Next
