@@ -109,9 +109,10 @@ Friend Module GuiSteps
     End Function
 
     ''' <summary>
-    ''' Opens each page of the Design menu for the selected device and clicks its Write, as a user
-    ''' would; gives what went wrong: an exception, a validation mark, Write disabled (a page that refuses
-    ''' to open, as coded, says why in a message).
+    ''' Opens each page of the Design menu for the selected device, each on the device's image as it was
+    ''' (what an earlier page's Write changed is put back), and clicks its Write, as a user would; gives what
+    ''' went wrong: an exception, an error or warning mark on a control, a list the page shows with no
+    ''' selection, Write disabled (a page that refuses to open, as coded, says why in a message).
     ''' </summary>
     Friend Function DesignPageFaults(frm As MainForm) As List(Of String)
         Dim faults As New List(Of String)
@@ -119,8 +120,11 @@ Friend Module GuiSteps
         Dim onLine = GlobalVariables.OnLineMode
         Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
         frm.Timer1.Stop()
+        Dim image = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PageBuffer
+        Dim asAdded = CType(image.Clone(), String(,))
         For Each item In frm.mnuDesignTool.DropDownItems.OfType(Of ToolStripMenuItem)()
             If {"tsmPMBus", "tsmCopyLoopAToLoopB", "tsmCopyLoopBtoLoopA", "tsmMalibuDesignWizard"}.Contains(item.Name) Then Continue For
+            Array.Copy(asAdded, image, asAdded.Length)
             AnswerMessages()
             Dim page As Form = Nothing
             Try
@@ -138,6 +142,7 @@ Friend Module GuiSteps
                         Dim marks = CType(provider.FieldType.GetField("Errors", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(provider.GetValue(page)), Dictionary(Of Control, String))
                         faults.AddRange(marks.Where(Function(m) m.Value <> "").Select(Function(m) item.Name & ": mark on " & m.Key.Name & ": " & m.Value))
                     Next
+                    faults.AddRange(AllControls(page).OfType(Of ComboBox)().Where(Function(list) list.Visible AndAlso list.SelectedIndex < 0).Select(Function(list) item.Name & ": no selection in " & list.Name))
                     If write IsNot Nothing Then
                         If Not write.Enabled Then faults.Add(item.Name & ": Write disabled")
                         Run(page, "btnWrite_Click", write, EventArgs.Empty)
@@ -154,6 +159,10 @@ Friend Module GuiSteps
         Next
         GlobalVariables.OnLineMode = onLine
         Return faults
+    End Function
+
+    Private Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(AllControls(child)))
     End Function
 
     ''' <summary>Selects a device in the tree, as a click on its node does.</summary>

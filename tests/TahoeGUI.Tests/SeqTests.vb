@@ -130,7 +130,7 @@ Public Class SeqTests
         Dim frm = SequoiaBoard()
         Dim values = SetEveryField(SequoiaRegisterModule.SequoiaRegisterArray, SequoiaRegisterModule.Sequoia,
                                    New Dictionary(Of String, Integer) From {{"LOOP_MODE", 1}, {"FAULT1_MASK_LP", 0}, {"FAULT2_MASK_LP", 0}})
-        Dim expected = values.ToDictionary(Function(v) v.Key, Function(v) If(v.Key.StartsWith(toLoop) AndAlso values.ContainsKey(fromLoop & v.Key.Substring(4)), values(fromLoop & v.Key.Substring(4)), v.Value))
+        Dim expected = values.ToDictionary(Function(v) v.Key, Function(v) If(v.Key.StartsWith(toLoop) AndAlso FieldOf(SequoiaRegisterModule.Sequoia, v.Key).Page <> &H40 AndAlso values.ContainsKey(fromLoop & v.Key.Substring(4)), values(fromLoop & v.Key.Substring(4)), v.Value))
         For Each name In {"TEMP_TRIM", "MEAS_EN", "TEMP_SOURCE_TYPE"}
             expected(toSensor & name) = values(fromSensor & name)
         Next
@@ -301,6 +301,35 @@ Public Class SeqTests
             UsbCommandModule.UpdateRegisterValue(0, 0, vinFixed, 0)
             Assert.Equal(0, UsbCommandModule.ReadRegister(0, 0, vinFixed))
             Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, vinFixed))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Online, OTP shutdown 125 and VR HOT 100 set on Temp Settings and written read back unchanged from the
+    ''' device through the Register Map.
+    ''' </summary>
+    <Fact>
+    Public Sub TemperatureLimitsReadBackThroughTheRegisterMap()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            Click(frm, "tsmTempSettings_Click")
+            Dim tempSettings = OpenPage(Of SequoiaTempSettings)()
+            tempSettings.nudLoopAOtpShutdown.Value = 125
+            tempSettings.nudLoopAVRHOT.Value = 100
+            Click(tempSettings, "btnWrite_Click")
+            Click(frm, "tsmBriveriaRegisterTable_Click")
+            Dim table = OpenPage(Of SequoiaRegisterTable)()
+            Dim pageList = CType(table.GetType().GetField("lbxRegisterPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(table), ListBox())
+            Dim readBack As New List(Of Decimal)
+            For Each field In {SequoiaRegisterModule.Sequoia.LP0_TEMP_SHUT_THR, SequoiaRegisterModule.Sequoia.LP0_TMAX}
+                UsbCommandModule.UpdateRegisterValue(0, 0, field, 0)
+                pageList(field.PageIndex).SelectedItem = field.Register
+                Click(table, "btnReadRegister_Click")
+                readBack.Add(table.nudRegisterValue.Value)
+            Next
+            Assert.Equal({125D, 100D}, readBack)
         Finally
             DisconnectAdapter()
         End Try
