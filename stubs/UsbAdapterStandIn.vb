@@ -384,11 +384,12 @@ Friend Class UsbAdapterStandIn
         frame(5) = 1
         SnifferFrames.Add(frame)
         If SnifferTriggerFrame < 0 Then
-            ' Each bit of the condition compares one field: address (7-bit), data bytes 1 to 3.
+            ' Each bit of the condition compares one field: the address byte with its R/W bit (as
+            ' the capture lists it), data bytes 1 to 3.
             Dim match As Boolean = True
             For bit = 0 To 3
                 If (SnifferTrigger(0) And (1 << bit)) <> 0 Then
-                    match = match And If(bit = 0, addressByte \ 2 = SnifferTrigger(2), data.Length >= bit AndAlso data(bit - 1) = SnifferTrigger(2 + bit))
+                    match = match And If(bit = 0, addressByte = SnifferTrigger(2), data.Length >= bit AndAlso data(bit - 1) = SnifferTrigger(2 + bit))
                 End If
             Next
             If match Then SnifferTriggerFrame = SnifferFrames.Count - 1

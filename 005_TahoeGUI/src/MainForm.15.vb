@@ -696,38 +696,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Writes one Sierra device in the layout LoadDefaultFile reads: its user properties, then its
-    ''' register words, 16 to a row, for the pages 20h, 21h, 22h and 40h (page buffers 0, 1, 2 and
-    ''' 6). A word never read or set is written as "----", which the loader skips.
+    ''' Writes one Sierra device as a system file of one device, as SierraBSaveDeviceFile does.
     ''' </summary>
     Private Sub SierraSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
-        Dim device As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
-        Dim pageBuffers() As Integer = {0, 1, 2, 6}
-        Dim word As String
-
-        Using sw As New System.IO.StreamWriter(fileName)
-            sw.WriteLine("[User Properties]")
-            For prop As Integer = 0 To SierraUserProperties.Length - 1
-                sw.WriteLine(SierraUserProperties(prop) & " = " & device.Item(SierraUserProperties(prop)).ToString)
-            Next
-            sw.WriteLine("[End User Properties]")
-            sw.WriteLine("[Config Data] " & device.PartNumber)
-            sw.WriteLine("Page Register Data")
-            For Each pageIndex As Integer In pageBuffers
-                For row As Integer = 0 To 15
-                    sw.Write(Hex(SierraPages(pageIndex)).PadLeft(2, "0"c) & Hex(row * 16).PadLeft(2, "0"c))
-                    For wrd As Integer = 0 To 15
-                        word = device.PageBuffer(pageIndex, row * 16 + wrd)
-                        If String.IsNullOrEmpty(word) Then
-                            word = "----"
-                        End If
-                        sw.Write(" " & word)
-                    Next
-                    sw.WriteLine()
-                Next
-            Next
-            sw.WriteLine("[End Config Data]")
-        End Using
+        SierraBSaveDeviceFile(fileName, groupIndex, deviceIndex)
     End Sub
 
     ' adds a new device to the tree view

@@ -476,8 +476,8 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Writes one SierraB device to an .xsf file in the layout of SaveSystemFile: header, the device
-    ''' block with its checksum, [User Properties], [Config Data] and the CRC32 line.
+    ''' Writes one SierraB, Sequoia or Sierra device to an .xsf file in the layout of SaveSystemFile:
+    ''' header, the device block with its checksum, [User Properties], [Config Data] and the CRC32 line.
     ''' </summary>
     Private Sub SierraBSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
         Dim line As New List(Of String)
@@ -486,6 +486,12 @@ Partial Public Class MainForm
         Dim address As String
         Dim tempRegisterValue As Integer
         Dim sw As System.IO.StreamWriter = Nothing
+        ' As in SaveSystemFile, SierraB and Sequoia share MCFG_EN, the checksum and the page ranges;
+        ' Sierra has its own.
+        Dim sierraPart As Boolean = dev.Family = "Sierra"
+        Dim mcfgEn As RegisterClass = If(sierraPart, SierraRegisterModule.Sierra.MCFG_EN, SierraB.MCFG_EN)
+        Dim checksumArray As Func(Of List(Of String)) = Function() If(sierraPart, GenerateSierraChecksumArray(groupIndex, deviceIndex, 0), GenerateSierraBChecksumArray(groupIndex, deviceIndex, 0))
+        Dim lastAddress() As Integer = If(sierraPart, {72, 86}, {88, 94})
 
         If Use8BitAddress Then
             address = "0x" & Hex(dev.i2cAddress * 2).PadLeft(2, "0"c)
@@ -502,7 +508,7 @@ Partial Public Class MainForm
             line.Add("Created by : " & SystemInformation.UserName)
             line.Add("i2c Address Format : " & If(Use8BitAddress, "8-Bit", "7-Bit"))
             line.Add("Number of Devices : 1")
-            line.Add(dev.PartNumber & " - " & address & " - 0x" & Checksum(GenerateSierraBChecksumArray(groupIndex, deviceIndex, 0)))
+            line.Add(dev.PartNumber & " - " & address & " - 0x" & Checksum(checksumArray()))
             line.Add("//***************************")
             line.Add("//Group " & groupIndex.ToString & " : " & Board.Group(groupIndex).GroupName)
             line.Add("//Device " & deviceIndex.ToString & " : " & dev.DeviceText)
@@ -511,17 +517,17 @@ Partial Public Class MainForm
             line.Add("i2c Address : " & address)
             ' As in SaveSystemFile, the config pages are written with MCFG_EN cleared, and the cached
             ' value is put back afterwards.
-            tempRegisterValue = GetRegisterValue(groupIndex, deviceIndex, SierraB.MCFG_EN)
-            UpdateRegisterValue(groupIndex, deviceIndex, SierraB.MCFG_EN, 0)
-            line.Add("Checksum : 0x" & Checksum(GenerateSierraBChecksumArray(groupIndex, deviceIndex, 0)))
+            tempRegisterValue = GetRegisterValue(groupIndex, deviceIndex, mcfgEn)
+            UpdateRegisterValue(groupIndex, deviceIndex, mcfgEn, 0)
+            line.Add("Checksum : 0x" & Checksum(checksumArray()))
             line.Add("[User Properties]")
-            For Each prop As String In SierraBUserProperties
+            For Each prop As String In If(sierraPart, SierraUserProperties, If(dev.Family = "Sequoia", SequoiaUserProperties, SierraBUserProperties))
                 line.Add(prop & " = " & dev.Item(prop).ToString)
             Next
             line.Add("[End User Properties]")
             line.Add("[Config Data] " & dev.PartNumber & " - " & address)
             ' Page prefix, page index and last address held, as SaveSystemFile writes them.
-            For Each pageInfo As Integer() In {New Integer() {&H20, 0, 88}, New Integer() {&H21, 1, 88}, New Integer() {&H22, 2, 94}, New Integer() {&H40, 6, 46}}
+            For Each pageInfo As Integer() In {New Integer() {&H20, 0, lastAddress(0)}, New Integer() {&H21, 1, lastAddress(0)}, New Integer() {&H22, 2, lastAddress(1)}, New Integer() {&H40, 6, 46}}
                 For row As Integer = 0 To pageInfo(2) \ 16
                     Dim words As New List(Of String)
                     For byteLocation As Integer = 0 To 15
@@ -531,7 +537,7 @@ Partial Public Class MainForm
                     line.Add(Hex(pageInfo(0)) & Hex(row * 16).PadLeft(2, "0"c) & " " & String.Join(" ", words))
                 Next
             Next
-            UpdateRegisterValue(groupIndex, deviceIndex, SierraB.MCFG_EN, tempRegisterValue)
+            UpdateRegisterValue(groupIndex, deviceIndex, mcfgEn, tempRegisterValue)
             line.Add("[End Config Data]")
             line.Add("[End]")
 

@@ -784,38 +784,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Saves one Sequoia device in the layout LoadDefaultFile reads: user properties, then one
-    ''' row of 16 words per 16 addresses of each register page in use.
+    ''' Writes one Sequoia device as a system file of one device, as SierraBSaveDeviceFile does.
     ''' </summary>
     Private Sub SequoiaSaveDeviceFile(ByVal fileName As String, ByVal groupIndex As Integer, ByVal deviceIndex As Integer)
-        Dim writer As System.IO.StreamWriter = Nothing
-        Dim device As DeviceClass = Board.Group(groupIndex).Device(deviceIndex)
-
-        Try
-            writer = New System.IO.StreamWriter(fileName)
-            writer.WriteLine("Part Number : " & device.PartNumber)
-            writer.WriteLine("i2c Address : 0x" & Hex(device.i2cAddress).PadLeft(2, "0"c))
-            writer.WriteLine("[User Properties]")
-            For prop As Integer = 0 To SequoiaUserProperties.Length - 1
-                writer.WriteLine(SequoiaUserProperties(prop) & " = " & device.Item(SequoiaUserProperties(prop)).ToString)
-            Next
-            writer.WriteLine("[End User Properties]")
-            writer.WriteLine("[Config Data] " & device.PartNumber & " - 0x" & Hex(device.i2cAddress).PadLeft(2, "0"c))
-            For pageIndex As Integer = 0 To CInt(SequoiaRegisterArray(SequoiaRegisterArray.GetUpperBound(0), 2))
-                For row As Integer = 0 To 15
-                    Dim line As String = Hex(SequoiaPageList(pageIndex)).PadLeft(2, "0"c) & Hex(row * 16).PadLeft(2, "0"c)
-                    For word As Integer = 0 To 15
-                        line &= " " & device.PageBuffer(pageIndex, row * 16 + word)
-                    Next word
-                    writer.WriteLine(line)
-                Next row
-            Next pageIndex
-            writer.WriteLine("[End Config Data]")
-        Catch ex As Exception
-            MsgBox(ex.ToString)
-        Finally
-            If writer IsNot Nothing Then writer.Close()
-        End Try
+        SierraBSaveDeviceFile(fileName, groupIndex, deviceIndex)
     End Sub
 
     Private Sub SequoiaPhaseAndFrequency()

@@ -4,9 +4,9 @@ Module OpusModule
     ''' <summary>
     ''' Fault names by bit position, 83 entries (0 to 82), as OpusTelemetry indexes them (MainForm
     ''' counts 0 to 62); "?" marks a position with no name. The Opus fault names are not in the
-    ''' source tree, so every position reads "?".
+    ''' source tree, so each position is named by its bit ("Fault bit 3").
     ''' </summary>
-    Public OpusFaults() As String = Enumerable.Repeat("?", 83).ToArray()
+    Public OpusFaults() As String = Enumerable.Range(0, 83).Select(Function(bit) "Fault bit " & bit).ToArray()
 
     ''' <summary>
     ''' The PAGE value of each page index, as SaveSystemFile writes the Opus pages: indexes 0 to 4

@@ -1,11 +1,5 @@
 Partial Module SequoiaRegisterModule
     ''' <summary>
-    ''' The register pages of the Sequoia register tables, in the order of their page index: the
-    ''' position of a page here is the first index of Device.PageBuffer (0x20 is 0, 0x40 is 6).
-    ''' </summary>
-    Public ReadOnly SequoiaPageList() As Integer = New Integer() {&H20, &H21, &H22, &H30, &H31, &H32, &H40, &H50, &H60, &H61, &H62, &H70}
-
-    ''' <summary>
     ''' One row per field of SequoiaRegister that the code uses, in name order, 16 columns as
     ''' BuildSequoiaRegisterDictionary and the tables read them: 0 name, 1 page, 2 page index, 3
     ''' address, 4 start bit, 5 bit length, 6 access, 7 reset value, 8 description, 9 signed, 10

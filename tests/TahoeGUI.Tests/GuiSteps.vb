@@ -202,6 +202,42 @@ Friend Module GuiSteps
         watch.Start()
     End Sub
 
+    ''' <summary>
+    ''' Save Device File for devices 0 and 1 of group 0, the two files added through the open programming-file
+    ''' generator's Browse into image slots 0 and 1, and its Create: gives the device files and the .xcf's lines.
+    ''' A message shown on the way fails the test.
+    ''' </summary>
+    Friend Function ProgrammingFileOfTwoSavedDevices(frm As MainForm, generator As Form) As (Files As String(), Xcf As String())
+        Dim files = {0, 1}.Select(Function(d) IO.Path.Combine(IO.Path.GetTempPath(), generator.GetType().Name & d & ".xsf")).ToArray()
+        Dim xcf = IO.Path.ChangeExtension(files(0), "xcf")
+        ' New files, so that no dialog asks to overwrite one.
+        For Each file In files.Append(xcf)
+            IO.File.Delete(file)
+        Next
+        AnswerMessages()
+        For d = 0 To 1
+            SelectDevice(0, d)
+            AnswerFileDialog(files(d))
+            Run(frm, "tsmSaveDevice_Click", frm, EventArgs.Empty)
+            Run(generator, "lblConfigFile_Click", generator.Controls("lblConfigFile" & d), EventArgs.Empty)
+            AnswerFileDialog(files(d))
+            Run(generator, "btnBrowse_Click", generator, EventArgs.Empty)
+        Next
+        AnswerFileDialog(xcf)
+        Run(generator, "btnCreate_Click", generator, EventArgs.Empty)
+        Assert.True(Messages.Count = 0, String.Join(" | ", Messages))
+        Return (files, IO.File.ReadAllLines(xcf))
+    End Function
+
+    ''' <summary>Device menu › Load Device File with the file; it pauses and restarts the timers, which the tests run without.</summary>
+    Friend Sub LoadDeviceFile(frm As MainForm, file As String)
+        UsbCommandModule.InitializeUsbTimer()
+        AnswerFileDialog(file)
+        Run(frm, "tsmLoadDevice_Click", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        UsbCommandModule.StopUsbTimer()
+    End Sub
+
     Private ReadOnly Answers As New Queue(Of DialogResult)
     Friend ReadOnly Messages As New List(Of String)
     Private WithEvents DialogWatch As Timer

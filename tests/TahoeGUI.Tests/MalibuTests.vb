@@ -266,12 +266,20 @@ Public Class MalibuTests
             Sub(frm, device)
                 Click(frm, "tsmTelemetry_Click")
                 Dim page = OpenPage(Of OpusTelemetry)()
-                device.LoopAFault(107) = 1
                 For tick = 1 To 3
                     UsbCommandModule.GetBoardStatus()
+                    ' The bits the device's status reports (the stand-in's status reports none).
+                    For Each bit In {3, 40, 82, 107}
+                        device.LoopAFault(bit) = 1
+                    Next
                     Run(page, "timerTelemetry_Tick", page, EventArgs.Empty)
                 Next
-                Assert.Equal({"Driver is not Ready"}, page.lstLoopAFaults.Items.Cast(Of String)())
+                Assert.Equal({"Fault bit 3", "Fault bit 40", "Fault bit 82", "Driver is not Ready"}, page.lstLoopAFaults.Items.Cast(Of String)())
+                ' The tree counts the faults of loop A (bits 0 to 62) and marks its node; the device is in sync (icon 2).
+                GlobalVariables.OnLineMode = True
+                frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).ImageIndex = 2
+                Run(frm, "UpdateTreeView")
+                Assert.Equal(3, frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).Nodes(0).ImageIndex)
             End Sub, "PXE1610C")
     End Sub
 

@@ -204,23 +204,18 @@ Public Class SeqTests
     End Sub
 
     ''' <summary>
-    ''' The programming-file generator takes a device from a system file the program saved (what Browse does once its
-    ''' file dialog has a file): the image slot names the file and holds the device's configuration rows.
+    ''' Save Device File writes two devices as File › Generate Programming File takes them: through Browse into two
+    ''' image slots, and Create writes an .xcf of two images; Load Device File adds a saved device back.
     ''' </summary>
     <Fact>
-    Public Sub MicFileGeneratorTakesADeviceFromASystemFile()
+    Public Sub SavedDeviceFilesMakeAProgrammingFileAndLoadBack()
         Dim frm = SequoiaBoard()
-        Dim systemFile = IO.Path.Combine(IO.Path.GetTempPath(), "seqtests.xsf")
-        Run(frm, "SaveSystemFile", systemFile)
+        Run(frm, "AddDevice", 0, "XDPE14284A", CByte(&H42))
         Run(frm, "SequoiaGenerateMicFile", "XDPE14284A")
-        Dim generator = OpenPage(Of SequoiaMicFileGenerator)()
-        ' The address as the system file shows it (8-bit unless the board is set to 7-bit).
-        Dim address = "0x" & Hex(GlobalVariables.Board.Group(0).Device(0).i2cAddress * If(GlobalVariables.Use8BitAddress, 2, 1)).PadLeft(2, "0"c)
-        generator.GetType().GetMethod("LoadDeviceFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(generator, New Object() {systemFile, address})
-        Assert.Equal("seqtests.xsf", generator.Controls.Find("lblConfigFile0", True).Single().Text)
-        Dim configData = CType(generator.GetType().GetField("ConfigData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(generator), String(,))
-        Assert.StartsWith("2000 ----", configData(0, 0))
-        IO.File.Delete(systemFile)
+        Dim saved = ProgrammingFileOfTwoSavedDevices(frm, OpenPage(Of SequoiaMicFileGenerator)())
+        Assert.Contains("Image Count : 2", saved.Xcf)
+        LoadDeviceFile(frm, saved.Files(1))
+        Assert.Equal(&H42, CInt(GlobalVariables.Board.Group(0).Device(2).i2cAddress))
     End Sub
 
     ''' <summary>A Write on one page refreshes the other open pages that show the same register.</summary>

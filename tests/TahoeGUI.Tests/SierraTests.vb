@@ -301,24 +301,18 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
-    ''' The programming-file generator opened for the part takes in the device of a saved system file
-    ''' at its address. (Its Create asks for the output file in a dialog.)
+    ''' Save Device File writes two devices as the programming-file generator opened for the part takes them
+    ''' (Browse, into two image slots), and Create writes an .xcf of two images; Load Device File adds one back.
     ''' </summary>
     <Fact>
-    Public Sub ProgrammingFileGeneratorTakesTheSavedDevice()
+    Public Sub ProgrammingFileGeneratorTakesTheSavedDevices()
         Dim frm = OfflineBoard()
-        ' The address the device's properties give it.
-        GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
-        Dim systemFile = IO.Path.Combine(IO.Path.GetTempPath(), "sierra-test.xsf")
-        Run(frm, "SaveSystemFile", systemFile)
+        Run(frm, "AddDevice", 0, Part, CByte(&H42))
         Run(frm, "SierraGenerateMicFile", Part)
-        Dim generator = OpenPage(Of SierraMicFileGenerator)()
-        AnswerMessages()
-        ' The routine the Browse button calls with the file it picked (its path is passed by reference).
-        generator.GetType().GetMethod("LoadDeviceFile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(generator, {systemFile, If(GlobalVariables.Use8BitAddress, "0x80", "0x40")})
-        Assert.True(Messages.Count = 0, String.Join("|", Messages))
-        Assert.Equal("sierra-test.xsf", CType(Member(generator, "lblConfigFile"), Label())(0).Text)
-        generator.Close()
+        Dim saved = ProgrammingFileOfTwoSavedDevices(frm, OpenPage(Of SierraMicFileGenerator)())
+        Assert.Contains("Image Count : 2", saved.Xcf)
+        LoadDeviceFile(frm, saved.Files(1))
+        Assert.Equal(&H42, CInt(GlobalVariables.Board.Group(0).Device(2).i2cAddress))
     End Sub
 
     ''' <summary>Each password item writes its unlock code into its password register.</summary>

@@ -236,7 +236,7 @@ Public Class ToolsTests
             Click(frm, "tsmI2cSniffer_Click")
             Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
             sniffer.chkSnifferAddress.Checked = True
-            sniffer.txtSnifferAddress.Text = "40"
+            sniffer.txtSnifferAddress.Text = "80"
             Click(sniffer, "btnSnifferRun_Click")
             Assert.Equal("Stop", sniffer.btnSnifferRun.Text)
             UsbCommandModule.i2cWriteRegister(CByte(&H40), CByte(&H21), CByte(&H55))
@@ -251,30 +251,39 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The trigger is the address byte with its R/W bit, as the capture lists it: A0 waits through a write to 52h
+    ''' from the i2c Debugger and triggers on a write to 50h.
+    ''' </summary>
     <Fact>
     Public Sub SnifferStatusShowsTheTriggerOfADebuggerFrame()
-        ConnectAdapter("40")
+        ConnectAdapter("50,52")
         Dim frm = BoardWith("XDPE12284B")
         Try
             frm.tsmI2cSniffer.Checked = True
             Click(frm, "tsmI2cSniffer_Click")
             Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
             sniffer.chkSnifferAddress.Checked = True
-            sniffer.txtSnifferAddress.Text = "40"
+            sniffer.txtSnifferAddress.Text = "A0"
             Click(sniffer, "btnSnifferRun_Click")
             Click(frm, "tsmI2cDebugger_Click")
             Dim debugger = OpenPage(Of I2CBusDebugger)()
             debugger.TabControl1.SelectedTab = debugger.TabPage1
-            debugger.txtSlaveAddress.Text = "40"
             debugger.nudNoTxData.Value = 2
             debugger.txtTxData1.Text = "21"
             debugger.txtTxData2.Text = "55"
-            debugger.btnWrite.PerformClick()
-            Dim timeout = DateTime.Now.AddSeconds(3)
-            While sniffer.lblSnifferState.Text <> "Triggered. Filling buffer..." AndAlso DateTime.Now < timeout
-                Application.DoEvents()
-            End While
-            Assert.Equal("Triggered. Filling buffer...", sniffer.lblSnifferState.Text)
+            Dim states As New List(Of String)
+            For Each address In {"52", "50"}
+                debugger.txtSlaveAddress.Text = address
+                debugger.btnWrite.PerformClick()
+                ' The sniffer's status timer asks the adapter every millisecond.
+                Dim until = DateTime.Now.AddMilliseconds(500)
+                While DateTime.Now < until
+                    Application.DoEvents()
+                End While
+                states.Add(sniffer.lblSnifferState.Text)
+            Next
+            Assert.Equal({"Waiting for trigger...", "Triggered. Filling buffer..."}, states)
         Finally
             frm.tsmI2cSniffer.Checked = False
             Click(frm, "tsmI2cSniffer_Click")
