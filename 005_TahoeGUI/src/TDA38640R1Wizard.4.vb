@@ -260,7 +260,7 @@ Partial Public Class TDA38640R1Wizard
           cboExtSlewRateSlow.SelectedIndex = GetBufferValue(MalibuR1.SVID_SLEW_RATE_SLOW) 'SaveMFRVRSlewRateSlow()
 
           ' Any step other than exactly 0.005 selects the 10 mV option.
-          If vidStep = 0.005 Then
+          If vidStep = 0.005F Then
                radExt5mV.Checked = True
           Else
                radExt10mV.Checked = True
@@ -399,7 +399,7 @@ Partial Public Class TDA38640R1Wizard
                                    End If
 
                               Case "vid"
-                                   If vidStep = 0.01 Then
+                                   If vidStep = 0.01F Then
                                         lvwDecodeItem(nCount, 1) = "10" & " mV Step"
                                    Else
                                         lvwDecodeItem(nCount, 1) = "5" & " mV Step"

@@ -85,15 +85,15 @@ Partial Public Class TDA38640R1Wizard
         ' VID protocol
         Dim VRxxValue As Integer = 0
         If radVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 7
             End If
         ElseIf radVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 9
             End If
         End If
@@ -304,16 +304,16 @@ Partial Public Class TDA38640R1Wizard
         ' VID protocol
         Dim VRxxValue As Integer = 0
         If radExtVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"

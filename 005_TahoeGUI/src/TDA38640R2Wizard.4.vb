@@ -79,17 +79,17 @@ Partial Public Class TDA38640R2Wizard
         Dim vrmode As Integer = 0
         If radVR13.Checked Then
 
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 vrmode = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 vrmode = 7
             End If
 
         ElseIf radVR14.Checked Then
 
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 vrmode = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 vrmode = 9
             End If
 
@@ -249,16 +249,16 @@ Partial Public Class TDA38640R2Wizard
 
         Dim vrmode As Integer = 0
         If radExtVR13.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 vrmode = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 vrmode = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 vrmode = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 vrmode = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"

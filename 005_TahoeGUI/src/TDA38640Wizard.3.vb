@@ -74,15 +74,15 @@ Partial Public Class TDA38640Wizard
 
         temp = 0
         If radVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 7
             End If
         ElseIf radVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 9
             End If
         End If
@@ -287,16 +287,16 @@ Partial Public Class TDA38640Wizard
 
         temp = 0
         If radExtVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"

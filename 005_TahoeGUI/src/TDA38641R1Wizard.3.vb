@@ -288,7 +288,7 @@ Partial Public Class TDA38641R1Wizard
         cboExtSlewRateSlow.SelectedIndex = GetBufferValue(MalibuR1.SVID_SLEW_RATE_SLOW)
 
         ' Get the VID step
-        If vidStep = 0.005 Then
+        If vidStep = 0.005F Then
             radExt5mV.Checked = True
         Else
             radExt10mV.Checked = True
@@ -453,16 +453,16 @@ Partial Public Class TDA38641R1Wizard
         Dim SVIDProtocol As Integer = 0
 
         If radVR13.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 SVIDProtocol = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 SVIDProtocol = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radVR14.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 SVIDProtocol = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 SVIDProtocol = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"
@@ -723,16 +723,16 @@ Partial Public Class TDA38641R1Wizard
         Dim SVIDProtocol As Integer = 0
 
         If radExtVR13.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 SVIDProtocol = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 SVIDProtocol = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 SVIDProtocol = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 SVIDProtocol = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"

@@ -289,7 +289,7 @@ Partial Public Class TDA38641R2Wizard
 
         ' The 5/10 mV radio is set from the final step value. That step may come from the protocol
         ' ID or from the TON pin table.
-        If Me.vidStep = 5.0 / 1000.0 Then
+        If Me.vidStep = 0.005F Then
             radExt5mV.Checked = True
         Else
             radExt10mV.Checked = True
@@ -450,17 +450,17 @@ Partial Public Class TDA38641R2Wizard
             ' This maps the step and radio to the protocol ID, the inverse of
             ' RestoreExtendedSettings: VR13 gives 4 or 7, VR14 gives 10 or 9. VRMode is always
             ' "VR13.0" or "VR14.0", whichever step is set.
-            If vidStep = 10 / 1000 Then
+            If vidStep = 0.01F Then
                 vidModeValue = 4 'VR13.0;
-            ElseIf vidStep = 5 / 1000 Then
+            ElseIf vidStep = 0.005F Then
                 vidModeValue = 7 'VR13.5
             End If
 
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radVR14.Checked Then
-            If vidStep = 10 / 1000 Then
+            If vidStep = 0.01F Then
                 vidModeValue = 10 'VR14.5;
-            ElseIf vidStep = 5 / 1000 Then
+            ElseIf vidStep = 0.005F Then
                 vidModeValue = 9 'VR14.0
             End If
 
@@ -693,17 +693,17 @@ Partial Public Class TDA38641R2Wizard
         vidModeValue = 0
         If radExtVR13.Checked Then
 
-            If vidStep = 10 / 1000 Then
+            If vidStep = 0.01F Then
                 vidModeValue = 4 'VR13.0;
-            ElseIf vidStep = 5 / 1000 Then
+            ElseIf vidStep = 0.005F Then
                 vidModeValue = 7 'VR13.5
             End If
 
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked Then
-            If vidStep = 10 / 1000 Then
+            If vidStep = 0.01F Then
                 vidModeValue = 10 'VR14.5;
-            ElseIf vidStep = 5 / 1000 Then
+            ElseIf vidStep = 0.005F Then
                 vidModeValue = 9 'VR14.0
             End If
 

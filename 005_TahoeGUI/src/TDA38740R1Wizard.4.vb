@@ -102,15 +102,15 @@ Partial Public Class TDA38740R1Wizard
         Dim ProtocolID As Integer = 0
 
         If radVR13.Checked Then
-            If vidStep = 10 / 1000 Then
+            If vidStep = 0.01F Then
                 ProtocolID = 4
-            ElseIf vidStep = 5 / 1000 Then
+            ElseIf vidStep = 0.005F Then
                 ProtocolID = 7
             End If
         ElseIf radVR14.Checked Then
-            If vidStep = 10 / 1000 Then
+            If vidStep = 0.01F Then
                 ProtocolID = 10
-            ElseIf vidStep = 5 / 1000 Then
+            ElseIf vidStep = 0.005F Then
                 ProtocolID = 9
             End If
         End If

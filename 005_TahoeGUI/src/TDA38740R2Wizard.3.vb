@@ -303,7 +303,7 @@ Partial Public Class TDA38740R2Wizard
                         Case "vid"
                             ' Only an exact 0.01 step reports 10 mV. Any other step is reported as
                             ' 5 mV.
-                            If vidStep = 0.01 Then
+                            If vidStep = 0.01F Then
                                 lvwDecodeItem(i, 1) = "10 mV Step"
                             Else
                                 lvwDecodeItem(i, 1) = "5 mV Step"

@@ -106,15 +106,15 @@ Partial Public Class TDA38740R2Wizard
         '-- SVID Protocol --
         Dim svidValue As Integer = 0
         If radVR13.Checked Then
-            If vidStep = 0.01 Then 'VR13
+            If vidStep = 0.01F Then 'VR13
                 svidValue = 4
-            ElseIf vidStep = 0.005 Then 'VR13 HV
+            ElseIf vidStep = 0.005F Then 'VR13 HV
                 svidValue = 7
             End If
         ElseIf radVR14.Checked Then
-            If vidStep = 0.01 Then 'IMVP-8
+            If vidStep = 0.01F Then 'IMVP-8
                 svidValue = 10
-            ElseIf vidStep = 0.005 Then 'IMVP-8 HV
+            ElseIf vidStep = 0.005F Then 'IMVP-8 HV
                 svidValue = 9
             End If
         End If

@@ -300,7 +300,7 @@ Partial Public Class TDA38740Wizard
                             End If
                         Case "vid"
                             ' Exact comparison; any vidStep other than 0.01 is shown as 5 mV.
-                            If vidStep = 0.01 Then
+                            If vidStep = 0.01F Then
                                 lvwDecodeItem(i, 1) = "10 mV Step"
                             Else
                                 lvwDecodeItem(i, 1) = "5 mV Step"

@@ -84,15 +84,15 @@ Partial Public Class TDA38740Wizard
         '1.3 Case 17363
         Dim vidSelection As Integer = 0
         If radVR13.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 vidSelection = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 vidSelection = 7
             End If
         ElseIf radVR14.Checked Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 vidSelection = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 vidSelection = 9
             End If
         End If

@@ -157,6 +157,20 @@ Public Class MalibuTests
         Assert.NotEqual(0, device.LoopNumber(0).SwitchFrequency)
     End Sub
 
+    <Fact>
+    Public Sub MalibuR1DesignWizardWritesTheProtocolOfTheChosenVr()
+        Dim frm = BoardWith("TDA38640R1")
+        ' Protocol 4 is VR13 at 10 mV; VR14 at 10 mV is protocol 10.
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_PROTOCOL_ID, 4)
+        InDesignWizard(Of TDA38640R1Wizard)(frm,
+            Sub(wizard)
+                wizard.radVR14.Checked = True
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Assert.Equal(10, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_PROTOCOL_ID))
+    End Sub
+
     ''' <summary>
     ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
     ''' timers step through them as a user would (a Mono timer does not tick again inside its own
