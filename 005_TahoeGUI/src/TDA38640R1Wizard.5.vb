@@ -148,6 +148,7 @@ Partial Public Class TDA38640R1Wizard
 
         'Switching Frequency
         EncodeLinear11Value(51, CSng(cboExtFsw.SelectedItem.ToString))
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         'On_Off_Config
         Dim ConfigValue As Byte

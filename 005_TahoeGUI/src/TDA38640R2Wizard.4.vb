@@ -134,6 +134,7 @@ Partial Public Class TDA38640R2Wizard
         EncodeLinear11Value(97, nudExtTonRise.Value / 0.5)
 
         EncodeLinear11Value(51, cboExtFsw.SelectedItem.ToString)
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         Dim enVal As Byte
         Select Case cboExtStartupCondition.SelectedIndex

@@ -128,6 +128,7 @@ Partial Public Class TDA38640Wizard
         EncodeLinear11Value(PMBusCommands.TIME_ON_RISE, nudExtTonRise.Value / 0.5) ' The actual value is twice what the GUI displays.
 
         EncodeLinear11Value(PMBusCommands.FREQUENCY_SWITCH, cboExtFsw.SelectedItem.ToString)
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         Dim tempEnPinConfig As Byte
         Select Case cboExtStartupCondition.SelectedIndex

@@ -745,6 +745,7 @@ Partial Public Class TDA38641R1Wizard
             'Switching frequency
             If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CSng(cboExtFsw.SelectedItem.ToString))
+                DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
             End If
 
             ' SVID_VBOOT/VOUT_COMMAND

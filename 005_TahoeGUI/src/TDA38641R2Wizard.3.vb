@@ -720,6 +720,7 @@ Partial Public Class TDA38641R2Wizard
                 ' This and the Vboot write below run only in test mode and only when the pin is
                 ' overridden.
                 EncodeLinear11Value(51, cboExtFsw.SelectedItem.ToString)
+                DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
             End If
 

@@ -823,6 +823,7 @@ Partial Public Class TDA38641Wizard
             'Ton pin
             If GetBufferValue(Malibu.TON_OVERRIDE_PIN) = 1 Then
                 EncodeLinear11Value(51, CType(cboExtFsw.SelectedItem.ToString, Single))
+                DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
             End If
 
             'VOBT Pin

@@ -187,6 +187,7 @@ Partial Public Class TDA38740R1Wizard
         If GetBufferValue(MalibuR1RegisterModule.MalibuR1.TON_OVERRIDE_PIN) = 1 Then
             EncodeLinear11Value(51, cboExtFsw.SelectedItem.ToString())
         End If
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString())
 
         'Verifying Start UP Condition Codes
         Dim startupCode As Byte = 0

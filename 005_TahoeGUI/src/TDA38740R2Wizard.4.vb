@@ -185,6 +185,7 @@ Partial Public Class TDA38740R2Wizard
         If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 1 Then
             EncodeLinear11Value(&H33, CSng(cboExtFsw.SelectedItem.ToString))
         End If
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         '-----------------------------------------------------
         '-- Save startup condition and operation selection --

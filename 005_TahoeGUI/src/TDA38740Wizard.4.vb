@@ -157,6 +157,7 @@ Partial Public Class TDA38740Wizard
         If GetBufferValue(Malibu.TON_OVERRIDE_PIN) = 1 Then
             EncodeLinear11Value(51, CSng(cboExtFsw.SelectedItem.ToString))
         End If
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         Dim intStartupType As Byte
         Select Case cboExtStartupCondition.SelectedIndex

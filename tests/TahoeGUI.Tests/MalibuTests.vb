@@ -171,6 +171,21 @@ Public Class MalibuTests
         Assert.Equal(10, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_PROTOCOL_ID))
     End Sub
 
+    <Fact>
+    Public Sub MalibuR1DesignWizardSummaryShowsTheExtendedFrequency()
+        Dim frm = BoardWith("TDA38640R1")
+        Dim rows As String() = Nothing
+        InDesignWizard(Of TDA38640R1Wizard)(frm,
+            Sub(wizard)
+                wizard.nudVboot.Value = 1D
+                wizard.btnSettingOptions.PerformClick()
+                wizard.cboExtFsw.SelectedItem = "1200"
+                wizard.btnWriteToDevice.PerformClick()
+                rows = wizard.lvwSummary1.Items.Cast(Of ListViewItem)().Concat(wizard.lvwSummary2.Items.Cast(Of ListViewItem)()).Select(Function(row) row.SubItems(1).Text).ToArray()
+            End Sub)
+        Assert.Contains("1200 KHz", rows)
+    End Sub
+
     ''' <summary>
     ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
     ''' timers step through them as a user would (a Mono timer does not tick again inside its own
