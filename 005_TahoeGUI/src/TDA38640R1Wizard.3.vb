@@ -140,6 +140,8 @@ Partial Public Class TDA38640R1Wizard
         For a = 0 To &H3FF
             DeviceInDesign.Buffer(a) = InitialConfiguration(a)
         Next
+        ' The wizard sets no PMBus address: the device keeps the board's.
+        DeviceInDesign.LoopNumber(0).PMBusAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress
 
     End Sub
 

@@ -128,6 +128,8 @@ Partial Public Class TDA38640R2Wizard
         For i As Integer = 0 To 1023
             DeviceInDesign.Buffer(i) = InitialConfiguration(i)
         Next i
+        ' The wizard sets no PMBus address: the device keeps the board's.
+        DeviceInDesign.LoopNumber(0).PMBusAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress
     End Sub
 
     Private Sub TDA38640Wizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

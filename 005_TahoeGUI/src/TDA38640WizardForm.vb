@@ -132,6 +132,8 @@ Partial Public Class TDA38640Wizard
         For ByteIndex As Integer = 0 To 1023
             DeviceInDesign.Buffer(ByteIndex) = InitialConfiguration(ByteIndex)
         Next
+        ' The wizard sets no PMBus address: the device keeps the board's.
+        DeviceInDesign.LoopNumber(0).PMBusAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress
 
     End Sub
 

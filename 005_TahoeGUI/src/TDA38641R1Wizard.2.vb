@@ -130,6 +130,9 @@ Partial Public Class TDA38641R1Wizard
         For i = 0 To 1023
             DeviceInDesign.Buffer(i) = InitialConfiguration(i)
         Next
+        ' The wizard sets no I2C or PMBus address: the device keeps the board's.
+        DeviceInDesign.i2cAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress
+        DeviceInDesign.LoopNumber(0).PMBusAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress
 
         ' Add any initialization after the InitializeComponent() call.
     End Sub

@@ -199,6 +199,9 @@ Partial Public Class TDA38641R2Wizard
         For currentIndex As Integer = 0 To 1023
             DeviceInDesign.Buffer(currentIndex) = InitialConfiguration(currentIndex)
         Next
+        ' The wizard sets no I2C or PMBus address: the device keeps the board's.
+        DeviceInDesign.i2cAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress
+        DeviceInDesign.LoopNumber(0).PMBusAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress
 
     End Sub
 

@@ -173,6 +173,9 @@ Partial Public Class TDA38641Wizard
         For index As Integer = 0 To 1023
             DeviceInDesign.Buffer(index) = InitialConfiguration(index)
         Next
+        ' The wizard sets no I2C or PMBus address: the device keeps the board's.
+        DeviceInDesign.i2cAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress
+        DeviceInDesign.LoopNumber(0).PMBusAddress = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress
 
         'Add any initialization after the InitializeComponent() call.
 

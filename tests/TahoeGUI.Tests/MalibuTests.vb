@@ -186,6 +186,23 @@ Public Class MalibuTests
         Assert.Contains("1200 KHz", rows)
     End Sub
 
+    <Fact>
+    Public Sub MalibuR2DesignWizardKeepsTheDeviceAddresses()
+        Dim frm = BoardWith("TDA38641R2")
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        device.i2cAddress = &H51
+        device.LoopNumber(0).PMBusAddress = &H11
+        InDesignWizard(Of TDA38641R2Wizard)(frm,
+            Sub(wizard)
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        ' Write to GUI put the wizard's device in the board's place.
+        Dim written = GlobalVariables.Board.Group(0).Device(0)
+        Assert.NotSame(device, written)
+        Assert.Equal(Of Integer)({&H51, &H11}, {written.i2cAddress, written.LoopNumber(0).PMBusAddress})
+    End Sub
+
     ''' <summary>
     ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
     ''' timers step through them as a user would (a Mono timer does not tick again inside its own
