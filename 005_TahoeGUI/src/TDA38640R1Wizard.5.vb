@@ -85,15 +85,15 @@ Partial Public Class TDA38640R1Wizard
         ' VID protocol
         Dim VRxxValue As Integer = 0
         If radVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 7
             End If
         ElseIf radVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 9
             End If
         End If
@@ -148,6 +148,7 @@ Partial Public Class TDA38640R1Wizard
 
         'Switching Frequency
         EncodeLinear11Value(51, CSng(cboExtFsw.SelectedItem.ToString))
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         'On_Off_Config
         Dim ConfigValue As Byte
@@ -304,16 +305,16 @@ Partial Public Class TDA38640R1Wizard
         ' VID protocol
         Dim VRxxValue As Integer = 0
         If radExtVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 VRxxValue = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 VRxxValue = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"

@@ -74,15 +74,15 @@ Partial Public Class TDA38640Wizard
 
         temp = 0
         If radVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 7
             End If
         ElseIf radVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 9
             End If
         End If
@@ -128,6 +128,7 @@ Partial Public Class TDA38640Wizard
         EncodeLinear11Value(PMBusCommands.TIME_ON_RISE, nudExtTonRise.Value / 0.5) ' The actual value is twice what the GUI displays.
 
         EncodeLinear11Value(PMBusCommands.FREQUENCY_SWITCH, cboExtFsw.SelectedItem.ToString)
+        DeviceInDesign.LoopNumber(0).SwitchFrequency = CSng(cboExtFsw.SelectedItem.ToString)
 
         Dim tempEnPinConfig As Byte
         Select Case cboExtStartupCondition.SelectedIndex
@@ -287,16 +288,16 @@ Partial Public Class TDA38640Wizard
 
         temp = 0
         If radExtVR13.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 4
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 7
             End If
             DeviceInDesign.VRMode = "VR13.0"
         ElseIf radExtVR14.Checked = True Then
-            If vidStep = 0.01 Then
+            If vidStep = 0.01F Then
                 temp = 10
-            ElseIf vidStep = 0.005 Then
+            ElseIf vidStep = 0.005F Then
                 temp = 9
             End If
             DeviceInDesign.VRMode = "VR14.0"

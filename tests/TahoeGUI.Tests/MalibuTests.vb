@@ -157,6 +157,52 @@ Public Class MalibuTests
         Assert.NotEqual(0, device.LoopNumber(0).SwitchFrequency)
     End Sub
 
+    <Fact>
+    Public Sub MalibuR1DesignWizardWritesTheProtocolOfTheChosenVr()
+        Dim frm = BoardWith("TDA38640R1")
+        ' Protocol 4 is VR13 at 10 mV; VR14 at 10 mV is protocol 10.
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_PROTOCOL_ID, 4)
+        InDesignWizard(Of TDA38640R1Wizard)(frm,
+            Sub(wizard)
+                wizard.radVR14.Checked = True
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Assert.Equal(10, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_PROTOCOL_ID))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1DesignWizardSummaryShowsTheExtendedFrequency()
+        Dim frm = BoardWith("TDA38640R1")
+        Dim rows As String() = Nothing
+        InDesignWizard(Of TDA38640R1Wizard)(frm,
+            Sub(wizard)
+                wizard.nudVboot.Value = 1D
+                wizard.btnSettingOptions.PerformClick()
+                wizard.cboExtFsw.SelectedItem = "1200"
+                wizard.btnWriteToDevice.PerformClick()
+                rows = wizard.lvwSummary1.Items.Cast(Of ListViewItem)().Concat(wizard.lvwSummary2.Items.Cast(Of ListViewItem)()).Select(Function(row) row.SubItems(1).Text).ToArray()
+            End Sub)
+        Assert.Contains("1200 KHz", rows)
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2DesignWizardKeepsTheDeviceAddresses()
+        Dim frm = BoardWith("TDA38641R2")
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        device.i2cAddress = &H51
+        device.LoopNumber(0).PMBusAddress = &H11
+        InDesignWizard(Of TDA38641R2Wizard)(frm,
+            Sub(wizard)
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        ' Write to GUI put the wizard's device in the board's place.
+        Dim written = GlobalVariables.Board.Group(0).Device(0)
+        Assert.NotSame(device, written)
+        Assert.Equal(Of Integer)({&H51, &H11}, {written.i2cAddress, written.LoopNumber(0).PMBusAddress})
+    End Sub
+
     ''' <summary>
     ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
     ''' timers step through them as a user would (a Mono timer does not tick again inside its own
