@@ -9,9 +9,9 @@ Partial Public Class MainForm
     Implements INotifyPropertyChanged
 
     Private Sub MalibuR1DesignWizard()
-        If frmMalibuR1WizardInitialConfigSelection Is Nothing OrElse frmMalibuR1WizardInitialConfigSelection.IsDisposed Then
-            ' The part number is read only when a new wizard is created, so a reused instance
-            ' keeps the device it was built for.
+        ' The part number is read only when a new wizard is created: one that is not showing is made
+        ' anew for the selected device.
+        If frmMalibuR1WizardInitialConfigSelection Is Nothing OrElse frmMalibuR1WizardInitialConfigSelection.IsDisposed OrElse Not frmMalibuR1WizardInitialConfigSelection.Visible Then
             frmMalibuR1WizardInitialConfigSelection = New MalibuR1WizardInitialConfigSelection(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber)
         End If
         If frmMalibuR1WizardInitialConfigSelection.Visible Then
@@ -20,7 +20,7 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub MalibuR2DesignWizard()
-        If frmMalibuR2WizardInitialConfigSelection Is Nothing OrElse frmMalibuR2WizardInitialConfigSelection.IsDisposed Then
+        If frmMalibuR2WizardInitialConfigSelection Is Nothing OrElse frmMalibuR2WizardInitialConfigSelection.IsDisposed OrElse Not frmMalibuR2WizardInitialConfigSelection.Visible Then
             frmMalibuR2WizardInitialConfigSelection = New MalibuR2WizardInitialConfigSelection(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber)
         End If
         If frmMalibuR2WizardInitialConfigSelection.Visible Then

@@ -248,9 +248,7 @@ Partial Public Class TDA38641R1Wizard
     Private Sub RestoreBasicSettings()
         CleanUpBasicSettings()
 
-        ' The comparison yields a Boolean, and CInt turns True into -1, not 1. Int2Bln therefore
-        ' receives -1 or 0.
-        isTestMode = Int2Bln(CInt(GetBufferValue(MalibuR1.TEST_IN_PROGRESS_RMAP) = 1))
+        isTestMode = Int2Bln(GetBufferValue(MalibuR1.TEST_IN_PROGRESS_RMAP))
         ' This must follow the isTestMode assignment above, because it reads that flag.
         EnableDisableControlsInTestMode()
 

@@ -339,9 +339,8 @@ Partial Public Class TDA38641R2Wizard
 
         CleanUpBasicSettings()
 
-        ' CInt(True) is -1 in VB, so this depends on Int2Bln mapping -1 to True. isTestMode must
-        ' be set before EnableDisableControlsInTestMode reads it.
-        isTestMode = Int2Bln(CInt(GetBufferValue(MalibuR1.TEST_IN_PROGRESS_RMAP) = 1))
+        ' isTestMode must be set before EnableDisableControlsInTestMode reads it.
+        isTestMode = Int2Bln(GetBufferValue(MalibuR1.TEST_IN_PROGRESS_RMAP))
         EnableDisableControlsInTestMode()
 
         ' DecimalPlaces and Increment are set before nudIccMax gets its value. SVID ICC max is

@@ -310,7 +310,7 @@ Partial Public Class TDA38641Wizard
         Call CleanUpBasicSettings()
 
         'Determine testmode
-        isTestMode = Int2Bln(GetBufferValue(MalibuRegisterModule.Malibu.TEST_IN_PROGRESS_RMAP) = 1)
+        isTestMode = Int2Bln(GetBufferValue(MalibuRegisterModule.Malibu.TEST_IN_PROGRESS_RMAP))
 
         'Turn on or off the testmode overrides
         Call EnableDisableControlsInTestMode()

@@ -203,6 +203,35 @@ Public Class MalibuTests
         Assert.Equal(Of Integer)({&H51, &H11}, {written.i2cAddress, written.LoopNumber(0).PMBusAddress})
     End Sub
 
+    <Fact>
+    Public Sub MalibuDesignWizardOpensForTheDeviceSelectedEachTime()
+        Dim frm = BoardWith("TDA38640R2")
+        Run(frm, "AddDevice", 0, "TDA38641R2", CByte(&H41))
+        Dim opened As New List(Of String)
+        For index = 0 To 1
+            SelectDevice(0, index)
+            InDesignWizard(Of Form)(frm, Sub(wizard) opened.Add(wizard.GetType().Name))
+        Next
+        Assert.Equal({"TDA38640R2Wizard", "TDA38641R2Wizard"}, opened)
+    End Sub
+
+    <Fact>
+    Public Sub TestModeTDA38641R1DesignWizardTakesTheExtendedFrequency()
+        Dim frm = BoardWith("TDA38641R1")
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.TEST_IN_PROGRESS_RMAP, 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.TON_OVERRIDE_PIN, 1)
+        InDesignWizard(Of TDA38641R1Wizard)(frm,
+            Sub(wizard)
+                ' The override makes the Basic tab's frequency a choice too: a blank image holds none.
+                wizard.cboFsw.SelectedIndex = 0
+                wizard.btnSettingOptions.PerformClick()
+                wizard.cboExtFsw.SelectedItem = "1200"
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Assert.Equal(1200.0F, GlobalVariables.Board.Group(0).Device(0).LoopNumber(0).SwitchFrequency)
+    End Sub
+
     ''' <summary>
     ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
     ''' timers step through them as a user would (a Mono timer does not tick again inside its own
