@@ -149,7 +149,7 @@ Friend Class UsbAdapterStandIn
             Case &H4 ' SMBus receive [addr<<1|1, n]
                 Dim address As Integer = payload(0) \ 2
                 PendingReply.Add(Status(address))
-                PendingReply.AddRange(Read(address, CurrentPointer(address), payload(1)))
+                PendingReply.AddRange(Read(address, CurrentPointer(address), payload(1), False))
             Case &H5 ' write-then-read [addr<<1, nWrite, nRead, reg...]
                 Dim address As Integer = payload(0) \ 2
                 PendingReply.Add(Status(address))
@@ -275,7 +275,7 @@ Friend Class UsbAdapterStandIn
                 Dim readCount As Integer = payload(index)
                 index += 1
                 result = result Or Status(address)
-                data.AddRange(Read(address, If(count > 0, bytes(0), CurrentPointer(address)), readCount))
+                data.AddRange(Read(address, If(count > 0, bytes(0), CurrentPointer(address)), readCount, count > 0))
             Else
                 result = result Or Write(address, bytes)
             End If
@@ -452,14 +452,14 @@ Friend Class UsbAdapterStandIn
         Return (address << 16) Or (CInt(attempts.Page) << 8) Or attempts.Address
     End Function
 
-    Private Function Read(ByVal address As Integer, ByVal register As Byte, ByVal count As Integer) As Byte()
+    Private Function Read(ByVal address As Integer, ByVal register As Byte, ByVal count As Integer, Optional ByVal registerSent As Boolean = True) As Byte()
         Dim bytes(count - 1) As Byte
         Pointer(address) = register
         Dim stored() As Byte = Nothing
         If Devices.ContainsKey(address) AndAlso Registers.TryGetValue(Key(address, register), stored) Then
             Array.Copy(stored, bytes, Math.Min(count, stored.Length))
         End If
-        Sniff(address * 2, {register})
+        If registerSent Then Sniff(address * 2, {register})
         Sniff(address * 2 + 1, bytes)
         Return bytes
     End Function

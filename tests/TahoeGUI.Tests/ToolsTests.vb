@@ -291,6 +291,37 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>A Receive Only sends no register byte: from 52h the sniffer lists the read frame alone, and A4 waits on.</summary>
+    <Fact>
+    Public Sub SnifferListsAReceiveOnlyAsOneReadFrame()
+        ConnectAdapter("52")
+        Dim frm = BoardWith("XDPE12284B")
+        Try
+            frm.tsmI2cSniffer.Checked = True
+            Click(frm, "tsmI2cSniffer_Click")
+            Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
+            sniffer.chkSnifferAddress.Checked = True
+            sniffer.txtSnifferAddress.Text = "A4"
+            Click(sniffer, "btnSnifferRun_Click")
+            Click(frm, "tsmI2cDebugger_Click")
+            Dim debugger = OpenPage(Of I2CBusDebugger)()
+            debugger.TabControl1.SelectedTab = debugger.TabPage1
+            debugger.txtSlaveAddress.Text = "52"
+            debugger.btnReceiveOnly.PerformClick()
+            Dim until = DateTime.Now.AddMilliseconds(500)
+            While DateTime.Now < until
+                Application.DoEvents()
+            End While
+            Assert.Equal("Waiting for trigger...", sniffer.lblSnifferState.Text)
+            Click(sniffer, "btnSnifferRun_Click")
+            Assert.Equal({"0xA4[R]"}, sniffer.lvwSniffer.Items.Cast(Of ListViewItem)().Select(Function(row) row.SubItems(1).Text))
+        Finally
+            frm.tsmI2cSniffer.Checked = False
+            Click(frm, "tsmI2cSniffer_Click")
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>An Intel hex record of 16 bytes at the address, with its checksum.</summary>
     Private Shared Function HexRecord(address As Integer, value As Byte) As String
         Dim bytes = New Byte() {16, CByte(address \ 256), CByte(address Mod 256), 0}.Concat(Enumerable.Repeat(value, 16)).ToArray()
