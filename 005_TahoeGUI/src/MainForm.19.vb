@@ -622,12 +622,11 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' After ShowDialog closes, the form is hidden rather than disposed unless it disposes itself.
-    ''' The instance is then reused with the part number of the device that was selected when it was
-    ''' first built.
+    ''' After ShowDialog closes, the form is hidden rather than disposed unless it disposes itself:
+    ''' one that is not showing is made anew for the selected device.
     ''' </summary>
     Private Sub MalibuDesignWizard()
-        If frmMalibuWizardInitialConfigSelection Is Nothing OrElse frmMalibuWizardInitialConfigSelection.IsDisposed Then
+        If frmMalibuWizardInitialConfigSelection Is Nothing OrElse frmMalibuWizardInitialConfigSelection.IsDisposed OrElse Not frmMalibuWizardInitialConfigSelection.Visible Then
             frmMalibuWizardInitialConfigSelection = New MalibuWizardInitialConfigSelection(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber)
         End If
         If frmMalibuWizardInitialConfigSelection.Visible Then

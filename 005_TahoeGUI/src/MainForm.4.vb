@@ -468,6 +468,8 @@ Partial Public Class MainForm
                                                         MalibuModule.ReadMalibu(BN, DN)
                                                     Case "MalibuR1"
                                                         MalibuR1Module.ReadMalibuR1(BN, DN)
+                                                    Case "MalibuR2"
+                                                        MalibuR2Module.ReadMalibuR2(BN, DN)
                                                 End Select
                                             Else
                                                 Select Case GlobalVariables.Board.Group(BN).Device(DN).Family
@@ -485,6 +487,8 @@ Partial Public Class MainForm
                                                         MalibuModule.WriteMalibu(BN, DN)
                                                     Case "MalibuR1"
                                                         MalibuR1Module.WriteMalibuR1(BN, DN)
+                                                    Case "MalibuR2"
+                                                        MalibuR2Module.WriteMalibuR2(BN, DN)
                                                 End Select
                                             End If
                                             ' The dialog is created once per device being synced,
@@ -512,6 +516,8 @@ Partial Public Class MainForm
                                                     MalibuModule.ReadMalibu(BN, DN)
                                                 Case "MalibuR1"
                                                     MalibuR1Module.ReadMalibuR1(BN, DN)
+                                                Case "MalibuR2"
+                                                    MalibuR2Module.ReadMalibuR2(BN, DN)
                                             End Select
                                         Case 2
                                             Select Case GlobalVariables.Board.Group(BN).Device(DN).Family
@@ -529,6 +535,8 @@ Partial Public Class MainForm
                                                     MalibuModule.WriteMalibu(BN, DN)
                                                 Case "MalibuR1"
                                                     MalibuR1Module.WriteMalibuR1(BN, DN)
+                                                Case "MalibuR2"
+                                                    MalibuR2Module.WriteMalibuR2(BN, DN)
                                             End Select
                                     End Select
                                 End If

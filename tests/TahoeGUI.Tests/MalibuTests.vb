@@ -216,6 +216,37 @@ Public Class MalibuTests
     End Sub
 
     <Fact>
+    Public Sub FirstGenerationMalibuDesignWizardOpensForTheDeviceSelectedEachTime()
+        Dim frm = BoardWith("TDA38640")
+        Run(frm, "AddDevice", 0, "TDA38641", CByte(&H41))
+        Dim added = GlobalVariables.Board.Group(0).Device(1)
+        Dim opened As New List(Of String)
+        For index = 0 To 1
+            SelectDevice(0, index)
+            InDesignWizard(Of Form)(frm,
+                Sub(wizard)
+                    opened.Add(wizard.GetType().Name)
+                    Dim second = TryCast(wizard, TDA38641Wizard)
+                    If second Is Nothing Then Exit Sub
+                    ' What a blank image lacks on the Basic tab; the error timer then enables Next.
+                    second.txtRailName.Text = "Rail"
+                    second.nudVin.Value = 12
+                    second.radVR13.Checked = True
+                    For wait = 1 To 50
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(20)
+                    Next
+                    second.btnWriteToDevice.PerformClick()
+                    second.btnWriteToDevice.PerformClick()
+                End Sub)
+        Next
+        Assert.Equal({"TDA38640Wizard", "TDA38641Wizard"}, opened)
+        ' Write to GUI on the second part's wizard put its device in the board's place, with its part number.
+        Assert.NotSame(added, GlobalVariables.Board.Group(0).Device(1))
+        Assert.Equal({"TDA38640", "TDA38641"}, GlobalVariables.Board.Group(0).Device.Select(Function(d) d.PartNumber))
+    End Sub
+
+    <Fact>
     Public Sub TestModeTDA38641R1DesignWizardTakesTheExtendedFrequency()
         Dim frm = BoardWith("TDA38641R1")
         UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.TEST_IN_PROGRESS_RMAP, 1)
@@ -286,6 +317,42 @@ Public Class MalibuTests
                 Click(frm, "tsmReadDevice_Click")
                 Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER))
             End Sub, "TDA38640R2")
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR2SyncDialogWritesAndReadsEveryDeviceThroughTheAdapter()
+        Dim frm = BoardWith("TDA38640R2")
+        Run(frm, "AddDevice", 0, "TDA38641R2", CByte(&H41))
+        Dim gain = MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER
+        ConnectAdapter("40,41")
+        Try
+            For Each toDevice In {True, False}
+                For d = 0 To 1
+                    UsbCommandModule.UpdateRegisterValue(0, d, gain, If(toDevice, 5 + d, 0))
+                    ' Not in sync, as a device that has just begun to answer.
+                    frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(d).ImageIndex = 0
+                Next
+                ' The status poll finds both answering, and the status timer's sync dialog asks at the
+                ' first; "do this for all" answers for the second.
+                Dim choose As New Timer With {.Interval = 300}
+                AddHandler choose.Tick,
+                    Sub()
+                        Dim dialog = Application.OpenForms.OfType(Of GuiDeviceSync)().FirstOrDefault(Function(f) f.Visible)
+                        If dialog Is Nothing Then Exit Sub
+                        choose.Stop()
+                        dialog.chkDoThisForAll.Checked = True
+                        Call If(toDevice, dialog.btnWrite, dialog.btnRead).PerformClick()
+                    End Sub
+                choose.Start()
+                UsbCommandModule.GetBoardStatus()
+                Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+                frm.Timer1.Stop()
+                choose.Dispose()
+            Next
+            Assert.Equal({5, 6}, {0, 1}.Select(Function(d) UsbCommandModule.GetRegisterValue(0, d, gain)))
+        Finally
+            DisconnectAdapter()
+        End Try
     End Sub
 
     <Fact>
