@@ -311,6 +311,77 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' Issue 30: the fields the pages write lie in the ranges Write All Devices writes; a value in each
+    ' reaches the adapter stand-in, and Read All Devices brings it back.
+    <Theory>
+    <InlineData("XDPE10280", "PS4_OUT_LOOP_EN FAULT1_MASK_LP FAULT2_MASK_LP LP0_FORCE_DUTY_EN LP0_PWM_FORCE_SOURCE")>
+    <InlineData("XDPE12284A", "PS4_OUT_LOOP_EN FAULT1_MASK_LP FAULT2_MASK_LP LP1_VR_EN_SEL MDAC_EN MDAC_IMON_SEL XV_VADDR_MODULO LP0_XV_MODULO_SHIFT LP1_XV_MODULO_SHIFT PIP_RMUX_CAL_EN")>
+    <InlineData("XDPE12284B", "PS4_OUT_LOOP_EN LP0_HSS_ILIMIT LP1_HSS_ILIMIT")>
+    <InlineData("XDPE14284A", "PS4_OUT_LOOP_EN LP0_HSS_ILIMIT LP1_HSS_ILIMIT")>
+    Public Sub WriteAllCarriesTheFieldsThePagesWrite(part As String, names As String)
+        Dim frm = BoardWith(part)
+        Dim registers = New Dictionary(Of String, Object) From {{"Tahoe", TahoeRegisterModule.Tahoe}, {"Sierra", SierraRegisterModule.Sierra},
+            {"SierraB", SierraBRegisterModule.SierraB}, {"Sequoia", SequoiaRegisterModule.Sequoia}}(GlobalVariables.Board.Group(0).Device(0).Family)
+        Dim fields = names.Split(" "c).ToDictionary(Function(name) name, Function(name) FieldOf(registers, name))
+        PlugAdapter("40")
+        Try
+            For Each field In fields.Values
+                UsbCommandModule.UpdateRegisterValue(0, 0, field, (1 << field.Length) - 1)
+            Next
+            Click(frm, "tsmWriteAllDevices_Click")
+            For Each field In fields.Values
+                UsbCommandModule.UpdateRegisterValue(0, 0, field, 0)
+            Next
+            Click(frm, "tsmReadAllDevices_Click")
+            Assert.Empty(fields.Where(Function(f) UsbCommandModule.GetRegisterValue(0, 0, f.Value) <> (1 << f.Value.Length) - 1).Select(Function(f) f.Key))
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Issue 30: on a new part of each family from the Device menu, each delta box of the Non-Linear
+    ''' Control page takes its Minimum and its Maximum with no mark and Write enabled; the Ki deltas
+    ''' written at their Maximum read back when the page opens again.
+    ''' </summary>
+    <Theory>
+    <InlineData("tsmXDPE10280")>
+    <InlineData("tsmXDPE12284A")>
+    <InlineData("tsmXDPE12284C")>
+    <InlineData("tsmXDPE14284A")>
+    Public Sub NewDeviceNonLinearDeltasTakeTheirRange(item As String)
+        Dim frm = BoardFromMenu(CType(GetType(MainForm).GetProperty(item, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(MainModule.frmMain), ToolStripMenuItem))
+        ' Offline, as the status bar's timer leaves it with no adapter.
+        Dim onLine = GlobalVariables.OnLineMode
+        StatusBarTick()
+        Try
+            Click(frm, "tsmNonlinearControl_Click")
+            Dim page = Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
+            Dim deltas = AllControls(page).OfType(Of NumericUpDown)().Where(Function(box) box.Name.EndsWith("Delta")).ToList()
+            For Each box In deltas
+                For Each value In {box.Minimum, box.Maximum}
+                    box.Value = value
+                    Assert.Empty(Marks(page))
+                Next
+            Next
+            ' The page's error timer (500 ms) enables Write once it finds no error.
+            For wait As Integer = 1 To 40
+                Application.DoEvents()
+                Thread.Sleep(20)
+            Next
+            Assert.True(page.Controls.Find("btnWrite", True).Single().Enabled)
+            Dim ki = deltas.Where(Function(box) box.Name.Contains("VerrKi")).ToDictionary(Function(box) box.Name, Function(box) box.Maximum)
+            Click(page, "btnWrite_Click")
+            page.Dispose()
+            Click(frm, "tsmNonlinearControl_Click")
+            page = Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
+            Assert.Equal(ki, ki.ToDictionary(Function(box) box.Key, Function(box) CType(page.Controls.Find(box.Key, True).Single(), NumericUpDown).Value))
+            page.Dispose()
+        Finally
+            GlobalVariables.OnLineMode = onLine
+        End Try
+    End Sub
+
     ' Job 4: Clear All Faults sends to the families that have the command and names the others.
     <Fact>
     Public Sub ClearFaultsRefusesAPartWithoutTheCommand()

@@ -138,10 +138,7 @@ Friend Module GuiSteps
                         Threading.Thread.Sleep(20)
                         If wait > 10 AndAlso (write Is Nothing OrElse write.Enabled) Then Exit For
                     Next
-                    For Each provider In page.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) f.FieldType.Name = "ErrorProvider")
-                        Dim marks = CType(provider.FieldType.GetField("Errors", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(provider.GetValue(page)), Dictionary(Of Control, String))
-                        faults.AddRange(marks.Where(Function(m) m.Value <> "").Select(Function(m) item.Name & ": mark on " & m.Key.Name & ": " & m.Value))
-                    Next
+                    faults.AddRange(Marks(page).Select(Function(m) item.Name & ": " & m))
                     faults.AddRange(AllControls(page).OfType(Of ComboBox)().Where(Function(list) list.Visible AndAlso list.SelectedIndex < 0).Select(Function(list) item.Name & ": no selection in " & list.Name))
                     If write IsNot Nothing Then
                         If Not write.Enabled Then faults.Add(item.Name & ": Write disabled")
@@ -161,7 +158,17 @@ Friend Module GuiSteps
         Return faults
     End Function
 
-    Private Function AllControls(parent As Control) As IEnumerable(Of Control)
+    ''' <summary>The error and warning marks the page's providers show, as "mark on control: text".</summary>
+    Friend Function Marks(page As Form) As List(Of String)
+        Dim found As New List(Of String)
+        For Each provider In page.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) f.FieldType.Name = "ErrorProvider")
+            Dim shown = CType(provider.FieldType.GetField("Errors", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(provider.GetValue(page)), Dictionary(Of Control, String))
+            found.AddRange(shown.Where(Function(m) m.Value <> "").Select(Function(m) "mark on " & m.Key.Name & ": " & m.Value))
+        Next
+        Return found
+    End Function
+
+    Friend Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(AllControls(child)))
     End Function
 

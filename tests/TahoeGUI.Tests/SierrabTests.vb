@@ -214,6 +214,31 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
+    ''' Output Settings' P2CL threshold of loop A sets loop A's HSS current limit (0.6 x 7 gives 4), on its
+    ''' loop page, so Copy Loop A to B carries it to loop B.
+    ''' </summary>
+    <Fact>
+    Public Sub CopyLoopCarriesTheHssCurrentLimitOutputSettingsWrites()
+        Dim frm = BoardWith("XDPE12284B")
+        ' Offline, as the status bar's timer leaves it with no adapter.
+        Dim onLine = GlobalVariables.OnLineMode
+        Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        frm.Timer1.Stop()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmVoutSettings_Click")
+            Dim output = OpenPage(Of SierraBOutputSettings)()
+            output.tbcLoopA.SelectedTab = output.tabIoutProtection
+            output.cboLoopAP2CLThr.SelectedItem = "7"
+            Write(output)
+            Click(frm, "tsmCopyLoopAToLoopB_Click")
+            Assert.Equal({4, 4}, {Value("LP0_HSS_ILIMIT"), Value("LP1_HSS_ILIMIT")})
+        Finally
+            GlobalVariables.OnLineMode = onLine
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A board saved as a system file and loaded back holds every field's value; MCFG_EN the program
     ''' saves as 0, as the checksum is taken.
     ''' </summary>
