@@ -23,9 +23,14 @@
 ''' 20h-22h, 5 on page 40h). The fields are packed, widest first, into the first 16-bit word with
 ''' room (none crosses a word); a field whose width changed later went to the first room its width
 ''' finds, and the narrower fields it displaced were placed the same way. The maximum is the largest
-''' value the width holds and the reset value is 0. The columns follow the RegisterClass
-''' constructor: 0 name, 1 page, 2 page index, 3 address, 4 start bit, 5 length, 6 access, 7 reset
-''' value, 8 description, 9 signed, 10 delta, 11 offset, 12 max, 13 min, 14 unit.
+''' value the width holds, the minimum and the reset value are 0 and the delta is 1, except in the
+''' rows of the number boxes that take their bounds and step from their row and show their field
+''' negated (the Non-Linear page's FATR Kp, Kd and Kfp deltas and negative Verror thresholds): those
+''' rows hold the range and step the designer gives the box (-14 to 0 by 2, -35 to 0 by 5), so that
+''' a value written reads back, and the width holds the largest count the page writes (7). The
+''' columns follow the RegisterClass constructor: 0 name, 1 page, 2 page index, 3 address, 4 start
+''' bit, 5 length, 6 access, 7 reset value, 8 description, 9 signed, 10 delta, 11 offset, 12 max,
+''' 13 min, 14 unit.
 ''' </summary>
 Partial Module SierraRegisterModule
 
@@ -88,8 +93,8 @@ Partial Module SierraRegisterModule
         {"lp0_atrl2_ps01_thr", "&H20", "0", "&H39", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_dvid_fall_post_offset", "&H22", "2", "&H2A", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_dvid_rise_post_offset", "&H22", "2", "&H2B", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
-        {"lp0_kd_delta_fatr", "&H22", "2", "&H18", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp0_kp_delta_fatr", "&H22", "2", "&H19", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_kd_delta_fatr", "&H20", "0", "&H08", "0", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
+        {"lp0_kp_delta_fatr", "&H20", "0", "&H08", "3", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp0_svi2_offset_otp", "&H20", "0", "&H3A", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_ki_delta_atrl", "&H21", "1", "&H3A", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp0_pfm_offset", "&H22", "2", "&H35", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
@@ -101,7 +106,7 @@ Partial Module SierraRegisterModule
         {"lp0_k_dvid_esr_up", "&H21", "1", "&H3B", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp0_pd_add_hyst", "&H22", "2", "&H4A", "3", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp0_ki_delta_nl_pos_thr", "&H22", "2", "&H27", "6", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
-        {"lp0_ki_delta_nl_neg_thr", "&H22", "2", "&H1A", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_ki_delta_nl_neg_thr", "&H20", "0", "&H08", "6", "3", "RW_2", "0", "", "False", "5", "0", "0", "-35", ""},
         {"lp0_ktrack_off", "&H21", "1", "&H3A", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp0_ktrack_tr", "&H21", "1", "&H3B", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp0_decay_offset", "&H21", "1", "&H3B", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -121,7 +126,7 @@ Partial Module SierraRegisterModule
         {"lp0_temp_src", "&H22", "2", "&H1C", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_icc_max", "&H20", "0", "&H3B", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_vr_tol", "&H20", "0", "&H3B", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
-        {"lp0_en_to_svid_rdy_latency", "&H20", "0", "&H3C", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
+        {"lp0_en_to_svid_rdy_latency", "&H40", "6", "&H0A", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_vout_max_int", "&H20", "0", "&H3C", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_doubler_mode_n_cfg", "&H22", "2", "&H1C", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_icur_scale", "&H22", "2", "&H2D", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
@@ -139,7 +144,7 @@ Partial Module SierraRegisterModule
         {"lp0_pid_nph_scale_strength", "&H21", "1", "&H46", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp0_bif_vs_step_lim_en", "&H22", "2", "&H1E", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_bif_vs_step_en", "&H22", "2", "&H1E", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp0_kfp1_delta_fatr", "&H22", "2", "&H1F", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_kfp1_delta_fatr", "&H20", "0", "&H08", "9", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp0_pfm_thiz_thresh", "&H20", "0", "&H29", "0", "9", "RW_2", "0", "", "False", "1", "0", "511", "0", ""},
         {"lp0_pfm_iload_trim", "&H22", "2", "&H28", "6", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
         {"lp0_kpid_delta_ss", "&H22", "2", "&H30", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
@@ -152,7 +157,7 @@ Partial Module SierraRegisterModule
         {"lp0_nph_ps1_max", "&H22", "2", "&H32", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_nph_ps2_max", "&H22", "2", "&H33", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_nph_ps3_max", "&H20", "0", "&H3F", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
-        {"lp0_kfp2_delta_fatr", "&H22", "2", "&H20", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_kfp2_delta_fatr", "&H20", "0", "&H08", "12", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp0_pfm_ton_pw", "&H22", "2", "&H36", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"lp0_one_over_l", "&H20", "0", "&H40", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_ktrack_on", "&H21", "1", "&H41", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -293,8 +298,8 @@ Partial Module SierraRegisterModule
         {"lp1_atrl2_ps01_thr", "&H21", "1", "&H07", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_dvid_fall_post_offset", "&H22", "2", "&H44", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp1_dvid_rise_post_offset", "&H22", "2", "&H45", "0", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
-        {"lp1_kd_delta_fatr", "&H22", "2", "&H38", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp1_kp_delta_fatr", "&H22", "2", "&H39", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_kd_delta_fatr", "&H20", "0", "&H28", "11", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
+        {"lp1_kp_delta_fatr", "&H20", "0", "&H29", "9", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp1_svi2_offset_otp", "&H21", "1", "&H08", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_ki_delta_atrl", "&H22", "2", "&H01", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp1_pfm_offset", "&H22", "2", "&H3B", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
@@ -306,7 +311,7 @@ Partial Module SierraRegisterModule
         {"lp1_k_dvid_esr_up", "&H22", "2", "&H05", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp1_pd_add_hyst", "&H22", "2", "&H4D", "6", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp1_ki_delta_nl_pos_thr", "&H22", "2", "&H2C", "6", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
-        {"lp1_ki_delta_nl_neg_thr", "&H22", "2", "&H3B", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_ki_delta_nl_neg_thr", "&H20", "0", "&H29", "12", "3", "RW_2", "0", "", "False", "5", "0", "0", "-35", ""},
         {"lp1_ktrack_off", "&H22", "2", "&H02", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp1_ktrack_tr", "&H22", "2", "&H02", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp1_decay_offset", "&H22", "2", "&H03", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -326,7 +331,7 @@ Partial Module SierraRegisterModule
         {"lp1_temp_src", "&H22", "2", "&H3F", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_icc_max", "&H21", "1", "&H0B", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_vr_tol", "&H21", "1", "&H0C", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
-        {"lp1_en_to_svid_rdy_latency", "&H21", "1", "&H0C", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
+        {"lp1_en_to_svid_rdy_latency", "&H40", "6", "&H0C", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_vout_max_int", "&H21", "1", "&H0D", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_doubler_mode_n_cfg", "&H22", "2", "&H40", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_icur_scale", "&H22", "2", "&H45", "4", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
@@ -346,7 +351,7 @@ Partial Module SierraRegisterModule
         {"lp1_pid_nph_scale_strength", "&H22", "2", "&H0B", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp1_bif_vs_step_lim_en", "&H22", "2", "&H48", "14", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_bif_vs_step_en", "&H22", "2", "&H48", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp1_kfp1_delta_fatr", "&H22", "2", "&H49", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_kfp1_delta_fatr", "&H20", "0", "&H3C", "0", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp1_pfm_thiz_thresh", "&H20", "0", "&H2B", "0", "9", "RW_2", "0", "", "False", "1", "0", "511", "0", ""},
         {"lp1_pfm_iload_trim", "&H21", "1", "&H0F", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_kpid_delta_ss", "&H22", "2", "&H06", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -359,7 +364,7 @@ Partial Module SierraRegisterModule
         {"lp1_nph_ps1_max", "&H22", "2", "&H2F", "0", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
         {"lp1_nph_ps2_max", "&H22", "2", "&H2F", "6", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
         {"lp1_nph_ps3_max", "&H21", "1", "&H10", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
-        {"lp1_kfp2_delta_fatr", "&H22", "2", "&H4B", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_kfp2_delta_fatr", "&H20", "0", "&H3C", "3", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp1_pfm_ton_pw", "&H22", "2", "&H3C", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
         {"lp1_one_over_l", "&H21", "1", "&H11", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_ktrack_on", "&H22", "2", "&H08", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},

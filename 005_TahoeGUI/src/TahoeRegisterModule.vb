@@ -24,8 +24,12 @@ Partial Module TahoeRegisterModule
     ' bits left over in its range (7 bits on pages 20h-22h, 8 on page 40h). The fields are packed,
     ' widest first, into the first 16-bit word with room (none crosses a word); a field whose width
     ' changed later went to the first room its width finds, and the narrower fields it displaced
-    ' were placed the same way. The maximum is the largest value the width holds and the reset value
-    ' is 0.
+    ' were placed the same way. The maximum is the largest value the width holds, the minimum and
+    ' the reset value are 0 and the delta is 1, except in the rows of the number boxes that take
+    ' their bounds and step from their row and show their field negated (the Non-Linear page's FATR
+    ' Kp, Kd and Kfp deltas and negative Verror thresholds): those rows hold the range and step the
+    ' designer gives the box (-14 to 0 by 2, -35 to 0 by 5), so that a value written reads back, and
+    ' the width holds the largest count the page writes (7).
     Public TahoeRegisterArray(,) As String = New String(,) {
         {"lp0_ibal_ki_index", "&H20", "0", "22", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_ibal_fault_thresh", "&H20", "0", "17", "9", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -100,8 +104,8 @@ Partial Module TahoeRegisterModule
         {"lp0_atrl2_ps01_thr", "&H20", "0", "30", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_dvid_fall_post_offset", "&H22", "2", "28", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_dvid_rise_post_offset", "&H22", "2", "29", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
-        {"lp0_kd_delta_fatr", "&H22", "2", "51", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp0_kp_delta_fatr", "&H22", "2", "52", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_kd_delta_fatr", "&H22", "2", "68", "10", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
+        {"lp0_kp_delta_fatr", "&H22", "2", "68", "13", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp0_manual_vid_type", "&H20", "0", "30", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp0_manual_ps_en", "&H22", "2", "53", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_svi2_offset_otp", "&H20", "0", "31", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
@@ -115,7 +119,7 @@ Partial Module TahoeRegisterModule
         {"lp0_k_dvid_esr_up", "&H21", "1", "34", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp0_pd_add_hyst", "&H22", "2", "30", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_ki_delta_nl_pos_thr", "&H22", "2", "26", "0", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
-        {"lp0_ki_delta_nl_neg_thr", "&H22", "2", "54", "15", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_ki_delta_nl_neg_thr", "&H22", "2", "69", "0", "3", "RW_2", "0", "", "False", "5", "0", "0", "-35", ""},
         {"lp0_oc_temp_telem_scale", "&H21", "1", "35", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp0_ktrack_off", "&H21", "1", "33", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp0_ktrack_tr", "&H21", "1", "33", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -165,7 +169,7 @@ Partial Module TahoeRegisterModule
         {"lp0_bif_vs_step_lim_en", "&H22", "2", "60", "6", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_bif_vs_step_en", "&H22", "2", "60", "7", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp0_pfm_ton_scale_thiz_ratio", "&H22", "2", "60", "8", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp0_kfp1_delta_fatr", "&H22", "2", "60", "9", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_kfp1_delta_fatr", "&H22", "2", "69", "3", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp0_pfm_thiz_thresh", "&H20", "0", "17", "0", "9", "RW_2", "0", "", "False", "1", "0", "511", "0", ""},
         {"lp0_fast_num_avg", "&H22", "2", "53", "3", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp0_pfm_iload_trim", "&H22", "2", "27", "0", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
@@ -180,7 +184,7 @@ Partial Module TahoeRegisterModule
         {"lp0_nph_ps2_max", "&H22", "2", "44", "4", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_nph_ps3_max", "&H22", "2", "44", "8", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp0_kfp_slow_index", "&H22", "2", "37", "10", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
-        {"lp0_kfp2_delta_fatr", "&H22", "2", "60", "11", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp0_kfp2_delta_fatr", "&H22", "2", "69", "6", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp0_ph_add_set_sel", "&H22", "2", "53", "9", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp0_ph_drop_set_sel", "&H22", "2", "53", "12", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp0_dcr_tcomp", "&H21", "1", "38", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -272,8 +276,8 @@ Partial Module TahoeRegisterModule
         {"lp1_atrl2_ps01_thr", "&H20", "0", "45", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_dvid_fall_post_offset", "&H22", "2", "45", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp1_dvid_rise_post_offset", "&H22", "2", "46", "0", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
-        {"lp1_kd_delta_fatr", "&H22", "2", "61", "8", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp1_kp_delta_fatr", "&H22", "2", "61", "9", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_kd_delta_fatr", "&H22", "2", "69", "9", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
+        {"lp1_kp_delta_fatr", "&H22", "2", "69", "12", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp1_manual_vid_type", "&H20", "0", "46", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
         {"lp1_manual_ps_en", "&H22", "2", "61", "10", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_svi2_offset_otp", "&H20", "0", "46", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
@@ -287,7 +291,7 @@ Partial Module TahoeRegisterModule
         {"lp1_k_dvid_esr_up", "&H22", "2", "3", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp1_pd_add_hyst", "&H22", "2", "46", "4", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp1_ki_delta_nl_pos_thr", "&H22", "2", "31", "6", "6", "RW_2", "0", "", "False", "1", "0", "63", "0", ""},
-        {"lp1_ki_delta_nl_neg_thr", "&H22", "2", "61", "11", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_ki_delta_nl_neg_thr", "&H22", "2", "70", "0", "3", "RW_2", "0", "", "False", "5", "0", "0", "-35", ""},
         {"lp1_oc_temp_telem_scale", "&H22", "2", "4", "14", "2", "RW_2", "0", "", "False", "1", "0", "3", "0", ""},
         {"lp1_ktrack_off", "&H21", "1", "49", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
         {"lp1_ktrack_tr", "&H21", "1", "50", "0", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},
@@ -336,7 +340,7 @@ Partial Module TahoeRegisterModule
         {"lp1_bif_vs_step_lim_en", "&H22", "2", "62", "5", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_bif_vs_step_en", "&H22", "2", "62", "6", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
         {"lp1_pfm_ton_scale_thiz_ratio", "&H22", "2", "62", "7", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
-        {"lp1_kfp1_delta_fatr", "&H22", "2", "62", "8", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_kfp1_delta_fatr", "&H22", "2", "70", "3", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp1_pfm_thiz_thresh", "&H20", "0", "18", "0", "9", "RW_2", "0", "", "False", "1", "0", "511", "0", ""},
         {"lp1_fast_num_avg", "&H22", "2", "56", "12", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp1_pfm_iload_trim", "&H20", "0", "51", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", ""},
@@ -351,7 +355,7 @@ Partial Module TahoeRegisterModule
         {"lp1_nph_ps2_max", "&H22", "2", "47", "8", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp1_nph_ps3_max", "&H22", "2", "47", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", ""},
         {"lp1_kfp_slow_index", "&H22", "2", "39", "5", "5", "RW_2", "0", "", "False", "1", "0", "31", "0", ""},
-        {"lp1_kfp2_delta_fatr", "&H22", "2", "62", "10", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", ""},
+        {"lp1_kfp2_delta_fatr", "&H22", "2", "70", "6", "3", "RW_2", "0", "", "False", "2", "0", "0", "-14", ""},
         {"lp1_ph_add_set_sel", "&H22", "2", "57", "0", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp1_ph_drop_set_sel", "&H22", "2", "57", "3", "3", "RW_2", "0", "", "False", "1", "0", "7", "0", ""},
         {"lp1_dcr_tcomp", "&H21", "1", "55", "7", "7", "RW_2", "0", "", "False", "1", "0", "127", "0", ""},

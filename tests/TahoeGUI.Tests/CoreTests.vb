@@ -341,8 +341,9 @@ Public Class CoreTests
 
     ''' <summary>
     ''' Issue 30: on a new part of each family from the Device menu, each delta box of the Non-Linear
-    ''' Control page takes its Minimum and its Maximum with no mark and Write enabled; the Ki deltas
-    ''' written at their Maximum read back when the page opens again.
+    ''' Control page, and each Verror threshold box, takes its Minimum and its Maximum with no mark
+    ''' and Write enabled; each written at the end of its range away from 0 reads back when the page
+    ''' opens again.
     ''' </summary>
     <Theory>
     <InlineData("tsmXDPE10280")>
@@ -357,12 +358,13 @@ Public Class CoreTests
         Try
             Click(frm, "tsmNonlinearControl_Click")
             Dim page = Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
-            Dim deltas = AllControls(page).OfType(Of NumericUpDown)().Where(Function(box) box.Name.EndsWith("Delta")).ToList()
+            Dim deltas = AllControls(page).OfType(Of NumericUpDown)().Where(Function(box) box.Name.EndsWith("Delta") OrElse box.Name.EndsWith("Verror")).ToList()
             For Each box In deltas
                 For Each value In {box.Minimum, box.Maximum}
                     box.Value = value
                     Assert.Empty(Marks(page))
                 Next
+                If box.Maximum = 0 Then box.Value = box.Minimum
             Next
             ' The page's error timer (500 ms) enables Write once it finds no error.
             For wait As Integer = 1 To 40
@@ -370,12 +372,12 @@ Public Class CoreTests
                 Thread.Sleep(20)
             Next
             Assert.True(page.Controls.Find("btnWrite", True).Single().Enabled)
-            Dim ki = deltas.Where(Function(box) box.Name.Contains("VerrKi")).ToDictionary(Function(box) box.Name, Function(box) box.Maximum)
+            Dim written = deltas.ToDictionary(Function(box) box.Name, Function(box) box.Value)
             Click(page, "btnWrite_Click")
             page.Dispose()
             Click(frm, "tsmNonlinearControl_Click")
             page = Application.OpenForms.Cast(Of Form)().Single(Function(f) f IsNot frm AndAlso f.Visible)
-            Assert.Equal(ki, ki.ToDictionary(Function(box) box.Key, Function(box) CType(page.Controls.Find(box.Key, True).Single(), NumericUpDown).Value))
+            Assert.Equal(written, written.ToDictionary(Function(box) box.Key, Function(box) CType(page.Controls.Find(box.Key, True).Single(), NumericUpDown).Value))
             page.Dispose()
         Finally
             GlobalVariables.OnLineMode = onLine
