@@ -257,33 +257,51 @@ Public Class ToolsTests
     ''' </summary>
     <Fact>
     Public Sub SnifferStatusShowsTheTriggerOfADebuggerFrame()
-        ConnectAdapter("50,52")
+        WithSnifferAndDebugger("50,52", "A0",
+            Sub(sniffer, debugger)
+                debugger.nudNoTxData.Value = 2
+                debugger.txtTxData1.Text = "21"
+                debugger.txtTxData2.Text = "55"
+                Dim states As New List(Of String)
+                For Each address In {"52", "50"}
+                    debugger.txtSlaveAddress.Text = address
+                    debugger.btnWrite.PerformClick()
+                    SnifferPolls()
+                    states.Add(sniffer.lblSnifferState.Text)
+                Next
+                Assert.Equal({"Waiting for trigger...", "Triggered. Filling buffer..."}, states)
+            End Sub)
+    End Sub
+
+    ''' <summary>A Receive Only sends no register byte: from 52h the sniffer lists the read frame alone, and A4 waits on.</summary>
+    <Fact>
+    Public Sub SnifferListsAReceiveOnlyAsOneReadFrame()
+        WithSnifferAndDebugger("52", "A4",
+            Sub(sniffer, debugger)
+                debugger.txtSlaveAddress.Text = "52"
+                debugger.btnReceiveOnly.PerformClick()
+                SnifferPolls()
+                Assert.Equal("Waiting for trigger...", sniffer.lblSnifferState.Text)
+                Click(sniffer, "btnSnifferRun_Click")
+                Assert.Equal({"0xA4[R]"}, sniffer.lvwSniffer.Items.Cast(Of ListViewItem)().Select(Function(row) row.SubItems(1).Text))
+            End Sub)
+    End Sub
+
+    ''' <summary>The sniffer running with its address trigger, and the i2c Debugger's i2c tab, each from its menu item.</summary>
+    Private Shared Sub WithSnifferAndDebugger(devices As String, trigger As String, act As Action(Of i2cSnifferUC, I2CBusDebugger))
+        ConnectAdapter(devices)
         Dim frm = BoardWith("XDPE12284B")
         Try
             frm.tsmI2cSniffer.Checked = True
             Click(frm, "tsmI2cSniffer_Click")
             Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
             sniffer.chkSnifferAddress.Checked = True
-            sniffer.txtSnifferAddress.Text = "A0"
+            sniffer.txtSnifferAddress.Text = trigger
             Click(sniffer, "btnSnifferRun_Click")
             Click(frm, "tsmI2cDebugger_Click")
             Dim debugger = OpenPage(Of I2CBusDebugger)()
             debugger.TabControl1.SelectedTab = debugger.TabPage1
-            debugger.nudNoTxData.Value = 2
-            debugger.txtTxData1.Text = "21"
-            debugger.txtTxData2.Text = "55"
-            Dim states As New List(Of String)
-            For Each address In {"52", "50"}
-                debugger.txtSlaveAddress.Text = address
-                debugger.btnWrite.PerformClick()
-                ' The sniffer's status timer asks the adapter every millisecond.
-                Dim until = DateTime.Now.AddMilliseconds(500)
-                While DateTime.Now < until
-                    Application.DoEvents()
-                End While
-                states.Add(sniffer.lblSnifferState.Text)
-            Next
-            Assert.Equal({"Waiting for trigger...", "Triggered. Filling buffer..."}, states)
+            act(sniffer, debugger)
         Finally
             frm.tsmI2cSniffer.Checked = False
             Click(frm, "tsmI2cSniffer_Click")
@@ -291,35 +309,12 @@ Public Class ToolsTests
         End Try
     End Sub
 
-    ''' <summary>A Receive Only sends no register byte: from 52h the sniffer lists the read frame alone, and A4 waits on.</summary>
-    <Fact>
-    Public Sub SnifferListsAReceiveOnlyAsOneReadFrame()
-        ConnectAdapter("52")
-        Dim frm = BoardWith("XDPE12284B")
-        Try
-            frm.tsmI2cSniffer.Checked = True
-            Click(frm, "tsmI2cSniffer_Click")
-            Dim sniffer = frm.Controls.OfType(Of i2cSnifferUC)().Single()
-            sniffer.chkSnifferAddress.Checked = True
-            sniffer.txtSnifferAddress.Text = "A4"
-            Click(sniffer, "btnSnifferRun_Click")
-            Click(frm, "tsmI2cDebugger_Click")
-            Dim debugger = OpenPage(Of I2CBusDebugger)()
-            debugger.TabControl1.SelectedTab = debugger.TabPage1
-            debugger.txtSlaveAddress.Text = "52"
-            debugger.btnReceiveOnly.PerformClick()
-            Dim until = DateTime.Now.AddMilliseconds(500)
-            While DateTime.Now < until
-                Application.DoEvents()
-            End While
-            Assert.Equal("Waiting for trigger...", sniffer.lblSnifferState.Text)
-            Click(sniffer, "btnSnifferRun_Click")
-            Assert.Equal({"0xA4[R]"}, sniffer.lvwSniffer.Items.Cast(Of ListViewItem)().Select(Function(row) row.SubItems(1).Text))
-        Finally
-            frm.tsmI2cSniffer.Checked = False
-            Click(frm, "tsmI2cSniffer_Click")
-            DisconnectAdapter()
-        End Try
+    ''' <summary>Half a second for the sniffer's status timer, which asks the adapter every millisecond.</summary>
+    Private Shared Sub SnifferPolls()
+        Dim until = DateTime.Now.AddMilliseconds(500)
+        While DateTime.Now < until
+            Application.DoEvents()
+        End While
     End Sub
 
     ''' <summary>An Intel hex record of 16 bytes at the address, with its checksum.</summary>
