@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Diagnostics;
 using System.Linq;
+using System.Net;
 using System.ServiceModel;
 using System.ServiceModel.Discovery;
 
@@ -60,10 +61,25 @@ q to exit");
         {
             // The endpoint configuration name must match an entry in the client config; only the
             // address comes from discovery.
-            using (ServiceProxy.CalculatorClient client = new ServiceProxy.CalculatorClient("WSHttpBinding_ICalculator", address))
+            try
             {
-                // The result is discarded, so a successful call shows nothing on the console.
-                client.Sum(5, 3);
+                using (ServiceProxy.CalculatorClient client = new ServiceProxy.CalculatorClient("WSHttpBinding_ICalculator", address))
+                {
+                    // The result is discarded, so a successful call shows nothing on the console.
+                    client.Sum(5, 3);
+                }
+            }
+            catch (CommunicationException ex)
+            {
+                Console.WriteLine("call to {0} failed: {1}", address, ex.Message);
+            }
+            catch (WebException ex)
+            {
+                Console.WriteLine("call to {0} failed: {1}", address, ex.Message);
+            }
+            catch (TimeoutException ex)
+            {
+                Console.WriteLine("call to {0} timed out: {1}", address, ex.Message);
             }
         }
 

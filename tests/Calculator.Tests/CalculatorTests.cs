@@ -71,7 +71,16 @@ namespace Calculator.Tests
 
             input.Enter.Release();
             Assert.True(service.Join(TimeSpan.FromSeconds(20)), "the service did not close on Enter");
-            Assert.Throws<EndpointNotFoundException>(() => CallClient("CallInstance", address));
+            CallClient("CallInstance", address);
+            Assert.Contains("call to " + address + " failed: ", output.ToString());
+
+            // Another instance now holds the port and answers the stopped instance's address.
+            output.GetStringBuilder().Clear();
+            var other = StartService();
+            CallClient("CallInstance", address);
+            Assert.Contains("call to " + address + " failed: ", output.ToString());
+            input.Enter.Release();
+            Assert.True(other.Join(TimeSpan.FromSeconds(20)));
         }
 
         [Fact]
