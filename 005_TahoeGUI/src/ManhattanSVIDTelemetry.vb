@@ -37,7 +37,7 @@ Public Class ManhattanSVIDTelemetry
 
     Private Sub TimerTelemetry_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerTelemetry.Tick
         If SelectedDeviceIndex = -1 Then Exit Sub
-        If Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = 2 Then         'I2C is OK
+        If Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = CommStatus.ComOk Then
             UpdateVoltage()
         End If
     End Sub
