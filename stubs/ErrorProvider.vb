@@ -17,7 +17,7 @@ Namespace Global.System.Windows.Forms
         Inherits Component
         Implements ISupportInitialize
 
-        Private ReadOnly Shown As Object = Activator.CreateInstance(GetType(Control).Assembly.GetType("System.Windows.Forms.ErrorProvider"))
+        Private ReadOnly MonoProvider As Object = Activator.CreateInstance(GetType(Control).Assembly.GetType("System.Windows.Forms.ErrorProvider"))
         Private ReadOnly Errors As New Dictionary(Of Control, String)
         Private ReadOnly Paddings As New Dictionary(Of Control, Integer)
         Private ReadOnly Alignments As New Dictionary(Of Control, ErrorIconAlignment)
@@ -31,39 +31,39 @@ Namespace Global.System.Windows.Forms
 
         Public Property ContainerControl As ContainerControl
             Get
-                Return Shown.ContainerControl
+                Return MonoProvider.ContainerControl
             End Get
             Set(value As ContainerControl)
-                Shown.ContainerControl = value
+                MonoProvider.ContainerControl = value
             End Set
         End Property
 
         Public Property Icon As Icon
             Get
-                Return Shown.Icon
+                Return MonoProvider.Icon
             End Get
             Set(value As Icon)
-                If value IsNot Nothing Then Shown.Icon = value
+                If value IsNot Nothing Then MonoProvider.Icon = value
             End Set
         End Property
 
         Public Property BlinkStyle As ErrorBlinkStyle
             Get
-                Return Shown.BlinkStyle
+                Return MonoProvider.BlinkStyle
             End Get
             Set(value As ErrorBlinkStyle)
-                Shown.BlinkStyle = value
+                MonoProvider.BlinkStyle = value
             End Set
         End Property
 
         Public Property BlinkRate As Integer
             Get
-                Return Shown.BlinkRate
+                Return MonoProvider.BlinkRate
             End Get
             Set(value As Integer)
                 ' Mono's provider gives this rate to its blink timer as the interval, which must be
                 ' above 0; a rate of 0 means no blinking, as in the framework.
-                If value = 0 Then Shown.BlinkStyle = ErrorBlinkStyle.NeverBlink Else Shown.BlinkRate = value
+                If value = 0 Then MonoProvider.BlinkStyle = ErrorBlinkStyle.NeverBlink Else MonoProvider.BlinkRate = value
             End Set
         End Property
 
@@ -75,11 +75,11 @@ Namespace Global.System.Windows.Forms
         Public Sub SetError(control As Control, value As String)
             If String.IsNullOrEmpty(value) AndAlso Not Errors.ContainsKey(control) Then Return
             If Not Errors.ContainsKey(control) Then
-                Shown.SetIconPadding(control, GetIconPadding(control))
-                Shown.SetIconAlignment(control, GetIconAlignment(control))
+                MonoProvider.SetIconPadding(control, GetIconPadding(control))
+                MonoProvider.SetIconAlignment(control, GetIconAlignment(control))
             End If
             Errors(control) = If(value, String.Empty)
-            Shown.SetError(control, value)
+            MonoProvider.SetError(control, value)
         End Sub
 
         Public Function GetIconPadding(control As Control) As Integer
@@ -90,7 +90,7 @@ Namespace Global.System.Windows.Forms
 
         Public Sub SetIconPadding(control As Control, padding As Integer)
             Paddings(control) = padding
-            If Errors.ContainsKey(control) Then Shown.SetIconPadding(control, padding)
+            If Errors.ContainsKey(control) Then MonoProvider.SetIconPadding(control, padding)
         End Sub
 
         Public Function GetIconAlignment(control As Control) As ErrorIconAlignment
@@ -101,7 +101,7 @@ Namespace Global.System.Windows.Forms
 
         Public Sub SetIconAlignment(control As Control, alignment As ErrorIconAlignment)
             Alignments(control) = alignment
-            If Errors.ContainsKey(control) Then Shown.SetIconAlignment(control, alignment)
+            If Errors.ContainsKey(control) Then MonoProvider.SetIconAlignment(control, alignment)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -111,7 +111,7 @@ Namespace Global.System.Windows.Forms
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing Then Shown.Dispose()
+            If disposing Then MonoProvider.Dispose()
             MyBase.Dispose(disposing)
         End Sub
 
