@@ -93,27 +93,27 @@ Partial Public Class SierraMultiFunction
                 Dim comboBox As ComboBox = CType(controlItem, ComboBox)
                 Select Case controlItem.Name
                     Case cboBvrReadyFunction.Name
-                        If comboBox.SelectedIndex >= 0 Then UpdatePadCode(Sierra.GP0_PAD_SEL, BvrReadyFunctionCodes(comboBox.SelectedIndex), commandList)
+                        If comboBox.SelectedIndex >= 0 Then UpdateAndQueueRegister(Sierra.GP0_PAD_SEL, BvrReadyFunctionCodes(comboBox.SelectedIndex), commandList)
 
                     Case cboPinAlertFunction.Name
-                        If comboBox.SelectedIndex >= 0 Then UpdatePadCode(Sierra.PIN_ALERT_PAD_SEL, PinAlertFunctionCodes(comboBox.SelectedIndex), commandList)
+                        If comboBox.SelectedIndex >= 0 Then UpdateAndQueueRegister(Sierra.PIN_ALERT_PAD_SEL, PinAlertFunctionCodes(comboBox.SelectedIndex), commandList)
 
                     Case cboBvrEnFunction.Name
-                        If comboBox.SelectedIndex >= 0 Then UpdatePadCode(Sierra.GP1_PAD_SEL, BvrEnFunctionCodes(comboBox.SelectedItem.ToString), commandList)
+                        If comboBox.SelectedIndex >= 0 Then UpdateAndQueueRegister(Sierra.GP1_PAD_SEL, BvrEnFunctionCodes(comboBox.SelectedItem.ToString), commandList)
 
                     Case cboFault1Function.Name
-                        If comboBox.SelectedIndex >= 0 Then UpdatePadCode(Sierra.FAULT1_PAD_SEL, Fault1FunctionCodes(comboBox.SelectedItem.ToString), commandList)
+                        If comboBox.SelectedIndex >= 0 Then UpdateAndQueueRegister(Sierra.FAULT1_PAD_SEL, Fault1FunctionCodes(comboBox.SelectedItem.ToString), commandList)
 
                     Case cboFault2Function.Name
-                        If comboBox.SelectedIndex >= 0 Then UpdatePadCode(Sierra.FAULT2_PAD_SEL, Fault2FunctionCodes(comboBox.SelectedItem.ToString), commandList)
+                        If comboBox.SelectedIndex >= 0 Then UpdateAndQueueRegister(Sierra.FAULT2_PAD_SEL, Fault2FunctionCodes(comboBox.SelectedItem.ToString), commandList)
 
                     Case cboIMONFunction.Name
                         If comboBox.SelectedIndex >= 0 Then
                             Dim mdac As Integer = 0
                             If comboBox.SelectedItem.ToString = "Loop A Iout" Then mdac = 1
-                            UpdatePadCode(Sierra.IMON_PAD_SEL, ImonFunctionCodes(comboBox.SelectedItem.ToString), commandList)
-                            UpdatePadCode(Sierra.MDAC_EN, mdac, commandList)
-                            UpdatePadCode(Sierra.MDAC_IMON_SEL, mdac, commandList)
+                            UpdateAndQueueRegister(Sierra.IMON_PAD_SEL, ImonFunctionCodes(comboBox.SelectedItem.ToString), commandList)
+                            UpdateAndQueueRegister(Sierra.MDAC_EN, mdac, commandList)
+                            UpdateAndQueueRegister(Sierra.MDAC_IMON_SEL, mdac, commandList)
                         End If
 
                     Case cboVrEnSelectionLoopB.Name
@@ -121,28 +121,28 @@ Partial Public Class SierraMultiFunction
                         ' takes code 1 (the IMON pad code 8 with MDAC off), as RefreshForm reads it.
                         Select Case comboBox.SelectedIndex
                             Case 0
-                                UpdatePadCode(Sierra.LP1_VR_EN_SEL, 0, commandList)
+                                UpdateAndQueueRegister(Sierra.LP1_VR_EN_SEL, 0, commandList)
                             Case 1
-                                UpdatePadCode(Sierra.LP1_VR_EN_SEL, 2, commandList)
-                                UpdatePadCode(Sierra.GP0_PAD_SEL, 1, commandList)
+                                UpdateAndQueueRegister(Sierra.LP1_VR_EN_SEL, 2, commandList)
+                                UpdateAndQueueRegister(Sierra.GP0_PAD_SEL, 1, commandList)
                             Case 2
-                                UpdatePadCode(Sierra.LP1_VR_EN_SEL, 2, commandList)
-                                UpdatePadCode(Sierra.GP1_PAD_SEL, 1, commandList)
+                                UpdateAndQueueRegister(Sierra.LP1_VR_EN_SEL, 2, commandList)
+                                UpdateAndQueueRegister(Sierra.GP1_PAD_SEL, 1, commandList)
                             Case 3
-                                UpdatePadCode(Sierra.LP1_VR_EN_SEL, 2, commandList)
-                                UpdatePadCode(Sierra.FAULT2_PAD_SEL, 1, commandList)
+                                UpdateAndQueueRegister(Sierra.LP1_VR_EN_SEL, 2, commandList)
+                                UpdateAndQueueRegister(Sierra.FAULT2_PAD_SEL, 1, commandList)
                             Case 4
-                                UpdatePadCode(Sierra.LP1_VR_EN_SEL, 2, commandList)
-                                UpdatePadCode(Sierra.FAULT1_PAD_SEL, 1, commandList)
+                                UpdateAndQueueRegister(Sierra.LP1_VR_EN_SEL, 2, commandList)
+                                UpdateAndQueueRegister(Sierra.FAULT1_PAD_SEL, 1, commandList)
                             Case 5
-                                UpdatePadCode(Sierra.LP1_VR_EN_SEL, 2, commandList)
-                                UpdatePadCode(Sierra.IMON_PAD_SEL, 8, commandList)
-                                UpdatePadCode(Sierra.MDAC_EN, 0, commandList)
+                                UpdateAndQueueRegister(Sierra.LP1_VR_EN_SEL, 2, commandList)
+                                UpdateAndQueueRegister(Sierra.IMON_PAD_SEL, 8, commandList)
+                                UpdateAndQueueRegister(Sierra.MDAC_EN, 0, commandList)
                         End Select
 
                     Case Else
                         registerControl = ControlDictionary(controlItem.Name)
-                        If comboBox.SelectedIndex >= 0 Then UpdatePadCode(registerControl, comboBox.SelectedIndex, commandList)
+                        If comboBox.SelectedIndex >= 0 Then UpdateAndQueueRegister(registerControl, comboBox.SelectedIndex, commandList)
                 End Select
 
             Case GetType(ListBox)
@@ -156,16 +156,16 @@ Partial Public Class SierraMultiFunction
         End Select
     End Sub
 
-    Private Sub UpdatePadCode(ByVal registerControl As RegisterClass, ByVal value As Integer, ByRef commandList As List(Of RegisterClass))
+    Private Sub UpdateAndQueueRegister(ByVal registerControl As RegisterClass, ByVal value As Integer, ByRef commandList As List(Of RegisterClass))
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerControl, value)
         commandList.Add(registerControl)
     End Sub
 
     Private Sub UpdateLoopBit(ByVal registerControl As RegisterClass, ByVal current As Integer, ByVal bit As Integer, ByVal isSet As Boolean, ByRef commandList As List(Of RegisterClass))
         If isSet Then
-            UpdatePadCode(registerControl, current Or bit, commandList)
+            UpdateAndQueueRegister(registerControl, current Or bit, commandList)
         Else
-            UpdatePadCode(registerControl, current And (&H3 Xor bit), commandList)
+            UpdateAndQueueRegister(registerControl, current And (&H3 Xor bit), commandList)
         End If
     End Sub
 
@@ -179,8 +179,8 @@ Partial Public Class SierraMultiFunction
             Dim bitPosition As Integer = MaskBitIndex(itemIndex)
             maskBits = maskBits.Remove(29 - bitPosition, 1).Insert(29 - bitPosition, "1")
         Next
-        UpdatePadCode(lowRegister, Bin2Int(maskBits.Substring(14, 16), False), commandList)
-        UpdatePadCode(highRegister, Bin2Int(maskBits.Substring(0, 14), False), commandList)
+        UpdateAndQueueRegister(lowRegister, Bin2Int(maskBits.Substring(14, 16), False), commandList)
+        UpdateAndQueueRegister(highRegister, Bin2Int(maskBits.Substring(0, 14), False), commandList)
     End Sub
 
 #End Region
