@@ -379,7 +379,6 @@ Partial Public Class SierraBOutputSettings
                         ' register value.
                         tempCombobox.Items.Add(Format(0.5 + (0.01 * (i - 1)), "0.000"))
                     Next
-                    ' The list is refilled before this check, so a disabled control that is not in
                     ' Any register value above 255 has no item. The box is then blanked and
                     ' flagged instead of being given an index that would throw.
                     If tempRegisterValue > tempCombobox.Items.Count - 1 Then
