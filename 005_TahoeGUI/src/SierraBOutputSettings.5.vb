@@ -197,7 +197,7 @@ Partial Public Class SierraBOutputSettings
             btnWrite.Enabled = False
             SetWarning(btnWrite, "An error exists in this window. Please double-check the items marked with a red X.")
             SetWarning(btnRefresh, Nothing)
-        ElseIf OnLineMode = True And Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = 0 Then
+        ElseIf OnLineMode = True And Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = GlobalEnums.i2cErrorCodes.Disconnected Then
             For Each ctl As Control In Me.Controls
                 ctl.Enabled = True
             Next
