@@ -433,37 +433,37 @@ Partial Public Class SierraBOutputSettings
             End Select
 
         ElseIf controlItem.GetType() Is GetType(TextBox) Then
-            Dim tempCombobox As TextBox
+            Dim tempTextBox As TextBox
             Dim tempRegisterValue As Integer
             Dim temp_Control As RegisterClass
-            tempCombobox = controlItem
-            temp_Control = ControlDictionary.Item(tempCombobox.Name)
+            tempTextBox = controlItem
+            temp_Control = ControlDictionary.Item(tempTextBox.Name)
             tempRegisterValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, temp_Control)
             Select Case vidTableValue
                 Case 0
                     If tempRegisterValue = 0 Then
-                        tempCombobox.Text = "0.000"
+                        tempTextBox.Text = "0.000"
                     Else
                         ' This must use the same formula as the matching combo box list, or a text
                         ' box would show a different voltage from a combo box for the same code.
                         ' For example, code 11 in table 0 gives 0.600.
-                        tempCombobox.Text = Format(0.5 + (0.01 * (tempRegisterValue - 1)), "0.000")
+                        tempTextBox.Text = Format(0.5 + (0.01 * (tempRegisterValue - 1)), "0.000")
                     End If
                 Case 1
                     If tempRegisterValue = 0 Then
-                        tempCombobox.Text = "0.000"
+                        tempTextBox.Text = "0.000"
                     Else
 
-                        tempCombobox.Text = Format(0.25 + (0.005 * (tempRegisterValue - 1)), "0.000")
+                        tempTextBox.Text = Format(0.25 + (0.005 * (tempRegisterValue - 1)), "0.000")
                     End If
                 Case 3
                     If tempRegisterValue = 0 Then
-                        tempCombobox.Text = "0.000"
+                        tempTextBox.Text = "0.000"
                     Else
-                        tempCombobox.Text = Format(0.2 + (0.01 * (tempRegisterValue - 1)), "0.000")
+                        tempTextBox.Text = Format(0.2 + (0.01 * (tempRegisterValue - 1)), "0.000")
                     End If
                 Case Else
-                    tempCombobox.Text = "N/A"
+                    tempTextBox.Text = "N/A"
             End Select
 
         Else
