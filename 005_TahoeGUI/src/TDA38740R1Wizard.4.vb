@@ -104,13 +104,13 @@ Partial Public Class TDA38740R1Wizard
         If radVR13.Checked Then
             If vidStep = 0.01F Then
                 ProtocolID = 4
-            ElseIf vidStep = 0.005F Then
+            ElseIf vidStep = vidSvid5mv Then
                 ProtocolID = 7
             End If
         ElseIf radVR14.Checked Then
             If vidStep = 0.01F Then
                 ProtocolID = 10
-            ElseIf vidStep = 0.005F Then
+            ElseIf vidStep = vidSvid5mv Then
                 ProtocolID = 9
             End If
         End If
