@@ -6,8 +6,8 @@ Imports System.Windows.Forms
 Imports TahoeGUI
 
 ''' <summary>
-''' The core jobs of the main form behind the licence gate (issue 4) and the USB adapter stand-in
-''' (issue 5): the main form is the program's own, and each step calls what its menu item calls.
+''' The core jobs of the main form behind the licence gate and the USB adapter stand-in: the main
+''' form is the program's own, and each step calls what its menu item calls.
 ''' </summary>
 Public Class CoreTests
 
@@ -79,7 +79,7 @@ Public Class CoreTests
         Return frm
     End Function
 
-    ' Job 1: the start without a licence: the program says how to activate one and leaves Help alone enabled.
+    ' The start without a licence: the program says how to activate one and leaves Help alone enabled.
     <Fact>
     Public Sub StartWithoutLicenceLeavesOnlyHelp()
         Dim frm = MainModule.frmMain
@@ -102,7 +102,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 1: a second start while the first one holds the single-instance mutex says so and ends.
+    ' A second start while the first one holds the single-instance mutex says so and ends.
     <Fact>
     Public Sub SecondStartIsRefused()
         Dim held As New ManualResetEvent(False), done As New ManualResetEvent(False)
@@ -125,7 +125,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 2: groups and devices added from the menus, a device deleted, then its group.
+    ' Groups and devices added from the menus, a device deleted, then its group.
     <Fact>
     Public Sub BoardTreeAddsAndDeletesGroupsAndDevices()
         Dim frm = TwoGroupBoard()
@@ -141,7 +141,7 @@ Public Class CoreTests
         Assert.Equal(1, frm.trvDeviceMgr.Nodes(0).Nodes.Count)
     End Sub
 
-    ' Job 2: a double click on a device opens the DeviceEditor; OK keeps the address and the description.
+    ' A double click on a device opens the DeviceEditor; OK keeps the address and the description.
     <Fact>
     Public Sub DeviceEditorChangesAddressAndDescription()
         Dim frm = BoardWith("XDPE12284B")
@@ -158,7 +158,7 @@ Public Class CoreTests
         Assert.Equal("VCORE", device.DeviceText)
     End Sub
 
-    ' Job 2: the selected device dragged onto another group moves there, in the tree and on the
+    ' The selected device dragged onto another group moves there, in the tree and on the
     ' board, and stays selected there: clicks and the status bar's timer go on.
     <Fact>
     Public Sub DragMovesDeviceToAnotherGroup()
@@ -181,7 +181,7 @@ Public Class CoreTests
         Assert.Equal("Ready", frm.tssMessage.Text)
     End Sub
 
-    ' Job 2: selecting a device of another family closes the pages of the one selected before.
+    ' Selecting a device of another family closes the pages of the one selected before.
     <Fact>
     Public Sub SelectingAnotherFamilyClosesItsPages()
         Dim frm = TwoGroupBoard()
@@ -194,7 +194,7 @@ Public Class CoreTests
         Assert.Equal(0, GlobalVariables.SelectedDeviceIndex)
     End Sub
 
-    ' Job 3: a board of two groups and three devices saved to an .xsf, listed in the MRU list and loaded back from it equal.
+    ' A board of two groups and three devices saved to an .xsf, listed in the MRU list and loaded back from it equal.
     <Fact>
     Public Sub SystemFileLoadsBackEqualFromRecentFiles()
         Dim frm = TwoGroupBoard()
@@ -215,7 +215,7 @@ Public Class CoreTests
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_VBOOT))
     End Sub
 
-    ' Job 3: with Append CRC and Time Stamp checked, Save Whole System As names the file after its
+    ' With Append CRC and Time Stamp checked, Save Whole System As names the file after its
     ' checksum and time, and the recent-files item opens that file.
     <Fact>
     Public Sub AppendCrcNamesTheSavedFile()
@@ -243,7 +243,7 @@ Public Class CoreTests
         Assert.Equal("XDPE12284B", GlobalVariables.Board.Group(0).Device(0).PartNumber)
     End Sub
 
-    ' Job 3: Save Device File writes the selected device; Load Device File adds it to the selected group.
+    ' Save Device File writes the selected device; Load Device File adds it to the selected group.
     <Fact>
     Public Sub DeviceFileLoadsIntoTheSelectedGroup()
         Dim frm = BoardWith("XDPE12284B")
@@ -257,7 +257,7 @@ Public Class CoreTests
         Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 1, SierraBRegisterModule.SierraB.LP0_VBOOT))
     End Sub
 
-    ' Job 3: DefaultSystem.xsf and DefaultOptions.txt written at exit are read at the next start.
+    ' DefaultSystem.xsf and DefaultOptions.txt written at exit are read at the next start.
     <Fact>
     Public Sub DefaultSystemAndOptionsComeBackAtStart()
         Dim frm = BoardWith("XDPE12284B")
@@ -274,7 +274,7 @@ Public Class CoreTests
         frm.tsmAppendCRC.Checked = False
     End Sub
 
-    ' Job 4: with Use 8-bit i2c Address unchecked the files carry 7-bit addresses and load back the same.
+    ' With Use 8-bit i2c Address unchecked the files carry 7-bit addresses and load back the same.
     <Fact>
     Public Sub SevenBitAddressesSaveAndLoadBack()
         Dim frm = BoardWith("XDPE12284B")
@@ -294,7 +294,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 4: Write All Devices puts the image into the device, Read All Devices brings it back.
+    ' Write All Devices puts the image into the device, Read All Devices brings it back.
     <Fact>
     Public Sub WriteAllThenReadAllThroughTheAdapter()
         Dim frm = BoardWith("XDPE12284B")
@@ -311,7 +311,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Issue 30: the fields the pages write lie in the ranges Write All Devices writes; a value in each
+    ' The fields the pages write lie in the ranges Write All Devices writes; a value in each
     ' reaches the adapter stand-in, and Read All Devices brings it back.
     <Theory>
     <InlineData("XDPE10280", "PS4_OUT_LOOP_EN FAULT1_MASK_LP FAULT2_MASK_LP LP0_FORCE_DUTY_EN LP0_PWM_FORCE_SOURCE")>
@@ -340,7 +340,7 @@ Public Class CoreTests
     End Sub
 
     ''' <summary>
-    ''' Issue 30: on a new part of each family from the Device menu, each delta box of the Non-Linear
+    ''' On a new part of each family from the Device menu, each delta box of the Non-Linear
     ''' Control page, and each Verror threshold box, takes its Minimum and its Maximum with no mark
     ''' and Write enabled; each written at the end of its range away from 0 reads back when the page
     ''' opens again.
@@ -384,7 +384,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 4: Clear All Faults sends to the families that have the command and names the others.
+    ' Clear All Faults sends to the families that have the command and names the others.
     <Fact>
     Public Sub ClearFaultsRefusesAPartWithoutTheCommand()
         Dim frm = BoardWith("XDPE12284B")
@@ -400,7 +400,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 4: Set Enable High and Low drive the board's Enable pin; the label shows the level read back.
+    ' Set Enable High and Low drive the board's Enable pin; the label shows the level read back.
     <Fact>
     Public Sub EnableHighAndLowDriveThePin()
         Dim frm = BoardWith("XDPE12284B")
@@ -415,7 +415,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 4: the status poll finds the device the adapter lists and the tree shows it online.
+    ' The status poll finds the device the adapter lists and the tree shows it online.
     <Fact>
     Public Sub StatusPollTurnsTheListedDeviceGreen()
         Dim frm = BoardWith("XDPE12284B")
@@ -433,7 +433,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 4 and issue 5: with the adapter the status bar shows it online; a click on the label works offline.
+    ' With the adapter the status bar shows it online; a click on the label works offline.
     <Fact>
     Public Sub OnlineLabelShowsTheAdapterAndToggles()
         Dim frm = BoardWith("XDPE12284B")
@@ -450,7 +450,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Issue 5: without the setting the status bar shows Offline.
+    ' Without the setting the status bar shows Offline.
     <Fact>
     Public Sub WithoutTheSettingTheStatusBarShowsOffline()
         Dim frm = BoardWith("XDPE12284B")
@@ -459,7 +459,7 @@ Public Class CoreTests
         Assert.False(UsbCommandModule.UsbOk)
     End Sub
 
-    ' Job 4: Auto Populate builds a group of the devices the scan finds; without a licence only the demo parts.
+    ' Auto Populate builds a group of the devices the scan finds; without a licence only the demo parts.
     <Fact>
     Public Sub AutoPopulateTakesTheDemoPartsWithoutLicence()
         Dim frm = BoardWith("XDPE12284B")
@@ -477,7 +477,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 4: Auto Populate is refused while the status bar shows Offline.
+    ' Auto Populate is refused while the status bar shows Offline.
     <Fact>
     Public Sub AutoPopulateIsRefusedOffline()
         Dim frm = BoardWith("XDPE12284B")
@@ -488,7 +488,7 @@ Public Class CoreTests
         Assert.Equal("XDPE12284B", GlobalVariables.Board.Group(0).Device.Single().PartNumber)
     End Sub
 
-    ' Job 5: Save Registers to NVM uploads the checked rails and shows the attempts left.
+    ' Save Registers to NVM uploads the checked rails and shows the attempts left.
     <Fact>
     Public Sub SaveToNvmUploadsTheRail()
         Dim frm = BoardWith("XDPE12284B")
@@ -512,7 +512,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 5: Restore Registers from NVM sends the restore to the checked rails and reads the board again.
+    ' Restore Registers from NVM sends the restore to the checked rails and reads the board again.
     <Fact>
     Public Sub RestoreFromNvmReadsTheBoardAgain()
         Dim frm = BoardWith("XDPE12284B")
@@ -536,7 +536,7 @@ Public Class CoreTests
         End Try
     End Sub
 
-    ' Job 5: Show OTP and Register CRC lists the device with the CRC read from its OTP registers.
+    ' Show OTP and Register CRC lists the device with the CRC read from its OTP registers.
     <Fact>
     Public Sub RegisterCrcShowsTheStoredCrc()
         Dim frm = BoardWith("XDPE12284B")
