@@ -426,7 +426,7 @@ Public Class CoreTests
             WhenShown(Of GuiDeviceSync)(Sub(sync) sync.btnRead.PerformClick())
             Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
             frm.Timer1.Stop()
-            Assert.Equal({2, 0}, GlobalVariables.Board.Group(0).Device.Select(Function(d) CInt(d.i2cOK)))
+            Assert.Equal({2, 0}, GlobalVariables.Board.Group(0).Device.Select(Function(d) d.i2cOK))
             Assert.Equal(2, frm.trvDeviceMgr.Nodes(0).Nodes(0).Nodes(0).ImageIndex)
         Finally
             UnplugAdapter()
