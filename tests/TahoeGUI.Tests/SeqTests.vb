@@ -182,9 +182,9 @@ Public Class SeqTests
 
     ''' <summary>Set Trim / NVM / Reg Password write the unlock code into the device's password register.</summary>
     <Theory>
-    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", &HED59)>
-    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", &H8A1)>
-    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", &H742B)>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", SequoiaModule.Sequoia_TRIM_PASSWORD)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", SequoiaModule.Sequoia_NVM_PASSWORD)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", SequoiaModule.Sequoia_REG_PASSWORD)>
     Public Sub SetPasswordWritesTheUnlockCode(menuHandler As String, registerName As String, code As Integer)
         Dim frm = SequoiaBoard()
         Click(frm, menuHandler)
