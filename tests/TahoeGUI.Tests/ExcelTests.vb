@@ -31,8 +31,8 @@ Public Class ExcelTests
     End Sub
 
     Private Function Register(name As String) As RegisterClass
-        Dim family = If(GlobalVariables.Board.Group(0).Device(0).Family = "SierraB", CObj(SierraBRegisterModule.SierraB), SequoiaRegisterModule.Sequoia)
-        Return CType(family.GetType().GetField(name, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(family), RegisterClass)
+        Dim registers = If(GlobalVariables.Board.Group(0).Device(0).Family = "SierraB", CObj(SierraBRegisterModule.SierraB), SequoiaRegisterModule.Sequoia)
+        Return CType(registers.GetType().GetField(name, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(registers), RegisterClass)
     End Function
 
     <Theory>

@@ -387,8 +387,8 @@ Public Class SierraTests
     ''' <summary>A field or control of the form, whatever its access.</summary>
     Private Function Member(target As Object, name As String) As Object
         Const Flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-        Dim control = target.GetType().GetProperty(name, Flags)
-        Return If(control IsNot Nothing, control.GetValue(target), target.GetType().GetField(name, Flags).GetValue(target))
+        Dim propertyInfo = target.GetType().GetProperty(name, Flags)
+        Return If(propertyInfo IsNot Nothing, propertyInfo.GetValue(target), target.GetType().GetField(name, Flags).GetValue(target))
     End Function
 
     Private Function AllControls(parent As Control) As IEnumerable(Of Control)

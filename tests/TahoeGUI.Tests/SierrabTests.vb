@@ -22,17 +22,17 @@ Public Class SierrabTests
 
     ''' <summary>Changes the control as a user would: the other end of its range, the last item, the other state, a new text.</summary>
     Private Shared Sub Change(page As Form, controlName As String)
-        Dim c = page.Controls.Find(controlName, True).Single()
-        If TypeOf c Is NumericUpDown Then
-            Dim n = CType(c, NumericUpDown)
-            n.Value = If(n.Value <> n.Maximum, n.Maximum, n.Minimum)
-        ElseIf TypeOf c Is ComboBox Then
-            Dim cb = CType(c, ComboBox)
-            cb.SelectedIndex = If(cb.SelectedIndex <> cb.Items.Count - 1, cb.Items.Count - 1, 0)
-        ElseIf TypeOf c Is CheckBox Then
-            CType(c, CheckBox).Checked = Not CType(c, CheckBox).Checked
+        Dim control = page.Controls.Find(controlName, True).Single()
+        If TypeOf control Is NumericUpDown Then
+            Dim nud = CType(control, NumericUpDown)
+            nud.Value = If(nud.Value <> nud.Maximum, nud.Maximum, nud.Minimum)
+        ElseIf TypeOf control Is ComboBox Then
+            Dim cbo = CType(control, ComboBox)
+            cbo.SelectedIndex = If(cbo.SelectedIndex <> cbo.Items.Count - 1, cbo.Items.Count - 1, 0)
+        ElseIf TypeOf control Is CheckBox Then
+            CType(control, CheckBox).Checked = Not CType(control, CheckBox).Checked
         Else
-            c.Text = "1234"
+            control.Text = "1234"
         End If
     End Sub
 

@@ -105,13 +105,13 @@ Public Class ToolsTests
 
     <Theory>
     <InlineData("tsmSvi3Emulator_Click", "LanletraSvi3Emulator")>
-    Public Sub EmulatorOpensFromItsMenu(handler As String, page As String)
+    Public Sub EmulatorOpensFromItsMenu(handler As String, pageType As String)
         ConnectAdapter("40")
         Try
             Dim frm = BoardWith("XDPE12284B")
             Click(frm, handler)
             Application.DoEvents()
-            Assert.Single(Application.OpenForms.Cast(Of Form)(), Function(f) f.GetType().Name = page AndAlso f.Visible)
+            Assert.Single(Application.OpenForms.Cast(Of Form)(), Function(f) f.GetType().Name = pageType AndAlso f.Visible)
         Finally
             DisconnectAdapter()
         End Try
