@@ -22,13 +22,19 @@ Public Class MalibuTests
             "Part Number : PXE1610C", "i2c Address : 0x60",
             "[User Properties]", "[End User Properties]",
             "[Config Data] PXE1610C - 0x60", "2F00 ---- 0042", "[End Config Data]", "[End]"})
-        Run(frm, "LoadSystemFile", path, False)
-        File.Delete(path)
-        Dim devices = GlobalVariables.Board.Group(0).Device
-        Assert.Equal({"MalibuR2", "Opus"}, devices.Select(Function(d) d.Family).ToArray())
-        Assert.Equal(&H60, devices(1).i2cAddress)
-        Assert.Equal("34", devices(0).Buffer(&H41))
-        Assert.Equal("0042", devices(1).PageBuffer(4, 1))
+        Try
+            Run(frm, "LoadSystemFile", path, False)
+            File.Delete(path)
+            Dim devices = GlobalVariables.Board.Group(0).Device
+            Assert.Equal({"MalibuR2", "Opus"}, devices.Select(Function(d) d.Family).ToArray())
+            Assert.Equal(&H60, devices(1).i2cAddress)
+            Assert.Equal("34", devices(0).Buffer(&H41))
+            Assert.Equal("0042", devices(1).PageBuffer(4, 1))
+        Finally
+            ' The file's 7-bit format turned Use 8-bit i2c Address off: the other tests run with it on.
+            frm.tsmUse8BitAddress.Checked = True
+            Click(frm, "tsmUse8BitAddress_Click")
+        End Try
     End Sub
 
     <Fact>
