@@ -69,11 +69,7 @@ q to exit");
                     client.Sum(5, 3);
                 }
             }
-            catch (CommunicationException ex)
-            {
-                Console.WriteLine("call to {0} failed: {1}", address, ex.Message);
-            }
-            catch (WebException ex)
+            catch (Exception ex) when (ex is CommunicationException || ex is WebException)
             {
                 Console.WriteLine("call to {0} failed: {1}", address, ex.Message);
             }
