@@ -33,43 +33,43 @@ Public Class CombinedAddressEditor
 
         For i = 0 To (Board.Group(SelectedGroupIndex).Device.Count - 1)
             newLabel = New Label
-            newLabel.Location = New Point(CInt(98 * Xscale), CInt(18 * Yscale))
+            newLabel.Location = New Point(CInt(98 * Xscale), CInt((18 + 37 * (i + 1)) * Yscale))
             newLabel.Text = "I2C 0x"
             newLabel.Size = New Size(40, 13)
             newLabel.BackColor = Color.Transparent
             Me.Controls.Add(newLabel)
 
-            newAddress(0) = New NumericUpDown
-            newAddress(0).Location = New Point(CInt(140 * Xscale), CInt(15 * Yscale))
-            newAddress(0).Size = New Size(45, 20)
-            newAddress(0).Hexadecimal = True
-            newAddress(0).TextAlign = HorizontalAlignment.Center
+            newAddress(i) = New NumericUpDown
+            newAddress(i).Location = New Point(CInt(140 * Xscale), CInt((15 + 37 * (i + 1)) * Yscale))
+            newAddress(i).Size = New Size(45, 20)
+            newAddress(i).Hexadecimal = True
+            newAddress(i).TextAlign = HorizontalAlignment.Center
             ' In 8-bit mode the stored 7-bit address is shown doubled, so the upper limit is 127 *
             ' 2 = 254.
             If Use8BitAddress Then
-                newAddress(0).Maximum = 254
-                newAddress(0).Value = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2
+                newAddress(i).Maximum = 254
+                newAddress(i).Value = Board.Group(SelectedGroupIndex).Device(i).i2cAddress * 2
             Else
-                newAddress(0).Maximum = 127
-                newAddress(0).Value = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress
+                newAddress(i).Maximum = 127
+                newAddress(i).Value = Board.Group(SelectedGroupIndex).Device(i).i2cAddress
             End If
-            Me.Controls.Add(newAddress(0))
+            Me.Controls.Add(newAddress(i))
 
             newLabel = New Label
             newLabel.Text = "Node Text"
-            newLabel.Location = New Point(CInt(200 * Xscale), CInt(18 * Yscale))
+            newLabel.Location = New Point(CInt(200 * Xscale), CInt((18 + 37 * (i + 1)) * Yscale))
             newLabel.Size = New Size(57, 13)
             newLabel.BackColor = Color.Transparent
             Me.Controls.Add(newLabel)
 
-            newText(0) = New TextBox
-            newText(0).Name = "deviceText"
-            newText(0).Location = New Point(CInt(260 * Xscale), CInt(15 * Yscale))
-            newText(0).Size = New Size(124, 20)
-            Me.Controls.Add(newText(0))
-            newText(0).Text = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).DeviceText
+            newText(i) = New TextBox
+            newText(i).Name = "deviceText"
+            newText(i).Location = New Point(CInt(260 * Xscale), CInt((15 + 37 * (i + 1)) * Yscale))
+            newText(i).Size = New Size(124, 20)
+            Me.Controls.Add(newText(i))
+            newText(i).Text = Board.Group(SelectedGroupIndex).Device(i).DeviceText
             ' Set at load so deviceText holds the stored text even before OK is pressed.
-            deviceText = newText(0).Text
+            deviceText = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).DeviceText
         Next
     End Sub
 
@@ -79,7 +79,7 @@ Public Class CombinedAddressEditor
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         ' The value is taken as displayed, so in 8-bit mode this is the doubled address.
-        i2cAddress = Convert.ToByte(newAddress(0).Value)
-        deviceText = newText(0).Text
+        i2cAddress = Convert.ToByte(newAddress(SelectedDeviceIndex).Value)
+        deviceText = newText(SelectedDeviceIndex).Text
     End Sub
 End Class
