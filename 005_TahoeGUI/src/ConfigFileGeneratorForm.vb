@@ -39,7 +39,7 @@ Public Class ConfigFileGeneratorForm
             ucCnfgFileList.lblConfigFile.Tag = (topPos * colPos + iRow).ToString
             ucProgrammingList(topPos * colPos + iRow) = ucCnfgFileList
             Panel1.Controls.Add(ucCnfgFileList)
-            UCtopPos = UCtopPos + 20 * Yscale
+            UCtopPos = UCtopPos + 20
             ucProgrammingList(topPos * colPos + iRow).lblProg.Text = dblText(iRow)
             ucProgrammingList(topPos * colPos + iRow).lbConfigNo.Text = (topPos * colPos + iRow + 1).ToString
             ucProgrammingList(topPos * colPos + iRow).Enabled = True
@@ -47,6 +47,9 @@ Public Class ConfigFileGeneratorForm
     End Sub
 
     Private Sub nudProgMax_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudProgMax.ValueChanged
+        For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
+            Panel1.Controls(i).Dispose()
+        Next
         Panel1.Controls.Clear()
         AddConfigFileList()
     End Sub
@@ -58,7 +61,7 @@ Public Class ConfigFileGeneratorForm
         OpenFileDialog1.Filter = "XDP Configuration Files (*.xcf)|*.xcf|All files (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.Title = "Open File"
-        OpenFileDialog1.CheckFileExists = False
+        OpenFileDialog1.CheckFileExists = True
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.Text = OpenFileDialog1.FileName
             Dim sr As New IO.StreamReader(OpenFileDialog1.FileName)
@@ -149,7 +152,7 @@ Public Class ConfigFileGeneratorForm
         Dim k As Integer = 0
 
         For k = 0 To nudProgMax.Value - 1
-            If ucProgrammingList(k).lblProg.Text = "Click to select an XSF device file" Then
+            If ucProgrammingList(k).lblConfigFile.Text = "Click to select an XSF device file" Then
                 MsgBox("Please select all XSF device files first.")
                 Exit Sub
             End If
@@ -173,56 +176,63 @@ Public Class ConfigFileGeneratorForm
 
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim WriteFile As New IO.StreamWriter(SaveFileDialog1.FileName)
-            Me.Text = IO.Path.GetFileName(SaveFileDialog1.FileName)
+            Try
+                Me.Text = IO.Path.GetFileName(SaveFileDialog1.FileName)
 
-            Dim enus = CultureInfo.CreateSpecificCulture("en-us")
+                Dim enus = CultureInfo.CreateSpecificCulture("en-us")
 
-            linetemp(linecount) = "XCF File Version : 1.0"
-            linecount = linecount + 1
-
-            linetemp(linecount) = "Device Family : Tahoe"
-            linecount = linecount + 1
-
-            linetemp(linecount) = "Created Date : " & Date.Now.ToString("G", enus)
-            linecount = linecount + 1
-
-            linetemp(linecount) = "Created by : " & SystemInformation.UserName
-            linecount = linecount + 1
-
-            linetemp(linecount) = "Company : " & localKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
-            linecount = linecount + 1
-
-            linetemp(linecount) = "Image Count : " & nudProgMax.Value.ToString
-            linecount = linecount + 1
-
-            For k = 0 To nudProgMax.Value - 1
-
-                linetemp(linecount) = "[Image " & k.ToString.PadLeft(2, "0") & "] : " & ucProgrammingList(k).lblConfigFile.Text
+                linetemp(linecount) = "XCF File Version : 1.0"
                 linecount = linecount + 1
 
-                For jReg = 0 To 12
-                    linetemp(linecount) = ConfigData(k, jReg)
+                linetemp(linecount) = "Device Family : Tahoe"
+                linecount = linecount + 1
+
+                linetemp(linecount) = "Created Date : " & Date.Now.ToString("G", enus)
+                linecount = linecount + 1
+
+                linetemp(linecount) = "Created by : " & SystemInformation.UserName
+                linecount = linecount + 1
+
+                Using cvKey As RegistryKey = localKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                    linetemp(linecount) = "Company : " & cvKey.GetValue("RegisteredOrganization", "").ToString
+                End Using
+                linecount = linecount + 1
+
+                linetemp(linecount) = "Image Count : " & nudProgMax.Value.ToString
+                linecount = linecount + 1
+
+                For k = 0 To nudProgMax.Value - 1
+
+                    linetemp(linecount) = "[Image " & k.ToString.PadLeft(2, "0") & "] : " & ucProgrammingList(k).lblConfigFile.Text
                     linecount = linecount + 1
+
+                    For jReg = 0 To 12
+                        linetemp(linecount) = ConfigData(k, jReg)
+                        linecount = linecount + 1
+                    Next
                 Next
-            Next
 
-            linetemp(linecount) = "[End]"
-            linecount = linecount + 1
+                linetemp(linecount) = "[End]"
+                linecount = linecount + 1
 
-            WriteFile.WriteLine("//*********************************")
-            WriteFile.WriteLine("// Add comments here.")
-            WriteFile.WriteLine("// Do not edit any line below CRC32")
-            WriteFile.WriteLine("//*********************************")
+                WriteFile.WriteLine("//*********************************")
+                WriteFile.WriteLine("// Add comments here.")
+                WriteFile.WriteLine("// Do not edit any line below CRC32")
+                WriteFile.WriteLine("//*********************************")
 
-            WriteFile.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(linetemp, linecount)).PadLeft(8, "0"))
+                WriteFile.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(linetemp, linecount)).PadLeft(8, "0"))
 
-            For j = 0 To linecount - 1
-                WriteFile.WriteLine(linetemp(j))
-            Next
-            WriteFile.Close()
+                For j = 0 To linecount - 1
+                    WriteFile.WriteLine(linetemp(j))
+                Next
+            Finally
+                WriteFile.Close()
+            End Try
 
             SaveFileDialog1.InitialDirectory = IO.Path.GetFullPath(SaveFileDialog1.FileName)
         End If
+
+        localKey.Close()
 
         SaveFileDialog1.Dispose()
         SaveFileDialog1 = Nothing
