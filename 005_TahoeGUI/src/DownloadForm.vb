@@ -68,6 +68,7 @@ Public Class DownloadForm
 
     Private Sub DownloadingFirmware()
         Dim usbCount As Integer
+        Dim deviceOpened As Boolean = False
 
         Const BuffLen As Integer = 256
         Dim ByteBuff(BuffLen) As Byte
@@ -93,9 +94,8 @@ Public Class DownloadForm
                 UsbOk = False
                 Thread.Sleep(1000)
 
-                ' Up to 5 attempts 2 s apart, but only while SI_GetNumDevices fails. After the
-                ' first successful count the loop ends, whether or not a matching device was
-                ' opened.
+                ' Up to 5 attempts 2 s apart, while SI_GetNumDevices fails or no matching device
+                ' has been opened. The loop ends once a matching device was opened.
                 For i = 0 To 4
                     If SI_GetNumDevices(usbCount) = 0 Then
                         For s = 0 To usbCount - 1
@@ -117,9 +117,10 @@ Public Class DownloadForm
 
                                 ' open the device 
                                 SI_Open(uSelect, hUSBDevice)
+                                deviceOpened = True
 
                                 If UsbDeviceType = "usb2bl1~" Or
-                                    UsbDeviceType = "usb4bl1~" Or
+                                    UsbDeviceType = "svidbl1~" Or
                                     UsbDeviceType = "usb4bl1~" Then
                                     BootloaderMode = True
                                 Else
@@ -128,7 +129,7 @@ Public Class DownloadForm
                             End If
                         Next s
 
-                        Exit For
+                        If deviceOpened Then Exit For
 
                     End If
 
@@ -406,7 +407,7 @@ Public Class DownloadForm
             Thread.Sleep(5)
             nWritten = 0
             ret = SI_Read(hUSBDevice, command(0), response, nWritten, 0)
-            If nWritten <> response Or ret <> 0 Then
+            If nWritten <> response Or ret <> 0 Or command(0) <> COMMAND_OK Then
                 SetFlashKeyCodes = False
                 Exit Function
             End If
@@ -480,7 +481,7 @@ Public Class DownloadForm
                 Thread.Sleep(20)
                 nWritten = 0
                 ret = SI_Read(hUSBDevice, command(0), response, nWritten, 0)
-                If nWritten <> response Or ret <> 0 Then
+                If nWritten <> response Or ret <> 0 Or command(0) <> COMMAND_OK Then
                     ErasePage = False
                     Exit Function
                 End If
@@ -583,6 +584,9 @@ Public Class DownloadForm
                         WritePage = False
                         Exit Function
                     End If
+                Else
+                    WritePage = False
+                    Exit Function
                 End If
             Catch ex As Exception
                 WritePage = False
