@@ -47,7 +47,8 @@ Public Class MrwClass
     Public Sub Write(ByVal i2cAddress As Byte, ByVal register As Byte, ByVal dataString As String)
 
         ' dataString is hex, two characters per byte.
-        Dim noOfByte As Byte = Math.Round(dataString.Length / 2)
+        If dataString.Length Mod 2 = 1 Then dataString = "0" & dataString
+        Dim noOfByte As Byte = dataString.Length \ 2
 
         _CmdBuffer(_BufferIndex) = i2cAddress * 2
         _BufferIndex += 1
