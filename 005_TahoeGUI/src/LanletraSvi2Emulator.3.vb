@@ -402,35 +402,36 @@ Partial Public Class LanletraSvi2Emulator
                     NoS2Frame = 0
                 End If
 
-                Dim TxtReader As New StreamReader(S2Quickload(S2QkSelected))
-                Dim PhpItem As ListViewItem
-                Dim intColCnt As Integer
+                Using TxtReader As New StreamReader(S2Quickload(S2QkSelected))
+                    Dim PhpItem As ListViewItem
+                    Dim intColCnt As Integer
 
-                ' Preset list files have no header line and use the same 14-field format as
-                ' btnS2Save_Click writes.
-                strTmp = TxtReader.ReadLine
-                NoS2Frame = 0
-
-                Do While strTmp <> ""
-                    NoS2Frame += 1
-
-                    'Cmd
-                    PhpItem = lvwLanletraSvi2.Items.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
-                    ' A line needs at least 13 commas. The text before the first comma is the item
-                    ' text, the next twelve fields are subitems, and the last subitem takes the
-                    ' rest of the line. A shorter line throws after its item was already added and
-                    ' counted.
-                    For intColCnt = 1 To 12
-                        'Interval SubItems
-                        strTmp = strTmp.Substring(strTmp.IndexOf(",") + 1)
-                        PhpItem.SubItems.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
-                    Next
-                    'Interval
-                    PhpItem.SubItems.Add(strTmp.Substring(strTmp.IndexOf(",") + 1))
-
+                    ' Preset list files have no header line and use the same 14-field format as
+                    ' btnS2Save_Click writes.
                     strTmp = TxtReader.ReadLine
-                Loop
-                TxtReader.Close()
+                    NoS2Frame = 0
+
+                    Do While strTmp <> ""
+                        NoS2Frame += 1
+
+                        'Cmd
+                        PhpItem = lvwLanletraSvi2.Items.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
+                        ' A line needs at least 13 commas. The text before the first comma is the item
+                        ' text, the next twelve fields are subitems, and the last subitem takes the
+                        ' rest of the line. A shorter line throws after its item was already added and
+                        ' counted.
+                        For intColCnt = 1 To 12
+                            'Interval SubItems
+                            strTmp = strTmp.Substring(strTmp.IndexOf(",") + 1)
+                            PhpItem.SubItems.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
+                        Next
+                        'Interval
+                        PhpItem.SubItems.Add(strTmp.Substring(strTmp.IndexOf(",") + 1))
+
+                        strTmp = TxtReader.ReadLine
+                    Loop
+                    TxtReader.Close()
+                End Using
 
                 SequenceS2ListView()
             End If
@@ -455,7 +456,11 @@ Partial Public Class LanletraSvi2Emulator
         If txtS2QkVid.Text = "" Then
             intHex = 0
         Else
-            intHex = CInt("&H" & txtS2QkVid.Text)
+            Try
+                intHex = CInt("&H" & txtS2QkVid.Text)
+            Catch ex As Exception
+                Exit Sub
+            End Try
         End If
 
         If intHex > 247 Then
@@ -473,7 +478,11 @@ Partial Public Class LanletraSvi2Emulator
         If txtS2QkVid.Text = "" Then
             intHex = 0
         Else
-            intHex = CInt("&H" & txtS2QkVid.Text)
+            Try
+                intHex = CInt("&H" & txtS2QkVid.Text)
+            Catch ex As Exception
+                Exit Sub
+            End Try
         End If
 
         If intHex > 247 Then
@@ -664,29 +673,30 @@ Partial Public Class LanletraSvi2Emulator
                 End If
 
                 fileReader = OpenFileDialog.FileName
-                Dim TxtReader As New StreamReader(fileReader)
-
-                strTmp = TxtReader.ReadLine
-                Dim PhpItem As ListViewItem
-                Dim intColCnt As Integer
-                NoS2Frame = 0
-
-                Do While strTmp <> ""
-                    NoS2Frame += 1
-
-                    'Cmd
-                    PhpItem = lvwLanletraSvi2.Items.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
-                    For intColCnt = 1 To 12
-                        'Interval SubItems
-                        strTmp = strTmp.Substring(strTmp.IndexOf(",") + 1)
-                        PhpItem.SubItems.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
-                    Next
-                    'Interval
-                    PhpItem.SubItems.Add(strTmp.Substring(strTmp.IndexOf(",") + 1))
+                Using TxtReader As New StreamReader(fileReader)
 
                     strTmp = TxtReader.ReadLine
-                Loop
-                TxtReader.Close()
+                    Dim PhpItem As ListViewItem
+                    Dim intColCnt As Integer
+                    NoS2Frame = 0
+
+                    Do While strTmp <> ""
+                        NoS2Frame += 1
+
+                        'Cmd
+                        PhpItem = lvwLanletraSvi2.Items.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
+                        For intColCnt = 1 To 12
+                            'Interval SubItems
+                            strTmp = strTmp.Substring(strTmp.IndexOf(",") + 1)
+                            PhpItem.SubItems.Add(strTmp.Substring(0, strTmp.IndexOf(",")))
+                        Next
+                        'Interval
+                        PhpItem.SubItems.Add(strTmp.Substring(strTmp.IndexOf(",") + 1))
+
+                        strTmp = TxtReader.ReadLine
+                    Loop
+                    TxtReader.Close()
+                End Using
             Catch ex As Exception
                 MessageBox.Show(ex.ToString)
             End Try
@@ -752,6 +762,10 @@ Partial Public Class LanletraSvi2Emulator
                 tssMessage.BackColor = Color.White
                 tssMessage.Text = "Ready"
             Else
+                If NoS2Frame < 1 Then
+                    MessageBox.Show("Please add an SVI2 Frame first")
+                    Exit Sub
+                End If
                 tssMessage.BackColor = Color.Orange
                 tssMessage.Text = "Sending Commands..."
                 ' Without the hardware loop, the list is sent once and the button stays Run.
