@@ -265,6 +265,8 @@ Partial Public Class LanletraSvi2Emulator
             .SubItems.Add(nudS2Delay.Value.ToString)
             .SubItems.Add(lblS2TssTimer.Text) ' idx = 13
 
+            .UseItemStyleForSubItems = False
+
             ' Transparent text hides the column that does not apply: edge in Delay mode, delay
             ' time in External mode.
             If .SubItems(10).Text = "Delay" Then
