@@ -85,8 +85,8 @@ Public Class LinearFormatCalculator
         If CInt(txtSigned.Text) < -1024 Then
             MsgBox("Mantissa should be greater than -1024")
             Exit Sub
-        ElseIf CInt(txtSigned.Text) > 2047 Then
-            MsgBox("Mantissa should be less than 2047")
+        ElseIf CInt(txtSigned.Text) > 1023 Then
+            MsgBox("Mantissa should be less than 1024")
             Exit Sub
         End If
 
@@ -147,8 +147,7 @@ Public Class LinearFormatCalculator
                               BinCommand.Substring(8, 4) & " " & _
                               BinCommand.Substring(12, 4)
 
-        Dim Command As Integer = Bin2Int(Hex2Bin(txtVoutCommandHigh.Text, -1) & _
-                                   Hex2Bin(txtVoutCommandLow.Text, -1), False)
+        Dim Command As Integer = Bin2Int(BinCommand, False)
 
         ' The product must lie within 0..256, or the NumericUpDown setter throws. For example,
         ' 0x0100 with exponent -8 gives 256 × 2^-8 = 1.000 V.
@@ -181,7 +180,8 @@ Public Class LinearFormatCalculator
     Private Sub nudExponent_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExponent.ValueChanged
 
         Dim intValue As Integer
-        Dim decValue As Single = CSng(txtValue.Text)
+        Dim decValue As Single
+        Single.TryParse(txtValue.Text, decValue)
         ' Raising the exponent halves the mantissa, and lowering it doubles the mantissa, so the
         ' decimal value stays roughly the same.
         If CSng(nudExponent.Value) > previousExp Then
