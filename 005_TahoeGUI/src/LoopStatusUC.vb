@@ -83,7 +83,7 @@ Public Class LoopStatusUC
         e.DrawBackground()
         e.DrawBorder()
         ' ToolTip1 is owner-drawn, so the text is painted only here, inside bounds sized in Popup.
-        e.Graphics.DrawString(e.ToolTipText, ToolTipFont, Brushes.Black, e.Bounds)
+        TextRenderer.DrawText(e.Graphics, e.ToolTipText, ToolTipFont, e.Bounds, Color.Black, TextFormatFlags.Default)
     End Sub
 
     Private Sub ToolTip1_Popup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ToolTip1.Popup
