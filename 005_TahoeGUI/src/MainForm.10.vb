@@ -39,6 +39,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -64,7 +65,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -87,7 +88,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -109,7 +110,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -134,7 +135,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -160,7 +161,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -182,7 +183,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -216,15 +217,15 @@ Partial Public Class MainForm
                         ' This is reached only when both LP0_OSRATE and LP1_OSRATE are nonzero.
                         SierraCurrentBalance()
                     Case "SierraB"
-                        ' SierraB also reads LP1_NPH_MAX, and that value decides whether the rate
-                        ' check applies at all.
+                        ' SierraB also reads LP1_NPH_MAX, and that value decides whether the LP1
+                        ' rate check applies.
                         Dim regSierraBLP0_OSRATE As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_OSRATE)
                         Dim regSierraBLP1_OSRATE As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_OSRATE)
                         Dim regSierraBLP1_NPH_MAX As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_NPH_MAX)
-                        ' When LP1_NPH_MAX reads 0, the whole check is skipped and the dialog
-                        ' opens even if LP0_OSRATE is 0. For example, LP0=0, LP1=0, NPH_MAX=0
+                        ' LP0_OSRATE must always be nonzero. LP1_OSRATE is checked only when
+                        ' LP1_NPH_MAX is nonzero. For example, LP0=5, LP1=0, NPH_MAX=0
                         ' opens the dialog, while LP0=5, LP1=0, NPH_MAX=2 is refused.
-                        If (regSierraBLP0_OSRATE = 0 Or regSierraBLP1_OSRATE = 0) AndAlso regSierraBLP1_NPH_MAX <> 0 Then
+                        If regSierraBLP0_OSRATE = 0 OrElse (regSierraBLP1_OSRATE = 0 AndAlso regSierraBLP1_NPH_MAX <> 0) Then
                             MsgBox("Please go to Phase and Frequency design tool to set Fsw")
                             Exit Try
                         End If
@@ -235,9 +236,9 @@ Partial Public Class MainForm
                         Dim regSequoiaLP0_OSRATE As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP0_OSRATE)
                         Dim regSequoiaLP1_OSRATE As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP1_OSRATE)
                         Dim regSequoiaLP1_NPH_MAX As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP1_NPH_MAX)
-                        ' As with SierraB, a zero LP1_NPH_MAX bypasses both rate checks, including
-                        ' the one on LP0_OSRATE.
-                        If (regSequoiaLP0_OSRATE = 0 Or regSequoiaLP1_OSRATE = 0) AndAlso regSequoiaLP1_NPH_MAX <> 0 Then
+                        ' As with SierraB, a zero LP1_NPH_MAX bypasses only the LP1_OSRATE
+                        ' check; LP0_OSRATE is always checked.
+                        If regSequoiaLP0_OSRATE = 0 OrElse (regSequoiaLP1_OSRATE = 0 AndAlso regSequoiaLP1_NPH_MAX <> 0) Then
                             MsgBox("Please go to Phase and Frequency design tool to set Fsw")
                             Exit Try
                         End If
@@ -247,6 +248,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -268,6 +270,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -300,6 +303,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -325,6 +329,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -349,6 +354,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
@@ -376,6 +382,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -397,6 +404,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -418,6 +426,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
@@ -441,6 +450,7 @@ Partial Public Class MainForm
                 End Select
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
