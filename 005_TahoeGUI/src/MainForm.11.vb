@@ -11,7 +11,7 @@ Partial Public Class MainForm
 
 
     ''' <summary>
-    ''' Any exception from either copy routine ends this handler without a message, so the success
+    ''' Any exception from either copy routine ends this handler with an error message, so the success
     ''' box appears only when the copy ran to the end.
     ''' </summary>
     Private Sub tsmCopyLoopAToLoopB_Click(ByVal sender As Object, e As EventArgs) Handles tsmCopyLoopAToLoopB.Click
@@ -39,7 +39,7 @@ Partial Public Class MainForm
             End If
 
         Catch ex As Exception
-
+            MsgBox("Loop A design could not be fully copied to Loop B: " & ex.Message)
         End Try
     End Sub
     ''' <summary>
