@@ -202,10 +202,11 @@ Partial Public Class MainForm
                     NotifyPropertyChanged("Sequoia")
                 Case Else
                     MsgBox("Not a supported device")
+                    Exit Sub
             End Select
             MsgBox("Loop B design is copied to Loop A.")
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
