@@ -107,6 +107,7 @@ Partial Public Class MainForm
         ' that.
         RestoreSRForm.ShowDialog()
         RestoreSRForm.Focus()
+        RestoreSRForm.Dispose()
 
         ' An orange status label marks a read in progress, so a second read is not started while
         ' one is running.
@@ -128,6 +129,7 @@ Partial Public Class MainForm
         Dim SaveRegistersToNVMForm As New SierraNVMSaveRegisters
         SaveRegistersToNVMForm.ShowDialog()
         SaveRegistersToNVMForm.Focus()
+        SaveRegistersToNVMForm.Dispose()
     End Sub
 
     Private Sub SierraBriveriaRegisterTable()
