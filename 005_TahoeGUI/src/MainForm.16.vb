@@ -97,6 +97,7 @@ Partial Public Class MainForm
 
         OTPRestoreForm.ShowDialog()
         OTPRestoreForm.Focus()
+        OTPRestoreForm.Dispose()
         ' An orange status label marks a read already in progress. In that case the re-read is
         ' skipped, so two reads never overlap. The re-read runs whatever the dialog outcome was.
         If tssMessage.BackColor <> Color.Orange Then
@@ -117,6 +118,7 @@ Partial Public Class MainForm
 
         OTPProgramForm.ShowDialog()
         OTPProgramForm.Focus()
+        OTPProgramForm.Dispose()
     End Sub
     Private Sub SierraBBriveriaRegisterTable()
         If frmSierraBBriveriaRegisterTable Is Nothing OrElse frmSierraBBriveriaRegisterTable.IsDisposed Then
