@@ -151,6 +151,7 @@ Partial Public Class MainForm
         ElseIf SelectDevice.radSequoia.Checked Then
             SequoiaGenerateMicFile(SelectDevice.cboSequoia.SelectedItem.ToString())
         End If
+        SelectDevice.Dispose()
     End Sub
 
     Private Sub tsmTelemetry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmTelemetry.Click, tsbTelemetry.Click
@@ -245,13 +246,14 @@ Partial Public Class MainForm
         Else
             SequoiaConfigComparator()
         End If
+        SelectDevice.Dispose()
     End Sub
 
     Private Sub tsmReadDevice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmReadDevice.Click
         Try
             ' The group is the parent node's index and the device is the node's own index, so the
             ' tree's order must match Board.Group and Device. With a group node or nothing
-            ' selected, Parent is Nothing and the empty Catch ends the handler.
+            ' selected, Parent is Nothing and the Catch ends the handler.
             Dim Group As Integer = trvDeviceMgr.SelectedNode.Parent.Index
             Dim Device As Integer = trvDeviceMgr.SelectedNode.Index
             ' The orange status colour is the busy flag for every long operation, so a second
@@ -290,7 +292,8 @@ Partial Public Class MainForm
                 tssMessage.Text = "Ready"
             End If
         Catch ex As Exception
-
+            tssMessage.BackColor = Color.White
+            tssMessage.Text = "Ready"
         End Try
     End Sub
 
@@ -329,13 +332,14 @@ Partial Public Class MainForm
                         End Select
                     Next
                 Next
-                ' The ready state is restored only when the loop finishes. An exception skips
-                ' these lines.
+                ' The ready state is restored when the loop finishes, and by the Catch when an
+                ' exception ends it.
                 tssMessage.BackColor = Color.White
                 tssMessage.Text = "Ready"
             End If
         Catch ex As Exception
-
+            tssMessage.BackColor = Color.White
+            tssMessage.Text = "Ready"
         End Try
     End Sub
 
@@ -366,14 +370,15 @@ Partial Public Class MainForm
                 tssMessage.Text = "Ready"
             End If
         Catch ex As Exception
-
+            tssMessage.BackColor = Color.White
+            tssMessage.Text = "Ready"
         End Try
     End Sub
 
     Private Sub tsmWriteAllDevices_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmWriteAllDevices.Click
         Try
-            Dim Selected_Group As Integer = trvDeviceMgr.SelectedNode.Parent.Index
-            Dim Selected_Device As Integer = trvDeviceMgr.SelectedNode.Index
+            Dim Selected_Group As Integer = If(trvDeviceMgr.SelectedNode Is Nothing OrElse trvDeviceMgr.SelectedNode.Parent Is Nothing, -1, trvDeviceMgr.SelectedNode.Parent.Index)
+            Dim Selected_Device As Integer = If(trvDeviceMgr.SelectedNode Is Nothing, -1, trvDeviceMgr.SelectedNode.Index)
             If tssMessage.BackColor <> Color.Orange Then
                 tssMessage.BackColor = Color.Orange
                 tssMessage.Text = "Writing..."
@@ -402,7 +407,8 @@ Partial Public Class MainForm
                 tssMessage.Text = "Ready"
             End If
         Catch ex As Exception
-
+            tssMessage.BackColor = Color.White
+            tssMessage.Text = "Ready"
         End Try
     End Sub
 
@@ -431,7 +437,7 @@ Partial Public Class MainForm
                 tssMessage.BackColor = Color.White
             End If
         Catch ex As Exception
-
+            tssMessage.BackColor = Color.White
         End Try
     End Sub
 
@@ -486,7 +492,7 @@ Partial Public Class MainForm
                 tssMessage.BackColor = Color.White
             End If
         Catch ex As Exception
-
+            tssMessage.BackColor = Color.White
         End Try
     End Sub
 
