@@ -175,7 +175,6 @@ Partial Public Class MainForm
                 ' two lines makes ReadLine return Nothing, ToUpper throws, and the flag stays
                 ' False.
                 str = sr.ReadLine.ToUpper
-                sr.Close()
                 If str.Contains("BETA") Then
                     BetaVersion = True
                 Else
@@ -183,6 +182,8 @@ Partial Public Class MainForm
                 End If
             Catch ex As Exception
                 BetaVersion = False
+            Finally
+                sr.Close()
             End Try
 
         End If
