@@ -16,7 +16,7 @@ Partial Public Class MainForm
         End If
         If frmMalibuR1WizardInitialConfigSelection.Visible Then
             frmMalibuR1WizardInitialConfigSelection.BringToFront()
-        Else : frmMalibuR1WizardInitialConfigSelection.ShowDialog()
+        Else : frmMalibuR1WizardInitialConfigSelection.ShowDialog() : frmMalibuR1WizardInitialConfigSelection.Dispose()
         End If
     End Sub
     Private Sub MalibuR2DesignWizard()
@@ -25,7 +25,7 @@ Partial Public Class MainForm
         End If
         If frmMalibuR2WizardInitialConfigSelection.Visible Then
             frmMalibuR2WizardInitialConfigSelection.BringToFront()
-        Else : frmMalibuR2WizardInitialConfigSelection.ShowDialog()
+        Else : frmMalibuR2WizardInitialConfigSelection.ShowDialog() : frmMalibuR2WizardInitialConfigSelection.Dispose()
         End If
     End Sub
     Private Sub tsmOracle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmOracle.Click
