@@ -14,6 +14,7 @@ Partial Public Class MainForm
             If LegacyDongle Then
                 MsgBox("PowerClient GUI requires USB005 dongle. Please contact Contoso FAE.")
                 Application.Exit()
+                Exit Sub
             End If
             ' In bootloader mode only the hardware label changes. The online label, OnLineMode and
             ' the update check are skipped.
@@ -53,6 +54,7 @@ Partial Public Class MainForm
                             MsgBox(DonglePN & "_GardeTo.hex is missing", MsgBoxStyle.Critical)
                             DoNotUpdate = True
                         End If
+                        DownloadAlert.Dispose()
                     Else
                         DoNotUpdate = True
                     End If
