@@ -53,6 +53,7 @@ Partial Public Class MainForm
                 For DN = 0 To .Device.Count - 1
                     nLoopsFault = 0 '20190409
                     nLoopsFaultB = 0
+                    nLoopsFaultC = 0
                     Select Case .Device(DN).Family
                         Case "Tahoe"
                             For LoopA = 0 To 95
@@ -545,7 +546,7 @@ Partial Public Class MainForm
                                 TreeB2 = True
                                 ' The device icon takes the fault state from the loop counts
                                 ' computed above in this pass.
-                                If nLoopsFault > 0 Or nLoopsFaultB > 0 Then
+                                If nLoopsFault > 0 Or nLoopsFaultB > 0 Or nLoopsFaultC > 0 Then
                                     trvDeviceMgr.Nodes(0).Nodes(BN).Nodes(DN).ImageIndex = 3
                                     trvDeviceMgr.Nodes(0).Nodes(BN).Nodes(DN).SelectedImageIndex = 3
                                     nDevicesFault += 1
