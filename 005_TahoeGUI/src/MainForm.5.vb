@@ -304,6 +304,9 @@ Partial Public Class MainForm
             Case Else
 
         End Select
+        If DcrOrIntegrated IsNot Nothing Then DcrOrIntegrated.Dispose()
+        If LanletraDcrOrIntegrated IsNot Nothing Then LanletraDcrOrIntegrated.Dispose()
+        If Sierra4 IsNot Nothing Then Sierra4.Dispose()
         ' The indexes are set after the node assignment, so they override anything a selection
         ' handler set. Further adds go to group 0 until another group is selected.
         trvDeviceMgr.SelectedNode = trvDeviceMgr.Nodes(0)
