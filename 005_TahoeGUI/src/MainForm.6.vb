@@ -102,6 +102,9 @@ Partial Public Class MainForm
             trvDeviceMgr.SelectedNode = trvDeviceMgr.Nodes(0).Nodes(i_selected - 1)
 
             'delete floating status
+            Do While pnlBoardStatus.Controls.Count > 0
+                pnlBoardStatus.Controls(0).Dispose()
+            Loop
             pnlBoardStatus.Controls.Clear()
 
             ' Every status control is built again from Device after the panel is cleared, so the
@@ -191,6 +194,9 @@ Partial Public Class MainForm
             trvDeviceMgr.SelectedNode = trvDeviceMgr.Nodes(0).Nodes(i_selected + 1)
 
             'delete floating status
+            Do While pnlBoardStatus.Controls.Count > 0
+                pnlBoardStatus.Controls(0).Dispose()
+            Loop
             pnlBoardStatus.Controls.Clear()
 
             For i = 0 To TotalDevices - 1
@@ -459,8 +465,13 @@ Partial Public Class MainForm
             End If
         Catch ex As System.IO.FileNotFoundException
             MessageBox.Show("The specified file is not present and could not be loaded")
+            UsbCommandModule.StartUsbTimer()
+            Timer1.Start()
 
         Catch ex As Exception
+            MessageBox.Show("The file could not be loaded: " & ex.Message)
+            UsbCommandModule.StartUsbTimer()
+            Timer1.Start()
         End Try
     End Sub
 
