@@ -30,7 +30,13 @@ Partial Public Class MainForm
             Else
                 regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
             End If
-            registeredOrganization = regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+            Try
+                Using subKey As Microsoft.Win32.RegistryKey = regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                    registeredOrganization = subKey.GetValue("RegisteredOrganization").ToString()
+                End Using
+            Finally
+                regKey.Dispose()
+            End Try
         Catch ex As Exception
             registeredOrganization = "Unknown Organization"
         End Try
@@ -521,11 +527,12 @@ Partial Public Class MainForm
             crcValue = Hex(CalculateCRC32(line, lineCount)).PadLeft(8, "0"c)
             sw.WriteLine("CRC32 : 0x" & crcValue)
             For i As Integer = 0 To lineCount - 1
-                sw.WriteLine(line(i), culture)
+                sw.WriteLine(line(i))
             Next i
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return Nothing
         Finally
             If sw IsNot Nothing Then sw.Close()
         End Try
