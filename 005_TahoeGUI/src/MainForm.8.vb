@@ -24,7 +24,9 @@ Partial Public Class MainForm
                     End If
                 End With
 
+                Dim saved As Boolean = False
                 If pathName.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    saved = True
                     ' Families not listed here write no file.
                     Select Case Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).Family
                         Case "Tahoe"
@@ -37,12 +39,14 @@ Partial Public Class MainForm
                             SequoiaSaveDeviceFile(pathName.FileName, GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex)
                         Case "Malibu", "MalibuR1", "MalibuR2"
                             MalibuSaveDeviceFile(pathName.FileName, GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex)
+                        Case Else
+                            saved = False
                     End Select
                 End If
 
-                If BetaVersion = True Then
+                If saved AndAlso BetaVersion = True Then
                     Me.Text = "#### Beta Still in Development #### PowerClient GUI Build " & My.Application.Info.Version.Build & " - " & System.IO.Path.GetFileName(pathName.FileName)
-                Else
+                ElseIf saved Then
                     Me.Text = "PowerClient GUI Build " & My.Application.Info.Version.Build & " - " & System.IO.Path.GetFileName(pathName.FileName)
                 End If
                 pathName.Dispose()
@@ -50,6 +54,8 @@ Partial Public Class MainForm
             Catch excpt As PathTooLongException
                 MessageBox.Show("The path or file name is too long. Please consider to use shorter name")
             Catch excpt As Exception
+                MessageBox.Show(excpt.Message)
+                pathName.Dispose()
             End Try
         Else
             MsgBox("Please select a device first", MsgBoxStyle.Information)
@@ -161,11 +167,11 @@ Partial Public Class MainForm
                     Else
                     End If
                     tssMessage.ForeColor = Color.Black
+                    tssMessage.Text = "Ready"
                 Else
                     tssMessage.Text = "Error: check USB connections"
                     tssMessage.ForeColor = Color.Red
                 End If
-                tssMessage.Text = "Ready"
                 tssMessage.BackColor = Color.White
             Else
             End If
