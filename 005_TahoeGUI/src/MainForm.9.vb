@@ -86,10 +86,16 @@ Partial Public Class MainForm
                             NotifyPropertyChanged("SierraB")
                         Case "Sequoia"
                             NotifyPropertyChanged("Sequoia")
-                        ' These families are accepted silently: no notification is raised and no
-                        ' message is shown. Any other family still updates the selection indices
-                        ' before the message appears.
-                        Case "Opus", "ManhattanSVID", "Malibu", "MalibuR1", "MalibuR2"
+                        ' Opus and ManhattanSVID are accepted silently: no notification is raised
+                        ' and no message is shown. Any other family still updates the selection
+                        ' indices before the message appears.
+                        Case "Opus", "ManhattanSVID"
+                        Case "Malibu"
+                            NotifyPropertyChanged("Malibu")
+                        Case "MalibuR1"
+                            NotifyPropertyChanged("MalibuR1")
+                        Case "MalibuR2"
+                            NotifyPropertyChanged("MalibuR2")
                         Case Else
                             MsgBox("Not a supported device")
                     End Select
@@ -350,11 +356,10 @@ Partial Public Class MainForm
                         GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress = deviceForm.nudI2cAddress.Value
                         GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(0).PMBusAddress = deviceForm.nudPmbusAddress.Value
                     End If
-                End If
 
-                ' The description is copied back whether or not the dialog returned OK. Only the
-                ' two addresses depend on OK.
-                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).DeviceText = deviceForm.txtDescription.Text
+                    ' The description, like the two addresses, is copied back only on OK.
+                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).DeviceText = deviceForm.txtDescription.Text
+                End If
 
                 deviceForm.Dispose()
                 deviceForm = Nothing
