@@ -33,12 +33,11 @@ Module MainModule
             ' If WaitOne throws, the exception is ignored and startup continues.
             Try
                 Application.EnableVisualStyles()
-                ' Exceptions leaving Application.Run are discarded, so the program ends without
-                ' any message.
+                ' Exceptions leaving Application.Run are reported in a message box before the
+                ' program ends.
                 Application.Run(MainModule.frmMain)
             Catch ex As Exception
-
-
+                MessageBox.Show(ex.ToString(), "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End Using
 
