@@ -232,8 +232,9 @@ Module MalibuModule
 
     ''' <summary>
     ''' Registers with no entry in Malibu.dictPMBusOTPRegisters add nothing. Otherwise each mask
-    ''' character "1" keeps the bit at the same position of the bit string built from entries
-    ''' registerAddress + 1 and registerAddress. The kept bits go on the left of currentDataString,
+    ''' character "1" keeps the bit at the same position of the bit string built from the
+    ''' register's two bytes, which ReadMalibu stores at registerAddress * 2 + 512 (low byte) and the
+    ''' entry after it. The kept bits go on the left of currentDataString,
     ''' so each later register ends up more significant. Every mask character must convert to a
     ''' number, and the bit string must be at least as long as the mask, or this throws.
     ''' </summary>
@@ -246,7 +247,7 @@ Module MalibuModule
             Return currentDataString
         End If
 
-        dataString = Hex2Bin(registerMap(registerAddress + 1) & registerMap(registerAddress), -1)
+        dataString = Hex2Bin(registerMap(registerAddress * 2 + 512 + 1) & registerMap(registerAddress * 2 + 512), -1)
         usedRegisterBits = ""
 
         For n As Integer = 0 To malibuOTPRegisterMapping.Length - 1
@@ -536,19 +537,19 @@ Module MalibuModule
                                 ' For each page, the first of its two reply bytes is skipped and
                                 ' the second becomes the first hex pair of that page's PMBusData.
                                 Index += 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7A) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
                                 Index += 1
                                 Index += 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7B) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
                                 Index += 1
                                 Index += 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7C) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
                                 Index += 1
                                 Index += 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7D) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
                                 Index += 1
                                 Index += 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7E) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
                                 Index += 1
 
                         End Select
@@ -701,19 +702,19 @@ Module MalibuModule
 
                                 Case "PCBRW"
                                     Index += 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7A) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
                                     Index += 1
                                     Index += 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7B) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
                                     Index += 1
                                     Index += 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7C) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
                                     Index += 1
                                     Index += 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7D) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
                                     Index += 1
                                     Index += 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7E) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E) = Hex(returnBytes(Index)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
                                     Index += 1
                             End Select
 
