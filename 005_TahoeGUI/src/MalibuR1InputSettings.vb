@@ -19,6 +19,7 @@ Public Class MalibuR1InputSettings
     End Sub
     Private Sub MalibuR1OutputSettings_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         RefreshForm()
+        FormLoaded = True
     End Sub
     Private SelectedDeviceIndex As Integer = 0
     Private SelectedGroupIndex As Integer = 0
