@@ -202,8 +202,8 @@ Module MalibuR1Module
 
     Private Function PMBusPackData(ByVal registerMap As String(), ByVal registerAddress As Integer, ByVal currentDataString As String) As String
         Dim otpBinMask As String
-        ' registerAddress is both the key into the mask dictionary and the buffer index of the
-        ' register's low byte.
+        ' registerAddress is the key into the mask dictionary. The register's low byte sits in the
+        ' buffer at registerAddress*2 + 512.
         If MalibuR1RegisterModule.MalibuR1.dictPMBusOTPRegisters.ContainsKey(registerAddress) Then
             otpBinMask = MalibuR1RegisterModule.MalibuR1.dictPMBusOTPRegisters(registerAddress)
         Else
@@ -213,7 +213,7 @@ Module MalibuR1Module
 
         ' The buffer keeps the low byte at the lower index and the high byte after it. The high
         ' byte is put first to get a bit string that lines up with the mask.
-        Dim dataString As String = UtilityModule.Hex2Bin(registerMap((registerAddress + 1)) + registerMap(registerAddress), -1)
+        Dim dataString As String = UtilityModule.Hex2Bin(registerMap((registerAddress * 2 + 512 + 1)) + registerMap(registerAddress * 2 + 512), -1)
 
         Dim otpReducedDataString As String = ""
         ' Mask and data are compared position by position, so the mask must be no longer than the
@@ -486,19 +486,19 @@ Module MalibuR1Module
                                 ' The second becomes the high byte (characters 0 and 1), and the
                                 ' stored low byte is kept.
                                 usbBufferIndex = usbBufferIndex + 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7A) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
                                 usbBufferIndex = usbBufferIndex + 1
                                 usbBufferIndex = usbBufferIndex + 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7B) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
                                 usbBufferIndex = usbBufferIndex + 1
                                 usbBufferIndex = usbBufferIndex + 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7C) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
                                 usbBufferIndex = usbBufferIndex + 1
                                 usbBufferIndex = usbBufferIndex + 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7D) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
                                 usbBufferIndex = usbBufferIndex + 1
                                 usbBufferIndex = usbBufferIndex + 1
-                                GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7E) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
+                                GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
                                 usbBufferIndex = usbBufferIndex + 1
                         End Select
                     End If
@@ -624,8 +624,10 @@ Module MalibuR1Module
                                     usbBufferIndex = usbBufferIndex + 1
 
                                 Case "R_2", "RW_2"
-                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, command.Code) = Hex(usbIBuffer(usbBufferIndex + 1)).PadLeft(2, "0") & Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0")
-                                    usbBufferIndex = usbBufferIndex + 2
+                                    If (command.Command <> "MFR_SPECIFIC_10") Then
+                                        GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, command.Code) = Hex(usbIBuffer(usbBufferIndex + 1)).PadLeft(2, "0") & Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0")
+                                        usbBufferIndex = usbBufferIndex + 2
+                                    End If
                                 Case "BR", "BRW"
 
                                     ''Expected data format [NOB 1][data i-1][data i-2]...[data 0]
@@ -639,19 +641,19 @@ Module MalibuR1Module
 
                                 Case "PCBRW"
                                     usbBufferIndex = usbBufferIndex + 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7A) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7A).Substring(2, 2)
                                     usbBufferIndex = usbBufferIndex + 1
                                     usbBufferIndex = usbBufferIndex + 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7B) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7B).Substring(2, 2)
                                     usbBufferIndex = usbBufferIndex + 1
                                     usbBufferIndex = usbBufferIndex + 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7C) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7C).Substring(2, 2)
                                     usbBufferIndex = usbBufferIndex + 1
                                     usbBufferIndex = usbBufferIndex + 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7D) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7D).Substring(2, 2)
                                     usbBufferIndex = usbBufferIndex + 1
                                     usbBufferIndex = usbBufferIndex + 1
-                                    GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusData(0, &H7E) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
+                                    GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E) = Hex(usbIBuffer(usbBufferIndex)).PadLeft(2, "0") & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).PMBusData(0, &H7E).Substring(2, 2)
                                     usbBufferIndex = usbBufferIndex + 1
                             End Select
                         Next
