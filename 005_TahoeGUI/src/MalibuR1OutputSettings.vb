@@ -37,6 +37,8 @@ Public Class MalibuR1OutputSettings
     ''' common fields below.
     ''' </summary>
     Private Sub RefreshForm()
+        ' With no device selected the form keeps showing the device it last showed.
+        If GlobalVariables.SelectedDeviceIndex = -1 Then Exit Sub
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
 
@@ -118,19 +120,21 @@ Public Class MalibuR1OutputSettings
                 '*** Vboot Options
                 grpVbootOptions.Enabled = False
                 radVbootReg.Checked = True
-                cboVboot.Items.Clear()
-                If rad5mV.Checked = True Then
-                    PopulateVboot("5mV")
-                Else
-                    PopulateVboot("10mV")
+                If SVIDMode = 1 Then
+                    cboVboot.Items.Clear()
+                    If rad5mV.Checked = True Then
+                        PopulateVboot("5mV")
+                    Else
+                        PopulateVboot("10mV")
+                    End If
+                    Try
+                        ' The register code is the list index. A code past the end of the list leaves
+                        ' nothing selected.
+                        cboVboot.SelectedIndex = SVIDVboot
+                    Catch ex As Exception
+                        cboVboot.SelectedIndex = -1
+                    End Try
                 End If
-                Try
-                    ' The register code is the list index. A code past the end of the list leaves
-                    ' nothing selected.
-                    cboVboot.SelectedIndex = SVIDVboot
-                Catch ex As Exception
-                    cboVboot.SelectedIndex = -1
-                End Try
 
                 grpLoadlineRange.Enabled = True
                 If LoadlineRange = 1 Then
@@ -246,7 +250,8 @@ Public Class MalibuR1OutputSettings
                 '*** If <Vboot Register> then Vboot is set by CMD_VID_SET_VOLTAGE or 0.0V.
                 '*** <Vboot Options> Set to Vboot Register by Default
                 grpVbootOptions.Enabled = True
-                radResRegister.Checked = Int2Bln(VbootPin)
+                radVbootReg.Checked = Int2Bln(VbootPin)
+                radVBTPin.Checked = Not Int2Bln(VbootPin)
                 If radVBTPin.Checked = True Then
                     cboVboot.Items.Clear()
                     cboVboot.Enabled = False
@@ -412,7 +417,9 @@ Public Class MalibuR1OutputSettings
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR1RegisterModule.MalibuR1.VBOOT_OVERRIDE_PIN, Bln2Int(radVbootReg.Checked))
 
         myList.Add(MalibuR1RegisterModule.MalibuR1.SVID_VBOOT)
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR1RegisterModule.MalibuR1.SVID_VBOOT, cboVboot.SelectedIndex)
+        If cboVboot.Items.Count > 1 Then
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR1RegisterModule.MalibuR1.SVID_VBOOT, cboVboot.SelectedIndex)
+        End If
 
         myList.Add(MalibuR1RegisterModule.MalibuR1.LOADLINE_RANGE_SEL)
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR1RegisterModule.MalibuR1.LOADLINE_RANGE_SEL, Bln2Int(rad50mOhm.Checked))
@@ -470,8 +477,10 @@ Public Class MalibuR1OutputSettings
         ' index 4 writes 0x14. The order must stay in step with the cbo625mV items.
         Dim VidOffset() As String = {"18", "17", "16", "15", "14"}
         '*** Update Vid Offset
-        Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, 32) = VidOffset(cbo625mV.SelectedIndex)
-        WritePMBusByCode(SelectedGroupIndex, SelectedDeviceIndex, 32, 1)
+        If cbo625mV.SelectedIndex >= 0 Then
+            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, 32) = VidOffset(cbo625mV.SelectedIndex)
+            WritePMBusByCode(SelectedGroupIndex, SelectedDeviceIndex, 32, 1)
+        End If
     End Sub
 
     ''' <summary>
@@ -518,9 +527,11 @@ Public Class MalibuR1OutputSettings
         If rad10mOhm.Checked Then
             nudLoadlineSlope.Maximum = 10
             nudLoadlineSlope.Increment = 0.01953
+            nudLoadlineSlope.DecimalPlaces = 3
         Else
             nudLoadlineSlope.Maximum = 50
             nudLoadlineSlope.Increment = 0.1
+            nudLoadlineSlope.DecimalPlaces = 1
         End If
         btnWrite.Text = "Write to device*"
     End Sub
@@ -629,7 +640,7 @@ Public Class MalibuR1OutputSettings
                 End If
             Else
                 grpVidStep.Enabled = True
-                If Vboot_Pin_Values(TonPinValue) = True Then
+                If SVID_VID_RES = 1 Then
                     rad10mV.Checked = True
 
                 Else
