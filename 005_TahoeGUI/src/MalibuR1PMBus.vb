@@ -6,6 +6,7 @@ Public Class MalibuR1PMBus
     Private lblByte(7) As Label
     Private lblStatusByte(7) As Label
     Private lblControlBit(7) As Label
+    Private lblControlBitB(7) As Label
     Private lblStatusCheck(7) As Label
     ''' <summary>
     ''' Scale factors applied to dynamically placed controls. A value of 1.0 keeps the pixel values
@@ -205,14 +206,14 @@ Public Class MalibuR1PMBus
         lblControlBit(1) = ucControlBits.lblLoopAControlBit1
         lblControlBit(0) = ucControlBits.lblLoopAControlBit0
 
-        lblControlBit(7) = ucControlBits.lblLoopBControlBit7
-        lblControlBit(6) = ucControlBits.lblLoopBControlBit6
-        lblControlBit(5) = ucControlBits.lblLoopBControlBit5
-        lblControlBit(4) = ucControlBits.lblLoopBControlBit4
-        lblControlBit(3) = ucControlBits.lblLoopBControlBit3
-        lblControlBit(2) = ucControlBits.lblLoopBControlBite2
-        lblControlBit(1) = ucControlBits.lblLoopBControlBit1
-        lblControlBit(0) = ucControlBits.lblLoopBControlBit0
+        lblControlBitB(7) = ucControlBits.lblLoopBControlBit7
+        lblControlBitB(6) = ucControlBits.lblLoopBControlBit6
+        lblControlBitB(5) = ucControlBits.lblLoopBControlBit5
+        lblControlBitB(4) = ucControlBits.lblLoopBControlBit4
+        lblControlBitB(3) = ucControlBits.lblLoopBControlBit3
+        lblControlBitB(2) = ucControlBits.lblLoopBControlBite2
+        lblControlBitB(1) = ucControlBits.lblLoopBControlBit1
+        lblControlBitB(0) = ucControlBits.lblLoopBControlBit0
 
         lblWord(15) = ucStatusWord.lblLoopAWord15
         lblWord(14) = ucStatusWord.lblLoopAWord14
@@ -351,12 +352,14 @@ Public Class MalibuR1PMBus
     End Sub
 
     Private Sub RefreshForm()
+        ' With no device selected the form keeps showing the device it last showed.
+        If GlobalVariables.SelectedDeviceIndex = -1 Then Exit Sub
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
         If GlobalVariables.Use8BitAddress Then
             ' The title shows the address as at least two hex digits. For example, address 10 is
-            ' shown as "0x0A".
-            Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
+            ' shown as "0x0A", and as "0x14" in 8-bit form.
+            Me.Text = "PMBus - 0x" & Hex(CInt(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress) * 2).PadLeft(2, "0")
         Else
             Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
         End If
@@ -1280,7 +1283,10 @@ Public Class MalibuR1PMBus
                 End Select
             Case "Status Byte"
                 ' Set bits are shown in salmon. Character i is bit 7−i.
-                nibble = Hex2Bin(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code), 2)
+                ' Entries that also hold a mask byte keep the status bits in the low byte.
+                nibble = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code)
+                If nibble.Length > 2 Then nibble = nibble.Substring(nibble.Length - 2)
+                nibble = Hex2Bin(nibble, 2)
                 For Index = 0 To 7
                     If (nibble.Substring(Index, 1)) = 0 Then
                         lblByte(7 - Index).BackColor = Color.White
@@ -1337,7 +1343,7 @@ Public Class MalibuR1PMBus
                         If str.Substring(0, 2) = "00" Then
                             ucCommonCbo.cboLoop.SelectedIndex = 0
                         ElseIf str.Substring(0, 2) = "01" Then
-                            ucCommonCbo.cboLoop.SelectedIndex = 0
+                            ucCommonCbo.cboLoop.SelectedIndex = 1
                         ElseIf str.Substring(0, 1) = "1" Then
                             If str.Substring(2, 2) = "00" Then
                                 ucCommonCbo.cboLoop.SelectedIndex = 2
@@ -1767,11 +1773,11 @@ Public Class MalibuR1PMBus
                 picRead.Image = My.Resources.Ok
                 ' Mirrors all 256 command slots into Buffer from offset 512, two entries per code
                 ' with the low byte first. For example, code 0x21 holding "1234" gives Buffer(578)
-                ' = "34" and Buffer(579) = "12". Every slot needs at least four characters, or
-                ' Substring raises an exception and the empty Catch ends the copy at that point.
+                ' = "34" and Buffer(579) = "12". Shorter slots are padded with zeros to four
+                ' characters, so a one-byte value goes in the low entry with "00" above it.
                 For Index As Integer = 0 To 255
-                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + Index * 2) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Index).Substring(2, 2)
-                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + Index * 2 + 1) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Index).Substring(0, 2)
+                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + Index * 2) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Index).PadLeft(4, "0").Substring(2, 2)
+                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + Index * 2 + 1) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Index).PadLeft(4, "0").Substring(0, 2)
                 Next
             Else
                 picRead.Image = My.Resources.Close
@@ -1790,7 +1796,13 @@ Public Class MalibuR1PMBus
         Dim Result As Integer
 
         ' This must run before the write so that PMBusData holds the edited value.
-        UpdatePMBusRegister()
+        Try
+            UpdatePMBusRegister()
+        Catch ex As Exception
+            picWrite.Image = My.Resources.Close
+            PMBusBusy = False
+            Exit Sub
+        End Try
         picRead.Image = Nothing
         picWrite.Image = Nothing
 
