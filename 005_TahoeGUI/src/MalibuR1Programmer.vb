@@ -145,43 +145,46 @@ Exit_Loop:
         If tssMessage.BackColor <> Color.Orange Then
             tssMessage.BackColor = Color.Orange
             tssMessage.Text = "Programming..."
+            Try
 
-            ' A ticked section is skipped when its count is 0. The count comes from the grid,
-            ' filled once at load, and is not updated here after programming.
-            If CInt(dgvProgrammer.Rows(0).Cells(1).Value) > 0 _
-                    And dgvProgrammer.Rows(0).Cells(2).Value Then
-                vendorSpecificAddr = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress
-                ' The command is sent only when i2cOK is 2; otherwise nothing is written, yet the
-                ' label still ends at Done.
-                If GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2 Then
-                    MalibuWriteRegister(vendorSpecificAddr, 0, 214, "3F22")
-                    ' Pause after each command before the next I2C traffic; USER waits 100 ms
-                    ' instead of 20.
-                    Threading.Thread.Sleep(20)
+                ' A ticked section is skipped when its count is 0. The count comes from the grid,
+                ' filled once at load, and is not updated here after programming.
+                If CInt(dgvProgrammer.Rows(0).Cells(1).Value) > 0 _
+                        And dgvProgrammer.Rows(0).Cells(2).Value Then
+                    vendorSpecificAddr = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress
+                    ' The command is sent only when i2cOK is 2; otherwise nothing is written, yet the
+                    ' label still ends at Done.
+                    If GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2 Then
+                        MalibuWriteRegister(vendorSpecificAddr, 0, 214, "3F22")
+                        ' Pause after each command before the next I2C traffic; USER waits 100 ms
+                        ' instead of 20.
+                        Threading.Thread.Sleep(20)
 
+                    End If
                 End If
-            End If
 
-            If CInt(dgvProgrammer.Rows(1).Cells(1).Value) > 0 _
-                    And dgvProgrammer.Rows(1).Cells(2).Value Then
-                vendorSpecificAddr = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress
-                If GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2 Then
-                    MalibuWriteRegister(vendorSpecificAddr, 0, 214, "3F12")
-                    Threading.Thread.Sleep(20)
+                If CInt(dgvProgrammer.Rows(1).Cells(1).Value) > 0 _
+                        And dgvProgrammer.Rows(1).Cells(2).Value Then
+                    vendorSpecificAddr = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress
+                    If GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2 Then
+                        MalibuWriteRegister(vendorSpecificAddr, 0, 214, "3F12")
+                        Threading.Thread.Sleep(20)
+                    End If
                 End If
-            End If
 
-            If CInt(dgvProgrammer.Rows(2).Cells(1).Value) > 0 _
-                    And dgvProgrammer.Rows(2).Cells(2).Value Then
-                vendorSpecificAddr = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress
-                If GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2 Then
-                    MalibuWriteRegister(vendorSpecificAddr, 0, 214, "3F42")
-                    Threading.Thread.Sleep(100)
+                If CInt(dgvProgrammer.Rows(2).Cells(1).Value) > 0 _
+                        And dgvProgrammer.Rows(2).Cells(2).Value Then
+                    vendorSpecificAddr = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress
+                    If GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2 Then
+                        MalibuWriteRegister(vendorSpecificAddr, 0, 214, "3F42")
+                        Threading.Thread.Sleep(100)
+                    End If
                 End If
-            End If
 
+            Finally
             tssMessage.BackColor = Color.White
             tssMessage.Text = "Done"
+            End Try
         End If
 
     End Sub
