@@ -2,7 +2,8 @@ Public Class MalibuR1TrimPatch
     Private FormLoaded As Boolean = False
     Public WithEvents RegisterUpdate As MainForm = frmMain
     Private Sub RegisterUpdate_Event(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
-        If e.PropertyName = "MalibuR1" Then
+        ' With no device selected the form keeps showing the device it last showed.
+        If e.PropertyName = "MalibuR1" And SelectedDeviceIndex <> -1 Then
             If Use8BitAddress = True Then
                 ' The 8-bit form is the 7-bit address shifted left one place, so 0x1F shows as
                 ' 0x3E.
@@ -51,8 +52,13 @@ Public Class MalibuR1TrimPatch
         WriteFailCount += WriteRegister(I2cAddress, &HD4, "00")
         Threading.Thread.Sleep(20)
 
-        WriteFailCount += ReadRegister(I2cAddress, &HE, ReadData)
+        Dim ReadFail As Integer = ReadRegister(I2cAddress, &HE, ReadData)
+        WriteFailCount += ReadFail
         Threading.Thread.Sleep(20)
+        If ReadFail <> 0 Then
+            picWrite.Image = My.Resources.Close
+            Exit Sub
+        End If
 
         ' The upper nibble is moved back by 4 and floored at 0, and the lower nibble is kept. For
         ' example, &H93 becomes &H53, and &H47 becomes &H07.
@@ -77,8 +83,9 @@ Public Class MalibuR1TrimPatch
         Dim buffer As Byte
         ' Refreshes the cached trim-pointer entry so the count below reflects the chip after the
         ' write.
-        ReadRegister(I2cAddress, MalibuR1.NVM_PTR_TRIM.Address, buffer)
-        Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(MalibuR1.NVM_PTR_TRIM.Address) = Hex(buffer).PadLeft(2, "0")
+        If ReadRegister(I2cAddress, MalibuR1.NVM_PTR_TRIM.Address, buffer) = 0 Then
+            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(MalibuR1.NVM_PTR_TRIM.Address) = Hex(buffer).PadLeft(2, "0")
+        End If
 
         lblTrimOTPLeft.Text = "Trim OTP Left : " & TrimMtpLeft.ToString
         ' Stays disabled for this form instance whether or not the write worked.
