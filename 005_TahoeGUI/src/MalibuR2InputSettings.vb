@@ -22,11 +22,14 @@ Public Class MalibuR2InputSettings
 
     Private Sub MalibuR2OutputSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RefreshForm()
+        FormLoaded = True
     End Sub
 
 
     Private Sub RefreshForm()
 
+        ' With no device selected the form keeps showing the device it last showed.
+        If GlobalVariables.SelectedDeviceIndex = -1 Then Exit Sub
         ' The indices are captured here. Writes go to the device last shown, even if the global
         ' selection has since changed.
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
