@@ -11,6 +11,7 @@ Public Class MalibuR2MicFileGenerator
     Dim MalibuR2CRC(15) As String
     Dim PartNumber As String
     Dim NumberOfImages As Integer = 1
+    Dim DeviceFileLoaded As Boolean
 
     Sub New(ByVal pn As String)
 
@@ -57,14 +58,15 @@ Public Class MalibuR2MicFileGenerator
     End Sub
 
     Private Sub nudNoImages_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNoImages.ValueChanged
-        If nudNoImages.Value > CDec(NumberOfImages) Then
+        Do While nudNoImages.Value > CDec(NumberOfImages)
             AddConfigFileLabel(NumberOfImages)
             NumberOfImages += 1
-        ElseIf nudNoImages.Value < CDec(NumberOfImages) Then
+        Loop
+        Do While nudNoImages.Value < CDec(NumberOfImages)
             NumberOfImages -= 1
             lblConfigFile(NumberOfImages).Dispose()
             lblResistor(NumberOfImages).Dispose()
-        End If
+        Loop
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
@@ -91,22 +93,28 @@ Public Class MalibuR2MicFileGenerator
         If (dlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             recentlyLoadedRegMap = dlg.FileName
             Dim srArray As StreamReader = New StreamReader(dlg.FileName)
-            strLine = srArray.ReadLine
-
-            Do While srArray.EndOfStream = False
-                If strLine.Contains("//Device") Then
-                    description = strLine.Substring(strLine.IndexOf(":") + 2)
-                    strLine = srArray.ReadLine
-                    strLine = srArray.ReadLine
-                    strLine.Substring(strLine.IndexOf(":") + 2)
-                    strLine = srArray.ReadLine
-                    PartNumber = strLine.Substring(strLine.IndexOf(":") + 2)
-                    fileList.Add(PartNumber + " - " + description)
-                    count = count + 1
-                End If
+            Try
                 strLine = srArray.ReadLine
-            Loop
-            srArray.Close()
+
+                Do While srArray.EndOfStream = False
+                    If strLine.Contains("//Device") Then
+                        description = strLine.Substring(strLine.IndexOf(":") + 2)
+                        strLine = srArray.ReadLine
+                        strLine = srArray.ReadLine
+                        strLine.Substring(strLine.IndexOf(":") + 2)
+                        strLine = srArray.ReadLine
+                        PartNumber = strLine.Substring(strLine.IndexOf(":") + 2)
+                        fileList.Add(PartNumber + " - " + description)
+                        count = count + 1
+                    End If
+                    strLine = srArray.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.ToString)
+                Exit Sub
+            Finally
+                srArray.Close()
+            End Try
 
             frmDeviceFileList = New DeviceFileList(fileList)
 
@@ -122,6 +130,11 @@ Public Class MalibuR2MicFileGenerator
             End If
 
             LoadDeviceFile(dlg.FileName, PartNumber)
+            If Not DeviceFileLoaded Then
+                lblConfigFile(SelectedIndex).Text = "Double click here to add the configuration file"
+                lblConfigFile(SelectedIndex).ForeColor = Color.Red
+                Exit Sub
+            End If
             lblConfigFile(SelectedIndex).Text = Path.GetFileName(dlg.FileName)
             lblConfigFile(SelectedIndex).ForeColor = Color.Black
             dlg.Dispose()
@@ -134,6 +147,7 @@ Public Class MalibuR2MicFileGenerator
         Dim line As String
         Dim fileContent(3000) As String
         Dim sysFile = Path.GetFileNameWithoutExtension(systemFile)
+        DeviceFileLoaded = False
         Dim index As Integer
         Dim CRC As String
 
@@ -194,6 +208,7 @@ Public Class MalibuR2MicFileGenerator
                 line = srArray.ReadLine
                 index += 1
             Loop
+            DeviceFileLoaded = True
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -218,7 +233,7 @@ Public Class MalibuR2MicFileGenerator
     End Sub
 
     Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
-        For i = 0 To 15
+        For i = 0 To NumberOfImages - 1
             lblConfigFile(i).Text = "Click here to add or delete the configuration file"
             lblConfigFile(i).ForeColor = Color.DarkGray
         Next i
@@ -241,7 +256,7 @@ Public Class MalibuR2MicFileGenerator
         dlg = New SaveFileDialog
 
         For i = 0 To nudNoImages.Value - 1
-            If lblConfigFile(i).Text.Contains("Double click") Then
+            If lblConfigFile(i).Text.Contains("Double click") OrElse lblConfigFile(i).Text.Contains("Click here") Then
                 MsgBox("Please select configuration files first.")
                 Exit Sub
             End If
@@ -258,51 +273,54 @@ Public Class MalibuR2MicFileGenerator
 
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim streamWriter As New StreamWriter(dlg.FileName)
-            Me.Text = Path.GetFileName(dlg.FileName)
-            Dim cultureInfo As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
+            Try
+                Me.Text = Path.GetFileName(dlg.FileName)
+                Dim cultureInfo As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture("en-us")
 
-            strLine(index) = "mic File Version : 1.0"
-            index += 1
-            strLine(index) = "Device Family : MalibuR2 (" & PartNumber & ")"
-            index += 1
-            strLine(index) = "Created Date : " & DateTime.Now.ToString("G", cultureInfo)
-            index += 1
-            strLine(index) = "Created by : " & SystemInformation.UserName
-            index += 1
-            strLine(index) = "Company : " & reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
-            index += 1
-            strLine(index) = "Image Count : " & nudNoImages.Value.ToString
-            index += 1
-            strLine(index) = "[CNFG]"
-            index += 1
-            Dim imageCount As String = "0" & Hex(nudNoImages.Value - 1)
-            Dim firstUserImage As String = Hex(nudFirstUSerImage.Value).PadLeft(2, CChar("0"))
-            Dim userbankValue As String = ConfigData(0, 0).Substring(11, 2)
-            Dim GPR As String = Hex(nudGPR.Value).PadLeft(2, CChar("0"))
-            strLine(index) = "0000 " & imageCount & " " & firstUserImage & " " & userbankValue & " " & GPR
-            index += 1
+                strLine(index) = "mic File Version : 1.0"
+                index += 1
+                strLine(index) = "Device Family : MalibuR2 (" & PartNumber & ")"
+                index += 1
+                strLine(index) = "Created Date : " & DateTime.Now.ToString("G", cultureInfo)
+                index += 1
+                strLine(index) = "Created by : " & SystemInformation.UserName
+                index += 1
+                strLine(index) = "Company : " & reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
+                index += 1
+                strLine(index) = "Image Count : " & nudNoImages.Value.ToString
+                index += 1
+                strLine(index) = "[CNFG]"
+                index += 1
+                Dim imageCount As String = "0" & Hex(nudNoImages.Value - 1)
+                Dim firstUserImage As String = Hex(nudFirstUSerImage.Value).PadLeft(2, CChar("0"))
+                Dim userbankValue As String = ConfigData(0, 0).Substring(11, 2)
+                Dim GPR As String = Hex(nudGPR.Value).PadLeft(2, CChar("0"))
+                strLine(index) = "0000 " & imageCount & " " & firstUserImage & " " & userbankValue & " " & GPR
+                index += 1
 
-            For i = 0 To nudNoImages.Value - 1
-                strLine(index) = "[Image " & i.ToString.PadLeft(2, CChar("0")) & "] : " & MalibuR2CRC(i)
-                index = index + 1
-                For Each data In xadr
-                    strLine(index) = ConfigData(i, CInt(data / 16))
-                    index += 1
+                For i = 0 To nudNoImages.Value - 1
+                    strLine(index) = "[Image " & i.ToString.PadLeft(2, CChar("0")) & "] : " & MalibuR2CRC(i)
+                    index = index + 1
+                    For Each data In xadr
+                        strLine(index) = ConfigData(i, CInt(data / 16))
+                        index += 1
+                    Next
                 Next
-            Next
-            strLine(index) = "[End]"
-            index = index + 1
-            streamWriter.WriteLine("//*********************************")
-            streamWriter.WriteLine("// Add comments here.")
-            streamWriter.WriteLine("// Do not edit any line below CRC32")
-            streamWriter.WriteLine("//*********************************")
-            streamWriter.WriteLine("CRC32 : 0x" & Hex(UtilityModule.CalculateCRC32(strLine, index)).PadLeft(8, CChar("0")))
+                strLine(index) = "[End]"
+                index = index + 1
+                streamWriter.WriteLine("//*********************************")
+                streamWriter.WriteLine("// Add comments here.")
+                streamWriter.WriteLine("// Do not edit any line below CRC32")
+                streamWriter.WriteLine("//*********************************")
+                streamWriter.WriteLine("CRC32 : 0x" & Hex(UtilityModule.CalculateCRC32(strLine, index)).PadLeft(8, CChar("0")))
 
-            For i = 0 To index - 1
-                streamWriter.WriteLine(strLine(i))
-            Next
+                For i = 0 To index - 1
+                    streamWriter.WriteLine(strLine(i))
+                Next
 
-            streamWriter.Close()
+            Finally
+                streamWriter.Close()
+            End Try
             dlg.InitialDirectory = Path.GetFullPath(dlg.FileName)
             Me.Text = Path.GetFileName(dlg.FileName) & " file created"
 
@@ -359,11 +377,6 @@ Public Class MalibuR2MicFileGenerator
                     Exit Sub
                 End If
 
-                For j = 0 To nudNoImages.Value - 1
-                    lblConfigFile(j).Dispose()
-                    lblResistor(j).Dispose()
-                Next
-
                 srArray.DiscardBufferedData()
                 srArray.BaseStream.Position = 0
 
@@ -372,6 +385,11 @@ Public Class MalibuR2MicFileGenerator
                     strLine = srArray.ReadLine
                 Loop
                 nudNoImages.Value = CInt(strLine.Substring(strLine.IndexOf(":") + 2))
+
+                For j = 0 To nudNoImages.Value - 1
+                    lblConfigFile(j).Dispose()
+                    lblResistor(j).Dispose()
+                Next
 
                 For j = 0 To nudNoImages.Value - 1
                     AddConfigFileLabel(j)
@@ -383,7 +401,7 @@ Public Class MalibuR2MicFileGenerator
 
 
                 nudFirstUSerImage.Value = CInt("&H" & strLine.Substring(8, 2))
-                nudGPR.Value = CInt(strLine.Substring(strLine.LastIndexOf(" ") + 1))
+                nudGPR.Value = CInt("&H" & strLine.Substring(strLine.LastIndexOf(" ") + 1))
 
                 strLine = srArray.ReadLine
                 For j = 0 To nudNoImages.Value - 1
@@ -391,6 +409,7 @@ Public Class MalibuR2MicFileGenerator
                     lblConfigFile(j).ForeColor = Color.Black
 
                     imageOffset(j) = strLine.Substring(strLine.LastIndexOf(" ") + 1)
+                    MalibuR2CRC(j) = imageOffset(j)
                     strLine = srArray.ReadLine
 
                     While strLine.Contains("[") = False
