@@ -87,10 +87,10 @@ Module MalibuR2Module
 
         mrw.Write(GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).i2cAddress, 255, "00")
 
-        ' The MOUNTAIN user level writes page 0 registers 64 to 254, and all other levels stop at
+        ' The MOUNTAIN user level writes page 0 registers 64 to 252, and all other levels stop at
         ' 116. Registers below 64 are never written from here.
         If GlobalVariables.Board.UserLevel = "MOUNTAIN" Then
-            For page0regs As Integer = 64 To 254 Step 2
+            For page0regs As Integer = 64 To 252 Step 2
                 mrw.Write(GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).i2cAddress, page0regs, GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).Buffer(page0regs + 1) & GlobalVariables.Board.Group(groupIndex).Device(deviceIndex).Buffer(page0regs))
             Next
         Else
@@ -172,9 +172,9 @@ Module MalibuR2Module
         Else
             Return currentDataString
         End If
-        ' The entry at registerAddress + 1 forms the left half of the hex string, the same order
-        ' the write path uses.
-        Dim rBin As String = UtilityModule.Hex2Bin(registerMap(registerAddress + 1) & registerMap(registerAddress), -1)
+        ' The entry at 512 + registerAddress*2 + 1 forms the left half of the hex string, the same
+        ' order the write path uses.
+        Dim rBin As String = UtilityModule.Hex2Bin(registerMap(512 + registerAddress * 2 + 1) & registerMap(512 + registerAddress * 2), -1)
         Dim outData As String = ""
 
         ' Each bitmap character selects the bit at the same position in rBin. The bitmap must not
