@@ -42,6 +42,8 @@ Public Class MalibuR2OutputSettings
     Private SelectedGroupIndex As Integer = 0
 
     Private Sub RefreshForm()
+        ' With no device selected the form keeps showing the device it last showed.
+        If GlobalVariables.SelectedDeviceIndex = -1 Then Exit Sub
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
 
@@ -113,19 +115,21 @@ Public Class MalibuR2OutputSettings
                 grpVbootOptions.Enabled = False
                 radVbootReg.Checked = True
 
-                cboVboot.Items.Clear()
-                If rad5mV.Checked Then
-                    PopulateVboot("5mV")
-                Else
-                    PopulateVboot("10mV")
+                If SVIDMode = 1 Then
+                    cboVboot.Items.Clear()
+                    If rad5mV.Checked Then
+                        PopulateVboot("5mV")
+                    Else
+                        PopulateVboot("10mV")
+                    End If
+                    Try
+                        ' The register code is the list index; index 0 is the "0.00" entry. A code
+                        ' past the end of the list throws, and the catch then clears the selection.
+                        cboVboot.SelectedIndex = SVIDVboot
+                    Catch ex As Exception
+                        cboVboot.SelectedIndex = -1
+                    End Try
                 End If
-                Try
-                    ' The register code is the list index; index 0 is the "0.00" entry. A code
-                    ' past the end of the list throws, and the catch then clears the selection.
-                    cboVboot.SelectedIndex = SVIDVboot
-                Catch ex As Exception
-                    cboVboot.SelectedIndex = -1
-                End Try
                 grpLoadlineRange.Enabled = True
 
                 If LoadlineRange = 1 Then
@@ -193,8 +197,8 @@ Public Class MalibuR2OutputSettings
                     radVBTPin.Checked = True
                     cboVboot.Items.Clear()
                     cboVboot.Enabled = False
-                    ' Pin-driven Vboot shows one read-only entry at index 0, so a later write
-                    ' stores 0 in SVID_VBOOT.
+                    ' Pin-driven Vboot shows one read-only entry, so a later write leaves
+                    ' SVID_VBOOT as stored.
                     cboVboot.Items.Add(VBTLookupTable(VbootPinValue))
                     cboVboot.SelectedIndex = 0
                 End If
@@ -222,7 +226,8 @@ Public Class MalibuR2OutputSettings
                 rad10mV.Checked = False
                 grpVbootOptions.Enabled = True
 
-                radResRegister.Checked = Int2Bln(VbootOverridePin)
+                radVbootReg.Checked = Int2Bln(VbootOverridePin)
+                radVBTPin.Checked = Not Int2Bln(VbootOverridePin)
                 If radVBTPin.Checked Then
                     cboVboot.Items.Clear()
                     cboVboot.Enabled = False
@@ -373,7 +378,9 @@ Public Class MalibuR2OutputSettings
         ModifiedRegTable.Add(MalibuR2.VBOOT_OVERRIDE_PIN)
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR2.VBOOT_OVERRIDE_PIN, Bln2Int(radVbootReg.Checked))
         ModifiedRegTable.Add(MalibuR2.SVID_VBOOT)
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR2.SVID_VBOOT, cboVboot.SelectedIndex)
+        If cboVboot.Items.Count > 1 Then
+            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR2.SVID_VBOOT, cboVboot.SelectedIndex)
+        End If
         ModifiedRegTable.Add(MalibuR2.LOADLINE_RANGE_SEL)
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, MalibuR2.LOADLINE_RANGE_SEL, Bln2Int(rad50mOhm.Checked))
         ModifiedRegTable.Add(MalibuR2.LOADLINE_BANDWIDTH)
@@ -416,10 +423,12 @@ Public Class MalibuR2OutputSettings
         WritePMBusByCode(SelectedGroupIndex, SelectedDeviceIndex, 40, 2)
 
         ' Index 0 to 4 gives exponent byte 0x18 to 0x14, i.e. steps of 2^-8 to 2^-12 V, matching
-        ' the 24 − value read mapping. With no selection (-1) the lookup throws.
+        ' the 24 − value read mapping. With no selection (-1) the exponent is not sent.
         Dim New625mV As String() = {"18", "17", "16", "15", "14"}
-        GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, 32) = New625mV(cbo625mV.SelectedIndex)
-        WritePMBusByCode(SelectedGroupIndex, SelectedDeviceIndex, 32, 1)
+        If cbo625mV.SelectedIndex >= 0 Then
+            GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, 32) = New625mV(cbo625mV.SelectedIndex)
+            WritePMBusByCode(SelectedGroupIndex, SelectedDeviceIndex, 32, 1)
+        End If
     End Sub
     ''' <summary>
     ''' Handles both radios, so one switch runs this twice. It re-selects the stored register code,
@@ -465,9 +474,11 @@ Public Class MalibuR2OutputSettings
         If rad10mOhm.Checked Then
             nudLoadlineSlope.Maximum = 10
             nudLoadlineSlope.Increment = 0.01953D
+            nudLoadlineSlope.DecimalPlaces = 3
         Else
             nudLoadlineSlope.Maximum = 50
             nudLoadlineSlope.Increment = 0.1D
+            nudLoadlineSlope.DecimalPlaces = 1
         End If
         btnWrite.Text = "Write to device*"
     End Sub
@@ -577,9 +588,9 @@ Public Class MalibuR2OutputSettings
             Else
                 grpVidStep.Enabled = True
 
-                ' With the resolution register selected, the step follows the TON pin table
-                ' without the Vboot pin check.
-                If TONLookupTable(TONPinValue) = True Then
+                ' With the resolution register selected, the step follows the SVID resolution
+                ' register.
+                If SVIDVidResolution = 1 Then
                     rad10mV.Checked = True
                 Else
                     rad5mV.Checked = True
