@@ -23,6 +23,7 @@ Partial Public Class MalibuR2PMBus
     Dim lblByte(7) As Label
     Dim lblStatusByte(7) As Label
     Dim lblControlBit(7) As Label
+    Dim lblControlBitB(7) As Label
     Dim lblStatusCheck(7) As Label
 
     ''' <summary>
@@ -188,14 +189,14 @@ Partial Public Class MalibuR2PMBus
         lblControlBit(1) = ucControlBits.lblLoopAControlBit1
         lblControlBit(0) = ucControlBits.lblLoopAControlBit0
 
-        lblControlBit(7) = ucControlBits.lblLoopBControlBit7
-        lblControlBit(6) = ucControlBits.lblLoopBControlBit6
-        lblControlBit(5) = ucControlBits.lblLoopBControlBit5
-        lblControlBit(4) = ucControlBits.lblLoopBControlBit4
-        lblControlBit(3) = ucControlBits.lblLoopBControlBit3
-        lblControlBit(2) = ucControlBits.lblLoopBControlBite2
-        lblControlBit(1) = ucControlBits.lblLoopBControlBit1
-        lblControlBit(0) = ucControlBits.lblLoopBControlBit0
+        lblControlBitB(7) = ucControlBits.lblLoopBControlBit7
+        lblControlBitB(6) = ucControlBits.lblLoopBControlBit6
+        lblControlBitB(5) = ucControlBits.lblLoopBControlBit5
+        lblControlBitB(4) = ucControlBits.lblLoopBControlBit4
+        lblControlBitB(3) = ucControlBits.lblLoopBControlBit3
+        lblControlBitB(2) = ucControlBits.lblLoopBControlBite2
+        lblControlBitB(1) = ucControlBits.lblLoopBControlBit1
+        lblControlBitB(0) = ucControlBits.lblLoopBControlBit0
 
         lblWord(15) = ucStatusWord.lblLoopAWord15
         lblWord(14) = ucStatusWord.lblLoopAWord14
@@ -327,10 +328,12 @@ Partial Public Class MalibuR2PMBus
 
     Private Sub RefreshForm()
 
+        ' With no device selected the form keeps showing the device it last showed.
+        If GlobalVariables.SelectedDeviceIndex = -1 Then Exit Sub
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
         If GlobalVariables.Use8BitAddress Then
-            Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
+            Me.Text = "PMBus - 0x" & Hex(CInt(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress) * 2).PadLeft(2, "0")
         Else
             Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
         End If
@@ -445,7 +448,7 @@ Partial Public Class MalibuR2PMBus
                             cboPMBcommand.SelectedIndex = cnt
                             Exit For
                         End If
-                        cnt += 1
+                        If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Then cnt += 1
                     Next
                 Else
 
@@ -455,7 +458,7 @@ Partial Public Class MalibuR2PMBus
                             cboPMBcommand.SelectedIndex = cnt
                             Exit For
                         End If
-                        cnt += 1
+                        If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Then cnt += 1
                     Next
                 End If
             End If
@@ -754,7 +757,7 @@ Partial Public Class MalibuR2PMBus
                         For x As Integer = 0 To 4
 
                             With lvwSummary.Items(ListCount)
-                                PMBusData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, AddressArray(x))
+                                PMBusData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, AddressArray(x)).Substring(0, 2)
                                 .SubItems(2).Text = PMBusData
                             End With
 
@@ -1289,7 +1292,10 @@ Partial Public Class MalibuR2PMBus
                 End Select
 
             Case "Status Byte"
-                Temp = Hex2Bin(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code), 2)
+                ' Entries that also hold a mask byte keep the status bits in the low byte.
+                Temp = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code)
+                If Temp.Length > 2 Then Temp = Temp.Substring(Temp.Length - 2)
+                Temp = Hex2Bin(Temp, 2)
                 For x = 0 To 7
                     If Temp.Substring(x, 1) = 0 Then
                         lblByte(7 - x).BackColor = Color.White
@@ -1340,7 +1346,7 @@ Partial Public Class MalibuR2PMBus
                         If Temp.Substring(0, 2) = "00" Then
                             ucCommonCbo.cboLoop.SelectedIndex = 0
                         ElseIf Temp.Substring(0, 2) = "01" Then
-                            ucCommonCbo.cboLoop.SelectedIndex = 0
+                            ucCommonCbo.cboLoop.SelectedIndex = 1
                         ElseIf Temp.Substring(0, 1) = "1" Then
                             If Temp.Substring(2, 2) = "00" Then
                                 ucCommonCbo.cboLoop.SelectedIndex = 2
@@ -1848,8 +1854,8 @@ Partial Public Class MalibuR2PMBus
                     ' Mirrors all 256 codes into Buffer from index 512, two slots per code, low
                     ' byte first. For example, code &H21 puts characters 2-3 in Buffer(578) and
                     ' characters 0-1 in Buffer(579).
-                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + (Reg * 2)) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Reg).Substring(2, 2) 'Little Endian
-                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + (Reg * 2) + 1) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Reg).Substring(0, 2)
+                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + (Reg * 2)) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Reg).PadLeft(4, "0"c).Substring(2, 2) 'Little Endian
+                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(512 + (Reg * 2) + 1) = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, Reg).PadLeft(4, "0"c).Substring(0, 2)
                 Next
 
             Else
@@ -1857,7 +1863,8 @@ Partial Public Class MalibuR2PMBus
             End If
 
         Catch ex As Exception
-
+            picRead.Image = My.Resources.Close
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         btnRead.BackColor = Color.White
 
@@ -1876,7 +1883,13 @@ Partial Public Class MalibuR2PMBus
 
         ' The edited value is first encoded into PMBusData. The write call below sends whatever
         ' that entry then holds.
-        UpdatePMBusRegister()
+        Try
+            UpdatePMBusRegister()
+        Catch ex As Exception
+            picWrite.Image = My.Resources.Close
+            PMBusBusy = False
+            Exit Sub
+        End Try
 
         picRead.Image = Nothing
         picWrite.Image = Nothing
@@ -2300,45 +2313,48 @@ Partial Public Class MalibuR2PMBus
 
         If fResult = Windows.Forms.DialogResult.OK Then
             myStream = New StreamWriter(myDialog.FileName)
+            Try
 
-            myStream.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
+                myStream.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
 
-            For Each PMBusCommand As stPMBusCommand In MalibuR2PMBusCommandByCode
+                For Each PMBusCommand As stPMBusCommand In MalibuR2PMBusCommandByCode
 
-                If PMBusCommand.Type.Contains("R") Then
-                    ' This uses the same Customer filter as the command list.
-                    If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Then
+                    If PMBusCommand.Type.Contains("R") Then
+                        ' This uses the same Customer filter as the command list.
+                        If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Then
 
-                        ' Both value pairs in each row come from the same register entry, so the
-                        ' Loop B columns repeat Loop A.
-                        pData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code)
-                        sData = PMBusDecode(PMBusCommand, pData)
-                        ' CAPABILITY decodes to several lines. They are joined, and commas are
-                        ' swapped for semicolons, so each register stays one CSV row.
-                        If PMBusCommand.Command = PMB_CAPABILITY Then
-                            sData = sData.Replace(vbCrLf, ". ")
+                            ' Both value pairs in each row come from the same register entry, so the
+                            ' Loop B columns repeat Loop A.
+                            pData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code)
+                            sData = PMBusDecode(PMBusCommand, pData)
+                            ' CAPABILITY decodes to several lines. They are joined, and commas are
+                            ' swapped for semicolons, so each register stays one CSV row.
+                            If PMBusCommand.Command = PMB_CAPABILITY Then
+                                sData = sData.Replace(vbCrLf, ". ")
+                            End If
+                            sData = sData.Replace(",", ";")
+
+                            wData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code)
+                            Data = PMBusDecode(PMBusCommand, wData)
+                            If PMBusCommand.Command = PMB_CAPABILITY Then
+                                Data = Data.Replace(vbCrLf, ". ")
+                            End If
+                            Data = Data.Replace(",", ";")
+
+                            MyMsg = "0x" & Hex(PMBusCommand.Code).PadLeft(2, "0") & "," & _
+                                    PMBusCommand.Command & ",0x" & _
+                                    pData & "," & _
+                                    sData & ",0x" & _
+                                    wData & "," & _
+                                    Data
+                            myStream.WriteLine(MyMsg)
                         End If
-                        sData = sData.Replace(",", ";")
 
-                        wData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code)
-                        Data = PMBusDecode(PMBusCommand, wData)
-                        If PMBusCommand.Command = PMB_CAPABILITY Then
-                            Data = Data.Replace(vbCrLf, ". ")
-                        End If
-                        Data = Data.Replace(",", ";")
-
-                        MyMsg = "0x" & Hex(PMBusCommand.Code).PadLeft(2, "0") & "," & _
-                                PMBusCommand.Command & ",0x" & _
-                                pData & "," & _
-                                sData & ",0x" & _
-                                wData & "," & _
-                                Data
-                        myStream.WriteLine(MyMsg)
                     End If
-
-                End If
-            Next
-            myStream.Close()
+                Next
+            Finally
+                myStream.Close()
+            End Try
         End If
         myDialog.Dispose()
         myDialog = Nothing
