@@ -49,8 +49,13 @@ Public Class MalibuR2TrimPatch
         ' Each call returns 0 on success, so any nonzero total marks the whole attempt as failed.
         nError = WriteRegister(slaveAddr, &HFF, "00") + WriteRegister(slaveAddr, &HD4, "00")
         System.Threading.Thread.Sleep(20)
-        ' If this read fails, readData stays 0, so 00 is written below.
-        nError = nError + ReadRegister(slaveAddr, &HE, readData)
+        ' If this read fails, nothing is written below.
+        Dim readError As Integer = ReadRegister(slaveAddr, &HE, readData)
+        nError = nError + readError
+        If readError <> 0 Then
+            picWrite.Image = My.Resources.Close
+            Return
+        End If
         System.Threading.Thread.Sleep(20)
         Dim COT_TON As Byte
         Dim NEW_COT_TON As Byte
@@ -66,8 +71,9 @@ Public Class MalibuR2TrimPatch
         System.Threading.Thread.Sleep(50)
         If nError = 0 Then picWrite.Image = My.Resources.Ok Else picWrite.Image = My.Resources.Close
         'update buffer
-        ReadRegister(slaveAddr, MalibuR2.NVM_PTR_TRIM.Address, readData)
-        Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(MalibuR2.NVM_PTR_TRIM.Address) = Hex(readData).PadLeft(2, "0")
+        If ReadRegister(slaveAddr, MalibuR2.NVM_PTR_TRIM.Address, readData) = 0 Then
+            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(MalibuR2.NVM_PTR_TRIM.Address) = Hex(readData).PadLeft(2, "0")
+        End If
         'display bits left
         lblTrimOTPLeft.Text = "Trim OTP Left : " + TrimMtpLeft().ToString()
         ' Disabled after one attempt, whether it succeeded or not.
