@@ -39,6 +39,7 @@ Public Class FloatingStatusForm
     Public Sub AddDeviceStatus(ByVal deviceIterator As Integer)
         ' Clearing first removes the designer button and any earlier device panel, so repeated
         ' calls don't stack controls.
+        If MinButton IsNot Nothing Then MinButton.Dispose()
         Controls.Clear()
 
         Dim minbutt As New Button()
@@ -46,23 +47,23 @@ Public Class FloatingStatusForm
         minbutt.Size = New Size(25 * Xscale, 12 * Yscale) '12x25: the size of the minimize button
         minbutt.Location = New Point(120 * Xscale, 2 * Yscale)
         minbutt.BackColor = Color.LightGray
-        MinButton = New Button()
+        MinButton = minbutt
 
         AddHandler minbutt.Click, AddressOf MinButton_Click
         Me.Controls.Add(minbutt)
 
         ' Starts 15 rows down so the panel sits below the minimize button, which ends at 2 + 12 =
         ' 14.
-        DeviceStatus(SelectedDeviceIndex).Location = New Point(0, 15 * Yscale)
-        Me.Controls.Add(DeviceStatus(SelectedDeviceIndex))
+        DeviceStatus(deviceIterator).Location = New Point(0, 15 * Yscale)
+        Me.Controls.Add(DeviceStatus(deviceIterator))
 
         ' Height grows with the loop count, e.g. 2 loops at scale 1 give 49 + 130 * 2 = 309
         ' pixels, and 49 with no loops.
-        Me.Size = New Size(formx * Xscale, (formy + loopy * Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).NumberOfLoops * Yscale))
-        DeviceStatus(SelectedDeviceIndex).lblTitle.Text = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).DeviceText
+        Me.Size = New Size(formx * Xscale, (formy + loopy * Board.Group(SelectedGroupIndex).Device(deviceIterator).NumberOfLoops) * Yscale)
+        DeviceStatus(deviceIterator).lblTitle.Text = Board.Group(SelectedGroupIndex).Device(deviceIterator).DeviceText
 
-        For iterator = 0 To Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).NumberOfLoops - 1
-            DeviceStatus(SelectedDeviceIndex).LoopStatus(iterator).Title = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(iterator).LoopText
+        For iterator = 0 To Board.Group(SelectedGroupIndex).Device(deviceIterator).NumberOfLoops - 1
+            DeviceStatus(deviceIterator).LoopStatus(iterator).Title = Board.Group(SelectedGroupIndex).Device(deviceIterator).LoopNumber(iterator).LoopText
         Next
 
         Timer1.Enabled = True
