@@ -176,12 +176,12 @@ Partial Public Class SierraEngineering
 
             Dim comboCtrl As ComboBox = CType(controlItem, ComboBox)
 
-            If controlItem.Name = cboCatFault.Name Then
-                comboCtrl.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register)
-            End If
             ' A register value with no matching list item makes SelectedIndex throw. The selection
             ' is then cleared and the combo flagged instead of aborting the whole refresh.
             Try
+                If controlItem.Name = cboCatFault.Name Then
+                    comboCtrl.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register)
+                End If
                 If controlItem.Name = cboShutdownWait.Name Then
                     ' The list order is the reverse of the register bit: register 0 shows index 1
                     ' and register 1 shows index 0. The write path applies the same (x + 1) Mod 2
