@@ -126,7 +126,6 @@ Public Class MivolinDebug
             tssMessage.ForeColor = Color.Red
         End If
         tssMessage.BackColor = Color.White
-        tssMessage.Text = "Ready"
     End Sub
 
 End Class
