@@ -22,7 +22,7 @@ Class NumericUpDownEditingControl
 
     Public Property EditingControlFormattedValue() As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
         Get
-            Return Me.Value.ToString("####")
+            Return Me.Value.ToString("###0")
         End Get
         Set(ByVal value As Object)
             ' Only Decimal values are taken, and other types leave the value as it was; a Decimal
@@ -34,7 +34,7 @@ Class NumericUpDownEditingControl
     End Property
 
     Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
-        Return Value.ToString("####")
+        Return Value.ToString("###0")
     End Function
 
     Public Sub ApplyCellStyleToEditingControl(ByVal dataGridViewCellStyle As DataGridViewCellStyle) Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
