@@ -147,7 +147,7 @@ Public Class MalibuPMBus
                             Me.cboPMBcommand.SelectedIndex = i
                             Exit For
                         End If
-                        i += 1
+                        If re.Customer = "" Or re.Customer = "BRIRARA" Then i += 1
                     Next
                 Else
                     For Each re In MalibuPMBusCommandList.MalibuPMBusCommandByCode
@@ -155,7 +155,7 @@ Public Class MalibuPMBus
                             Me.cboPMBcommand.SelectedIndex = i
                             Exit For
                         End If
-                        i += 1
+                        If re.Customer = "" Or re.Customer = "BRIRARA" Then i += 1
                     Next
                 End If
             End If
@@ -713,6 +713,8 @@ Public Class MalibuPMBus
 
     Private Sub cboPMBcommand_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPMBcommand.SelectedIndexChanged
         Dim stCommand As GlobalVariables.stPMBusCommand
+
+        If cboPMBcommand.SelectedItem Is Nothing Then Exit Sub
 
         For Each stCommand In MalibuPMBusCommandList.MalibuPMBusCommandByCode
             ' Item text starts with the code as two hex digits (see LoadPMBusCommandByCode), which
@@ -1764,7 +1766,7 @@ Public Class MalibuPMBus
             End If
 
         Catch ex As Exception
-
+            picRead.Image = My.Resources.Close
         End Try
 
         btnRead.BackColor = Color.White
@@ -1832,7 +1834,7 @@ Public Class MalibuPMBus
             Case "Vout Mode"
                 Dim x As Integer = CInt("&H" & Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, MalibuRegisterModule.Malibu.VOUT_MODE)) - 32
                 If x > -8 Or x < -12 Then
-                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, GlobalVariables.SelectedPMBusCommand.Code) = "18"
+                    Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, MalibuRegisterModule.Malibu.VOUT_MODE) = "18"
                     x = -8
                 End If
                 ' This is the inverse of the Vout Mode display. 1.2 V with exponent −8 gives 1.2 /
@@ -2210,36 +2212,39 @@ Public Class MalibuPMBus
             ' StreamWriter(path) replaces an existing file; the dialog's OverwritePrompt asks
             ' before that happens.
             Dim myStream As StreamWriter = New StreamWriter(saveFileDialog1.FileName)
-            myStream.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
+            Try
+                myStream.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
 
-            For Each stCommand In MalibuPMBusCommandList.MalibuPMBusCommandByCode
-                ' Uses the same customer filter as the command combo.
-                If stCommand.Type.Contains("R") AndAlso (stCommand.Customer = "" Or stCommand.Customer = "BRIRARA") Then
-                    previous = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, stCommand.Code)
-                    PMBus = PMBusDecode(stCommand, previous)
-                    If stCommand.Command = PMB_CAPABILITY Then
-                        PMBus = PMBus.Replace(ControlChars.CrLf, ". ")
+                For Each stCommand In MalibuPMBusCommandList.MalibuPMBusCommandByCode
+                    ' Uses the same customer filter as the command combo.
+                    If stCommand.Type.Contains("R") AndAlso (stCommand.Customer = "" Or stCommand.Customer = "BRIRARA") Then
+                        previous = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, stCommand.Code)
+                        PMBus = PMBusDecode(stCommand, previous)
+                        If stCommand.Command = PMB_CAPABILITY Then
+                            PMBus = PMBus.Replace(ControlChars.CrLf, ". ")
+                        End If
+                        PMBus = PMBus.Replace(",", ";")
+
+                        current = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, stCommand.Code)
+                        Txt = PMBusDecode(stCommand, current)
+                        If stCommand.Command = PMB_CAPABILITY Then
+                            Txt = Txt.Replace(ControlChars.CrLf, ". ")
+                        End If
+                        Txt = Txt.Replace(",", ";")
+
+                        Txt = "0x" & Hex(stCommand.Code).PadLeft(2, "0") & "," & _
+                               stCommand.Command & ",0x" & _
+                               previous & "," & _
+                               PMBus & ",0x" & _
+                               current & "," & _
+                               Txt
+
+                        myStream.WriteLine(Txt)
                     End If
-                    PMBus = PMBus.Replace(",", ";")
-
-                    current = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, stCommand.Code)
-                    Txt = PMBusDecode(stCommand, current)
-                    If stCommand.Command = PMB_CAPABILITY Then
-                        Txt = Txt.Replace(ControlChars.CrLf, ". ")
-                    End If
-                    Txt = Txt.Replace(",", ";")
-
-                    Txt = "0x" & Hex(stCommand.Code).PadLeft(2, "0") & "," & _
-                           stCommand.Command & ",0x" & _
-                           previous & "," & _
-                           PMBus & ",0x" & _
-                           current & "," & _
-                           Txt
-
-                    myStream.WriteLine(Txt)
-                End If
-            Next
+                Next
+            Finally
             myStream.Close()
+            End Try
 
         End If
         saveFileDialog1.Dispose()
