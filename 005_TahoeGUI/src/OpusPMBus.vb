@@ -396,7 +396,6 @@ Public Class OpusPMBus
 
     Private Sub lvwSummary_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwSummary.Click
         Dim commandCode As Integer
-        Dim commandIndex As Integer = 0
 
         Try
             If lvwSummary.SelectedItems.Count > 0 Then
@@ -406,18 +405,16 @@ Public Class OpusPMBus
                 If btnSortCommand.Text = "123" Then
                     For Each cmd As stPMBusCommand In OpusPMBusCommandByName
                         If cmd.Code = commandCode Then
-                            cboPMBcommand.SelectedIndex = commandIndex
+                            cboPMBcommand.SelectedIndex = cboPMBcommand.FindString(Hex(commandCode).PadLeft(2, "0") & " ")
                             Exit For
                         End If
-                        commandIndex += 1
                     Next
                 Else
                     For Each cmd As stPMBusCommand In OpusPMBusCommandByCode
                         If cmd.Code = commandCode Then
-                            cboPMBcommand.SelectedIndex = commandIndex
+                            cboPMBcommand.SelectedIndex = cboPMBcommand.FindString(Hex(commandCode).PadLeft(2, "0") & " ")
                             Exit For
                         End If
-                        commandIndex += 1
                     Next
                 End If
 
@@ -480,6 +477,7 @@ Public Class OpusPMBus
     End Sub
 
     Private Sub cboPMBcommand_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPMBcommand.SelectedIndexChanged
+        If cboPMBcommand.SelectedItem Is Nothing Then Exit Sub
         For Each cmd As stPMBusCommand In OpusPMBusCommandByCode
             ' Items start with the two-digit hex code, so the first two characters identify the
             ' command in either sort order. The first match in code order wins.
@@ -711,8 +709,10 @@ Public Class OpusPMBus
                     ucNumericUpDown.lblLoopCUnit.Text = SelectedPMBusCommand.Unit
                     If SelectedPMBusCommand.Type = "R_1" Or SelectedPMBusCommand.Type = "R_2" Then
                         nudLoop(i).ReadOnly = True
+                        nudLoop(i).Enabled = False
                     Else
                         nudLoop(i).ReadOnly = False
+                        nudLoop(i).Enabled = True
                     End If
                 Next
             Case "Status Byte"
@@ -1097,14 +1097,12 @@ Public Class OpusPMBus
                             ucCommonCbo.cboLoop.SelectedIndex = -1
                         End If
                     Case PMB_VIN_UV_FAULT_RESPONSE
-                        For i = 0 To 2
-                            Binary = Hex2Bin(Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code), -1)
-                            If Binary = "10111001" Then
-                                cboLoop(i).SelectedIndex = 0 'Hiccup mode
-                            Else
-                                cboLoop(i).SelectedIndex = -1
-                            End If
-                        Next
+                        Binary = Hex2Bin(Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code), -1)
+                        If Binary = "10111001" Then
+                            ucCommonCbo.cboLoop.SelectedIndex = 0 'Hiccup mode
+                        Else
+                            ucCommonCbo.cboLoop.SelectedIndex = -1
+                        End If
                     Case PMB_MFR_SPECIFIC_08
                         ' Show combobox
                         For i = 0 To 2
@@ -1537,7 +1535,7 @@ Public Class OpusPMBus
                         DecodeMsg = Format(Current, "0") & pmbCommand.Unit
                 End Select
 
-            Case "Directt"
+            Case "Direct"
                 Current = Sbin2Sng(Hex2Bin(data, -1)) * pmbCommand.Delta
                 DecodeMsg = Format(Current, "0.00") & pmbCommand.Unit
 
@@ -1589,7 +1587,7 @@ Public Class OpusPMBus
             End If
 
         Catch ex As Exception
-
+            picRead.Image = My.Resources.Close
         End Try
         btnRead.BackColor = Color.White
         PMBusBusy = False
@@ -1833,7 +1831,7 @@ Public Class OpusPMBus
                         Next
 
                     Case PMB_TON_DELAY
-                        Dim TonDelayCode() As String = {"E800", "E801", "E803", "E804", "E806", "E808", "E809", "E80B", "E80C", "E810", "E813", "E816", "E819", "E820", "E826", "E82C", "E833", "E840", "E84C", "E859", "E866", "E880", "E899", "E8B3", "E8CC", "E900", "E933", "E966", "E999", "EA00", "EA66"}
+                        Dim TonDelayCode() As String = {"E801", "E803", "E805", "E806", "E808", "E809", "E80B", "E80D", "E810", "E813", "E816", "E819", "E820", "E826", "E82D", "E833", "E840", "E84D", "E859", "E866", "E880", "E899", "E8B3", "E8CD", "E900", "E933", "E966", "E999", "EA00", "EA66", "EACD"}
                         For i = 0 To 2
                             Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code) = TonDelayCode(cboLoop(i).SelectedIndex)
                         Next
@@ -1892,7 +1890,7 @@ Public Class OpusPMBus
                         Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(1, SelectedPMBusCommand.Code) = nData
                     Case PMB_VIN_UV_FAULT_RESPONSE
                         For i = 0 To 2
-                            Select Case cboLoop(i).SelectedIndex
+                            Select Case ucCommonCbo.cboLoop.SelectedIndex
                                 Case 0 'Hiccup mode
                                     nData = "B9"
                                 Case Else
