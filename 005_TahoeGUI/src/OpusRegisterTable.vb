@@ -302,7 +302,7 @@ Public Class OpusRegisterTable
         'The different code for the text format
         If (tc.SelectedIndex = e.Index) Then
             f = New Font(f, FontStyle.Bold)
-            b = New SolidBrush(Color.Blue)
+            b.Color = Color.Blue
         Else
             f = New Font(f, FontStyle.Regular)
         End If
@@ -311,7 +311,10 @@ Public Class OpusRegisterTable
         Dim sStyle As New System.Drawing.StringFormat
         sStyle.Alignment = StringAlignment.Center
         sStyle.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages(e.Index).Text, f, b, tr, New StringFormat(sStyle))
+        g.DrawString(tc.TabPages(e.Index).Text, f, b, tr, sStyle)
+        sStyle.Dispose()
+        b.Dispose()
+        f.Dispose()
 
     End Sub
 
@@ -485,7 +488,7 @@ Public Class OpusRegisterTable
             row.Cells(0).Value = register.Register
             row.Cells(1).Value = Hex(register.Page).PadLeft(2, "0")
             row.Cells(2).Value = Hex(register.Address).PadLeft(2, "0")
-            row.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            row.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register))
 
             dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             AddRowNumbers()
@@ -541,6 +544,8 @@ Public Class OpusRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             ' Any finished read clears the last write errors from both write buttons.
@@ -696,6 +701,8 @@ Public Class OpusRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -937,37 +944,40 @@ Public Class OpusRegisterTable
             Dim pageList As String
             Dim line As String
             Dim objReader As New System.IO.StreamReader(objFile.FileName)
+            Try
 
-            line = objReader.ReadLine()
-            ' ReadLine returns Nothing at end of file, and Nothing <> "" is False. The loop
-            ' therefore ends at end of file or at the first empty line, and rows after an empty
-            ' line are not loaded.
-            While line <> ""
-                i = dgvGroupCommand.Rows.Add()
-
-                With dgvGroupCommand.Rows(i)
-
-                    'Name
-                    pageList = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(0).Value = pageList
-
-                    'Page
-                    pageList = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(1).Value = pageList
-
-                    'Address
-                    pageList = line.Substring(0, line.IndexOf(","))
-                    .Cells(2).Value = pageList
-
-                    'Value
-                    .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
                 line = objReader.ReadLine()
-            End While
-            objReader.Close()
+                ' ReadLine returns Nothing at end of file, and Nothing <> "" is False. The loop
+                ' therefore ends at end of file or at the first empty line, and rows after an empty
+                ' line are not loaded.
+                While line <> ""
+                    i = dgvGroupCommand.Rows.Add()
+
+                    With dgvGroupCommand.Rows(i)
+
+                        'Name
+                        pageList = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(0).Value = pageList
+
+                        'Page
+                        pageList = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(1).Value = pageList
+
+                        'Address
+                        pageList = line.Substring(0, line.IndexOf(","))
+                        .Cells(2).Value = pageList
+
+                        'Value
+                        .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+                    line = objReader.ReadLine()
+                End While
+            Finally
+                objReader.Close()
+            End Try
 
             'Add the row numbers
             AddRowNumbers()
@@ -1061,6 +1071,7 @@ Public Class OpusRegisterTable
     End Sub
 
     Private Sub LoadGroupCommand()
+        If lbxGroupCommand.SelectedItem Is Nothing Then Exit Sub
         'Check if file exists
         Dim filePath As String = Application.StartupPath + "\Group Commands"
         filePath = filePath + "\" + lbxGroupCommand.SelectedItem.ToString + ".cmd"
@@ -1074,44 +1085,49 @@ Public Class OpusRegisterTable
             Dim pageList As String
             Dim line As String
             Dim objReader As New System.IO.StreamReader(filePath)
+            Try
 
-            line = objReader.ReadLine()
-            ' Same line format and parsing as btnGroupLoad_Click; keep both in step with the
-            ' writer in btnGroupSave_Click.
-            While line <> ""
-                i = dgvGroupCommand.Rows.Add()
-
-                With dgvGroupCommand.Rows(i)
-
-                    'Name
-                    pageList = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(0).Value = pageList
-
-                    'Page
-                    pageList = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(1).Value = pageList
-
-                    'Address
-                    pageList = line.Substring(0, line.IndexOf(","))
-                    .Cells(2).Value = pageList
-
-                    'Value
-                    .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
                 line = objReader.ReadLine()
-            End While
-            objReader.Close()
+                ' Same line format and parsing as btnGroupLoad_Click; keep both in step with the
+                ' writer in btnGroupSave_Click.
+                While line <> ""
+                    i = dgvGroupCommand.Rows.Add()
+
+                    With dgvGroupCommand.Rows(i)
+
+                        'Name
+                        pageList = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(0).Value = pageList
+
+                        'Page
+                        pageList = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(1).Value = pageList
+
+                        'Address
+                        pageList = line.Substring(0, line.IndexOf(","))
+                        .Cells(2).Value = pageList
+
+                        'Value
+                        .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+                    line = objReader.ReadLine()
+                End While
+            Finally
+                objReader.Close()
+            End Try
         End If
 
         'Add the row numbers
         AddRowNumbers()
 
         'Show description of the parameter on the first row of the table
-        Dim register As RegisterClass = OpusRegisterDictionary(dgvGroupCommand.Item(0, 0).Value.ToString)
-        txtGroupDesription.Text = register.Description
+        If dgvGroupCommand.RowCount > 0 Then
+            Dim register As RegisterClass = OpusRegisterDictionary(dgvGroupCommand.Item(0, 0).Value.ToString)
+            txtGroupDesription.Text = register.Description
+        End If
 
     End Sub
 
