@@ -153,7 +153,7 @@ Public Class OpusTelemetry
         ' For each phase, register 0 gets a different value and the phase number goes into the
         ' phase-select register. The block's own register-0 value is then written back before the
         ' phase current read, so each IPH_SLOW read follows its own phase-select write.
-        For iPhase = 1 To 5
+        For iPhase = 1 To 6
             mrw.Write(i2cAddress, 0, "30")
             mrw.Write(i2cAddress, Opus.LP0_IPH_PHASE_SEL.Address, CStr(iPhase))
             mrw.Write(i2cAddress, 0, "60")
@@ -185,7 +185,7 @@ Public Class OpusTelemetry
         mrw.Read(i2cAddress, Opus.LP1_FH_FAULT_3.Address, 2)
         mrw.Read(i2cAddress, Opus.LP1_FH_FAULT_4.Address, 2)
         mrw.Read(i2cAddress, Opus.LP1_FH_FAULT_5.Address, 2)
-        mrw.Read(i2cAddress, Opus.LP2_FH_FAULT_INT_2.Address, 2)
+        mrw.Read(i2cAddress, Opus.LP1_FH_FAULT_INT_2.Address, 2)
 
 
         mrw.Write(i2cAddress, 0, "62")
@@ -250,9 +250,9 @@ Public Class OpusTelemetry
                 iRegisterArrayIndex = iRegisterArrayIndex + 2
             Next iPhase
             ' Each byte is split into eight fault flags: bit b of byte k is stored at index k × 8
-            ' + b. For example, byte 2 with BitIndex 3 lands at 19. Thirteen bytes fill indices 0
-            ' to 103. BitIndex 0 takes the last character of the Byte2Bin string.
-            For NeededRegisterArrayIndex As Integer = 0 To 12
+            ' + b. For example, byte 2 with BitIndex 3 lands at 19. Fourteen bytes fill indices 0
+            ' to 111. BitIndex 0 takes the last character of the Byte2Bin string.
+            For NeededRegisterArrayIndex As Integer = 0 To 13
                 For BitIndex As Integer = 0 To 7
                     Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopAFault(BitIndex + NeededRegisterArrayIndex * 8) = CInt(Byte2Bin(ReadData(iRegisterArrayIndex)).Substring(7 - BitIndex, 1))
                 Next BitIndex
@@ -276,7 +276,7 @@ Public Class OpusTelemetry
                 Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopBPhaseCurrent(iPhase) = Bin2Int(sTemp, False) * 0.0625
                 iRegisterArrayIndex = iRegisterArrayIndex + 2
             Next iPhase
-            For NeededRegisterArrayIndex As Integer = 0 To 12
+            For NeededRegisterArrayIndex As Integer = 0 To 13
                 For BitIndex As Integer = 0 To 7
                     Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopBFault(BitIndex + NeededRegisterArrayIndex * 8) = CInt(Byte2Bin(ReadData(iRegisterArrayIndex)).Substring(7 - BitIndex, 1))
                 Next BitIndex
@@ -297,7 +297,8 @@ Public Class OpusTelemetry
             iRegisterArrayIndex = iRegisterArrayIndex + 2
             sTemp = Byte2Bin(ReadData(iRegisterArrayIndex + 1)) & Byte2Bin(ReadData(iRegisterArrayIndex))
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopCPhaseCurrent(0) = Bin2Int(sTemp, False) * 0.0625
-            For NeededRegisterArrayIndex As Integer = 0 To 12
+            iRegisterArrayIndex = iRegisterArrayIndex + 2
+            For NeededRegisterArrayIndex As Integer = 0 To 13
                 For BitIndex As Integer = 0 To 7
                     Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopCFault(BitIndex + NeededRegisterArrayIndex * 8) = CInt(Byte2Bin(ReadData(iRegisterArrayIndex)).Substring(7 - BitIndex, 1))
                 Next BitIndex
