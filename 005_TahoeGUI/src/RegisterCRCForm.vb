@@ -122,6 +122,9 @@ Public Class RegisterCRCForm
                             Call ReadRegister(groupIndex, deviceIndex, OpusRegisterModule.Opus.DOWNLOAD_CONFIG_0_CRC_0)
                             registerValue0 = GetRegisterValue(groupIndex, deviceIndex, OpusRegisterModule.Opus.DOWNLOAD_CONFIG_0_CRC_0)
                             CRCTempList.AddRange(GenerateOpusChecksumArray(groupIndex, deviceIndex, 2))
+                        Case Else
+                            ' No registers are read for this family, so its CRC cells stay empty.
+                            Continue For
                     End Select
 
 
