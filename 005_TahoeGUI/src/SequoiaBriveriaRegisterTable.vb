@@ -304,6 +304,7 @@ Partial Class SequoiaBriveriaRegisterTable
         Dim pageIndex As Integer
         Dim newRow As Integer
         lbx = CType(sender, ListBox)
+        If lbxRegisterPage(tbcRegister.SelectedIndex).SelectedItem Is Nothing Then Exit Sub
         newRow = dgvGroupCommand.Rows.Add()
         row = dgvGroupCommand.Rows(newRow)
         pageIndex = tbcRegister.SelectedIndex
@@ -389,14 +390,14 @@ Partial Class SequoiaBriveriaRegisterTable
     Private Sub lbxSearchResult_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lbxSearchResult.DoubleClick
         Dim row As DataGridViewRow
         Dim newRow As Integer
-        newRow = dgvGroupCommand.Rows.Add
-        row = dgvGroupCommand.Rows(newRow)
         If lbxSearchResult.SelectedItem IsNot Nothing AndAlso SequoiaRegisterDictionary.ContainsKey(lbxSearchResult.SelectedItem.ToString) Then
+            newRow = dgvGroupCommand.Rows.Add
+            row = dgvGroupCommand.Rows(newRow)
             Dim reg As RegisterClass = SequoiaRegisterDictionary(lbxSearchResult.SelectedItem.ToString)
             row.Cells(0).Value = reg.Register
             row.Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
             row.Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-            row.Cells(3).Value = Hex(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
+            row.Cells(3).Value = Hex(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, reg))
             dgvGroupCommand.Rows(newRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
             Call AddRowNumbers()
@@ -604,7 +605,8 @@ Partial Class SequoiaBriveriaRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -616,10 +618,17 @@ Partial Class SequoiaBriveriaRegisterTable
     End Sub
 
     Private Sub btnWordWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
-        Dim regIndex As Integer = CInt("&H" & txtWordAddress.Text)
+        Dim regIndex As Integer
         ' Both boxes are hex. Data above FFFF or an address above 00FF does not fit the register
         ' map.
-        Dim regValue As Integer = CInt("&H" & txtWordData.Text)
+        Dim regValue As Integer
+        Try
+            regIndex = CInt("&H" & txtWordAddress.Text)
+            regValue = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            errWriteButton.SetError(btnWordWrite, ex.Message)
+            Exit Sub
+        End Try
         Dim pageIndex As Integer = tbcRegister.SelectedIndex
         Dim rowIndex As Integer = regIndex \ 16
         Dim colIndex As Integer = regIndex Mod 16 + 1
@@ -774,19 +783,22 @@ Partial Class SequoiaBriveriaRegisterTable
 
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim sw As New System.IO.StreamWriter(dlg.FileName)
+            Try
 
-            For i = 0 To dgvGroupCommand.RowCount - 1
-                strTemp = ""
-                ' A saved line is name,page,address,value with the trailing comma removed, for
-                ' example "name,20,05,1F". No field may contain a comma, because the loaders split
-                ' on the first three commas.
-                For j = 0 To 3
-                    strTemp = strTemp & dgvGroupCommand.Rows(i).Cells(j).Value.ToString & ","
+                For i = 0 To dgvGroupCommand.RowCount - 1
+                    strTemp = ""
+                    ' A saved line is name,page,address,value with the trailing comma removed, for
+                    ' example "name,20,05,1F". No field may contain a comma, because the loaders split
+                    ' on the first three commas.
+                    For j = 0 To 3
+                        strTemp = strTemp & dgvGroupCommand.Rows(i).Cells(j).Value.ToString & ","
+                    Next
+                    strTemp = strTemp.Substring(0, strTemp.LastIndexOf(","))
+                    sw.WriteLine(strTemp)
                 Next
-                strTemp = strTemp.Substring(0, strTemp.LastIndexOf(","))
-                sw.WriteLine(strTemp)
-            Next
-            sw.Close()
+            Finally
+                sw.Close()
+            End Try
 
             Dim fileName As String
             ' The list name is the file name up to its first dot. For example, "boost.v2.cmd"
@@ -821,26 +833,29 @@ Partial Class SequoiaBriveriaRegisterTable
             dgvGroupCommand.Rows.Clear()
 
             Dim sr As New System.IO.StreamReader(dlg.FileName)
-            Dim strTemp As String
-
-            strTemp = sr.ReadLine
-            ' Loading stops at the first empty line. At end of file ReadLine returns Nothing,
-            ' which VB compares equal to "". Each line needs at least three commas, and the value
-            ' takes everything after the third.
-            Do Until strTemp = ""
-                rowIndex = dgvGroupCommand.Rows.Add
-                row = dgvGroupCommand.Rows(rowIndex)
-                row.Cells(0).Value = strTemp.Substring(0, strTemp.IndexOf(","))
-                strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
-                row.Cells(1).Value = strTemp.Substring(0, strTemp.IndexOf(","))
-                strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
-                row.Cells(2).Value = strTemp.Substring(0, strTemp.IndexOf(","))
-                row.Cells(3).Value = strTemp.Substring(strTemp.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
+                Dim strTemp As String
 
                 strTemp = sr.ReadLine
-            Loop
-            sr.Close()
+                ' Loading stops at the first empty line. At end of file ReadLine returns Nothing,
+                ' which VB compares equal to "". Each line needs at least three commas, and the value
+                ' takes everything after the third.
+                Do Until strTemp = ""
+                    rowIndex = dgvGroupCommand.Rows.Add
+                    row = dgvGroupCommand.Rows(rowIndex)
+                    row.Cells(0).Value = strTemp.Substring(0, strTemp.IndexOf(","))
+                    strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
+                    row.Cells(1).Value = strTemp.Substring(0, strTemp.IndexOf(","))
+                    strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
+                    row.Cells(2).Value = strTemp.Substring(0, strTemp.IndexOf(","))
+                    row.Cells(3).Value = strTemp.Substring(strTemp.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+                    strTemp = sr.ReadLine
+                Loop
+            Finally
+                sr.Close()
+            End Try
 
             Call AddRowNumbers()
         End If
@@ -914,7 +929,7 @@ Partial Class SequoiaBriveriaRegisterTable
 
             If itemToEdit.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 'Check for invalid characters in file name.
-                If FilenameIsOK(path & "\" & itemToEdit.newText & ".cmd") Then
+                If FilenameIsOK(path & "\" & itemToEdit.newText & ".cmd") AndAlso itemToEdit.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     Dim newFileNameAndPath As String
                     ' The list entry is renamed before the file. Rename here is the VB file
                     ' rename.
@@ -937,23 +952,26 @@ Partial Class SequoiaBriveriaRegisterTable
             Dim row As DataGridViewRow
             Dim rowIndex As Integer
             Dim sr As New System.IO.StreamReader(path)
-            Dim strTemp As String
+            Try
+                Dim strTemp As String
 
-            strTemp = sr.ReadLine
-            ' This uses the same line format and stop rule as btnGroupLoad_Click.
-            Do Until strTemp = ""
-                rowIndex = dgvGroupCommand.Rows.Add
-                row = dgvGroupCommand.Rows(rowIndex)
-                row.Cells(0).Value = strTemp.Substring(0, strTemp.IndexOf(","))
-                strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
-                row.Cells(1).Value = strTemp.Substring(0, strTemp.IndexOf(","))
-                strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
-                row.Cells(2).Value = strTemp.Substring(0, strTemp.IndexOf(","))
-                row.Cells(3).Value = strTemp.Substring(strTemp.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 strTemp = sr.ReadLine
-            Loop
-            sr.Close()
+                ' This uses the same line format and stop rule as btnGroupLoad_Click.
+                Do Until strTemp = ""
+                    rowIndex = dgvGroupCommand.Rows.Add
+                    row = dgvGroupCommand.Rows(rowIndex)
+                    row.Cells(0).Value = strTemp.Substring(0, strTemp.IndexOf(","))
+                    strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
+                    row.Cells(1).Value = strTemp.Substring(0, strTemp.IndexOf(","))
+                    strTemp = strTemp.Substring(strTemp.IndexOf(",") + 1)
+                    row.Cells(2).Value = strTemp.Substring(0, strTemp.IndexOf(","))
+                    row.Cells(3).Value = strTemp.Substring(strTemp.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    strTemp = sr.ReadLine
+                Loop
+            Finally
+                sr.Close()
+            End Try
 
         End If
         ' The rows are renumbered even when the file no longer exists.
