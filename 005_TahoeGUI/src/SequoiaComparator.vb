@@ -183,6 +183,7 @@ Public Class SequoiaComparator
                 If destReader.EndOfStream Then
                     MsgBox("This is not a xsf file.")
                     destReader.Close()
+                    configbuffer = Nothing
                     Exit Sub
                 End If
                 line = destReader.ReadLine()
@@ -216,10 +217,12 @@ Public Class SequoiaComparator
             ' A stored CRC of "00000000" skips verification.
             If crc <> compareCRC And crc <> "00000000" Then
                 MsgBox("Error: CRC32 verificatin failed.", MsgBoxStyle.Critical)
+                configbuffer = Nothing
                 ' Exit Sub inside the Try still runs the Finally, so the reader is closed.
                 Exit Sub
             End If
 
+            configbuffer = New String(11, 255) {}
             'go back to file beginning
             destReader.DiscardBufferedData()
             destReader.BaseStream.Position = 0
@@ -285,7 +288,7 @@ Public Class SequoiaComparator
                     line = line.Substring(line.IndexOf(" ") + 1)
                     ' Sixteen four-character values follow, one space apart. For example, "2010
                     ' ..." fills page 0, lines &H10 to &H1F, so the starting line plus 15 must
-                    ' stay within 255. "----" leaves that slot holding whatever it had before.
+                    ' stay within 255. "----" leaves that slot empty in the new buffer.
                     For i = 0 To 15
 
                         registerValue = line.Substring(0, 4)
@@ -305,6 +308,7 @@ Public Class SequoiaComparator
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            configbuffer = Nothing
         Finally
             destReader.Close()
         End Try
@@ -327,7 +331,7 @@ Public Class SequoiaComparator
             .Filter = "XDP System File (*.xsf)|*.xsf|Taldelix Config File (*.pcf)|*.pcf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
         Select Case configIndex
             Case CONFIG_1_INDEX
@@ -339,92 +343,98 @@ Public Class SequoiaComparator
         End Select
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim configReader As New StreamReader(openFileDialog1.FileName)
-            Dim ext As String
-            Dim lineIn As String
-            Dim pageIndex As Integer
+            Using configReader As New StreamReader(openFileDialog1.FileName)
+                Dim ext As String
+                Dim lineIn As String
+                Dim pageIndex As Integer
 
-            ext = Path.GetExtension(openFileDialog1.FileName)
+                ext = Path.GetExtension(openFileDialog1.FileName)
 
-            Select Case ext
-                Case ".xsf"
-                    ''Get all needed info to initial device and group
-                    lineIn = configReader.ReadLine
-                    While Not lineIn.Contains("Number of Devices")
+                Select Case ext
+                    Case ".xsf"
+                        ''Get all needed info to initial device and group
                         lineIn = configReader.ReadLine
-                    End While
+                        While Not lineIn.Contains("Number of Devices")
+                            lineIn = configReader.ReadLine
+                        End While
 
-                    ' Only single-device .xsf files are accepted. The value after ": " must be
-                    ' exactly "1".
-                    If lineIn.Substring(lineIn.IndexOf(":") + 2) <> "1" Then
-                        MsgBox("There are more than one device in this file.")
-                        configReader.Close()
-                        Exit Sub
-                    End If
+                        ' Only single-device .xsf files are accepted. The value after ": " must be
+                        ' exactly "1".
+                        If lineIn.Substring(lineIn.IndexOf(":") + 2) <> "1" Then
+                            MsgBox("There are more than one device in this file.")
+                            configReader.Close()
+                            Exit Sub
+                        End If
 
-                    lineIn = configReader.ReadLine()
-                    ' This reader only checks the device count. LoadDeviceFile opens the file
-                    ' again on its own.
-                    configReader.Close()
-
-
-                    Select Case configIndex
-                        Case CONFIG_1_INDEX
-                            LoadDeviceFile(openFileDialog1.FileName, config1Buffer)
-                        Case CONFIG_2_INDEX
-                            LoadDeviceFile(openFileDialog1.FileName, config2Buffer)
-                    End Select
-
-
-                Case ".pcf"
-                    lineIn = configReader.ReadLine()
-
-                    ''move to device register section
-                    While Not lineIn.Contains("4001")
                         lineIn = configReader.ReadLine()
-                    End While
+                        ' This reader only checks the device count. LoadDeviceFile opens the file
+                        ' again on its own.
+                        configReader.Close()
 
 
-                    While lineIn <> "//%CONFIG_END"
-                        Dim pageID As String
-
-                        If lineIn.Substring(0, 2) <> "//" Then
-                            pageID = lineIn.Substring(0, 2)
-                            ' Page tags 40, 42, 44 and 80 map to buffer pages 0, 1, 2 and 6. Any
-                            ' other tag keeps the previous line's page, which is 0 for the first
-                            ' line.
-                            Select Case pageID
-                                Case "40"
-                                    pageIndex = 0
-                                Case "42"
-                                    pageIndex = 1
-                                Case "44"
-                                    pageIndex = 2
-                                Case "80"
-                                    pageIndex = 6
-                            End Select
-                            Dim lineNumber As Integer = CInt("&H" & lineIn.Substring(2, 2))
-                            Select Case configIndex
-                                Case CONFIG_1_INDEX
-                                    ' Characters 5 to 20 hold sixteen binary digits, which Bin2Hex
-                                    ' turns into the stored text.
-                                    config1Buffer(pageIndex, lineNumber) = Bin2Hex(lineIn.Substring(5, 16))
-                                Case CONFIG_2_INDEX
-                                    config2Buffer(pageIndex, lineNumber) = Bin2Hex(lineIn.Substring(5, 16))
-                            End Select
+                        Select Case configIndex
+                            Case CONFIG_1_INDEX
+                                LoadDeviceFile(openFileDialog1.FileName, config1Buffer)
+                            Case CONFIG_2_INDEX
+                                LoadDeviceFile(openFileDialog1.FileName, config2Buffer)
+                        End Select
 
 
+                    Case ".pcf"
+                        If configIndex = CONFIG_1_INDEX Then
+                            config1Buffer = New String(11, 255) {}
+                        Else
+                            config2Buffer = New String(11, 255) {}
                         End If
                         lineIn = configReader.ReadLine()
-                    End While
-                    configReader.Close()
-            End Select
-            ' Both file formats write into the existing buffer without clearing it first. Any line
-            ' the new file does not cover keeps its value from an earlier load or device read.
+
+                        ''move to device register section
+                        While lineIn IsNot Nothing AndAlso Not lineIn.Contains("4001")
+                            lineIn = configReader.ReadLine()
+                        End While
+
+
+                        While lineIn IsNot Nothing AndAlso lineIn <> "//%CONFIG_END"
+                            Dim pageID As String
+
+                            If lineIn.Substring(0, 2) <> "//" Then
+                                pageID = lineIn.Substring(0, 2)
+                                ' Page tags 40, 42, 44 and 80 map to buffer pages 0, 1, 2 and 6. Any
+                                ' other tag keeps the previous line's page, which is 0 for the first
+                                ' line.
+                                Select Case pageID
+                                    Case "40"
+                                        pageIndex = 0
+                                    Case "42"
+                                        pageIndex = 1
+                                    Case "44"
+                                        pageIndex = 2
+                                    Case "80"
+                                        pageIndex = 6
+                                End Select
+                                Dim lineNumber As Integer = CInt("&H" & lineIn.Substring(2, 2))
+                                Select Case configIndex
+                                    Case CONFIG_1_INDEX
+                                        ' Characters 5 to 20 hold sixteen binary digits, which Bin2Hex
+                                        ' turns into the stored text.
+                                        config1Buffer(pageIndex, lineNumber) = Bin2Hex(lineIn.Substring(5, 16))
+                                    Case CONFIG_2_INDEX
+                                        config2Buffer(pageIndex, lineNumber) = Bin2Hex(lineIn.Substring(5, 16))
+                                End Select
+
+
+                            End If
+                            lineIn = configReader.ReadLine()
+                        End While
+                        configReader.Close()
+                End Select
+            End Using
+            ' Both file formats write into a newly allocated buffer. Any line the new file does
+            ' not cover is left empty.
             Select Case configIndex
                 Case CONFIG_1_INDEX
-                    ' The buffer is allocated at declaration, so this reverts to the previous path
-                    ' and name only if the buffer has been set to Nothing.
+                    ' LoadDeviceFile sets the buffer to Nothing when the file fails to load, so this
+                    ' then reverts to the previous path and name.
                     If Not (config1Buffer Is Nothing) Then
                         txtConfigPath1.Text = openFileDialog1.FileName
                         txtDisplayName1.Text = "Config File 1"
@@ -625,6 +635,7 @@ Public Class SequoiaComparator
                     newRegister.Length = CInt(regMap(i, LENGTH_INDEX))
                     newRegister.Signed = CBool(regMap(i, SIGNED_INDEX))
                     newRegister.Delta = CSng(regMap(i, DELTA_INDEX))
+                    newRegister.Offset = CSng(regMap(i, OFFSET_INDEX))
                     newRegister.Max = CSng(regMap(i, MAX_INDEX))
                     newRegister.Min = CSng(regMap(i, MIN_INDEX))
                     newRegister.Unit = regMap(i, UNIT_INDEX)
@@ -659,6 +670,7 @@ Public Class SequoiaComparator
                     newRegister.Length = CInt(regMap(i, LENGTH_INDEX))
                     newRegister.Signed = CBool(regMap(i, SIGNED_INDEX))
                     newRegister.Delta = CSng(regMap(i, DELTA_INDEX))
+                    newRegister.Offset = CSng(regMap(i, OFFSET_INDEX))
                     newRegister.Max = CSng(regMap(i, MAX_INDEX))
                     newRegister.Min = CSng(regMap(i, MIN_INDEX))
                     newRegister.Unit = regMap(i, UNIT_INDEX)
@@ -793,7 +805,7 @@ Public Class SequoiaComparator
 
     ''' <summary>
     ''' The form is hidden rather than closed, so the Read buttons are re-enabled on each show
-    ''' according to whether any device is present.
+    ''' according to whether any device is present, and Read 2 only once config 1 is in the sets.
     ''' </summary>
     Private Sub ListViewConfigComparator_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If TotalDevices = 0 Then
@@ -801,7 +813,7 @@ Public Class SequoiaComparator
             btnReadRegisters2.Enabled = False
         Else
             btnReadRegisters1.Enabled = True
-            btnReadRegisters2.Enabled = True
+            btnReadRegisters2.Enabled = configAddedtoSets(CONFIG_1_INDEX)
         End If
     End Sub
 
