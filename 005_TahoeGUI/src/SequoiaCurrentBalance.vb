@@ -107,7 +107,7 @@ Public Class SequoiaCurrentBalance
             ' Set the Font style to Bold...
             TabFont = New Font(TabFont, FontStyle.Bold)
             ' Change the brush color...
-            TextBrush = New SolidBrush(Color.Blue)
+            TextBrush.Color = Color.Blue
         Else
             ' Else set the Font Style to Regular...
             TabFont = New Font(TabFont, FontStyle.Regular)
@@ -116,7 +116,7 @@ Public Class SequoiaCurrentBalance
         ' Tag is set by CheckErrors, where 1 means the page holds an error. Red overrides the blue
         ' used for the selected tab.
         If MyTabControl.TabPages(e.Index).Tag > 0 Then
-            TextBrush = New SolidBrush(Color.Red)
+            TextBrush.Color = Color.Red
         End If
 
         ' Create the string format...
@@ -128,7 +128,10 @@ Public Class SequoiaCurrentBalance
 
         ' Draw the text in the tab rectangle with appropriate format...
         TabGraphics.DrawString(MyTabControl.TabPages(e.Index).Text, TabFont, TextBrush, TabBounds, _
-            New StringFormat(StringF))
+            StringF)
+        StringF.Dispose()
+        TextBrush.Dispose()
+        TabFont.Dispose()
     End Sub
 #End Region
 #Region "Error Provider behavior"
@@ -385,9 +388,11 @@ Public Class SequoiaCurrentBalance
         loopANumPh = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_NPH_MAX)
         If FormLoaded And loopAFsw <> 0 And loopANumPh <> 0 Then
             ' The new frequency replaces OSRATE with OSRATE minus the step. With 4 phases, an
-            ' OSRATE of 25 and a step of 5, this gives 50000 / (4 × 20) = 625 kHz. Only a zero
-            ' OSRATE or a zero phase count is guarded here.
-            txtLoopANewFswActual.Text = Math.Round(50000 / (loopANumPh * (loopAFsw - nudLoopANewFsw.Value)))
+            ' OSRATE of 25 and a step of 5, this gives 50000 / (4 × 20) = 625 kHz. A zero
+            ' OSRATE, a zero phase count or a step equal to OSRATE is guarded here.
+            If loopAFsw - nudLoopANewFsw.Value <> 0 Then
+                txtLoopANewFswActual.Text = Math.Round(50000 / (loopANumPh * (loopAFsw - nudLoopANewFsw.Value)))
+            End If
             btnWrite.Text = "Write to device*"
         End If
 
@@ -407,7 +412,9 @@ Public Class SequoiaCurrentBalance
         loopBFsw = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OSRATE)
         loopBNumPh = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_NPH_MAX)
         If FormLoaded And loopBFsw <> 0 And loopBNumPh <> 0 Then
-            txtLoopBNewFswActual.Text = Math.Round(50000 / (loopBNumPh * (loopBFsw - nudLoopBNewFsw.Value)))
+            If loopBFsw - nudLoopBNewFsw.Value <> 0 Then
+                txtLoopBNewFswActual.Text = Math.Round(50000 / (loopBNumPh * (loopBFsw - nudLoopBNewFsw.Value)))
+            End If
             btnWrite.Text = "Write to device*"
         End If
 
@@ -565,12 +572,12 @@ Public Class SequoiaCurrentBalance
                     ' The base switching frequency shown is 50000 / (phases × OSRATE) in kHz. For
                     ' example, 4 phases and an OSRATE of 25 show 500.
                     txtLoopABaseFsw.Text = Math.Round(50000 / (loopANumPh * loopAFsw))  ' kHz
-                    txtLoopANewFswActual.Text = Math.Round(50000 / (loopANumPh * (loopAFsw - nudLoopANewFsw.Value)))
+                    If loopAFsw <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = Math.Round(50000 / (loopANumPh * (loopAFsw - nudLoopANewFsw.Value)))
                 End If
                 loopBFsw = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OSRATE)
                 If loopBFsw <> 0 And loopBNumPh <> 0 Then
                     txtLoopBBaseFsw.Text = Math.Round(50000 / (loopBNumPh * loopBFsw))  ' kHz
-                    txtLoopBNewFswActual.Text = Math.Round(50000 / (loopBNumPh * (loopBFsw - nudLoopBNewFsw.Value)))
+                    If loopBFsw <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = Math.Round(50000 / (loopBNumPh * (loopBFsw - nudLoopBNewFsw.Value)))
                 End If
 
 
@@ -742,7 +749,7 @@ Public Class SequoiaCurrentBalance
                         nud.Increment = 1
                         SetValue(nud, regNUDValue)
 
-                        If fsw <> 0 And NumPh <> 0 Then
+                        If fsw <> 0 And NumPh <> 0 And fsw <> nudLoopANewFsw.Value Then
                             txtLoopANewFswActual.Text = Math.Round(50000 / (NumPh * (fsw - nudLoopANewFsw.Value)))
                         End If
                     Case nudLoopBNewFsw.Name
@@ -755,7 +762,7 @@ Public Class SequoiaCurrentBalance
                         nud.Increment = 1
                         SetValue(nud, regNUDValue)
 
-                        If fsw2 <> 0 And NumPh2 <> 0 Then
+                        If fsw2 <> 0 And NumPh2 <> 0 And fsw2 <> nudLoopBNewFsw.Value Then
                             txtLoopBNewFswActual.Text = Math.Round(50000 / (NumPh2 * (fsw2 - nudLoopBNewFsw.Value)))
                         End If
                     Case Else
