@@ -136,9 +136,11 @@ Partial Public Class SequoiaCurrentSense
 
 
             ' This repeats until the answer is numeric and no more than 50. An empty answer,
-            ' including Cancel, is not numeric and asks again. Zero and negative values pass.
+            ' including Cancel, ends the run and restores the saved settings. Zero and negative
+            ' values pass.
             While (goodValue = False)
                 response = InputBox("Enter external load value (A) - number only")
+                If response = "" Then GoTo RestoreSettings
                 If IsNumeric(response) Then
                     total_load = CSng(response)
                     If total_load > 50 Then
@@ -212,6 +214,7 @@ Partial Public Class SequoiaCurrentSense
                 txtLoopBTotalPS(i).Text = "0.0"
             Next
 
+RestoreSettings:
             MsgBox("Please disable the ouput load")
 
             ' A fresh list keeps the restore write from sending the zeroing batch again.
@@ -358,7 +361,7 @@ Partial Public Class SequoiaCurrentSense
 
     ''' <summary>
     ''' Only checked phases are copied. The first text that fails to convert, or that falls outside
-    ''' a NumericUpDown's range, ends the copy silently. Values already copied stay.
+    ''' a NumericUpDown's range, ends the copy and shows a message. Values already copied stay.
     ''' </summary>
     Private Sub btnLoopBCopyCal_Click(sender As Object, e As EventArgs) Handles btnLoopBCopyCal.Click
 
@@ -381,7 +384,7 @@ Partial Public Class SequoiaCurrentSense
                 End If
             Next
         Catch ex As Exception
-
+            MsgBox("Calibration copy stopped before all values were copied: " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
