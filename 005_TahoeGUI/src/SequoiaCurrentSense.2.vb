@@ -106,6 +106,7 @@ Partial Public Class SequoiaCurrentSense
             tabRec = tab.GetTabRect(e.Index)
             If tab.SelectedIndex = e.Index Then
                 _TabFont = New Font(_TabFont, FontStyle.Bold)
+                _TabBrush.Dispose()
                 _TabBrush = New SolidBrush(Color.Blue)
             Else
                 _TabFont = New Font(_TabFont, FontStyle.Regular)
@@ -113,6 +114,7 @@ Partial Public Class SequoiaCurrentSense
             ' A positive Tag marks a tab with errors. Red then overrides blue even on the selected
             ' tab. Under late binding an unset Tag compares as zero, so that tab is not red.
             If tab.TabPages.Item(e.Index).Tag > 0 Then
+                _TabBrush.Dispose()
                 _TabBrush = New SolidBrush(Color.Red)
             End If
             Dim _StringFlags As New StringFormat
@@ -120,8 +122,11 @@ Partial Public Class SequoiaCurrentSense
             _StringFlags.LineAlignment = StringAlignment.Center
 
             ' The text is centred both ways in the tab's rectangle.
-            g.DrawString(tab.TabPages.Item(e.Index).Text, _TabFont, _TabBrush, tabRec, New StringFormat(_StringFlags))
+            g.DrawString(tab.TabPages.Item(e.Index).Text, _TabFont, _TabBrush, tabRec, _StringFlags)
+            _StringFlags.Dispose()
+            _TabFont.Dispose()
         End If
+        _TabBrush.Dispose()
     End Sub
 
 End Class
