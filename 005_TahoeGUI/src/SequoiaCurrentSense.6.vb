@@ -69,9 +69,9 @@ Partial Public Class SequoiaCurrentSense
                                 ShowDCRGroup()
                                 ShowResistorGroup()
 
-                                lblLoopARb.Visible = False
-                                nudLoopARb.Visible = False
-                                lblLoopARbUnit.Visible = False
+                                lblLoopARb.Visible = True
+                                nudLoopARb.Visible = True
+                                lblLoopARbUnit.Visible = True
 
                             Case 1
                                 picLoopACurrentSenseCircuit.Image = My.Resources.DCRSenseShunt
