@@ -201,8 +201,8 @@ Partial Public Class SequoiaCurrentSense
                 If value = 0 Then
                     cboLoopBPowerStage.SelectedIndex = 0
                     picLoopBCurrentSenseCircuit.Image = My.Resources.DCRSenseNormal
-                    ShowDCRGroup()
-                    ShowResistorGroup()
+                    ShowDCRGroupLoopB()
+                    ShowResistorGroupLoopB()
 
                     lblLoopBRb.Visible = False
                     nudLoopBRb.Visible = False
@@ -210,8 +210,8 @@ Partial Public Class SequoiaCurrentSense
                 ElseIf value = 3 Then  'shunt
                     cboLoopBPowerStage.SelectedIndex = 1
                     picLoopBCurrentSenseCircuit.Image = My.Resources.DCRSenseShunt
-                    HideDCRGRoup()
-                    ShowResistorGroup()
+                    HideDCRGRoupLoopB()
+                    ShowResistorGroupLoopB()
 
                     lblLoopBRb.Visible = True
                     nudLoopBRb.Visible = True
@@ -219,44 +219,44 @@ Partial Public Class SequoiaCurrentSense
                     cboLoopBPowerStage.SelectedIndex = -1
                     picLoopBCurrentSenseCircuit.Image = Nothing
                     SetError(cboLoopBPowerStage, "Please select a valid value.")
-                    HideDCRGRoup()
-                    HideResistorGroup()
+                    HideDCRGRoupLoopB()
+                    HideResistorGroupLoopB()
                 End If
 
             Case 1
                 If value = 1 Then   'traveler
                     cboLoopBPowerStage.SelectedIndex = 0
                     picLoopBCurrentSenseCircuit.Image = My.Resources.Traveler
-                    HideDCRGRoup()
-                    HideResistorGroup()
+                    HideDCRGRoupLoopB()
+                    HideResistorGroupLoopB()
                     lblLoopBRb.Visible = False
                     nudLoopBRb.Visible = False
                 ElseIf value = 2 Then   'non-traveler
                     cboLoopBPowerStage.SelectedIndex = 1
                     picLoopBCurrentSenseCircuit.Image = My.Resources.BigRock
-                    ShowDCRGroup()
-                    ShowResistorGroup()
+                    ShowDCRGroupLoopB()
+                    ShowResistorGroupLoopB()
                     lblLoopBRb.Visible = True
                     nudLoopBRb.Visible = True
                 ElseIf value = 4 Then 'Denali
                     cboLoopBPowerStage.SelectedIndex = 2
                     picLoopBCurrentSenseCircuit.Image = My.Resources.Denali
-                    HideDCRGRoup()
-                    HideResistorGroup()
+                    HideDCRGRoupLoopB()
+                    HideResistorGroupLoopB()
                     lblLoopBRb.Visible = True
                     nudLoopBRb.Visible = True
                 Else
                     cboLoopBPowerStage.SelectedIndex = -1
                     picLoopBCurrentSenseCircuit.Image = Nothing
-                    HideDCRGRoup()
-                    HideResistorGroup()
+                    HideDCRGRoupLoopB()
+                    HideResistorGroupLoopB()
                     SetError(cboLoopBPowerStage, "Please select a valid value.")
                 End If
             Case Else
                 cboLoopBPowerStage.SelectedIndex = -1
                 picLoopBCurrentSenseCircuit.Image = Nothing
-                HideDCRGRoup()
-                HideResistorGroup()
+                HideDCRGRoupLoopB()
+                HideResistorGroupLoopB()
                 SetError(cboLoopBPowerStage, "Please select a valid value.")
         End Select
 
