@@ -420,11 +420,12 @@ Partial Public Class SequoiaCurrentSense
                 End If
             Next
             Dim isValid As Boolean = False
-            ' The loop exits only on a numeric value of 50 or less. Cancel returns an empty
-            ' string, which is not numeric, so the prompt repeats. Zero and negative values pass
+            ' The loop exits on a numeric value of 50 or less. Cancel returns an empty string,
+            ' which ends the run and restores the saved settings. Zero and negative values pass
             ' this check; a zero load gives zero offset and zero gain below.
             While isValid = False
                 Dim loadvalstr As String = InputBox("Enter external load value (A) - number only", "", "")
+                If loadvalstr = "" Then GoTo RestoreSettings
                 If IsNumeric(loadvalstr) Then
                     loadValue = CSng(loadvalstr)
                     If loadValue > 50 Then
@@ -481,6 +482,7 @@ Partial Public Class SequoiaCurrentSense
             Next
             ' A fresh list keeps the zeroing writes from the start of the run from being sent
             ' again with the restore.
+RestoreSettings:
             ListOfRegisters = New List(Of RegisterClass)
             ' The restore runs only after this prompt is dismissed, so the load is off before the
             ' saved settings go back.
