@@ -271,7 +271,7 @@ Partial Public Class SequoiaCurrentSense
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Copy Cal Values", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 End Class
