@@ -98,13 +98,13 @@ Public Class SequoiaCurrentSenseEstimator
         Dim myTabControl As TabControl = CType(sender, TabControl)
         Dim myGraphics As Graphics = e.Graphics
         Dim myFont As Font = myTabControl.Font
-        Dim myBrush As New SolidBrush(Color.Black)
+        Dim myBrush As Brush = Brushes.Black
         Dim myTabRect As RectangleF = myTabControl.GetTabRect(e.Index)
 
         'The tab is selected
         If myTabControl.SelectedIndex = e.Index Then
             myFont = New Font(myFont, FontStyle.Bold)
-            myBrush = New SolidBrush(Color.Blue)
+            myBrush = Brushes.Blue
             'The tab is deselected
         Else
             myFont = New Font(myFont, FontStyle.Regular)
@@ -112,7 +112,7 @@ Public Class SequoiaCurrentSenseEstimator
 
         'Give error tabs a red font
         If myTabControl.TabPages(e.Index).Tag > 0 Then
-            myBrush = New SolidBrush(Color.Red)
+            myBrush = Brushes.Red
         End If
 
         'Center the text in the tab
@@ -121,7 +121,9 @@ Public Class SequoiaCurrentSenseEstimator
         stForm.LineAlignment = StringAlignment.Center
 
         'Draw the text to the tab
-        myGraphics.DrawString(myTabControl.TabPages(e.Index).Text, myFont, myBrush, myTabRect, New StringFormat(stForm))
+        myGraphics.DrawString(myTabControl.TabPages(e.Index).Text, myFont, myBrush, myTabRect, stForm)
+        myFont.Dispose()
+        stForm.Dispose()
     End Sub
     Private Sub tmrErrorProvider_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
         ' The timer is stopped for the duration of the tick and restarted at the end, so a slow
