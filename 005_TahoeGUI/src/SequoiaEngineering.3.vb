@@ -108,20 +108,23 @@ Partial Public Class SequoiaEngineering
         ' Bold for selected tab.
         If tc.SelectedIndex = e.Index Then
             tf = New Font(tf, FontStyle.Bold)
-            sb = New SolidBrush(Color.Blue)
+            sb.Color = Color.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
 
         ' Red text for values that contain an error.
         If tc.TabPages(e.Index).Tag > 0 Then
-            sb = New SolidBrush(Color.Red)
+            sb.Color = Color.Red
         End If
 
         Dim sf As New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages(e.Index).Text, tf, sb, tabRect, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, tf, sb, tabRect, sf)
+        tf.Dispose()
+        sb.Dispose()
+        sf.Dispose()
 
     End Sub
 
