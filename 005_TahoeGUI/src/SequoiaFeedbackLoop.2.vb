@@ -9,6 +9,7 @@ Partial Public Class SequoiaFeedbackLoop
             ' Update settings
             RefreshForm()
             RedrawLoopABodeplot()
+            RedrawLoopBBodeplot()
 
         End If
     End Sub
@@ -17,6 +18,7 @@ Partial Public Class SequoiaFeedbackLoop
         If Me.Visible And FormLoaded Then
             RefreshForm()
             RedrawLoopABodeplot()
+            RedrawLoopBBodeplot()
 
         End If
     End Sub
@@ -26,8 +28,8 @@ Partial Public Class SequoiaFeedbackLoop
     ''' again, so the point lists are filled only once.
     ''' </summary>
     Private Sub SequoiaFeedbackLoop_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim logf1 As Integer
-        Dim logf2 As Integer
+        Dim logf1 As Double
+        Dim logf2 As Double
         Dim i As Integer
         ' Populate frequency seeds
         logf1 = Math.Log10(fswMin)
@@ -189,25 +191,27 @@ Partial Public Class SequoiaFeedbackLoop
         Dim g As Graphics = e.Graphics
         Dim tp As TabPage = tc.TabPages(e.Index)
         Dim tf As Font = tc.Font
-        Dim tb As Brush = New SolidBrush(Color.Black)
+        Dim tb As Brush = Brushes.Black
         Dim tr As RectangleF = tc.GetTabRect(e.Index)
         Dim sf As New StringFormat()
 
         'Is this the current tab?
         If (tc.SelectedIndex = e.Index) Then
             tf = New Font(tf, FontStyle.Bold)
-            tb = New SolidBrush(Color.Blue)
+            tb = Brushes.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
 
         ' A positive Tag paints the tab text red, and this overrides the blue of the selected tab.
         If (tc.TabPages(e.Index).Tag > 0) Then
-            tb = New SolidBrush(Color.Red)
+            tb = Brushes.Red
         End If
 
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tp.Text, tf, tb, tr, New StringFormat(sf))
+        g.DrawString(tp.Text, tf, tb, tr, sf)
+        tf.Dispose()
+        sf.Dispose()
     End Sub
 End Class
