@@ -336,20 +336,26 @@ Partial Public Class SequoiaFeedbackLoop
         Nphases = cboLoopASelectedPhase.SelectedIndex + 1
         ScaleStrength = cboLoopAPidScaling.SelectedIndex
 
-        ' CInt throws on an empty or non-numeric recommendation box. Gains set before the failing
-        ' box keep their new values and the rest are left as they were.
+        ' CInt throws on an empty or non-numeric recommendation box. Every box is converted before
+        ' any gain is set, so on a failure no gain changes and the user is told.
         Try
+            Dim recKp As Integer = CInt(txtLoopARecKp.Text)
+            Dim recKi As Integer = CInt(txtLoopARecKi.Text)
+            Dim recKd As Integer = CInt(txtLoopARecKd.Text)
+            Dim recKfp1 As Integer = CInt(txtLoopARecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(txtLoopARecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(txtLoopARecKpAVP.Text)
             ' Kp and Kd add the scale factor here, while Kfp1, Kfp2 and KpAVP subtract it. This is
             ' the exact inverse of the displayed values in UpdateLoopAPidNph, so a value copied in
             ' shows back unchanged. Keep the two in step. Ki is unscaled in both.
-            SetValue(nudLoopAIndexKp, CInt(txtLoopARecKp.Text) + CalculateSF_SQRTN(ScaleStrength, Nphases))
-            SetValue(nudLoopAIndexKi, CInt(txtLoopARecKi.Text))
-            SetValue(nudLoopAIndexKd, CInt(txtLoopARecKd.Text) + CalculateSF_N(ScaleStrength, Nphases))
-            SetValue(nudLoopAIndexKfp1, CInt(txtLoopARecKfp1.Text) - CalculateSF_SQRTN(ScaleStrength, Nphases))
-            SetValue(nudLoopAIndexKfp2, CInt(txtLoopARecKfp2.Text) - CalculateSF_SQRTN(ScaleStrength, Nphases))
-            SetValue(nudLoopAIndexKpAVP, CInt(txtLoopARecKpAVP.Text) - CalculateSF_SQRTN(ScaleStrength, Nphases))
+            SetValue(nudLoopAIndexKp, recKp + CalculateSF_SQRTN(ScaleStrength, Nphases))
+            SetValue(nudLoopAIndexKi, recKi)
+            SetValue(nudLoopAIndexKd, recKd + CalculateSF_N(ScaleStrength, Nphases))
+            SetValue(nudLoopAIndexKfp1, recKfp1 - CalculateSF_SQRTN(ScaleStrength, Nphases))
+            SetValue(nudLoopAIndexKfp2, recKfp2 - CalculateSF_SQRTN(ScaleStrength, Nphases))
+            SetValue(nudLoopAIndexKpAVP, recKpAVP - CalculateSF_SQRTN(ScaleStrength, Nphases))
         Catch ex As Exception
-            Debug.Print("Exception")
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
