@@ -204,9 +204,11 @@ Partial Public Class SequoiaFeedbackLoop
 
         Catch ex As Exception
             ' After any failure, flat zero points are drawn so the chart still shows something.
+            chtLoopA.Series("Gain").Points.Clear()
+            chtLoopA.Series("Phase").Points.Clear()
             For i = 0 To numOfPoints - 1
-                chtLoopA.Series("Gain").Points.AddXY(frequencyPoints(i), 0)
-                chtLoopA.Series("Phase").Points.AddXY(frequencyPoints(i), 0)
+                chtLoopA.Series("Gain").Points.AddXY(frequencyPoints(i) / 1000, 0)
+                chtLoopA.Series("Phase").Points.AddXY(frequencyPoints(i) / 1000, 0)
 
             Next
         End Try
@@ -356,8 +358,8 @@ Partial Public Class SequoiaFeedbackLoop
                 ' The 6-bit kp code has 3 exponent bits and 3 mantissa bits. The mantissa always
                 ' carries an implied 8, and the exponent is capped at 6. For example, code 21
                 ' (010101) gives 13*2^-13 ≈ 0.00159. These text boxes are read again at every
-                ' point. A non-numeric entry throws here, and the outer Catch then ends the
-                ' calculation silently, leaving any earlier values in the lists.
+                ' point. A non-numeric entry throws here, and the outer Catch passes the error
+                ' on to the caller.
                 Dim strKp As String = Int2Bin(CInt(txtLoopANphKp.Text), 6)
                 Dim kp_exp As Integer = Bin2Int(strKp.Substring(0, 3), False)
                 If kp_exp > 6 Then
@@ -459,6 +461,10 @@ Partial Public Class SequoiaFeedbackLoop
                 lstLoopAGainPoints(BODETYPE_ZOUT_AVP)(idx) = CSng(20 * Math.Log10(ZOUTA(idx).Magnitude))
                 lstLoopAPhasePoints(BODETYPE_ZOUT_AVP)(idx) = CSng(180 / PI * ZOUTA(idx).Phase)
 
+                Dim ZoutNoAvp As Complex = Zout / (1 + LoopAGainNoAvp(idx))
+                lstLoopAGainPoints(BODETYPE_ZOUT_NOAVP)(idx) = CSng(20 * Math.Log10(ZoutNoAvp.Magnitude))
+                lstLoopAPhasePoints(BODETYPE_ZOUT_NOAVP)(idx) = CSng(180 / PI * ZoutNoAvp.Phase)
+
             Next
 
             Try
@@ -500,7 +506,7 @@ Partial Public Class SequoiaFeedbackLoop
             End Try
 
         Catch ex As Exception
-
+            Throw
         End Try
 
 
