@@ -62,16 +62,22 @@ Partial Public Class SequoiaFeedbackLoop
         Dim pidSS As Integer = cboLoopBPidScaling.SelectedIndex
 
         Try
-            ' If a conversion fails, the controls set before it keep their new values and the rest
-            ' stay unchanged; the exception is swallowed.
-            SetValue(nudLoopBIndexKp, CInt(Me.txtLoopBRecKp.Text) + CalculateSF_SQRTN(pidSS, numOfPhase))
-            SetValue(nudLoopBIndexKi, CInt(Me.txtLoopBRecKi.Text))
-            SetValue(nudLoopBIndexKd, CInt(Me.txtLoopBRecKd.Text) + CalculateSF_N(pidSS, numOfPhase))
-            SetValue(nudLoopBIndexKfp1, CInt(Me.txtLoopBRecKfp1.Text) - CalculateSF_SQRTN(pidSS, numOfPhase))
-            SetValue(nudLoopBIndexKfp2, CInt(Me.txtLoopBRecKfp2.Text) - CalculateSF_SQRTN(pidSS, numOfPhase))
-            SetValue(nudLoopBIndexKpAvp, CInt(Me.txtLoopBRecKpAVP.Text) - CalculateSF_SQRTN(pidSS, numOfPhase))
+            ' Every box is converted before any gain is set, so on a failure no gain changes and
+            ' the user is told.
+            Dim recKp As Integer = CInt(Me.txtLoopBRecKp.Text)
+            Dim recKi As Integer = CInt(Me.txtLoopBRecKi.Text)
+            Dim recKd As Integer = CInt(Me.txtLoopBRecKd.Text)
+            Dim recKfp1 As Integer = CInt(Me.txtLoopBRecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(Me.txtLoopBRecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(Me.txtLoopBRecKpAVP.Text)
+            SetValue(nudLoopBIndexKp, recKp + CalculateSF_SQRTN(pidSS, numOfPhase))
+            SetValue(nudLoopBIndexKi, recKi)
+            SetValue(nudLoopBIndexKd, recKd + CalculateSF_N(pidSS, numOfPhase))
+            SetValue(nudLoopBIndexKfp1, recKfp1 - CalculateSF_SQRTN(pidSS, numOfPhase))
+            SetValue(nudLoopBIndexKfp2, recKfp2 - CalculateSF_SQRTN(pidSS, numOfPhase))
+            SetValue(nudLoopBIndexKpAvp, recKpAVP - CalculateSF_SQRTN(pidSS, numOfPhase))
         Catch ex As Exception
-            'do nothing
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -450,8 +456,8 @@ Partial Public Class SequoiaFeedbackLoop
         Catch ex As Exception
             ' upon error: reinitialize chart
             For I As Integer = 0 To numOfPoints - 1
-                Me.chtLoopB.Series("Gain").Points.AddXY(frequencyPoints(I), 0)
-                Me.chtLoopB.Series("Phase").Points.AddXY(frequencyPoints(I), 0)
+                Me.chtLoopB.Series("Gain").Points.AddXY(frequencyPoints(I) / 1000, 0)
+                Me.chtLoopB.Series("Phase").Points.AddXY(frequencyPoints(I) / 1000, 0)
             Next
         End Try
     End Sub
