@@ -294,6 +294,10 @@ Partial Public Class SequoiaFeedbackLoop
 
             lstLoopBGainPoints(BODETYPE_ZOUT_AVP)(i) = 20 * Math.Log10(loop_z(i).Magnitude)
             lstLoopBPhasePoints(BODETYPE_ZOUT_AVP)(i) = 180 / Math.PI * loop_z(i).Phase
+
+            Dim zoutNoAvp As Complex = ZOUTPUT / (1 + avp_open(i))
+            lstLoopBGainPoints(BODETYPE_ZOUT_NOAVP)(i) = 20 * Math.Log10(zoutNoAvp.Magnitude)
+            lstLoopBPhasePoints(BODETYPE_ZOUT_NOAVP)(i) = 180 / Math.PI * zoutNoAvp.Phase
         Next
 
         Try
@@ -345,7 +349,7 @@ Partial Public Class SequoiaFeedbackLoop
             Next
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
@@ -519,7 +523,7 @@ Partial Public Class SequoiaFeedbackLoop
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
