@@ -50,21 +50,21 @@ Partial Public Class SequoiaFeedbackLoop
                         Dim LA_LeffOverVref As Single = 327680 / LA_L_Rounded
                         Dim LA_1_OVER_L As String
                         If LA_LeffOverVref > 2 ^ 13 - 1 Then
-                            LA_1_OVER_L = Int2Bin(8, 4) + Int2Bin(CInt(LA_LeffOverVref / 256 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(8, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 256 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 12 - 1 Then
-                            LA_1_OVER_L = Int2Bin(7, 4) + Int2Bin(CInt(LA_LeffOverVref / 128 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(7, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 128 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 11 - 1 Then
-                            LA_1_OVER_L = Int2Bin(6, 4) + Int2Bin(CInt(LA_LeffOverVref / 64 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(6, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 64 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 10 - 1 Then
-                            LA_1_OVER_L = Int2Bin(5, 4) + Int2Bin(CInt(LA_LeffOverVref / 32 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(5, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 32 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 9 - 1 Then
-                            LA_1_OVER_L = Int2Bin(4, 4) + Int2Bin(CInt(LA_LeffOverVref / 16 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(4, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 16 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 8 - 1 Then
-                            LA_1_OVER_L = Int2Bin(3, 4) + Int2Bin(CInt(LA_LeffOverVref / 8 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(3, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 8 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 7 - 1 Then
-                            LA_1_OVER_L = Int2Bin(2, 4) + Int2Bin(CInt(LA_LeffOverVref / 4 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(2, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 4 - 32)), 5)
                         ElseIf LA_LeffOverVref > 2 ^ 6 - 1 Then
-                            LA_1_OVER_L = Int2Bin(1, 4) + Int2Bin(CInt(LA_LeffOverVref / 2 - 32), 5)
+                            LA_1_OVER_L = Int2Bin(1, 4) + Int2Bin(Math.Min(31, CInt(LA_LeffOverVref / 2 - 32)), 5)
                         Else
                             LA_1_OVER_L = Int2Bin(0, 4) + Int2Bin(CInt(LA_LeffOverVref / 1 - 32), 5)
                         End If
@@ -102,21 +102,21 @@ Partial Public Class SequoiaFeedbackLoop
                         Dim LB_LeffOverVref As Single = 327680 / LB_L_Rounded
                         Dim LB_1_OVER_L As String
                         If LB_LeffOverVref > 2 ^ 13 - 1 Then
-                            LB_1_OVER_L = Int2Bin(8, 4) + Int2Bin(CInt(LB_LeffOverVref / 256 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(8, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 256 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 12 - 1 Then
-                            LB_1_OVER_L = Int2Bin(7, 4) + Int2Bin(CInt(LB_LeffOverVref / 128 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(7, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 128 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 11 - 1 Then
-                            LB_1_OVER_L = Int2Bin(6, 4) + Int2Bin(CInt(LB_LeffOverVref / 64 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(6, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 64 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 10 - 1 Then
-                            LB_1_OVER_L = Int2Bin(5, 4) + Int2Bin(CInt(LB_LeffOverVref / 32 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(5, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 32 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 9 - 1 Then
-                            LB_1_OVER_L = Int2Bin(4, 4) + Int2Bin(CInt(LB_LeffOverVref / 16 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(4, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 16 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 8 - 1 Then
-                            LB_1_OVER_L = Int2Bin(3, 4) + Int2Bin(CInt(LB_LeffOverVref / 8 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(3, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 8 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 7 - 1 Then
-                            LB_1_OVER_L = Int2Bin(2, 4) + Int2Bin(CInt(LB_LeffOverVref / 4 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(2, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 4 - 32)), 5)
                         ElseIf LB_LeffOverVref > 2 ^ 6 - 1 Then
-                            LB_1_OVER_L = Int2Bin(1, 4) + Int2Bin(CInt(LB_LeffOverVref / 2 - 32), 5)
+                            LB_1_OVER_L = Int2Bin(1, 4) + Int2Bin(Math.Min(31, CInt(LB_LeffOverVref / 2 - 32)), 5)
                         Else
                             LB_1_OVER_L = Int2Bin(0, 4) + Int2Bin(CInt(LB_LeffOverVref / 1 - 32), 5)
                         End If
@@ -247,7 +247,7 @@ Partial Public Class SequoiaFeedbackLoop
 
         While PwrofTwo >= 0
             NphScaled = Math.Round(kd * 2 ^ (16 - PwrofTwo) - 2 ^ 3)
-            If NphScaled < 2 ^ 4 And NphScaled >= 0 Then
+            If NphScaled < 2 ^ 3 And NphScaled >= 0 Then
                 PwrofTwoFinal = PwrofTwo
                 NphFinal = NphScaled
                 Exit While
@@ -307,20 +307,23 @@ Partial Public Class SequoiaFeedbackLoop
             ' separators.
             Dim ci As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
             fileWriter = New StreamWriter(bodePointStreamer.FileName)
-            fileWriter.WriteLine("Freq(kHz), Gain(dB), Phase(deg)")
-            Dim i As Integer
-            ' Any tab other than tabLoopA exports Loop B. The selected plot type picks which gain
-            ' and phase series is written, and frequencies are written in kHz.
-            If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
-                For i = 0 To numOfPoints - 1
-                    fileWriter.WriteLine((frequencyPoints(i) / 1000).ToString(ci) & "," & Convert.ToString(lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(i), ci) & "," & Convert.ToString(lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(i), ci))
-                Next i
-            Else
-                For i = 0 To numOfPoints - 1
-                    fileWriter.WriteLine((frequencyPoints(i) / 1000).ToString(ci) & "," & Convert.ToString(lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(i), ci) & "," & Convert.ToString(lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(i), ci))
-                Next i
-            End If
-            fileWriter.Close()
+            Try
+                fileWriter.WriteLine("Freq(kHz), Gain(dB), Phase(deg)")
+                Dim i As Integer
+                ' Any tab other than tabLoopA exports Loop B. The selected plot type picks which gain
+                ' and phase series is written, and frequencies are written in kHz.
+                If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
+                    For i = 0 To numOfPoints - 1
+                        fileWriter.WriteLine((frequencyPoints(i) / 1000).ToString(ci) & "," & Convert.ToString(lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(i), ci) & "," & Convert.ToString(lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(i), ci))
+                    Next i
+                Else
+                    For i = 0 To numOfPoints - 1
+                        fileWriter.WriteLine((frequencyPoints(i) / 1000).ToString(ci) & "," & Convert.ToString(lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(i), ci) & "," & Convert.ToString(lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(i), ci))
+                    Next i
+                End If
+            Finally
+                fileWriter.Close()
+            End Try
         End If
         bodePointStreamer.Dispose()
         bodePointStreamer = Nothing
