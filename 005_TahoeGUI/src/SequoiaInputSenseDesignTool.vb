@@ -2,8 +2,7 @@ Imports System.ComponentModel
 
 Public Class SequoiaInputSenseDesignTool
     ''' <summary>
-    ''' These are positions in the full three-item sense type list, and Action_11_3 and Action_11_2
-    ''' compare SelectedIndex against them.
+    ''' These are positions in the full three-item sense type list.
     ''' </summary>
     Dim ISTDisabledEstimate As Integer = 0
     Dim ISTPISense As Integer = 1
@@ -209,9 +208,9 @@ Public Class SequoiaInputSenseDesignTool
             VinMax = 24
         End If
         'Recommended and selected sense network value based on input sense type:
-        If cboInputSenseType.SelectedIndex = ISTPISense Then
-            ' Only index 1 takes this branch. Every other index, Disabled/Estimate and -1
-            ' included, uses the amplifier formulas. With SSNR1 = 1 this gives 1.5 + 330 × 1 /
+        If CStr(cboInputSenseType.SelectedItem) = "PI Sense" Then
+            ' Only the PI Sense item takes this branch. Every other selection, Disabled/Estimate and
+            ' no selection included, uses the amplifier formulas. With SSNR1 = 1 this gives 1.5 + 330 × 1 /
             ' 1000 = 1.83.
             VinMaxDigitized = RIN + C1 * SSNR1 / 1000
             txtVinMaxDigitized.Text = Format(VinMaxDigitized, "0.00")
@@ -294,7 +293,7 @@ Public Class SequoiaInputSenseDesignTool
     '  IinSenseGain
     '  VinSenseGain
     Private Sub Action_11_2()
-        If cboInputSenseType.SelectedIndex = ISTPISense Then
+        If CStr(cboInputSenseType.SelectedItem) = "PI Sense" Then
             ' SSNR1 (N6->C6, R22->D22, R37->E37) VinMax = 8,16,or 24 (N5, P10, O20)
             If cboVinMax.SelectedIndex = 0 Then       ' SSNR1 = 45K for VinMax = 8
                 ' In PI Sense, R2 is recommended equal to R1.
@@ -379,9 +378,13 @@ Public Class SequoiaInputSenseDesignTool
         ' Both error texts are read here, so a gain over 4095 blocks the copy whatever state
         ' btnCopy.Enabled was left in.
         If ErrorProvider1.GetError(txtVinSenseGain).Length > 0 OrElse ErrorProvider1.GetError(txtIinSenseGain).Length > 0 Then Exit Sub
+        Dim PartNumber As String = ""
+        If SelectedDeviceIndex <> -1 Then
+            PartNumber = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
+        End If
         Select Case cboInputSenseType.SelectedItem.ToString
             Case "Disabled/Estimate"
-                Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
+                Select Case PartNumber
                     Case "XDPE14283A", "XDPE18287A"
                         frmMain.frmSequoiaInputSettings.cboIinSource.SelectedIndex = 0
                     Case Else
@@ -397,7 +400,7 @@ Public Class SequoiaInputSenseDesignTool
                 ' In Disabled/Estimate this gain comes from the amplifier formulas in Action_11_3.
                 frmMain.frmSequoiaInputSettings.nudVinSenseGain.Value = CSng(txtVinSenseGain.Text)
             Case "PI Sense"
-                Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
+                Select Case PartNumber
                     ' XDPE18287A needs no case here because RefreshForm never offers it PI Sense.
                     Case "XDPE14283A"
                         frmMain.frmSequoiaInputSettings.cboIinSource.SelectedIndex = 0
@@ -410,7 +413,7 @@ Public Class SequoiaInputSenseDesignTool
                 frmMain.frmSequoiaInputSettings.nudPiVinSenseGain.Value = CSng(txtVinSenseGain.Text)
                 frmMain.frmSequoiaInputSettings.nudPiIinSenseGain.Value = CSng(txtIinSenseGain.Text)
             Case "Current Sense Amplifier"
-                Select Case Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
+                Select Case PartNumber
                     Case "XDPE14283A", "XDPE18287A"
                         frmMain.frmSequoiaInputSettings.cboIinSource.SelectedIndex = 1
                     Case Else
