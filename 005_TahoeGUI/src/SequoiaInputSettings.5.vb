@@ -14,6 +14,7 @@ Partial Public Class SequoiaInputSettings
 
         If SelectedDeviceIndex <> -1 Then
 
+            SetError(cboIinSource.Parent, "")
             Select Case GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
                 ' These parts offer only two sources, so index 2 and above is treated as invalid.
                 Case "XDPE14283A", "XDPE18287A"
@@ -204,14 +205,13 @@ Partial Public Class SequoiaInputSettings
                             cboIinSource.SelectedIndex = -1
                             SetError(cboIinSource.Parent, "select a valid item")
                             grpIinEstimate.Enabled = False
-                            grpIinCurrentSense.Enabled = True
-                            grpIinPiMeasurement.Enabled = True
-                            cboPiCalTime.Enabled = True
+                            grpIinCurrentSense.Enabled = False
+                            grpIinPiMeasurement.Enabled = False
+                            cboPiCalTime.Enabled = False
                             grpPwrin.Enabled = False
                     End Select
             End Select
 
-            SetError(cboIinSource.Parent, "")
             btnWrite.Text = "Write to device*"
         End If
     End Sub
@@ -532,6 +532,7 @@ Partial Public Class SequoiaInputSettings
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
