@@ -399,12 +399,22 @@ Partial Public Class SequoiaInputSettings
                                         cboIinSource.Items.Add("Disabled")
                                         ' PI measurement is checked first, then the estimate
                                         ' enable, so either one wins over every later combination.
-                                        ' These two branches set only the selection and leave the
-                                        ' group enables as they were.
+                                        ' These two branches also set the matching group
+                                        ' enables.
                                         If ((Pi_Meas_En_Verr_Tsen2 = 1)) Then
                                             cboIinSource.SelectedIndex = 3
+                                            grpIinPiMeasurement.Enabled = True
+                                            cboPiCalTime.Enabled = True
+                                            grpIinCurrentSense.Enabled = False
+                                            grpIinEstimate.Enabled = False
+                                            grpPwrin.Enabled = False
                                         ElseIf ((IinEstEn = 1)) Then
                                             cboIinSource.SelectedIndex = 0
+                                            grpIinPiMeasurement.Enabled = False
+                                            cboPiCalTime.Enabled = False
+                                            grpIinCurrentSense.Enabled = False
+                                            grpIinEstimate.Enabled = True
+                                            grpPwrin.Enabled = False
                                         ElseIf ((IinEstEn = 1)) Then
                                             cboIinSource.SelectedIndex = 0
                                             grpIinPiMeasurement.Enabled = False
@@ -464,16 +474,12 @@ Partial Public Class SequoiaInputSettings
                                             grpIinEstimate.Enabled = False
                                             grpPwrin.Enabled = False
                                         Else
-                                            ' An invalid combination on these parts leaves current
-                                            ' sense, PI measurement and calibration time enabled,
-                                            ' unlike the other part branches, which disable every
-                                            ' group.
                                             cboIinSource.SelectedIndex = -1
                                             SetError(cboIinSource.Parent, "select a valid item")
                                             grpIinEstimate.Enabled = False
-                                            grpIinCurrentSense.Enabled = True
-                                            grpIinPiMeasurement.Enabled = True
-                                            cboPiCalTime.Enabled = True
+                                            grpIinCurrentSense.Enabled = False
+                                            grpIinPiMeasurement.Enabled = False
+                                            cboPiCalTime.Enabled = False
                                             grpPwrin.Enabled = False
                                         End If
                                     End If
@@ -490,8 +496,18 @@ Partial Public Class SequoiaInputSettings
                                     cboIinSource.Items.Add("Disabled")
                                     If ((Pi_Meas_En_Verr_Tsen2 = 1)) Then
                                         cboIinSource.SelectedIndex = 3
+                                        grpIinPiMeasurement.Enabled = True
+                                        cboPiCalTime.Enabled = True
+                                        grpIinCurrentSense.Enabled = False
+                                        grpIinEstimate.Enabled = False
+                                        grpPwrin.Enabled = False
                                     ElseIf ((IinEstEn = 1)) Then
                                         cboIinSource.SelectedIndex = 0
+                                        grpIinPiMeasurement.Enabled = False
+                                        cboPiCalTime.Enabled = False
+                                        grpIinCurrentSense.Enabled = False
+                                        grpIinEstimate.Enabled = True
+                                        grpPwrin.Enabled = False
 
                                     ElseIf ((IinEstEn = 1) And (LP3_PSYS_INPUT_IS_ISYS = 1)) Then
                                         cboIinSource.SelectedIndex = 0
