@@ -244,6 +244,8 @@ Partial Public Class SequoiaInputSettings
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PSYS_2P0_SRC_SEL, 0)
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PI_MEAS_EN, 0)
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IIN_EST_EN, 1)
+                            commandList.Add(Sequoia.ISYS_SRC_SEL)
+                            commandList.Add(Sequoia.PSYS_2P0_SRC_SEL)
                         Case 1  'Iin sense amplifier with TSEN2_ISYS_VAUX pin
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.ISYS_SRC_SEL, 1)
 
@@ -251,6 +253,9 @@ Partial Public Class SequoiaInputSettings
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PSYS_ENABLE, 1)
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PSYS_2P0_SRC_SEL, 3)
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP3_PSYS_INPUT_IS_ISYS, 1)
+                            commandList.Add(Sequoia.ISYS_SRC_SEL)
+                            commandList.Add(Sequoia.PSYS_2P0_SRC_SEL)
+                            commandList.Add(Sequoia.LP3_PSYS_INPUT_IS_ISYS)
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PI_MEAS_EN, 0)
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.IIN_EST_EN, 0)
 
