@@ -105,29 +105,35 @@ Public Class SequoiaMicFileGenerator
             recentlyLoadedRegMap = OpenFileDialog1.FileName
             sr = New IO.StreamReader(OpenFileDialog1.FileName)
 
-            line = sr.ReadLine
-            Do Until sr.EndOfStream
-                If line.Contains("//Device") Then
-
-                    deviceName = line.Substring(line.IndexOf(":") + 2)
-
-                    'Skip 1 line.
-                    line = sr.ReadLine
-                    line = sr.ReadLine
-
-                    'Next line must contain "XADDR1".
-                    line.Substring(line.IndexOf(":") + 2)
-
-                    'Next line must contain "i2c address".
-                    line = sr.ReadLine
-                    selectedAddress = line.Substring(line.IndexOf(":") + 2)
-
-                    addressList.Add(selectedAddress & " - " & deviceName)
-                    addressCount += 1
-                End If
+            Try
                 line = sr.ReadLine
-            Loop
-            sr.Close()
+                Do Until sr.EndOfStream
+                    If line.Contains("//Device") Then
+
+                        deviceName = line.Substring(line.IndexOf(":") + 2)
+
+                        'Skip 1 line.
+                        line = sr.ReadLine
+                        line = sr.ReadLine
+
+                        'Next line must contain "XADDR1".
+                        line.Substring(line.IndexOf(":") + 2)
+
+                        'Next line must contain "i2c address".
+                        line = sr.ReadLine
+                        selectedAddress = line.Substring(line.IndexOf(":") + 2)
+
+                        addressList.Add(selectedAddress & " - " & deviceName)
+                        addressCount += 1
+                    End If
+                    line = sr.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.ToString)
+                Exit Sub
+            Finally
+                sr.Close()
+            End Try
 
             If addressCount > 1 Then    'Create a new form for the user to select "Config file";
                 'Since there's more than 1 address availalbe within the reg map.
@@ -159,6 +165,13 @@ Public Class SequoiaMicFileGenerator
         Dim storedCRC32 As String
 
         Dim sr As New IO.StreamReader(systemFile)
+
+        Dim oldData(17) As String
+        Dim oldMcfg0 As String = Mcfg0Checksum(SelectedIndex)
+        Dim oldMcfg1 As String = Mcfg1Checksum(SelectedIndex)
+        For i As Integer = 0 To 17
+            oldData(i) = ConfigData(SelectedIndex, i)
+        Next
 
         Try
 
@@ -231,6 +244,11 @@ Public Class SequoiaMicFileGenerator
             Mcfg1Checksum(SelectedIndex) = GenerateMcfg1Checksum(SelectedIndex)
 
         Catch ex As Exception
+            Mcfg0Checksum(SelectedIndex) = oldMcfg0
+            Mcfg1Checksum(SelectedIndex) = oldMcfg1
+            For i As Integer = 0 To 17
+                ConfigData(SelectedIndex, i) = oldData(i)
+            Next
             MsgBox(ex.ToString)
             Exit Sub
         Finally
@@ -303,65 +321,76 @@ Public Class SequoiaMicFileGenerator
 
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim sw As StreamWriter = New StreamWriter(SaveFileDialog1.FileName)
+            Dim cvKey As RegistryKey = Nothing
+            Try
 
-            Text = Path.GetFileName(SaveFileDialog1.FileName)
+                Text = Path.GetFileName(SaveFileDialog1.FileName)
 
-            Dim ciEnUs As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CreateSpecificCulture("en-us")
+                Dim ciEnUs As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CreateSpecificCulture("en-us")
 
-            totalWriteData(lineIndex) = "XCF File Version : 1.0"
-            lineIndex += 1
-            totalWriteData(lineIndex) = "Device Family : Sequoia (" & PartNumber & ")"
-            lineIndex += 1
-            totalWriteData(lineIndex) = "Created Date : " & DateTime.Now.ToString("G", ciEnUs)
-            lineIndex += 1
-            totalWriteData(lineIndex) = "Created by : " & SystemInformation.UserName
-            lineIndex += 1
-            totalWriteData(lineIndex) = "Company : " & MyRegKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
-            lineIndex += 1
-            totalWriteData(lineIndex) = "Image Count : " & imageCount.ToString
-            lineIndex += 1
+                totalWriteData(lineIndex) = "XCF File Version : 1.0"
+                lineIndex += 1
+                totalWriteData(lineIndex) = "Device Family : Sequoia (" & PartNumber & ")"
+                lineIndex += 1
+                totalWriteData(lineIndex) = "Created Date : " & DateTime.Now.ToString("G", ciEnUs)
+                lineIndex += 1
+                totalWriteData(lineIndex) = "Created by : " & SystemInformation.UserName
+                lineIndex += 1
+                cvKey = MyRegKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                totalWriteData(lineIndex) = "Company : " & cvKey.GetValue("RegisteredOrganization", "").ToString
+                lineIndex += 1
+                totalWriteData(lineIndex) = "Image Count : " & imageCount.ToString
+                lineIndex += 1
 
-            'Generate the MCFG1 parameters for Image 01 and fix MCFG0 checksum:
-            For index1 = 15 To 0 Step -1
-                If Not lblConfigFile(index1).Text.Contains("Click here to add") And index1 <> 0 Then
-                    'Correct the MCFG0 parameter and checksum:
-                    Dim newByte As String = Hex(CInt("&H" & ConfigData(index1, 12).Substring(70, 1)) Or &H4)
-                    ConfigData(index1, 12) = ConfigData(index1, 12).Substring(0, 70) & newByte & ConfigData(index1, 12).Substring(71)
-                    Mcfg0Checksum(index1) = Mcfg1Checksum(index1)
+                'Generate the MCFG1 parameters for Image 01 and fix MCFG0 checksum:
+                For index1 = 15 To 0 Step -1
+                    If Not lblConfigFile(index1).Text.Contains("Click here to add") And index1 <> 0 Then
+                        'Correct the MCFG0 parameter and checksum:
+                        Dim newByte As String = Hex(CInt("&H" & ConfigData(index1, 12).Substring(70, 1)) Or &H4)
+                        ConfigData(index1, 12) = ConfigData(index1, 12).Substring(0, 70) & newByte & ConfigData(index1, 12).Substring(71)
+                        Mcfg1Checksum(index1) = GenerateMcfg1Checksum(index1)
+                        Mcfg0Checksum(index1) = Mcfg1Checksum(index1)
 
-                    Exit For
-                End If
-            Next
+                        Exit For
+                    End If
+                Next
 
-            For index1 = 0 To 15
-                If Not lblConfigFile(index1).Text.Contains("Click here to add") Then
+                For index1 = 0 To 15
+                    If Not lblConfigFile(index1).Text.Contains("Click here to add") Then
 
-                    totalWriteData(lineIndex) = "[Image " & index1.ToString.PadLeft(2, "0") & "] : " & Mcfg0Checksum(index1)
-                    lineIndex += 1
-                    For index2 = 0 To 17
-                        totalWriteData(lineIndex) = ConfigData(index1, index2)
+                        totalWriteData(lineIndex) = "[Image " & index1.ToString.PadLeft(2, "0") & "] : " & Mcfg0Checksum(index1)
                         lineIndex += 1
-                    Next
-                End If
-            Next
+                        For index2 = 0 To 17
+                            totalWriteData(lineIndex) = ConfigData(index1, index2)
+                            lineIndex += 1
+                        Next
+                    End If
+                Next
 
-            totalWriteData(lineIndex) = "[End]"
-            lineIndex += 1
+                totalWriteData(lineIndex) = "[End]"
+                lineIndex += 1
 
-            'Write to file:
-            sw.WriteLine("//*********************************")
-            sw.WriteLine("// Add comments here.")
-            sw.WriteLine("// Do not edit any line below CRC32")
-            sw.WriteLine("//*********************************")
-            sw.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(totalWriteData, lineIndex)).PadLeft(8, "0"))
-            For index1 = 0 To lineIndex - 1
-                sw.WriteLine(totalWriteData(index1))
-            Next
+                'Write to file:
+                sw.WriteLine("//*********************************")
+                sw.WriteLine("// Add comments here.")
+                sw.WriteLine("// Do not edit any line below CRC32")
+                sw.WriteLine("//*********************************")
+                sw.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(totalWriteData, lineIndex)).PadLeft(8, "0"))
+                For index1 = 0 To lineIndex - 1
+                    sw.WriteLine(totalWriteData(index1))
+                Next
 
-            sw.Close()
-            SaveFileDialog1.InitialDirectory = IO.Path.GetFullPath(SaveFileDialog1.FileName)
-            Text = IO.Path.GetFileName(SaveFileDialog1.FileName) & " file created"
+                sw.Close()
+                SaveFileDialog1.InitialDirectory = IO.Path.GetFullPath(SaveFileDialog1.FileName)
+                Text = IO.Path.GetFileName(SaveFileDialog1.FileName) & " file created"
+            Catch ex As Exception
+                MsgBox(ex.ToString)
+            Finally
+                sw.Close()
+                If cvKey IsNot Nothing Then cvKey.Close()
+            End Try
         End If
+        MyRegKey.Close()
         SaveFileDialog1.Dispose()
         SaveFileDialog1 = Nothing
     End Sub
