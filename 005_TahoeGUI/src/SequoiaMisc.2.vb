@@ -89,25 +89,27 @@ Partial Public Class SequoiaMisc
         Dim tabCtl As TabControl = DirectCast(sender, TabControl)
         Dim g As Graphics = e.Graphics
         Dim f As Font = tabCtl.Font
-        Dim s As New SolidBrush(Color.Black)
+        Dim s As Brush = Brushes.Black
         Dim r As RectangleF = tabCtl.GetTabRect(e.Index)
 
         If (tabCtl.SelectedIndex = e.Index) Then
             f = New Font(f, FontStyle.Bold)
-            s = New SolidBrush(Color.Blue)
+            s = Brushes.Blue
         Else
             f = New Font(f, FontStyle.Regular)
         End If
 
         ' Highlight tabs with errors
         If tabCtl.TabPages(e.Index).Tag > 0 Then
-            s = New SolidBrush(Color.Red)
+            s = Brushes.Red
         End If
 
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tabCtl.TabPages(e.Index).Text, f, s, r, New StringFormat(sf))
+        g.DrawString(tabCtl.TabPages(e.Index).Text, f, s, r, sf)
+        sf.Dispose()
+        f.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
