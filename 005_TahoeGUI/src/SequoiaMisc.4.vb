@@ -399,7 +399,9 @@ Partial Public Class SequoiaMisc
                                     ' conversion. Text that is not hex raises, and the empty catch
                                     ' below swallows it without setting an error.
                                     Dim addr As Integer = "&H" & Me.txtNvmAddress.Text
-                                    If txtControl.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or addr > 255 Then
+                                    ' A raw 0 is refused only while the NVM address is in use
+                                    ' (XV_SADDR_OVERRIDE 1); a new device holds 0 with pinset encoding.
+                                    If (addr = 0 And GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_SADDR_OVERRIDE) = 1) Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or addr > 255 Then
                                         SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
                                     End If
                                 End If
@@ -471,7 +473,7 @@ Partial Public Class SequoiaMisc
             End If
 
         Catch ex As Exception
-
+            errWriteButton.SetError(btnWrite, ex.Message)
         End Try
     End Sub
 #End Region
