@@ -69,7 +69,7 @@ Module SequoiaModule
         registerList.Add(Sequoia.XV_SADDR_OVERRIDE)
         registerList.Add(Sequoia.USE_TRIM_XV_SADDR)
         ' A failed read returns before anything is written.
-        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerList) <> 0 Then
+        If ReadRegisterList(groupIndex, deviceIndex, registerList) <> 0 Then
             Return False
         End If
         Dim XV_SADDR_BASE_TRIM_Val As Integer = GetRegisterValue(groupIndex, deviceIndex, Sequoia.XV_SADDR_BASE_TRIM)
@@ -86,9 +86,9 @@ Module SequoiaModule
             If XV_SADDR_OVERRIDE_Val = 1 Then
 
                 'Write new value for Driver slave address
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.NVM_PMB_SADDR, DriverSlaveAddress)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.NVM_PMB_SADDR, DriverSlaveAddress)
                 registerList.Add(Sequoia.NVM_PMB_SADDR)
-                If WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerList) = 0 Then
+                If WriteRegisterList(groupIndex, deviceIndex, registerList) = 0 Then
                     Board.Group(groupIndex).Device(deviceIndex).i2cAddress = DriverSlaveAddress
                 Else
                     Return False
@@ -115,15 +115,15 @@ Module SequoiaModule
                 End If
 
                 'Write new value for the device's slave address
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_DECODE_SEL, DRSVal)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SADDR_BASE, SADDR_BASE_Val)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.USE_TRIM_XV_SADDR, USE_TRIM_XV_SADDR_Val)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_SADDR_OVERRIDE, XV_SADDR_OVERRIDE_Val)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.XV_DECODE_SEL, DRSVal)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.SADDR_BASE, SADDR_BASE_Val)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.USE_TRIM_XV_SADDR, USE_TRIM_XV_SADDR_Val)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.XV_SADDR_OVERRIDE, XV_SADDR_OVERRIDE_Val)
                 registerList.Add(Sequoia.XV_DECODE_SEL)
                 registerList.Add(Sequoia.SADDR_BASE)
                 registerList.Add(Sequoia.USE_TRIM_XV_SADDR)
                 registerList.Add(Sequoia.XV_SADDR_OVERRIDE)
-                If WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerList) = 0 Then
+                If WriteRegisterList(groupIndex, deviceIndex, registerList) = 0 Then
                     ' When the staged decode select is 0, the offset is doubled back before the
                     ' staged base is added. Example: device XV_SADDR 0x46, base 0x40 and decode
                     ' select 0 give multiplier 3; a staged decode select of 0 and a staged base of
@@ -149,9 +149,9 @@ Module SequoiaModule
             If XV_SADDR_OVERRIDE_Val = 1 Then
 
                 'Write new value for Driver slave address
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.NVM_PMB_SADDR, DriverSlaveAddress)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_SADDR_OVERRIDE, XV_SADDR_OVERRIDE_Val)
-                If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.NVM_PMB_SADDR) = 0 Then
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.NVM_PMB_SADDR, DriverSlaveAddress)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.XV_SADDR_OVERRIDE, XV_SADDR_OVERRIDE_Val)
+                If WriteRegister(groupIndex, deviceIndex, Sequoia.NVM_PMB_SADDR) = 0 Then
                     Board.Group(groupIndex).Device(deviceIndex).i2cAddress = DriverSlaveAddress
                 Else
                     Return False
@@ -175,8 +175,8 @@ Module SequoiaModule
                 End If
 
                 'Write new value for the device's slave address
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SADDR_BASE, SADDR_BASE_Val)
-                If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.SADDR_BASE) = 0 Then
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.SADDR_BASE, SADDR_BASE_Val)
+                If WriteRegister(groupIndex, deviceIndex, Sequoia.SADDR_BASE) = 0 Then
                     ' After only SADDR_BASE changes, a device using the trim base keeps XV_SADDR.
                     ' Otherwise the address shifts by the base change: XV_SADDR 0x46, old base
                     ' 0x40 and new base 0x50 give 0x56.
@@ -191,22 +191,25 @@ Module SequoiaModule
                 Board.Group(groupIndex).Device(deviceIndex).i2cAddress = slaveAddress
 
                 'Write the ending bit
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.USE_TRIM_XV_SADDR, USE_TRIM_XV_SADDR_Val)
-                If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.USE_TRIM_XV_SADDR) = 0 Then
-                    ' Once the staged USE_TRIM_XV_SADDR is in place, the address is the unscaled
-                    ' offset on the selected base. The decode-select doubling applies only after
-                    ' XV_DECODE_SEL is written.
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.USE_TRIM_XV_SADDR, USE_TRIM_XV_SADDR_Val)
+                If WriteRegister(groupIndex, deviceIndex, Sequoia.USE_TRIM_XV_SADDR) = 0 Then
+                    ' Once the staged USE_TRIM_XV_SADDR is in place, the address is the offset on
+                    ' the selected base, still doubled while the device's decode select is 0. The
+                    ' staged decode select applies only after XV_DECODE_SEL is written.
                     If USE_TRIM_XV_SADDR_Val = 1 Then
                         slaveAddress = multiplier + XV_SADDR_BASE_TRIM_Val
                     Else
                         slaveAddress = multiplier + SADDR_BASE_Val
                     End If
+                    If XV_DECODE_SEL = 0 Then
+                        slaveAddress = slaveAddress + multiplier
+                    End If
                 Else
                     Return False
                 End If
                 Board.Group(groupIndex).Device(deviceIndex).i2cAddress = slaveAddress
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_DECODE_SEL, DRSVal)
-                If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_DECODE_SEL) = 0 Then
+                UpdateRegisterValue(groupIndex, deviceIndex, Sequoia.XV_DECODE_SEL, DRSVal)
+                If WriteRegister(groupIndex, deviceIndex, Sequoia.XV_DECODE_SEL) = 0 Then
                     If DRSVal = 0 Then
                         multiplier = multiplier * 2
                     End If
