@@ -106,25 +106,27 @@ Partial Public Class SequoiaMultiFunction
         tbcCurrentTabControl = CType(sender, TabControl)
         gCurrentGraphics = e.Graphics
         fCurrentFont = tbcCurrentTabControl.Font
-        bCurrentBrush = New SolidBrush(Color.Black)
+        bCurrentBrush = Brushes.Black
         btnCurrentButton = tbcCurrentTabControl.GetTabRect(e.Index)
 
         If (tbcCurrentTabControl.SelectedIndex = e.Index) Then
             fCurrentFont = New Font(fCurrentFont, FontStyle.Bold)
-            bCurrentBrush = New SolidBrush(Color.Blue)
+            bCurrentBrush = Brushes.Blue
         Else
             fCurrentFont = New Font(fCurrentFont, FontStyle.Regular)
 
         End If
 
         If tbcCurrentTabControl.TabPages(e.Index).Tag > 0 Then
-            bCurrentBrush = New SolidBrush(Color.Red)
+            bCurrentBrush = Brushes.Red
         End If
 
         Dim billiboard_string As StringFormat = New StringFormat()
         billiboard_string.Alignment = StringAlignment.Center
         billiboard_string.LineAlignment = StringAlignment.Center
-        gCurrentGraphics.DrawString(tbcCurrentTabControl.TabPages(e.Index).Text, fCurrentFont, bCurrentBrush, btnCurrentButton, New StringFormat(billiboard_string))
+        gCurrentGraphics.DrawString(tbcCurrentTabControl.TabPages(e.Index).Text, fCurrentFont, bCurrentBrush, btnCurrentButton, billiboard_string)
+        billiboard_string.Dispose()
+        fCurrentFont.Dispose()
     End Sub
 
     ''' <summary>
