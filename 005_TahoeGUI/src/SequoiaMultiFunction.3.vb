@@ -99,12 +99,14 @@ Partial Public Class SequoiaMultiFunction
                             cboIMONDrive.Enabled = True
                         End If
                         CheckLoopBVREN()
-                        cboVrEnSelectionLoopB.Items.Add("AVR_EN")
-                        cboVrEnSelectionLoopB.Items.Add("MP_BVRRDY")
-                        cboVrEnSelectionLoopB.Items.Add("MP_BVREN")
-                        cboVrEnSelectionLoopB.Items.Add("MP_FAULT2")
-                        cboVrEnSelectionLoopB.Items.Add("MP_FAULT1")
-                        cboVrEnSelectionLoopB.Items.Add("MP_IMON")
+                        If Not cboVrEnSelectionLoopB.Items.Contains("AVR_EN") Then
+                            cboVrEnSelectionLoopB.Items.Add("AVR_EN")
+                            cboVrEnSelectionLoopB.Items.Add("MP_BVRRDY")
+                            cboVrEnSelectionLoopB.Items.Add("MP_BVREN")
+                            cboVrEnSelectionLoopB.Items.Add("MP_FAULT2")
+                            cboVrEnSelectionLoopB.Items.Add("MP_FAULT1")
+                            cboVrEnSelectionLoopB.Items.Add("MP_IMON")
+                        End If
                     Else
                         SetError(cboIMONFunction.Parent, "Select a valid item")
                     End If
@@ -187,8 +189,12 @@ Partial Public Class SequoiaMultiFunction
                 End If
 
                 ' Only enabled controls are reloaded. The loop-B controls disabled above keep
-                ' whatever they showed before. The part-number group settings further down have
-                ' not run yet, so this loop sees the group states left by the previous device.
+                ' whatever they showed before. The groups that the part-number settings further
+                ' down disable are enabled first, so that they hold this device's values.
+                grpBVREN.Enabled = True
+                grpPINALERT.Enabled = True
+                grpFAULT2.Enabled = True
+                grpFAULT1.Enabled = True
                 For Each page As TabPage In tbcTopLevel.TabPages
                     For Each ctl As Control In page.Controls
                         If ctl.Enabled = True Then
