@@ -988,7 +988,7 @@ Partial Public Class SequoiaMultiFunction
                             cboPinAlertFunction.Items.Clear()
 
                             cboPinAlertFunction.Items.Add("Unused")
-                            cboPinAlertFunction.Items.Add("LPM")
+                            cboPinAlertFunction.Items.Add("LPM#")
                             cboPinAlertFunction.Items.Add("BVR_RDY")
                             cboPinAlertFunction.Items.Add("PIN_ALERT#")
                             cboPinAlertFunction.Items.Add("Loop A Fast OC Warning (PCC)")
