@@ -114,6 +114,7 @@ Partial Public Class SequoiaNonLinearControl
 
         If Selected.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
+            textBrush.Dispose()
             textBrush = New SolidBrush(Color.Blue)
         Else
             f = New Font(f, FontStyle.Regular)
@@ -121,11 +122,15 @@ Partial Public Class SequoiaNonLinearControl
         ' Tag is 1 when CheckErrors found an error on the page. A Tag of 0, or Nothing before the
         ' first check, draws normally.
         If Selected.TabPages(e.Index).Tag > 0 Then
+            textBrush.Dispose()
             textBrush = New SolidBrush(Color.Red)
         End If
         tabFormat.Alignment = StringAlignment.Center
         tabFormat.LineAlignment = StringAlignment.Center
-        g.DrawString(Selected.TabPages(e.Index).Text, f, textBrush, tabBounds, New StringFormat(tabFormat))
+        g.DrawString(Selected.TabPages(e.Index).Text, f, textBrush, tabBounds, tabFormat)
+        textBrush.Dispose()
+        f.Dispose()
+        tabFormat.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
