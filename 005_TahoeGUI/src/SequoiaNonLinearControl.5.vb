@@ -663,7 +663,7 @@ Partial Public Class SequoiaNonLinearControl
                         Case trkLoopADvidOvershoot.Name
                             Action_35_2A()
 
-                        Case trkLoopADvidOvershoot.Name
+                        Case trkLoopBDvidOvershoot.Name
                             Action_35_2B()
                         Case Else
                     End Select
