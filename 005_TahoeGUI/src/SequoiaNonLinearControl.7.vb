@@ -90,9 +90,9 @@ Partial Public Class SequoiaNonLinearControl
                     Case nudLoopAAtrlHysteresis.Name
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, nudLoopAAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment - nudLoopAAtrlHysteresis.Value / nudLoopAAtrlHysteresis.Increment)
                     Case nudLoopBAtrlOnThreshold.Name
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment)
                     Case nudLoopBAtrlHysteresis.Name
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment - nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment - nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment)
                     ' FATR deltas store the negated step count with no offset and never pass
                     ' through Int2UInt, whatever reg.Signed says. For example, Value 4 with
                     ' Increment 2 stores -2.
