@@ -91,7 +91,7 @@ Partial Public Class SequoiaOnOffSettings
         'Do formatting based on whether or not tab is selected
         If tcTab.SelectedIndex = e.Index Then
             drawFont = New Font(drawFont, FontStyle.Bold)
-            defaultBrush = New SolidBrush(System.Drawing.Color.Blue)
+            defaultBrush.Color = System.Drawing.Color.Blue
         Else
             'define the font style of tabs when not selected
             drawFont = New Font(drawFont, FontStyle.Regular)
@@ -100,14 +100,17 @@ Partial Public Class SequoiaOnOffSettings
         ' Tag is 1 when any control on the page carries an error. Red overrides the blue used for
         ' the selected tab.
         If tcTab.TabPages(e.Index).Tag > 0 Then
-            defaultBrush = New SolidBrush(System.Drawing.Color.Red)
+            defaultBrush.Color = System.Drawing.Color.Red
         End If
 
         SF = New StringFormat()
         SF.Alignment = StringAlignment.Center
         SF.LineAlignment = StringAlignment.Center
         gAxis.DrawString(tcTab.TabPages(e.Index).Text, _
-            drawFont, defaultBrush, rRectangle, New StringFormat(SF))
+            drawFont, defaultBrush, rRectangle, SF)
+        SF.Dispose()
+        defaultBrush.Dispose()
+        drawFont.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
