@@ -19,6 +19,7 @@ Partial Public Class MainForm
 
         frm.ShowDialog()
         frm.Focus()
+        frm.Dispose()
 
         ' An orange status strip marks a board read already in progress, so the restore pass is
         ' skipped rather than started twice.
@@ -71,6 +72,7 @@ Partial Public Class MainForm
         Dim frm As New NVMSaveRegisters
         frm.ShowDialog()
         frm.Focus()
+        frm.Dispose()
         CheckBoardStatus = originalState
     End Sub
 
