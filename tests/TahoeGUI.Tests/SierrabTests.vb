@@ -85,6 +85,7 @@ Public Class SierrabTests
     Public Sub DesignPageWritesTheRegisterItsControlNames(handler As String, pageType As String, controlName As String, registerName As String)
         Dim frm = BoardWith("XDPE12284B")
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_OSRATE"), 10)
         ConnectAdapter()
         Try
             AnswerMessages()
@@ -156,6 +157,17 @@ Public Class SierrabTests
         Dim frm = BoardWith("XDPE12284B")
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        AnswerMessages()
+        Click(frm, "tsmCurrentBalance_Click")
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of SierraBCurrentBalance)().Where(Function(f) f.Visible))
+        Assert.Equal({"Please go to Phase and Frequency design tool to set Fsw"}, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub CurrentBalanceAsksForLoopASwitchingFrequencyWhenLoopBHasNoPhases()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
         AnswerMessages()
         Click(frm, "tsmCurrentBalance_Click")
         Application.DoEvents()
