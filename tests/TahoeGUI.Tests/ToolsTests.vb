@@ -129,6 +129,9 @@ Public Class ToolsTests
             Click(frm, "tsmSvi2Emulator_Click")
             Dim page = OpenPage(Of LanletraSvi2Emulator)()
             page.TabControl1.SelectedTab = page.TabControl1.TabPages.Cast(Of TabPage)().First(Function(t) t.Contains(page.btnS2Add))
+            AnswerMessages()
+            page.btnS2Run.PerformClick()
+            Assert.Equal({"Please add an SVI2 Frame first"}, Messages)
             For Each frame In {(True, &H58), (False, &H28)}
                 page.chkS2Vdd.Checked = frame.Item1
                 page.chkS2Vddnb.Checked = Not frame.Item1
@@ -198,6 +201,13 @@ Public Class ToolsTests
             Click(frm, "tsmHighSpeedI2cMaster_Click")
             Dim page = OpenPage(Of HighSpeedI2CMaster)()
             page.txtaddress.Text = "40"
+            page.txtholdlow.Text = "300"
+            AnswerMessages()
+            page.Button22.PerformClick()
+            Assert.Equal({"Timing values must be numbers from 0 to 255."}, Messages)
+            UsbCommandModule.ReadFpgaReg(1)
+            Assert.Equal(0, UsbCommandModule.FpgaRxData(0))
+            page.txtholdlow.Text = "0"
             page.Button22.PerformClick()
             UsbCommandModule.ReadFpgaReg(1)
             Assert.Equal(&H80, UsbCommandModule.FpgaRxData(0))
@@ -359,6 +369,9 @@ Public Class ToolsTests
         page.nudVout.Value = 0
         page.btnByte2Vout.PerformClick()
         Assert.Equal(1.5D, page.nudVout.Value)
+        page.txtVoutCommandLow.Text = "8"
+        page.btnByte2Vout.PerformClick()
+        Assert.Equal("1.031 V", page.lblActualVout.Text)
         page.txtValue.Text = "1.5"
         page.nudExponent.Value = -2
         page.btnValueToLinear.PerformClick()
