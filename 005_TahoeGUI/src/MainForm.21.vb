@@ -174,10 +174,14 @@ Partial Public Class MainForm
         End With
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The file may have been renamed (Append CRC and Time Stamp): list the name it was saved under.
-            Dim savedFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(SaveFileDialog1.FileName), SaveSystemFile(SaveFileDialog1.FileName))
-            recentlyLoadedRegMap = savedFile
-            m_MruList.Add(savedFile)
-            Me.Text = Me.Text.Replace("*", "")
+            ' A failed save gives Nothing and leaves the design marked as unsaved.
+            Dim savedName As String = SaveSystemFile(SaveFileDialog1.FileName)
+            If savedName IsNot Nothing Then
+                Dim savedFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(SaveFileDialog1.FileName), savedName)
+                recentlyLoadedRegMap = savedFile
+                m_MruList.Add(savedFile)
+                Me.Text = Me.Text.Replace("*", "")
+            End If
         End If
         SaveFileDialog1.Dispose()
     End Sub
