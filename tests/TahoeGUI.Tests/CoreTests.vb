@@ -156,6 +156,13 @@ Public Class CoreTests
         Dim device = GlobalVariables.Board.Group(0).Device(0)
         Assert.Equal(&H45, CInt(device.i2cAddress))
         Assert.Equal("VCORE", device.DeviceText)
+        ' Cancel keeps the description as it was.
+        WhenShown(Of DeviceEditor)(Sub(editor)
+                                       editor.txtDescription.Text = "VDDQ"
+                                       editor.DialogResult = DialogResult.Cancel
+                                   End Sub)
+        Run(frm, "trvDeviceMgr_NodeMouseDoubleClick", frm.trvDeviceMgr, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0))
+        Assert.Equal("VCORE", device.DeviceText)
     End Sub
 
     ' The selected device dragged onto another group moves there, in the tree and on the
@@ -213,6 +220,15 @@ Public Class CoreTests
         frm.Timer1.Stop()
         Assert.Equal(before, board.Group.Select(Function(g) String.Join(",", g.Device.Select(Function(d) d.PartNumber & "@" & Hex(d.i2cAddress) & d.DeviceText))).ToList())
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(1, 1, SierraBRegisterModule.SierraB.LP0_VBOOT))
+    End Sub
+
+    ' A system file that cannot be written is reported and gives no name back, so it is not taken for saved.
+    <Fact>
+    Public Sub SystemFileThatCannotBeWrittenGivesNoName()
+        Dim frm = BoardWith("XDPE12284B")
+        AnswerMessages()
+        Assert.Null(Run(frm, "SaveSystemFile", Path.Combine(Path.GetTempPath(), "core-no-such-folder", "board.xsf")))
+        Assert.Single(Messages)
     End Sub
 
     ' With Append CRC and Time Stamp checked, Save Whole System As names the file after its
