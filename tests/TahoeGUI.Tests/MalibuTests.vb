@@ -57,6 +57,18 @@ Public Class MalibuTests
         Assert.Equal(7, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER))
     End Sub
 
+    ' Closed (hidden) and shown again, the page shows the registers as they are now.
+    <Fact>
+    Public Sub MalibuR1InputSettingsShownAgainShowsTheRegisters()
+        Dim frm = BoardWith("TDA38640R1")
+        Click(frm, "tsmInputSettings_Click")
+        Dim page = OpenPage(Of MalibuR1InputSettings)()
+        page.btnClose.PerformClick()
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER, 5)
+        Click(frm, "tsmInputSettings_Click")
+        Assert.Equal(5D, page.nudIinSenseGain.Value)
+    End Sub
+
     <Fact>
     Public Sub MalibuR2OutputSettingsWriteReadsBack()
         Dim frm = BoardWith("TDA38640R2")
