@@ -48,6 +48,20 @@ Public Class MalibuTests
     End Sub
 
     <Fact>
+    Public Sub MalibuR2InputSettingsShownAgainWritesTheDeviceNowSelected()
+        Dim frm = BoardWith("TDA38640R2")
+        Run(frm, "AddDevice", 0, "TDA38641R2", CByte(&H41))
+        Click(frm, "tsmInputSettings_Click")
+        OpenPage(Of MalibuR2InputSettings)().btnClose.PerformClick()
+        SelectDevice(0, 1)
+        Click(frm, "tsmInputSettings_Click")
+        Dim page = OpenPage(Of MalibuR2InputSettings)()
+        page.nudIinSenseGain.Value = 7
+        page.btnWrite.PerformClick()
+        Assert.Equal({0, 7}, {0, 1}.Select(Function(d) UsbCommandModule.GetRegisterValue(0, d, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER)))
+    End Sub
+
+    <Fact>
     Public Sub MalibuR1InputSettingsWriteReadsBack()
         Dim frm = BoardWith("TDA38640R1")
         Click(frm, "tsmInputSettings_Click")
@@ -77,6 +91,35 @@ Public Class MalibuTests
         page.cboLoopZero.SelectedIndex = 3
         page.btnWrite.PerformClick()
         Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, MalibuR2RegisterModule.MalibuR2.LOOP_COMPENSATION_FILTER_ZERO_0))
+    End Sub
+
+    <Fact>
+    Public Sub MalibuR1OutputSettingsWriteKeepsTheStoredBootVoltage()
+        ' A TDA38641R1 whose boot voltage comes from its pin: the page lists the pin's voltage alone.
+        Dim frm = BoardWith("TDA38641R1")
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_VBOOT, 100)
+        Click(frm, "tsmVoutSettings_Click")
+        Dim page = OpenPage(Of MalibuR1OutputSettings)()
+        page.cboLoopZero.SelectedIndex = 3
+        page.btnWrite.PerformClick()
+        Assert.Equal({3, 100}, {MalibuR1RegisterModule.MalibuR1.LOOP_COMPENSATION_FILTER_ZERO_0, MalibuR1RegisterModule.MalibuR1.SVID_VBOOT}.Select(Function(r) UsbCommandModule.GetRegisterValue(0, 0, r)))
+    End Sub
+
+    <Theory>
+    <InlineData("TDA38640R1", "MalibuR1PMBus")>
+    <InlineData("TDA38640R2", "MalibuR2PMBus")>
+    Public Sub MalibuPMBusOperationKeepsSoftOffOnWrite(partNumber As String, pageType As String)
+        Dim frm = BoardWith(partNumber)
+        ' OPERATION bits 7..6 = 01: soft off.
+        GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H1) = "40"
+        Click(frm, "tsmPMBus_Click")
+        Dim page = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = pageType)
+        Dim commands = CType(page.Controls.Find("cboPMBcommand", True).Single(), ComboBox)
+        commands.SelectedItem = commands.Items.Cast(Of String)().First(Function(item) item.EndsWith(" OPERATION"))
+        Dim mode = CType(page.Controls.Find("cboLoop", True).First(Function(c) c.Visible), ComboBox)
+        Assert.Equal("Soft Off", mode.Text)
+        CType(page.Controls.Find("btnWrite", True).Single(), Button).PerformClick()
+        Assert.Equal("40", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H1))
     End Sub
 
     <Fact>
