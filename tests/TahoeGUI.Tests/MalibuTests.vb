@@ -366,6 +366,11 @@ Public Class MalibuTests
         page.btnWrite.PerformClick()
         ' TON_DELAY is Linear with exponent -4: 4 ms is 64 counts, 0xE040.
         Assert.Equal("E040", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H60))
+        ' The input undervoltage response is one setting for the device, chosen in the common combo.
+        page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of String)().First(Function(item) item.EndsWith(" VIN_UV_FAULT_RESPONSE"))
+        page.Controls.Find("cboLoop", True).OfType(Of ComboBox)().Single(Function(c) c.Items.Contains("hiccup shutdown")).SelectedIndex = 0
+        page.btnWrite.PerformClick()
+        Assert.Equal("B9", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H5A))
     End Sub
 
     <Fact>
