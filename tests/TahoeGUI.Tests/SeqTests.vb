@@ -6,9 +6,9 @@ Imports TahoeGUI
 ''' </summary>
 Public Class SeqTests
 
-    ''' <summary>A board with one XDPE14284A, and the layout scale that the main form's Load sets.</summary>
-    Private Shared Function SequoiaBoard() As MainForm
-        Dim frm = BoardWith("XDPE14284A")
+    ''' <summary>A board with one XDPE14284A (or the part given), and the layout scale that the main form's Load sets.</summary>
+    Private Shared Function SequoiaBoard(Optional partNumber As String = "XDPE14284A") As MainForm
+        Dim frm = BoardWith(partNumber)
         GlobalVariables.Xscale = frm.Size.Width / 712
         GlobalVariables.Yscale = frm.Size.Height / 556
         Return frm
@@ -248,9 +248,9 @@ Public Class SeqTests
     End Sub
 
     ''' <summary>A board of one Sequoia device on the adapter stand-in at 0x40, online.</summary>
-    Private Shared Function OnlineSequoiaBoard() As MainForm
+    Private Shared Function OnlineSequoiaBoard(Optional partNumber As String = "XDPE14284A") As MainForm
         ConnectAdapter("40")
-        Dim frm = SequoiaBoard()
+        Dim frm = SequoiaBoard(partNumber)
         GlobalVariables.Board.Group(0).Device(0).i2cAddress = &H40
         GlobalVariables.Board.Group(0).Device(0).i2cOK = 2
         Return frm
@@ -301,6 +301,36 @@ Public Class SeqTests
         End Try
     End Sub
 
+    ''' <summary>Input Settings warns when the Iin sense amplifier is chosen on the TSEN2 pin that Vaux also uses.</summary>
+    <Fact>
+    Public Sub InputSettingsWarnsOfTheSharedTsen2Pin()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.TS_VAUX_SRC_SEL, 3)
+        Click(frm, "tsmInputSettings_Click")
+        Dim inputSettings = OpenPage(Of SequoiaInputSettings)()
+        inputSettings.cboIinSource.SelectedIndex = 0
+        inputSettings.cboIinSource.SelectedIndex = 1
+        Assert.Contains(Marks(inputSettings), Function(m) m.Contains("TSEN2"))
+    End Sub
+
+    ''' <summary>Online, the input current source that Input Settings writes for a two-source part reaches the device.</summary>
+    <Fact>
+    Public Sub InputCurrentSourceOfATwoSourcePartReachesTheDevice()
+        Try
+            Dim frm = OnlineSequoiaBoard("XDPE14283A")
+            Click(frm, "tsmInputSettings_Click")
+            Dim inputSettings = OpenPage(Of SequoiaInputSettings)()
+            inputSettings.cboIinSource.SelectedIndex = 1
+            Click(inputSettings, "btnWrite_Click")
+            Dim source = SequoiaRegisterModule.Sequoia.ISYS_SRC_SEL
+            UsbCommandModule.UpdateRegisterValue(0, 0, source, 0)
+            UsbCommandModule.ReadRegister(0, 0, source)
+            Assert.Equal(1, UsbCommandModule.GetRegisterValue(0, 0, source))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Online, OTP shutdown 125 and VR HOT 100 set on Temp Settings and written read back unchanged from the
     ''' device through the Register Map.
@@ -342,6 +372,36 @@ Public Class SeqTests
         Click(tool, "btnCoppyLoopA_Click")
         Click(currentSense, "btnWrite_Click")
         Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_TRAVELER))
+    End Sub
+
+    ''' <summary>
+    ''' The input sense design tool works out Current Sense Amplifier gains for a part that offers two
+    ''' sense types as for one that offers three.
+    ''' </summary>
+    <Fact>
+    Public Sub InputSenseDesignToolWorksOutTheAmplifierOnEveryPart()
+        Dim gains As New List(Of String)
+        For Each part In {"XDPE14284A", "XDPE14283A"}
+            Dim frm = SequoiaBoard(part)
+            Click(frm, "tsmInputSettings_Click")
+            Click(OpenPage(Of SequoiaInputSettings)(), "btnInputSenseDesignTool_Click")
+            Dim tool = OpenPage(Of SequoiaInputSenseDesignTool)()
+            tool.cboInputSenseType.SelectedItem = "Current Sense Amplifier"
+            gains.Add(tool.txtVinSenseGain.Text & " " & tool.txtIinSenseGain.Text)
+        Next
+        Assert.Equal(gains(0), gains(1))
+    End Sub
+
+    ''' <summary>The Feedback Loop plots each plot type it offers: Output Impedance w/o AVP draws its curve.</summary>
+    <Fact>
+    Public Sub FeedbackLoopPlotsTheOutputImpedanceWithoutAvp()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 10)
+        Click(frm, "tsmFeedbackLoop_Click")
+        Dim feedbackLoop = OpenPage(Of SequoiaFeedbackLoop)()
+        feedbackLoop.cboLoopAPlotType.SelectedIndex = 6
+        Assert.Contains(feedbackLoop.chtLoopA.Series("Gain").Points, Function(p) p.YValues(0) <> 0)
     End Sub
 
     ''' <summary>
