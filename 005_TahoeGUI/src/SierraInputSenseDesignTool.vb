@@ -188,9 +188,9 @@ Public Class SierraInputSenseDesignTool
         End If
 
 
-        ' Only ISTPISense gets the PI formulas. Every other index, including Disabled/Estimate and
-        ' -1, takes the amplifier formulas.
-        If cboInputSenseType.SelectedIndex = ISTPISense Then
+        ' Only the PI Sense item gets the PI formulas. Every other selection, including
+        ' Disabled/Estimate and none, takes the amplifier formulas.
+        If CStr(cboInputSenseType.SelectedItem) = "PI Sense" Then
             '****************** PI SENSE Calculations ******************
             NewVin = VirtualOffset + NominalGainca * Vin1 / 1000
             txtVinMaxDigitized.Text = Format(NewVin, "0.00")
@@ -260,7 +260,7 @@ Public Class SierraInputSenseDesignTool
 
     Private Sub Action_11_2()
 
-        If cboInputSenseType.SelectedIndex = ISTPISense Then
+        If CStr(cboInputSenseType.SelectedItem) = "PI Sense" Then
             If cboVinMax.SelectedIndex = VM8V Then
                 txtRecR1.Text = 45
                 txtRecR2.Text = 45
