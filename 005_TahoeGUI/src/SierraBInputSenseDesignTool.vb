@@ -162,7 +162,7 @@ Public Class SierraBInputSenseDesignTool
 
         Dim Vin_Sense_Gain, Iin_Sense_Gain As Single
         ' The Decimal values of the up-down controls are converted to Single implicitly.
-        If cboInputSenseType.SelectedIndex = ISTPISense Then
+        If CStr(cboInputSenseType.SelectedItem) = "PI Sense" Then
             ' Example: R1 = 1 gives 1.5 + 330 × 1 / 1000 = 1.83.
             Dim VinMaxDigitized As Single = ADCLSB + Rs * SSNR1 / 1000
             txtVinMaxDigitized.Text = Format(VinMaxDigitized, "0.00")
@@ -228,7 +228,7 @@ Public Class SierraBInputSenseDesignTool
         Action_11_2()
     End Sub
     Private Sub Action_11_2()
-        If cboInputSenseType.SelectedIndex = ISTPISense Then
+        If CStr(cboInputSenseType.SelectedItem) = "PI Sense" Then
             If cboVinMax.SelectedIndex = 0 Then
                 ' Numbers are assigned to Text through implicit conversion.
                 txtRecR1.Text = 45
