@@ -273,7 +273,7 @@ Partial Public Class SierraBFeedbackLoop
                 Next
             Next
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
