@@ -262,7 +262,7 @@ Partial Public Class SierraFeedbackLoop
             Next
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
