@@ -296,7 +296,7 @@ Partial Public Class TahoeFeedbackLoop
                 Next
             Next j
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.ToString)
 
         End Try
 
