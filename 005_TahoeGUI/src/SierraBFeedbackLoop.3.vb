@@ -80,8 +80,8 @@ Partial Public Class SierraBFeedbackLoop
         Catch ex As Exception
             ' On any failure, the series are filled with zeros so the chart is not left empty.
             For ii As Integer = 0 To numOfPoints - 1
-                chtLoopA.Series("Gain").Points.AddXY(frequencyPoints(ii), 0)
-                chtLoopA.Series("Phase").Points.AddXY(frequencyPoints(ii), 0)
+                chtLoopA.Series("Gain").Points.AddXY(frequencyPoints(ii) / 1000.0F, 0)
+                chtLoopA.Series("Phase").Points.AddXY(frequencyPoints(ii) / 1000.0F, 0)
             Next
         End Try
     End Sub
