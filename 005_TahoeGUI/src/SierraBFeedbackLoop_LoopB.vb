@@ -468,11 +468,11 @@ Partial Public Class SierraBFeedbackLoop
 
         Catch ex As Exception
 
-            ' On any failure, including a SelectedIndex of -1, a flat zero trace is appended. Its
-            ' x values are not divided by 1000.
+            ' On any failure, including a SelectedIndex of -1, a flat zero trace is appended, in
+            ' kHz as the plot is.
             For i = 0 To numOfPoints - 1
-                chtLoopB.Series("Gain").Points.AddXY(frequencyPoints(i), 0)
-                chtLoopB.Series("Phase").Points.AddXY(frequencyPoints(i), 0)
+                chtLoopB.Series("Gain").Points.AddXY(frequencyPoints(i) / 1000, 0)
+                chtLoopB.Series("Phase").Points.AddXY(frequencyPoints(i) / 1000, 0)
             Next
 
         End Try
