@@ -144,17 +144,24 @@ Partial Public Class SierraFeedbackLoop
         Dim nPh As Integer = cboLoopASelectedPhase.SelectedIndex + 1
         ' SelectedIndex is −1 when nothing is selected, which gives nPh 0 and KPInx −1.
         Dim KPInx As Integer = cboLoopAPidScaling.SelectedIndex
-        ' A failing CInt on any Rec text box ends the Try. Writes already made stay, the rest are
-        ' skipped, and nothing is reported.
         Try
             'Write to register
-            SetValue(nudLoopAIndexKp, CInt(txtLoopARecKp.Text) + CalculateSF_SQRTN(KPInx, nPh))
-            SetValue(nudLoopAIndexKi, CInt(txtLoopARecKi.Text))
-            SetValue(nudLoopAIndexKd, CInt(txtLoopARecKd.Text) + CalculateSF_N(KPInx, nPh))
-            SetValue(nudLoopAIndexKfp1, CInt(txtLoopARecKfp1.Text) - CalculateSF_SQRTN(KPInx, nPh))
-            SetValue(nudLoopAIndexKfp2, CInt(txtLoopARecKfp2.Text) - CalculateSF_SQRTN(KPInx, nPh))
-            SetValue(nudLoopAIndexKpAVP, CInt(txtLoopARecKpAVP.Text) - CalculateSF_SQRTN(KPInx, nPh))
+            ' Every box is converted before any gain is set, so on a failure no gain changes and
+            ' the user is told.
+            Dim recKp As Integer = CInt(txtLoopARecKp.Text)
+            Dim recKi As Integer = CInt(txtLoopARecKi.Text)
+            Dim recKd As Integer = CInt(txtLoopARecKd.Text)
+            Dim recKfp1 As Integer = CInt(txtLoopARecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(txtLoopARecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(txtLoopARecKpAVP.Text)
+            SetValue(nudLoopAIndexKp, recKp + CalculateSF_SQRTN(KPInx, nPh))
+            SetValue(nudLoopAIndexKi, recKi)
+            SetValue(nudLoopAIndexKd, recKd + CalculateSF_N(KPInx, nPh))
+            SetValue(nudLoopAIndexKfp1, recKfp1 - CalculateSF_SQRTN(KPInx, nPh))
+            SetValue(nudLoopAIndexKfp2, recKfp2 - CalculateSF_SQRTN(KPInx, nPh))
+            SetValue(nudLoopAIndexKpAVP, recKpAVP - CalculateSF_SQRTN(KPInx, nPh))
         Catch ex As Exception
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     Private Sub cboLoopAPlotType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLoopAPlotType.SelectedIndexChanged
