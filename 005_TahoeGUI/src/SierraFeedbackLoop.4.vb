@@ -440,18 +440,25 @@ Partial Public Class SierraFeedbackLoop
     Private Sub btnLoopBCopyToPID_Click(sender As System.Object, e As System.EventArgs) Handles btnLoopBCopyToPID.Click
         Dim selectedLoopBPhase As Integer = cboLoopBSelectedPhase.SelectedIndex + 1
         Dim newLoopBMultiplier As Integer = cboLoopBPidScaling.SelectedIndex
-        ' A parse failure stops at that line, and values already written stay in place.
         Try
             ' The Kp and Kd codes rise, and the Kfp1, Kfp2 and KpAVP codes fall, by the scaling
             ' offset for the chosen phase count. Ki is copied unchanged.
-            SetValue(nudLoopBIndexKp, CInt(txtLoopBRecKp.Text) + CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
-            SetValue(nudLoopBIndexKi, CInt(txtLoopBRecKi.Text))
-            SetValue(nudLoopBIndexKd, CInt(txtLoopBRecKd.Text) + CalculateSF_N(newLoopBMultiplier, selectedLoopBPhase))
-            SetValue(nudLoopBIndexKfp1, CInt(txtLoopBRecKfp1.Text) - CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
-            SetValue(nudLoopBIndexKfp2, CInt(txtLoopBRecKfp2.Text) - CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
-            SetValue(nudLoopBIndexKpAvp, CInt(txtLoopBRecKpAVP.Text) - CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
+            ' Every box is converted before any gain is set, so on a failure no gain changes and
+            ' the user is told.
+            Dim recKp As Integer = CInt(txtLoopBRecKp.Text)
+            Dim recKi As Integer = CInt(txtLoopBRecKi.Text)
+            Dim recKd As Integer = CInt(txtLoopBRecKd.Text)
+            Dim recKfp1 As Integer = CInt(txtLoopBRecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(txtLoopBRecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(txtLoopBRecKpAVP.Text)
+            SetValue(nudLoopBIndexKp, recKp + CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
+            SetValue(nudLoopBIndexKi, recKi)
+            SetValue(nudLoopBIndexKd, recKd + CalculateSF_N(newLoopBMultiplier, selectedLoopBPhase))
+            SetValue(nudLoopBIndexKfp1, recKfp1 - CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
+            SetValue(nudLoopBIndexKfp2, recKfp2 - CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
+            SetValue(nudLoopBIndexKpAvp, recKpAVP - CalculateSF_SQRTN(newLoopBMultiplier, selectedLoopBPhase))
         Catch ex As Exception
-            ' Do nothing.
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
