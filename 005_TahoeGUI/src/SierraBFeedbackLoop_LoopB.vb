@@ -14,16 +14,22 @@ Partial Public Class SierraBFeedbackLoop
 
         Try
             ' Kp and Kd get the phase scale factor added, while Kfp1, Kfp2 and KpAvp get it
-            ' subtracted. This is the inverse of the NPH display in UpdateLoopBPidNph. If a text
-            ' box does not parse, CInt throws and every later field keeps its old value.
-            SetValue(nudLoopBIndexKp, CInt(txtLoopBRecKp.Text) + CalculateSF_SQRTN(intScale, intNPH))
-            SetValue(nudLoopBIndexKi, CInt(txtLoopBRecKi.Text))
-            SetValue(nudLoopBIndexKd, CInt(txtLoopBRecKd.Text) + CalculateSF_N(intScale, intNPH))
-            SetValue(nudLoopBIndexKfp1, CInt(txtLoopBRecKfp1.Text) - CalculateSF_SQRTN(intScale, intNPH))
-            SetValue(nudLoopBIndexKfp2, CInt(txtLoopBRecKfp2.Text) - CalculateSF_SQRTN(intScale, intNPH))
-            SetValue(nudLoopBIndexKpAvp, CInt(txtLoopBRecKpAVP.Text) - CalculateSF_SQRTN(intScale, intNPH))
+            ' subtracted. This is the inverse of the NPH display in UpdateLoopBPidNph. Every box is
+            ' converted before any gain is set, so on a failure no gain changes and the user is told.
+            Dim recKp As Integer = CInt(txtLoopBRecKp.Text)
+            Dim recKi As Integer = CInt(txtLoopBRecKi.Text)
+            Dim recKd As Integer = CInt(txtLoopBRecKd.Text)
+            Dim recKfp1 As Integer = CInt(txtLoopBRecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(txtLoopBRecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(txtLoopBRecKpAVP.Text)
+            SetValue(nudLoopBIndexKp, recKp + CalculateSF_SQRTN(intScale, intNPH))
+            SetValue(nudLoopBIndexKi, recKi)
+            SetValue(nudLoopBIndexKd, recKd + CalculateSF_N(intScale, intNPH))
+            SetValue(nudLoopBIndexKfp1, recKfp1 - CalculateSF_SQRTN(intScale, intNPH))
+            SetValue(nudLoopBIndexKfp2, recKfp2 - CalculateSF_SQRTN(intScale, intNPH))
+            SetValue(nudLoopBIndexKpAvp, recKpAVP - CalculateSF_SQRTN(intScale, intNPH))
         Catch ex As Exception
-
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
