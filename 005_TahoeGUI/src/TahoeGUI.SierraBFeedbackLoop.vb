@@ -240,18 +240,23 @@ Partial Public Class SierraBFeedbackLoop
         Dim scale As Integer = cboLoopAPidScaling.SelectedIndex
 
         Try
-
-            ' If CInt cannot parse a text, the copy stops at that field. Fields already set keep
-            ' their new values, and no message is shown.
-            SetValue(nudLoopAIndexKp, CInt(txtLoopARecKp.Text) + CalculateSF_SQRTN(scale, numOfPhases))
-            SetValue(nudLoopAIndexKi, CInt(txtLoopARecKi.Text))
-            SetValue(nudLoopAIndexKd, CInt(txtLoopARecKd.Text) + CalculateSF_N(scale, numOfPhases))
-            SetValue(nudLoopAIndexKfp1, CInt(txtLoopARecKfp1.Text) - CalculateSF_SQRTN(scale, numOfPhases))
-            SetValue(nudLoopAIndexKfp2, CInt(txtLoopARecKfp2.Text) - CalculateSF_SQRTN(scale, numOfPhases))
-            SetValue(nudLoopAIndexKpAVP, CInt(txtLoopARecKpAVP.Text) - CalculateSF_SQRTN(scale, numOfPhases))
+            ' Every box is converted before any gain is set, so on a failure no gain changes and
+            ' the user is told.
+            Dim recKp As Integer = CInt(txtLoopARecKp.Text)
+            Dim recKi As Integer = CInt(txtLoopARecKi.Text)
+            Dim recKd As Integer = CInt(txtLoopARecKd.Text)
+            Dim recKfp1 As Integer = CInt(txtLoopARecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(txtLoopARecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(txtLoopARecKpAVP.Text)
+            SetValue(nudLoopAIndexKp, recKp + CalculateSF_SQRTN(scale, numOfPhases))
+            SetValue(nudLoopAIndexKi, recKi)
+            SetValue(nudLoopAIndexKd, recKd + CalculateSF_N(scale, numOfPhases))
+            SetValue(nudLoopAIndexKfp1, recKfp1 - CalculateSF_SQRTN(scale, numOfPhases))
+            SetValue(nudLoopAIndexKfp2, recKfp2 - CalculateSF_SQRTN(scale, numOfPhases))
+            SetValue(nudLoopAIndexKpAVP, recKpAVP - CalculateSF_SQRTN(scale, numOfPhases))
 
         Catch ex As Exception
-
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
