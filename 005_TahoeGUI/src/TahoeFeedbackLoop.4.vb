@@ -166,15 +166,22 @@ Partial Public Class TahoeFeedbackLoop
 
         Try
             ' Recommended indices are shifted by the phase scale factor just as in
-            ' ConvertLoopAPZtoPID. Text that does not convert stops the copy there: earlier fields
-            ' keep their new values and later ones are left unchanged.
-            SetValue(nudLoopAIndexKp, CType(txtLoopARecKp.Text, Integer) + CalculateSF_SQRTN(scaling, perPhase))
-            SetValue(nudLoopAIndexKi, CType(txtLoopARecKi.Text, Integer))
-            SetValue(nudLoopAIndexKd, CType(txtLoopARecKd.Text, Integer) + CalculateSF_N(scaling, perPhase))
-            SetValue(nudLoopAIndexKfp1, CType(txtLoopARecKfp1.Text, Integer) - CalculateSF_SQRTN(scaling, perPhase))
-            SetValue(nudLoopAIndexKfp2, CType(txtLoopARecKfp2.Text, Integer) - CalculateSF_SQRTN(scaling, perPhase))
-            SetValue(nudLoopAIndexKpAVP, CType(txtLoopARecKpAVP.Text, Integer) - CalculateSF_SQRTN(scaling, perPhase))
+            ' ConvertLoopAPZtoPID. Every box is converted before any gain is set, so on a failure no
+            ' gain changes and the user is told.
+            Dim recKp As Integer = CType(txtLoopARecKp.Text, Integer)
+            Dim recKi As Integer = CType(txtLoopARecKi.Text, Integer)
+            Dim recKd As Integer = CType(txtLoopARecKd.Text, Integer)
+            Dim recKfp1 As Integer = CType(txtLoopARecKfp1.Text, Integer)
+            Dim recKfp2 As Integer = CType(txtLoopARecKfp2.Text, Integer)
+            Dim recKpAVP As Integer = CType(txtLoopARecKpAVP.Text, Integer)
+            SetValue(nudLoopAIndexKp, recKp + CalculateSF_SQRTN(scaling, perPhase))
+            SetValue(nudLoopAIndexKi, recKi)
+            SetValue(nudLoopAIndexKd, recKd + CalculateSF_N(scaling, perPhase))
+            SetValue(nudLoopAIndexKfp1, recKfp1 - CalculateSF_SQRTN(scaling, perPhase))
+            SetValue(nudLoopAIndexKfp2, recKfp2 - CalculateSF_SQRTN(scaling, perPhase))
+            SetValue(nudLoopAIndexKpAVP, recKpAVP - CalculateSF_SQRTN(scaling, perPhase))
         Catch excep As Exception
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
