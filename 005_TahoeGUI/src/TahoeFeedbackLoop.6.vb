@@ -15,17 +15,23 @@ Partial Public Class TahoeFeedbackLoop
         ' The combo index is zero-based, so index 0 means one phase.
         Dim phaseIndex As Integer = cboLoopBSelectedPhase.SelectedIndex + 1
         Dim scaleIndex As Integer = cboLoopBPidScaling.SelectedIndex
-        ' If CInt cannot convert a text, the copy stops at that field. Fields already set keep
-        ' their new values.
         Try
-            SetValue(Me.nudLoopBIndexKp, CInt(txtLoopBRecKp.Text) + CalculateSF_SQRTN(scaleIndex, phaseIndex))
-            SetValue(Me.nudLoopBIndexKi, CInt(txtLoopBRecKi.Text))
-            SetValue(Me.nudLoopBIndexKd, CInt(txtLoopBRecKd.Text) + CalculateSF_N(scaleIndex, phaseIndex))
-            SetValue(Me.nudLoopBIndexKfp1, CInt(txtLoopBRecKfp1.Text) - CalculateSF_SQRTN(scaleIndex, phaseIndex))
-            SetValue(Me.nudLoopBIndexKfp2, CInt(txtLoopBRecKfp2.Text) - CalculateSF_SQRTN(scaleIndex, phaseIndex))
-            SetValue(Me.nudLoopBIndexKpAvp, CInt(txtLoopBRecKpAVP.Text) - CalculateSF_SQRTN(scaleIndex, phaseIndex))
+            ' Every box is converted before any gain is set, so on a failure no gain changes and
+            ' the user is told.
+            Dim recKp As Integer = CInt(txtLoopBRecKp.Text)
+            Dim recKi As Integer = CInt(txtLoopBRecKi.Text)
+            Dim recKd As Integer = CInt(txtLoopBRecKd.Text)
+            Dim recKfp1 As Integer = CInt(txtLoopBRecKfp1.Text)
+            Dim recKfp2 As Integer = CInt(txtLoopBRecKfp2.Text)
+            Dim recKpAVP As Integer = CInt(txtLoopBRecKpAVP.Text)
+            SetValue(Me.nudLoopBIndexKp, recKp + CalculateSF_SQRTN(scaleIndex, phaseIndex))
+            SetValue(Me.nudLoopBIndexKi, recKi)
+            SetValue(Me.nudLoopBIndexKd, recKd + CalculateSF_N(scaleIndex, phaseIndex))
+            SetValue(Me.nudLoopBIndexKfp1, recKfp1 - CalculateSF_SQRTN(scaleIndex, phaseIndex))
+            SetValue(Me.nudLoopBIndexKfp2, recKfp2 - CalculateSF_SQRTN(scaleIndex, phaseIndex))
+            SetValue(Me.nudLoopBIndexKpAvp, recKpAVP - CalculateSF_SQRTN(scaleIndex, phaseIndex))
         Catch ex As Exception
-
+            MessageBox.Show("A recommended value is empty or not a number. No gains were changed.", "Feedback Loop", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 
