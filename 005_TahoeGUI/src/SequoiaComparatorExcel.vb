@@ -727,7 +727,7 @@ Public Class SequoiaComparatorExcel
         openFileDlg.Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
         openFileDlg.FilterIndex = 1
         openFileDlg.Title = "Open File"
-        openFileDlg.CheckFileExists = False
+        openFileDlg.CheckFileExists = True
         Dim sr As System.IO.StreamReader
         Dim line As String
 
@@ -748,8 +748,7 @@ Public Class SequoiaComparatorExcel
                 Exit Sub
             End If
 
-            ' Only words present in the file are written, so parts of a previously loaded file can
-            ' remain.
+            ' LoadDeviceFile clears the buffer before it writes the file's words.
             LoadDeviceFile(openFileDlg.FileName, configBuffer1)
 
             If Not configBuffer1 Is Nothing Then
@@ -772,7 +771,7 @@ Public Class SequoiaComparatorExcel
         openFileDlg.Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
         openFileDlg.FilterIndex = 1
         openFileDlg.Title = "Open File"
-        openFileDlg.CheckFileExists = False
+        openFileDlg.CheckFileExists = True
         Dim sr As System.IO.StreamReader
         Dim line As String
 
@@ -869,6 +868,12 @@ Public Class SequoiaComparatorExcel
                 Exit Sub
             End If
 
+            For pgIndex = 0 To OFFSET_INDEX
+                For pgAdd = 0 To 255
+                    configbuffer(pgIndex, pgAdd) = "0000"
+                Next
+            Next
+
             '//i2c Address Format : 8-Bit
             sr.DiscardBufferedData()
             ' Rewinding the base stream is not enough on its own. The DiscardBufferedData call
@@ -958,9 +963,8 @@ Public Class SequoiaComparatorExcel
                         ' between the header and "End Config Data" must be a data line in this
                         ' form, since blank or short lines fail in the Substring calls.
                         addStr = line.Substring(0, 4)
-                        ' A "----" word is skipped, so that address keeps whatever the buffer
-                        ' already held: "0000" from Load, or a word from an earlier file loaded
-                        ' into the same buffer.
+                        ' A "----" word is skipped, so that address keeps the "0000" it was
+                        ' cleared to.
                         If addStr <> "----" Then
                             configbuffer(pgIndex, pgAdd) = addStr
                         End If
