@@ -357,7 +357,7 @@ Public Class SierraCurrentBalance
         Dim NPH As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_NPH_MAX)
         ' Both registers must be non-zero before dividing.
         If FormLoaded And OFifteenKhz <> 0 And NPH <> 0 Then
-            txtLoopANewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopANewFsw.Value))))
+            If OFifteenKhz <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopANewFsw.Value))))
             btnWrite.Text = "Write to device*"
         End If
     End Sub
@@ -374,7 +374,7 @@ Public Class SierraCurrentBalance
         Dim OFifteenKhz As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_OSRATE)
         Dim NPH As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_NPH_MAX)
         If FormLoaded And OFifteenKhz <> 0 And NPH <> 0 Then
-            txtLoopBNewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopBNewFsw.Value))))
+            If OFifteenKhz <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopBNewFsw.Value))))
             btnWrite.Text = "Write to device*"
         End If
     End Sub
@@ -535,13 +535,13 @@ Public Class SierraCurrentBalance
             txtLoopABaseFsw.Text = CStr(Math.Round(50000 / (NPH * OFifteenKhz)))
             ' The step is subtracted from OSRATE, so a positive step raises the frequency. With 4
             ' phases, OSRATE 25 and step -2, this gives 50000 / 108, rounded to 463.
-            txtLoopANewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopANewFsw.Value))))
+            If OFifteenKhz <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopANewFsw.Value))))
         End If
 
         OFifteenKhz2 = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_OSRATE)
         If OFifteenKhz2 <> 0 And NPH2 <> 0 Then
             txtLoopBBaseFsw.Text = CStr(Math.Round(50000 / (NPH2 * OFifteenKhz2)))
-            txtLoopBNewFswActual.Text = CStr(Math.Round(50000 / (NPH2 * (OFifteenKhz2 - nudLoopBNewFsw.Value))))
+            If OFifteenKhz2 <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = CStr(Math.Round(50000 / (NPH2 * (OFifteenKhz2 - nudLoopBNewFsw.Value))))
         End If
 
         ' A phase beyond the phase count is hidden and forced to 0. It then adds nothing to the
@@ -719,7 +719,7 @@ Public Class SierraCurrentBalance
                         nud.Increment = 1
                         SetValue(nud, CSng(temp))
                         If OFifteenKhz <> 0 And NPH <> 0 Then
-                            txtLoopANewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopANewFsw.Value))))
+                            If OFifteenKhz <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = CStr(Math.Round(50000 / (NPH * (OFifteenKhz - nudLoopANewFsw.Value))))
                         End If
                     Case nudLoopBNewFsw.Name   'put the register value into the nud with sign off setting
                         temp = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc)       'read the value
@@ -729,7 +729,7 @@ Public Class SierraCurrentBalance
                         nud.Increment = 1
                         SetValue(nud, CSng(temp))
                         If OFifteenKhz2 <> 0 And NPH2 <> 0 Then
-                            txtLoopBNewFswActual.Text = CStr(Math.Round(50000 / (NPH2 * (OFifteenKhz2 - nudLoopBNewFsw.Value))))
+                            If OFifteenKhz2 <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = CStr(Math.Round(50000 / (NPH2 * (OFifteenKhz2 - nudLoopBNewFsw.Value))))
                         End If
                     Case Else
                         If rc.Signed Then
