@@ -335,7 +335,7 @@ Public Class SierraBCurrentBalance
         Dim NphMax = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_NPH_MAX)
         If FormLoaded And Osrate <> 0 And NphMax <> 0 Then
             ' also division in the byte needs to be reversed
-            txtLoopANewFswActual.Text = Math.Round(50000 / (CType(NphMax, Decimal) * (CType(Osrate, Decimal) - nudLoopANewFsw.Value)))
+            If Osrate <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = Math.Round(50000 / (CType(NphMax, Decimal) * (CType(Osrate, Decimal) - nudLoopANewFsw.Value)))
             btnWrite.Text = "Write to device*"
         End If
     End Sub
@@ -351,7 +351,7 @@ Public Class SierraBCurrentBalance
         Dim NphMax = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_NPH_MAX)
         If FormLoaded And Osrate <> 0 And NphMax <> 0 Then
             ' also division in the byte needs to be reversed
-            txtLoopBNewFswActual.Text = Math.Round(50000 / (CType(NphMax, Decimal) * (CType(Osrate, Decimal) - nudLoopBNewFsw.Value)))
+            If Osrate <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = Math.Round(50000 / (CType(NphMax, Decimal) * (CType(Osrate, Decimal) - nudLoopBNewFsw.Value)))
             btnWrite.Text = "Write to device*"
         End If
     End Sub
@@ -466,13 +466,13 @@ Public Class SierraBCurrentBalance
                     ' This uses the same formula with no step: NphMax 4 and Osrate 25 give 50000 /
                     ' 100 = 500. If either register is 0, both boxes keep their old text.
                     txtLoopABaseFsw.Text = Math.Round(50000.0# / (NphmaxA * OsrateA))
-                    txtLoopANewFswActual.Text = Math.Round(50000 / (CType(NphmaxA, Decimal) * (CType(OsrateA, Decimal) - nudLoopANewFsw.Value)))
+                    If OsrateA <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = Math.Round(50000 / (CType(NphmaxA, Decimal) * (CType(OsrateA, Decimal) - nudLoopANewFsw.Value)))
                 End If
 
                 Dim OsrateB As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_OSRATE)
                 If OsrateB <> 0 And NphmaxB <> 0 Then
                     txtLoopBBaseFsw.Text = Math.Round(50000.0# / (NphmaxB * OsrateB))
-                    txtLoopBNewFswActual.Text = Math.Round(50000 / (CType(NphmaxB, Decimal) * (CType(OsrateB, Decimal) - nudLoopBNewFsw.Value)))
+                    If OsrateB <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = Math.Round(50000 / (CType(NphmaxB, Decimal) * (CType(OsrateB, Decimal) - nudLoopBNewFsw.Value)))
                 End If
                 'Offset Current for Thermal Balancing
                 'Loop A
@@ -643,7 +643,7 @@ Public Class SierraBCurrentBalance
                             nudTmp.Increment = 1
                             UtilityModule.SetValue(nudTmp, val)
                             If Osrate <> 0 And NphmaxA <> 0 Then
-                                txtLoopANewFswActual.Text = Math.Round(50000 / (CType(NphmaxA, Decimal) * (CType(Osrate, Decimal) - nudLoopANewFsw.Value)))
+                                If Osrate <> nudLoopANewFsw.Value Then txtLoopANewFswActual.Text = Math.Round(50000 / (CType(NphmaxA, Decimal) * (CType(Osrate, Decimal) - nudLoopANewFsw.Value)))
                             End If
                         Case nudLoopBNewFsw.Name
                             Dim val As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, d)
@@ -653,7 +653,7 @@ Public Class SierraBCurrentBalance
                             nudTmp.Increment = 1
                             UtilityModule.SetValue(nudTmp, val)
                             If OsrateB <> 0 And NphmaxB <> 0 Then
-                                txtLoopBNewFswActual.Text = Math.Round(50000 / (CType(NphmaxB, Decimal) * (CType(OsrateB, Decimal) - nudLoopBNewFsw.Value)))
+                                If OsrateB <> nudLoopBNewFsw.Value Then txtLoopBNewFswActual.Text = Math.Round(50000 / (CType(NphmaxB, Decimal) * (CType(OsrateB, Decimal) - nudLoopBNewFsw.Value)))
                             End If
                         Case Else
                             If d.Signed Then
