@@ -188,9 +188,10 @@ Partial Public Class SierraBCurrentSense
             Dim bGood As Boolean = False
             Dim strTemp As String
             While bGood = False
-                ' Any non-numeric entry repeats the prompt; entering a number is the only way out
-                ' of the loop.
+                ' Any other non-numeric entry repeats the prompt. Cancel (an empty entry) ends the
+                ' run and restores the saved settings.
                 strTemp = InputBox("Enter external load value (A) - number only")
+                If strTemp = "" Then GoTo RestoreSettings
                 If IsNumeric(strTemp) Then
                     user_load = CSng(strTemp)
                     ' Only values above 50 are refused; zero and negative loads are accepted.
@@ -276,6 +277,7 @@ Partial Public Class SierraBCurrentSense
             Next
 
             ' clear the command list
+RestoreSettings:
             commandList = New List(Of RegisterClass)
             ' allow for user to disable the output load
             MsgBox("Please disable the ouput load")
