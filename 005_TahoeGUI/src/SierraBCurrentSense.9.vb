@@ -267,10 +267,11 @@ Partial Public Class SierraBCurrentSense
         'get the load value from the input box
         Dim inputString As String
         Dim bInputOK As Boolean = False
-        ' Cancel returns an empty string, which is not numeric, so the prompt repeats until it
-        ' gets a number no greater than 50.
+        ' The prompt repeats until it gets a number no greater than 50. Cancel returns an empty
+        ' string, which ends the run and restores the saved settings.
         While bInputOK = False
             inputString = InputBox("Enter external load value (A) - number only")
+            If inputString = "" Then GoTo RestoreSettings
             If IsNumeric(inputString) = True Then
                 ' The string is converted to Single using the current culture's number format.
                 extLoadVal = inputString
@@ -340,6 +341,7 @@ Partial Public Class SierraBCurrentSense
             txtLoopBTotalPS(iterator).Text = "0.0"
         Next
 
+RestoreSettings:
         MsgBox("Please disable the ouput load")
 
         ' A fresh list keeps the restore batch from resending the step 1 registers.
