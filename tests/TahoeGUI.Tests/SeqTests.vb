@@ -374,6 +374,36 @@ Public Class SeqTests
         Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_TRAVELER))
     End Sub
 
+    ''' <summary>On the Current Sense page a change of loop B's current sense type shows or hides loop B's fields, not loop A's.</summary>
+    <Fact>
+    Public Sub CurrentSenseLoopBTypeLeavesLoopAAlone()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = OpenPage(Of SequoiaCurrentSense)()
+        currentSense.cboLoopBCurrentSenseType.SelectedIndex = 0
+        currentSense.cboLoopACurrentSenseType.SelectedIndex = 0
+        currentSense.cboLoopAPowerStage.SelectedIndex = 0
+        Assert.True(currentSense.cboLoopACb.Visible)
+        currentSense.cboLoopBCurrentSenseType.SelectedIndex = 1
+        Assert.True(currentSense.cboLoopACb.Visible)
+    End Sub
+
+    ''' <summary>On Current Balance a new-Fsw step equal to OSRATE is taken and written; the new frequency stays as last shown.</summary>
+    <Fact>
+    Public Sub CurrentBalanceTakesAStepEqualToOsrate()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_OSRATE, 5)
+        Click(frm, "tsmCurrentBalance_Click")
+        Dim balance = OpenPage(Of SequoiaCurrentBalance)()
+        balance.nudLoopANewFsw.Value = 4
+        Assert.Equal("12500", balance.txtLoopANewFswActual.Text)
+        balance.nudLoopANewFsw.Value = 5
+        Click(balance, "btnWrite_Click")
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_IBAL_OSRATE_DELTA))
+        Assert.Equal("12500", balance.txtLoopANewFswActual.Text)
+    End Sub
+
     ''' <summary>
     ''' The input sense design tool works out Current Sense Amplifier gains for a part that offers two
     ''' sense types as for one that offers three.
