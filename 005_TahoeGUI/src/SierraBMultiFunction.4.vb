@@ -954,7 +954,7 @@ Partial Public Class SierraBMultiFunction
                             Dim pinAlertFunction As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.PIN_ALERT_PAD_SEL)
                             cboPinAlertFunction.Items.Clear()
                             cboPinAlertFunction.Items.Add("Unused")
-                            cboPinAlertFunction.Items.Add("LPM")
+                            cboPinAlertFunction.Items.Add("LPM#")
                             cboPinAlertFunction.Items.Add("BVR_RDY")
                             cboPinAlertFunction.Items.Add("PIN_ALERT#")
                             cboPinAlertFunction.Items.Add("Loop A Fast OC Warning (PCC)")
