@@ -744,7 +744,7 @@ Partial Public Class SierraBNonLinearControl
                         Case trkLoopADvidOvershoot.Name
                             Action_35_2A()
 
-                        Case trkLoopADvidOvershoot.Name
+                        Case trkLoopBDvidOvershoot.Name
                             Action_35_2B()
 
                     End Select
