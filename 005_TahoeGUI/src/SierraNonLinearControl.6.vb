@@ -556,7 +556,7 @@ Partial Public Class SierraNonLinearControl
                 Select Case controlItem.Name
                     Case trkLoopADvidOvershoot.Name
                         Action_35_2A()
-                    Case trkLoopADvidOvershoot.Name
+                    Case trkLoopBDvidOvershoot.Name
                         Action_35_2B()
                 End Select
             ElseIf controlItem.GetType Is GetType(Button) Then
