@@ -217,6 +217,38 @@ Public Class SeqTests
         Assert.Contains("Image Count : 2", saved.Xcf)
         LoadDeviceFile(frm, saved.Files(1))
         Assert.Equal(&H42, CInt(GlobalVariables.Board.Group(0).Device(2).i2cAddress))
+
+        ' The .xcf loaded into a new generator and created again holds the same images and checksums.
+        OpenPage(Of SequoiaMicFileGenerator)().Close()
+        Run(frm, "SequoiaGenerateMicFile", "XDPE14284A")
+        Dim generator = OpenPage(Of SequoiaMicFileGenerator)()
+        Dim again = IO.Path.ChangeExtension(saved.Files(1), "xcf")
+        IO.File.Delete(again)
+        AnswerFileDialog(IO.Path.ChangeExtension(saved.Files(0), "xcf"))
+        Run(generator, "btnLoad_Click", generator, EventArgs.Empty)
+        AnswerFileDialog(again)
+        Run(generator, "btnCreate_Click", generator, EventArgs.Empty)
+        Assert.Equal(saved.Xcf.SkipWhile(Function(line) Not line.StartsWith("[Image")), IO.File.ReadAllLines(again).SkipWhile(Function(line) Not line.StartsWith("[Image")))
+    End Sub
+
+    ''' <summary>
+    ''' Multi Function shows the pins of the device selected: after an XDPE14284A, whose BVR enable group
+    ''' is disabled, an XDPE14286A shows its own BVR enable function, and its PIN alert LPM# opens the LPM
+    ''' output selection.
+    ''' </summary>
+    <Fact>
+    Public Sub MultiFunctionShowsTheSelectedDevicesPins()
+        Dim frm = SequoiaBoard()
+        Run(frm, "AddDevice", 0, "XDPE14286A", CByte(&H42))
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.GP1_PAD_SEL, 0)
+        UsbCommandModule.UpdateRegisterValue(0, 1, SequoiaRegisterModule.Sequoia.GP1_PAD_SEL, 3)
+        UsbCommandModule.UpdateRegisterValue(0, 1, SequoiaRegisterModule.Sequoia.PIN_ALERT_PAD_SEL, 2)
+        Click(frm, "tsmMultiFunction_Click")
+        Dim multiFunction = OpenPage(Of SequoiaMultiFunction)()
+        SelectDevice(0, 1)
+        Click(multiFunction, "btnRefresh_Click")
+        Assert.Equal({3, 1}, {multiFunction.cboBvrEnFunction.SelectedIndex, multiFunction.cboPinAlertFunction.SelectedIndex})
+        Assert.True(multiFunction.grpLPMOutputSelection.Enabled)
     End Sub
 
     ''' <summary>A Write on one page refreshes the other open pages that show the same register.</summary>
