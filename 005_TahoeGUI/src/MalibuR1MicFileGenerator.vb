@@ -272,7 +272,7 @@ Public Class MalibuR1MicFileGenerator
             lngLineCount += 1
             SystemFileContent(lngLineCount) = "Created by : " + System.Windows.Forms.SystemInformation.UserName
             lngLineCount += 1
-            SystemFileContent(lngLineCount) = "Company : " + MyReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            SystemFileContent(lngLineCount) = "Company : " + MyReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
             lngLineCount += 1
             SystemFileContent(lngLineCount) = "Image Count : " + nudNoImages.Value.ToString
             lngLineCount += 1

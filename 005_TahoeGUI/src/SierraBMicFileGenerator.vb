@@ -290,7 +290,7 @@ ExitMe:
             data(i) = "Created Date : " & DateTime.Now.ToString("G", cultureInfo) : i += 1
             data(i) = "Created by : " & System.Windows.Forms.SystemInformation.UserName : i += 1
             data(i) = "Company : " & _
-                regTemp.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString : i += 1
+                regTemp.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString : i += 1
             data(i) = "Image Count : " & ctImages.ToString : i += 1
 
 

@@ -352,7 +352,7 @@ Public Class SierraMicFileGenerator
             TmpArray(index) = "Created by : " & System.Windows.Forms.SystemInformation.UserName
             index = index + 1
 
-            TmpArray(index) = "Company : " & RegistryKey64BitCheck.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            TmpArray(index) = "Company : " & RegistryKey64BitCheck.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
             index = index + 1
 
             TmpArray(index) = "Image Count : " & ImageCount.ToString

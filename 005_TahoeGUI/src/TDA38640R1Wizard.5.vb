@@ -383,7 +383,7 @@ Partial Public Class TDA38640R1Wizard
             iCounter += 1
             PacketLines(iCounter) = "Created by : " & SystemInformation.UserName
             iCounter += 1
-            PacketLines(iCounter) = "Company : " & CStr(K400Reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString)
+            PacketLines(iCounter) = "Company : " & CStr(K400Reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString)
             iCounter += 1
             If Use8BitAddress Then
                 PacketLines(iCounter) = "i2c Address Format : 8-Bit"

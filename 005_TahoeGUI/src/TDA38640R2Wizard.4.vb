@@ -327,7 +327,7 @@ Partial Public Class TDA38640R2Wizard
             arrLine(lastLine) = "Created by : " & SystemInformation.UserName
             lastLine = lastLine + 1
 
-            arrLine(lastLine) = "Company : " & winReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            arrLine(lastLine) = "Company : " & winReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
             lastLine = lastLine + 1
 
             If GlobalVariables.Use8BitAddress Then

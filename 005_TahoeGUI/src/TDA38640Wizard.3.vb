@@ -365,7 +365,7 @@ Partial Public Class TDA38640Wizard
             scriptCount += 1
             scriptData(scriptCount) = "Created by : " & SystemInformation.UserName
             scriptCount += 1
-            scriptData(scriptCount) = "Company : " + myReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+            scriptData(scriptCount) = "Company : " + myReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString()
 
             scriptCount += 1
             If Use8BitAddress Then

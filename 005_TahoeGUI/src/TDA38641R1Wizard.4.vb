@@ -28,7 +28,7 @@ Partial Public Class TDA38641R1Wizard
             fileContent(fileIndex) = "Created Date : " & System.DateTime.Now.ToString("G", cultureInfo) : fileIndex += 1
             fileContent(fileIndex) = "GUI Build : " & My.Application.Info.Version.Build.ToString() : fileIndex += 1
             fileContent(fileIndex) = "Created by : " & SystemInformation.UserName : fileIndex += 1
-            fileContent(fileIndex) = "Company : " & registryKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString : fileIndex += 1
+            fileContent(fileIndex) = "Company : " & registryKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString : fileIndex += 1
             If GlobalVariables.Use8BitAddress = True Then
                 fileContent(fileIndex) = "i2c Address Format : 8-Bit"
             Else

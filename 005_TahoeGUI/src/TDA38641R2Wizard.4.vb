@@ -41,7 +41,7 @@ Partial Public Class TDA38641R2Wizard
             LineCount += 1
             LinesOfData(LineCount) = "Created by : " & SystemInformation.UserName
             LineCount += 1
-            LinesOfData(LineCount) = "Company : " & CStr(currentKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString)
+            LinesOfData(LineCount) = "Company : " & CStr(currentKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString)
             LineCount += 1
 
             If (Use8BitAddress) Then

@@ -45,7 +45,7 @@ Partial Public Class TDA38641Wizard
             LineCount += 1
             ListOfOutputRows(LineCount) = "Created by : " & SystemInformation.UserName
             LineCount += 1
-            ListOfOutputRows(LineCount) = "Company : " & regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            ListOfOutputRows(LineCount) = "Company : " & regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
             LineCount += 1
             If (GlobalVariables.Use8BitAddress = True) Then
                 ListOfOutputRows(LineCount) = "i2c Address Format : 8-Bit"

@@ -389,7 +389,7 @@ Partial Public Class TDA38740R1Wizard
             intNotesIndex += 1
 
 
-            arrNotes(intNotesIndex) = "Company : " + getOs64Bits.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+            arrNotes(intNotesIndex) = "Company : " + getOs64Bits.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString()
             intNotesIndex += 1
 
             'Selection Address Format

@@ -448,7 +448,7 @@ Partial Public Class TDA38740R2Wizard
             strLines(iLineNumber) = "Created by : " & SystemInformation.UserName
             iLineNumber += 1
 
-            strLines(iLineNumber) = "Company : " & reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            strLines(iLineNumber) = "Company : " & reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
             iLineNumber += 1
 
             If GlobalVariables.Use8BitAddress Then

@@ -318,7 +318,7 @@ Partial Public Class TDA38740Wizard
             rowCount += 1
             FileStrings(rowCount) = "Created by : " + System.Windows.Forms.SystemInformation.UserName
             rowCount += 1
-            FileStrings(rowCount) = "Company : " + reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            FileStrings(rowCount) = "Company : " + reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
             rowCount += 1
             If GlobalVariables.Use8BitAddress Then
                 FileStrings(rowCount) = "i2c Address Format : 8-Bit"

@@ -271,7 +271,7 @@ Public Class TahoeMicFileGenerator
             index += 1
             fileData(index) = "Created by" & " : " & SystemInformation.UserName
             index += 1
-            fileData(index) = "Company" & " : " & regHKLM.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString()
+            fileData(index) = "Company" & " : " & regHKLM.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString()
             index += 1
             fileData(index) = "Image Count" & " : " & numberOfFile.ToString
             index += 1
