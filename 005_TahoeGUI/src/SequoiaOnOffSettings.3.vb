@@ -570,11 +570,15 @@ Partial Public Class SequoiaOnOffSettings
                         Case cboLoopAVRReadyAssertAt.Name
                             cboCurrent = CType(controlItem, ComboBox)
                             Dim CurrentRegister As RegisterClass = ControlDictionary(controlItem.Name)
-                            ' An out-of-range register value throws here and is caught at the end
-                            ' of the method. Unlike Case Else, no "Select a valid item" error is
-                            ' set.
-                            cboCurrent.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, _
-                                CurrentRegister)
+                            ' An out-of-range register value throws here and, as in Case Else,
+                            ' clears the selection and sets a "Select a valid item" error.
+                            Try
+                                cboCurrent.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, _
+                                    CurrentRegister)
+                            Catch ex As Exception
+                                cboCurrent.SelectedIndex = -1
+                                SetError(cboCurrent.Parent, "Select a valid item")
+                            End Try
                             ' These value checks repeat those in cbo_SelectedIndexChanged. Both
                             ' places must be changed together.
                             If ((LoopADir = 8) Or (LoopBDir = 8)) And cboCurrent.SelectedIndex = 0 Then
@@ -591,8 +595,13 @@ Partial Public Class SequoiaOnOffSettings
                         Case cboLoopAVRReadyAssertFor.Name
                             cboCurrent = CType(controlItem, ComboBox)
                             Dim CurrentRegister As RegisterClass = ControlDictionary(controlItem.Name)
-                            cboCurrent.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, _
-                                CurrentRegister)
+                            Try
+                                cboCurrent.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, _
+                                    CurrentRegister)
+                            Catch ex As Exception
+                                cboCurrent.SelectedIndex = -1
+                                SetError(cboCurrent.Parent, "Select a valid item")
+                            End Try
                             ' These must match the pad checks in cbo_SelectedIndexChanged.
                             If ((GP0_PAD_SEL = 5) Or (GP1_PAD_SEL = 3) Or (ALERT_PAD_SEL = 3)) _
                                 And cboCurrent.SelectedIndex = 1 Then
