@@ -126,6 +126,7 @@ Partial Public Class SequoiaOverclocking
         'Draw the Text of the selected tab in bold Blue.
         If TCtl.SelectedIndex = e.Index Then
             _TabFont = New Font(_TabFont, FontStyle.Bold)
+            _TabBrush.Dispose()
             _TabBrush = New SolidBrush(Color.Blue)
         Else
             _TabFont = New Font(_TabFont, FontStyle.Regular)
@@ -133,6 +134,7 @@ Partial Public Class SequoiaOverclocking
 
         'Draw the Text in Red to give a Sign , that tab is having error that may not visible due to Error provider UI.
         If TCtl.TabPages(e.Index).Tag > 0 Then
+            _TabBrush.Dispose()
             _TabBrush = New SolidBrush(Color.Red)
         End If
 
@@ -140,7 +142,10 @@ Partial Public Class SequoiaOverclocking
         _StringFlags.Alignment = StringAlignment.Center
         _StringFlags.LineAlignment = StringAlignment.Center
 
-        gr.DrawString(TCtl.TabPages(e.Index).Text, _TabFont, _TabBrush, Rect, New StringFormat(_StringFlags))
+        gr.DrawString(TCtl.TabPages(e.Index).Text, _TabFont, _TabBrush, Rect, _StringFlags)
+        _StringFlags.Dispose()
+        _TabBrush.Dispose()
+        _TabFont.Dispose()
 
     End Sub
 
