@@ -317,7 +317,7 @@ Public Class SequoiaPMBus
         ' Setting the index raises SelectedIndexChanged, which runs SetupControl and
         ' UpdateControl. The combo must hold at least one item.
         cboPMBcommand.SelectedIndex = 0
-        SelectedPMBusCommand = MalibuPMBusCommandList.MalibuPMBusCommandByCode(0)
+        SelectedPMBusCommand = SequoiaPMBusCommandList.SequoiaPMBusCommandByCode(0)
 
         RefreshForm()
 
@@ -2051,7 +2051,7 @@ Public Class SequoiaPMBus
                 End Select
 
                 ' DIRECT type
-            Case "Directt"
+            Case "Direct"
                 Y = Sbin2Sng(Hex2Bin(data, -1)) * pmbCommand.Delta
                 Return Format(Y, "0.00") & pmbCommand.Unit
             Case "CommonTxt"
@@ -2115,40 +2115,43 @@ Public Class SequoiaPMBus
             Application.DoEvents()
         End While
         PMBusBusy = True
+        Try
 
-        ' Must run before WritePMBusRegister, which sends the cached value.
-        UpdatePMBusRegister()
+            ' Must run before WritePMBusRegister, which sends the cached value.
+            UpdatePMBusRegister()
 
-        'clear check sign
-        picRead.Image = Nothing
-        picWrite.Image = Nothing
+            'clear check sign
+            picRead.Image = Nothing
+            picWrite.Image = Nothing
 
-        Dim errorCode As Integer = WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
-        If errorCode = 0 Then
-            picWrite.Image = My.Resources.Ok
-            ' A successful write is followed by a full read, and that read's result sets the read
-            ' icon.
-            errorCode = ReadOnce()
-        Else
-            picWrite.Image = My.Resources.Close
-        End If
-        If errorCode = 0 Then
-            ' SEND_0 commands get no read icon.
-            If SelectedPMBusCommand.Type <> "SEND_0" Then
-                picRead.Image = My.Resources.Ok
-                UpdateControl()
+            Dim errorCode As Integer = WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
+            If errorCode = 0 Then
+                picWrite.Image = My.Resources.Ok
+                ' A successful write is followed by a full read, and that read's result sets the read
+                ' icon.
+                errorCode = ReadOnce()
+            Else
+                picWrite.Image = My.Resources.Close
+            End If
+            If errorCode = 0 Then
+                ' SEND_0 commands get no read icon.
+                If SelectedPMBusCommand.Type <> "SEND_0" Then
+                    picRead.Image = My.Resources.Ok
+                    UpdateControl()
+                End If
+
+            Else
+                If SelectedPMBusCommand.Type <> "SEND_0" Then
+                    picRead.Image = My.Resources.Close
+                End If
             End If
 
-        Else
-            If SelectedPMBusCommand.Type <> "SEND_0" Then
-                picRead.Image = My.Resources.Close
-            End If
-        End If
+            btnRead.BackColor = Color.White
+            btnWrite.BackColor = Color.White
 
-        btnRead.BackColor = Color.White
-        btnWrite.BackColor = Color.White
-
-        PMBusBusy = False
+        Finally
+            PMBusBusy = False
+        End Try
     End Sub
     ' update PmBus register via group#, loop#, and Reg name
 
@@ -2515,9 +2518,9 @@ Public Class SequoiaPMBus
     ''' </summary>
     Private Sub btnSaveConfig_Click(sender As Object, e As EventArgs) Handles btnSaveConfig.Click
         Dim command As stPMBusCommand
-        Dim PMB_TORRITIX_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.PMB_TORRITIX_EN)
-        Dim PMB_HP_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.PMB_HP_EN)
-        Dim LP1_NPH_MAX As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_NPH_MAX)
+        Dim PMB_TORRITIX_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.PMB_TORRITIX_EN)
+        Dim PMB_HP_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.PMB_HP_EN)
+        Dim LP1_NPH_MAX As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP1_NPH_MAX)
         Dim csvLine As String
         Dim csvFile As StreamWriter
 
@@ -2543,57 +2546,60 @@ Public Class SequoiaPMBus
         If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' open file 
             csvFile = New StreamWriter(dialog.FileName)
+            Try
 
-            ' write header
-            csvFile.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
-            For Each command In SierraPMBusCommandList.SierraPMBusCommandByCode
-                If command.Type.Contains("R") Then
-                    If command.Customer = "" Or command.Customer = "BRIRARA" Or (command.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or command.Customer = "IXVEVO" And PMB_HP_EN = 1 Then
-                        ' LsbByte holds loop A's cached value, and MsbByte below holds loop B's.
-                        Dim LsbByte As String = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, command.Code)
-                        Dim valueA As String = ""
-                        Dim valueB As String = ""
+                ' write header
+                csvFile.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
+                For Each command In SequoiaPMBusCommandList.SequoiaPMBusCommandByCode
+                    If command.Type.Contains("R") Then
+                        If command.Customer = "" Or command.Customer = "BRIRARA" Or (command.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or command.Customer = "IXVEVO" And PMB_HP_EN = 1 Then
+                            ' LsbByte holds loop A's cached value, and MsbByte below holds loop B's.
+                            Dim LsbByte As String = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, command.Code)
+                            Dim valueA As String = ""
+                            Dim valueB As String = ""
 
-                        valueA = PMBusDecode(0, command, LsbByte)
-                        If command.Command = PMB_CAPABILITY Then
-                            valueA = valueA.Replace(vbNewLine, ". ")
-                        End If
-                        ' Commas inside decoded text become semicolons so every row keeps six
-                        ' columns. CAPABILITY's line breaks become ". " first.
-                        valueA = valueA.Replace(",", ";")
-
-                        If LP1_NPH_MAX = 0 Or command.Command = "MFR_SPECIFIC_10" Then ' Single Phase Chip or Command is "PMB_IOUT_RANGE_SELECTION"
-
-                            valueB = ""
-                            valueB = ""
-                            ' Loop B's two columns stay empty for single-loop chips and for
-                            ' MFR_SPECIFIC_10.
-                            csvLine = ("0x" & Hex(command.Code).PadLeft(2, "0")) & "," & command.Command _
-                            & ",0x" & LsbByte & "," & valueA & "," _
-                            & valueB & "," & valueB
-                        Else
-                            Dim MsbByte As String = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, command.Code)
-                            valueB = PMBusDecode(1, command, MsbByte)
+                            valueA = PMBusDecode(0, command, LsbByte)
                             If command.Command = PMB_CAPABILITY Then
-                                valueB = valueB.Replace(vbNewLine, ". ")
+                                valueA = valueA.Replace(vbNewLine, ". ")
                             End If
-                            valueB = valueB.Replace(",", ";")
-                            csvLine = ("0x" & Hex(command.Code).PadLeft(2, "0")) & "," & command.Command _
-                            & ",0x" & LsbByte & "," & valueA & ",0x" _
-                            & MsbByte & "," & valueB
-                        End If
+                            ' Commas inside decoded text become semicolons so every row keeps six
+                            ' columns. CAPABILITY's line breaks become ". " first.
+                            valueA = valueA.Replace(",", ";")
 
-                        ' write pmbus setting
-                        csvFile.WriteLine(csvLine)
+                            If LP1_NPH_MAX = 0 Or command.Command = "MFR_SPECIFIC_10" Then ' Single Phase Chip or Command is "PMB_IOUT_RANGE_SELECTION"
+
+                                valueB = ""
+                                valueB = ""
+                                ' Loop B's two columns stay empty for single-loop chips and for
+                                ' MFR_SPECIFIC_10.
+                                csvLine = ("0x" & Hex(command.Code).PadLeft(2, "0")) & "," & command.Command _
+                                & ",0x" & LsbByte & "," & valueA & "," _
+                                & valueB & "," & valueB
+                            Else
+                                Dim MsbByte As String = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, command.Code)
+                                valueB = PMBusDecode(1, command, MsbByte)
+                                If command.Command = PMB_CAPABILITY Then
+                                    valueB = valueB.Replace(vbNewLine, ". ")
+                                End If
+                                valueB = valueB.Replace(",", ";")
+                                csvLine = ("0x" & Hex(command.Code).PadLeft(2, "0")) & "," & command.Command _
+                                & ",0x" & LsbByte & "," & valueA & ",0x" _
+                                & MsbByte & "," & valueB
+                            End If
+
+                            ' write pmbus setting
+                            csvFile.WriteLine(csvLine)
+
+                        End If
 
                     End If
 
-                End If
+                Next
 
-            Next
-
-            ' close file
-            csvFile.Close()
+            Finally
+                ' close file
+                csvFile.Close()
+            End Try
         End If
 
         dialog.Dispose()
