@@ -104,6 +104,7 @@ Public Class SequoiaPMBusConfiguration
         If tabControl.SelectedIndex = e.Index Then
 
             tabFont = New Font(tabFont, FontStyle.Bold)
+            brush.Dispose()
             brush = New SolidBrush(Color.Blue)
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
@@ -111,14 +112,21 @@ Public Class SequoiaPMBusConfiguration
 
 
         ' change tab color if error exists
-        If tabControl.TabPages(e.Index).Tag > 0 Then brush = New SolidBrush(Color.Red)
+        If tabControl.TabPages(e.Index).Tag > 0 Then
+            brush.Dispose()
+            brush = New SolidBrush(Color.Red)
+        End If
 
 
         Dim strFormat As New StringFormat()
         strFormat.Alignment = StringAlignment.Center
         strFormat.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tabControl.TabPages(e.Index).Text, tabFont, brush, tabbounds, New StringFormat(strFormat))
+        g.DrawString(tabControl.TabPages(e.Index).Text, tabFont, brush, tabbounds, strFormat)
+
+        strFormat.Dispose()
+        tabFont.Dispose()
+        brush.Dispose()
 
     End Sub
     Private Sub tmrErrorProvider_Tick(sender As System.Object, e As System.EventArgs) Handles tmrErrorProvider.Tick
@@ -367,6 +375,9 @@ Public Class SequoiaPMBusConfiguration
 
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+
+        ' -1 means no device is selected in the main window; the timer disables the controls.
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         If GlobalVariables.Use8BitAddress = True Then
             Text = "PMBus Configuration - 0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
