@@ -290,6 +290,7 @@ Public Class SequoiaPWM
         Dim LowerPWMTable As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VID_TABLE)
 
         If FormLoaded Then
+            nudVoutDC100.Minimum = nudVoutDC0.Value
             Select Case LowerPWMTable
                 Case 1
                     ' Maximum is raised before the value is set so the new value stays inside the
