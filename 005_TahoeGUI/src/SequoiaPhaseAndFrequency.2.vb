@@ -419,7 +419,7 @@ Partial Public Class SequoiaPhaseAndFrequency
                 cboLoopBNphMax.Items.Add("Disabled")
                 cboLoopBNphMax.Text = "Disabled"
                 cboLoopBNphMax.SelectedIndex = 0
-                My.Forms.SequoiaPinoutDiagram.PictureBox1.Image = Nothing
+                If frmPinoutDiagram IsNot Nothing Then frmPinoutDiagram.PictureBox1.Image = Nothing
                 ErrorMessage = "select a loop mode"
                 grpLoopB.Enabled = False
         End Select
