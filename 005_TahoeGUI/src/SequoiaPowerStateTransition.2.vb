@@ -99,6 +99,7 @@ Partial Public Class SequoiaPowerStateTransition
 
         If tabCtrl.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
+            tabBrush.Dispose()
             tabBrush = New SolidBrush(Color.Blue)
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
@@ -107,13 +108,17 @@ Partial Public Class SequoiaPowerStateTransition
         ' Tag is set to 1 by CheckErrors on pages holding an error. Red then overrides the blue
         ' used for the selected tab.
         If tabCtrl.TabPages(e.Index).Tag > 0 Then
+            tabBrush.Dispose()
             tabBrush = New SolidBrush(Color.Red)
         End If
 
         Dim stringFlags As StringFormat = New StringFormat()
         stringFlags.Alignment = StringAlignment.Center
         stringFlags.LineAlignment = StringAlignment.Center
-        g.DrawString(tabCtrl.TabPages(e.Index).Text, tabFont, tabBrush, tabBounds, New StringFormat(stringFlags))
+        g.DrawString(tabCtrl.TabPages(e.Index).Text, tabFont, tabBrush, tabBounds, stringFlags)
+        stringFlags.Dispose()
+        tabFont.Dispose()
+        tabBrush.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
