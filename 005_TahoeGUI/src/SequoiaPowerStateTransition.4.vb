@@ -583,23 +583,19 @@ Partial Public Class SequoiaPowerStateTransition
                             ' string is converted to a number for the comparisons below.
                             Dim tempAutoPhase = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PD_EN_AUTOPHASE), 4).Substring(3, 1)
                             Dim tempPFM = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_PD_EN_PFM), 4).Substring(3, 1)
-                            ' Control.Visible reads False while the form or any parent, such as an
-                            ' unselected tab page, is hidden. In that case this box keeps its
-                            ' previous selection.
-                            If cboLoopAPS0AutoPhasing.Visible Then
-                                ' Auto-phase off with PFM off maps to item 0, auto-phase on with
-                                ' PFM off to item 1, and both on to item 2. PFM on without
-                                ' auto-phase has no item and is flagged.
-                                If tempAutoPhase = 0 And tempPFM = 0 Then
-                                    cboLoopAPS0AutoPhasing.SelectedIndex = 0
-                                ElseIf tempAutoPhase = 1 And tempPFM = 0 Then
-                                    cboLoopAPS0AutoPhasing.SelectedIndex = 1
-                                ElseIf tempAutoPhase = 1 And tempPFM = 1 Then
-                                    cboLoopAPS0AutoPhasing.SelectedIndex = 2
-                                Else
-                                    cboLoopAPS0AutoPhasing.SelectedIndex = -1
-                                    SetError(cboLoopAPS0AutoPhasing, "Select a valid item")
-                                End If
+                            ' This box is refreshed whether or not it or its tab page is shown.
+                            ' Auto-phase off with PFM off maps to item 0, auto-phase on with
+                            ' PFM off to item 1, and both on to item 2. PFM on without
+                            ' auto-phase has no item and is flagged.
+                            If tempAutoPhase = 0 And tempPFM = 0 Then
+                                cboLoopAPS0AutoPhasing.SelectedIndex = 0
+                            ElseIf tempAutoPhase = 1 And tempPFM = 0 Then
+                                cboLoopAPS0AutoPhasing.SelectedIndex = 1
+                            ElseIf tempAutoPhase = 1 And tempPFM = 1 Then
+                                cboLoopAPS0AutoPhasing.SelectedIndex = 2
+                            Else
+                                cboLoopAPS0AutoPhasing.SelectedIndex = -1
+                                SetError(cboLoopAPS0AutoPhasing, "Select a valid item")
                             End If
 
                         Case cboLoopAPS1AutoPhasing.Name
@@ -653,7 +649,7 @@ Partial Public Class SequoiaPowerStateTransition
                             End If
 
                         Case cboLoopBPS0AutoPhasing.Name
-                            ' Loop B's PS0 box is refreshed with no visibility check, unlike loop
+                            ' Loop B's PS0 box is refreshed with no visibility check, like loop
                             ' A's.
                             Dim tempAutoPhase = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PD_EN_AUTOPHASE), 4).Substring(3, 1)
                             Dim tempPFM = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_PD_EN_PFM), 4).Substring(3, 1)
@@ -882,10 +878,13 @@ Partial Public Class SequoiaPowerStateTransition
                             Dim ctxt As TextBox
                             ctxt = controlItem
                             Dim tempValue As Single
-                            ' Every other text box goes through UInt2Int with the field length
-                            ' whatever tempReg.Signed says, and is then scaled by Delta and
-                            ' Offset.
-                            tempValue = UInt2Int(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempReg), tempReg.Length) * tempReg.Delta + tempReg.Offset
+                            ' Signed fields in every other text box go through UInt2Int with the
+                            ' field length, and all are then scaled by Delta and Offset.
+                            If tempReg.Signed Then
+                                tempValue = UInt2Int(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempReg), tempReg.Length) * tempReg.Delta + tempReg.Offset
+                            Else
+                                tempValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempReg) * tempReg.Delta + tempReg.Offset
+                            End If
                             ' The "0.00" format rounds to two decimals, so 1.236 shows as 1.24.
                             ctxt.Text = Format(tempValue, "0.00")
                     End Select
