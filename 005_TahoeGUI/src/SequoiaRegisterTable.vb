@@ -299,6 +299,7 @@ Partial Public Class SequoiaRegisterTable
         Dim tabrect As RectangleF = tc.GetTabRect(e.Index)
         If (tc.SelectedIndex = e.Index) Then
             tabFont = New Font(tabFont, FontStyle.Bold)
+            brushTabText.Dispose()
             brushTabText = New SolidBrush(Color.Blue)
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
@@ -307,7 +308,10 @@ Partial Public Class SequoiaRegisterTable
         Dim stringF As StringFormat = New StringFormat
         stringF.Alignment = StringAlignment.Center
         stringF.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages(e.Index).Text, tabFont, brushTabText, tabrect, New StringFormat(stringF))
+        g.DrawString(tc.TabPages(e.Index).Text, tabFont, brushTabText, tabrect, stringF)
+        stringF.Dispose()
+        tabFont.Dispose()
+        brushTabText.Dispose()
     End Sub
 
     Private Sub tbcRegister_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbcRegister.SelectedIndexChanged
@@ -705,8 +709,13 @@ Partial Public Class SequoiaRegisterTable
     Private Sub btnWordWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
         Dim returnvalue, regPage, regAddress, regValue, RowAddress, ColumnAddress As Integer
         regPage = tbcRegister.SelectedIndex
-        regAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
-        regValue = CInt("&H" & txtWordData.Text)
+        Try
+            regAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
+            regValue = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         RowAddress = regAddress \ 16
         ColumnAddress = ((regAddress Mod 16) + 1)
         ' The text is upper-cased and padded to four digits before the grid comparison below. It
@@ -909,25 +918,30 @@ Partial Public Class SequoiaRegisterTable
             ' to it.
             dgvGroupCommand.Rows.Clear()
             Dim sr As New System.IO.StreamReader(openfile.FileName)
-            Dim str As String
-            str = sr.ReadLine
-
-            ' Reading stops at the first empty line or at end of file, since ReadLine then returns
-            ' Nothing, which equals "". Each line needs at least three commas, and everything
-            ' after the third goes into the value cell.
-            While str <> ""
-                selectline = dgvGroupCommand.Rows.Add
-                Dim row As DataGridViewRow = dgvGroupCommand.Rows(selectline)
-                row.Cells(0).Value = str.Substring(0, str.IndexOf(","))
-                str = str.Substring(str.IndexOf(",") + 1)
-                row.Cells(1).Value = str.Substring(0, str.IndexOf(","))
-                str = str.Substring(str.IndexOf(",") + 1)
-                row.Cells(2).Value = str.Substring(0, str.IndexOf(","))
-                row.Cells(3).Value = str.Substring(str.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(selectline).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
+                Dim str As String
                 str = sr.ReadLine
-            End While
-            sr.Close()
+
+                ' Reading stops at the first empty line or at end of file, since ReadLine then returns
+                ' Nothing, which equals "". Each line needs at least three commas, and everything
+                ' after the third goes into the value cell.
+                While str <> ""
+                    selectline = dgvGroupCommand.Rows.Add
+                    Dim row As DataGridViewRow = dgvGroupCommand.Rows(selectline)
+                    row.Cells(0).Value = str.Substring(0, str.IndexOf(","))
+                    str = str.Substring(str.IndexOf(",") + 1)
+                    row.Cells(1).Value = str.Substring(0, str.IndexOf(","))
+                    str = str.Substring(str.IndexOf(",") + 1)
+                    row.Cells(2).Value = str.Substring(0, str.IndexOf(","))
+                    row.Cells(3).Value = str.Substring(str.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(selectline).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    str = sr.ReadLine
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
             AddRowNumbers()
         End If
 
@@ -998,9 +1012,13 @@ Partial Public Class SequoiaRegisterTable
         If editForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Only characters are checked here; an existing file with the new name is not tested.
             If FilenameIsOK(filename & "\" & editForm.newText & ".cmd") Then
-                lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = editForm.newText
                 Dim newfilename As String = filename & "\" & editForm.newText & ".cmd"
-                Rename(oldfilename, newfilename)
+                Try
+                    Rename(oldfilename, newfilename)
+                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = editForm.newText
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
             Else
                 MsgBox("The filename cannot contain \ / : * ? "" < > | ")
             End If
@@ -1025,27 +1043,32 @@ Partial Public Class SequoiaRegisterTable
         If System.IO.File.Exists(filename) Then
             dgvGroupCommand.Rows.Clear()
             Dim objReader As New System.IO.StreamReader(filename)
-            Dim str As String
-            str = objReader.ReadLine
-            Dim selectline As Integer
-            While str <> ""
-                selectline = dgvGroupCommand.Rows.Add
-                Dim row As DataGridViewRow = dgvGroupCommand.Rows(selectline)
-                row.Cells(0).Value = str.Substring(0, str.IndexOf(","))
-                str = str.Substring(str.IndexOf(",") + 1)
-                row.Cells(1).Value = str.Substring(0, str.IndexOf(","))
-                str = str.Substring(str.IndexOf(",") + 1)
-                row.Cells(2).Value = str.Substring(0, str.IndexOf(","))
-                row.Cells(3).Value = str.Substring(str.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(selectline).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
+                Dim str As String
                 str = objReader.ReadLine
-            End While
-            objReader.Close()
+                Dim selectline As Integer
+                While str <> ""
+                    selectline = dgvGroupCommand.Rows.Add
+                    Dim row As DataGridViewRow = dgvGroupCommand.Rows(selectline)
+                    row.Cells(0).Value = str.Substring(0, str.IndexOf(","))
+                    str = str.Substring(str.IndexOf(",") + 1)
+                    row.Cells(1).Value = str.Substring(0, str.IndexOf(","))
+                    str = str.Substring(str.IndexOf(",") + 1)
+                    row.Cells(2).Value = str.Substring(0, str.IndexOf(","))
+                    row.Cells(3).Value = str.Substring(str.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(selectline).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    str = objReader.ReadLine
+                End While
+            Finally
+                objReader.Close()
+            End Try
         End If
         Dim regTemp As RegisterClass
         AddRowNumbers()
-        regTemp = SequoiaRegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
-        txtGroupDesription.Text = regTemp.Description
+        If dgvGroupCommand.RowCount > 0 Then
+            regTemp = SequoiaRegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
+            txtGroupDesription.Text = regTemp.Description
+        End If
     End Sub
 
     Public Shared Function FilenameIsOK(ByVal fileNameAndPath As String) As Boolean
