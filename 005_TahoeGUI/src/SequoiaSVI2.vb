@@ -322,9 +322,10 @@ Public Class SequoiaSVI2
             ' replaced.
             Dim tempVboot As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VBOOT)
             ' Index 0 is "SVI2 pin". The Vboot box is disabled, but UpdateRegisters still writes
-            ' its index.
+            ' its index when it has one.
             If cboLoopAVbootSelection.SelectedIndex = 0 Then
                 cboLoopAVboot.Enabled = False
+                SetError(cboLoopAVboot, "")
             Else
                 cboLoopAVboot.Enabled = True
                 ' 216 is the last index of the list built in Load.
@@ -339,6 +340,7 @@ Public Class SequoiaSVI2
             tempVboot = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VBOOT)
             If cboLoopBVbootSelection.SelectedIndex = 0 Then
                 cboLoopBVboot.Enabled = False
+                SetError(cboLoopBVboot, "")
             Else
                 cboLoopBVboot.Enabled = True
                 If tempVboot <= 216 Then
@@ -442,6 +444,7 @@ Public Class SequoiaSVI2
                 End If
             End If
 
+            btnWrite.Text = "Write to device"
         End If
     End Sub
 
@@ -684,6 +687,13 @@ Public Class SequoiaSVI2
             End Select
         ElseIf theType Is GetType(ComboBox) Then : Dim theComboBox As ComboBox = CType(controlItem, ComboBox)
             Select Case controlItem.Name
+                Case cboLoopAVboot.Name, cboLoopBVboot.Name
+                    ' A Vboot box with no index keeps the cached register value.
+                    If theComboBox.SelectedIndex <> -1 Then
+                        aRegister = ControlDictionary(controlItem.Name)
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, aRegister, theComboBox.SelectedIndex)
+                        commandList.Add(aRegister)
+                    End If
                 Case Else
                     aRegister = ControlDictionary(controlItem.Name)
                     ' The item index is the register value, so the item order in each box must
