@@ -162,13 +162,13 @@ Partial Public Class SequoiaSVID
         ' Create a new Font object. Its style
         ' depends on whether or not this tab is selected.
         Dim tabFont As Font = theTabControl.Font
-        Dim myBrush As Brush = New SolidBrush(Color.Black)
+        Dim myBrush As Brush = Brushes.Black
 
         Dim tabRectangle As Rectangle = theTabControl.GetTabRect(e.Index)
 
         If (theTabControl.SelectedIndex = e.Index) Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            myBrush = New SolidBrush(Color.Blue)
+            myBrush = Brushes.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -176,7 +176,7 @@ Partial Public Class SequoiaSVID
         ' Draw the text in the tab control rectangle 
         ' with the new font and color.
         If (theTabControl.TabPages(e.Index).Tag > 0) Then
-            myBrush = New SolidBrush(Color.Red)
+            myBrush = Brushes.Red
         End If
 
         ' Create a new StringFormat object, using 
@@ -188,7 +188,9 @@ Partial Public Class SequoiaSVID
         sfTabText.LineAlignment = StringAlignment.Center
 
         gctx.DrawString(theTabControl.TabPages(e.Index).Text, _
-            tabFont, myBrush, tabRectangle, New StringFormat(sfTabText))
+            tabFont, myBrush, tabRectangle, sfTabText)
+        sfTabText.Dispose()
+        tabFont.Dispose()
     End Sub
 
     Private SelectedDeviceIndex As Int32 = 0
