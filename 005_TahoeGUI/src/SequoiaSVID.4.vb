@@ -350,6 +350,10 @@ Partial Class SequoiaSVID
                 pnlLoopAEmulatorHC.Visible = False
             End If
 
+            nudLoopAIccMaxAdd_ValueChanged(nudLoopAICCMax, EventArgs.Empty)
+            nudLoopAPinMaxAdd_ValueChanged(nudLoopAPinMax, EventArgs.Empty)
+            nudLoopAI2cPinAlert_ValueChanged(nudLoopAI2CPinAlert, EventArgs.Empty)
+
             SetError(control, errorMessage)
 
             btnWrite.Text = "Write to device*"
