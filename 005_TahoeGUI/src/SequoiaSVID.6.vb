@@ -487,8 +487,10 @@ Partial Public Class SequoiaSVID
                             SetWarning(myNud, SetValue(myNud, value))
 
                         Case nudPinAlert.Name, nudPinAlertAdd.Name        'set the calculated value of pin_mod
-                            ' Reads no register; shows the sum of the values the two boxes already
-                            ' hold.
+                            ' Loads this box from its register, then shows the sum of the values
+                            ' the two boxes hold.
+                            Dim value As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc) * rc.Delta + rc.Offset
+                            SetWarning(myNud, SetValue(myNud, value))
                             txtActualPinAlert.Text = ((nudPinAlert.Value) + (nudPinAlertAdd.Value)).ToString
 
                         Case nudPsysPinGain.Name 'based on c file
