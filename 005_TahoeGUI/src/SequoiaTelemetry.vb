@@ -90,6 +90,7 @@ Public Class SequoiaTelemetry
         If tc.SelectedIndex = e.Index Then
             'The selected tab is drawn in bold and blue
             tabFont = New Font(tabFont, FontStyle.Bold)
+            tabText.Dispose()
             tabText = New SolidBrush(Color.Blue)
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
@@ -98,12 +99,16 @@ Public Class SequoiaTelemetry
         ' CheckErrors stores 1 in a tab's Tag when any control on it carries an error. Red then
         ' overrides both the black and the blue selected colour.
         If tc.TabPages(e.Index).Tag > 0 Then
+            tabText.Dispose()
             tabText = New SolidBrush(Color.Red)
         End If
 
         strFormat.Alignment = StringAlignment.Center
         strFormat.LineAlignment = StringAlignment.Center
-        tabBrush.DrawString(tc.TabPages(e.Index).Text, tabFont, tabText, tabBounds, New StringFormat(strFormat))
+        tabBrush.DrawString(tc.TabPages(e.Index).Text, tabFont, tabText, tabBounds, strFormat)
+        tabFont.Dispose()
+        tabText.Dispose()
+        strFormat.Dispose()
     End Sub
     Private Sub tmrErrorProvider_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
         ' The timer is stopped while the checks run and restarted at the end, so a slow tick
@@ -542,6 +547,7 @@ Public Class SequoiaTelemetry
                                 ' the item index. A value past the four items throws, and the
                                 ' error is set on the wrapping Panel.
                                 cbo.SelectedIndex = RegValue
+                                SetError(cbo.Parent, "")
                             Catch ex As Exception
                                 cbo.SelectedIndex = -1
                                 ' CheckErrors does not look inside Panels. It reads the error from
@@ -760,7 +766,7 @@ Public Class SequoiaTelemetry
             lvwCommon.Items(0).SubItems(1).Text = Format(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Vin, "0.00") & " V"
             ' The row indices used here assume the same Vsys decision that AddCommonTelemetry made
             ' when it built lvwCommon. Otherwise Iin and Pin land in the wrong rows.
-            If Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family = "XDPE14284A" Or Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Family = "XDPE18284A" And CommonFootPrintEnable = 1 Then
+            If Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE14284A" Or Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE18284A" And CommonFootPrintEnable = 1 Then
                 lvwCommon.Items(1).SubItems(1).Text = Format(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Vsys, "0.00") & " V"
                 lvwCommon.Items(2).SubItems(1).Text = Format(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Iin, "0.000") & " A"
                 lvwCommon.Items(3).SubItems(1).Text = Format(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Pin, "0.000") & " W"
@@ -1044,6 +1050,7 @@ Public Class SequoiaTelemetry
     Private Sub cboInputSelection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboInputSelection.SelectionChangeCommitted
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LPD_HILO_MARK_SEL, cboInputSelection.SelectedIndex)
         WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LPD_HILO_MARK_SEL)
+        SetError(PanelcboInputSelection, "")
     End Sub
     Private Sub cboLoopASignalSelection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLoopASignalSelection.SelectionChangeCommitted
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_HILO_MARK_SEL, cboLoopASignalSelection.SelectedIndex)
