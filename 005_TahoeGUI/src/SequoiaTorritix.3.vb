@@ -150,6 +150,7 @@ Partial Public Class SequoiaTorritix
                         ElseIf imonPadSel = 4 And mDACEn = 0 And mDACimonSel = 0 Then
                             cboImonFunction.SelectedIndex = 3
                             cboImonPolarity.Enabled = True
+                            cboImonDrive.Enabled = True
                         ElseIf imonPadSel = 5 And mDACEn = 0 And mDACimonSel = 0 Then
                             cboImonFunction.SelectedIndex = 4
                             cboImonPolarity.Enabled = True
@@ -394,7 +395,7 @@ Partial Public Class SequoiaTorritix
                                 Try
                                     If currentValue <= 5 Then
                                         cboPhaseSelection.SelectedIndex = currentValue
-                                    ElseIf currentValue = 5 Then
+                                    ElseIf currentValue = 6 Then
                                         cboPhaseSelection.SelectedIndex = 8
                                     ElseIf currentValue = 7 Then
                                         cboPhaseSelection.SelectedIndex = 7
