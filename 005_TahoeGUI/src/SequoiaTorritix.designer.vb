@@ -755,6 +755,7 @@ Partial Class SequoiaTorritix
         Me.GroupBox7.TabIndex = 81
         Me.GroupBox7.TabStop = False
         Me.GroupBox7.Text = "Loop A"
+        Me.GroupBox7.Visible = False
         '
         'Label33
         '
