@@ -149,19 +149,19 @@ Partial Public Class SequoiaVR14
 
                         Case cboLoopBSvidSupport.Name
 
-                            Dim lp0_vr14_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP0_VR14_ENABLE)
-                            Dim lp0_hi_precision_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP0_HI_PRECISION_EN)
-                            Dim lp0_hc_support As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP0_HC_SUPPORT)
+                            Dim lp0_vr14_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_VR14_ENABLE)
+                            Dim lp0_hi_precision_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_HI_PRECISION_EN)
+                            Dim lp0_hc_support As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_HC_SUPPORT)
                             Dim vr_rdy_mode_sel As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.VR_RDY_MODE_SEL)
                             Dim pd_ignore_ps As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.PD_IGNORE_PS)
                             If lp0_vr14_en = 1 And lp0_hi_precision_en = 1 And lp0_hc_support = 0 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
-                                cboLoopASvidSupport.SelectedIndex = 0
+                                cboLoopBSvidSupport.SelectedIndex = 0
                             ElseIf lp0_vr14_en = 0 And lp0_hi_precision_en = 1 And lp0_hc_support = 1 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
-                                cboLoopASvidSupport.SelectedIndex = 1
+                                cboLoopBSvidSupport.SelectedIndex = 1
                             ElseIf lp0_vr14_en = 0 And lp0_hi_precision_en = 1 And lp0_hc_support = 0 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
-                                cboLoopASvidSupport.SelectedIndex = 2
+                                cboLoopBSvidSupport.SelectedIndex = 2
                             ElseIf lp0_vr14_en = 0 And lp0_hi_precision_en = 1 And lp0_hc_support = 0 And vr_rdy_mode_sel = 1 And pd_ignore_ps = 0 Then
-                                cboLoopASvidSupport.SelectedIndex = 3
+                                cboLoopBSvidSupport.SelectedIndex = 3
                             End If
 
 
