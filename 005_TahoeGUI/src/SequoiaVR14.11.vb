@@ -8,7 +8,7 @@ Partial Public Class SequoiaVR14
     Private Sub UpdateRegisters()
         ' Settings are queued in register_list as they are encoded, then written and read back as
         ' one batch. A second batch gathered from the enabled controls on every tab follows. The
-        ' button's error text reflects only the last write or read performed.
+        ' button's error text reports a failure of the first batch ahead of the second batch's result.
         Dim result As Integer
         Dim register_list As New List(Of RegisterClass)
         Dim stp_watch As New Stopwatch
@@ -16,7 +16,7 @@ Partial Public Class SequoiaVR14
         Dim arr() As String
 
         '--------------------LOOP A MAX VID OFFSET---------------------
-        Dim LPA_VIDOMAX_H_CAPA As Integer
+        Dim LPA_VIDOMAX_H_CAPA As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIDOMAX_H_CAPA)
         Dim LPA_VIDOMAX_L As Integer
         ' The offset is converted to a register code using the scale and zero point of the VID
         ' table picked in cboLoopAVIDTable. The code is split into a low byte (LPA_VIDOMAX_L) and
@@ -28,15 +28,14 @@ Partial Public Class SequoiaVR14
         Dim VIDOMAX_H_StringBuilder As New Text.StringBuilder(VIDOMAX_H_bin_string)
         Select Case cboLoopAVIDTable.SelectedIndex
             Case 0
-                ' An offset of exactly zero writes 0 to both registers, so any other bits held in
-                ' the H register are cleared too.
+                ' An offset of exactly zero writes 0 to the L register and clears bit 0 of the H
+                ' register, keeping its other bits.
                 If max_vid_offset = 0 Then
-                    LPA_VIDOMAX_H_CAPA = 0
+                    LPA_VIDOMAX_H_CAPA = LPA_VIDOMAX_H_CAPA And Not &H1
                     LPA_VIDOMAX_L = 0
                 Else
-                    ' At 256 or above, the H value starts from 0 and only bit 0 is set, so the
-                    ' other H bits are not carried over. The low byte then takes the unscaled
-                    ' offset modulo 256.
+                    ' At 256 or above, the H value starts from the current register value and
+                    ' bit 0 is set. The low byte then takes the unscaled offset modulo 256.
                     If max_vid_offset >= 256 Then
                         LPA_VIDOMAX_H_CAPA = LPA_VIDOMAX_H_CAPA Or &H1
                     Else
@@ -66,7 +65,7 @@ Partial Public Class SequoiaVR14
                 End If
             Case 1
                 If max_vid_offset = 0 Then
-                    LPA_VIDOMAX_H_CAPA = 0
+                    LPA_VIDOMAX_H_CAPA = LPA_VIDOMAX_H_CAPA And Not &H1
                     LPA_VIDOMAX_L = 0
                 Else
                     If max_vid_offset >= 256 Then
@@ -90,7 +89,7 @@ Partial Public Class SequoiaVR14
                 End If
             Case Else
                 If max_vid_offset = 0 Then
-                    LPA_VIDOMAX_H_CAPA = 0
+                    LPA_VIDOMAX_H_CAPA = LPA_VIDOMAX_H_CAPA And Not &H1
                     LPA_VIDOMAX_L = 0
                 Else
                     If max_vid_offset >= 256 Then
@@ -121,22 +120,23 @@ Partial Public Class SequoiaVR14
         register_list.Add(Sequoia.LP0_VIDOMAX_L)
 
         '--------------------LOOP B MAX VID OFFSET---------------------
-        Dim LPB_VIDOMAX_H_CAPA As Integer
+        Dim LPB_VIDOMAX_H_CAPA As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VIDOMAX_H_CAPA)
         Dim LPB_VIDOMAX_L As Integer
         ' Loop B uses the same three table formulas and the zero and 256 rules as loop A, driven
         ' by cboLoopBVIDTable.
         max_vid_offset = nudLoopBMaxVidOffset.Value
+        VIDOMAX_H_bin_string = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VIDOMAX_H_CAPA), 8)
         Select Case cboLoopBVIDTable.SelectedIndex
             Case 0
                 If max_vid_offset = 0 Then
-                    LPB_VIDOMAX_H_CAPA = 0
+                    LPB_VIDOMAX_H_CAPA = LPB_VIDOMAX_H_CAPA And Not &H1
                     LPB_VIDOMAX_L = 0
                 Else
                     If max_vid_offset >= 256 Then
                         LPB_VIDOMAX_H_CAPA = LPB_VIDOMAX_H_CAPA Or &H1
                     Else
-                        ' The ninth bit is merged into the same binary string and StringBuilder
-                        ' that the loop A block filled.
+                        ' The ninth bit is merged into the same binary string and StringBuilder,
+                        ' now refilled from the LP1 H register.
                         max_vid_offset = (max_vid_offset - 0.49) / 0.01
                         Dim tmp_int As Integer = Convert.ToInt64(max_vid_offset) \ 256
                         For i As Integer = 0 To (VIDOMAX_H_bin_string.Length - 1)
@@ -153,7 +153,7 @@ Partial Public Class SequoiaVR14
                 End If
             Case 1
                 If max_vid_offset = 0 Then
-                    LPB_VIDOMAX_H_CAPA = 0
+                    LPB_VIDOMAX_H_CAPA = LPB_VIDOMAX_H_CAPA And Not &H1
                     LPB_VIDOMAX_L = 0
                 Else
                     If max_vid_offset >= 256 Then
@@ -175,7 +175,7 @@ Partial Public Class SequoiaVR14
                 End If
             Case Else
                 If max_vid_offset = 0 Then
-                    LPB_VIDOMAX_H_CAPA = 0
+                    LPB_VIDOMAX_H_CAPA = LPB_VIDOMAX_H_CAPA And Not &H1
                     LPB_VIDOMAX_L = 0
                 Else
                     If max_vid_offset >= 256 Then
@@ -709,6 +709,7 @@ Partial Public Class SequoiaVR14
         If result = 0 Then
             result = UsbCommandModule.ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, register_list)
         End If
+        Dim first_result As Integer = result
         ' The list is emptied so the second batch carries only registers collected from the
         ' controls and none of the ones just written.
         register_list.Clear()
@@ -734,9 +735,11 @@ Partial Public Class SequoiaVR14
             If result = 0 Then
                 result = UsbCommandModule.ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, SmallRegisterList)
             End If
-            ' The second batch is written whether or not the first succeeded. Its result replaces
-            ' the first one's.
-            result = UsbCommandModule.WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, LargeRegisterList)
+            ' The second batch is written only if the first succeeded, so a failure of the first
+            ' is kept.
+            If result = 0 Then
+                result = UsbCommandModule.WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, LargeRegisterList)
+            End If
             If result = 0 Then
                 result = UsbCommandModule.ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, LargeRegisterList)
             End If
@@ -746,6 +749,7 @@ Partial Public Class SequoiaVR14
                 result = UsbCommandModule.ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, register_list)
             End If
         End If
+        If first_result <> 0 Then result = first_result
         ' 0 means success and clears the error icon. -1 is reported as a USB connection problem.
         ' Any other value is treated as an I2C bus interruption.
         If result = 0 Then
