@@ -344,9 +344,10 @@ Partial Public Class SequoiaVR14
                             ' Example: 8000 / 32 = 250.
                             scaledPwrInMax = scaledPwrInMax / 32
 
-                            ' poutScale0 and poutScale1 are not assigned in this band. They keep
-                            ' their initial 0, so both POUT_SCALE registers are written as 0.
+                            ' The pout scale stays at 3, as in the two bands below.
                             scaleCode = 1
+                            poutScale0 = 3
+                            poutScale1 = 3
                             pinMaxScale = 3
 
 
@@ -666,11 +667,10 @@ Partial Public Class SequoiaVR14
                         ' in the logarithm still yields exactly 0, 1 or 2.
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_ICC_MAX_SCALE, CInt(Log(loopAIccMaxScale, 2)))
                         commandList.Add(Sequoia.LP0_ICC_MAX_SCALE)
-                        ' This line replaces the whole LP0_HIGH_PWR value with 0, 1 or 2 instead
-                        ' of editing one field. Two other cases also write LP0_HIGH_PWR, using
-                        ' read-modify-write on their own fields. Which result ends up stored
-                        ' depends on which of these controls the walk visits last.
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_HIGH_PWR, CInt(Log(loopAIccMaxScale, 2)))
+                        ' Only bits 0-1 of LP0_HIGH_PWR take the scale code 0, 1 or 2. Two other
+                        ' cases write it using read-modify-write on their own fields, and those
+                        ' fields are kept here.
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_HIGH_PWR, (GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_HIGH_PWR) And Not 3) Or CInt(Log(loopAIccMaxScale, 2)))
                         commandList.Add(Sequoia.LP0_HIGH_PWR)
 
                         ' This recomputes the same scaled value as iccMaxVal. The overclock
@@ -1366,6 +1366,7 @@ Partial Public Class SequoiaVR14
                     Case cboInputPowerSensorSVIDAddressOpt3.Name
                         Dim inputSensorAddr3 As Integer = cboInputPowerSensorSVIDAddressOpt3.SelectedIndex
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.XV_SPS_ADDR3, inputSensorAddr3)
+                        commandList.Add(Sequoia.XV_SPS_ADDR3)
 
                     Case cboLoopAVIDTable.Name
                         If ControlDictionary.ContainsKey(controlItem.Name) Then
