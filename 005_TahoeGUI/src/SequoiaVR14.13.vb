@@ -256,7 +256,7 @@ Partial Public Class SequoiaVR14
         Dim vid_max_h As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIDOMAX_H_CAPA) Mod 2
         Dim vid_max_l As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VIDOMAX_L) Mod 256
         Dim vidoffset As Single
-        ' For selection -1 or 2, vidoffset keeps its default of 0, and 0 is written to the offset
+        ' For selection -1, vidoffset keeps its default of 0, and 0 is written to the offset
         ' box.
         If cboLoopAVIDTable.SelectedIndex <> -1 Then
             'COMMENT: THERE IS read-write INPUT FOR nudLoopAMaxVidOffset
@@ -269,6 +269,8 @@ Partial Public Class SequoiaVR14
                 ' 0.245 + code * 0.005 equals the table-1 formula 0.25 + 0.005 * (code - 1). Code
                 ' 100 gives 0.740.
                 vidoffset = Convert.ToSingle(Format(0.245 + (vid_max_h * 256 + vid_max_l) * 0.005, "0.000"))
+            ElseIf cboLoopAVIDTable.SelectedIndex = 2 Then
+                vidoffset = Convert.ToSingle(Format(0.19 + (vid_max_h * 256 + vid_max_l) * 0.01, "0.000"))
             End If
 
         End If
@@ -313,6 +315,8 @@ Partial Public Class SequoiaVR14
                 vidoffset = Convert.ToSingle(Format(0.49 + (vid_max_h * 256 + vid_max_l) * 0.01, "0.000"))
             ElseIf cboLoopBVIDTable.SelectedIndex = 1 Then
                 vidoffset = Convert.ToSingle(Format(0.245 + (vid_max_h * 256 + vid_max_l) * 0.005, "0.000"))
+            ElseIf cboLoopBVIDTable.SelectedIndex = 2 Then
+                vidoffset = Convert.ToSingle(Format(0.19 + (vid_max_h * 256 + vid_max_l) * 0.01, "0.000"))
             End If
         End If
         SetValue(nudLoopBMaxVidOffset, vidoffset)
