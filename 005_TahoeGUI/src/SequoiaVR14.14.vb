@@ -157,7 +157,7 @@ Partial Public Class SequoiaVR14
                 pinResolution = &H20
             End If
             pinmaxinput = val * pinResolution
-            Me.txtBoxLoopAPwrInMax2Eh.Text = pinmaxinput.ToString
+            Me.txtLoopBPinMax.Text = pinmaxinput.ToString
             errormsg = ""
             If ((pinmaxinput >= nLoopBPwrInMinVal) And (pinmaxinput <= nLoopBPwrInMaxVal)) = True Then
                 errormsg = ""
@@ -768,10 +768,14 @@ Partial Public Class SequoiaVR14
             UpdateWriteButtonText()
         End If
     End Sub
+    Private loopAPinMaxToolTip As System.Windows.Forms.ToolTip
     Private Sub txtBoxLoopAPwrInMax2Eh_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBoxLoopAPwrInMax2Eh.MouseHover
         ' The tooltip text follows the SVID mode at the time of hovering: 0..8160 for VR14 (index
         ' 0), and 0..510 otherwise.
-        Dim inputToolTip2Eh As New System.Windows.Forms.ToolTip()
+        If loopAPinMaxToolTip Is Nothing Then
+            loopAPinMaxToolTip = New System.Windows.Forms.ToolTip()
+        End If
+        Dim inputToolTip2Eh As System.Windows.Forms.ToolTip = loopAPinMaxToolTip
         If cboLoopASvidSupport.SelectedIndex = 0 Then
             inputToolTip2Eh.SetToolTip(Me.txtBoxLoopAPwrInMax2Eh, "Range [0 - 8160]")
         Else
