@@ -108,6 +108,7 @@ Partial Public Class SequoiaVR14
 
         If (CurrentTabControl.SelectedIndex = e.Index) Then
             tabFont = New Font(tabFont, Drawing.FontStyle.Bold)
+            tabBrush.Dispose()
             tabBrush = New SolidBrush(Color.Blue)
         Else
             tabFont = New Font(tabFont, Drawing.FontStyle.Regular)
@@ -116,6 +117,7 @@ Partial Public Class SequoiaVR14
         ' Tag is 1 when CheckErrors found an error on the page and 0 otherwise. This test runs
         ' after the selected-tab colour, so red wins over blue.
         If CurrentTabControl.TabPages(e.Index).Tag > 0 Then
+            tabBrush.Dispose()
             tabBrush = New SolidBrush(Color.Red)
         End If
         Dim tabStringFormat As New StringFormat()
@@ -123,6 +125,9 @@ Partial Public Class SequoiaVR14
         tabStringFormat.LineAlignment = StringAlignment.Center
 
         g.DrawString(CurrentTabControl.TabPages(e.Index).Text, tabFont, tabBrush, tabTextArea, tabStringFormat)
+        tabStringFormat.Dispose()
+        tabBrush.Dispose()
+        tabFont.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(sender As Object, e As EventArgs) Handles tmrErrorProvider.Tick
