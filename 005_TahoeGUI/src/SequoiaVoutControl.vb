@@ -54,6 +54,14 @@ Public Class SequoiaVoutControl
         FormLoaded = True
 
     End Sub
+    Private Sub SequoiaVoutControl_VisibleChanged(sender As System.Object, e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible AndAlso SelectedDeviceIndex <> -1 Then
+            original_lp0_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_MANUAL_VID_TYPE)
+            original_lp0_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_OUVP_FIXED_THR)
+            original_lp1_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_MANUAL_VID_TYPE)
+            original_lp1_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_OUVP_FIXED_THR)
+        End If
+    End Sub
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
             Dim cp As CreateParams = MyBase.CreateParams
@@ -67,8 +75,8 @@ Public Class SequoiaVoutControl
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
 
         ' A user close is cancelled, and the form is hidden further down instead of disposed.
-        ' Because of this, Load runs only once per instance, so the originals saved there are
-        ' never read again.
+        ' Because of this, Load runs only once per instance, so the originals are saved again
+        ' each time the form is shown.
         If e.CloseReason <> CloseReason.WindowsShutDown AndAlso _
         e.CloseReason <> CloseReason.ApplicationExitCall AndAlso e.CloseReason <> _
         CloseReason.FormOwnerClosing Then
@@ -118,6 +126,7 @@ Public Class SequoiaVoutControl
     'Read from Device
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         ReadRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VID_SETTING)
+        ReadRegister(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VID_SETTING)
         RefreshForm()
 
         ' Reloading clears the last write result and the unsaved-changes mark.
@@ -549,7 +558,7 @@ Public Class SequoiaVoutControl
                                         If outputVoltage = 0 Then
                                             i2cValue = 0
                                         Else
-                                            i2cValue = CInt((outputVoltage - VIDStart) / VIDStep)
+                                            i2cValue = CInt((outputVoltage * 1000 - VIDStart) / VIDStep)
                                         End If
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VID_SETTING_I2C, i2cValue)
                                         commandList.Add(Sequoia.LP0_VID_SETTING_I2C)
@@ -647,9 +656,9 @@ Public Class SequoiaVoutControl
         Next
 
 
-        ' FindString is a prefix match on the Single's text. For example, 1.1 becomes "1.1" and
-        ' finds "1.100", the first item starting with it, because the items ascend.
-        Dim foundIndex As Integer = cbo.FindString(userSelectedValue.ToString) 'Check if the user value from the CPU is inside the range of the new table
+        ' FindStringExact matches the value formatted like the items. For example, 1.1 becomes
+        ' "1.100" and finds only that item.
+        Dim foundIndex As Integer = cbo.FindStringExact(Format(userSelectedValue, "0.000")) 'Check if the user value from the CPU is inside the range of the new table
         If (foundIndex <> -1) And updateUserSelection Then
             cbo.SelectedIndex = foundIndex
             SetWarning(cbo, "") 'Remove warning if found
