@@ -236,7 +236,7 @@ Public Class SierraBComparator
 
     ''' <summary>
     ''' Fills configbuffer (page, index) from a single-device xsf file in two passes: first the CRC
-    ''' is checked, then the config data lines are parsed. The buffer is not cleared first.
+    ''' is checked, then the config data lines are parsed. LoadConfig passes a new, empty buffer.
     ''' </summary>
     Private Sub LoadDeviceFile(ByRef systemFile As String, ByRef configbuffer(,) As String)
 
@@ -269,6 +269,7 @@ Public Class SierraBComparator
                 If fileptr.EndOfStream Then
                     MsgBox("This is not a xsf file.")
                     fileptr.Close()
+                    configbuffer = Nothing
                     Exit Sub
                 Else
                     currentLine = fileptr.ReadLine()
@@ -297,6 +298,7 @@ Public Class SierraBComparator
             ' verification. Exit Sub still runs the Finally block, which closes the reader.
             If CRC_read <> CRC_tocheck And CRC_read <> "00000000" Then
                 MsgBox("Error: CRC32 verificatin failed.", MsgBoxStyle.Critical)
+                configbuffer = Nothing
                 Exit Sub
             End If
 
@@ -364,8 +366,8 @@ Public Class SierraBComparator
                     ' the Catch ends the load with a message.
                     For i As Integer = 0 To 15
                         data = currentLine.Substring(0, 4)
-                        ' "----" marks an unprogrammed cell. It is skipped, so that cell keeps
-                        ' whatever the buffer held before.
+                        ' "----" marks an unprogrammed cell. It is skipped, so that cell stays
+                        ' empty in the new buffer.
                         If data <> "----" Then
                             configbuffer(page, pageIndex) = data
                         Else
@@ -381,9 +383,10 @@ Public Class SierraBComparator
             End While
 
         Catch e As Exception
-            ' Any parse failure ends here. The buffer keeps whatever cells were written before the
-            ' failure.
+            ' Any parse failure ends here. The buffer is set to Nothing so the caller sees that the
+            ' load did not complete.
             MsgBox(e.ToString)
+            configbuffer = Nothing
         Finally
             fileptr.Close()
         End Try
@@ -406,7 +409,7 @@ Public Class SierraBComparator
         dialog.Filter = "XDP System File (*.xsf)|*.xsf|Taldelix Config File (*.pcf)|*.pcf|All files (*.*)|*.*"
         dialog.FilterIndex = 1
         dialog.Title = "Open File"
-        dialog.CheckFileExists = False 'set to false for debug purpose
+        dialog.CheckFileExists = True 'only existing files can be picked
 
         Select Case configIndex
             Case CONFIG_1_INDEX
@@ -420,6 +423,7 @@ Public Class SierraBComparator
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             fileptr = New IO.StreamReader(dialog.FileName)
 
+            Try
             Select Case System.IO.Path.GetExtension(dialog.FileName)
                 Case ".xsf"
 
@@ -443,8 +447,10 @@ Public Class SierraBComparator
                             Case CONFIG_1_INDEX
                                 ' LoadDeviceFile opens the file again on its own reader. This
                                 ' reader only served the device count check.
+                                config1Buffer = New String(11, 255) {}
                                 LoadDeviceFile(dialog.FileName, config1Buffer)
                             Case CONFIG_2_INDEX
+                                config2Buffer = New String(11, 255) {}
                                 LoadDeviceFile(dialog.FileName, config2Buffer)
                         End Select
                         fileptr.Close()
@@ -462,6 +468,12 @@ Public Class SierraBComparator
 
                     Dim page As Integer
                     Dim index As Integer
+                    Select Case configIndex
+                        Case CONFIG_1_INDEX
+                            config1Buffer = New String(11, 255) {}
+                        Case CONFIG_2_INDEX
+                            config2Buffer = New String(11, 255) {}
+                    End Select
                     While currentLine <> "//%CONFIG_END"
                         If currentLine.Substring(0, 2) <> "//" Then
 
@@ -498,6 +510,9 @@ Public Class SierraBComparator
 
                     fileptr.Close()
             End Select
+            Finally
+                fileptr.Close()
+            End Try
 
             ' check if the file is error free
             Select Case configIndex
