@@ -91,19 +91,24 @@ Public Class SierraBCurrentBalance
         'raise the selected tab
         If currentTab.SelectedIndex = e.Index Then
             fnt = New Font(fnt, FontStyle.Bold)
+            myBrush.Dispose()
             myBrush = New SolidBrush(Color.Blue)
         Else
             fnt = New Font(fnt, FontStyle.Regular)
         End If
         'set the color of the errored tab
         If currentTab.TabPages(e.Index).Tag > 0 Then
+            myBrush.Dispose()
             myBrush = New SolidBrush(Color.Red)
         End If
 
         Dim sf As New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(currentTab.TabPages(e.Index).Text, fnt, myBrush, r, New StringFormat(sf))
+        g.DrawString(currentTab.TabPages(e.Index).Text, fnt, myBrush, r, sf)
+        sf.Dispose()
+        myBrush.Dispose()
+        fnt.Dispose()
     End Sub
     Private Sub tmrErrorProvider_Tick(sender As System.Object, e As System.EventArgs) Handles tmrErrorProvider.Tick
         ' The timer is stopped during the tick and restarted at the end, so each 500 ms wait
