@@ -12,7 +12,7 @@ Partial Public Class SierraBCurrentSense
         Dim LoopBPhMax As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_NPH_MAX)
 
         ' Any failure (empty or non-numeric text, or a value outside a NumericUpDown's Minimum and
-        ' Maximum) stops the copy with no message. Fields copied before it keep their new values.
+        ' Maximum) stops the copy and shows a message. Fields copied before it keep their new values.
         Try
             For i = 0 To LoopBPhMax - 1
                 If chkLoopBPh(i).Checked = True Then
@@ -29,7 +29,7 @@ Partial Public Class SierraBCurrentSense
             Next i
 
         Catch ex As Exception
-
+            MsgBox("The calibration copy stopped before all fields were updated: " & ex.Message)
         End Try
 
     End Sub
@@ -43,10 +43,10 @@ Partial Public Class SierraBCurrentSense
 
         If chk.Checked Then
 
-            chkLoopAUpdate(index).Enabled = True
+            txtLoopATotalPS(index).Enabled = True
 
         Else
-            chkLoopAUpdate(index).Enabled = False
+            txtLoopATotalPS(index).Enabled = False
         End If
 
     End Sub
@@ -58,10 +58,10 @@ Partial Public Class SierraBCurrentSense
 
         If chk.Checked Then
 
-            chkLoopBUpdate(index).Enabled = True
+            txtLoopBTotalPS(index).Enabled = True
 
         Else
-            chkLoopBUpdate(index).Enabled = False
+            txtLoopBTotalPS(index).Enabled = False
         End If
     End Sub
 
