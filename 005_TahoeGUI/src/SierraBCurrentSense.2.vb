@@ -88,6 +88,7 @@ Partial Public Class SierraBCurrentSense
             Dim rectF As RectangleF = tabC.GetTabRect(e.Index)
             If tabC.SelectedIndex = e.Index Then
                 tabFont = New Font(tabFont, FontStyle.Bold)
+                brush.Dispose()
                 brush = New SolidBrush(Color.Blue)
             Else
                 tabFont = New Font(tabFont, FontStyle.Regular)
@@ -96,13 +97,17 @@ Partial Public Class SierraBCurrentSense
             'Display text to show a tab has an error
             'Error is stored in tabpage's .Tag
             If tabC.TabPages(e.Index).Tag > 0 Then
+                brush.Dispose()
                 brush = New SolidBrush(Color.Red)
             End If
 
             stringF.Alignment = StringAlignment.Center
             stringF.LineAlignment = StringAlignment.Center
-            g.DrawString(tabC.TabPages(e.Index).Text, tabFont, brush, rectF, New StringFormat(stringF))
+            g.DrawString(tabC.TabPages(e.Index).Text, tabFont, brush, rectF, stringF)
+            stringF.Dispose()
+            tabFont.Dispose()
         End If
+        brush.Dispose()
 
     End Sub
 
@@ -120,12 +125,13 @@ Partial Public Class SierraBCurrentSense
 
             ' The phase count comes from the device register and indexes the arrays zero-based. A
             ' count larger than the control arrays throws into the Catch below.
+            Try
             For index = 1 To loopA_nPh_max
                 If chkLoopAPh(index - 1).Checked And txtLoopACalIoffset(index - 1).Text <> "" And txtLoopACalGain(index - 1).Text <> "" Then
                     ' Valid calibration ranges are offset -16 to 15.875 and gain 0 to 1.99805. An
                     ' offset of 15.9 or a gain of 2 disables Copy for the whole loop. Text that
-                    ' CSng cannot parse throws, and the empty Catch then leaves the buttons as
-                    ' they were set up to that point.
+                    ' CSng cannot parse throws, and the Catch after the loop then disables Copy
+                    ' for this loop.
                     If CSng(txtLoopACalIoffset(index - 1).Text) > 15.875 Or CSng(txtLoopACalIoffset(index - 1).Text) < -16 Or
                         CSng(txtLoopACalGain(index - 1).Text) > 1.99805 Or CSng(txtLoopACalGain(index - 1).Text) < 0 Then
                         btnLoopACopyCal.Enabled = False
@@ -141,6 +147,9 @@ Partial Public Class SierraBCurrentSense
                     Exit For
                 End If
             Next
+            Catch
+                btnLoopACopyCal.Enabled = False
+            End Try
 
             ' Loop A has eight phase boxes and loop B four. Copy needs at least one checked phase,
             ' even when nothing failed in the loop above.
@@ -152,6 +161,7 @@ Partial Public Class SierraBCurrentSense
 
             btnLoopBCopyCal.Enabled = True
 
+            Try
             For index = 1 To loopB_nPh_max
                 If chkLoopBPh(index - 1).Checked And txtLoopBCalIoffset(index - 1).Text <> "" And txtLoopBCalGain(index - 1).Text <> "" Then
                     If CSng(txtLoopBCalIoffset(index - 1).Text) > 15.875 Or CSng(txtLoopBCalIoffset(index - 1).Text) < -16 Or
@@ -167,6 +177,9 @@ Partial Public Class SierraBCurrentSense
                     Exit For
                 End If
             Next
+            Catch
+                btnLoopBCopyCal.Enabled = False
+            End Try
 
             If (chkLoopBPh(0).Checked = False And chkLoopBPh(1).Checked = False And chkLoopBPh(2).Checked = False And
             chkLoopBPh(3).Checked = False) Then
