@@ -347,7 +347,7 @@ Partial Public Class SierraBCurrentSense
 
         ' The parallel combination of Rb and Rc sets the time constant. Example: Rb 10000, Rc
         ' 10000, Cb 0.1 gives 5000 * 0.1 = 500.
-        Return (tRb * tRc / (tRb + tRc)) * tTemp
+        Return (CLng(tRb) * tRc / (tRb + tRc)) * tTemp
 
     End Function
 
