@@ -88,7 +88,7 @@ Partial Public Class SierraBCurrentSense
             Next
 
             ' save the registers
-            lp0_pd_cal_mask_previous = lp0_pd_cal_mask
+            lp0_pd_cal_mask_previous = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_PD_CAL_MASK)
             lp0_pd_en_autophase_previous = lp0_pd_en_autophase
             ' turning auto phase detection will interfere with load current reading
             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_PD_EN_AUTOPHASE, 0)
