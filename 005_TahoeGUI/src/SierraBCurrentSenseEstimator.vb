@@ -104,6 +104,7 @@ Public Class SierraBCurrentSenseEstimator
 
         If tc.SelectedIndex = e.Index Then
             tabPageFont = New Font(tabPageFont, FontStyle.Bold)
+            _textBrush.Dispose()
             _textBrush = New SolidBrush(Color.Blue)
         Else
             tabPageFont = New Font(tabPageFont, FontStyle.Regular)
@@ -111,13 +112,17 @@ Public Class SierraBCurrentSenseEstimator
         ' Tag holds 1 when CheckErrors found an error on the page. Before the first check Tag is
         ' Nothing, which compares as 0, so the text is not red.
         If tc.TabPages(e.Index).Tag > 0 Then
+            _textBrush.Dispose()
             _textBrush = New SolidBrush(Color.Red)
         End If
         Dim stringFlags As StringFormat = New StringFormat()
         stringFlags.Alignment = StringAlignment.Center
         stringFlags.LineAlignment = StringAlignment.Center
         g.DrawString(tc.TabPages(e.Index).Text, 
-                     tabPageFont, _textBrush, tabBounds, New StringFormat(stringFlags))
+                     tabPageFont, _textBrush, tabBounds, stringFlags)
+        tabPageFont.Dispose()
+        _textBrush.Dispose()
+        stringFlags.Dispose()
     End Sub
 
 
@@ -364,6 +369,12 @@ Public Class SierraBCurrentSenseEstimator
             End If
 
             SetError(changedControl, ErrorString)
+            ' Both auto-zero combos share one register, so they are kept in step.
+            If changedControl Is cboLoopAAutoZero Then
+                cboLoopBAutoZero.SelectedIndex = changedControl.SelectedIndex
+            ElseIf changedControl Is cboLoopBAutoZero Then
+                cboLoopAAutoZero.SelectedIndex = changedControl.SelectedIndex
+            End If
             btnWrite.Text = "Write to device*"
         End If
 
@@ -457,12 +468,15 @@ Public Class SierraBCurrentSenseEstimator
     End Sub
 
     ''' <summary>
-    ''' This indexes Device() with the selected indices directly, so a device must be selected
-    ''' before it runs.
+    ''' This indexes Device() with the selected indices directly, so it returns at once when no
+    ''' device is selected.
     ''' </summary>
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
         If GlobalVariables.Use8BitAddress Then
             Me.Text = "Current Sense Estimator" & " - " & "0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
         Else
@@ -735,7 +749,9 @@ Public Class SierraBCurrentSenseEstimator
             reg55_f = reg55_f + IL_amp(p)
         Next
 
-        reg55_f = reg55_f / NumChMax
+        If NumChMax > 0 Then
+            reg55_f = reg55_f / NumChMax
+        End If
 
         ' A zero average current is replaced by 1 so the division below cannot divide by zero.
         If reg55_f = 0 Then
