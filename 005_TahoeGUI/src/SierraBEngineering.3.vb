@@ -89,6 +89,7 @@ Partial Public Class SierraBEngineering
         Dim StringFlags As New StringFormat
         If tabControl.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
+            tabTextBrush.Dispose()
             tabTextBrush = New SolidBrush(Color.Blue)
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
@@ -96,11 +97,15 @@ Partial Public Class SierraBEngineering
         ' CheckErrors sets Tag to 1 on pages holding an error. Red overrides the blue used for the
         ' selected tab.
         If tabControl.TabPages(e.Index).Tag > 0 Then
+            tabTextBrush.Dispose()
             tabTextBrush = New SolidBrush(Color.Red)
         End If
         StringFlags.Alignment = StringAlignment.Center
         StringFlags.LineAlignment = StringAlignment.Center
-        g.DrawString(tabText, tabFont, tabTextBrush, tabBounds, New StringFormat(StringFlags))
+        g.DrawString(tabText, tabFont, tabTextBrush, tabBounds, StringFlags)
+        tabFont.Dispose()
+        tabTextBrush.Dispose()
+        StringFlags.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(sender As System.Object, e As System.EventArgs) Handles tmrErrorProvider.Tick
