@@ -160,11 +160,16 @@ Partial Public Class SierraBEngineering
                 Dim ctrlCombo As ComboBox = CType(controlItem, ComboBox)
 
 
-                ' The cat-fault combo is assigned here outside the Try block, so an out-of-range
-                ' value is not caught on this line.
-                If (controlItem.Name = cboCatFault.Name) Then
-                    ctrlCombo.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, myRegister)
-                End If
+                ' The cat-fault combo is assigned here in its own Try block, so an out-of-range
+                ' value is caught on this line.
+                Try
+                    If (controlItem.Name = cboCatFault.Name) Then
+                        ctrlCombo.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, myRegister)
+                    End If
+                Catch ex As Exception
+                    ctrlCombo.SelectedIndex = -1
+                    SetError(ctrlCombo, "Select a valid item")
+                End Try
 
                 ' An assigned index outside the item list throws. The catch clears the selection
                 ' and marks the combo, so one bad register value does not stop the refresh of the
