@@ -222,6 +222,7 @@ Partial Public Class SierraBFeedbackLoop
         ' Make the selected tab bold
         If _tabControl.SelectedIndex = e.Index Then
             font = New Font(font, FontStyle.Bold)
+            brush.Dispose()
             brush = New SolidBrush(Color.Blue)
         Else
             font = New Font(font, FontStyle.Regular)
@@ -229,6 +230,7 @@ Partial Public Class SierraBFeedbackLoop
 
         ' Color the tabpage red if it has any errors
         If _tabControl.TabPages(e.Index).Tag > 0 Then
+            brush.Dispose()
             brush = New SolidBrush(Color.Red)
         End If
 
@@ -236,7 +238,11 @@ Partial Public Class SierraBFeedbackLoop
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
 
-        g.DrawString(_tabControl.TabPages(e.Index).Text, font, brush, recf, New StringFormat(sf))
+        g.DrawString(_tabControl.TabPages(e.Index).Text, font, brush, recf, sf)
+
+        sf.Dispose()
+        brush.Dispose()
+        font.Dispose()
 
     End Sub
 
