@@ -437,12 +437,12 @@ Partial Public Class SierraBFeedbackLoop
                 End Select
             Case GetType(ComboBox)
                 ' COMBOBOXES
-                If ControlDictionary.ContainsKey(controlItem.Name) Then
+                If ControlDictionary.ContainsKey(controlItem.Name) AndAlso DirectCast(controlItem, ComboBox).SelectedIndex >= 0 Then
                     tempRegister = ControlDictionary.Item(controlItem.Name)
                     commandList.Add(tempRegister)
                     Dim tempCombo As ComboBox = DirectCast(controlItem, ComboBox)
-                    ' SelectedIndex is stored as the raw value, including -1 when nothing is
-                    ' selected.
+                    ' SelectedIndex is stored as the raw value; a combo box with nothing
+                    ' selected is skipped.
                     UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempRegister, tempCombo.SelectedIndex)
                 End If
 
