@@ -49,21 +49,23 @@ Partial Public Class SierraBFeedbackLoop
       Dim cul As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
 
       txtWriter = New StreamWriter(saveFileDialog1.FileName)
+      Try
+        txtWriter.WriteLine("Freq(kHz), Gain(dB), Phase(deg)")
+        ' Exports only the curve currently selected in the plot combo box of the active tab. Each
+        ' curve must hold at least numOfPoints values.
+        If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
 
-      txtWriter.WriteLine("Freq(kHz), Gain(dB), Phase(deg)")
-      ' Exports only the curve currently selected in the plot combo box of the active tab. Each
-      ' curve must hold at least numOfPoints values.
-      If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
-
-        For i = 0 To numOfPoints - 1
-          txtWriter.WriteLine((frequencyPoints(i) / 1000.0F).ToString(cul) & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(i).ToString(cul) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(i).ToString(cul), cul)
-        Next
-      Else
-        For i = 0 To numOfPoints - 1
-          txtWriter.WriteLine((frequencyPoints(i) / 1000.0F).ToString(cul) & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(i).ToString(cul) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(i).ToString(cul), cul)
-        Next
-      End If
-      txtWriter.Close()
+          For i = 0 To numOfPoints - 1
+            txtWriter.WriteLine((frequencyPoints(i) / 1000.0F).ToString(cul) & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(i).ToString(cul) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(i).ToString(cul), cul)
+          Next
+        Else
+          For i = 0 To numOfPoints - 1
+            txtWriter.WriteLine((frequencyPoints(i) / 1000.0F).ToString(cul) & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(i).ToString(cul) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(i).ToString(cul), cul)
+          Next
+        End If
+      Finally
+        txtWriter.Close()
+      End Try
     End If
     saveFileDialog1.Dispose()
     saveFileDialog1 = Nothing
@@ -368,9 +370,9 @@ Partial Public Class SierraBFeedbackLoop
 
     ' Scans from the highest exponent downward and keeps the first fit. If nothing fits, the
     ' result is 0.
-    For n As Integer = 15 To 0 Step -1
+    For n As Integer = 14 To 0 Step -1
       mantissa = System.Math.Round((kd * (2 ^ (16 - n))) - 8)
-      If mantissa < 16 And mantissa >= 0 Then
+      If mantissa < 8 And mantissa >= 0 Then
         nphExp = n
         nphMantissa = mantissa
         Exit For
