@@ -126,6 +126,7 @@ Partial Public Class SierraBInputSettings
         ' both.
         If (myTab.SelectedIndex = e.Index) Then
             f = New Font(f, FontStyle.Bold)
+            b.Dispose()
             b = New SolidBrush(Color.Blue)
         Else
             f = New Font(f, FontStyle.Regular)
@@ -134,6 +135,7 @@ Partial Public Class SierraBInputSettings
         ' Tag is 0 or 1, written by CheckErrors on each timer tick; 1 means a control on that page
         ' holds an error.
         If myTab.TabPages(e.Index).Tag > 0 Then
+            b.Dispose()
             b = New SolidBrush(Color.Red)
         End If
 
@@ -141,7 +143,10 @@ Partial Public Class SierraBInputSettings
         Dim strFmt As StringFormat = New StringFormat()
         strFmt.Alignment = StringAlignment.Center
         strFmt.LineAlignment = StringAlignment.Center
-        g.DrawString(myTab.TabPages(e.Index).Text, f, b, r, New StringFormat(strFmt))
+        g.DrawString(myTab.TabPages(e.Index).Text, f, b, r, strFmt)
+        strFmt.Dispose()
+        f.Dispose()
+        b.Dispose()
     End Sub
 
 
