@@ -267,8 +267,8 @@ Partial Public Class SierraBInputSettings
         Dim VIN_FULLSCALE_L, VIN_FULLSCALE_H As Integer
         Dim value As Single
 
-        ' Any exception ends the refresh with no message, and controls already set keep their new
-        ' values.
+        ' Any exception ends the refresh and is reported in a message box, and controls already set
+        ' keep their new values.
         Try
 
             ' When no device is selected (-1), nothing in the form is changed.
@@ -335,7 +335,8 @@ Partial Public Class SierraBInputSettings
                 UpdateVinOVP()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Input Settings could not be fully refreshed; some values may be out of date." & Environment.NewLine & ex.Message, _
+                "Input Settings", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
