@@ -85,10 +85,10 @@ Partial Public Class SierraBInputSettings
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerItem, CInt(nudItem.Value))
                             commandList.Add(registerItem)
                         Case Else
-                            ' Visible reads False whenever any parent is hidden, such as an
-                            ' unselected tab page or a form not yet shown. Such controls are
-                            ' neither written nor queued for read-back here.
-                            If controlItem.Visible AndAlso ControlDictionary.ContainsKey(controlItem.Name) Then
+                            ' Visible is not checked here, because it reads False whenever any
+                            ' parent is hidden, such as an unselected tab page or a form not yet
+                            ' shown.
+                            If ControlDictionary.ContainsKey(controlItem.Name) Then
                                 'Put the command into the list so we can read it.
                                 registerItem = ControlDictionary(controlItem.Name)
                                 commandList.Add(registerItem)
@@ -231,6 +231,8 @@ Partial Public Class SierraBInputSettings
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.PSYS_2P0_SRC_SEL, 0) 	                        'If SRC_SEL =0, Then Receive P1 ADC value for Power measurement
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.PI_MEAS_EN, 0)                                     'If PI_MEAS_EN =0, Then no Pin measurement
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.IIN_EST_EN, 1)                                     'If IIN_EST_EN = 1, Then enable iin estimation
+                                        commandList.Add(SierraB.ISYS_SRC_SEL)
+                                        commandList.Add(SierraB.PSYS_2P0_SRC_SEL)
                                     Case 1 'Iin
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.ISYS_SRC_SEL, 1)                                   'If SRC_SEL =0, Then Use PL1 ADC value for Iout. 
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.IIN_MEAS_EN, 1)                                    'If IIN_MEAS_EN =0, Then no Isys measurement for standby or turbo mode.
@@ -242,6 +244,8 @@ Partial Public Class SierraBInputSettings
                                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.BTSEN_MEAS_EN, 0)
                                         commandList.Add(SierraB.BTSEN_TEMP_SOURCE_TYPE)
                                         commandList.Add(SierraB.BTSEN_MEAS_EN)
+                                        commandList.Add(SierraB.ISYS_SRC_SEL)
+                                        commandList.Add(SierraB.PSYS_2P0_SRC_SEL)
                                     ' Any other index writes nothing for these parts, though the
                                     ' four enables below are still queued.
                                     Case Else
