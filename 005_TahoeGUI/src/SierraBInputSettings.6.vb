@@ -16,7 +16,7 @@ Partial Public Class SierraBInputSettings
 
         If (pi_meas_enable <> 0) Then
             'If power meas enable is 1, then pi_vin_pwl_slope reg = vin_pwl/0.5
-            vin_pwl = Math.Floor(pi_vin_pwl_slope / 32 + 1.5) / 0.5 * 0.5
+            vin_pwl = Math.Floor((pi_vin_pwl_slope / 32 + 1.5) / 0.5) * 0.5
         Else
             'see vin_pwl equation in EE file
             vin_pwl = Math.Floor(nudVinSenseGain.Value / 32 / 0.5) * 0.5
