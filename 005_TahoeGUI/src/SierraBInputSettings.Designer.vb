@@ -1509,7 +1509,7 @@ Partial Class SierraBInputSettings
         '
         'nudIinProtectionThr
         '
-        Me.nudIinProtectionThr.DecimalPlaces = 1
+        Me.nudIinProtectionThr.DecimalPlaces = 4
         Me.nudIinProtectionThr.Increment = New Decimal(New Integer() {625, 0, 0, 262144})
         Me.nudIinProtectionThr.Location = New System.Drawing.Point(487, 78)
         Me.nudIinProtectionThr.Name = "nudIinProtectionThr"
