@@ -219,7 +219,7 @@ Partial Public Class SierraBMisc
 
         If tc.SelectedIndex = e.Index Then
             ft = New Drawing.Font(ft, Drawing.FontStyle.Bold)
-            br = New SolidBrush(Color.Blue)
+            br.Color = Color.Blue
         Else
             ft = New Drawing.Font(ft, Drawing.FontStyle.Regular)
         End If
@@ -227,14 +227,17 @@ Partial Public Class SierraBMisc
         ' Tag is 1 when CheckErrors found an error on that tab. Red then overrides the blue used
         ' for the selected tab.
         If tc.TabPages(e.Index).Tag > 0 Then
-            br = New SolidBrush(Color.Red)
+            br.Color = Color.Red
         End If
 
         Dim sf As StringFormat = New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
         ' The text is centred in the tab's rectangle in both directions.
-        g.DrawString(tc.TabPages(e.Index).Text, ft, br, rect, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, ft, br, rect, sf)
+        sf.Dispose()
+        br.Dispose()
+        ft.Dispose()
     End Sub
 
     '============================================================================================================================
