@@ -154,10 +154,10 @@ Partial Public Class SierraBMisc
                     txtNvmAddress.Text = txtNvmAddress.Text.PadLeft(2, "0")
                     Dim nvm_info As Integer
                     ' The text is parsed as hex. A value of three or more digits such as "1FF"
-                    ' gives 511, which fails the > 255 test.
-                    nvm_info = CType("&H" & txtNvmAddress.Text, Integer)
+                    ' gives 511, which is above FE and fails the range test.
+                    Dim parsed As Boolean = Integer.TryParse(txtNvmAddress.Text, System.Globalization.NumberStyles.AllowHexSpecifier, System.Globalization.CultureInfo.InvariantCulture, nvm_info)
                     If txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" _
-                        Or nvm_info > 255 Then
+                        Or Not parsed Or nvm_info < &H2 Or (nvm_info > &H16 And nvm_info < &H19) Or nvm_info = &HEE Or nvm_info > &HFE Then
                         SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
                     End If
                 End If
