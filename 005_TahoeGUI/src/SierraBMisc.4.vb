@@ -429,9 +429,11 @@ Partial Public Class SierraBMisc
 
                             ' With Option Strict Off, the "&H"-prefixed string converts to an
                             ' Integer as a hexadecimal literal. A value above 255 only occurs when
-                            ' the raw register is 128 or more.
+                            ' the raw register is 128 or more. A raw 0 is refused only while the
+                            ' NVM address is in use (XV_SADDR_OVERRIDE 1); a new device holds 0
+                            ' with pinset encoding.
                             Dim NVM_location As Integer = ("&H" + txtNvmAddress.Text)
-                            If (txtObject.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or NVM_location > 255) Then
+                            If ((NVM_location = 0 And GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.XV_SADDR_OVERRIDE) = 1) Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or NVM_location > 255) Then
                                 SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
                             End If
 
@@ -449,7 +451,7 @@ Partial Public Class SierraBMisc
     ''' <summary>
     ''' Order matters. The base address is written on its own first, then the stored device address
     ''' is moved, and only after that is the collected list written and read back. Any exception
-    ''' stops the whole sequence silently and leaves the button's error text unchanged.
+    ''' stops the whole sequence and shows its message as the button's error text.
     ''' </summary>
     Private Sub UpdateRegisters()
 
@@ -512,6 +514,7 @@ Partial Public Class SierraBMisc
             End If
 
         Catch ex As Exception
+            errWriteButton.SetError(btnWrite, ex.Message)
         End Try
 
     End Sub
