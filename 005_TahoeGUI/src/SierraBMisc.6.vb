@@ -460,13 +460,13 @@ Partial Public Class SierraBMisc
         txtNvmAddress.Text = txtNvmAddress.Text.PadLeft(2, "0"c)
 
         Dim iscount As Integer
-        ' The "&H" prefix makes CInt read the text as hex, for example "1A" gives 26.
-        iscount = CInt("&H" & txtNvmAddress.Text)
+        ' The text is read as hex, for example "1A" gives 26.
+        Dim parsed As Boolean = Integer.TryParse(txtNvmAddress.Text, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, iscount)
 
 
-        ' Only 00, 18, EE and values above 255 are flagged here. The error is not cleared in this
-        ' handler.
-        If (txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or iscount > 255) Then
+        ' Only text that is not hex, 00, 18, EE and values above 255 are flagged here. The error is
+        ' not cleared in this handler.
+        If (Not parsed Or txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or iscount > 255) Then
             SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
         End If
 
@@ -493,14 +493,20 @@ Partial Public Class SierraBMisc
     ''' is already uppercase, so it stops there.
     ''' </summary>
     Private Sub txtNvmAddress_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNvmAddress.TextChanged
-        txtNvmAddress.Text = txtNvmAddress.Text.ToUpper()
+        If txtNvmAddress.Text <> txtNvmAddress.Text.ToUpper() Then
+            Dim caret As Integer = txtNvmAddress.SelectionStart
+            txtNvmAddress.Text = txtNvmAddress.Text.ToUpper()
+            txtNvmAddress.SelectionStart = caret
+        End If
         ' Empty text skips the hex parse and leaves the button caption as it was.
         If txtNvmAddress.Text <> "" Then
 
             Dim iscount As Integer
-            iscount = CInt("&H" & txtNvmAddress.Text)
+            Dim parsed As Boolean = Integer.TryParse(txtNvmAddress.Text, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, iscount)
 
-            If (txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or iscount > 255) Then
+            ' A lone "0" is left to the Leave handler, which pads it to "00": a new part, refreshed
+            ' with pinset encoding, shows "0".
+            If (Not parsed Or txtNvmAddress.Text = "00" Or iscount = 1 Or iscount = &H17 Or iscount = &H18 Or iscount = &HEE Or iscount > &HFE) Then
                 SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
             End If
 
