@@ -84,7 +84,7 @@ Module SierraBModule
 		regList.Add(SierraB.USE_TRIM_XV_SADDR)
 		' A nonzero result means the read failed. False is returned before any register or the
 		' tracked address is changed.
-		If ReadRegisterList(selectedGroupIndex, selectedDeviceIndex, regList) <> 0 Then Return False
+		If ReadRegisterList(groupIndex, deviceIndex, regList) <> 0 Then Return False
 
 		current_xv_saddr_base_trim = GetRegisterValue(groupIndex, deviceIndex, SierraB.XV_SADDR_BASE_TRIM)
 		current_xv_decodeSel = GetRegisterValue(groupIndex, deviceIndex, SierraB.XV_DECODE_SEL)
@@ -99,9 +99,9 @@ Module SierraBModule
 		' requested, only NVM_PMB_SADDR needs writing.
 		If current_xv_saddr_ovrd = 1 Then
 			If xv_saddr_ovrd = 1 Then
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.NVM_PMB_SADDR, nvm_pmb_addr)
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.NVM_PMB_SADDR, nvm_pmb_addr)
 				regList.Add(SierraB.NVM_PMB_SADDR)
-				If WriteRegisterList(selectedGroupIndex, selectedDeviceIndex, regList) <> 0 Then Return False
+				If WriteRegisterList(groupIndex, deviceIndex, regList) <> 0 Then Return False
 				' The tracked address changes only after a successful write, so a failed write
 				' leaves later transfers aimed at the old address.
 				Board.Group(groupIndex).Device(deviceIndex).i2cAddress = nvm_pmb_addr
@@ -127,17 +127,17 @@ Module SierraBModule
 						offsetAddr = (current_xv_saddr - current_saddr_base)
 					End If
 				End If
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.XV_DECODE_SEL, xv_decodeSel)
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.SADDR_BASE, saddr_base)
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.USE_TRIM_XV_SADDR, useTrimXvSaddr)
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.XV_SADDR_OVERRIDE, xv_saddr_ovrd)
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.XV_DECODE_SEL, xv_decodeSel)
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.SADDR_BASE, saddr_base)
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.USE_TRIM_XV_SADDR, useTrimXvSaddr)
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.XV_SADDR_OVERRIDE, xv_saddr_ovrd)
 
 				regList.Add(SierraB.XV_DECODE_SEL)
 				regList.Add(SierraB.SADDR_BASE)
 				regList.Add(SierraB.USE_TRIM_XV_SADDR)
 				regList.Add(SierraB.XV_SADDR_OVERRIDE)
 
-				If WriteRegisterList(selectedGroupIndex, selectedDeviceIndex, regList) = 0 Then
+				If WriteRegisterList(groupIndex, deviceIndex, regList) = 0 Then
 					' The slot offset is scaled to the new decode select, so the device keeps its
 					' slot while the spacing changes. Example: offset 4 from select 1, new select
 					' 0: 8 is added to the base.
@@ -157,9 +157,9 @@ Module SierraBModule
 			End If
 		Else
 			If xv_saddr_ovrd = 1 Then
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.NVM_PMB_SADDR, nvm_pmb_addr)
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.XV_SADDR_OVERRIDE, xv_saddr_ovrd)
-				If WriteRegister(selectedGroupIndex, selectedDeviceIndex, SierraB.NVM_PMB_SADDR) = 0 Then
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.NVM_PMB_SADDR, nvm_pmb_addr)
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.XV_SADDR_OVERRIDE, xv_saddr_ovrd)
+				If WriteRegister(groupIndex, deviceIndex, SierraB.NVM_PMB_SADDR) = 0 Then
 					Board.Group(groupIndex).Device(deviceIndex).i2cAddress = nvm_pmb_addr
 					Return True
 				Else
@@ -184,8 +184,8 @@ Module SierraBModule
 				' trim-base selection, decode select. The tracked address is refreshed after each
 				' successful write, so the next write reaches the device at whatever address the
 				' previous change gave it.
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.SADDR_BASE, saddr_base)
-				If WriteRegister(selectedGroupIndex, selectedDeviceIndex, SierraB.SADDR_BASE) = 0 Then
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.SADDR_BASE, saddr_base)
+				If WriteRegister(groupIndex, deviceIndex, SierraB.SADDR_BASE) = 0 Then
 					' A new SADDR_BASE moves the device only when the trim base is not in use;
 					' then the address shifts by the new base minus the old. Example: current
 					' &H44, old base &H40, new base &H50 gives &H54.
@@ -198,19 +198,22 @@ Module SierraBModule
 					Return False
 				End If
 				Board.Group(groupIndex).Device(deviceIndex).i2cAddress = tempI2cAddress
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.USE_TRIM_XV_SADDR, useTrimXvSaddr)
-				If WriteRegister(selectedGroupIndex, selectedDeviceIndex, SierraB.USE_TRIM_XV_SADDR) = 0 Then
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.USE_TRIM_XV_SADDR, useTrimXvSaddr)
+				If WriteRegister(groupIndex, deviceIndex, SierraB.USE_TRIM_XV_SADDR) = 0 Then
 					If useTrimXvSaddr = 1 Then
 						tempI2cAddress = offsetAddr + current_xv_saddr_base_trim
 					Else
 						tempI2cAddress = offsetAddr + saddr_base
 					End If
+					If current_xv_decodeSel = 0 Then
+						tempI2cAddress = tempI2cAddress + offsetAddr
+					End If
 				Else
 					Return False
 				End If
 				Board.Group(groupIndex).Device(deviceIndex).i2cAddress = tempI2cAddress
-				UpdateRegisterValue(selectedGroupIndex, selectedDeviceIndex, SierraB.XV_DECODE_SEL, xv_decodeSel)
-				If WriteRegister(selectedGroupIndex, selectedDeviceIndex, SierraB.XV_DECODE_SEL) = 0 Then
+				UpdateRegisterValue(groupIndex, deviceIndex, SierraB.XV_DECODE_SEL, xv_decodeSel)
+				If WriteRegister(groupIndex, deviceIndex, SierraB.XV_DECODE_SEL) = 0 Then
 					' The final step applies the same rescaling as the override branch once the
 					' new decode select is in place.
 					If xv_decodeSel = 0 Then
