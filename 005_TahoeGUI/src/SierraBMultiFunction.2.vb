@@ -91,12 +91,12 @@ Partial Public Class SierraBMultiFunction
         Dim objTabControl As TabControl = CType(sender, TabControl)
         Dim objGraphics As Graphics = e.Graphics
         Dim objFont As Font = objTabControl.Font
-        Dim objBrush As New SolidBrush(Color.Black)
+        Dim objBrush As Brush = Brushes.Black
         Dim objTab As RectangleF = CType(objTabControl.GetTabRect(e.Index), RectangleF)
 
         If objTabControl.SelectedIndex = e.Index Then
             objFont = New Font(objFont, FontStyle.Bold)
-            objBrush = New SolidBrush(Color.Blue)
+            objBrush = Brushes.Blue
         Else
             objFont = New Font(objFont, FontStyle.Regular)
         End If
@@ -104,14 +104,16 @@ Partial Public Class SierraBMultiFunction
         ' A positive Tag overrides the selected-tab blue, so a tab with errors shows red even when
         ' selected. A Tag of Nothing compares as zero and leaves the colour unchanged.
         If objTabControl.TabPages(e.Index).Tag > 0 Then
-            objBrush = New SolidBrush(Color.Red)
+            objBrush = Brushes.Red
         End If
 
         Dim objStringFormat As New StringFormat
         objStringFormat.Alignment = StringAlignment.Center
         objStringFormat.LineAlignment = StringAlignment.Center
 
-        objGraphics.DrawString(objTabControl.TabPages(e.Index).Text, objFont, objBrush, objTab, New StringFormat(objStringFormat))
+        objGraphics.DrawString(objTabControl.TabPages(e.Index).Text, objFont, objBrush, objTab, objStringFormat)
+        objStringFormat.Dispose()
+        objFont.Dispose()
     End Sub
 
 End Class
