@@ -403,12 +403,14 @@ Partial Public Class SierraBMultiFunction
                     End If
 
                     CheckLoopBVREN()
-                    cboVrEnSelectionLoopB.Items.Add("AVR_EN")
-                    cboVrEnSelectionLoopB.Items.Add("MP_BVRRDY")
-                    cboVrEnSelectionLoopB.Items.Add("MP_BVREN")
-                    cboVrEnSelectionLoopB.Items.Add("MP_FAULT2")
-                    cboVrEnSelectionLoopB.Items.Add("MP_FAULT1")
-                    cboVrEnSelectionLoopB.Items.Add("MP_IMON")
+                    If Not cboVrEnSelectionLoopB.Items.Contains("AVR_EN") Then
+                        cboVrEnSelectionLoopB.Items.Add("AVR_EN")
+                        cboVrEnSelectionLoopB.Items.Add("MP_BVRRDY")
+                        cboVrEnSelectionLoopB.Items.Add("MP_BVREN")
+                        cboVrEnSelectionLoopB.Items.Add("MP_FAULT2")
+                        cboVrEnSelectionLoopB.Items.Add("MP_FAULT1")
+                        cboVrEnSelectionLoopB.Items.Add("MP_IMON")
+                    End If
 
                 ' Choosing a pin as the loop B VR_EN source forces that pin's function to BVR_EN.
                 ' That assignment fires this handler again for the pin's combo, which runs
