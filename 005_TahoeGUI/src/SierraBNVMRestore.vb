@@ -50,7 +50,7 @@ Public Class SierraBNVMRestore
                 Next
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -63,7 +63,7 @@ Public Class SierraBNVMRestore
 
         Try
             ' Orange serves as the busy flag, so a click while it is set does nothing. The flag is
-            ' cleared only at the end of the normal path.
+            ' cleared at the end of the normal path and when an error occurs.
             If tssMessage.BackColor <> Color.Orange Then
                 tssMessage.BackColor = Color.Orange
                 tssMessage.Text = "Downloading..."
@@ -94,7 +94,8 @@ Public Class SierraBNVMRestore
             End If
 
         Catch ex As Exception
-
+            tssMessage.Text = "Restore NVM failed"
+            tssMessage.BackColor = Color.White
         End Try
 
     End Sub
