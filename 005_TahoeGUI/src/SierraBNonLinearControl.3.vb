@@ -35,6 +35,7 @@ Partial Public Class SierraBNonLinearControl
         If _tabControl.SelectedIndex = e.Index Then
             ' The selected tab is drawn bold and blue; other tabs are regular and black.
             _tabFont = New Font(_tabFont, FontStyle.Bold)
+            _brush.Dispose()
             _brush = New SolidBrush(Color.Blue)
         Else
             _tabFont = New Font(_tabFont, FontStyle.Regular)
@@ -44,13 +45,17 @@ Partial Public Class SierraBNonLinearControl
         If _tabControl.TabPages(e.Index).Tag > 0 Then
             ' Tag is 1 when CheckErrors found an error on the page and 0 otherwise. Red is applied
             ' after the selected-tab colour, so a page with an error stays red even when selected.
+            _brush.Dispose()
             _brush = New SolidBrush(Color.Red)
         End If
 
         Dim _stringFlags As New StringFormat()
         _stringFlags.Alignment = StringAlignment.Center
         _stringFlags.LineAlignment = StringAlignment.Center
-        _gfx.DrawString(_tabControl.TabPages(e.Index).Text, _tabFont, _brush, _tabBounds, New StringFormat(_stringFlags))
+        _gfx.DrawString(_tabControl.TabPages(e.Index).Text, _tabFont, _brush, _tabBounds, _stringFlags)
+        _stringFlags.Dispose()
+        _brush.Dispose()
+        _tabFont.Dispose()
     End Sub
 #End Region
 
