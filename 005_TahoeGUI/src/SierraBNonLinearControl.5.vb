@@ -72,13 +72,13 @@ Partial Public Class SierraBNonLinearControl
                 ' The trackbars are loaded from the device only when the selection changes.
                 ' Refreshing the same device keeps their current positions.
                 If (FormGroupIndex <> SelectedGroupIndex) Or (FormDeviceIndex <> SelectedDeviceIndex) Then
-                    FormGroupIndex = SelectedGroupIndex
-                    FormDeviceIndex = SelectedDeviceIndex
-
                     trkLoopADvidOvershoot.Value = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).trkLoopAOvershoot
                     trkLoopADvidUndershoot.Value = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).trkLoopAundershoot
                     trkLoopBDvidOvershoot.Value = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).trkloopBOvershoot
                     trkLoopBDvidUndershoot.Value = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).trkloopBundershoot
+
+                    FormGroupIndex = SelectedGroupIndex
+                    FormDeviceIndex = SelectedDeviceIndex
                 End If
 
                 Dim LoopAKAVPValue As Single = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_KAVP)
