@@ -239,7 +239,7 @@ Partial Public Class SierraBNonLinearControl
                         Dim g As Int32 = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_ATRH_EN)
                         Dim gb As String = Int2Bin(g, 2)
                         Dim f As Int32 = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_PD_EN_ADD_FAST_ATRH)
-                        Dim fb As String = Int2Bin(f, 6)
+                        Dim fb As String = Int2Bin(f, 2)
                         Select Case cboLoopAAtrh2Control.SelectedIndex
                             Case 0
                                 gb = "0" & gb.Substring(1, 1)
