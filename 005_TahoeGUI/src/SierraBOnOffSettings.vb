@@ -86,22 +86,24 @@ Public Class SierraBOnOffSettings
         Dim tabctrl As TabControl = CType(sender, TabControl)
         Dim g As Graphics = e.Graphics
         Dim tabFont As Font = tabctrl.Font
-        Dim foreBrush As Brush = New SolidBrush(Color.Black)
+        Dim foreBrush As Brush = Brushes.Black
         Dim tabBounds As RectangleF = CType(tabctrl.GetTabRect(e.Index), RectangleF)
 
         If tabctrl.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            foreBrush = New SolidBrush(Color.Blue)
+            foreBrush = Brushes.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
         ' Tag is an Object. An unset Tag compares as 0, so a page is drawn red only after
         ' CheckErrors sets 1.
-        If tabctrl.TabPages(e.Index).Tag > 0 Then foreBrush = New SolidBrush(Color.Red)
+        If tabctrl.TabPages(e.Index).Tag > 0 Then foreBrush = Brushes.Red
         Dim stringFlags As StringFormat = New StringFormat()
         stringFlags.Alignment = StringAlignment.Center
         stringFlags.LineAlignment = StringAlignment.Center
-        g.DrawString(tabctrl.TabPages(e.Index).Text, tabFont, foreBrush, tabBounds, New StringFormat(stringFlags))
+        g.DrawString(tabctrl.TabPages(e.Index).Text, tabFont, foreBrush, tabBounds, stringFlags)
+        tabFont.Dispose()
+        stringFlags.Dispose()
 
     End Sub
 #End Region
@@ -323,9 +325,9 @@ Public Class SierraBOnOffSettings
                     SetWarning(SenderCombo, "")
                 End If
             Case cboLoopAStartupRate.Name
-                Action_1_1()
+                Action_1_6UG()
             Case cboLoopBStartupRate.Name
-                Action_2_1()
+                Action_2_6UG()
             Case cboLoopARateOption.Name
                 Action_1_6()
             Case cboLoopBRateOption.Name
@@ -637,7 +639,12 @@ Public Class SierraBOnOffSettings
                     Case cboLoopAVRReadyAssertAt.Name
                         Dim ctrl As ComboBox = CType(controlItem, ComboBox)
                         Dim reg As RegisterClass = Me.ControlDictionary(controlItem.Name)
-                        ctrl.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg)
+                        Try
+                            ctrl.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg)
+                        Catch ex As Exception
+                            ctrl.SelectedIndex = -1
+                            SetError(ctrl, "Select a valid item")
+                        End Try
                         If (LoopAProtocol = 5 Or LoopBProtocol = 5) And ctrl.SelectedIndex = 0 Then
                             SetWarning(ctrl, "You should select ""Beginning of Soft Start"" for IMVP8 application")
                         ElseIf (LoopAProtocol = 4 Or LoopAProtocol = 7 Or LoopBProtocol = 4 Or LoopBProtocol = 7) And ctrl.SelectedIndex = 1 Then
@@ -648,7 +655,12 @@ Public Class SierraBOnOffSettings
                     Case cboLoopAVRReadyAssertFor.Name
                         Dim ctrl As ComboBox = CType(controlItem, ComboBox)
                         Dim reg As RegisterClass = Me.ControlDictionary(controlItem.Name)
-                        ctrl.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg)
+                        Try
+                            ctrl.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg)
+                        Catch ex As Exception
+                            ctrl.SelectedIndex = -1
+                            SetError(ctrl, "Select a valid item")
+                        End Try
                         If (GPIO0_PAD_SEL = 5 Or GPIO1_PAD_SEL = 3 Or PIN_ALERT_PAD_SEL = 3) And ctrl.SelectedIndex = 1 Then
                             SetWarning(ctrl, "There is another VR_READY pin for non-Loop A. Please double check which pin will be used for non-Loop A VR_READY")
                         Else
