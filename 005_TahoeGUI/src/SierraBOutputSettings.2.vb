@@ -150,7 +150,7 @@ Partial Public Class SierraBOutputSettings
                         SetError(cboLoopAVidTable, "")
                     End If
 
-                    cboLoopBVidTable.SelectedIndex = LoopAVidTable - 1
+                    cboLoopBVidTable.SelectedIndex = LoopBVidTable - 1
                     If cboLoopBVidTable.SelectedIndex = -1 Then
                         If cboLoopBVidTable.Enabled = True Then
                             SetError(cboLoopBVidTable, "Select a valid item")
