@@ -132,9 +132,9 @@ Partial Public Class SierraBOutputSettings
                         ' Stored as half the gap below the instantaneous threshold, read straight
                         ' from both controls. The result therefore does not depend on which
                         ' control is visited first. For example, Inst 60 and Avg 50 give 5. Inst
-                        ' 45 and Avg 40 give 2.5, which CInt rounds to 2, while Inst 47 and Avg 40
-                        ' give 3.5, which rounds to 4. If Avg is above Inst the value is negative.
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, CInt((nudLoopAInstOcpThr.Value - nudLoopAAvgOcpThr.Value) / 2))
+                        ' 45 and Avg 40 give 2.5, which Int floors to 2, and Inst 47 and Avg 40
+                        ' give 3.5, which floors to 3. If Avg is above Inst the value is negative.
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, CInt(Int((nudLoopAInstOcpThr.Value - nudLoopAAvgOcpThr.Value) / 2)))
                         commandList.Add(register)
                     Case nudLoopAOcWarningThr.Name
                         register = SierraBRegisterModule.SierraB.LP0_OCP_IPH_WARN_DELTA_PS0_AUTO
