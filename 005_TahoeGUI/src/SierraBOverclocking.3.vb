@@ -83,7 +83,7 @@ Partial Public Class SierraBOverclocking
 
         If (tc.SelectedIndex = e.Index) Then
             f = New Font(f, FontStyle.Bold)
-            sb = New SolidBrush(Color.Blue)
+            sb.Color = Color.Blue
         Else
             f = New Font(f, FontStyle.Regular)
         End If
@@ -91,14 +91,17 @@ Partial Public Class SierraBOverclocking
         ' Red overrides the blue used for the selected tab, so an error stays visible even on the
         ' current tab.
         If tc.TabPages(e.Index).Tag > 0 Then
-            sb = New SolidBrush(Color.Red)
+            sb.Color = Color.Red
         End If
 
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tc.TabPages(e.Index).Text, f, sb, rf, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, f, sb, rf, sf)
+        sf.Dispose()
+        sb.Dispose()
+        f.Dispose()
     End Sub
 
     ''' <summary>
