@@ -1362,13 +1362,13 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "RW_2", _
                                 False, _
-                                1.0, _
+                                0.5, _
                                 0, _
+                                127.5, _
                                 0, _
-                                0, _
-                                CInt(0), _
-                                "", _
-                                "CommonTxt", _
+                                CInt(1), _
+                                "A", _
+                                "Linear Format", _
                                 "", _
                                 "global", _
                                 "The IIN_OC_WARN_LIMIT command sets the value of the averaged sensed total output current, in Amps (Literal Format), that causes an over-current warning The output current, in Amps, is calculated from the equation: Iout = I * 2^N, where: I is a 11-bit signed binary integer (iin_oc_warn_limit[10:0]); and N is a 5-bit signed binary integer (iin_oc_warn_limit[15:11])  Internal OTP Format: lpd_iin_iocp_thr[7:0] Average current detect fault threshold. LSB Step-size: 0.5A Data Format: U7.1 Range: 0 Amps (0) to 127.5 Amps (255)     lpd_iin_iocp_thr[7] = MSB      lpd_iin_iocp_thr[0] = LSB  Read exponent = -1 (fixed)."), _
@@ -1376,14 +1376,14 @@ Module SierraBPMBusCommandList
                                 CInt(SierraPMBusCommands.IOUT_CAL_OFFSET), _
                                 CInt(2), _
                                 "RW_2", _
-                                False, _
-                                1.0, _
+                                True, _
+                                0.25, _
                                 0, _
-                                0, _
-                                0, _
-                                CInt(0), _
-                                "", _
-                                "Status Byte", _
+                                15.75, _
+                                -16, _
+                                CInt(2), _
+                                "A", _
+                                "Linear Format", _
                                 "", _
                                 "loop", _
                                 "The IOUT_CAL_OFFSET command is used to null out any offsets in the current, in Amps (Literal Format), sensing the output current. The output current, in Amps, is calculated from the equation: Iout = I * 2^N, where: 	I is a 11-bit signed binary integer (iout_cal_offset_pmb[10:0]); and 	N is a 5-bit signed binary integer (iout_cal_offset_pmb[15:11]) Internal OTP Format: lpX_ioffset_ps0[6:0] Active high, offset current adjust.  LSB Step-size: 250.0mA  Data Format: S4.2   Range: -16.00 Amps (-64) to 15.75 Amps (63) lpX_ioffset_ps0[6] = MSB  lpX_ioffset_ps0[0] = LSB     Read exponent = -2 (fixed)."), _
@@ -1392,12 +1392,12 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "RW_2", _
                                 False, _
-                                0.0625, _
+                                1.0, _
                                 0, _
-                                31.9375, _
+                                1023, _
                                 0, _
-                                CInt(3), _
-                                "V", _
+                                CInt(0), _
+                                "A", _
                                 "Linear Format", _
                                 "", _
                                 "loop", _
@@ -1422,13 +1422,13 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "RW_2", _
                                 False, _
-                                0.005, _
-                                0.245, _
-                                1.52, _
-                                0.25, _
-                                CInt(3), _
-                                "V", _
-                                "VID Table", _
+                                1.0, _
+                                0, _
+                                1023, _
+                                0, _
+                                CInt(0), _
+                                "A", _
+                                "Linear Format", _
                                 "", _
                                 "loop", _
                                 "The IOUT_OC_WARN_LIMIT command sets the value of the averaged sensed total output current, in Amps (Literal Format), that causes an over-current warning The output current, in Amps, is calculated from the equation: Iout = I * 2^N, where: I is a 11-bit signed binary integer (iout_oc_warn_limit[10:0]); and N is a 5-bit signed binary integer (iout_oc_warn_limit[15:11])  Internal OTP Format: lpX_ocp_itot_warn_ps0[9:0] Average current detect fault threshold. LSB Step-size: 1.00A Data Format: U10.0 Range: 0Amps (0) to 1023 Amps (1023)     lpX_ocp_itot_warn_ps0[9] = MSB      lpX_ocp_itot_warn_ps0[0] = LSB  Read exponent = 0 (fixed)."), _
@@ -1919,10 +1919,10 @@ Module SierraBPMBusCommandList
                                 False, _
                                 1.0, _
                                 0, _
-                                1023, _
-                                -1024, _
+                                255, _
+                                0, _
                                 CInt(0), _
-                                "A", _
+                                "C", _
                                 "Linear Format", _
                                 "", _
                                 "loop", _
@@ -1946,13 +1946,13 @@ Module SierraBPMBusCommandList
                                 CInt(SierraPMBusCommands.OT_WARN_LIMIT), _
                                 CInt(2), _
                                 "RW_2", _
-                                True, _
-                                0.048828125, _
+                                False, _
+                                1.0, _
                                 0, _
-                                99.95117, _
+                                255, _
                                 0, _
-                                CInt(3), _
-                                "%", _
+                                CInt(0), _
+                                "C", _
                                 "Linear Format", _
                                 "", _
                                 "loop", _
@@ -2007,12 +2007,12 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "R_2", _
                                 False, _
-                                0.00195, _
+                                0.0625, _
                                 0, _
-                                5.119141, _
+                                127.9375, _
                                 0, _
                                 CInt(3), _
-                                "V", _
+                                "A", _
                                 "Linear Format", _
                                 "", _
                                 "global", _
@@ -2021,14 +2021,14 @@ Module SierraBPMBusCommandList
                                 CInt(SierraPMBusCommands.READ_IOUT), _
                                 CInt(2), _
                                 "R_2", _
-                                True, _
+                                False, _
+                                1, _
                                 0, _
-                                0, _
-                                100, _
-                                0, _
+                                1023, _
+                                -1024, _
                                 CInt(0), _
-                                "percent", _
-                                "Varies", _
+                                "A", _
+                                "Linear Format", _
                                 "", _
                                 "loop", _
                                 "The READ_IOUT command returns the average total output current in Amps (Literal Format)  The output current, in Amps, is calculated from the equation: Iout = I * 2^N, where: 	I is a 11-bit signed binary integer (read_iout[10:0]); and 	N is a 5-bit signed binary integer (read_iout[15:11]) Internal Register Format: lpX_iout_blkavg[14:4] IOUT average sensed total current LSB = 1A Data Format: S10.0 Range: -1024.0A (-1024) to +1023A (1023)  Read exponent = 0 (fixed)."), _
@@ -2066,14 +2066,14 @@ Module SierraBPMBusCommandList
                                 CInt(SierraPMBusCommands.READ_TEMPERATURE_1), _
                                 CInt(2), _
                                 "R_2", _
-                                False, _
+                                True, _
                                 1.0, _
                                 0, _
-                                0, _
-                                0, _
+                                255, _
+                                -256, _
                                 CInt(0), _
-                                "", _
-                                "Varies", _
+                                "C", _
+                                "Linear Format", _
                                 "", _
                                 "loop", _
                                 "The READ_TEMPERATURE_1 command returns the temperature in °C (Literal Format) of the external sense element. The external temperature, in °C, is calculated from the equation: Temperature1 = TEMP1 * 2^N, where: TEMP1 is a 11-bit signed binary integer (read_temperature1[10:0]); and N is a 5-bit signed binary integer (read_temperature1[15:11])  Internal Register Format: lpX_temp[11:3]] External controller temperature LSB = 1°C Data Format: S8.0 Range: -256°C (-256) to 255°C (255)  Read exponent = 0 (fixed)."), _
@@ -2097,13 +2097,13 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "R_2", _
                                 False, _
-                                5, _
-                                0, _
-                                635, _
-                                -640, _
-                                CInt(0), _
-                                "mV", _
-                                "Direct", _
+                                0.005, _
+                                0.245, _
+                                1.52, _
+                                0.25, _
+                                CInt(3), _
+                                "V", _
+                                "VID Table", _
                                 "", _
                                 "loop", _
                                 "The READ_VOUT command returns the actual measured output voltage in the same format as set by the VOUT_MODE command (VID format). Internal Register Format: lpX_sv_outp_volt[7:0] VOUT monitor voltage.  LSB = 5.0mV (VR12) LSB = 10.0mV (VR12.5) Data Format: U8.0 Range: 250mV (1) to 1520mV (255) (VR12) Range: 500mV (1) to 3040mV (255) (VR12.5)  "), _
@@ -2354,10 +2354,10 @@ Module SierraBPMBusCommandList
                                   False, _
                                   0.5, _
                                   0, _
-                                  511.5, _
+                                  31.5, _
                                   0, _
                                   CInt(1), _
-                                  "W", _
+                                  "V", _
                                   "Linear Format", _
                                   "", _
                                   "loop", _
@@ -2457,13 +2457,13 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "RW_2", _
                                 False, _
-                                0.5, _
+                                1.0, _
                                 0, _
-                                127.5, _
+                                255, _
                                 0, _
-                                CInt(1), _
-                                "A", _
-                                "Linear Format", _
+                                CInt(3), _
+                                "V", _
+                                "VID Table", _
                                 "", _
                                 "loop", _
                                 "The VOUT_MARGIN_LOW command loads the unit with the voltage to which the output is to be changed when OPERATION is set to Margin Low. VID format."), _
@@ -2472,13 +2472,13 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "RW_2", _
                                 False, _
-                                0.25, _
+                                1.0, _
                                 0, _
-                                15.75, _
+                                255, _
                                 0, _
-                                CInt(2), _
+                                CInt(3), _
                                 "V", _
-                                "Linear Format", _
+                                "VID Table", _
                                 "", _
                                 "loop", _
                                 "The VOUT_MAX command sets an upper limit on the output voltage the unit can command regardless of any other commands or combinations. VID format. Reset value: 0xFB. When VR_EN is asserted, or upon Shutdown, VOUT_MAX is loaded with its OTP value, stored in lpX_vout_max_otp[7:0].  Internal format: lpX_vout_max[7:0]"), _
@@ -2532,13 +2532,13 @@ Module SierraBPMBusCommandList
                                 CInt(2), _
                                 "RW_2", _
                                 False, _
+                                1.0, _
                                 0, _
-                                0, _
-                                89.6, _
-                                0, _
+                                50, _
+                                1, _
                                 CInt(0), _
-                                "ms", _
-                                "Varies", _
+                                "mV/us", _
+                                "Linear Format", _
                                 "", _
                                 "loop", _
                                 "The VOUT_TRANSITION_RATE command sets the rate in mV per usec at which the output should change voltage. This command rate of change does not apply when the unit is commanded to turn-on or turn-off.  The vout transition rate, in mV per usec, is calculated from the equation:  VOUT_TRANSITION_RATE = TRAN_RATE * 2^N  Where:  TRAN_RATE is a 11-bit signed binary integer (vout_transition_rate[10:0]); and N is a 5-bit signed binary integer (vout_transition_rate[15:11])  Internal OTP Format: lpX_dvid_sr_fast[7:0] -PMB lsb= 1mV/us -range 0 to 50mV/us -internal format: 8-bits unsigned integer U8.0,  lpX_dvid_sr_fast[7:0]; internal lsb = 1mV/us  Read exponent = 0 (fixed)."), _
