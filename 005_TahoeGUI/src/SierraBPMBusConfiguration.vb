@@ -112,21 +112,24 @@ Public Class SierraBPMBusConfiguration
 
         If tabCtl.SelectedIndex = e.Index Then
             _Font = New Font(_Font, FontStyle.Bold)
-            _Brush = New SolidBrush(Color.Blue)
+            _Brush.Color = Color.Blue
         Else
             _Font = New Font(_Font, FontStyle.Regular)
         End If
         ' Tag is set to 1 by CheckErrors when any control on the page has an error. That page's
         ' header text is then drawn red.
         If tbcPMBus.TabPages(e.Index).Tag > 0 Then
-            _Brush = New SolidBrush(Color.Red)
+            _Brush.Color = Color.Red
         End If
         ''Draw some text:
         Dim _StringFlags As New StringFormat()
         _StringFlags.Alignment = StringAlignment.Center
         _StringFlags.LineAlignment = StringAlignment.Center
         g.DrawString(tbcPMBus.TabPages(e.Index).Text, _Font, _
-                       _Brush, _TabRect, New StringFormat(_StringFlags))
+                       _Brush, _TabRect, _StringFlags)
+        _StringFlags.Dispose()
+        _Brush.Dispose()
+        _Font.Dispose()
     End Sub
 
     'CHECK THE STATE OF EVERY ITEM AND ADJUST THE FORM ACCORDINGLY
@@ -353,6 +356,9 @@ Public Class SierraBPMBusConfiguration
         'UPDATE CHANGES TO DEVICE INDEX
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
         'UPDATE FORM TEXT TO SHOW CURRENT ADDRESS FROM FIRST DEVICE
         If GlobalVariables.Use8BitAddress Then
             Me.Text = "PMBus Configuration - 0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0"c)
