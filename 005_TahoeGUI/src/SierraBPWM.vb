@@ -234,7 +234,7 @@ Public Class SierraBPWM
         Application.DoEvents()
         If clearChildren AndAlso targetControl.HasChildren Then
             For Each ctrl As Control In targetControl.Controls
-                ClearMessages(targetControl, False)
+                ClearMessages(ctrl, False)
             Next
         End If
     End Sub
@@ -327,6 +327,7 @@ Public Class SierraBPWM
 
         If Not FormLoaded Then Exit Sub
 
+        nudVoutDC100.Minimum = nudVoutDC0.Value
         Select Case ptrVID_TABLE
             Case 1 'String stepping
                 'Vout in PWM mode(duty cycle = 100%)
@@ -430,9 +431,9 @@ Public Class SierraBPWM
             ElseIf a_FAULT2_pin = 1 Then
                 cboPinSelection.SelectedIndex = 2
             ElseIf a_FAULT1_pin = 1 Then
-                cboPinSelection.SelectedIndex = 3
+                cboPinSelection.SelectedIndex = If(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE12283B", 1, 3)
             ElseIf a_IMON_pin = 8 And a_MDAC_EN_pin = 0 Then
-                cboPinSelection.SelectedIndex = 4
+                cboPinSelection.SelectedIndex = If(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber = "XDPE12283B", 2, 4)
             Else
                 cboPinSelection.SelectedIndex = 5
             End If
@@ -762,6 +763,7 @@ Public Class SierraBPWM
                     If chkLowPerformanceMode.Checked Then
                         Select Case GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
                             Case "XDPE12286B"
+                                ClearPinSelection(commandList)
                                 Select Case cboPinSelection.SelectedIndex
                                     Case 0 'MP_BVRRDY
                                         UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.GP0_PAD_SEL, 1)
@@ -787,6 +789,7 @@ Public Class SierraBPWM
                             ' number. Index 1 writes FAULT1_PAD_SEL and index 2 writes IMON with
                             ' MDAC_EN.
                             Case "XDPE12283B"
+                                ClearPinSelection(commandList)
                                 Select Case cboPinSelection.SelectedIndex
                                     Case 0 'MP_BVRRDY
                                         UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.GP0_PAD_SEL, 1)
@@ -820,6 +823,15 @@ Public Class SierraBPWM
         End If
     End Sub
 
+
+    Private Sub ClearPinSelection(ByVal commandList As List(Of RegisterClass))
+        For Each pinRegister As RegisterClass In New RegisterClass() {SierraBRegisterModule.SierraB.GP0_PAD_SEL, SierraBRegisterModule.SierraB.GP1_PAD_SEL, SierraBRegisterModule.SierraB.FAULT2_PAD_SEL, SierraBRegisterModule.SierraB.FAULT1_PAD_SEL}
+            If UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, pinRegister) = 1 Then
+                UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, pinRegister, 0)
+                commandList.Add(pinRegister)
+            End If
+        Next
+    End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
