@@ -405,7 +405,7 @@ Partial Public Class SierraBPhaseAndFrequency
                 cboLoopBNphMax.Items.Add("Disabled")
                 cboLoopBNphMax.Text = "Disabled"
                 cboLoopBNphMax.SelectedIndex = 0
-                My.Forms.SierraBPinoutDiagram.PictureBox1.Image = Nothing
+                If frmPinoutDiagram IsNot Nothing Then frmPinoutDiagram.PictureBox1.Image = Nothing
                 error_ = "select a loop mode"
                 grpLoopB.Enabled = False
         End Select
