@@ -80,6 +80,7 @@ Partial Public Class SierraBPowerStateTransition
 
         If TabControlArea.SelectedIndex = e.Index Then
             TabFont = New Font(TabFont, Drawing.FontStyle.Bold)
+            BackBrush.Dispose()
             BackBrush = New System.Drawing.SolidBrush(System.Drawing.Color.Blue)
         Else
             TabFont = New Font(TabFont, Drawing.FontStyle.Regular)
@@ -88,6 +89,7 @@ Partial Public Class SierraBPowerStateTransition
         ' Tag is 1 when CheckErrors found an error on this page. Red then overrides both the black
         ' and the blue selected colour.
         If TabControlArea.TabPages(e.Index).Tag > 0 Then
+            BackBrush.Dispose()
             BackBrush = New System.Drawing.SolidBrush(System.Drawing.Color.Red)
         End If
 
@@ -95,7 +97,10 @@ Partial Public Class SierraBPowerStateTransition
         Dim ft As New Drawing.StringFormat()
         ft.Alignment = Drawing.StringAlignment.Center
         ft.LineAlignment = Drawing.StringAlignment.Center
-        gr.DrawString(TabText, TabFont, BackBrush, TabTextArea, New Drawing.StringFormat(ft))
+        gr.DrawString(TabText, TabFont, BackBrush, TabTextArea, ft)
+        ft.Dispose()
+        TabFont.Dispose()
+        BackBrush.Dispose()
     End Sub
     ''' <summary>
     ''' The timer stops itself first and restarts only at the end, so a slow tick never overlaps the
