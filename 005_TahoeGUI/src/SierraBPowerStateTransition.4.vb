@@ -897,10 +897,13 @@ Partial Public Class SierraBPowerStateTransition
               register = ControlDictionary(controlItem.Name)  'Get Control
               txtItem = CType(controlItem, TextBox)
 
-              ' Unlike the spin boxes, this path always passes the raw code through UInt2Int,
-              ' whatever register.Signed says. It then shows two decimals, so a decoded 1.2345
-              ' shows as 1.23.
-              value = UInt2Int(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register), register.Length) * register.Delta + register.Offset
+              ' As with the spin boxes, only signed registers pass the raw code through UInt2Int.
+              ' It then shows two decimals, so a decoded 1.2345 shows as 1.23.
+              If (register.Signed) Then
+                value = UInt2Int(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register), register.Length) * register.Delta + register.Offset
+              Else
+                value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register) * register.Delta + register.Offset
+              End If
               txtItem.Text = Format(value, "0.00")
           End Select
 #End Region
