@@ -333,6 +333,7 @@ Public Class SierraBRegisterTable
         Dim r As RectangleF = tc.GetTabRect(e.Index)
         If tc.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
+            b.Dispose()
             b = New SolidBrush(Color.Blue)
         Else
             f = New Font(f, FontStyle.Regular)
@@ -342,7 +343,10 @@ Public Class SierraBRegisterTable
         sf.LineAlignment = StringAlignment.Center
         ' Draws with the DrawItem event, which fires only because DrawMode is owner-drawn. The
         ' selected tab is bold blue and the others regular black.
-        g.DrawString(tc.TabPages(e.Index).Text, f, b, r, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, f, b, r, sf)
+        sf.Dispose()
+        b.Dispose()
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -604,6 +608,7 @@ Public Class SierraBRegisterTable
         Dim tmp As Integer
         If SelectedRegister Is Nothing Then
             MsgBox("Please select a register first.")
+            Exit Sub
         End If
 
         ' Update register value in PageBuffer
@@ -938,7 +943,7 @@ Public Class SierraBRegisterTable
             For rowIndex = 0 To dgvGroupCommand.RowCount - 1
                 fileText = ""
                 For cellIndex = 0 To 3
-                    fileText += dgvGroupCommand.Rows(rowIndex).Cells(cellIndex).Value.ToString + ","
+                    fileText += Convert.ToString(dgvGroupCommand.Rows(rowIndex).Cells(cellIndex).Value) + ","
                 Next
                 ' cut off last ",", then write that line to file
                 fileText = fileText.Substring(0, fileText.LastIndexOf(","))
@@ -947,9 +952,10 @@ Public Class SierraBRegisterTable
             sw.Close()
 
             ' Add GroupCommand's filename to listbox
-            ListText = IO.Path.GetFileName(SaveFileDialog1.FileName)
-            ListText = ListText.Substring(0, ListText.IndexOf("."))
-            lbxGroupCommand.Items.Add(ListText)
+            ListText = IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
+            If Not lbxGroupCommand.Items.Contains(ListText) Then
+                lbxGroupCommand.Items.Add(ListText)
+            End If
         End If
 
     End Sub
@@ -980,28 +986,33 @@ Public Class SierraBRegisterTable
             ' so far.
             dgvGroupCommand.Rows.Clear()
             sr = New IO.StreamReader(OpenFileDialog1.FileName)
-            fileText = sr.ReadLine
-            ' ReadLine returns Nothing at end of file, and in VB Nothing equals "". The loop
-            ' therefore stops at end of file or at the first blank line, and later lines are
-            ' skipped.
-            While fileText <> ""
-
-                rowIndex = dgvGroupCommand.Rows.Add
-                With dgvGroupCommand.Rows(rowIndex)
-                    ' Each line needs at least three commas, or Substring throws. Anything after
-                    ' the third comma, commas included, becomes the value.
-                    .Cells(0).Value = fileText.Substring(0, fileText.IndexOf(","))
-                    fileText = fileText.Substring(fileText.IndexOf(",") + 1)
-                    .Cells(1).Value = fileText.Substring(0, fileText.IndexOf(","))
-                    fileText = fileText.Substring(fileText.IndexOf(",") + 1)
-                    .Cells(2).Value = fileText.Substring(0, fileText.IndexOf(","))
-                    .Cells(3).Value = fileText.Substring(fileText.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
-
+            Try
                 fileText = sr.ReadLine
-            End While
-            sr.Close()
+                ' ReadLine returns Nothing at end of file, and in VB Nothing equals "". The loop
+                ' therefore stops at end of file or at the first blank line, and later lines are
+                ' skipped.
+                While fileText <> ""
+
+                    rowIndex = dgvGroupCommand.Rows.Add
+                    With dgvGroupCommand.Rows(rowIndex)
+                        ' Each line needs at least three commas, or Substring throws. Anything after
+                        ' the third comma, commas included, becomes the value.
+                        .Cells(0).Value = fileText.Substring(0, fileText.IndexOf(","))
+                        fileText = fileText.Substring(fileText.IndexOf(",") + 1)
+                        .Cells(1).Value = fileText.Substring(0, fileText.IndexOf(","))
+                        fileText = fileText.Substring(fileText.IndexOf(",") + 1)
+                        .Cells(2).Value = fileText.Substring(0, fileText.IndexOf(","))
+                        .Cells(3).Value = fileText.Substring(fileText.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+
+                    fileText = sr.ReadLine
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
             AddRowNumbers()
         End If
 
@@ -1025,7 +1036,7 @@ Public Class SierraBRegisterTable
             For Each fi In di.GetFiles
                 If fi.Extension = ".cmd" Then
                     ' Get the file name, without filename extension
-                    cmdName = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    cmdName = IO.Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(cmdName)
                 End If
             Next
@@ -1087,7 +1098,7 @@ Public Class SierraBRegisterTable
 
         If InputForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Change file name and the highlight text in the listbox
-            If FilenameIsOK(cmdFolder) Then
+            If FilenameIsOK(cmdFolder + "\" + InputForm.newText + ".cmd") AndAlso InputForm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                 lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = InputForm.newText
                 newPath = cmdFolder + "\" + InputForm.newText + ".cmd"
                 Rename(cmdPath, newPath)
@@ -1125,23 +1136,26 @@ Public Class SierraBRegisterTable
         If IO.File.Exists(cmdFile) Then
             dgvGroupCommand.Rows.Clear()
             sr = New IO.StreamReader(cmdFile)
-            LineText = sr.ReadLine
-            While LineText <> ""
-
-                rowIndex = dgvGroupCommand.Rows.Add
-                With dgvGroupCommand.Rows(rowIndex)
-                    .Cells(0).Value = LineText.Substring(0, LineText.IndexOf(","))
-                    LineText = LineText.Substring(LineText.IndexOf(",") + 1)
-                    .Cells(1).Value = LineText.Substring(0, LineText.IndexOf(","))
-                    LineText = LineText.Substring(LineText.IndexOf(",") + 1)
-                    .Cells(2).Value = LineText.Substring(0, LineText.IndexOf(","))
-                    .Cells(3).Value = LineText.Substring(LineText.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
-
+            Try
                 LineText = sr.ReadLine
-            End While
-            sr.Close()
+                While LineText <> ""
+
+                    rowIndex = dgvGroupCommand.Rows.Add
+                    With dgvGroupCommand.Rows(rowIndex)
+                        .Cells(0).Value = LineText.Substring(0, LineText.IndexOf(","))
+                        LineText = LineText.Substring(LineText.IndexOf(",") + 1)
+                        .Cells(1).Value = LineText.Substring(0, LineText.IndexOf(","))
+                        LineText = LineText.Substring(LineText.IndexOf(",") + 1)
+                        .Cells(2).Value = LineText.Substring(0, LineText.IndexOf(","))
+                        .Cells(3).Value = LineText.Substring(LineText.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+
+                    LineText = sr.ReadLine
+                End While
+            Finally
+                sr.Close()
+            End Try
         End If
 
         AddRowNumbers()
