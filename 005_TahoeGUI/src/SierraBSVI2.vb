@@ -765,10 +765,12 @@ Public Class SierraBSVI2
                 '****************************************
                 controlRegister = ControlDictionary.Item(controlItem.Name)
 
-                ' Every combo writes its SelectedIndex as the raw register value. This includes
-                ' Vboot while it is disabled.
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlRegister, cboControlItem.SelectedIndex)
-                commandList.Add(controlRegister)
+                ' Every combo with a selection writes its SelectedIndex as the raw register value.
+                ' This includes Vboot while it is disabled. A combo with no selection writes nothing.
+                If cboControlItem.SelectedIndex <> -1 Then
+                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlRegister, cboControlItem.SelectedIndex)
+                    commandList.Add(controlRegister)
+                End If
 
             Case GetType(TextBox)
                 '***************************************************
