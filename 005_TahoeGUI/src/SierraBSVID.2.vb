@@ -154,27 +154,29 @@ Partial Public Class SierraBSVID
         ' DrawString.
         Dim bounds As System.Drawing.RectangleF = theTabControl.GetTabRect(e.Index)
         Dim tabFont As Font = theTabControl.Font
-        Dim tabBrush As New SolidBrush(Drawing.Color.Black)
+        Dim tabBrush As Drawing.Brush = Drawing.Brushes.Black
 
         ' Set the Tab text options
         If theTabControl.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabBrush = New SolidBrush(Drawing.Color.Blue)
+            tabBrush = Drawing.Brushes.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
 
         ' If the Error tag in a tab is > 0 set the tab text to Red
-        If theTabControl.TabPages(e.Index).Tag > 0 Then tabBrush = New SolidBrush(Drawing.Color.Red)
+        If theTabControl.TabPages(e.Index).Tag > 0 Then tabBrush = Drawing.Brushes.Red
 
         ' Set the Tab text justificaiton
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
 
-        ' Uses a copy of the centred format, so the text is centred both across and down the tab
+        ' Uses the centred format, so the text is centred both across and down the tab
         ' rectangle.
-        g.DrawString(theTabControl.TabPages(e.Index).Text, tabFont, tabBrush, bounds, New StringFormat(sf))
+        g.DrawString(theTabControl.TabPages(e.Index).Text, tabFont, tabBrush, bounds, sf)
+        sf.Dispose()
+        tabFont.Dispose()
 
     End Sub
 
