@@ -219,7 +219,7 @@ Partial Public Class SierraBSVID
         With SierraB.LP3_PSYS_W1_LVL_H
             _sRegValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP3_PSYS_W1_LVL_H) * .Delta + .Offset
         End With
-        SetWarning(txtPsysWarning1, SetValue(nudPsysWarning1, _sRegValue))
+        SetWarning(nudPsysWarning1, SetValue(nudPsysWarning1, _sRegValue))
         txtPsysWarning1.Text = Format(Convert.ToSingle((nudPsysWarning1.Value / 255) * _sFsPsys), "0")
 
 
@@ -227,7 +227,7 @@ Partial Public Class SierraBSVID
         With SierraB.LP3_PSYS_W2_LVL_H
             _sRegValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP3_PSYS_W2_LVL_H) * .Delta + .Offset
         End With
-        SetWarning(txtPsysWarning2, SetValue(nudPsysWarning2, _sRegValue))
+        SetWarning(nudPsysWarning2, SetValue(nudPsysWarning2, _sRegValue))
         txtPsysWarning2.Text = Format(Convert.ToSingle((nudPsysWarning2.Value / 255) * _sFsPsys), "0")
 
 
