@@ -397,8 +397,11 @@ Partial Public Class SierraBSVID
                             fltResult = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlInfo) * controlInfo.Delta + controlInfo.Offset
                             SetWarning(controlItemNumeric, SetValue(controlItemNumeric, fltResult))
                         Case nudPinAlert.Name, nudPinAlertAdd.Name
-                            ' No register is read here. The box shows the sum of the values the
-                            ' two controls hold at this moment.
+                            ' The control's own register is read first. The box then shows the sum
+                            ' of the values the two controls hold at this moment.
+                            Dim fltResult As Single
+                            fltResult = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlInfo) * controlInfo.Delta + controlInfo.Offset
+                            SetWarning(controlItemNumeric, SetValue(controlItemNumeric, fltResult))
                             txtActualPinAlert.Text = (nudPinAlert.Value + nudPinAlertAdd.Value).ToString
                         Case nudPsysPinGain.Name
                             Dim fltResult As Single
