@@ -138,9 +138,11 @@ Partial Public Class SierraBSVID
             If lngTransferResult = 0 Then
                 lngTransferResult = ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerListOne)
             End If
-            lngTransferResult = WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerListTwo)
             If lngTransferResult = 0 Then
-                lngTransferResult = ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerListTwo)
+                lngTransferResult = WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerListTwo)
+                If lngTransferResult = 0 Then
+                    lngTransferResult = ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, registerListTwo)
+                End If
             End If
         Else
             'There are no more than 127 registers, so write them all to the device at once.
