@@ -57,7 +57,7 @@ Public Class SierraBSonyRegisterTable
         tbcRegister.SelectedIndex = 0
         ' Setting index 0 needs at least one name in page 0x20's list. Lists are only filled when
         ' the Customer/UserLevel check in AddRegisterToListBox passes.
-        lbxRegisterPage(0).SelectedIndex = 0
+        If lbxRegisterPage(0).Items.Count > 0 Then lbxRegisterPage(0).SelectedIndex = 0
         tmrErrorProvider.Start() ' Check every 0.5 sec to see if the HW is still connected; enable/disable controls accordingly
     End Sub
     Private Sub RefreshSelectedRegister()
@@ -325,7 +325,7 @@ Public Class SierraBSonyRegisterTable
     End Sub
 
     Private Sub lbxSearchResult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxSearchResult.Click
-        If SierraBRegisterDictionary.ContainsKey(lbxSearchResult.SelectedItem.ToString) Then
+        If lbxSearchResult.SelectedItem IsNot Nothing AndAlso SierraBRegisterDictionary.ContainsKey(lbxSearchResult.SelectedItem.ToString) Then
             Dim regdata = SierraBRegisterDictionary(lbxSearchResult.SelectedItem.ToString)
             Dim regpageindex As Integer = PageToIndex(regdata.Page)
             tbcRegister.SelectedIndex = regpageindex
@@ -351,10 +351,9 @@ Public Class SierraBSonyRegisterTable
     End Sub
 
     Private Sub lbxSearchResult_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lbxSearchResult.DoubleClick
-        Dim RowNumber As Integer = dgvGroupCommand.Rows.Add()
-        Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
-
-        If SierraBRegisterDictionary.ContainsKey(lbxSearchResult.SelectedItem.ToString) Then
+        If lbxSearchResult.SelectedItem IsNot Nothing AndAlso SierraBRegisterDictionary.ContainsKey(lbxSearchResult.SelectedItem.ToString) Then
+            Dim RowNumber As Integer = dgvGroupCommand.Rows.Add()
+            Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
             Dim _register = SierraBRegisterDictionary(lbxSearchResult.SelectedItem.ToString)
             row.Cells(0).Value = _register.Register
             row.Cells(1).Value = Hex(_register.Page).PadLeft(2, "0"c)
@@ -388,7 +387,7 @@ Public Class SierraBSonyRegisterTable
 
         ' An orange status label marks an access in progress; a click arriving meanwhile is
         ' ignored. The colour is put back to White after the Try, even when an exception was
-        ' swallowed.
+        ' caught.
         If tssMessage.BackColor <> Color.Orange Then
             tssMessage.BackColor = Color.Orange
             Try
@@ -409,7 +408,8 @@ Public Class SierraBSonyRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -418,7 +418,7 @@ Public Class SierraBSonyRegisterTable
     End Sub
     Private Sub btnWriteRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteRegister.Click
         Dim status As Integer
-        If SelectedRegister Is Nothing Then MsgBox("Please select a register first.")
+        If SelectedRegister Is Nothing Then MsgBox("Please select a register first.") : Exit Sub
         ' The value goes into the buffer first, then WriteRegister sends it. A readback happens
         ' only if the write succeeded, so status reports the first failure.
         UpdateRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister, CInt(nudRegisterValue.Value))
@@ -674,22 +674,23 @@ Public Class SierraBSonyRegisterTable
         ' Each grid row becomes one line of four comma-separated fields, name,page,address,value,
         ' e.g. "name,20,3A,1F". Fields are not quoted, so a comma inside a value would split it on
         ' load.
-        Dim sw As New IO.StreamWriter(sfdSaveDialog.FileName)
-        For row = 0 To dgvGroupCommand.RowCount - 1
-            linestr = ""
-            For column = 0 To 3
-                linestr = linestr & dgvGroupCommand.Rows(row).Cells(column).Value.ToString & ","
+        Using sw As New IO.StreamWriter(sfdSaveDialog.FileName)
+            For row = 0 To dgvGroupCommand.RowCount - 1
+                linestr = ""
+                For column = 0 To 3
+                    linestr = linestr & dgvGroupCommand.Rows(row).Cells(column).Value.ToString & ","
+                Next
+                ' Drops the trailing comma left by the loop.
+                linestr = linestr.Substring(0, linestr.LastIndexOf(","))
+                sw.WriteLine(linestr)
             Next
-            ' Drops the trailing comma left by the loop.
-            linestr = linestr.Substring(0, linestr.LastIndexOf(","))
-            sw.WriteLine(linestr)
-        Next
-        sw.Close()
+            sw.Close()
+        End Using
 
         Dim cmdname As String = IO.Path.GetFileName(sfdSaveDialog.FileName)
-        ' The list name is the file name up to its first dot, so "boot.v2.cmd" is listed as
-        ' "boot". Later load, delete and rename look for that name in the Group Commands folder.
-        cmdname = cmdname.Substring(0, cmdname.IndexOf("."))
+        ' The list name is the file name up to its last dot, so "boot.v2.cmd" is listed as
+        ' "boot.v2". Later load, delete and rename look for that name in the Group Commands folder.
+        cmdname = cmdname.Substring(0, cmdname.LastIndexOf("."))
         lbxGroupCommand.Items.Add(cmdname)
 
     End Sub
@@ -716,24 +717,25 @@ Public Class SierraBSonyRegisterTable
         ' If user wishes to proceed, clear the dataGridView and then load the saved registers into the GUI.
         dgvGroupCommand.Rows.Clear()
 
-        Dim sr As New IO.StreamReader(ofdOpenDialog.FileName)
-        linestr = sr.ReadLine()
-        ' Reading stops at the first empty line or at end of file, since ReadLine returns Nothing
-        ' there and Nothing equals "". A line with fewer than three commas throws. The fourth
-        ' field takes everything after the third comma.
-        While linestr <> ""
-            RowNumber = dgvGroupCommand.Rows.Add()
-            Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
-            row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
-            linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-            row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
-            linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-            row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
-            row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
-            dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Using sr As New IO.StreamReader(ofdOpenDialog.FileName)
             linestr = sr.ReadLine()
-        End While
-        sr.Close()
+            ' Reading stops at the first empty line or at end of file, since ReadLine returns Nothing
+            ' there and Nothing equals "". A line with fewer than three commas throws. The fourth
+            ' field takes everything after the third comma.
+            While linestr <> ""
+                RowNumber = dgvGroupCommand.Rows.Add()
+                Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
+                row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
+                linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
+                linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
+                row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
+                dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                linestr = sr.ReadLine()
+            End While
+            sr.Close()
+        End Using
         AddRowNumbers()
     End Sub
 
@@ -745,7 +747,7 @@ Public Class SierraBSonyRegisterTable
                 ' Extension comparison is case-sensitive, so only lower-case ".cmd" files are
                 ' listed.
                 If fi.Extension = ".cmd" Then
-                    Dim cmdname As String = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    Dim cmdname As String = IO.Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(cmdname)
                 End If
             Next
@@ -794,7 +796,7 @@ Public Class SierraBSonyRegisterTable
             Dim dlgEditItem As New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
             If dlgEditItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Only the characters of the new name are checked.
-                If FilenameIsOK(myDir & "\" & dlgEditItem.newText & ".cmd") Then
+                If FilenameIsOK(myDir & "\" & dlgEditItem.newText & ".cmd") AndAlso dlgEditItem.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     'Change the item text in the listbox *Only* if Ok button was clicked on the dialog
                     lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = dlgEditItem.newText
                     Dim myRename As String = myDir & "\" & dlgEditItem.newText & ".cmd"
@@ -819,21 +821,22 @@ Public Class SierraBSonyRegisterTable
             ' If user wishes to proceed, clear the dataGridView and then load the saved registers into the GUI.
             dgvGroupCommand.Rows.Clear()
 
-            Dim sr As New IO.StreamReader(CmdFile)
-            linestr = sr.ReadLine()
-            While linestr <> ""
-                RowNumber = dgvGroupCommand.Rows.Add()
-                Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
-                row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
-                linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-                row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
-                linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-                row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
-                row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Using sr As New IO.StreamReader(CmdFile)
                 linestr = sr.ReadLine()
-            End While
-            sr.Close()
+                While linestr <> ""
+                    RowNumber = dgvGroupCommand.Rows.Add()
+                    Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
+                    row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
+                    linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                    row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
+                    linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                    row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
+                    row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    linestr = sr.ReadLine()
+                End While
+                sr.Close()
+            End Using
         End If
         AddRowNumbers()
     End Sub
