@@ -51,13 +51,13 @@ Public Class SierraBSummary
     ''' <summary>
     ''' The order matters here. The category dictionary must be filled before ListRegisters groups
     ''' rows, and GenerateListView must create lvwSummary before ListRegisters clears and fills it.
-    ''' The first listing uses the device and group indexes as they stand, which are 0 unless a
-    ''' refresh already copied the global selection.
+    ''' The first listing goes through RefreshForm, so it uses the current global device and group
+    ''' selection.
     ''' </summary>
     Private Sub SierraB_Summary_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         MakeCategoryDictionary()
         GenerateListView()
-        ListRegisters()
+        RefreshForm()
     End Sub
 
     ''' <summary>
@@ -1123,14 +1123,11 @@ Public Class SierraBSummary
         ' button at y 485.
         newList.Size = New Size(740, 470)
 
-        newList.Columns.Add("Dialog Name", 150, HorizontalAlignment.Center)
-        newList.Columns.Add("Loop", 60, HorizontalAlignment.Center)
-        newList.Columns.Add("Dialog Field Value", 200, HorizontalAlignment.Center)
-        newList.Columns.Add("Data", 60, HorizontalAlignment.Center)
         newList.Columns.Add("Register Name", 150, HorizontalAlignment.Center)
         newList.Columns.Add("Page", 60, HorizontalAlignment.Center)
         newList.Columns.Add("Address", 75, HorizontalAlignment.Center)
         newList.Columns.Add("Data", 60, HorizontalAlignment.Center)
+        newList.Columns.Add("Meaning", 200, HorizontalAlignment.Center)
         newList.Location = New Point(5, 5)
         newList.Name = "lvwSummary"
         newList.GridLines = True
@@ -1199,8 +1196,8 @@ Public Class SierraBSummary
             regTempA.Customer = regArray(i, 15)
             regTempA.Page = regArray(i, 1)
             ' Only rows on pages 32 to 34 (shown as 0x20 to 0x22) whose customer column is
-            ' "General" or "General_B" are listed. The export uses "General_A" in place of
-            ' "General_B", so the screen and the CSV can hold different rows. And/Or do not
+            ' "General" or "General_B" are listed. The export uses the same filter, so the screen
+            ' and the CSV hold the same rows. And/Or do not
             ' short-circuit here, so every operand is evaluated for every row.
             If (regTempA.Page >= 32 And regTempA.Page <= 34 And (regTempA.Customer = "General" Or regTempA.Customer = "General_B")) Then
                 regTempA.PageIndex = CInt(regArray(i, 2))
@@ -1366,10 +1363,9 @@ Public Class SierraBSummary
                 regTempA.Register = regArray(i, 0)
                 regTempA.Customer = regArray(i, 15)
                 regTempA.Page = regArray(i, 1)
-                ' This filter accepts "General" or "General_A" on pages 32 to 34. The on-screen
-                ' list accepts "General_B" in place of "General_A", so a row can appear in one
-                ' output and not the other.
-                If regTempA.Page >= 32 And regTempA.Page <= 34 And (regTempA.Customer = "General" Or regTempA.Customer = "General_A") Then
+                ' This filter accepts "General" or "General_B" on pages 32 to 34, the same as the
+                ' on-screen list.
+                If regTempA.Page >= 32 And regTempA.Page <= 34 And (regTempA.Customer = "General" Or regTempA.Customer = "General_B") Then
                     regTempA.PageIndex = CInt(regArray(i, 2))
                     regTempA.Address = CByte(regArray(i, 3))
                     regTempA.Register = regArray(i, 0)
