@@ -98,7 +98,7 @@ Public Class SierraBTelemetry
         tr = tc.GetTabRect(e.Index)
         If tc.SelectedIndex = e.Index Then
             currentFont = New Font(currentFont, FontStyle.Bold)
-            currentBrush = New SolidBrush(Color.Blue)
+            currentBrush.Color = Color.Blue
         Else
             currentFont = New Font(currentFont, FontStyle.Regular)
         End If
@@ -107,13 +107,16 @@ Public Class SierraBTelemetry
         ' compares as zero. Red is applied after the selected-tab blue, so an error takes
         ' precedence over selection.
         If tc.TabPages(e.Index).Tag > 0 Then
-            currentBrush = New SolidBrush(Color.Red)
+            currentBrush.Color = Color.Red
         End If
 
         sf = New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages(e.Index).Text, currentFont, currentBrush, tr, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, currentFont, currentBrush, tr, sf)
+        sf.Dispose()
+        currentBrush.Dispose()
+        currentFont.Dispose()
 
     End Sub
 
@@ -597,6 +600,7 @@ Public Class SierraBTelemetry
                         ' value throws, which leaves nothing selected and sets an ErrorProvider1
                         ' error. CheckErrors then turns that error into a disabled Write button.
                         cbo.SelectedIndex = regValue
+                        SetError(cbo, "")
                     Catch ex As Exception
                         cbo.SelectedIndex = -1
                         SetError(cbo, "Select a valid item")
@@ -1136,6 +1140,7 @@ Public Class SierraBTelemetry
         ' button.
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LPD_HILO_MARK_SEL, cboInputSelection.SelectedIndex)
         WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LPD_HILO_MARK_SEL)
+        SetError(cboInputSelection, "")
     End Sub
 
     Private Sub cboLoopASignalSelection_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLoopASignalSelection.SelectionChangeCommitted
