@@ -478,6 +478,7 @@ Public Class SierraBTempSettings
                             cboTsen1Method.SelectedIndex = 2
                         Else
                             cboTsen1Method.SelectedIndex = -1
+                            SetError(cboTsen1Method, "Select a valid item")
                         End If
                     Case cboTsen2Method.Name
                         Dim TsenEn As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.BTSEN_MEAS_EN)
