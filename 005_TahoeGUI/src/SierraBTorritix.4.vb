@@ -169,6 +169,7 @@ Partial Public Class SierraBTorritix
                         ElseIf iMON_reg = 4 And Mdac_En_reg = 0 And MDAC_IMON_SEL_reg = 0 Then
                             cboImonFunction.SelectedIndex = 3
                             cboImonPolarity.Enabled = True
+                            cboImonDrive.Enabled = True
                             ' IMON
                         ElseIf iMON_reg = 5 And Mdac_En_reg = 0 And MDAC_IMON_SEL_reg = 0 Then
                             cboImonFunction.SelectedIndex = 4
