@@ -121,12 +121,12 @@ Partial Public Class SierraBVR14
         Dim tc As TabControl = DirectCast(sender, TabControl) ' sender is the tabcontrol being painted
         Dim g As Graphics = e.Graphics
         Dim tabFont As Font = tc.Font
-        Dim tabBrush As New SolidBrush(Color.Black)
+        Dim tabBrush As Brush = Brushes.Black
         Dim tabBounds As RectangleF = tc.GetTabRect(e.Index)
 
         If tc.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabBrush = New SolidBrush(Color.Blue)
+            tabBrush = Brushes.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -134,13 +134,15 @@ Partial Public Class SierraBVR14
         ' Tag is 1 only when CheckErrors found an error on that page. This overrides the blue used
         ' for the selected tab.
         If tc.TabPages.Item(e.Index).Tag > 0 Then
-            tabBrush = New SolidBrush(Color.Red)
+            tabBrush = Brushes.Red
         End If
 
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages.Item(e.Index).Text, tabFont, tabBrush, tabBounds, New StringFormat(sf))
+        g.DrawString(tc.TabPages.Item(e.Index).Text, tabFont, tabBrush, tabBounds, sf)
+        sf.Dispose()
+        tabFont.Dispose()
 
     End Sub
     '//---------------------------------------------------------------------------------------------------------------------------------
