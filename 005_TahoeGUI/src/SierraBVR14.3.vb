@@ -370,8 +370,8 @@ Partial Public Class SierraBVR14
     End Sub
 
     ''' <summary>
-    ''' This handler has no FormLoaded check, so it also runs while the form is loading and sets the
-    ''' "*" then.
+    ''' This handler also rescales while the form is loading, but sets the "*" only once FormLoaded
+    ''' is set.
     ''' </summary>
     Private Sub cboPsysIccInResolution_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPsysIccInResolution.SelectedIndexChanged
         Dim deviceValue As Integer
@@ -402,11 +402,13 @@ Partial Public Class SierraBVR14
                 nudPsysIccInMax.Maximum = 255
                 nudPsysIccInMax.Value = deviceValue
         End Select
-        btnWrite.Text = "Write to device*"
+        If FormLoaded Then
+            btnWrite.Text = "Write to device*"
+        End If
     End Sub
 
     ''' <summary>
-    ''' This handler has no FormLoaded check either, so it runs during loading too.
+    ''' This handler also rescales during loading, but sets the "*" only once FormLoaded is set.
     ''' </summary>
     Private Sub cboPsysPinMaxResolution_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPsysPinMaxResolution.SelectedIndexChanged
         Dim deviceValue As Integer
@@ -431,7 +433,9 @@ Partial Public Class SierraBVR14
                 nudPsysMaxPin.Maximum = 2040
                 nudPsysMaxPin.Value = deviceValue * 8
         End Select
-        btnWrite.Text = "Write to device*"
+        If FormLoaded Then
+            btnWrite.Text = "Write to device*"
+        End If
     End Sub
 
 #End Region
