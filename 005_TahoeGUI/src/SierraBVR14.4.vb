@@ -22,7 +22,7 @@ Partial Public Class SierraBVR14
         ' There is one entry per grid row, in row order. The loop runs i from 0 to 15, so the
         ' array must keep 16 entries.
         Dim ResistanceSetting() As String = {"49.9KΩ", "38.3KΩ", "29.4KΩ", "22.6KΩ", _
-                                             "17.4KΩ", "13.3Ω", "10.2KΩ", "7.87KΩ", _
+                                             "17.4KΩ", "13.3KΩ", "10.2KΩ", "7.87KΩ", _
                                              "6.04KΩ", "4.64KΩ", "3.57KΩ", "2.67KΩ", _
                                              "2KΩ", "1.47KΩ", "1.07KΩ", "680Ω"}
 
@@ -205,10 +205,10 @@ Partial Public Class SierraBVR14
             Select Case cboPsysSource.SelectedIndex
                 ' Pin Calculation
                 Case 0
-                    txtPsysWarning1.Text = Format(nudPsysWarning1.Value * IinResolution / 65536, "0.000")
+                    txtPsysWarning1.Text = Format(Convert.ToSingle(nudPsysWarning1.Value * VinResolution / 65536), "0.000")
                     ' Vin Calculation
                 Case 1
-                    txtPsysWarning1.Text = Format(Convert.ToSingle(nudPsysWarning1.Value * VinResolution / 65536), "0.000")
+                    txtPsysWarning1.Text = Format(nudPsysWarning1.Value * IinResolution / 65536, "0.000")
                     ' Iin Calculation
                 Case 2
                     txtPsysWarning1.Text = Format(nudPsysWarning1.Value * IinResolution / 65536, "0.000")
@@ -233,10 +233,10 @@ Partial Public Class SierraBVR14
             Select Case cboPsysSource.SelectedIndex
                 ' Pin Calculation
                 Case 0
-                    txtPsysWarning2.Text = Format(nudPsysWarning2.Value * IinResolution / 65536, "0.000")
+                    txtPsysWarning2.Text = Format(Convert.ToSingle(nudPsysWarning2.Value * VinResolution / 65536), "0.000")
                     ' Vin Calculation
                 Case 1
-                    txtPsysWarning2.Text = Format(Convert.ToSingle(nudPsysWarning2.Value * VinResolution / 65536), "0.000")
+                    txtPsysWarning2.Text = Format(nudPsysWarning2.Value * IinResolution / 65536, "0.000")
                     ' Iin Calculation
                 Case 2
                     txtPsysWarning2.Text = Format(nudPsysWarning2.Value * IinResolution / 65536, "0.000")
