@@ -183,13 +183,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp0.Text = "0"
                 Else
-                    txtLoopAWp0.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp0.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp0.Text = "0"
                 Else
-                    txtLoopAWp0.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp0.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -212,13 +212,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp1.Text = "0"
                 Else
-                    txtLoopAWp1.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp1.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp1.Text = "0"
                 Else
-                    txtLoopAWp1.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp1.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -245,13 +245,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp2.Text = "0"
                 Else
-                    txtLoopAWp2.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp2.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp2.Text = "0"
                 Else
-                    txtLoopAWp2.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp2.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -271,13 +271,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp3.Text = "0"
                 Else
-                    txtLoopAWp3.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp3.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp3.Text = "0"
                 Else
-                    txtLoopAWp3.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp3.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -299,13 +299,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp4.Text = "0"
                 Else
-                    txtLoopAWp4.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp4.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp4.Text = "0"
                 Else
-                    txtLoopAWp4.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp4.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -325,13 +325,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp5.Text = "0"
                 Else
-                    txtLoopAWp5.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp5.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp5.Text = "0"
                 Else
-                    txtLoopAWp5.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp5.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -353,13 +353,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp6.Text = "0"
                 Else
-                    txtLoopAWp6.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp6.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp6.Text = "0"
                 Else
-                    txtLoopAWp6.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp6.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -379,13 +379,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopAWp7.Text = "0"
                 Else
-                    txtLoopAWp7.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopAWp7.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopAWp7.Text = "0"
                 Else
-                    txtLoopAWp7.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopAWp7.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -420,13 +420,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp0.Text = "0"
                 Else
-                    txtLoopBWp0.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp0.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp0.Text = "0"
                 Else
-                    txtLoopBWp0.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp0.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -448,13 +448,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp1.Text = "0"
                 Else
-                    txtLoopBWp1.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp1.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp1.Text = "0"
                 Else
-                    txtLoopBWp1.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp1.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -474,13 +474,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp2.Text = "0"
                 Else
-                    txtLoopBWp2.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp2.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp2.Text = "0"
                 Else
-                    txtLoopBWp2.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp2.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -499,13 +499,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp3.Text = "0"
                 Else
-                    txtLoopBWp3.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp3.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp3.Text = "0"
                 Else
-                    txtLoopBWp3.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp3.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -525,13 +525,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp4.Text = "0"
                 Else
-                    txtLoopBWp4.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp4.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp4.Text = "0"
                 Else
-                    txtLoopBWp4.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp4.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -550,13 +550,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp5.Text = "0"
                 Else
-                    txtLoopBWp5.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp5.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp5.Text = "0"
                 Else
-                    txtLoopBWp5.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp5.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -576,13 +576,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp6.Text = "0"
                 Else
-                    txtLoopBWp6.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp6.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp6.Text = "0"
                 Else
-                    txtLoopBWp6.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp6.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
@@ -601,13 +601,13 @@ Partial Public Class SierraBVR14
                 If intLoopAWp = 0 Then
                     txtLoopBWp7.Text = "0"
                 Else
-                    txtLoopBWp7.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
+                    txtLoopBWp7.Text = Format(0.49 + intLoopAWp * 0.01, "0.000")
                 End If
             Case 1
                 If intLoopAWp = 0 Then
                     txtLoopBWp7.Text = "0"
                 Else
-                    txtLoopBWp7.Text = 0.49 + Format(intLoopAWp * 0.01, "0.000")
+                    txtLoopBWp7.Text = Format(0.245 + intLoopAWp * 0.005, "0.000")
                 End If
             Case Else
                 If intLoopAWp = 0 Then
