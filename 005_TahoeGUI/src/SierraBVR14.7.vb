@@ -25,6 +25,7 @@ Partial Public Class SierraBVR14
 
         'Declare list of SierraB registers to be added to the "queue" array for writing
         Dim tempStatus As Integer
+        Dim tempStatusFirst As Integer
         ' This list holds every register of the current batch, not only the offset registers. Only
         ' registers added here are handed to WriteRegisterList and ReadRegisterList.
         Dim srbSierraBRegistersVidOffsetList As New List(Of RegisterClass)
@@ -52,10 +53,10 @@ Partial Public Class SierraBVR14
             ' modify that value rather than building a new one, so bits other than bit 0 survive
             ' the write.
             Case 0
-                ' A zero offset writes 0 to the whole H register, which discards the bits read
+                ' A zero offset clears only bit 0 of the H register, keeping the bits read
                 ' from it above. A non-zero offset changes only bit 0 of H.
                 If Me.nudLoopAMaxVidOffset.Value = 0 Then
-                    byCurrRegValH = 0
+                    byCurrRegValH = byCurrRegValH And &HFFFFFFFE
                     byCurrRegValL = 0
                 Else
                     ' The Double result is stored in an Integer, so VB rounds it to the nearest
@@ -79,7 +80,7 @@ Partial Public Class SierraBVR14
             ' - 0.245) / 0.005 = 1.
             Case 1
                 If Me.nudLoopAMaxVidOffset.Value = 0 Then
-                    byCurrRegValH = 0
+                    byCurrRegValH = byCurrRegValH And &HFFFFFFFE
                     byCurrRegValL = 0
                 Else
                     byCurrTranVal = (Convert.ToDouble(Me.nudLoopAMaxVidOffset.Value) - 0.245) / 0.005
@@ -94,7 +95,7 @@ Partial Public Class SierraBVR14
             ' selected. For example, an offset of 0.20 gives (0.20 - 0.19) / 0.01 = 1.
             Case Else
                 If Me.nudLoopAMaxVidOffset.Value = 0 Then
-                    byCurrRegValH = 0
+                    byCurrRegValH = byCurrRegValH And &HFFFFFFFE
                     byCurrRegValL = 0
                 Else
                     byCurrTranVal = (Convert.ToDouble(Me.nudLoopAMaxVidOffset.Value) - 0.19) / 0.01
@@ -130,7 +131,7 @@ Partial Public Class SierraBVR14
         Select Case Me.cboLoopBVIDTable.SelectedIndex
             Case 0
                 If Me.nudLoopBMaxVidOffset.Value = 0 Then
-                    byCurrRegValH = 0
+                    byCurrRegValH = byCurrRegValH And &HFFFFFFFE
                     byCurrRegValL = 0
                 Else
                     byCurrTranVal = (Convert.ToDouble(Me.nudLoopBMaxVidOffset.Value) - 0.49) / 0.01
@@ -143,7 +144,7 @@ Partial Public Class SierraBVR14
                 End If
             Case 1
                 If Me.nudLoopBMaxVidOffset.Value = 0 Then
-                    byCurrRegValH = 0
+                    byCurrRegValH = byCurrRegValH And &HFFFFFFFE
                     byCurrRegValL = 0
                 Else
                     byCurrTranVal = (Convert.ToDouble(Me.nudLoopBMaxVidOffset.Value) - 0.245) / 0.005
@@ -156,7 +157,7 @@ Partial Public Class SierraBVR14
                 End If
             Case Else
                 If Me.nudLoopBMaxVidOffset.Value = 0 Then
-                    byCurrRegValH = 0
+                    byCurrRegValH = byCurrRegValH And &HFFFFFFFE
                     byCurrRegValL = 0
                 Else
                     byCurrTranVal = (Convert.ToDouble(Me.nudLoopBMaxVidOffset.Value) - 0.19) / 0.01
@@ -450,6 +451,7 @@ Partial Public Class SierraBVR14
                                                          , Me.SelectedDeviceIndex _
                                                          , srbSierraBRegistersVidOffsetList)
         End If
+        tempStatusFirst = tempStatus
         ' Clearing the list keeps the first batch from being sent again with the second.
         srbSierraBRegistersVidOffsetList.Clear()
         'write the "Enable VR 14" parameters.
@@ -490,6 +492,7 @@ Partial Public Class SierraBVR14
         '*********************************************************************
         ' 5. UPDATING the GUI with real-time values from the Register File
         '*********************************************************************
+        If tempStatus = 0 Then tempStatus = tempStatusFirst
         If tempStatus = 0 Then
             ' An empty string clears the error icon on the write button.
             Me.errWriteButton.SetError(Me.btnWrite, "")
