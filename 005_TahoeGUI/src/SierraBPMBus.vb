@@ -1891,7 +1891,7 @@ Public Class SierraBPMBus
                         strDecode = Format(dataValue, "0") & pmbCommand.Unit
                 End Select
 
-            Case "Directt"
+            Case "Direct"
                 dataValue = Sbin2Sng(Hex2Bin(data, -1)) * pmbCommand.Delta
                 strDecode = Format(dataValue, "0.00") & pmbCommand.Unit
 
