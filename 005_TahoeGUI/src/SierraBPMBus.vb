@@ -2336,7 +2336,7 @@ Public Class SierraBPMBus
         If choose.ShowDialog = Windows.Forms.DialogResult.OK Then
             writer = New System.IO.StreamWriter(choose.FileName) 'create a file
             writer.WriteLine("Code" & "," & "Command" & "," & "Loop A" & "," & "Value" & "," & "Loop B" & "," & "Value")
-            For Each optPMBusCommand In SierraPMBusCommandList.SierraPMBusCommandByCode
+            For Each optPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByCode
                 With optPMBusCommand
                     If .Type.Contains("R") Then ' include Read and RW 
                         If (.Customer = "" Or .Customer = "BRIRARA") Or _
