@@ -2335,49 +2335,52 @@ Public Class SierraBPMBus
         ' Show Save File dialog
         If choose.ShowDialog = Windows.Forms.DialogResult.OK Then
             writer = New System.IO.StreamWriter(choose.FileName) 'create a file
-            writer.WriteLine("Code" & "," & "Command" & "," & "Loop A" & "," & "Value" & "," & "Loop B" & "," & "Value")
-            For Each optPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByCode
-                With optPMBusCommand
-                    If .Type.Contains("R") Then ' include Read and RW 
-                        If (.Customer = "" Or .Customer = "BRIRARA") Or _
-                           (.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or _
-                           (.Customer = "IXVEVO" And PMB_HP_EN = 1) Then
+            Try
+                writer.WriteLine("Code" & "," & "Command" & "," & "Loop A" & "," & "Value" & "," & "Loop B" & "," & "Value")
+                For Each optPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByCode
+                    With optPMBusCommand
+                        If .Type.Contains("R") Then ' include Read and RW 
+                            If (.Customer = "" Or .Customer = "BRIRARA") Or _
+                               (.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or _
+                               (.Customer = "IXVEVO" And PMB_HP_EN = 1) Then
 
-                            defLoopAData = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, optPMBusCommand.Code)
-                            defLoopADecode = PMBusDecode(0, optPMBusCommand, defLoopAData)
-                            If optPMBusCommand.Command = PMB_CAPABILITY Then
-                                ' CAPABILITY decodes to three lines joined by CR LF, which are
-                                ' merged into one cell with ". ".
-                                defLoopADecode = defLoopADecode.Replace(Chr(13) & Chr(10), ". ")
-                            End If
-                            ' A comma inside a decoded text would split the cell, so commas become
-                            ' semicolons.
-                            defLoopADecode = defLoopADecode.Replace(",", ";")
-
-                            ' The LoopB cells stay empty when LP1_NPH_MAX reads 0 and for
-                            ' MFR_SPECIFIC_10, matching the summary list.
-                            If LP1_NPH_MAX = 0 Or optPMBusCommand.Command = "MFR_SPECIFIC_10" Then
-                                defLoopBDecode = ""
-                                defLoopBData = ""
-                                strData = "0x" & Hex(optPMBusCommand.Code).PadLeft(2, "0") & "," & optPMBusCommand.Command & ",0x" & defLoopAData & "," & defLoopADecode & "," & defLoopBDecode & "," & defLoopBData
-                            Else
-                                defLoopBData = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, optPMBusCommand.Code)
-                                defLoopBDecode = PMBusDecode(1, optPMBusCommand, defLoopBData)
+                                defLoopAData = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, optPMBusCommand.Code)
+                                defLoopADecode = PMBusDecode(0, optPMBusCommand, defLoopAData)
                                 If optPMBusCommand.Command = PMB_CAPABILITY Then
-                                    defLoopBDecode = defLoopBDecode.Replace(Chr(13) & Chr(10), ". ")
+                                    ' CAPABILITY decodes to three lines joined by CR LF, which are
+                                    ' merged into one cell with ". ".
+                                    defLoopADecode = defLoopADecode.Replace(Chr(13) & Chr(10), ". ")
                                 End If
-                                defLoopBDecode = defLoopBDecode.Replace(",", ";")
-                                strData = "0x" & Hex(optPMBusCommand.Code).PadLeft(2, "0") & "," & optPMBusCommand.Command & ",0x" & defLoopAData & "," & defLoopADecode & ",0x" & defLoopBData & "," & defLoopBDecode
+                                ' A comma inside a decoded text would split the cell, so commas become
+                                ' semicolons.
+                                defLoopADecode = defLoopADecode.Replace(",", ";")
+
+                                ' The LoopB cells stay empty when LP1_NPH_MAX reads 0 and for
+                                ' MFR_SPECIFIC_10, matching the summary list.
+                                If LP1_NPH_MAX = 0 Or optPMBusCommand.Command = "MFR_SPECIFIC_10" Then
+                                    defLoopBDecode = ""
+                                    defLoopBData = ""
+                                    strData = "0x" & Hex(optPMBusCommand.Code).PadLeft(2, "0") & "," & optPMBusCommand.Command & ",0x" & defLoopAData & "," & defLoopADecode & "," & defLoopBDecode & "," & defLoopBData
+                                Else
+                                    defLoopBData = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, optPMBusCommand.Code)
+                                    defLoopBDecode = PMBusDecode(1, optPMBusCommand, defLoopBData)
+                                    If optPMBusCommand.Command = PMB_CAPABILITY Then
+                                        defLoopBDecode = defLoopBDecode.Replace(Chr(13) & Chr(10), ". ")
+                                    End If
+                                    defLoopBDecode = defLoopBDecode.Replace(",", ";")
+                                    strData = "0x" & Hex(optPMBusCommand.Code).PadLeft(2, "0") & "," & optPMBusCommand.Command & ",0x" & defLoopAData & "," & defLoopADecode & ",0x" & defLoopBData & "," & defLoopBDecode
+                                End If
+                                writer.WriteLine(strData)
                             End If
-                            writer.WriteLine(strData)
+
                         End If
 
-                    End If
-
-                End With
-            Next
-            ' The file is complete only once the writer is closed.
-            writer.Close()
+                    End With
+                Next
+            Finally
+                ' The file is complete only once the writer is closed.
+                writer.Close()
+            End Try
         End If
         choose.Dispose()
         choose = Nothing
