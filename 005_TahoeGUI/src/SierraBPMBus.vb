@@ -1952,34 +1952,37 @@ Public Class SierraBPMBus
             Application.DoEvents()
         End While
         PMBusBusy = True
-        ' UpdatePMBusRegister must run first, because it copies the editor's values into PMBusData
-        ' before the write.
-        UpdatePMBusRegister()
+        Try
+            ' UpdatePMBusRegister must run first, because it copies the editor's values into PMBusData
+            ' before the write.
+            UpdatePMBusRegister()
 
-        picRead.Image = Nothing
-        picWrite.Image = Nothing
-        result = WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
-        If result = 0 Then
-            picWrite.Image = My.Resources.Ok
-            ' Raises the "SierraB" notification, which RegisterUpdate_Event answers with
-            ' RefreshForm. A full read then checks what the device now holds.
-            frmMain.NotifyPropertyChanged("SierraB")
-            result = ReadOnce()
-        Else
-            picWrite.Image = My.Resources.Close
-        End If
-        ' After a failed write, result still holds the write's result, so the read icon also shows
-        ' failure without any read having been made. After a successful write, result is the value
-        ' returned by ReadOnce.
-        If result = 0 Then
-            picRead.Image = My.Resources.Ok
-            UpdateControl()
-        Else
-            picRead.Image = My.Resources.Close
-        End If
-        btnRead.BackColor = Color.White
-        btnWrite.BackColor = Color.White
-        PMBusBusy = False
+            picRead.Image = Nothing
+            picWrite.Image = Nothing
+            result = WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
+            If result = 0 Then
+                picWrite.Image = My.Resources.Ok
+                ' Raises the "SierraB" notification, which RegisterUpdate_Event answers with
+                ' RefreshForm. A full read then checks what the device now holds.
+                frmMain.NotifyPropertyChanged("SierraB")
+                result = ReadOnce()
+            Else
+                picWrite.Image = My.Resources.Close
+            End If
+            ' After a failed write, result still holds the write's result, so the read icon also shows
+            ' failure without any read having been made. After a successful write, result is the value
+            ' returned by ReadOnce.
+            If result = 0 Then
+                picRead.Image = My.Resources.Ok
+                UpdateControl()
+            Else
+                picRead.Image = My.Resources.Close
+            End If
+            btnRead.BackColor = Color.White
+            btnWrite.BackColor = Color.White
+        Finally
+            PMBusBusy = False
+        End Try
     End Sub
 
     ''' <summary>
