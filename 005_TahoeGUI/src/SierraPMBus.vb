@@ -2125,7 +2125,7 @@ Public Class SierraPMBus
                             PMBusDecode = Format(V, "0") & .Unit
                     End Select
 
-                Case "Directt"
+                Case "Direct"
                     V = Sbin2Sng(Hex2Bin(data, -1)) * .Delta
 
                     PMBusDecode = Format(V, "0.00") & .Unit
