@@ -2615,48 +2615,49 @@ Public Class SierraPMBus
             ' StreamWriter replaces an existing file; the dialog has already asked because
             ' OverwritePrompt is set.
             MyStream = New StreamWriter(SaveFileDialog.FileName)
-
-            ' The columns are code, command, Loop A raw hex, Loop A decoded, Loop B raw hex and
-            ' Loop B decoded.
-            MyStream.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
-            For Each PMBusCommand In SierraPMBusCommandList.SierraPMBusCommandByCode
-                If PMBusCommand.Type.Contains("R") Then
-                    If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Or (PMBusCommand.Customer = "TORRITIX" And torritix_en = 1) Or (PMBusCommand.Customer = "IXVEVO" And hp_en = 1) Then
-                        PMBusData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code)
-                        decode = PMBusDecode(0, PMBusCommand, PMBusData)
-                        If PMBusCommand.Command = PMB_CAPABILITY Then
-                            decode = decode.Replace(vbNewLine, ". ")
-                        End If
-                        ' Commas become semicolons so decoded text cannot add CSV columns.
-                        ' CAPABILITY's line breaks become ". " so each command stays on one line.
-                        decode = decode.Replace(",", ";")
-                        ' Loop B columns are left empty when LP1_NPH_MAX reads 0, and for
-                        ' MFR_SPECIFIC_10, whose single word is shared by both loops.
-                        If six_phase = 0 Or (PMBusCommand.Command = "MFR_SPECIFIC_10") Then
-                            sVoltage = ""
-                            registerValue = ""
-
-                            strLine = "0x" & Hex(PMBusCommand.Code).PadLeft(2, "0") & "," & PMBusCommand.Command & ",0x" & PMBusData & "," & decode & "," & sVoltage & "," & registerValue
-
-                        Else
-                            registerValue = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, PMBusCommand.Code)
-
-                            sVoltage = PMBusDecode(1, PMBusCommand, registerValue)
+            Try
+                ' The columns are code, command, Loop A raw hex, Loop A decoded, Loop B raw hex and
+                ' Loop B decoded.
+                MyStream.WriteLine("Code,Command,Loop A,Value,Loop B,Value")
+                For Each PMBusCommand In SierraPMBusCommandList.SierraPMBusCommandByCode
+                    If PMBusCommand.Type.Contains("R") Then
+                        If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Or (PMBusCommand.Customer = "TORRITIX" And torritix_en = 1) Or (PMBusCommand.Customer = "IXVEVO" And hp_en = 1) Then
+                            PMBusData = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code)
+                            decode = PMBusDecode(0, PMBusCommand, PMBusData)
                             If PMBusCommand.Command = PMB_CAPABILITY Then
-                                sVoltage = sVoltage.Replace(vbNewLine, ". ")
+                                decode = decode.Replace(vbNewLine, ". ")
                             End If
-                            sVoltage = sVoltage.Replace(",", ";")
+                            ' Commas become semicolons so decoded text cannot add CSV columns.
+                            ' CAPABILITY's line breaks become ". " so each command stays on one line.
+                            decode = decode.Replace(",", ";")
+                            ' Loop B columns are left empty when LP1_NPH_MAX reads 0, and for
+                            ' MFR_SPECIFIC_10, whose single word is shared by both loops.
+                            If six_phase = 0 Or (PMBusCommand.Command = "MFR_SPECIFIC_10") Then
+                                sVoltage = ""
+                                registerValue = ""
 
-                            strLine = "0x" & Hex(PMBusCommand.Code).PadLeft(2, "0") & "," & PMBusCommand.Command & ",0x" & PMBusData & "," & decode & ",0x" & registerValue & "," & sVoltage
+                                strLine = "0x" & Hex(PMBusCommand.Code).PadLeft(2, "0") & "," & PMBusCommand.Command & ",0x" & PMBusData & "," & decode & "," & sVoltage & "," & registerValue
 
+                            Else
+                                registerValue = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, PMBusCommand.Code)
+
+                                sVoltage = PMBusDecode(1, PMBusCommand, registerValue)
+                                If PMBusCommand.Command = PMB_CAPABILITY Then
+                                    sVoltage = sVoltage.Replace(vbNewLine, ". ")
+                                End If
+                                sVoltage = sVoltage.Replace(",", ";")
+
+                                strLine = "0x" & Hex(PMBusCommand.Code).PadLeft(2, "0") & "," & PMBusCommand.Command & ",0x" & PMBusData & "," & decode & ",0x" & registerValue & "," & sVoltage
+
+                            End If
+                            MyStream.WriteLine(strLine)
                         End If
-                        MyStream.WriteLine(strLine)
+
                     End If
-
-                End If
-            Next
-
-            MyStream.Close()
+                Next
+            Finally
+                MyStream.Close()
+            End Try
         End If
 
         SaveFileDialog.Dispose()
