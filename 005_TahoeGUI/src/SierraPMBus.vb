@@ -2189,39 +2189,41 @@ Public Class SierraPMBus
             Application.DoEvents()
         End While
         PMBusBusy = True
+        Try
 
+            ' The control values must be stored into PMBusData before WritePMBusRegister is called,
+            ' since that call is given only the command and not the values.
+            UpdatePMBusRegister()
 
-        ' The control values must be stored into PMBusData before WritePMBusRegister is called,
-        ' since that call is given only the command and not the values.
-        UpdatePMBusRegister()
+            picRead.Image = Nothing
+            picWrite.Image = Nothing
 
-        picRead.Image = Nothing
-        picWrite.Image = Nothing
+            ret = UsbCommandModule.WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
+            If ret = 0 Then
+                picWrite.Image = My.Resources.Ok
+                ' This raises the same "Sierra" property name that RegisterUpdate_Event handles, so
+                ' listeners on frmMain refresh after a successful write.
+                frmMain.NotifyPropertyChanged("Sierra")
+                ' After a good write every register is read back, so from here on ret holds the
+                ' readback result. On a failed write ret stays non-zero, and the read icon below also
+                ' shows failure without any read being attempted.
+                ret = ReadOnce()
+            Else
+                picWrite.Image = My.Resources.Close
+            End If
 
-        ret = UsbCommandModule.WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
-        If ret = 0 Then
-            picWrite.Image = My.Resources.Ok
-            ' This raises the same "Sierra" property name that RegisterUpdate_Event handles, so
-            ' listeners on frmMain refresh after a successful write.
-            frmMain.NotifyPropertyChanged("Sierra")
-            ' After a good write every register is read back, so from here on ret holds the
-            ' readback result. On a failed write ret stays non-zero, and the read icon below also
-            ' shows failure without any read being attempted.
-            ret = ReadOnce()
-        Else
-            picWrite.Image = My.Resources.Close
-        End If
+            If ret = 0 Then
+                picRead.Image = My.Resources.Ok
+                UpdateControl()
+            Else
+                picRead.Image = My.Resources.Close
+            End If
 
-        If ret = 0 Then
-            picRead.Image = My.Resources.Ok
-            UpdateControl()
-        Else
-            picRead.Image = My.Resources.Close
-        End If
-
-        btnRead.BackColor = Color.White
-        btnWrite.BackColor = Color.White
-        PMBusBusy = False
+            btnRead.BackColor = Color.White
+            btnWrite.BackColor = Color.White
+        Finally
+            PMBusBusy = False
+        End Try
 
     End Sub
 
