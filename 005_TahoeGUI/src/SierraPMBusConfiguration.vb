@@ -103,7 +103,7 @@ Public Class SierraPMBusConfiguration
 
         If tc.SelectedIndex = e.Index Then
             tf = New Font(tf, FontStyle.Bold)
-            cb = New SolidBrush(Color.Blue)
+            cb.Color = Color.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
@@ -111,14 +111,17 @@ Public Class SierraPMBusConfiguration
         ' Tag is set to 1 by CheckErrors when the page holds a control with an error, and that tab
         ' title is then drawn in red.
         If tc.TabPages(e.Index).Tag > 0 Then
-            cb = New SolidBrush(Color.Red)
+            cb.Color = Color.Red
         End If
 
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tc.TabPages(e.Index).Text, tf, cb, r, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, tf, cb, r, sf)
+        sf.Dispose()
+        cb.Dispose()
+        tf.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(sender As System.Object, e As System.EventArgs) Handles tmrErrorProvider.Tick
