@@ -204,6 +204,24 @@ Public Class SeqTests
         Assert.Equal("0064", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H4F))
     End Sub
 
+    ''' <summary>PMBus Commands: a Write that fails, TON_DELAY on a new part whose delay the list lacks, leaves the PMBus line free, and the next Write writes.</summary>
+    <Fact>
+    Public Sub PMBusWriteThatFailsLeavesTheLineFree()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmPMBus_Click")
+        Dim pmbus = OpenPage(Of SequoiaPMBus)()
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        pmbus.cboPMBcommand.SelectedItem = pmbus.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) item.ToString().StartsWith("60 TON_DELAY"))
+        Dim delays = CType(pmbus.GetType().GetField("cboLoop", flags).GetValue(pmbus), ComboBox())
+        Assert.Equal(-1, delays(0).SelectedIndex)
+        Record.Exception(Sub() Click(pmbus, "btnWrite_Click"))
+        Assert.False(CBool(pmbus.GetType().GetField("PMBusBusy", flags).GetValue(pmbus)))
+        delays(0).SelectedIndex = 0
+        delays(1).SelectedIndex = 0
+        Click(pmbus, "btnWrite_Click")
+        Assert.Equal("E801", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H60))
+    End Sub
+
     ''' <summary>
     ''' Save Device File writes two devices as File › Generate Programming File takes them: through Browse into two
     ''' image slots, and Create writes an .xcf of two images; Load Device File adds a saved device back.
