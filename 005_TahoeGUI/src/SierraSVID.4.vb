@@ -46,7 +46,7 @@ Partial Public Class SierraSVID
         Dim objDataGridViewRow As DataGridViewRow
         Dim rowIndex As Integer
         Dim nAddress As Integer
-        Dim sVR13Value() As String = {"Open", "38.3KΩ", "29.4KΩ", "22.6KΩ", "17.4KΩ", "13.3Ω", "10.2KΩ", "7.87KΩ", "6.04KΩ", "4.64KΩ", "3.57KΩ", "2.67KΩ", "2KΩ", "1.47KΩ", "1.07KΩ", "787Ω"}
+        Dim sVR13Value() As String = {"Open", "38.3KΩ", "29.4KΩ", "22.6KΩ", "17.4KΩ", "13.3KΩ", "10.2KΩ", "7.87KΩ", "6.04KΩ", "4.64KΩ", "3.57KΩ", "2.67KΩ", "2KΩ", "1.47KΩ", "1.07KΩ", "787Ω"}
         Dim objLoopA As Integer = cboLoopAAddressBase.SelectedIndex
         Dim objLoopB As Integer = cboLoopBAddressBase.SelectedIndex
 
