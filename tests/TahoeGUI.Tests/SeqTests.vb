@@ -410,6 +410,33 @@ Public Class SeqTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Online, the Intel VR14 page's Write sends loop B's max VID offset into loop B's own register, whose other
+    ''' bits stay as they were, and the third input power sensor address to the device.
+    ''' </summary>
+    <Fact>
+    Public Sub VR14WriteSendsLoopBOffsetAndThirdSensorAddress()
+        Try
+            Dim frm = OnlineSequoiaBoard()
+            UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_VIDOMAX_H_CAPA, &H80)
+            UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP1_VIDOMAX_H_CAPA, &H40)
+            Click(frm, "tsmIntelSVID_Click")
+            Dim vr14 = OpenPage(Of SequoiaVR14)()
+            vr14.nudLoopBMaxVidOffset.Value = 1
+            vr14.cboInputPowerSensorSVIDAddressOpt3.SelectedIndex = 5
+            Click(vr14, "btnWrite_Click")
+            Dim readBack As New List(Of Integer)
+            For Each field In {SequoiaRegisterModule.Sequoia.LP1_VIDOMAX_H_CAPA, SequoiaRegisterModule.Sequoia.XV_SPS_ADDR3}
+                UsbCommandModule.UpdateRegisterValue(0, 0, field, 0)
+                UsbCommandModule.ReadRegister(0, 0, field)
+                readBack.Add(UsbCommandModule.GetRegisterValue(0, 0, field))
+            Next
+            Assert.Equal({&H40, 5}, readBack)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>The current sense design tool copies its design onto the Current Sense page, whose Write then sends it.</summary>
     <Fact>
     Public Sub CurrentSenseDesignToolCopiesItsDesignToThePage()
