@@ -355,6 +355,7 @@ Public Class SierraBSVI2
             Dim vbootRegister As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VBOOT)
             If cboLoopAVbootSelection.SelectedIndex = 0 Then
                 cboLoopAVboot.Enabled = False
+                SetError(cboLoopAVboot, "")
             Else
                 cboLoopAVboot.Enabled = True
                 If vbootRegister <= 216 Then
@@ -368,6 +369,7 @@ Public Class SierraBSVI2
             vbootRegister = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VBOOT)
             If cboLoopBVbootSelection.SelectedIndex = 0 Then
                 cboLoopBVboot.Enabled = False
+                SetError(cboLoopBVboot, "")
             Else
                 cboLoopBVboot.Enabled = True
                 If vbootRegister <= 216 Then
@@ -487,6 +489,8 @@ Public Class SierraBSVI2
                         SetError(cboLoopBVboot, "Select a valid item")
                     End If
                 End If
+
+                btnWrite.Text = "Write to device"
             End If
         Catch ex As Exception
         End Try
