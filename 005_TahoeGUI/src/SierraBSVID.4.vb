@@ -430,6 +430,10 @@ Partial Public Class SierraBSVID
                 lblLoopAHcActive.Visible = False
                 pnlLoopAEmulatorHC.Visible = False
             End If
+
+            nudLoopAIccMaxAdd_ValueChanged(nudLoopAICCMax, EventArgs.Empty)
+            nudLoopAPinMaxAdd_ValueChanged(nudLoopAPinMax, EventArgs.Empty)
+            nudLoopAI2cPinAlert_ValueChanged(nudLoopAI2CPinAlert, EventArgs.Empty)
             'SetError
             SetError(ctl, errormessage)
             'Change Write button caption to write to device*
