@@ -135,14 +135,15 @@ Partial Public Class SierraBSVID
                 If cboLoopBVr13HcSupport.SelectedIndex = 0 Then
                     'NO add required
                     grpLoopBVR13HC.Visible = False
-                    cboLoopBVr13HcSupport.Text = nudLoopBIccMax.Value.ToString
+                    txtLoopBActualIccMax.Text = nudLoopBIccMax.Value.ToString
                 Else
                     'Add required
                     grpLoopBVR13HC.Visible = True
                     ' This adds IccMax and IccMaxAdd as entered, without doubling the extra
                     ' amount.
-                    cboLoopBVr13HcSupport.Text = (nudLoopBIccMax.Value + nudLoopBIccMaxAdd.Value).ToString
+                    txtLoopBActualIccMax.Text = (nudLoopBIccMax.Value + nudLoopBIccMaxAdd.Value).ToString
                 End If
+                nudloopBPinAlert_ValueChanged(nudLoopBPinAlert, EventArgs.Empty)
                 SetError(cbo, "")
                 ' The asterisk marks values that have not yet been written to the device.
                 btnWrite.Text = "Write to device*"
