@@ -285,6 +285,31 @@ Public Class SeqTests
         Assert.True(misc.chkEnableAutoPhaseDetect.Checked)
     End Sub
 
+    ''' <summary>
+    ''' AMD SVI2 with Vboot taken from the SVI2 pin, as a new part has it, shows no Vboot; its Write keeps
+    ''' the Vboot the device holds.
+    ''' </summary>
+    <Fact>
+    Public Sub Svi2WriteKeepsTheVbootWhileTheSvi2PinSetsIt()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_VBOOT, 100)
+        Click(frm, "tsmAMDSVI2_Click")
+        Click(Page("SequoiaSVI2"), "btnWrite_Click")
+        Assert.Equal(100, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_VBOOT))
+    End Sub
+
+    ''' <summary>Torritix in loop mode 6+3: the phase Loop B Phase 3, written, shows again after the write.</summary>
+    <Fact>
+    Public Sub TorritixLoopBPhase3ReadsBackInLoopMode6Plus3()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LOOP_MODE, 5)
+        Click(frm, "tsmTorritix_Click")
+        Dim torritix = OpenPage(Of SequoiaTorritix)()
+        torritix.cboPhaseSelection.SelectedItem = "Loop B Phase 3"
+        Click(torritix, "btnWrite_Click")
+        Assert.Equal("Loop B Phase 3", torritix.cboPhaseSelection.SelectedItem)
+    End Sub
+
     ''' <summary>Runs the step on the dialog of the type once the program shows it (modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(takeStep As Action(Of T))
         Dim watch As New Timer With {.Interval = 200}

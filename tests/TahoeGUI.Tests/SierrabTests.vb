@@ -102,6 +102,48 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' AMD SVI2 with Vboot taken from the SVI2 pin, as a new part has it, shows no Vboot; its Write keeps
+    ''' the Vboot the device holds.
+    ''' </summary>
+    <Fact>
+    Public Sub Svi2WriteKeepsTheVbootWhileTheSvi2PinSetsIt()
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_VBOOT"), 100)
+            UsbCommandModule.WriteRegister(0, 0, Register("LP0_VBOOT"))
+            AnswerMessages()
+            Click(frm, "tsmAMDSVI2_Click")
+            Write(Page("SierraBSVI2"))
+            Assert.Equal(100, Value("LP0_VBOOT"))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Intel SVID with the input power rail at SVID address 0xD shows the emulator's PIN alert threshold
+    ''' the device holds, and its Write keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub SvidWriteKeepsTheEmulatorPinAlertThreshold()
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register("XV_SPS_ADDR1"), 13)
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP3_PIN_ALERT_THR"), 100)
+            UsbCommandModule.WriteRegister(0, 0, Register("XV_SPS_ADDR1"))
+            UsbCommandModule.WriteRegister(0, 0, Register("LP3_PIN_ALERT_THR"))
+            AnswerMessages()
+            Click(frm, "tsmIntelSVID_Click")
+            Write(Page("SierraBSVID"))
+            Assert.Equal(100, Value("LP3_PIN_ALERT_THR"))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>Acts on the dialog of the type once the next step shows it modally.</summary>
     Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
         Dim watch As New Timer With {.Interval = 100}
