@@ -384,8 +384,10 @@ Partial Public Class SierraSVID
                                 value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg) * reg.Delta + reg.Offset
                                 SetWarning(nud, SetValue(nud, value))
                             Case nudPinAlert.Name, nudPinAlertAdd.Name
-                                ' Neither control's value is read from its register here; the
-                                ' read-out sums the values they already hold.
+                                ' The control's own register is read first; the read-out then sums
+                                ' the values the two controls hold.
+                                value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg) * reg.Delta + reg.Offset
+                                SetWarning(nud, SetValue(nud, value))
                                 txtActualPinAlert.Text = (nudPinAlert.Value + nudPinAlertAdd.Value).ToString
                             Case nudPsysPinGain.Name
                                 ' Raw 12-bit gain: range 0 to 4095 in steps of 1, with the value
