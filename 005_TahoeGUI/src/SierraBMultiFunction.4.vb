@@ -888,7 +888,7 @@ Partial Public Class SierraBMultiFunction
                                         cboIMONPolarity.Enabled = False
                                         cboIMONDrive.Enabled = False
                                         cboIMONFunction.Text = ""
-                                        SetError(controlItem.Parent, "Select a valid item")
+                                        SetError(controlItem, "Select a valid item")
                                     End If
                                 Else
                                     cboIMONFunction.Items.Add("Disabled")
