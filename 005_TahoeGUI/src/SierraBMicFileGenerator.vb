@@ -104,7 +104,7 @@ Public Class SierraBMicFileGenerator
             .Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
             If recentlyLoadedRegMap <> "" Then
                 .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = Path.GetFileName(recentlyLoadedRegMap)
@@ -113,21 +113,26 @@ Public Class SierraBMicFileGenerator
 
         If openFile.ShowDialog = Windows.Forms.DialogResult.OK Then
             recentlyLoadedRegMap = openFile.FileName : Dim sr As New StreamReader(openFile.FileName)
-            currentLine = sr.ReadLine
-
-            While Not sr.EndOfStream
-                If currentLine.Contains("//Device") Then
-                    devicePartNumber = currentLine.Substring(currentLine.IndexOf(":") + 2)
-                    currentLine = sr.ReadLine : currentLine = sr.ReadLine
-                    currentLine.Substring(currentLine.IndexOf(":") + 2)
-                    currentLine = sr.ReadLine : i2cAddress = currentLine.Substring(currentLine.IndexOf(":") + 2)
-                    regMaps.Add(i2cAddress + " - " + devicePartNumber)
-                    RegMapCount += 1
-                End If
+            Try
                 currentLine = sr.ReadLine
-            End While
 
-            sr.Close()
+                While Not sr.EndOfStream
+                    If currentLine.Contains("//Device") Then
+                        devicePartNumber = currentLine.Substring(currentLine.IndexOf(":") + 2)
+                        currentLine = sr.ReadLine : currentLine = sr.ReadLine
+                        currentLine.Substring(currentLine.IndexOf(":") + 2)
+                        currentLine = sr.ReadLine : i2cAddress = currentLine.Substring(currentLine.IndexOf(":") + 2)
+                        regMaps.Add(i2cAddress + " - " + devicePartNumber)
+                        RegMapCount += 1
+                    End If
+                    currentLine = sr.ReadLine
+                End While
+            Catch ex As Exception
+                MsgBox(ex.ToString)
+                GoTo ExitMe
+            Finally
+                sr.Close()
+            End Try
 
             If RegMapCount > 1 Then
                 frmDeviceFileList = New DeviceFileList(regMaps)
@@ -138,9 +143,10 @@ Public Class SierraBMicFileGenerator
 
             LoadDeviceFile(openFile.FileName, i2cAddress)
             openFile.Dispose() : openFile = Nothing
-            lblConfigFile(SelectedIndex).ForeColor = Color.Black
         End If
 ExitMe:
+        If frmDeviceFileList IsNot Nothing Then frmDeviceFileList.Dispose() : frmDeviceFileList = Nothing
+        If openFile IsNot Nothing Then openFile.Dispose() : openFile = Nothing
     End Sub
 
     Private Sub LoadDeviceFile(ByRef systemFile As String, ByVal selectedAddress As String)
@@ -227,6 +233,7 @@ ExitMe:
 
         lblConfigFile(SelectedIndex).Text = Path.GetFileName(systemFile)
         lblAddress(SelectedIndex).Text = selectedAddress
+        lblConfigFile(SelectedIndex).ForeColor = Color.Black
     End Sub
 
     Private Sub lblConfigFile_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -289,8 +296,10 @@ ExitMe:
             data(i) = "Device Family : SierraB (" & PartNumber & ")" : i += 1
             data(i) = "Created Date : " & DateTime.Now.ToString("G", cultureInfo) : i += 1
             data(i) = "Created by : " & System.Windows.Forms.SystemInformation.UserName : i += 1
+            Dim regSub As Microsoft.Win32.RegistryKey = regTemp.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
             data(i) = "Company : " & _
-                regTemp.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString : i += 1
+                regSub.GetValue("RegisteredOrganization", "").ToString : i += 1
+            regSub.Close()
             data(i) = "Image Count : " & ctImages.ToString : i += 1
 
 
@@ -331,7 +340,7 @@ ExitMe:
         End If
 
         saveFile.Dispose() : saveFile = Nothing
-
+        regTemp.Close()
 
     End Sub
 
@@ -348,7 +357,7 @@ ExitMe:
             .Filter = "XDP Configuration Files (*.xcf)|*.xcf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
 
         If openFile.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -411,6 +420,7 @@ ExitMe:
                         itemCount += 1
                     End While
                     lblConfigFile(imageIndex).Text = Mcfg0Checksum(imageIndex)
+                    Mcfg1Checksum(imageIndex) = GenerateMcfg1Checksum(imageIndex)
                     imageIndex += 1
 
                     line = sr.ReadLine ' reads to the next line and does the while condition check
