@@ -346,6 +346,28 @@ Public Class SierrabTests
         Assert.True(generator.Controls.Cast(Of Control)().Any(Function(c) c.Text = "sierrab-test.xsf"))
     End Sub
 
+    ''' <summary>
+    ''' Two saved devices through Browse into two image slots make an .xcf; loaded into a new generator and
+    ''' created again, it holds the same images and checksums.
+    ''' </summary>
+    <Fact>
+    Public Sub ProgrammingFileLoadedAndCreatedAgainKeepsItsChecksums()
+        Dim frm = BoardWith("XDPE12284B")
+        Run(frm, "AddDevice", 0, "XDPE12284B", CByte(&H42))
+        Run(frm, "SierraBGenerateMicFile", "XDPE12284B")
+        Dim saved = ProgrammingFileOfTwoSavedDevices(frm, OpenPage(Of SierraBMicFileGenerator)())
+        OpenPage(Of SierraBMicFileGenerator)().Close()
+        Run(frm, "SierraBGenerateMicFile", "XDPE12284B")
+        Dim generator = OpenPage(Of SierraBMicFileGenerator)()
+        Dim again = IO.Path.ChangeExtension(saved.Files(1), "xcf")
+        IO.File.Delete(again)
+        AnswerFileDialog(IO.Path.ChangeExtension(saved.Files(0), "xcf"))
+        Run(generator, "btnLoad_Click", generator, EventArgs.Empty)
+        AnswerFileDialog(again)
+        Run(generator, "btnCreate_Click", generator, EventArgs.Empty)
+        Assert.Equal(saved.Xcf.SkipWhile(Function(line) Not line.StartsWith("[Image")), IO.File.ReadAllLines(again).SkipWhile(Function(line) Not line.StartsWith("[Image")))
+    End Sub
+
     <Fact>
     Public Sub PMBusCommandWrittenReadsBackFromTheDevice()
         Dim frm = BoardWith("XDPE12284B")
