@@ -93,7 +93,7 @@ Public Class SierraMicFileGenerator
             .Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
 
             'If tehre is no recently loaded regmap, user wants to browse file, else
             '   file location in file dialog box is set to directory containing recently loaded regmap
@@ -429,7 +429,7 @@ Public Class SierraMicFileGenerator
             .Filter = "XDP Configuration Files (*.xcf)|*.xcf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
 
         'Now open the file for input (note that this will not work if there are any
@@ -504,6 +504,7 @@ Public Class SierraMicFileGenerator
 
                     'Display the checksum of the loaded image
                     lblConfigFile(CurrentImageIndex).Text = Mcfg0Checksum(CurrentImageIndex)
+                    Mcfg1Checksum(CurrentImageIndex) = GenerateMcfg1Checksum(CurrentImageIndex)
                     CurrentImageIndex += 1		' increment CurrentImageIndex to look forward for another image
                     lineFromRegmap = sr.ReadLine
 
