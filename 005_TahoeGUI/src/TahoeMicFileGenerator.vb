@@ -78,7 +78,7 @@ Public Class TahoeMicFileGenerator
             .Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
             If recentlyLoadedRegMap <> "" Then
                 .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = Path.GetFileName(recentlyLoadedRegMap)
@@ -325,7 +325,7 @@ Public Class TahoeMicFileGenerator
             .Filter = "XDP Configuration Files (*.xcf)|*.xcf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
         If OpenSpiConfig.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.Text = OpenSpiConfig.FileName
@@ -385,6 +385,7 @@ Public Class TahoeMicFileGenerator
                         ConfigData(imageIndex, lineCount) = LineText
                     Next
                     lblConfigFile(imageIndex).Text = Mcfg0Checksum(imageIndex)
+                    Mcfg1Checksum(imageIndex) = GenerateMcfg1Checksum(imageIndex)
                     imageIndex += 1
                     LineText = systemFileReader.ReadLine
                 Loop
