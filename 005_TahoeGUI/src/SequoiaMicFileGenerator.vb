@@ -90,7 +90,7 @@ Public Class SequoiaMicFileGenerator
             .Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
             If recentlyLoadedRegMap <> "" Then
                 .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = Path.GetFileName(recentlyLoadedRegMap)
@@ -410,7 +410,7 @@ Public Class SequoiaMicFileGenerator
             .Filter = "XDP Configuration Files (*.xcf)|*.xcf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
 
         Dim sr As IO.StreamReader
