@@ -75,7 +75,7 @@ Public Class MalibuR1MicFileGenerator
             .Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
 
             If recentlyLoadedRegMap <> "" Then
                 .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
@@ -340,7 +340,7 @@ Public Class MalibuR1MicFileGenerator
             .Filter = "mic Configuration Files (*.mic)|*.mic|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
 
         If openFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
