@@ -82,7 +82,7 @@ Public Class MalibuR2MicFileGenerator
             .Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
 
             If (recentlyLoadedRegMap <> "") Then
                 .InitialDirectory = Path.GetDirectoryName(recentlyLoadedRegMap)
@@ -344,7 +344,7 @@ Public Class MalibuR2MicFileGenerator
             .Filter = "mic Configuration Files (*.mic)|*.mic|All files (*.*)|*.*"
             .FilterIndex = 1
             .Title = "Open File"
-            .CheckFileExists = False
+            .CheckFileExists = True
         End With
 
         If (dlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
