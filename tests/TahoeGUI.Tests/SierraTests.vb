@@ -313,6 +313,18 @@ Public Class SierraTests
         Assert.Contains("Image Count : 2", saved.Xcf)
         LoadDeviceFile(frm, saved.Files(1))
         Assert.Equal(&H42, CInt(GlobalVariables.Board.Group(0).Device(2).i2cAddress))
+
+        ' The .xcf loaded into a new generator and created again holds the same images and checksums.
+        OpenPage(Of SierraMicFileGenerator)().Close()
+        Run(frm, "SierraGenerateMicFile", Part)
+        Dim generator = OpenPage(Of SierraMicFileGenerator)()
+        Dim again = IO.Path.ChangeExtension(saved.Files(1), "xcf")
+        IO.File.Delete(again)
+        AnswerFileDialog(IO.Path.ChangeExtension(saved.Files(0), "xcf"))
+        Run(generator, "btnLoad_Click", generator, EventArgs.Empty)
+        AnswerFileDialog(again)
+        Run(generator, "btnCreate_Click", generator, EventArgs.Empty)
+        Assert.Equal(saved.Xcf.SkipWhile(Function(line) Not line.StartsWith("[Image")), IO.File.ReadAllLines(again).SkipWhile(Function(line) Not line.StartsWith("[Image")))
     End Sub
 
     ''' <summary>Each password item writes its unlock code into its password register.</summary>

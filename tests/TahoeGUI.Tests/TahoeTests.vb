@@ -176,6 +176,28 @@ Public Class TahoeTests
         generator.Close()
     End Sub
 
+    ''' <summary>
+    ''' Two saved devices through Browse into two image slots make an .xcf; loaded into a new generator and
+    ''' created again, it holds the same images and checksums.
+    ''' </summary>
+    <Fact>
+    Public Sub ProgrammingFileLoadedAndCreatedAgainKeepsItsChecksums()
+        Dim frm = TahoeBoard()
+        Run(frm, "AddDevice", 0, "XDPE10280", CByte(&H42))
+        Run(frm, "TahoeGenerateMicFile", "XDPE10280")
+        Dim saved = ProgrammingFileOfTwoSavedDevices(frm, OpenPage(Of TahoeMicFileGenerator)())
+        OpenPage(Of TahoeMicFileGenerator)().Close()
+        Run(frm, "TahoeGenerateMicFile", "XDPE10280")
+        Dim generator = OpenPage(Of TahoeMicFileGenerator)()
+        Dim again = IO.Path.ChangeExtension(saved.Files(1), "xcf")
+        IO.File.Delete(again)
+        AnswerFileDialog(IO.Path.ChangeExtension(saved.Files(0), "xcf"))
+        Run(generator, "btnLoad_Click", generator, EventArgs.Empty)
+        AnswerFileDialog(again)
+        Run(generator, "btnCreate_Click", generator, EventArgs.Empty)
+        Assert.Equal(saved.Xcf.SkipWhile(Function(line) Not line.StartsWith("[Image")), IO.File.ReadAllLines(again).SkipWhile(Function(line) Not line.StartsWith("[Image")))
+    End Sub
+
     ''' <summary>Device menu › Add Device › Tahoe › XDPE10280, with DCR sense picked in the dialog that follows.</summary>
     <Fact>
     Public Sub AddDeviceMenuAddsTheTahoePart()
