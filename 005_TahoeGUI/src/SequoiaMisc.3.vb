@@ -169,10 +169,11 @@ Partial Public Class SequoiaMisc
                     txtNvmAddress.Text = txtNvmAddress.Text.ToUpper
                     txtNvmAddress.Text = txtNvmAddress.Text.PadLeft(2, "0"c)
                     If txtNvmAddress.Text <> "" Then
-                        Dim intNvmAddress As Integer = CInt("&H" & txtNvmAddress.Text)
-                        ' Besides those three values, any entry of three or more hex digits above
-                        ' FF is rejected; for example, "1FF" is 511.
-                        If txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or intNvmAddress > 255 Then
+                        Dim intNvmAddress As Integer
+                        Dim parsed As Boolean = Integer.TryParse(txtNvmAddress.Text, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, intNvmAddress)
+                        ' Besides those three values, text that is not hex and any address outside
+                        ' [02-16] and [19-FE] is rejected; for example, "1FF" is 511.
+                        If txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or Not parsed Or intNvmAddress < &H2 Or (intNvmAddress > &H16 And intNvmAddress < &H19) Or intNvmAddress > &HFE Then
                             SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
                         End If
                     End If
