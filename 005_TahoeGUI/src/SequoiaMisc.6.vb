@@ -346,11 +346,11 @@ Partial Public Class SequoiaMisc
         txtNvmAddress.Text = txtNvmAddress.Text.PadLeft(2, "0"c)
 
         If txtNvmAddress.Text <> "" Then
-            ' The implicit conversion reads the text as hex, e.g. "&H" & "1A" = 26.
-            num = "&H" & txtNvmAddress.Text
-            ' Rejects only 00, 18, EE and values above FF, e.g. "100" gives 256. The error is set
-            ' but the text is kept.
-            If txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or num > 255 Then
+            ' The text is read as hex, e.g. "1A" = 26.
+            Dim parsed As Boolean = Integer.TryParse(txtNvmAddress.Text, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, num)
+            ' Rejects only text that is not hex, 00, 18, EE and values above FF, e.g. "100" gives
+            ' 256. The error is set but the text is kept.
+            If Not parsed Or txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or num > 255 Then
                 SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
             End If
         End If
@@ -377,12 +377,18 @@ Partial Public Class SequoiaMisc
     Private Sub txtNvmAddress_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNvmAddress.TextChanged
         Dim num As Integer
 
-        ' convert to uppercase
-        txtNvmAddress.Text = txtNvmAddress.Text.ToUpper
+        ' convert to uppercase, keeping the caret where the user types
+        If txtNvmAddress.Text <> txtNvmAddress.Text.ToUpper Then
+            Dim caret As Integer = txtNvmAddress.SelectionStart
+            txtNvmAddress.Text = txtNvmAddress.Text.ToUpper
+            txtNvmAddress.SelectionStart = caret
+        End If
 
         If txtNvmAddress.Text <> "" Then
-            num = "&H" & txtNvmAddress.Text
-            If txtNvmAddress.Text = "00" Or txtNvmAddress.Text = "18" Or txtNvmAddress.Text = "EE" Or num > 255 Then
+            Dim parsed As Boolean = Integer.TryParse(txtNvmAddress.Text, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, num)
+            ' A lone "0" is left to the Leave handler, which pads it to "00": a new part, refreshed
+            ' with pinset encoding, shows "0".
+            If Not parsed Or txtNvmAddress.Text = "00" Or num = 1 Or num = &H17 Or num = &H18 Or num = &HEE Or num > &HFE Then
                 SetError(txtNvmAddress, "Please enter a valid address between [02- 16] and [19-FE] other than 00, 18, and EE")
 
             End If
