@@ -217,6 +217,24 @@ Public Class SierrabTests
         Assert.Equal({"Please go to Phase and Frequency design tool to set Fsw"}, Messages)
     End Sub
 
+    <Fact>
+    Public Sub NonLinearControlAtrh2EnableKeepsTheAtrh1FastBit()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_PD_EN_ADD_FAST_ATRH"), 1)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmNonlinearControl_Click")
+            Dim nonLinear = OpenPage(Of SierraBNonLinearControl)()
+            nonLinear.cboLoopAAtrh2Control.SelectedIndex = 1
+            Write(nonLinear)
+            Assert.Equal(3, Value("LP0_PD_EN_ADD_FAST_ATRH"))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("tsmBriveriaRegisterTable_Click", "SierraBRegisterTable", "")>
     <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
