@@ -694,7 +694,7 @@ Partial Public Class SequoiaCurrentSense
 
         ' In VB, "/" on two Integers gives a floating result, so the parallel value Rb·Rc/(Rb+Rc)
         ' is not truncated. For example, Rb 10 and Rc 10 give 5 times Cb.
-        Return ((intRb * intRc) / (intRb + intRc)) * sngCb
+        Return ((CLng(intRb) * intRc) / (intRb + intRc)) * sngCb
     End Function
 
     Private Function Equation_26_8() As Single

@@ -420,7 +420,7 @@ Partial Public Class SequoiaCurrentSense
         Dim Cb As Single = cboLoopBCb.SelectedItem
         ' This is Rb in parallel with Rc, times Cb. The resistances are rounded to whole numbers
         ' first, so Rb 10 and Rc 40 give 8 * Cb.
-        Return ((Rb * Rc) / (Rb + Rc) * Cb)
+        Return ((CLng(Rb) * Rc) / (Rb + Rc) * Cb)
     End Function
 
     Private Function Equation_26_1_8() As Single

@@ -415,7 +415,7 @@ Public Class SequoiaCurrentSenseDesignTool
             If chkUseRc.Checked = True Then
                 ' Rb parallel Rc (Ω) times Cb (μF) gives μs, the same unit as TauLDCR. Example:
                 ' (1571 parallel 11179) * 0.22 ≈ 303 μs.
-                TauNetwork = (SSNRb * SSNRc / (SSNRb + SSNRc)) * SSNCb
+                TauNetwork = (CLng(SSNRb) * SSNRc / (SSNRb + SSNRc)) * SSNCb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00")
 
                 ' Dividing by the Rc / (Rc + Rb) ratio undoes the attenuation of the divider.
@@ -443,7 +443,7 @@ Public Class SequoiaCurrentSenseDesignTool
         ElseIf cboCurrentSenseType.SelectedIndex = CSTBigRock Then
 
             If chkUseRc.Checked = True Then
-                TauNetwork = (SSNRb * SSNRc / (SSNRb + SSNRc)) * SSNCb
+                TauNetwork = (CLng(SSNRb) * SSNRc / (SSNRb + SSNRc)) * SSNCb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00")
                 'Extension Factor
                 IsenseGain = LSB / (DCR * 17.24 * (SSNRc / (SSNRc + SSNRb)))

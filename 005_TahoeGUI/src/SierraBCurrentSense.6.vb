@@ -514,7 +514,7 @@ Partial Public Class SierraBCurrentSense
         ' This is Rb and Rc in parallel, times Cb. For example, 1000 and 1000 with Cb 0.1 give 500
         ' * 0.1 = 50. The / operator divides in floating point, so the parallel value is not
         ' truncated.
-        Return (Rb * Rc / (Rb + Rc)) * Cb
+        Return (CLng(Rb) * Rc / (Rb + Rc)) * Cb
     End Function
 
     Private Function Equation_26_8() As Single

@@ -412,7 +412,7 @@ Public Class SierraBCurrentSenseDesignTool
                 ' "/" is floating division, so Rc/(Rc+Rb) and the parallel value are not truncated
                 ' even though Rb and Rc are Integer. The parallel value in Ω times Cb in µF gives
                 ' µs, which is comparable with TauLDCR.
-                TauNetwork = Rb * Rc / (Rb + Rc) * Cb
+                TauNetwork = CLng(Rb) * Rc / (Rb + Rc) * Cb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00") 'Display for use
                 ' Defaults with the recommended network: 0.15 / (0.5 × 0.877) ≈ 0.342.
                 Gm = LSB / (DCR * (Rc / (Rc + Rb)))
@@ -436,7 +436,7 @@ Public Class SierraBCurrentSenseDesignTool
             txtImaxDigitized.Text = Format(ImaxDigitized, "0.00") 'Display for use
         ElseIf cboCurrentSenseType.SelectedIndex = CSTBigRock Then
             If chkUseRc.Checked = True Then
-                TauNetwork = Rb * Rc / (Rb + Rc) * Cb
+                TauNetwork = CLng(Rb) * Rc / (Rb + Rc) * Cb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00") 'Display for use
                 Gm = LSB / (DCR * 17.24 * (Rc / (Rc + Rb)))
                 txtISenseGain.Text = Format(Gm, "0.00") 'Display for use

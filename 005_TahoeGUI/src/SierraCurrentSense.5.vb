@@ -489,9 +489,8 @@ Partial Public Class SierraCurrentSense
         Dim Rc As Integer = nudLoopARc.Value
         Dim Cb As Single = cboLoopACb.SelectedItem
         ' This is Rb and Rc in parallel times Cb. For example, Rb = Rc = 10000 gives 5000 * Cb. Rb
-        ' * Rc is evaluated as Integer before the division, so the product must stay within
-        ' Integer range.
-        Dim result As Single = Rb * Rc / (Rb + Rc) * Cb
+        ' * Rc is evaluated as Long before the division.
+        Dim result As Single = CLng(Rb) * Rc / (Rb + Rc) * Cb
 
         Return result
 

@@ -316,9 +316,8 @@ Partial Public Class SierraCurrentSense
         Dim R2 As Integer = System.Convert.ToInt32(nudLoopBRc.Value)
         Dim C As Single = CSng(cboLoopBCb.SelectedItem)
         ' Rb in parallel with Rc, times Cb. Both resistances are rounded to whole numbers first,
-        ' and R1 * R2 is Integer arithmetic, so it overflows once the product exceeds
-        ' Integer.MaxValue. Example: Rb 1000, Rc 3000 and Cb 0.1 give 750 * 0.1 = 75.
-        Return (R1 * R2 / (R1 + R2)) * C
+        ' and R1 * R2 is Long arithmetic. Example: Rb 1000, Rc 3000 and Cb 0.1 give 750 * 0.1 = 75.
+        Return (CLng(R1) * R2 / (R1 + R2)) * C
     End Function
 
     Private Function Equation_26_1_8() As Single

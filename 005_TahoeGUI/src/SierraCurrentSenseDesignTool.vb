@@ -374,7 +374,7 @@ Partial Public Class SierraCurrentSenseDesignTool
             'Calculate grounded time constant network 
             If chkUseRc.Checked Then
                 ' This is Rb parallel Rc, times Cb. Ω × μF gives μs, the same unit as TauLDCR.
-                TauNetwork = Rb * Rc / (Rb + Rc) * Cb
+                TauNetwork = CLng(Rb) * Rc / (Rb + Rc) * Cb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00")
                 ISenseGain = LSB / (DCR * (Rc / (Rc + Rb)))
                 txtISenseGain.Text = Format(ISenseGain, "0.00")
@@ -402,7 +402,7 @@ Partial Public Class SierraCurrentSenseDesignTool
 
             'Calculate grounded time constant network 
             If chkUseRc.Checked Then
-                TauNetwork = Rb * Rc / (Rb + Rc) * Cb
+                TauNetwork = CLng(Rb) * Rc / (Rb + Rc) * Cb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00")
                 ISenseGain = LSB / (DCR * 17.24 * (Rc / (Rc + Rb)))
                 txtISenseGain.Text = Format(ISenseGain, "0.00")

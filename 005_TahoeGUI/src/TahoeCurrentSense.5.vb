@@ -697,7 +697,7 @@ Partial Public Class TahoeCurrentSense
         ' Rb and Rc are rounded to whole numbers when read into Integer, unlike Equation_26_11,
         ' which keeps them as Single. Example: Rb 20, Rc 30 and Cb 2.2 give 12 * 2.2 = 26.4, shown
         ' as 26.
-        Equation_26_7 = (Rb * Rc / (Rb + Rc)) * Cb
+        Equation_26_7 = (CLng(Rb) * Rc / (Rb + Rc)) * Cb
 
     End Function
 

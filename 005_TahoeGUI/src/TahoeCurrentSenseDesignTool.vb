@@ -404,7 +404,7 @@ Public Class TahoeCurrentSenseDesignTool
                 ' Ohms times μF gives μs, directly comparable with TauLDCR. VB's / always divides
                 ' in floating point, so the Integer ohms don't truncate the divider ratio in the
                 ' gain below.
-                TauNetwork = Rb * Rc / (Rb + Rc) * Cb
+                TauNetwork = CLng(Rb) * Rc / (Rb + Rc) * Cb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00")
                 ISenseGain = LSB / (DCR * (Rc / (Rc + Rb)))
                 txtISenseGain.Text = Format(ISenseGain, "0.00")
@@ -427,7 +427,7 @@ Public Class TahoeCurrentSenseDesignTool
 
         ElseIf cboCurrentSenseType.SelectedIndex = CSTBigRock Then
             If chkUseRc.Checked Then
-                TauNetwork = Rb * Rc / (Rb + Rc) * Cb
+                TauNetwork = CLng(Rb) * Rc / (Rb + Rc) * Cb
                 txtTauNetwork.Text = Format(TauNetwork, "0.00")
                 ISenseGain = LSB / (DCR * 17.24 * (Rc / (Rc + Rb)))
                 txtISenseGain.Text = Format(ISenseGain, "0.00")

@@ -434,7 +434,7 @@ Partial Public Class TahoeCurrentSense
         Dim Cb As Single = CType(cboLoopBCb.SelectedItem, Single)
 
         ' Rb in parallel with Rc, times Cb. For example, Rb 1000 and Rc 3000 give 750 * Cb.
-        Return ((rb * rc) / (rb + rc)) * Cb
+        Return ((CLng(rb) * rc) / (rb + rc)) * Cb
 
     End Function
 
