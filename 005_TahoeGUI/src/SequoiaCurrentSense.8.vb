@@ -349,8 +349,8 @@ Partial Public Class SequoiaCurrentSense
         Dim Ios As Single
         Dim gain As Single
         Dim Receipt_Cal_Gain_Current_sense() As RegisterClass = {SequoiaRegisterModule.Sequoia.CH1_APC, SequoiaRegisterModule.Sequoia.CH2_APC, SequoiaRegisterModule.Sequoia.CH3_APC, SequoiaRegisterModule.Sequoia.CH4_APC, SequoiaRegisterModule.Sequoia.CH5_APC, SequoiaRegisterModule.Sequoia.CH6_APC, SequoiaRegisterModule.Sequoia.CH7_APC, SequoiaRegisterModule.Sequoia.CH8_APC}
-        ' The mask value read above is replaced with zero. That zero is what gets saved as the
-        ' previous mask and written back when the run ends.
+        ' The mask value read above is replaced with zero. The register's own value is saved as
+        ' the previous mask and written back when the run ends.
         lp0_pd_cal_mask = 0
 
         ' Orange marks a run in progress. A click while the button is orange does nothing. White
@@ -363,7 +363,7 @@ Partial Public Class SequoiaCurrentSense
                 txtLoopACalIoffset(i).Text = ""
             Next
             'Save Current Register Values
-            lp0_pd_cal_mask_previous = lp0_pd_cal_mask
+            lp0_pd_cal_mask_previous = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP0_PD_CAL_MASK)
             lp0_pd_en_autophase_previous = lp0_pd_en_autophase
             UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP0_PD_EN_AUTOPHASE, 0)
             ListOfRegisters.Add(SequoiaRegisterModule.Sequoia.LP0_PD_EN_AUTOPHASE)
