@@ -110,9 +110,9 @@ Partial Public Class SierraBCurrentSense
                 'Check if the phase is enabled
                 If chkLoopAPh(iterator).Checked Then
                     ' Text is converted through Single into the Decimal Value. An empty or
-                    ' non-numeric box, or a value outside the control's range, throws. The empty
-                    ' Catch then stops the copy, leaving earlier phases updated and later ones
-                    ' unchanged.
+                    ' non-numeric box, or a value outside the control's range, throws. The Catch
+                    ' then stops the copy with a message, leaving earlier phases updated and later
+                    ' ones unchanged.
                     nudLoopAIoffset(iterator).Value = CSng(txtLoopACalIoffset(iterator).Text)
                     nudLoopAGain(iterator).Value = CSng(txtLoopACalGain(iterator).Text)
                 End If
@@ -126,7 +126,7 @@ Partial Public Class SierraBCurrentSense
             Next iterator
 
         Catch ex As Exception
-
+            MsgBox("The calibration copy stopped before all fields were updated: " & ex.Message)
         End Try
     End Sub
 
