@@ -348,6 +348,12 @@ Public Class SequoiaCurrentSenseEstimator
             End If
 
             Me.SetError(sampleBox, errorString)
+            ' Both auto-zero combos share one register, so they are kept in step.
+            If sampleBox Is cboLoopAAutoZero Then
+                cboLoopBAutoZero.SelectedIndex = sampleBox.SelectedIndex
+            ElseIf sampleBox Is cboLoopBAutoZero Then
+                cboLoopAAutoZero.SelectedIndex = sampleBox.SelectedIndex
+            End If
 
             ''For registers
             Me.btnWrite.Text = "Write to device*"
@@ -710,7 +716,9 @@ Public Class SequoiaCurrentSenseEstimator
             MeanValue = MeanValue + APCresult(Counter)
         Next
 
-        MeanValue = MeanValue / NPH_MAX
+        If NPH_MAX > 0 Then
+            MeanValue = MeanValue / NPH_MAX
+        End If
         ' A zero mean (all APC values zero) is forced to 1 so the division below cannot divide by
         ' zero.
         If MeanValue = 0 Then
