@@ -340,6 +340,12 @@ Public Class SierraCurrentSenseEstimator
                 errorString = ""
             End If
             SetError(cboControl, errorString)
+            ' Both auto-zero combos share one register, so they are kept in step.
+            If cboControl Is cboLoopAAutoZero Then
+                cboLoopBAutoZero.SelectedIndex = cboControl.SelectedIndex
+            ElseIf cboControl Is cboLoopBAutoZero Then
+                cboLoopAAutoZero.SelectedIndex = cboControl.SelectedIndex
+            End If
             btnWrite.Text = "Write to device*"
         End If
     End Sub
@@ -428,6 +434,9 @@ Public Class SierraCurrentSenseEstimator
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
         If GlobalVariables.Use8BitAddress Then
             Me.Text = "Current Sense Estimator - 0x" +
                 Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
@@ -694,7 +703,9 @@ Public Class SierraCurrentSenseEstimator
 
         ' The sum becomes a per-phase average. For example, phases 1 to 3 with APC 10, 20 and 30
         ' give 60 / 3 = 20.
-        SIERRA_LOOP_A_TOTAL_I_SDAT = SIERRA_LOOP_A_TOTAL_I_SDAT / Int_NPH_MAX
+        If Int_NPH_MAX > 0 Then
+            SIERRA_LOOP_A_TOTAL_I_SDAT = SIERRA_LOOP_A_TOTAL_I_SDAT / Int_NPH_MAX
+        End If
 
         ' An average of zero is replaced by 1 so the division below has a nonzero divisor.
         If SIERRA_LOOP_A_TOTAL_I_SDAT = 0 Then
