@@ -388,6 +388,12 @@ Public Class TahoeCurrentSenseEstimator
                 newError = ""
             End If
             Call SetError(cbo, newError)
+            ' Both auto-zero combos share one register, so they are kept in step.
+            If cbo Is cboLoopAAutoZero Then
+                cboLoopBAutoZero.SelectedIndex = cbo.SelectedIndex
+            ElseIf cbo Is cboLoopBAutoZero Then
+                cboLoopAAutoZero.SelectedIndex = cbo.SelectedIndex
+            End If
             ' The asterisk marks edits not yet written. RefreshForm and btnRefresh_Click restore
             ' the plain text.
             btnWrite.Text = "Write to device*"
@@ -448,6 +454,9 @@ Public Class TahoeCurrentSenseEstimator
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
         If Use8BitAddress Then
             Me.Text = "Current Sense Estimator - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
         Else
@@ -708,7 +717,9 @@ Public Class TahoeCurrentSenseEstimator
         For i = 1 To chnCount Step 1
             AverageAPC = AverageAPC + APC(i)
         Next
-        AverageAPC = AverageAPC / chnCount
+        If chnCount > 0 Then
+            AverageAPC = AverageAPC / chnCount
+        End If
 
         ' A zero average or zero inductance would make the recommendation divide by zero, so they
         ' fall back to 1 and 3. With both at zero the box shows 3276.8 / 3, which displays as
