@@ -170,15 +170,12 @@ Partial Public Class SequoiaEngineering
             'set the value of the control
             Dim thisComboBox As ComboBox = controlItem
 
-            ' cboCatFault is set here outside the Try, so an out-of-range code for it goes to the
-            ' caller's Catch and ends the refresh.
-            If controlItem.Name = cboCatFault.Name Then
-                thisComboBox.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, currentRegister)
-            End If
-
             'Because we have reserved space in the combo boxes for unimplemented bits, we need to handle a direct indexing differently
             'depending on the control.
             Try
+                If controlItem.Name = cboCatFault.Name Then
+                    thisComboBox.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, currentRegister)
+                End If
                 If controlItem.Name = cboShutdownWait.Name Then
                     ' The list order for this box is the reverse of the register bit. Index 0
                     ' stands for register value 1 and index 1 for 0. (x + 1) Mod 2 undoes itself,

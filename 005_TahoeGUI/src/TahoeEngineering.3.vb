@@ -157,13 +157,12 @@ Partial Public Class TahoeEngineering
             Case GetType(ComboBox)
                 dataItem = ControlDictionary.Item(controlItem.Name)
                 comboItem = DirectCast(controlItem, ComboBox)
-                'Cat Fault
-                If controlItem.Name = cboCatFault.Name Then
-                    comboItem.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, dataItem)
-                End If
-
                 'Shutdown wait is 0 = No, 1 = Yes. This is opposite of what is listed in the manual.
                 Try
+                    'Cat Fault
+                    If controlItem.Name = cboCatFault.Name Then
+                        comboItem.SelectedIndex = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, dataItem)
+                    End If
                     If controlItem.Name = cboShutdownWait.Name Then
                         ' (x + 1) Mod 2 swaps 0 and 1, so register 0 shows as index 1 and register
                         ' 1 shows as index 0. The write path uses the same expression, which
