@@ -98,7 +98,7 @@ Public Class SierraBComparatorExcel
         dlgOpen.Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
         dlgOpen.FilterIndex = 1
         dlgOpen.Title = "Open File"
-        dlgOpen.CheckFileExists = False
+        dlgOpen.CheckFileExists = True
         Dim lineReadin As String
         Dim deviceCount As String
         If dlgOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -140,7 +140,7 @@ Public Class SierraBComparatorExcel
         dlgOpen.Filter = "XDP System File (*.xsf)|*.xsf|All files (*.*)|*.*"
         dlgOpen.FilterIndex = 1
         dlgOpen.Title = "Open File"
-        dlgOpen.CheckFileExists = False
+        dlgOpen.CheckFileExists = True
         Dim lineReadin As String
         Dim deviceCount As String
         If dlgOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -221,6 +221,12 @@ Public Class SierraBComparatorExcel
                 Exit Sub
             End If
 
+            For i = 0 To OFFSET_INDEX
+                For j = 0 To 255
+                    configbuffer(i, j) = "0000"
+                Next
+            Next
+
             ' DiscardBufferedData must come before the position reset. Otherwise the reader would
             ' keep returning text it had already buffered from the old position.
             fileReader.DiscardBufferedData()
@@ -297,8 +303,7 @@ Public Class SierraBComparatorExcel
                     ' 0xF0 would pass address 255 and throw.
                     Do
                         Dim hexValue As String = lineReadin.Substring(0, 4)
-                        ' A "----" word keeps whatever the buffer already held: the zero seed, or
-                        ' a value loaded earlier into the same slot.
+                        ' A "----" word keeps the "0000" it was cleared to.
                         If hexValue <> "----" Then
                             configbuffer(pageIndex, pageAddr) = hexValue
                         End If
