@@ -40,8 +40,8 @@ Partial Public Class SequoiaCurrentSense
                 'check to see if all the channels in the LoopA Cal tab have data
                 btnLoopACopyCal.Enabled = True
                 ' A phase count of zero skips the loop. A count above the number of checkboxes
-                ' throws. For loop A this is caught only by the outer Try, so the rest of the tick
-                ' is skipped.
+                ' throws, and the Catch after the loop disables Copy for loop A.
+                Try
                 For PhaseCounter As Integer = 1 To LP0MaxPhases
                     ' AndAlso keeps CSng from running on empty text. Limits are inclusive: offset
                     ' from -16 to 15.875, gain from 0 to 1.99805. Unchecked phases are never
@@ -57,6 +57,9 @@ Partial Public Class SequoiaCurrentSense
                         Exit For
                     End If
                 Next
+                Catch ex As Exception
+                    btnLoopACopyCal.Enabled = False
+                End Try
                 ' Even with valid entries, copying is refused unless at least one of the eight
                 ' loop A phases is selected.
                 If (chkLoopAPh(0).Checked = False) And (chkLoopAPh(1).Checked = False) And (chkLoopAPh(2).Checked = False) And (chkLoopAPh(3).Checked = False) And (chkLoopAPh(4).Checked = False) And (chkLoopAPh(5).Checked = False) And (chkLoopAPh(6).Checked = False) And (chkLoopAPh(7).Checked = False) Then
@@ -64,8 +67,8 @@ Partial Public Class SequoiaCurrentSense
                 End If
 
                 btnLoopBCopyCal.Enabled = True
-                ' Loop B has its own Try. A failure here keeps the button state set so far and the
-                ' rest of the tick still runs.
+                ' Loop B has its own Try. A failure here disables Copy for loop B and the rest of
+                ' the tick still runs.
                 Try
                     For PhaseCounter As Integer = 1 To LP1MaxPhases
                         If (chkLoopBPh(PhaseCounter - 1).Checked And (txtLoopBCalIoffset(PhaseCounter - 1).Text <> "") And (txtLoopBCalGain(PhaseCounter - 1).Text <> "")) AndAlso (CSng(txtLoopBCalIoffset(PhaseCounter - 1).Text) > 15.875 Or CSng(txtLoopBCalIoffset(PhaseCounter - 1).Text) < -16 Or CSng(txtLoopBCalGain(PhaseCounter - 1).Text) > 1.99805 Or CSng(txtLoopBCalGain(PhaseCounter - 1).Text) < 0) Then
@@ -78,6 +81,7 @@ Partial Public Class SequoiaCurrentSense
                         End If
                     Next
                 Catch ex As Exception
+                    btnLoopBCopyCal.Enabled = False
                 End Try
                 ' Loop B has only four phase checkboxes, so only indices 0 to 3 are tested.
                 If (chkLoopBPh(0).Checked = False) And (chkLoopBPh(1).Checked = False) And (chkLoopBPh(2).Checked = False) And (chkLoopBPh(3).Checked = False) Then
