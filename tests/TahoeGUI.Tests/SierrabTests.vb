@@ -235,6 +235,43 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>On Current Sense a loop that uses Rc, with Rb and Rc of 50 kOhm, shows its network time constant, Rb parallel to Rc times Cb.</summary>
+    <Theory>
+    <InlineData("A")>
+    <InlineData("B")>
+    Public Sub CurrentSenseShowsTheNetworkOfLargeRbAndRc(loopName As String)
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        AnswerMessages()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = Page("SierraBCurrentSense")
+        Dim find = Function(name As String) currentSense.Controls.Find(name.Replace("#", loopName), True).Single()
+        CType(find("chkLoop#UseRc"), CheckBox).Checked = True
+        CType(find("nudLoop#Rc"), NumericUpDown).Value = 50000
+        CType(find("nudLoop#Rb"), NumericUpDown).Value = 50000
+        Assert.Equal(Format(25000 * CSng(CType(find("cboLoop#Cb"), ComboBox).SelectedItem), "0"), find("txtLoop#tNetwork").Text)
+    End Sub
+
+    ''' <summary>On Current Sense Estimator a change of loop A's auto-zero list is written, though loop B's list shows the same register.</summary>
+    <Fact>
+    Public Sub CurrentSenseEstimatorWritesLoopAAutoZero()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 1)
+        ConnectAdapter()
+        Try
+            Click(frm, "tsmCurrentSenseEstimator_Click")
+            Dim estimator = Page("SierraBCurrentSenseEstimator")
+            Change(estimator, "cboLoopAAutoZero")
+            Dim chosen = CType(estimator.Controls.Find("cboLoopAAutoZero", True).Single(), ComboBox).SelectedIndex
+            Write(estimator)
+            Assert.Equal(chosen, Value("VS0_AUTO_ZERO"))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("tsmBriveriaRegisterTable_Click", "SierraBRegisterTable", "")>
     <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
