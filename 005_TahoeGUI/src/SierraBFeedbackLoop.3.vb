@@ -79,6 +79,8 @@ Partial Public Class SierraBFeedbackLoop
 
         Catch ex As Exception
             ' On any failure, the series are filled with zeros so the chart is not left empty.
+            chtLoopA.Series("Gain").Points.Clear()
+            chtLoopA.Series("Phase").Points.Clear()
             For ii As Integer = 0 To numOfPoints - 1
                 chtLoopA.Series("Gain").Points.AddXY(frequencyPoints(ii) / 1000.0F, 0)
                 chtLoopA.Series("Phase").Points.AddXY(frequencyPoints(ii) / 1000.0F, 0)
@@ -88,13 +90,13 @@ Partial Public Class SierraBFeedbackLoop
 
     ''' <summary>
     ''' This fills the gain and phase lists for each plot type and the margin arrays. Any exception
-    ''' is swallowed, so the lists keep their previous contents.
+    ''' is passed on to the caller.
     ''' </summary>
     Private Sub CalculateLoopAGainPhase()
         Try
             Dim Vin As Single = nudLoopAVinNormal.Value
             Dim Vo As Single = nudLoopARecVout.Value
-            ' Non-numeric text throws here, and the outer Catch then leaves nothing updated.
+            ' Non-numeric text throws here, and the outer Catch passes the error on to the caller.
             Dim Nph As Integer = txtLoopANph.Text
 
             Dim Fsw As Single = SierraBFsw(Nph, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_OSRATE)) * 1000
@@ -338,7 +340,7 @@ Partial Public Class SierraBFeedbackLoop
             End Try
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
