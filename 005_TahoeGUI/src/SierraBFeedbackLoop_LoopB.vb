@@ -474,8 +474,13 @@ Partial Public Class SierraBFeedbackLoop
 
         Catch ex As Exception
 
-            ' On any failure, including a SelectedIndex of -1, a flat zero trace is appended, in
-            ' kHz as the plot is.
+            ' On any failure, including a SelectedIndex of -1, the plot is replaced by a flat zero
+            ' trace in kHz and the readings are cleared.
+            txtLoopBGM.Text = ""
+            txtLoopBPM.Text = ""
+            txtLoopBBW.Text = ""
+            chtLoopB.Series("Gain").Points.Clear()
+            chtLoopB.Series("Phase").Points.Clear()
             For i = 0 To numOfPoints - 1
                 chtLoopB.Series("Gain").Points.AddXY(frequencyPoints(i) / 1000, 0)
                 chtLoopB.Series("Phase").Points.AddXY(frequencyPoints(i) / 1000, 0)
