@@ -78,7 +78,11 @@ Partial Public Class SierraBFeedbackLoop
             txtLoopABW.Text = Format(loopAcrossFsw(cboLoopAPlotType.SelectedIndex) / 1000.0F, "#.00")
 
         Catch ex As Exception
-            ' On any failure, the series are filled with zeros so the chart is not left empty.
+            ' On any failure, the series are filled with zeros so the chart is not left empty, and
+            ' the readings are cleared.
+            txtLoopAGM.Text = ""
+            txtLoopAPM.Text = ""
+            txtLoopABW.Text = ""
             chtLoopA.Series("Gain").Points.Clear()
             chtLoopA.Series("Phase").Points.Clear()
             For ii As Integer = 0 To numOfPoints - 1
