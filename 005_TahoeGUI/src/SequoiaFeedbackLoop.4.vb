@@ -203,7 +203,11 @@ Partial Public Class SequoiaFeedbackLoop
             txtLoopABW.Text = Format(loopAcrossFsw(cboLoopAPlotType.SelectedIndex) / 1000, "#.00")
 
         Catch ex As Exception
-            ' After any failure, flat zero points are drawn so the chart still shows something.
+            ' After any failure, flat zero points are drawn so the chart still shows something, and
+            ' the readings are cleared.
+            txtLoopAGM.Text = ""
+            txtLoopAPM.Text = ""
+            txtLoopABW.Text = ""
             chtLoopA.Series("Gain").Points.Clear()
             chtLoopA.Series("Phase").Points.Clear()
             For i = 0 To numOfPoints - 1
