@@ -454,7 +454,10 @@ Partial Public Class SequoiaFeedbackLoop
             Me.txtLoopBPM.Text = Format(loopBphaseMargin(cboLoopBPlotType.SelectedIndex), "#.00")
             Me.txtLoopBBW.Text = Format(loopBcrossFsw(cboLoopBPlotType.SelectedIndex) / 1000, "#.00")
         Catch ex As Exception
-            ' upon error: reinitialize chart
+            ' upon error: reinitialize chart and clear the readings
+            Me.txtLoopBGM.Text = ""
+            Me.txtLoopBPM.Text = ""
+            Me.txtLoopBBW.Text = ""
             For I As Integer = 0 To numOfPoints - 1
                 Me.chtLoopB.Series("Gain").Points.AddXY(frequencyPoints(I) / 1000, 0)
                 Me.chtLoopB.Series("Phase").Points.AddXY(frequencyPoints(I) / 1000, 0)
