@@ -443,7 +443,7 @@ Partial Public Class SierraBFeedbackLoop
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
 End Class
