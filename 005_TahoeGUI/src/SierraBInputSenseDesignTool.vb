@@ -220,7 +220,7 @@ Public Class SierraBInputSenseDesignTool
             btnCopy.Enabled = False
         Else
             SetError(txtIinSenseGain, "")
-            btnCopy.Enabled = True
+            btnCopy.Enabled = Vin_Sense_Gain <= 4095
         End If
 
     End Sub
