@@ -282,6 +282,7 @@ Public Class SierraBInputSenseDesignTool
     End Sub
     Private Sub nud_ValueChanged(sender As Object, e As EventArgs) Handles nudIinMax.ValueChanged, nudSSNR1.ValueChanged, nudSSNR2.ValueChanged, nudSSNRp.ValueChanged, nudRshunt.ValueChanged, nudCurrentSenseAmpGain.ValueChanged
         If FormLoaded Then
+            Action_11_2()
             Action_11_3()
         End If
 
