@@ -272,7 +272,7 @@ Public Class SequoiaInputSenseDesignTool
             btnCopy.Enabled = False
         Else
             SetError(txtIinSenseGain, "")
-            btnCopy.Enabled = True
+            btnCopy.Enabled = VinSenseGain <= 4095
         End If
     End Sub
 
