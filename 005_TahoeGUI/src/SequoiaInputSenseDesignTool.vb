@@ -350,6 +350,7 @@ Public Class SequoiaInputSenseDesignTool
     Private Sub nud_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSSNR1.ValueChanged, nudSSNR2.ValueChanged, nudSSNRp.ValueChanged, nudIinMax.ValueChanged, nudRshunt.ValueChanged, nudCurrentSenseAmpGain.ValueChanged
         ' Skipped until Load completes, so values set before then trigger no recalculation.
         If FormLoaded Then
+            Action_11_2()
             Action_11_3()
         End If
     End Sub
