@@ -155,12 +155,12 @@ Partial Public Class SequoiaFeedbackLoop
                         End If
                 End Select
             Case GetType(ComboBox)
-                If ControlDictionary.ContainsKey(controlItem.Name) Then
+                If ControlDictionary.ContainsKey(controlItem.Name) AndAlso DirectCast(controlItem, ComboBox).SelectedIndex >= 0 Then
                     Dim reg As RegisterClass = ControlDictionary(controlItem.Name)
                     commandList.Add(reg)
                     Dim currComboBox As ComboBox = DirectCast(controlItem, ComboBox)
-                    ' The item order must match the register's encoding. With nothing selected,
-                    ' SelectedIndex is -1 and is written as is.
+                    ' The item order must match the register's encoding. A combo box with nothing
+                    ' selected is skipped.
                     UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, currComboBox.SelectedIndex)
                 End If
         End Select
