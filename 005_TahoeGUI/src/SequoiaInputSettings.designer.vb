@@ -1686,7 +1686,7 @@ Partial Class SequoiaInputSettings
     '
     'nudIinProtectionThr
     '
-    Me.nudIinProtectionThr.DecimalPlaces = 1
+    Me.nudIinProtectionThr.DecimalPlaces = 4
     Me.nudIinProtectionThr.Increment = New Decimal(New Integer() {625, 0, 0, 262144})
     Me.nudIinProtectionThr.Location = New System.Drawing.Point(486, 76)
     Me.nudIinProtectionThr.Name = "nudIinProtectionThr"
