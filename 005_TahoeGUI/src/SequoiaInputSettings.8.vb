@@ -92,26 +92,24 @@ Partial Public Class SequoiaInputSettings
                     Exit Sub
                 End If
             Else
-                ' Only this generic numeric branch skips hidden controls. The gain fields above
-                ' and the check boxes are written whether they are visible or not.
-                If controlItem.Visible Then
-                    If ControlDictionary.ContainsKey(controlItem.Name) Then
-                        Dim RegClass As RegisterClass = ControlDictionary(controlItem.Name)
-                        commandList.Add(RegClass)
+                ' Visible is not checked here, because it reads False whenever any parent is
+                ' hidden, such as an unselected tab page or a form not yet shown.
+                If ControlDictionary.ContainsKey(controlItem.Name) Then
+                    Dim RegClass As RegisterClass = ControlDictionary(controlItem.Name)
+                    commandList.Add(RegClass)
 
-                        Dim nudItem As NumericUpDown = DirectCast(controlItem, NumericUpDown)
-                        ' Converts the displayed value to a raw code as round((Value - Offset) /
-                        ' Delta). For example, Value 12 with Offset 2 and Delta 0.5 gives code 20.
-                        ' Math.Round on a Decimal rounds halves to even, so a result of 2.5 steps
-                        ' gives 2, not 3.
-                        Dim RegValue As Integer = Math.Round((nudItem.Value - RegClass.Offset) / RegClass.Delta)
-                        ' Negative codes go through Int2UInt with the field Length before being
-                        ' written. Non-negative codes are written unchanged.
-                        If RegValue < 0 Then
-                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, RegClass, Int2UInt(RegValue, RegClass.Length))
-                        Else
-                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, RegClass, RegValue)
-                        End If
+                    Dim nudItem As NumericUpDown = DirectCast(controlItem, NumericUpDown)
+                    ' Converts the displayed value to a raw code as round((Value - Offset) /
+                    ' Delta). For example, Value 12 with Offset 2 and Delta 0.5 gives code 20.
+                    ' Math.Round on a Decimal rounds halves to even, so a result of 2.5 steps
+                    ' gives 2, not 3.
+                    Dim RegValue As Integer = Math.Round((nudItem.Value - RegClass.Offset) / RegClass.Delta)
+                    ' Negative codes go through Int2UInt with the field Length before being
+                    ' written. Non-negative codes are written unchanged.
+                    If RegValue < 0 Then
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, RegClass, Int2UInt(RegValue, RegClass.Length))
+                    Else
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, RegClass, RegValue)
                     End If
                 End If
             End If
