@@ -57,8 +57,8 @@ Public Class SierraBVoutControl
         'There's no events firing off when values change,
         'so I need a timer that will check for errors
         tmrErrorProvider.Start()
-        ' Captured once, in Load, after RefreshForm. Hiding and reshowing does not capture again,
-        ' so every close restores these first values.
+        ' Captured here, after RefreshForm, and again each time the form is shown, so a close
+        ' restores the values of the device selected when it was last shown.
         original_lp0_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_MANUAL_VID_TYPE)
         original_lp0_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_OUVP_FIXED_THR)
         original_lp1_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_MANUAL_VID_TYPE)
@@ -67,6 +67,15 @@ Public Class SierraBVoutControl
         ' Write button. It also makes PopulateVoutComboBox preselect the current setting.
         FormLoaded = True
 
+    End Sub
+
+    Private Sub SierraBVoutControl_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible AndAlso SelectedDeviceIndex <> -1 Then
+            original_lp0_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_MANUAL_VID_TYPE)
+            original_lp0_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_OUVP_FIXED_THR)
+            original_lp1_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_MANUAL_VID_TYPE)
+            original_lp1_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_OUVP_FIXED_THR)
+        End If
     End Sub
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
@@ -84,8 +93,8 @@ Public Class SierraBVoutControl
     ''' <summary>
     ''' A user close is cancelled and turned into a hide. With a device selected, every close,
     ''' cancelled or not, first zeroes both I2C VID settings and restores the four registers
-    ''' captured at load. It then writes them and reads them back. Without a device nothing is
-    ''' restored, and for a user close the form stays open.
+    ''' captured when the form was last shown. It then writes them and reads them back. Without a
+    ''' device nothing is restored, and for a user close the form stays open.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
         'This will be overridden only if the applicaiton itself needs the window to close.
