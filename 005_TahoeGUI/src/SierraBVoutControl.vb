@@ -140,9 +140,8 @@ Public Class SierraBVoutControl
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
-        ' Only LP0_VID_SETTING is read from the device here. Loop B's list is rebuilt from the
-        ' value already held for LP1_VID_SETTING.
         ReadRegister(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VID_SETTING)
+        ReadRegister(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VID_SETTING)
         Call RefreshForm()
         Call errWriteButton.SetError(btnWrite, "")
         btnWrite.Text = "Write to device"
