@@ -697,9 +697,9 @@ Public Class SierraBVoutControl
             cbo.Items.Add(Format((i * vid_step / 1000), "0.000"))
         Next
 
-        ' FindString is a case-insensitive prefix match against the Single's shortest text. So 1.2
-        ' gives "1.2" and selects the first entry starting with it.
-        Dim idx As Integer = cbo.FindString(targetVoltage.ToString)
+        ' FindStringExact matches the value formatted like the items. So 1.2 gives "1.200" and
+        ' selects only that entry.
+        Dim idx As Integer = cbo.FindStringExact(Format(targetVoltage, "0.000"))
 
         If (idx <> -1) And (setValue = True) Then 'String found and resetValue is true
             cbo.SelectedIndex = idx
