@@ -30,8 +30,8 @@ Public Class SierraVoutControl
     End Sub
 
     ''' <summary>
-    ''' Register values captured at Load and written back when the window closes. Writes from this
-    ''' window set all four to 0.
+    ''' Register values captured at Load and each time the window is shown, and written back when
+    ''' the window closes. Writes from this window set all four to 0.
     ''' </summary>
     Private original_lp0_manual_vid_type As Integer
     Private original_lp0_ouvp_fixed_thr As Integer
@@ -62,6 +62,15 @@ Public Class SierraVoutControl
         FormLoaded = True
     End Sub
 
+    Private Sub SierraVoutControl_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible AndAlso GlobalVariables.SelectedDeviceIndex <> -1 Then
+            original_lp0_manual_vid_type = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP0_MANUAL_VID_TYPE)
+            original_lp0_ouvp_fixed_thr = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP0_OUVP_FIXED_THR)
+            original_lp1_manual_vid_type = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_MANUAL_VID_TYPE)
+            original_lp1_ouvp_fixed_thr = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_OUVP_FIXED_THR)
+        End If
+    End Sub
+
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
             Dim cp As CreateParams = MyBase.CreateParams
@@ -75,7 +84,8 @@ Public Class SierraVoutControl
 
     ''' <summary>
     ''' Closing normally only hides the window, after putting the device registers back the way they
-    ''' were at Load. Shutdown, application exit and owner closing are not cancelled here.
+    ''' were when it was last shown. Shutdown, application exit and owner closing are not cancelled
+    ''' here.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
         'Cancel form closing, but hide the form to be shown later
@@ -130,9 +140,10 @@ Public Class SierraVoutControl
     End Sub
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         Dim retVal As Integer
-        ' Reads LP0_VID_SETTING back before the refresh, because the loop A list starts from that
-        ' value.
+        ' Reads LP0_VID_SETTING and LP1_VID_SETTING back before the refresh, because each loop's
+        ' list starts from its value.
         retVal = UsbCommandModule.ReadRegister(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP0_VID_SETTING)
+        retVal = UsbCommandModule.ReadRegister(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_VID_SETTING)
         RefreshForm()
         ' Clearing the write error and the asterisk marks the window as matching the device again.
         errWriteButton.SetError(btnWrite, "")
@@ -595,7 +606,7 @@ Public Class SierraVoutControl
                                     If Vout = 0 Then
                                         VID_Target = 0
                                     Else
-                                        VID_Target = (Vout - vidStart) / VIDStepSize
+                                        VID_Target = (Vout * 1000 - vidStart) / VIDStepSize
                                     End If
                                     UsbCommandModule.UpdateRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SierraRegisterModule.Sierra.LP0_VID_SETTING_I2C, VID_Target)
                                     commandList.Add(SierraRegisterModule.Sierra.LP0_VID_SETTING_I2C)
@@ -683,9 +694,9 @@ Public Class SierraVoutControl
             cbo.Items.Add(Format(curStepValue * stepSize / 1000, "0.000"))
         Next
 
-        ' FindString matches a prefix. A stored 1.2 becomes "1.2" and selects the first entry
-        ' starting with it, "1.200".
-        Dim prevIndex As Integer = cbo.FindString(prevVoutSelected.ToString)
+        ' FindStringExact matches the value formatted like the entries. A stored 1.2 becomes
+        ' "1.200" and selects only that entry.
+        Dim prevIndex As Integer = cbo.FindStringExact(Format(prevVoutSelected, "0.000"))
         If (prevIndex <> -1) And addMissingValue Then
             cbo.SelectedIndex = prevIndex
             SetWarning(cbo, "")
