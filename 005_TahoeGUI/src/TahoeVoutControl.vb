@@ -47,13 +47,22 @@ Public Class TahoeVoutControl
         'Start the timer to monitor errors
         tmrErrorProvider.Start()
 
-        ' Registers to be restored on close
+        ' Registers to be restored on close, taken again each time the form is shown
         original_lp0_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP0_MANUAL_VID_TYPE)
         original_lp0_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP0_OUVP_FIXED_THR)
         original_lp1_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_MANUAL_VID_TYPE)
         original_lp1_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_OUVP_FIXED_THR)
 
         FormLoaded = True
+    End Sub
+
+    Private Sub TahoeVoutControl_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible AndAlso SelectedDeviceIndex <> -1 Then
+            original_lp0_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP0_MANUAL_VID_TYPE)
+            original_lp0_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP0_OUVP_FIXED_THR)
+            original_lp1_manual_vid_type = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_MANUAL_VID_TYPE)
+            original_lp1_ouvp_fixed_thr = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_OUVP_FIXED_THR)
+        End If
     End Sub
 
     ''' <summary>
@@ -134,8 +143,7 @@ Public Class TahoeVoutControl
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         ' Re-read the calculated VID setting register and update the GUI
         ReadRegister(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP0_VID_SETTING)
-        ' Only loop A's VID setting is read here. Loop B's list uses whatever GetRegisterValue
-        ' returns without a read in this method.
+        ReadRegister(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_VID_SETTING)
         RefreshForm()
         ' A refresh clears any earlier write error and the unsaved-change asterisk.
         errWriteButton.SetError(btnWrite, "")
@@ -827,7 +835,7 @@ Public Class TahoeVoutControl
 
                                 Else
 
-                                    DestinationVoltageID = (DestinationVoltage - Offset) / tempStep
+                                    DestinationVoltageID = (DestinationVoltage * 1000 - Offset) / tempStep
 
                                 End If
 
@@ -953,10 +961,10 @@ Public Class TahoeVoutControl
 
         Next
 
-        ' FindString matches by prefix, which is what makes this work. A Single like 0.8 prints as
-        ' "0.8" and finds the first item starting with it, "0.800". Both sides use the current
-        ' culture's decimal separator.
-        Dim newIndex As Integer = cbo.FindString(CurrentSelectedVoltage.ToString)
+        ' FindStringExact matches the value formatted like the items. A Single like 0.8 becomes
+        ' "0.800" and finds only that item. Both sides use the current culture's decimal
+        ' separator.
+        Dim newIndex As Integer = cbo.FindStringExact(Format(CurrentSelectedVoltage, "0.000"))
 
         If (newIndex <> -1) And StillValid Then
 
