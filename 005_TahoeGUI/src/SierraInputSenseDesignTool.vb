@@ -234,8 +234,8 @@ Public Class SierraInputSenseDesignTool
             txtIinSenseGain.Text = Format(DetermineIinSenseGain, "0")
         End If
 
-        ' Exactly 4095 passes. The Iin check below sets btnCopy.Enabled again, so its result is
-        ' the one that remains.
+        ' Exactly 4095 passes. The Iin check below sets btnCopy.Enabled again, and leaves it off
+        ' while the Vin gain is over.
         If (DetermineVinSenseGain > 4095) Then
             SetError(txtVinSenseGain, "Vin sense gain must be less than 4095")
             btnCopy.Enabled = False
@@ -250,7 +250,7 @@ Public Class SierraInputSenseDesignTool
             btnCopy.Enabled = False
         Else
             SetError(txtIinSenseGain, "")
-            btnCopy.Enabled = True
+            btnCopy.Enabled = DetermineVinSenseGain <= 4095
         End If
     End Sub
 
@@ -316,6 +316,7 @@ Public Class SierraInputSenseDesignTool
 
     Private Sub nud_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudCurrentSenseAmpGain.ValueChanged, nudIinMax.ValueChanged, nudRshunt.ValueChanged, nudSSNR1.ValueChanged, nudSSNR2.ValueChanged, nudSSNRp.ValueChanged
         If FormLoaded Then
+            Action_11_2()
             Action_11_3()
         End If
     End Sub
