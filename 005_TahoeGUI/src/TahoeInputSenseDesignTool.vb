@@ -303,8 +303,8 @@ Public Class TahoeInputSenseDesignTool
 
         End If
 
-        ' Each check sets btnCopy.Enabled, so the Iin check that follows decides the final button
-        ' state.
+        ' Each check sets btnCopy.Enabled; the Iin check that follows leaves it off while the Vin
+        ' gain is over.
         If Vin_Sense_Gain > 4095 Then
             SetError(txtVinSenseGain, "Vin sense gain must be less than 4095")
             btnCopy.Enabled = False
@@ -318,7 +318,7 @@ Public Class TahoeInputSenseDesignTool
             btnCopy.Enabled = False
         Else
             SetError(txtIinSenseGain, "")
-            btnCopy.Enabled = True
+            btnCopy.Enabled = Vin_Sense_Gain <= 4095
         End If
 
     End Sub
@@ -391,6 +391,7 @@ Public Class TahoeInputSenseDesignTool
     Private Sub nud_ValueChanged(sender As Object, e As EventArgs) Handles nudRshunt.ValueChanged, nudSSNRp.ValueChanged, nudSSNR2.ValueChanged, nudSSNR1.ValueChanged, nudIinMax.ValueChanged, nudCurrentSenseAmpGain.ValueChanged
 
         If FormLoaded = True Then
+            Call cboVinMax_SelectedIndexChanged(sender, e)
             Call Action_11_3()
 
         End If
