@@ -536,6 +536,21 @@ Public Class SeqTests
         Assert.Contains(feedbackLoop.chtLoopA.Series("Gain").Points, Function(p) p.YValues(0) <> 0)
     End Sub
 
+    ''' <summary>Manual VID Control flags the loop B voltage chosen once the CPU's VID has risen past it, and keeps no other.</summary>
+    <Fact>
+    Public Sub ManualVidControlFlagsAVoltageTheCpuHasPassed()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP1_VID_TABLE, 0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP1_VID_SETTING, 10)
+        Click(frm, "tsmManualVIDControl_Click")
+        Dim voutControl = OpenPage(Of SequoiaVoutControl)()
+        Assert.Equal("0.100", voutControl.cboLoopBVout.SelectedItem)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP1_VID_SETTING, 11)
+        frm.NotifyPropertyChanged(Nothing)
+        Assert.Equal(-1, voutControl.cboLoopBVout.SelectedIndex)
+        Assert.Contains(Marks(voutControl), Function(m) m.Contains("cboLoopBVout"))
+    End Sub
+
     ''' <summary>
     ''' A new XDPE14284A from the Device menu, on its default image: each Design page opens and
     ''' its Write writes with no exception and no validation mark.

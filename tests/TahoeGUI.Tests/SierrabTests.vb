@@ -194,6 +194,35 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>Output Settings shows loop B's own VID table, and Write leaves it as the device holds it.</summary>
+    <Fact>
+    Public Sub OutputSettingsKeepsLoopBsVidTable()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("SVI2_ENABLE_CFG"), 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("PWM_VID_EN"), 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_VID_TABLE"), 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_VID_TABLE"), 2)
+        Click(frm, "tsmVoutSettings_Click")
+        Dim output = OpenPage(Of SierraBOutputSettings)()
+        Assert.Equal("6.25mV", output.cboLoopBVidTable.SelectedItem)
+        Write(output)
+        Assert.Equal(2, Value("LP1_VID_TABLE"))
+    End Sub
+
+    ''' <summary>Input Settings writes a number box that lies on a tab it does not show.</summary>
+    <Fact>
+    Public Sub InputSettingsWritesANumberBoxOfAHiddenTab()
+        Dim frm = BoardWith("XDPE12284B")
+        Click(frm, "tsmInputSettings_Click")
+        Dim inputSettings = OpenPage(Of SierraBInputSettings)()
+        Assert.NotSame(inputSettings.tabVauxSense, inputSettings.tbcTopLevel.SelectedTab)
+        Dim before = Value("VAUX_ON_THR")
+        Change(inputSettings, "nudVauxOn")
+        Write(inputSettings)
+        Assert.NotEqual(before, Value("VAUX_ON_THR"))
+    End Sub
+
     <Fact>
     Public Sub CurrentBalanceAsksForTheSwitchingFrequencyWhenLoopBHasPhases()
         Dim frm = BoardWith("XDPE12284B")
