@@ -103,10 +103,10 @@ Partial Public Class SequoiaOnOffSettings
                     End If
 
                 Case cboLoopAStartupRate.Name
-                    Action_1_1()
+                    Action_1_6UG()
 
                 Case cboLoopBStartupRate.Name
-                    Action_2_1()
+                    Action_2_6UG()
 
                 Case cboLoopARateOption.Name
                     Action_1_6()
