@@ -771,10 +771,11 @@ Public Class SequoiaPWM
                     Exit Sub
                 Else
                     Dim partNumber As String = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PartNumber
+                    ClearPinSelection(commandList)
                     If partNumber = "XDPE14283A" OrElse partNumber = "XDPE14243A" OrElse partNumber = "XDPE18287A" Then
                         ' These indices must match the four-item list built in RefreshForm and the
-                        ' mapping in Action_47_7. Only the chosen pin's register is written, and
-                        ' the others keep their current values. Index 3 ("N/A") writes nothing.
+                        ' mapping in Action_47_7. The chosen pin's register is written after the
+                        ' other pins are cleared. Index 3 ("N/A") writes no pin.
                         Select Case cboPinSelection.SelectedIndex
                             Case 0
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP0_PAD_SEL, 1)
@@ -793,7 +794,7 @@ Public Class SequoiaPWM
                     Else
                         ' These indices must match the six-item list and Action_47_7: 0 GP0, 1
                         ' GP1, 2 FAULT2, 3 FAULT1, 4 IMON (IMON_PAD_SEL = 8 with MDAC_EN = 0), 5
-                        ' "N/A", which writes nothing.
+                        ' "N/A", which writes no pin.
                         Select Case cboPinSelection.SelectedIndex
                             Case 0
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.GP0_PAD_SEL, 1)
@@ -829,6 +830,15 @@ Public Class SequoiaPWM
 
         End If
 
+    End Sub
+
+    Private Sub ClearPinSelection(ByVal commandList As List(Of RegisterClass))
+        For Each pinRegister As RegisterClass In New RegisterClass() {Sequoia.GP0_PAD_SEL, Sequoia.GP1_PAD_SEL, Sequoia.FAULT2_PAD_SEL, Sequoia.FAULT1_PAD_SEL}
+            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, pinRegister) = 1 Then
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, pinRegister, 0)
+                commandList.Add(pinRegister)
+            End If
+        Next
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
