@@ -310,6 +310,22 @@ Public Class SeqTests
         Assert.Equal("Loop B Phase 3", torritix.cboPhaseSelection.SelectedItem)
     End Sub
 
+    ''' <summary>
+    ''' Nvidia PWM: once the 0% duty voltage is raised, the 100% duty voltage goes no lower than it, so the
+    ''' slope written is not negative and the page shows what it wrote.
+    ''' </summary>
+    <Fact>
+    Public Sub PwmFullDutyVoltageGoesNoLowerThanARaisedZeroDutyVoltage()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmNvidiaPWM_Click")
+        Dim pwm = OpenPage(Of SequoiaPWM)()
+        pwm.nudVoutDC0.Value = 1.2D
+        pwm.nudVoutDC100.Value = pwm.nudVoutDC100.Minimum
+        Click(pwm, "btnWrite_Click")
+        Assert.Equal(0, UsbCommandModule.GetRegisterValue(0, 0, Register("PWM_VID_SLOPE")))
+        Assert.Equal(1.2D, pwm.nudVoutDC100.Value)
+    End Sub
+
     ''' <summary>Runs the step on the dialog of the type once the program shows it (modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(takeStep As Action(Of T))
         Dim watch As New Timer With {.Interval = 200}

@@ -301,6 +301,24 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Nvidia PWM in low performance mode: the pin chosen takes the place of the pin set before, and the
+    ''' page shows it again after the Write.
+    ''' </summary>
+    <Fact>
+    Public Sub PwmPinChosenReplacesThePinSetBefore()
+        Dim frm = BoardWith("XDPE12286B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("PWM_VID_V12_AUX_EN"), 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("GP0_PAD_SEL"), 1)
+        AnswerMessages()
+        Click(frm, "tsmNvidiaPWM_Click")
+        Dim pwm = OpenPage(Of SierraBPWM)()
+        pwm.cboPinSelection.SelectedItem = "MP_FAULT1"
+        Click(pwm, "btnWrite_Click")
+        Assert.Equal({0, 1}, {Value("GP0_PAD_SEL"), Value("FAULT1_PAD_SEL")})
+        Assert.Equal("MP_FAULT1", pwm.cboPinSelection.SelectedItem)
+    End Sub
+
     <Theory>
     <InlineData("tsmBriveriaRegisterTable_Click", "SierraBRegisterTable", "")>
     <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
