@@ -591,23 +591,21 @@ Partial Public Class SierraBPowerStateTransition
               ' numbers through implicit conversion.
               Dim BIT_SEL_AUTO As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_PD_EN_AUTOPHASE), 4).Substring(3, 1)
               Dim BIT_SEL_PFM As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_PD_EN_PFM), 4).Substring(3, 1)
-              ' PS0 for loop A is only filled while its dropdown is visible. A hidden one keeps
-              ' its old selection.
-              If cboLoopAPS0AutoPhasing.Visible = True Then
-                ' Each power state's option comes from one bit of the autophase register and the
-                ' same bit of the PFM register. Auto 0 with PFM 0 selects item 0, auto 1 with PFM
-                ' 0 selects item 1, and auto 1 with PFM 1 selects item 2. Auto 0 with PFM 1 has no
-                ' item and is flagged. The item order in the dropdown must follow this mapping.
-                If BIT_SEL_AUTO = 0 And BIT_SEL_PFM = 0 Then
-                  cboLoopAPS0AutoPhasing.SelectedIndex = 0
-                ElseIf BIT_SEL_AUTO = 1 And BIT_SEL_PFM = 0 Then
-                  cboLoopAPS0AutoPhasing.SelectedIndex = 1
-                ElseIf BIT_SEL_AUTO = 1 And BIT_SEL_PFM = 1 Then
-                  cboLoopAPS0AutoPhasing.SelectedIndex = 2
-                Else
-                  cboLoopAPS0AutoPhasing.SelectedIndex = -1
-                  SetError(cboLoopAPS0AutoPhasing, "Select a valid item")
-                End If
+              ' PS0 for loop A is filled whether or not its dropdown or its tab page is shown, as
+              ' loop B's is.
+              ' Each power state's option comes from one bit of the autophase register and the
+              ' same bit of the PFM register. Auto 0 with PFM 0 selects item 0, auto 1 with PFM
+              ' 0 selects item 1, and auto 1 with PFM 1 selects item 2. Auto 0 with PFM 1 has no
+              ' item and is flagged. The item order in the dropdown must follow this mapping.
+              If BIT_SEL_AUTO = 0 And BIT_SEL_PFM = 0 Then
+                cboLoopAPS0AutoPhasing.SelectedIndex = 0
+              ElseIf BIT_SEL_AUTO = 1 And BIT_SEL_PFM = 0 Then
+                cboLoopAPS0AutoPhasing.SelectedIndex = 1
+              ElseIf BIT_SEL_AUTO = 1 And BIT_SEL_PFM = 1 Then
+                cboLoopAPS0AutoPhasing.SelectedIndex = 2
+              Else
+                cboLoopAPS0AutoPhasing.SelectedIndex = -1
+                SetError(cboLoopAPS0AutoPhasing, "Select a valid item")
               End If
 
             Case Me.cboLoopAPS1AutoPhasing.Name
