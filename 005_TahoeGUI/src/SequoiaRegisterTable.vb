@@ -563,7 +563,8 @@ Partial Public Class SequoiaRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -576,6 +577,7 @@ Partial Public Class SequoiaRegisterTable
         Dim returnvalue As Integer
         If SelectedRegister Is Nothing Then
             MsgBox("Please select a register first.")
+            Exit Sub
         End If
 
         ' The new value goes into the buffer before the write, and the read-back only runs if the
@@ -882,18 +884,18 @@ Partial Public Class SequoiaRegisterTable
                     ' "name,20,0A,1F", and the last comma is cut off after the loop. Fields must
                     ' not contain commas, because loading splits on the first three.
                     For columns = 0 To 3
-                        str = str & dgvGroupCommand.Rows(rows).Cells(columns).Value.ToString & ","
+                        str = str & Convert.ToString(dgvGroupCommand.Rows(rows).Cells(columns).Value) & ","
                     Next
                     str = str.Substring(0, (str.LastIndexOf(",")))
                     sw.WriteLine(str)
                 Next
                 sw.Close()
-                ' The list name is the file name up to the first dot, so
-                ' "a.b.cmd" is listed as "a". Saving over an existing file adds its name to the
-                ' list again.
-                shortname = IO.Path.GetFileName(savedgvg.FileName)
-                shortname = shortname.Substring(0, shortname.IndexOf("."))
-                lbxGroupCommand.Items.Add(shortname)
+                ' The list name is the file name without its extension, so "a.b.cmd" is listed
+                ' as "a.b". Saving over a listed file does not list it again.
+                shortname = IO.Path.GetFileNameWithoutExtension(savedgvg.FileName)
+                If Not lbxGroupCommand.Items.Contains(shortname) Then
+                    lbxGroupCommand.Items.Add(shortname)
+                End If
             End If
         End With
     End Sub
@@ -957,7 +959,7 @@ Partial Public Class SequoiaRegisterTable
 
                 ' The extension test is case-sensitive, so a file ending in ".CMD" is not listed.
                 If fileInfo.Extension = ".cmd" Then
-                    cleanedfilename = fileInfo.Name.Substring(0, fileInfo.Name.IndexOf("."))
+                    cleanedfilename = IO.Path.GetFileNameWithoutExtension(fileInfo.Name)
                     lbxGroupCommand.Items.Add(cleanedfilename)
                 End If
             Next
@@ -1011,7 +1013,7 @@ Partial Public Class SequoiaRegisterTable
         Dim editForm As New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
         If editForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Only characters are checked here; an existing file with the new name is not tested.
-            If FilenameIsOK(filename & "\" & editForm.newText & ".cmd") Then
+            If FilenameIsOK(filename & "\" & editForm.newText & ".cmd") AndAlso editForm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                 Dim newfilename As String = filename & "\" & editForm.newText & ".cmd"
                 Try
                     Rename(oldfilename, newfilename)
