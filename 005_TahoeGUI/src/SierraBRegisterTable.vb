@@ -587,7 +587,8 @@ Public Class SierraBRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -751,10 +752,17 @@ Public Class SierraBRegisterTable
     Private Sub btnWordWrite_Click(sender As Object, e As EventArgs) Handles btnWordWrite.Click
         Dim tmp As Integer
         Dim Page As Integer = tbcRegister.SelectedIndex
-        Dim Addr As Integer = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+        Dim Addr As Integer
         ' Data is parsed before the fields are normalised. Normalising only affects what is shown
         ' and compared.
-        Dim Data As Integer = CInt("&H" & txtWordData.Text)
+        Dim Data As Integer
+        Try
+            Addr = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+            Data = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         ' Get position on the register map
         Dim row As Integer = Addr \ 16
         Dim col As Integer = (Addr Mod 16) + 1
@@ -1099,9 +1107,13 @@ Public Class SierraBRegisterTable
         If InputForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Change file name and the highlight text in the listbox
             If FilenameIsOK(cmdFolder + "\" + InputForm.newText + ".cmd") AndAlso InputForm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
-                lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = InputForm.newText
                 newPath = cmdFolder + "\" + InputForm.newText + ".cmd"
-                Rename(cmdPath, newPath)
+                Try
+                    Rename(cmdPath, newPath)
+                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = InputForm.newText
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
             Else
                 MsgBox("The filename cannot contain \ / : * ? "" < > | ")
             End If
