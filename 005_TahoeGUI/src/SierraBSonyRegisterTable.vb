@@ -536,8 +536,15 @@ Public Class SierraBSonyRegisterTable
         End If
     End Sub
     Private Sub btnWordWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
-        Dim wordaddress As Integer = "&H" & txtWordAddress.Text
-        Dim wordvalue As Integer = "&H" & txtWordData.Text
+        Dim wordaddress As Integer
+        Dim wordvalue As Integer
+        Try
+            wordaddress = "&H" & txtWordAddress.Text
+            wordvalue = "&H" & txtWordData.Text
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         Dim pageindex As Integer = tbcRegister.SelectedIndex
         Dim r As Integer = (wordaddress \ 16)
         Dim c As Integer = (wordaddress Mod 16) + 1
@@ -691,7 +698,9 @@ Public Class SierraBSonyRegisterTable
         ' The list name is the file name up to its last dot, so "boot.v2.cmd" is listed as
         ' "boot.v2". Later load, delete and rename look for that name in the Group Commands folder.
         cmdname = cmdname.Substring(0, cmdname.LastIndexOf("."))
-        lbxGroupCommand.Items.Add(cmdname)
+        If Not lbxGroupCommand.Items.Contains(cmdname) Then
+            lbxGroupCommand.Items.Add(cmdname)
+        End If
 
     End Sub
     Private Sub btnGroupLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupLoad.Click
@@ -798,9 +807,13 @@ Public Class SierraBSonyRegisterTable
                 ' Only the characters of the new name are checked.
                 If FilenameIsOK(myDir & "\" & dlgEditItem.newText & ".cmd") AndAlso dlgEditItem.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     'Change the item text in the listbox *Only* if Ok button was clicked on the dialog
-                    lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = dlgEditItem.newText
                     Dim myRename As String = myDir & "\" & dlgEditItem.newText & ".cmd"
-                    Rename(myFile, myRename)
+                    Try
+                        Rename(myFile, myRename)
+                        lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = dlgEditItem.newText
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
+                    End Try
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
