@@ -74,7 +74,7 @@ Public Class SequoiaSonyRegisterTable
         RefreshRegisterMap()
 
         tbcRegister.SelectedIndex = 0
-        lbxRegisterPage(0).SelectedIndex = 0
+        If lbxRegisterPage(0).Items.Count > 0 Then lbxRegisterPage(0).SelectedIndex = 0
 
         ' The timer runs for the form's whole life and keeps controls enabled only while a device
         ' is selected.
@@ -387,10 +387,9 @@ Public Class SequoiaSonyRegisterTable
             Return
         End If
 
-        rowIndex = dgvGroupCommand.Rows.Add()
-        thisDataGridViewRow = dgvGroupCommand.Rows(rowIndex)
-
         If SequoiaRegisterDictionary.ContainsKey(lbxSearchResult.SelectedItem.ToString()) Then
+            rowIndex = dgvGroupCommand.Rows.Add()
+            thisDataGridViewRow = dgvGroupCommand.Rows(rowIndex)
             thisRegister = SequoiaRegisterDictionary(lbxSearchResult.SelectedItem.ToString)
 
             thisDataGridViewRow.Cells(0).Value = thisRegister.Register
@@ -451,6 +450,8 @@ Public Class SequoiaSonyRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -466,6 +467,7 @@ Public Class SequoiaSonyRegisterTable
 
         If SelectedRegister Is Nothing Then
             MsgBox("Please select a register first.")
+            Exit Sub
         End If
 
         ' The value is staged in the register cache first because WriteRegister sends what the
@@ -605,8 +607,13 @@ Public Class SequoiaSonyRegisterTable
         Dim col As Integer
         Dim status As Integer
 
-        thisAddress = "&H" & txtWordAddress.Text
-        thisValue = "&H" & txtWordData.Text
+        Try
+            thisAddress = "&H" & txtWordAddress.Text
+            thisValue = "&H" & txtWordData.Text
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         thisTab = tbcRegister.SelectedIndex
         row = thisAddress \ 16
         col = (thisAddress Mod 16) + 1
@@ -752,17 +759,18 @@ Public Class SequoiaSonyRegisterTable
                 ' "name,20,1A,3F". The trailing comma is cut off.
                 Line = ""
                 For j = 0 To 3
-                    Line = Line + dgvGroupCommand.Rows(i).Cells(j).Value.ToString() + ","
+                    Line = Line + Convert.ToString(dgvGroupCommand.Rows(i).Cells(j).Value) + ","
                 Next
                 Line = Line.Substring(0, Line.LastIndexOf(","))
                 sw.WriteLine(Line)
             Next
             sw.Close()
-            ' The listed name is the file name up to the first dot. For
-            ' example, "a.b.cmd" is listed as "a".
-            filename = IO.Path.GetFileName(saveFilename.FileName)
-            filename = filename.Substring(0, filename.IndexOf("."))
-            lbxGroupCommand.Items.Add(filename)
+            ' The listed name is the file name without its extension. For example, "a.b.cmd" is
+            ' listed as "a.b", and once only.
+            filename = IO.Path.GetFileNameWithoutExtension(saveFilename.FileName)
+            If Not lbxGroupCommand.Items.Contains(filename) Then
+                lbxGroupCommand.Items.Add(filename)
+            End If
         End If
     End Sub
 
@@ -786,27 +794,32 @@ Public Class SequoiaSonyRegisterTable
         If openFilename.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             dgvGroupCommand.Rows.Clear()
             sr = New System.IO.StreamReader(openFilename.FileName)
-            line = sr.ReadLine
-            ' ReadLine returns Nothing at end of file, which VB compares equal to "". Reading
-            ' therefore stops at end of file or at the first blank line.
-            While (line <> "")
-                rowsIndex = dgvGroupCommand.Rows.Add()
-                thisDataGridViewRow = dgvGroupCommand.Rows(rowsIndex)
-
-                ' A line splits at its first three commas, and the fourth field takes the rest.
-                ' Register names must therefore not contain commas.
-                thisDataGridViewRow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                thisDataGridViewRow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                thisDataGridViewRow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                thisDataGridViewRow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-
-                dgvGroupCommand.Rows(rowsIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-
+            Try
                 line = sr.ReadLine
-            End While
-            sr.Close()
+                ' ReadLine returns Nothing at end of file, which VB compares equal to "". Reading
+                ' therefore stops at end of file or at the first blank line.
+                While (line <> "")
+                    rowsIndex = dgvGroupCommand.Rows.Add()
+                    thisDataGridViewRow = dgvGroupCommand.Rows(rowsIndex)
+
+                    ' A line splits at its first three commas, and the fourth field takes the rest.
+                    ' Register names must therefore not contain commas.
+                    thisDataGridViewRow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    thisDataGridViewRow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    thisDataGridViewRow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                    thisDataGridViewRow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+
+                    dgvGroupCommand.Rows(rowsIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+                    line = sr.ReadLine
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
 
             Call AddRowNumbers()
         End If
@@ -823,7 +836,7 @@ Public Class SequoiaSonyRegisterTable
             For Each fileInfo In directory.GetFiles()
                 ' The extension comparison is case-sensitive, so ".CMD" files are not listed.
                 If (fileInfo.Extension = ".cmd") Then
-                    FilenameSansExtension = fileInfo.Name.Substring(0, fileInfo.Name.IndexOf("."))
+                    FilenameSansExtension = IO.Path.GetFileNameWithoutExtension(fileInfo.Name)
                     lbxGroupCommand.Items.Add(FilenameSansExtension)
                 End If
             Next
@@ -882,11 +895,14 @@ Public Class SequoiaSonyRegisterTable
             If editfilename.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The list entry and the file are renamed together so that a later load by name
                 ' finds the file.
-                If FilenameIsOK(StartupPath) Then
-                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = editfilename.newText
-
+                If FilenameIsOK(StartupPath + "\" + editfilename.newText + ".cmd") AndAlso editfilename.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     newfilename = StartupPath + "\" + editfilename.newText + ".cmd"
-                    Rename(oldfilename, newfilename)
+                    Try
+                        Rename(oldfilename, newfilename)
+                        lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = editfilename.newText
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
+                    End Try
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
@@ -907,21 +923,24 @@ Public Class SequoiaSonyRegisterTable
             ' way.
             dgvGroupCommand.Rows.Clear()
             sr = New System.IO.StreamReader(Filename)
-            line = sr.ReadLine
-            While (line <> "")
-                rowsIndex = dgvGroupCommand.Rows.Add()
-                thisDataGridViewRow = dgvGroupCommand.Rows(rowsIndex)
-                thisDataGridViewRow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                thisDataGridViewRow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                thisDataGridViewRow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                thisDataGridViewRow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(rowsIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-
+            Try
                 line = sr.ReadLine
-            End While
-            sr.Close()
+                While (line <> "")
+                    rowsIndex = dgvGroupCommand.Rows.Add()
+                    thisDataGridViewRow = dgvGroupCommand.Rows(rowsIndex)
+                    thisDataGridViewRow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    thisDataGridViewRow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    thisDataGridViewRow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                    thisDataGridViewRow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(rowsIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+                    line = sr.ReadLine
+                End While
+            Finally
+                sr.Close()
+            End Try
         End If
         Call AddRowNumbers()
     End Sub
