@@ -326,6 +326,28 @@ Public Class SeqTests
         Assert.Equal(1.2D, pwm.nudVoutDC100.Value)
     End Sub
 
+    ''' <summary>
+    ''' Power State Transition's Refresh, while another loop A tab is shown, takes in the PS0 auto-phasing
+    ''' that another page wrote, so the page's own Write keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub PowerStateTransitionKeepsWhatAnotherPageWroteUnderAHiddenTab()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmPowerStateTransition_Click")
+        Dim powerStates = OpenPage(Of SequoiaPowerStateTransition)()
+        powerStates.tbcLoopA.SelectedTab = powerStates.tabLoopAAutoPhasing
+        Click(frm, "tsmBriveriaRegisterTable_Click")
+        Dim table = OpenPage(Of SequoiaRegisterTable)()
+        Dim field = SequoiaRegisterModule.Sequoia.LP0_PD_EN_AUTOPHASE
+        Dim pageList = CType(table.GetType().GetField("lbxRegisterPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(table), ListBox())
+        pageList(field.PageIndex).SelectedItem = field.Register
+        table.nudRegisterValue.Value = 1
+        Click(table, "btnWriteRegister_Click")
+        Click(powerStates, "btnRefresh_Click")
+        Click(powerStates, "btnWrite_Click")
+        Assert.Equal(1, UsbCommandModule.GetRegisterValue(0, 0, field))
+    End Sub
+
     ''' <summary>Runs the step on the dialog of the type once the program shows it (modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(takeStep As Action(Of T))
         Dim watch As New Timer With {.Interval = 200}

@@ -144,6 +144,24 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>Temp Settings opened on a TSEN1 enable and source pair that none of its items stands for leaves the pair as it is.</summary>
+    <Fact>
+    Public Sub TempSettingsKeepsATsen1PairItDoesNotList()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_OSRATE"), 10)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("ATSEN_TEMP_SOURCE_TYPE"), 1)
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmTempSettings_Click")
+            Write(Page("SierraBTempSettings"))
+            Assert.Equal({0, 1}, {Value("ATSEN_MEAS_EN"), Value("ATSEN_TEMP_SOURCE_TYPE")})
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
     ''' <summary>Acts on the dialog of the type once the next step shows it modally.</summary>
     Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
         Dim watch As New Timer With {.Interval = 100}
