@@ -638,17 +638,13 @@ Partial Public Class SequoiaOverclocking
 
 
     ''' <summary>
-    ''' This enables the overclocking labels, inputs and unit labels for both loops. Loop B has no
-    ''' Icc max control to enable.
+    ''' This enables the overclocking labels, inputs and unit labels for both loops. Neither loop has
+    ''' an Icc max control on this page.
     ''' </summary>
     Private Sub EnableOverclockGroup()
         lblLoopASRFast.Enabled = True
         nudLoopASRFast.Enabled = True
         lblLoopASRFastUnit.Enabled = True
-
-        lblLoopAIccMax.Enabled = True
-        nudLoopAIccMax.Enabled = True
-        lblLoopAIccMaxUnit.Enabled = True
 
         lblLoopAVoutMax.Enabled = True
         cboLoopAVoutMax.Enabled = True
