@@ -310,6 +310,16 @@ Public Class SeqTests
         Assert.Equal("Loop B Phase 3", torritix.cboPhaseSelection.SelectedItem)
     End Sub
 
+    ''' <summary>Overclocking opened on a part with overclocking on shows the overclocking values the device holds.</summary>
+    <Fact>
+    Public Sub OverclockingOnShowsTheDevicesValues()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.OVERCLOCK_EN, 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_VOUT_MAX_OVRCLK, 1)
+        Click(frm, "tsmOverclocking_Click")
+        Assert.Equal(1, OpenPage(Of SequoiaOverclocking)().cboLoopAVoutMax.SelectedIndex)
+    End Sub
+
     ''' <summary>
     ''' Nvidia PWM: once the 0% duty voltage is raised, the 100% duty voltage goes no lower than it, so the
     ''' slope written is not negative and the page shows what it wrote.
