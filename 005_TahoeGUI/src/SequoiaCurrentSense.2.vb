@@ -8,7 +8,7 @@ Partial Public Class SequoiaCurrentSense
 
 #End Region
 
-    Public WithEvents RegisterUpdate As MainForm
+    Public WithEvents RegisterUpdate As MainForm = frmMain
 
     Private Sub RegisterUpdate_Event(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
         If e.PropertyName = "Sequoia" Then

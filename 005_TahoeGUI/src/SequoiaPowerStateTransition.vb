@@ -44,7 +44,7 @@ Partial Public Class SequoiaPowerStateTransition
     ''' instance unhooks the previous one. While an instance is assigned, its event delegates hold a
     ''' reference back to this form.
     ''' </summary>
-    Private WithEvents RegisterUpdate As MainForm
+    Private WithEvents RegisterUpdate As MainForm = frmMain
     ''' <summary>
     ''' False from construction until the form sets it.
     ''' </summary>

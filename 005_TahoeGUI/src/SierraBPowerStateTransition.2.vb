@@ -2,7 +2,7 @@ Option Explicit On
 Partial Public Class SierraBPowerStateTransition
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents RegisterUpdate As MainForm
+    Public WithEvents RegisterUpdate As MainForm = frmMain
     Private Sub RegisterUpdate_Event(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
         ' Only changes to the "SierraB" property reload this window.
         If e.PropertyName = "SierraB" Then

@@ -337,7 +337,7 @@ Public Class SeqTests
     End Sub
 
     ''' <summary>
-    ''' Power State Transition's Refresh, while another loop A tab is shown, takes in the PS0 auto-phasing
+    ''' Power State Transition, while another loop A tab is shown, takes in the PS0 auto-phasing
     ''' that another page wrote, so the page's own Write keeps it.
     ''' </summary>
     <Fact>
@@ -353,7 +353,6 @@ Public Class SeqTests
         pageList(field.PageIndex).SelectedItem = field.Register
         table.nudRegisterValue.Value = 1
         Click(table, "btnWriteRegister_Click")
-        Click(powerStates, "btnRefresh_Click")
         Click(powerStates, "btnWrite_Click")
         Assert.Equal(1, UsbCommandModule.GetRegisterValue(0, 0, field))
     End Sub
