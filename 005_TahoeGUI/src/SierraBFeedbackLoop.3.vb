@@ -309,6 +309,9 @@ Partial Public Class SierraBFeedbackLoop
                 End If
                 lstLoopAGainPoints(BODETYPE_ZOUT_AVP)(ii) = 20 * Math.Log10(ZoutAVP(ii).Magnitude)
                 lstLoopAPhasePoints(BODETYPE_ZOUT_AVP)(ii) = 180 / Math.PI * ZoutAVP(ii).Phase
+                Dim ZoutNoAvp As Numerics.Complex = Htimer / (1 + Zo(ii))
+                lstLoopAGainPoints(BODETYPE_ZOUT_NOAVP)(ii) = 20 * Math.Log10(ZoutNoAvp.Magnitude)
+                lstLoopAPhasePoints(BODETYPE_ZOUT_NOAVP)(ii) = 180 / Math.PI * ZoutNoAvp.Phase
             Next
 
             ' An indexing failure here ends the scan silently and keeps whatever margins were

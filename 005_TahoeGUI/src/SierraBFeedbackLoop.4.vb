@@ -238,6 +238,10 @@ Partial Public Class SierraBFeedbackLoop
 
             lstLoopBGainPoints(BODETYPE_ZOUT_AVP)(nIndex) = 20 * Math.Log10(Zout(nIndex).Magnitude)
             lstLoopBPhasePoints(BODETYPE_ZOUT_AVP)(nIndex) = 180 / Math.PI * Zout(nIndex).Phase
+
+            Dim ZoutNoAvp As Complex = Zcpar_rz34Min / (CType(1, Complex) + Ill(nIndex))
+            lstLoopBGainPoints(BODETYPE_ZOUT_NOAVP)(nIndex) = 20 * Math.Log10(ZoutNoAvp.Magnitude)
+            lstLoopBPhasePoints(BODETYPE_ZOUT_NOAVP)(nIndex) = 180 / Math.PI * ZoutNoAvp.Phase
         Next
 
         Try

@@ -319,6 +319,19 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>The Feedback Loop plots each plot type it offers: Output Impedance w/o AVP draws its curve.</summary>
+    <Fact>
+    Public Sub FeedbackLoopPlotsTheOutputImpedanceWithoutAvp()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_OSRATE"), 10)
+        AnswerMessages()
+        Click(frm, "tsmFeedbackLoop_Click")
+        Dim feedbackLoop = OpenPage(Of SierraBFeedbackLoop)()
+        feedbackLoop.cboLoopAPlotType.SelectedIndex = 6
+        Assert.Contains(feedbackLoop.chtLoopA.Series("Gain").Points, Function(p) p.YValues(0) <> 0)
+    End Sub
+
     ''' <summary>
     ''' Nvidia PWM in low performance mode: the pin chosen takes the place of the pin set before, and the
     ''' page shows it again after the Write.
