@@ -326,6 +326,9 @@ Partial Public Class SierraFeedbackLoop
                 End If
                 lstLoopAGainPoints(BODETYPE_ZOUT_AVP)(i) = CSng(20 * Math.Log10(loopA_zo_with_avp(i).Magnitude))
                 lstLoopAPhasePoints(BODETYPE_ZOUT_AVP)(i) = CSng(180 / Math.PI * loopA_zo_with_avp(i).Phase)
+                Dim loopA_zo_no_avp As Complex = loopA_zofilter / (1 + loopA_h2(i))
+                lstLoopAGainPoints(BODETYPE_ZOUT_NOAVP)(i) = CSng(20 * Math.Log10(loopA_zo_no_avp.Magnitude))
+                lstLoopAPhasePoints(BODETYPE_ZOUT_NOAVP)(i) = CSng(180 / Math.PI * loopA_zo_no_avp.Phase)
             Next
 
             ' Get Key points

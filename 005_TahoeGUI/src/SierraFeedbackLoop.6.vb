@@ -231,6 +231,10 @@ Partial Public Class SierraFeedbackLoop
 
             lstLoopBGainPoints(BODETYPE_ZOUT_AVP)(i) = CSng(20 * Math.Log10(Zout(i).Magnitude))
             lstLoopBPhasePoints(BODETYPE_ZOUT_AVP)(i) = CSng(180 / Math.PI * Zout(i).Phase)
+
+            Dim zoutNoAvp As Complex = ZPP / (1 + Gdcmv2(i))
+            lstLoopBGainPoints(BODETYPE_ZOUT_NOAVP)(i) = CSng(20 * Math.Log10(zoutNoAvp.Magnitude))
+            lstLoopBPhasePoints(BODETYPE_ZOUT_NOAVP)(i) = CSng(180 / Math.PI * zoutNoAvp.Phase)
         Next
 
         Try
