@@ -339,6 +339,10 @@ Partial Public Class TahoeFeedbackLoop
                 lstLoopAGainPoints(BODETYPE_ZOUT_AVP)(i) = 20.0 * Math.Log10(ZoutAvp(i).Magnitude)
                 lstLoopAPhasePoints(BODETYPE_ZOUT_AVP)(i) = 57.29577951308232 * ZoutAvp(i).Phase
 
+                Dim ZoutNoAvp As Complex = Zi3 / (1 + Hol2(i))
+                lstLoopAGainPoints(BODETYPE_ZOUT_NOAVP)(i) = 20.0 * Math.Log10(ZoutNoAvp.Magnitude)
+                lstLoopAPhasePoints(BODETYPE_ZOUT_NOAVP)(i) = 57.29577951308232 * ZoutNoAvp.Phase
+
             Next i
 
             'calculate the GM, PM, BW. Might be a little more robust this time.

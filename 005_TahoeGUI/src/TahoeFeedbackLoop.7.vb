@@ -262,6 +262,10 @@ Partial Public Class TahoeFeedbackLoop
             lstLoopBGainPoints(BODETYPE_ZOUT_AVP)(i) = 20 * Log10(ZoutSCB(i).Magnitude)
             lstLoopBPhasePoints(BODETYPE_ZOUT_AVP)(i) = 180 / PI * ZoutSCB(i).Phase
 
+            Dim ZoutNoAvp As Complex = Zout / (1 + LpNSCB(i))
+            lstLoopBGainPoints(BODETYPE_ZOUT_NOAVP)(i) = 20 * Log10(ZoutNoAvp.Magnitude)
+            lstLoopBPhasePoints(BODETYPE_ZOUT_NOAVP)(i) = 180 / PI * ZoutNoAvp.Phase
+
         Next
 
         Try
