@@ -103,7 +103,7 @@ Public Class SierraCurrentBalance
 
         If tbc.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            fontBrush = New SolidBrush(Color.Blue)
+            fontBrush.Color = Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -111,14 +111,17 @@ Public Class SierraCurrentBalance
         ' CheckErrors sets Tag to 1 for a page with an error, which paints its title red over the
         ' selection colour.
         If tbc.TabPages(e.Index).Tag > 0 Then
-            fontBrush = New SolidBrush(Color.Red)
+            fontBrush.Color = Color.Red
         End If
 
         Dim tabFormat As New StringFormat
         tabFormat.Alignment = StringAlignment.Center
         tabFormat.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tbc.TabPages(e.Index).Text, tabFont, fontBrush, tabRectangle, New StringFormat(tabFormat))
+        g.DrawString(tbc.TabPages(e.Index).Text, tabFont, fontBrush, tabRectangle, tabFormat)
+        tabFormat.Dispose()
+        fontBrush.Dispose()
+        tabFont.Dispose()
     End Sub
 
     ''' <summary>

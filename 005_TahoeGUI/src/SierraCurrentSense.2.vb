@@ -84,13 +84,13 @@ Partial Public Class SierraCurrentSense
         Dim tabControl As TabControl = sender
         Dim g As Graphics = e.Graphics
         Dim tabFont As Font = tabControl.Font
-        Dim tabBrush As Brush = New SolidBrush(Color.Black)
+        Dim tabBrush As SolidBrush = New SolidBrush(Color.Black)
 
         If e.Index < tbcTopLevel.TabPages.Count Then
             Dim tabBounds As RectangleF = tabControl.GetTabRect(e.Index)
             If tabControl.SelectedIndex = e.Index Then
                 tabFont = New Font(tabFont, FontStyle.Bold)
-                tabBrush = New SolidBrush(Color.Blue)
+                tabBrush.Color = Color.Blue
             Else
                 tabFont = New Font(tabFont, FontStyle.Regular)
             End If
@@ -98,14 +98,17 @@ Partial Public Class SierraCurrentSense
             ' Tag is 0 or 1, set by CheckErrors on each tick; red replaces blue, so a selected tab
             ' with errors still shows red.
             If tabControl.TabPages(e.Index).Tag > 0 Then
-                tabBrush = New SolidBrush(Color.Red)
+                tabBrush.Color = Color.Red
             End If
 
             Dim stringFlags As New StringFormat()
             stringFlags.Alignment = StringAlignment.Center
             stringFlags.LineAlignment = StringAlignment.Center
-            g.DrawString(tabControl.TabPages(e.Index).Text, tabFont, tabBrush, tabBounds, New StringFormat(stringFlags))
+            g.DrawString(tabControl.TabPages(e.Index).Text, tabFont, tabBrush, tabBounds, stringFlags)
+            stringFlags.Dispose()
+            tabFont.Dispose()
         End If
+        tabBrush.Dispose()
     End Sub
 
 

@@ -101,14 +101,14 @@ Public Class SierraCurrentSenseEstimator
         ' Set font style depending on if active tab 
         If tc.SelectedIndex = e.Index Then
             tf = New Font(tf, FontStyle.Bold)
-            tback = New SolidBrush(Color.Blue)
+            tback.Color = Color.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
 
         ' Set the text color depending on whether the page has an error  
         If tc.TabPages(e.Index).Tag > 0 Then       ' tabError  
-            tback = New SolidBrush(Color.Red)
+            tback.Color = Color.Red
         End If
 
         ' Center the text    
@@ -117,7 +117,10 @@ Public Class SierraCurrentSenseEstimator
         sf.LineAlignment = StringAlignment.Center
 
         ' Show the text    
-        g.DrawString(tc.TabPages(e.Index).Text, tf, tback, r, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, tf, tback, r, sf)
+        sf.Dispose()
+        tback.Dispose()
+        tf.Dispose()
     End Sub
 
     ''' <summary>

@@ -81,7 +81,7 @@ Partial Public Class SierraEngineering
         Dim r As RectangleF = tc.GetTabRect(e.Index)
         If tc.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
-            b = New SolidBrush(Color.Blue)
+            b.Color = Color.Blue
 
         Else
             f = New Font(f, FontStyle.Regular)
@@ -90,14 +90,17 @@ Partial Public Class SierraEngineering
         ' Tag is set to 1 by CheckErrors when a page holds a control with an error. A red label
         ' overrides the blue used for the selected tab.
         If tc.TabPages(e.Index).Tag > 0 Then
-            b = New SolidBrush(Color.Red)
+            b.Color = Color.Red
         End If
 
 
         Dim s As New StringFormat
         s.Alignment = StringAlignment.Center
         s.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages(e.Index).Text, f, b, r, New StringFormat(s))
+        g.DrawString(tc.TabPages(e.Index).Text, f, b, r, s)
+        s.Dispose()
+        b.Dispose()
+        f.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick

@@ -165,7 +165,7 @@ Partial Public Class SierraFeedbackLoop
         If tabCtrl.SelectedIndex = e.Index Then
             ' Active page is in bold with blue text
             tmpFont = New Font(tmpFont, FontStyle.Bold)
-            tmpBrush = New SolidBrush(Color.Blue)
+            tmpBrush.Color = Color.Blue
         Else
             tmpFont = New Font(tmpFont, FontStyle.Regular)
         End If
@@ -174,14 +174,17 @@ Partial Public Class SierraFeedbackLoop
         ' Red overrides the blue used for the selected tab.
         If tabCtrl.TabPages(e.Index).Tag > 0 Then
             ' Set the text color to red if an error is detected.
-            tmpBrush = New SolidBrush(Color.Red)
+            tmpBrush.Color = Color.Red
         End If
 
         Dim stringF As New StringFormat()
         stringF.Alignment = StringAlignment.Center
         stringF.LineAlignment = StringAlignment.Center
 
-        tmpGraphics.DrawString(tabCtrl.TabPages(e.Index).Text, tmpFont, tmpBrush, tmpRectangle, New StringFormat(stringF))
+        tmpGraphics.DrawString(tabCtrl.TabPages(e.Index).Text, tmpFont, tmpBrush, tmpRectangle, stringF)
+        stringF.Dispose()
+        tmpBrush.Dispose()
+        tmpFont.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(sender As Object, e As EventArgs) Handles tmrErrorProvider.Tick

@@ -111,7 +111,7 @@ Partial Public Class SierraInputSettings
 
         If oTabControl.SelectedIndex = e.Index Then
             tR = New Font(tR, FontStyle.Bold)
-            oBrush = New SolidBrush(Color.Blue)
+            oBrush.Color = Color.Blue
         Else
             tR = New Font(tR, FontStyle.Regular)
         End If
@@ -119,13 +119,16 @@ Partial Public Class SierraInputSettings
         ' Tag is written by CheckErrors; red overrides the selected-tab blue so an error stays
         ' visible on the active tab too.
         If oTabControl.TabPages(e.Index).Tag > 0 Then
-            oBrush = New SolidBrush(Color.Red)
+            oBrush.Color = Color.Red
         End If
 
         Dim oStringFormat As StringFormat = New StringFormat()
         oStringFormat.Alignment = StringAlignment.Center
         oStringFormat.LineAlignment = StringAlignment.Center
-        oGraphics.DrawString(oTabControl.TabPages(e.Index).Text, tR, oBrush, fBounds, New StringFormat(oStringFormat))
+        oGraphics.DrawString(oTabControl.TabPages(e.Index).Text, tR, oBrush, fBounds, oStringFormat)
+        oStringFormat.Dispose()
+        oBrush.Dispose()
+        tR.Dispose()
 
     End Sub
 

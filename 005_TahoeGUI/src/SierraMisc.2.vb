@@ -85,7 +85,7 @@ Partial Public Class SierraMisc
 		'Adjust to selected tab
 		If (tabCtl.SelectedIndex = e.Index) Then
 			f = New Font(f, FontStyle.Bold)
-			sb = New SolidBrush(Color.Blue)
+			sb.Color = Color.Blue
 		Else
 			f = New Font(f, FontStyle.Regular)
 		End If
@@ -93,7 +93,7 @@ Partial Public Class SierraMisc
 
 		'Check for error falgs
 		If tabCtl.TabPages(e.Index).Tag > 0 Then
-			sb = New SolidBrush(Color.Red)
+			sb.Color = Color.Red
 		End If
 
 		'Draw text
@@ -101,7 +101,10 @@ Partial Public Class SierraMisc
 	.Alignment = StringAlignment.Center,
 	.LineAlignment = StringAlignment.Center
 }
-		g.DrawString(tabCtl.TabPages(e.Index).Text, f, sb, tabBnds, New StringFormat(sf))
+		g.DrawString(tabCtl.TabPages(e.Index).Text, f, sb, tabBnds, sf)
+		sf.Dispose()
+		sb.Dispose()
+		f.Dispose()
 
 	End Sub
 

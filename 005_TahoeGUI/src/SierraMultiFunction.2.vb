@@ -113,7 +113,7 @@ Partial Public Class SierraMultiFunction
     ' Un-selected tabs: Color text black
     Private Sub TabControl_DrawItem(sender As Object, e As DrawItemEventArgs) Handles tbcTopLevel.DrawItem
         Dim g As Graphics = e.Graphics
-        Dim br As System.Drawing.Brush
+        Dim br As System.Drawing.SolidBrush
         Dim r As RectangleF
         Dim sf As StringFormat
 
@@ -133,13 +133,13 @@ Partial Public Class SierraMultiFunction
         If tc.SelectedIndex = e.Index Then
             ' This is the selected tab -- bold font, dark blue
             mainFont = New Font(mainFont, FontStyle.Bold)
-            br = New SolidBrush(Color.Blue)
+            br.Color = Color.Blue
         Else
             mainFont = New Font(mainFont, FontStyle.Regular)
         End If
 
         'Switch to red color tab text if any of the child controls have errors
-        If tc.TabPages.Item(e.Index).Tag > 0 Then br = New SolidBrush(Color.Red)
+        If tc.TabPages.Item(e.Index).Tag > 0 Then br.Color = Color.Red
 
         ' Draw tab text:
         sf = New StringFormat
@@ -147,7 +147,10 @@ Partial Public Class SierraMultiFunction
         sf.LineAlignment = StringAlignment.Center
 
         'Draw the selected tab TEXT with the bold font
-        g.DrawString(tc.TabPages.Item(e.Index).Text, mainFont, br, r, New StringFormat(sf))
+        g.DrawString(tc.TabPages.Item(e.Index).Text, mainFont, br, r, sf)
+        sf.Dispose()
+        br.Dispose()
+        mainFont.Dispose()
 
     End Sub
 

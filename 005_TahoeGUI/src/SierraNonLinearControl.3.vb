@@ -144,17 +144,20 @@ Partial Public Class SierraNonLinearControl
         Dim tr As RectangleF = CType(tc.GetTabRect(e.Index), RectangleF)
         If (tc.SelectedIndex = e.Index) Then
             tf = New Font(tf, FontStyle.Bold)
-            sb = New SolidBrush(Color.Blue)
+            sb.Color = Color.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
         If tc.TabPages(e.Index).Tag > 0 Then
-            sb = New SolidBrush(Color.Red)
+            sb.Color = Color.Red
         End If
         Dim sf As New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        gr.DrawString(tc.TabPages(e.Index).Text, tf, sb, tr, New StringFormat(sf))
+        gr.DrawString(tc.TabPages(e.Index).Text, tf, sb, tr, sf)
+        sf.Dispose()
+        sb.Dispose()
+        tf.Dispose()
     End Sub
 
     ' Check if the form is invalid

@@ -94,7 +94,7 @@ Public Class SierraOnOffSettings
 
         If tabC.SelectedIndex = e.Index Then
             tFont = New Font(tFont, FontStyle.Bold)
-            sBrush = New SolidBrush(Color.Blue)
+            sBrush.Color = Color.Blue
         Else
             tFont = New Font(tFont, FontStyle.Regular)
         End If
@@ -102,14 +102,17 @@ Public Class SierraOnOffSettings
         ' A Tag of 1 (set by CheckErrors) paints the tab text red, overriding the blue of the
         ' selected tab.
         If tabC.TabPages(e.Index).Tag > 0 Then
-            sBrush = New SolidBrush(Color.Red)
+            sBrush.Color = Color.Red
         End If
 
         Dim sFormat As New StringFormat
         sFormat.Alignment = StringAlignment.Center
         sFormat.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tabC.TabPages(e.Index).Text, tFont, sBrush, sRect, New StringFormat(sFormat))
+        g.DrawString(tabC.TabPages(e.Index).Text, tFont, sBrush, sRect, sFormat)
+        sFormat.Dispose()
+        sBrush.Dispose()
+        tFont.Dispose()
     End Sub
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
         ' The timer is stopped while the tick runs and restarted at the end, so ticks cannot pile

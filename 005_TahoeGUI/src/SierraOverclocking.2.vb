@@ -98,14 +98,14 @@ Partial Public Class SierraOverclocking
 
         If tabCtrl.SelectedIndex = e.Index Then 'currently selected tab
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabBrush = New SolidBrush(Color.Blue)
+            tabBrush.Color = Color.Blue
         Else 'not selected tab
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
 
         ' Red overrides the blue of the selected tab, so an error shows even on the active page.
         If tabCtrl.TabPages(e.Index).Tag > 0 Then 'tags are mapped to the tab "Tag" property
-            tabBrush = New SolidBrush(Color.Red)
+            tabBrush.Color = Color.Red
         End If
 
 
@@ -113,7 +113,10 @@ Partial Public Class SierraOverclocking
         stringF.Alignment = StringAlignment.Center
         stringF.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tabCtrl.TabPages(e.Index).Text, tabFont, tabBrush, tabRect, New StringFormat(stringF))
+        g.DrawString(tabCtrl.TabPages(e.Index).Text, tabFont, tabBrush, tabRect, stringF)
+        stringF.Dispose()
+        tabBrush.Dispose()
+        tabFont.Dispose()
 
     End Sub
 

@@ -101,18 +101,21 @@ Partial Public Class SierraPowerStateTransition
 
         If tabC.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            txtBrush = New SolidBrush(Drawing.Color.Blue)
+            txtBrush.Color = Drawing.Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
         ' Red overrides the blue used for the selected tab, so a tab with an error stays red even
         ' while it is selected.
-        If tabC.TabPages.Item(e.Index).Tag > 0 Then txtBrush = New SolidBrush(Drawing.Color.Red)
+        If tabC.TabPages.Item(e.Index).Tag > 0 Then txtBrush.Color = Drawing.Color.Red
 
         Dim sf As StringFormat = New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tabC.TabPages.Item(e.Index).Text, tabFont, txtBrush, r, New StringFormat(sf))
+        g.DrawString(tabC.TabPages.Item(e.Index).Text, tabFont, txtBrush, r, sf)
+        sf.Dispose()
+        txtBrush.Dispose()
+        tabFont.Dispose()
     End Sub
 #End Region
 

@@ -272,7 +272,7 @@ Public Class SierraRegisterTable
         Dim rf As RectangleF = tabs.GetTabRect(e.Index)
         If tabs.SelectedIndex = e.Index Then
             thisFont = New Font(thisFont, FontStyle.Bold)
-            thisBrush = New System.Drawing.SolidBrush(Color.Blue)
+            thisBrush.Color = Color.Blue
         Else
             thisFont = New Font(thisFont, FontStyle.Regular)
         End If
@@ -282,7 +282,10 @@ Public Class SierraRegisterTable
         thisStringFormat.LineAlignment = System.Drawing.StringAlignment.Center
         Dim headerString As String = tabs.TabPages(e.Index).Text
 
-        G.DrawString(headerString, thisFont, thisBrush, rf, New StringFormat(thisStringFormat))
+        G.DrawString(headerString, thisFont, thisBrush, rf, thisStringFormat)
+        thisStringFormat.Dispose()
+        thisBrush.Dispose()
+        thisFont.Dispose()
 
     End Sub
 

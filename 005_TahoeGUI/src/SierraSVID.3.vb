@@ -64,19 +64,22 @@ Partial Public Class SierraSVID
             'we can use bold, since this tab is selected
             tf = New Font(tf, FontStyle.Bold)
             'let's also change the color
-            sb = New SolidBrush(Color.Blue)
+            sb.Color = Color.Blue
         Else
             'we won't use a special font for non-selected tabs
             tf = New Font(tf, FontStyle.Regular)
         End If
 
         If tbc.TabPages(e.Index).Tag > 0 Then
-            sb = New SolidBrush(Color.Red)
+            sb.Color = Color.Red
         End If
         Dim sff As StringFormat = New StringFormat()
         sff.Alignment = StringAlignment.Center
         sff.LineAlignment = StringAlignment.Center
-        g.DrawString(tbc.TabPages(e.Index).Text, tf, sb, rf, New StringFormat(sff))
+        g.DrawString(tbc.TabPages(e.Index).Text, tf, sb, rf, sff)
+        sff.Dispose()
+        sb.Dispose()
+        tf.Dispose()
     End Sub
 
     ''' <summary>

@@ -110,14 +110,14 @@ Partial Public Class SierraTelemetry
     'Set the font and text color
     If inTabCtrl.SelectedIndex = e.Index Then
       inFont = New Font(inFont, FontStyle.Bold)
-      txtBrsh = New SolidBrush(Color.Blue)
+      txtBrsh.Color = Color.Blue
     Else
       inFont = New Font(inFont, FontStyle.Regular)
     End If
     ' Tag is 1 for a tab that holds a control with an error, as set by CheckErrors. Red overrides
     ' the selected-tab blue.
     If inTabCtrl.TabPages.Item(e.Index).Tag > 0 Then
-      txtBrsh = New SolidBrush(Color.Red)
+      txtBrsh.Color = Color.Red
     End If
 
 
@@ -126,7 +126,10 @@ Partial Public Class SierraTelemetry
     sf.Alignment = StringAlignment.Center
     sf.LineAlignment = StringAlignment.Center
     'Draw the Tab Text
-    g.DrawString(inTabCtrl.TabPages.Item(e.Index).Text, inFont, txtBrsh, r, New StringFormat(sf))
+    g.DrawString(inTabCtrl.TabPages.Item(e.Index).Text, inFont, txtBrsh, r, sf)
+    sf.Dispose()
+    txtBrsh.Dispose()
+    inFont.Dispose()
   End Sub
 
 #End Region
