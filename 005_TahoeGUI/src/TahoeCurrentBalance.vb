@@ -73,19 +73,22 @@ Public Class TahoeCurrentBalance
         Dim BackRect As RectangleF = ObjTabControl.GetTabRect(e.Index)
         If ObjTabControl.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
-            ForeBrush = New SolidBrush(Color.Blue)
+            ForeBrush.Color = Color.Blue
         Else
             f = New Font(f, FontStyle.Regular)
         End If
         ' turn tab text red if there is an error
         If ObjTabControl.TabPages(e.Index).Tag > 0 Then
-            ForeBrush = New SolidBrush(Color.Red)
+            ForeBrush.Color = Color.Red
         End If
         Dim sf As StringFormat = New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
         'Draw the tab text
-        g.DrawString(ObjTabControl.TabPages(e.Index).Text, f, ForeBrush, BackRect, New StringFormat(sf))
+        g.DrawString(ObjTabControl.TabPages(e.Index).Text, f, ForeBrush, BackRect, sf)
+        sf.Dispose()
+        ForeBrush.Dispose()
+        f.Dispose()
     End Sub
 
     Private SelectedDeviceIndex As Integer = 0

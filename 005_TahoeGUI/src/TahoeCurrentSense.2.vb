@@ -83,7 +83,7 @@ Partial Public Class TahoeCurrentSense
 
         If tabCtrl.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabBrush = New SolidBrush(Color.Blue)
+            tabBrush.Color = Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -91,13 +91,16 @@ Partial Public Class TahoeCurrentSense
         ' CheckErrors sets Tag to 1 for a tab holding a control with an error. Red then overrides
         ' the blue used for the selected tab.
         If tabCtrl.TabPages.Item(e.Index).Tag > 0 Then
-            tabBrush = New SolidBrush(Color.Red)
+            tabBrush.Color = Color.Red
         End If
 
         Dim stringFlags As New StringFormat()
         stringFlags.Alignment = StringAlignment.Center
         stringFlags.LineAlignment = StringAlignment.Center
-        g.DrawString(tabCtrl.TabPages.Item(e.Index).Text, tabFont, tabBrush, r, New StringFormat(stringFlags))
+        g.DrawString(tabCtrl.TabPages.Item(e.Index).Text, tabFont, tabBrush, r, stringFlags)
+        stringFlags.Dispose()
+        tabBrush.Dispose()
+        tabFont.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick

@@ -134,14 +134,14 @@ Public Class TahoeCurrentSenseEstimator
 
         If _TabControl.SelectedIndex = e.Index Then            ' Draw the 'selected' tab
             _TabFont = New Font(_TabFont, FontStyle.Bold)
-            _TabForeBrush = New SolidBrush(Color.Blue)
+            _TabForeBrush.Color = Color.Blue
         Else                                                                               ' Draw other tabs
             _TabFont = New Font(_TabFont, FontStyle.Regular)
         End If
 
         ' Tag above 0 marks a tab on which CheckErrors found an error.
         If _TabControl.TabPages(e.Index).Tag > 0 Then
-            _TabForeBrush = New SolidBrush(Color.Red)                 ' Draw red text
+            _TabForeBrush.Color = Color.Red                 ' Draw red text
         End If
 
         Dim _StringFlags As New StringFormat
@@ -152,7 +152,10 @@ Public Class TahoeCurrentSenseEstimator
                              _TabFont, _
                              _TabForeBrush, _
                              _TabBounds, _
-                             New StringFormat(_StringFlags))
+                             _StringFlags)
+        _StringFlags.Dispose()
+        _TabForeBrush.Dispose()
+        _TabFont.Dispose()
     End Sub
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
         ' The timer is stopped during the pass and restarted at the end, so the next interval

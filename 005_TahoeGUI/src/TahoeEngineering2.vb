@@ -99,7 +99,7 @@ Partial Public Class TahoeEngineering
 
         If (t.SelectedIndex = e.Index) Then
             f = New Font(f, FontStyle.Bold)
-            b = New SolidBrush(Color.Blue)
+            b.Color = Color.Blue
         Else
             f = New Font(f, FontStyle.Regular)
         End If
@@ -108,12 +108,15 @@ Partial Public Class TahoeEngineering
         ' draw it in red
         '=====================================================
         If t.TabPages(e.Index).Tag > 0 Then
-            b = New SolidBrush(Color.Red)
+            b.Color = Color.Red
         End If
         Dim sf As StringFormat = New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(t.TabPages(e.Index).Text, f, b, rect, New StringFormat(sf))
+        g.DrawString(t.TabPages(e.Index).Text, f, b, rect, sf)
+        sf.Dispose()
+        b.Dispose()
+        f.Dispose()
     End Sub
 #End Region
 

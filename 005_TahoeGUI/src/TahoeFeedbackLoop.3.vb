@@ -181,19 +181,22 @@ Partial Public Class TahoeFeedbackLoop
         Dim tr As RectangleF = tc.GetTabRect(e.Index)
         If tc.SelectedIndex = e.Index Then
             tf = New Font(tf, FontStyle.Bold)
-            tb = New SolidBrush(Color.Blue)
+            tb.Color = Color.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
         ' CheckErrors sets a top-level tab's Tag to 1 when it has an error. A red brush here
         ' overrides the blue of the selected tab.
         If tc.TabPages(e.Index).Tag > 0 Then
-            tb = New SolidBrush(Color.Red)
+            tb.Color = Color.Red
         End If
         Dim sf As New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        tp.DrawString(tc.TabPages(e.Index).Text, tf, tb, tr, New StringFormat(sf))
+        tp.DrawString(tc.TabPages(e.Index).Text, tf, tb, tr, sf)
+        sf.Dispose()
+        tb.Dispose()
+        tf.Dispose()
     End Sub
 
     'Set and clear an error if the value in the textbox is incorrect

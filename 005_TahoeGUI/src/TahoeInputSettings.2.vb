@@ -129,7 +129,7 @@ Partial Public Class TahoeInputSettings
 
         If tabPnl.SelectedIndex = e.Index Then
             tabTextFont = New Font(tabTextFont, FontStyle.Bold)
-            tabTextBrush = New SolidBrush(Color.Blue)
+            tabTextBrush.Color = Color.Blue
         Else
             tabTextFont = New Font(tabTextFont, FontStyle.Regular)
         End If
@@ -138,12 +138,15 @@ Partial Public Class TahoeInputSettings
         ' when selected. A Tag of Nothing compares as not greater than zero, so pages not yet
         ' checked draw normally.
         If tabPnl.TabPages.Item(e.Index).Tag > 0 Then
-            tabTextBrush = New SolidBrush(Color.Red)
+            tabTextBrush.Color = Color.Red
         End If
         Dim tabStringFormat As New StringFormat()
         tabStringFormat.Alignment = StringAlignment.Center
         tabStringFormat.LineAlignment = StringAlignment.Center
-        gfx.DrawString(tabPnl.TabPages.Item(e.Index).Text, tabTextFont, tabTextBrush, tabBounds, New StringFormat(tabStringFormat))
+        gfx.DrawString(tabPnl.TabPages.Item(e.Index).Text, tabTextFont, tabTextBrush, tabBounds, tabStringFormat)
+        tabStringFormat.Dispose()
+        tabTextBrush.Dispose()
+        tabTextFont.Dispose()
     End Sub
     ''' <summary>
     ''' The timer is stopped during the pass, so the next interval is counted from the end of this

@@ -13,7 +13,7 @@ Partial Public Class TahoeMisc
     Dim g As Graphics = e.Graphics
     Dim ctrl As TabControl
     Dim font As Font
-    Dim foreBrush As Brush
+    Dim foreBrush As SolidBrush
     Dim tabTextArea As RectangleF
 
     ctrl = CType(sender, TabControl)
@@ -23,20 +23,23 @@ Partial Public Class TahoeMisc
 
     If ctrl.SelectedIndex = e.Index Then
       font = New Font(font, FontStyle.Bold)
-      foreBrush = New SolidBrush(Color.Blue)
+      foreBrush.Color = Color.Blue
     Else
       font = New Font(font, FontStyle.Regular)
 
     End If
 
-    If ctrl.TabPages(e.Index).Tag > 0 Then foreBrush = New SolidBrush(Color.Red)
+    If ctrl.TabPages(e.Index).Tag > 0 Then foreBrush.Color = Color.Red
 
 
     Dim stringFlags As New StringFormat
     stringFlags.Alignment = StringAlignment.Center
     stringFlags.LineAlignment = StringAlignment.Center
     g.DrawString(ctrl.TabPages(e.Index).Text, font, foreBrush, tabTextArea, _
-                 New StringFormat(stringFlags))
+                 stringFlags)
+    stringFlags.Dispose()
+    foreBrush.Dispose()
+    font.Dispose()
   End Sub
 
   ''' <summary>

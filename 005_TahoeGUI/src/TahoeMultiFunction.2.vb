@@ -81,24 +81,27 @@ Partial Public Class TahoeMultiFunction
         Dim tbc As TabControl = CType(sender, TabControl)
         Dim g As Graphics = e.Graphics
         Dim tFont As Font = tbc.Font
-        Dim bFont As Brush = New SolidBrush(Color.Black)
+        Dim bFont As SolidBrush = New SolidBrush(Color.Black)
         Dim tabArea As RectangleF = CType(tbc.GetTabRect(e.Index), RectangleF)
         ' Make the font bold if the tab is selected.
         If tbc.SelectedIndex = e.Index Then
             tFont = New Font(tFont, FontStyle.Bold)
-            bFont = New SolidBrush(Color.Blue)
+            bFont.Color = Color.Blue
         Else
             tFont = New Font(tFont, FontStyle.Regular)
         End If
 
         ' Make the font red if there is an error on the page
-        If tbc.TabPages(e.Index).Tag > 0 Then bFont = New SolidBrush(Color.Red)
+        If tbc.TabPages(e.Index).Tag > 0 Then bFont.Color = Color.Red
 
         ' Draw the tab.
         Dim s As New StringFormat
         s.Alignment = StringAlignment.Center
         s.LineAlignment = StringAlignment.Center
-        g.DrawString(tbc.TabPages(e.Index).Text, tFont, bFont, tabArea, New StringFormat(s))
+        g.DrawString(tbc.TabPages(e.Index).Text, tFont, bFont, tabArea, s)
+        s.Dispose()
+        bFont.Dispose()
+        tFont.Dispose()
     End Sub
 #End Region
 

@@ -102,7 +102,7 @@ Partial Public Class TahoeNonLinearControl
 
         If tabCtrl.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            textBrush = New SolidBrush(Color.Blue)
+            textBrush.Color = Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -110,13 +110,16 @@ Partial Public Class TahoeNonLinearControl
         ' Tag is set by CheckErrors to 1 when the page holds an error and 0 otherwise. Red
         ' overrides the blue used for the selected tab.
         If tabCtrl.TabPages.Item(e.Index).Tag > 0 Then
-            textBrush = New SolidBrush(Color.Red)
+            textBrush.Color = Color.Red
         End If
 
         Dim strFormat As New StringFormat()
         strFormat.Alignment = StringAlignment.Center
         strFormat.LineAlignment = StringAlignment.Center
-        g.DrawString(tabCtrl.TabPages.Item(e.Index).Text, tabFont, textBrush, tabBounds, New StringFormat(strFormat))
+        g.DrawString(tabCtrl.TabPages.Item(e.Index).Text, tabFont, textBrush, tabBounds, strFormat)
+        strFormat.Dispose()
+        textBrush.Dispose()
+        tabFont.Dispose()
 
     End Sub
 

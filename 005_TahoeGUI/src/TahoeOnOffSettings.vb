@@ -92,12 +92,12 @@ Public Class TahoeOnOffSettings
         Dim tbcTemp As TabControl = CType(sender, TabControl)
         Dim G As Graphics = e.Graphics
         Dim tabFont As Font = tbcTemp.Font
-        Dim tabFontBrush As Brush = New SolidBrush(Color.Black)
+        Dim tabFontBrush As SolidBrush = New SolidBrush(Color.Black)
         Dim CurrentTab As RectangleF = tbcTemp.GetTabRect(e.Index)
 
         If tbcTemp.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabFontBrush = New SolidBrush(Color.Blue)
+            tabFontBrush.Color = Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -105,13 +105,16 @@ Public Class TahoeOnOffSettings
         ' The Tag is set to 1 by CheckErrors when any control on the page has an error. Red then
         ' overrides the selected tab's blue.
         If tbcTemp.TabPages.Item(e.Index).Tag > 0 Then
-            tabFontBrush = New SolidBrush(Color.Red)
+            tabFontBrush.Color = Color.Red
         End If
 
         Dim StrFormat As StringFormat = New StringFormat
         StrFormat.Alignment = StringAlignment.Center
         StrFormat.LineAlignment = StringAlignment.Center
-        G.DrawString(tbcTemp.TabPages.Item(e.Index).Text, tabFont, tabFontBrush, CurrentTab, New StringFormat(StrFormat))
+        G.DrawString(tbcTemp.TabPages.Item(e.Index).Text, tabFont, tabFontBrush, CurrentTab, StrFormat)
+        StrFormat.Dispose()
+        tabFontBrush.Dispose()
+        tabFont.Dispose()
     End Sub
     ''' <summary>
     ''' Runs the whole enable/warning pass, stopping the timer while it works and restarting it at

@@ -85,21 +85,24 @@ Partial Class TahoeOverclocking
 
         If tabBeingDrawn.SelectedIndex = e.Index Then
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabBrush = New SolidBrush(Color.Blue)
+            tabBrush.Color = Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
 
         'check if the tab has an error occuring in it
         If tabBeingDrawn.TabPages(e.Index).Tag > 0 Then
-            tabBrush = New SolidBrush(Color.Red)
+            tabBrush.Color = Color.Red
         End If
 
         Dim tabFormat As New StringFormat()
         tabFormat.Alignment = StringAlignment.Center
         tabFormat.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tabBeingDrawn.TabPages(e.Index).Text, tabFont, tabBrush, tabbounds, New StringFormat(tabFormat))
+        g.DrawString(tabBeingDrawn.TabPages(e.Index).Text, tabFont, tabBrush, tabbounds, tabFormat)
+        tabFormat.Dispose()
+        tabBrush.Dispose()
+        tabFont.Dispose()
     End Sub
 
     '----------------------------------------------------------------------

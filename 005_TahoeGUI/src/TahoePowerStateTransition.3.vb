@@ -91,18 +91,21 @@ Partial Public Class TahoePowerStateTransition
         ' The selected tab is drawn in bold blue, and the others in regular black.
         If TC.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
-            col = New SolidBrush(Color.Blue)
+            col.Color = Color.Blue
         Else
             f = New Font(f, FontStyle.Regular)
         End If
         ' A tab with errors is painted red, and this overrides the blue used for the selected tab.
         If TC.TabPages(e.Index).Tag > 0 Then
-            col = New SolidBrush(Color.Red)
+            col.Color = Color.Red
         End If
         Dim strf As New StringFormat
         strf.Alignment = StringAlignment.Center
         strf.LineAlignment = StringAlignment.Center
-        grfx.DrawString(TC.TabPages(e.Index).Text, f, col, rectf, New StringFormat(strf))
+        grfx.DrawString(TC.TabPages(e.Index).Text, f, col, rectf, strf)
+        strf.Dispose()
+        col.Dispose()
+        f.Dispose()
     End Sub
 
     Private Sub tmrErrorProvider_Tick(sender As Object, e As EventArgs) Handles tmrErrorProvider.Tick

@@ -305,7 +305,7 @@ Public Class TahoeRegisterTable
         If tabC.SelectedIndex = e.Index Then
             ' The selected tab is drawn bold and blue; the others use the regular black font.
             tabFont = New Font(tabFont, FontStyle.Bold)
-            tabBrush = New SolidBrush(Color.Blue)
+            tabBrush.Color = Color.Blue
         Else
             tabFont = New Font(tabFont, FontStyle.Regular)
         End If
@@ -313,7 +313,10 @@ Public Class TahoeRegisterTable
         Dim strFormat As New StringFormat()
         strFormat.Alignment = StringAlignment.Center
         strFormat.LineAlignment = StringAlignment.Center
-        g.DrawString(tabC.TabPages(e.Index).Text, tabFont, tabBrush, tabRectangle, New StringFormat(strFormat))    'use format and rectangle to draw text centered
+        g.DrawString(tabC.TabPages(e.Index).Text, tabFont, tabBrush, tabRectangle, strFormat)    'use format and rectangle to draw text centered
+        strFormat.Dispose()
+        tabBrush.Dispose()
+        tabFont.Dispose()
     End Sub
 
     Private Sub tbcRegister_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbcRegister.SelectedIndexChanged

@@ -44,23 +44,26 @@ Partial Public Class TahoeSVID
         Dim tc As TabControl = CType(sender, TabControl)
         Dim g As Graphics = e.Graphics
         Dim fnt As Font = tc.Font
-        Dim textBrush As Brush = New SolidBrush(Color.Black)
+        Dim textBrush As SolidBrush = New SolidBrush(Color.Black)
         Dim rec As RectangleF = tc.GetTabRect(e.Index)
         If tc.SelectedIndex = e.Index Then
             fnt = New Font(fnt, FontStyle.Bold)
-            textBrush = New SolidBrush(Color.Blue)
+            textBrush.Color = Color.Blue
         Else
             fnt = New Font(fnt, FontStyle.Regular)
         End If
         ' Tag is 0 or 1, written by CheckErrors. Red overrides the blue used for the selected tab,
         ' but the bold font for the selected tab is kept.
         If tc.TabPages.Item(e.Index).Tag > 0 Then
-            textBrush = New SolidBrush(Color.Red)
+            textBrush.Color = Color.Red
         End If
         Dim sf As StringFormat = New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        g.DrawString(tc.TabPages(e.Index).Text, fnt, textBrush, rec, New StringFormat(sf))
+        g.DrawString(tc.TabPages(e.Index).Text, fnt, textBrush, rec, sf)
+        sf.Dispose()
+        textBrush.Dispose()
+        fnt.Dispose()
     End Sub
 
     ''' <summary>

@@ -111,18 +111,21 @@ Public Class TahoeTelemetry
 
         If (TabC.SelectedIndex = e.Index) Then
             header_font = New Font(header_font, FontStyle.Bold)
-            header_brush = New SolidBrush(Color.Blue)
+            header_brush.Color = Color.Blue
         Else
             header_font = New Font(header_font, FontStyle.Regular)
         End If
         ' Tag is 1 when CheckErrors found an error icon anywhere on the page, and red then
         ' overrides the blue selected colour.
-        If TabC.TabPages(e.Index).Tag > 0 Then header_brush = New SolidBrush(Color.Red)
+        If TabC.TabPages(e.Index).Tag > 0 Then header_brush.Color = Color.Red
         ' Set text center work 
         Dim sf As New StringFormat()
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
-        paint_brush.DrawString(TabC.TabPages(e.Index).Text, header_font, header_brush, header_l, New StringFormat(sf))
+        paint_brush.DrawString(TabC.TabPages(e.Index).Text, header_font, header_brush, header_l, sf)
+        sf.Dispose()
+        header_brush.Dispose()
+        header_font.Dispose()
     End Sub
 
     ''' <summary>
