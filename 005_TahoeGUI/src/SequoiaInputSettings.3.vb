@@ -133,7 +133,7 @@ Partial Public Class SequoiaInputSettings
             textFont = New Font(textFont, FontStyle.Bold)
             ' Red for an error is applied after this, so it overrides the blue of the selected
             ' tab.
-            textBrush = New SolidBrush(Color.Blue)
+            textBrush.Color = Color.Blue
         Else
             textFont = New Font(textFont, FontStyle.Regular)
         End If
@@ -142,7 +142,7 @@ Partial Public Class SequoiaInputSettings
         ' drawn in red.
         If tabCtrl.TabPages.Item(e.Index).Tag > 0 Then
             'show in Red if tab has an error
-            textBrush = New SolidBrush(Color.Red)
+            textBrush.Color = Color.Red
 
         End If
 
@@ -152,7 +152,10 @@ Partial Public Class SequoiaInputSettings
         stringFormat.LineAlignment = StringAlignment.Center
 
         'draw tab text
-        g.DrawString(tabCtrl.TabPages.Item(e.Index).Text, textFont, textBrush, textHeight, New StringFormat(stringFormat))
+        g.DrawString(tabCtrl.TabPages.Item(e.Index).Text, textFont, textBrush, textHeight, stringFormat)
+        stringFormat.Dispose()
+        textBrush.Dispose()
+        textFont.Dispose()
 
     End Sub
 

@@ -162,19 +162,22 @@ Partial Public Class SierraBOutputSettings
 
         If _tabControl.SelectedIndex = e.Index Then
             _tabFont = New Font(_tabFont, FontStyle.Bold)
-            _brush = New SolidBrush(Color.Blue)
+            _brush.Color = Color.Blue
         Else
             _tabFont = New Font(_tabFont, FontStyle.Regular)
         End If
         ' Tag is 1 when CheckErrors found an error on the page.
         If _tabControl.TabPages(e.Index).Tag > 0 Then
-            _brush = New SolidBrush(Color.Red)
+            _brush.Color = Color.Red
         End If
 
         Dim _stringFlags As New StringFormat()
         _stringFlags.Alignment = StringAlignment.Center
         _stringFlags.LineAlignment = StringAlignment.Center
-        e.Graphics.DrawString(_tabControl.TabPages(e.Index).Text, _tabFont, _brush, _tabBounds, New StringFormat(_stringFlags))
+        e.Graphics.DrawString(_tabControl.TabPages(e.Index).Text, _tabFont, _brush, _tabBounds, _stringFlags)
+        _stringFlags.Dispose()
+        _brush.Dispose()
+        _tabFont.Dispose()
     End Sub
 #End Region
 
