@@ -294,14 +294,14 @@ Public Class MalibuR1RegisterTable
         Dim g As Graphics = e.Graphics
 
         Dim tf As Font = tc.Font
-        Dim cf As Brush = New SolidBrush(Color.Black)
+        Dim cf As SolidBrush = New SolidBrush(Color.Black)
 
         Dim tr As RectangleF = CType(tc.GetTabRect(e.Index), RectangleF)
 
         ' The selected tab header is drawn bold and blue, and the others regular and black.
         If (tc.SelectedIndex = e.Index) Then
             tf = New Font(tf, FontStyle.Bold)
-            cf = New SolidBrush(Color.Blue)
+            cf.Color = Color.Blue
         Else
             tf = New Font(tf, FontStyle.Regular)
         End If
@@ -310,7 +310,10 @@ Public Class MalibuR1RegisterTable
         format.Alignment = StringAlignment.Center
         format.LineAlignment = StringAlignment.Center
 
-        g.DrawString(tc.TabPages(e.Index).Text, tf, cf, tr, New StringFormat(format))
+        g.DrawString(tc.TabPages(e.Index).Text, tf, cf, tr, format)
+        format.Dispose()
+        cf.Dispose()
+        tf.Dispose()
     End Sub
 
     Private Sub dgvRegisterTable_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRegisterTable.CellClick
