@@ -320,11 +320,13 @@ Public Class SierraBriveria
 
 #Region "GUI Updates"
     ''' <summary>
-    ''' Assumes a valid selected device and group. There is no -1 check here, unlike the timer tick.
+    ''' Assumes a valid selected group. Returns at once while no device is selected (-1), and the
+    ''' timer tick shows the warning.
     ''' </summary>
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         If Use8BitAddress Then
             Me.Text = "BRIVERIA - 0x" + Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
