@@ -379,7 +379,7 @@ Public Class SierraBriveriaRegisterTable
                 .Cells(0).Value = reg.Register
                 .Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
                 .Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-                .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+                .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
                 dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 AddRowNumbers()
 
@@ -428,7 +428,8 @@ Public Class SierraBriveriaRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -537,7 +538,14 @@ Public Class SierraBriveriaRegisterTable
         Dim result As Integer
         ' The page is the tab index, as in the rest of this form.
         Dim page As Integer = tbcRegister.SelectedIndex
-        Dim addr As Integer = CInt("&H" + txtWordAddress.Text)
+        Dim addr As Integer
+        Try
+            addr = CInt("&H" + txtWordAddress.Text)
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' Example: address 0x2B = 43 gives row 2 and column 11 + 1 = 12. Addresses must stay
         ' within 0000 to 00FF for the cell to exist in the 16 x 16 grid.
         Dim row As Integer = addr \ 16
@@ -570,7 +578,8 @@ Public Class SierraBriveriaRegisterTable
                 End If
 
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -581,8 +590,15 @@ Public Class SierraBriveriaRegisterTable
 
     Private Sub btnWordWrite_Click(sender As Object, e As EventArgs) Handles btnWordWrite.Click
         Dim result As Integer
-        Dim addr As Integer = CInt("&H" + txtWordAddress.Text)
-        Dim value As Integer = CInt("&H" + txtWordData.Text)
+        Dim addr As Integer
+        Dim value As Integer
+        Try
+            addr = CInt("&H" + txtWordAddress.Text)
+            value = CInt("&H" + txtWordData.Text)
+        Catch ex As Exception
+            errWriteButton.SetError(btnWordWrite, ex.Message)
+            Exit Sub
+        End Try
         Dim page As Integer = tbcRegister.SelectedIndex
         Dim row As Integer = addr \ 16
         Dim col As Integer = addr Mod 16 + 1
@@ -660,14 +676,14 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
     End Sub
 
     Private Sub btnGroupCmdMoveUp_Click(sender As Object, e As EventArgs) Handles btnGroupCmdMoveUp.Click
-        If dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
             MoveRow(-1)
             AddRowNumbers()
         End If
     End Sub
 
     Private Sub btnGroupCmdMoveDown_Click(sender As Object, e As EventArgs) Handles btnGroupCmdMoveDown.Click
-        If dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
             MoveRow(1)
             AddRowNumbers()
         End If
@@ -782,26 +798,31 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
             dgvGroupCommand.Rows.Clear()
 
             Dim sr As New System.IO.StreamReader(ofd.FileName)
-            Dim s As String
-            Dim i As Integer
-            s = sr.ReadLine
-            ' Reading stops at the first empty line or at end of file. Each line needs at least
-            ' three commas.
-            Do While s <> ""
-                i = dgvGroupCommand.Rows.Add
-                With dgvGroupCommand.Rows(i)
-                    .Cells(0).Value = s.Substring(0, s.IndexOf(","))
-                    s = s.Substring(s.IndexOf(",") + 1)
-                    .Cells(1).Value = s.Substring(0, s.IndexOf(","))
-                    s = s.Substring(s.IndexOf(",") + 1)
-                    .Cells(2).Value = s.Substring(0, s.IndexOf(","))
-                    ' The value takes everything after the third comma.
-                    .Cells(3).Value = s.Substring(s.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
+            Try
+                Dim s As String
+                Dim i As Integer
                 s = sr.ReadLine
-            Loop
-            sr.Close()
+                ' Reading stops at the first empty line or at end of file. Each line needs at least
+                ' three commas.
+                Do While s <> ""
+                    i = dgvGroupCommand.Rows.Add
+                    With dgvGroupCommand.Rows(i)
+                        .Cells(0).Value = s.Substring(0, s.IndexOf(","))
+                        s = s.Substring(s.IndexOf(",") + 1)
+                        .Cells(1).Value = s.Substring(0, s.IndexOf(","))
+                        s = s.Substring(s.IndexOf(",") + 1)
+                        .Cells(2).Value = s.Substring(0, s.IndexOf(","))
+                        ' The value takes everything after the third comma.
+                        .Cells(3).Value = s.Substring(s.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+                    s = sr.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
             AddRowNumbers()
 
         End If
@@ -876,7 +897,7 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
             Dim result As DialogResult = editform.ShowDialog
 
             If result = Windows.Forms.DialogResult.OK Then
-                If FilenameIsOK(cmdDir) Then
+                If FilenameIsOK(cmdDir & "\" & editform.newText & ".cmd") AndAlso editform.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = editform.newText
                     Dim cmdNewName As String = cmdDir & "\" & editform.newText & ".cmd"
                     Rename(cmdOldName, cmdNewName)
@@ -897,23 +918,26 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
             dgvGroupCommand.Rows.Clear()
 
             Dim sr As New System.IO.StreamReader(cmdDir)
-            Dim s As String
-            Dim i As Integer
-            s = sr.ReadLine
-            Do While s <> ""
-                i = dgvGroupCommand.Rows.Add
-                With dgvGroupCommand.Rows(i)
-                    .Cells(0).Value = s.Substring(0, s.IndexOf(","))
-                    s = s.Substring(s.IndexOf(",") + 1)
-                    .Cells(1).Value = s.Substring(0, s.IndexOf(","))
-                    s = s.Substring(s.IndexOf(",") + 1)
-                    .Cells(2).Value = s.Substring(0, s.IndexOf(","))
-                    .Cells(3).Value = s.Substring(s.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
+            Try
+                Dim s As String
+                Dim i As Integer
                 s = sr.ReadLine
-            Loop
-            sr.Close()
+                Do While s <> ""
+                    i = dgvGroupCommand.Rows.Add
+                    With dgvGroupCommand.Rows(i)
+                        .Cells(0).Value = s.Substring(0, s.IndexOf(","))
+                        s = s.Substring(s.IndexOf(",") + 1)
+                        .Cells(1).Value = s.Substring(0, s.IndexOf(","))
+                        s = s.Substring(s.IndexOf(",") + 1)
+                        .Cells(2).Value = s.Substring(0, s.IndexOf(","))
+                        .Cells(3).Value = s.Substring(s.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+                    s = sr.ReadLine
+                Loop
+            Finally
+                sr.Close()
+            End Try
         End If
         AddRowNumbers()
     End Sub
