@@ -19,6 +19,8 @@ Public Class SierraComparator
     'Flags for the comparison
     Dim configLoaded(1) As Boolean
     Dim configAddedtoSets(1) As Boolean
+    'Set by LoadDeviceFile when the whole file has been read
+    Dim deviceFileRead As Boolean
     ''' <summary>
     ''' These values index configLoaded, configAddedtoSets, and each compare set's data and meaning
     ''' lists. Config 1 always sits at position 0 and config 2 at position 1.
@@ -227,6 +229,7 @@ Public Class SierraComparator
 
         'Load xsf file
         Dim readAllText As New StreamReader(systemFile)
+        deviceFileRead = False
 
         Try
             'Check CRC32 checksum
@@ -369,6 +372,7 @@ Public Class SierraComparator
 
                 header = readAllText.ReadLine
             Loop
+            deviceFileRead = True
 
         Catch ex As Exception
             ' A failure part way through leaves the rows already written in the buffer. Finally
@@ -418,6 +422,7 @@ Public Class SierraComparator
             Dim extension As String = System.IO.Path.GetExtension(OpenFileDialog1.FileName)
             Dim header, strHoldData As String
             Dim n1 As Integer
+            Dim fileRead As Boolean = False
 
             ' The extension match is case-sensitive, so ".XSF" or ".PCF" reads nothing into the
             ' buffer.
@@ -450,6 +455,7 @@ Public Class SierraComparator
                         LoadDeviceFile(OpenFileDialog1.FileName, config2Buffer)
 
                 End Select
+                fileRead = deviceFileRead
 
             ElseIf extension = ".pcf" Then ' PCF file.
 
@@ -505,11 +511,13 @@ Public Class SierraComparator
 
                 Loop
                 streamReader.Close()
+                fileRead = True
             End If
+            streamReader.Close()
 
             Select Case configIndex
                 Case CONFIG_1_INDEX
-                    If config1Buffer IsNot Nothing Then
+                    If fileRead AndAlso config1Buffer IsNot Nothing Then
                         txtConfigPath1.Text = OpenFileDialog1.FileName
                         txtDisplayName1.Text = "Config File 1"
                         configLoaded(configIndex) = True
@@ -519,7 +527,7 @@ Public Class SierraComparator
                         configLoaded(configIndex) = False
                     End If
                 Case CONFIG_2_INDEX
-                    If config2Buffer IsNot Nothing Then
+                    If fileRead AndAlso config2Buffer IsNot Nothing Then
                         txtConfigPath2.Text = OpenFileDialog1.FileName
                         txtDisplayName2.Text = "Config File 2"
                         configLoaded(configIndex) = True
@@ -763,6 +771,7 @@ Public Class SierraComparator
                     regHold.Length = CInt(regMap(k, LENGTH_INDEX))
                     regHold.Signed = CBool(regMap(k, SIGNED_INDEX))
                     regHold.Delta = CSng(regMap(k, DELTA_INDEX))
+                    regHold.Offset = CSng(regMap(k, OFFSET_INDEX))
                     regHold.Max = CSng(regMap(k, MAX_INDEX))
                     regHold.Min = CSng(regMap(k, MIN_INDEX))
                     regHold.Unit = regMap(k, UNIT_INDEX)
@@ -804,6 +813,7 @@ Public Class SierraComparator
                     regHold.Length = CInt(regMap(k, LENGTH_INDEX))
                     regHold.Signed = CBool(regMap(k, SIGNED_INDEX))
                     regHold.Delta = CSng(regMap(k, DELTA_INDEX))
+                    regHold.Offset = CSng(regMap(k, OFFSET_INDEX))
                     regHold.Max = CSng(regMap(k, MAX_INDEX))
                     regHold.Min = CSng(regMap(k, MIN_INDEX))
                     regHold.Unit = regMap(k, UNIT_INDEX)
@@ -999,7 +1009,7 @@ Public Class SierraComparator
         Else
 
             btnReadRegisters1.Enabled = True
-            btnReadRegisters2.Enabled = True
+            btnReadRegisters2.Enabled = configAddedtoSets(CONFIG_1_INDEX)
 
         End If
 
