@@ -360,7 +360,7 @@ Partial Public Class SierraCurrentSenseDesignTool
 
         Dim Rb As Integer = nudSSNRb.Value
         Dim Rc As Integer = nudSSNRc.Value
-        Dim Cb As Single = cboRecCb.SelectedItem.ToString()
+        Dim Cb As Single = If(cboRecCb.SelectedItem Is Nothing, 0.22F, CSng(cboRecCb.SelectedItem.ToString()))
         Dim DCR As Single = nudDCR.Value
         Dim ISenseGain As Single = 0.0
 
