@@ -330,28 +330,28 @@ Partial Public Class SierraFeedbackLoop
                         'Set 1/L value
                         If (tempOneOverL > (2 ^ 13 - 1)) Then
                             FirstHalfBin = Int2Bin(8, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 256 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 256 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 12 - 1)) Then
                             FirstHalfBin = Int2Bin(7, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 128 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 128 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 11 - 1)) Then
                             FirstHalfBin = Int2Bin(6, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 64 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 64 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 10 - 1)) Then
                             FirstHalfBin = Int2Bin(5, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 32 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 32 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 9 - 1)) Then
                             FirstHalfBin = Int2Bin(4, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 16 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 16 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 8 - 1)) Then
                             FirstHalfBin = Int2Bin(3, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 8 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 8 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 7 - 1)) Then
                             FirstHalfBin = Int2Bin(2, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 4 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 4 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 6 - 1)) Then
                             FirstHalfBin = Int2Bin(1, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 2 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 2 - 32)), 5)
                         Else
                             FirstHalfBin = Int2Bin(0, 4)
                             SecondHalfBin = Int2Bin(tempOneOverL / 1 - 32, 5)
@@ -400,28 +400,28 @@ Partial Public Class SierraFeedbackLoop
                         'Set 1/L value
                         If (tempOneOverL > (2 ^ 13 - 1)) Then
                             FirstHalfBin = Int2Bin(8, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 256 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 256 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 12 - 1)) Then
                             FirstHalfBin = Int2Bin(7, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 128 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 128 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 11 - 1)) Then
                             FirstHalfBin = Int2Bin(6, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 64 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 64 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 10 - 1)) Then
                             FirstHalfBin = Int2Bin(5, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 32 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 32 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 9 - 1)) Then
                             FirstHalfBin = Int2Bin(4, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 16 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 16 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 8 - 1)) Then
                             FirstHalfBin = Int2Bin(3, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 8 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 8 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 7 - 1)) Then
                             FirstHalfBin = Int2Bin(2, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 4 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 4 - 32)), 5)
                         ElseIf (tempOneOverL > (2 ^ 6 - 1)) Then
                             FirstHalfBin = Int2Bin(1, 4)
-                            SecondHalfBin = Int2Bin(tempOneOverL / 2 - 32, 5)
+                            SecondHalfBin = Int2Bin(Math.Min(31, CInt(tempOneOverL / 2 - 32)), 5)
                         Else
                             FirstHalfBin = Int2Bin(0, 4)
                             SecondHalfBin = Int2Bin(tempOneOverL / 1 - 32, 5)
