@@ -44,7 +44,7 @@ Partial Public Class SierraFeedbackLoop
 
         For ii = 0 To 15
             test = Math.Round(kd * ((2 ^ (16 - ii))) - 8)
-            If test < 16 And test >= 0 Then
+            If test < 8 And test >= 0 Then
                 Nph_chrg = ii
                 Nph_data = test
                 Exit For
@@ -107,19 +107,22 @@ Partial Public Class SierraFeedbackLoop
             Dim culture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
             Dim ii As Integer
             file = New System.IO.StreamWriter(savefile.FileName)
-            file.WriteLine("Freq(kHz), Gain(dB), Phase(deg)") 'copied form easy hz to display in excel
-            ' Any tab other than Loop A exports Loop B. The curve written is the one picked in
-            ' that loop's plot-type box, and frequencies stored in Hz are written in kHz.
-            If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
-                For ii = 0 To numOfPoints - 1
-                    file.WriteLine((frequencyPoints(ii) / 1000).ToString(culture) & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(ii).ToString(culture) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(ii).ToString(culture))
-                Next ii
-            Else
-                For ii = 0 To numOfPoints - 1
-                    file.WriteLine((frequencyPoints(ii) / 1000).ToString(culture) & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(ii).ToString(culture) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(ii).ToString(culture))
-                Next ii
-            End If
-            file.Close()
+            Try
+                file.WriteLine("Freq(kHz), Gain(dB), Phase(deg)") 'copied form easy hz to display in excel
+                ' Any tab other than Loop A exports Loop B. The curve written is the one picked in
+                ' that loop's plot-type box, and frequencies stored in Hz are written in kHz.
+                If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
+                    For ii = 0 To numOfPoints - 1
+                        file.WriteLine((frequencyPoints(ii) / 1000).ToString(culture) & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(ii).ToString(culture) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(ii).ToString(culture))
+                    Next ii
+                Else
+                    For ii = 0 To numOfPoints - 1
+                        file.WriteLine((frequencyPoints(ii) / 1000).ToString(culture) & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(ii).ToString(culture) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(ii).ToString(culture))
+                    Next ii
+                End If
+            Finally
+                file.Close()
+            End Try
         End If
 
         savefile.Dispose()
