@@ -339,9 +339,9 @@ Partial Public Class SierraInputSettings
         Dim maxVinVin As Single
         Dim piVinValue As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.PI_VIN_PWL_SLOPE)
         If piMeasEn Then
-            ' Dividing by 0.5 and multiplying by 0.5 cancel, so the limit is the whole number
-            ' floor(slope / 32 + 1.5). For example, a slope of 96 gives floor(4.5) = 4.
-            maxVinVin = (Math.Floor(piVinValue / (2 ^ 5) + 1.5) / 0.5) * 0.5                                                         'See the white paper: SMA0085-information-about-0-5V-PI-mode.pdf (in DesignTools folder of the installation). Answers linked to the equation
+            ' This rounds slope / 32 + 1.5 down to a multiple of 0.5. For example, a slope of 96
+            ' gives 4.5.
+            maxVinVin = Math.Floor((piVinValue / (2 ^ 5) + 1.5) / 0.5) * 0.5                                                         'See the white paper: SMA0085-information-about-0-5V-PI-mode.pdf (in DesignTools folder of the installation). Answers linked to the equation
         Else
             ' This rounds gain / 32 down to a multiple of 0.5. For example, 400 gives 12.5, and
             ' 410 gives 12.8125, which also becomes 12.5. This path reads the unsent box value,
