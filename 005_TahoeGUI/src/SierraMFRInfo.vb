@@ -224,7 +224,7 @@ Public Class SierraMFRInfo
 
         If clearChildren AndAlso targetControl.HasChildren Then
             For Each child As Control In targetControl.Controls
-                ClearMessages(targetControl)
+                ClearMessages(child, clearChildren)
             Next
         End If
 
@@ -341,6 +341,9 @@ Public Class SierraMFRInfo
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
         'scroll through form, updating GUI fields with register values
         Dim MCFG_EN_Rev As Integer = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.MCFG_EN)
         If GlobalVariables.Use8BitAddress Then
