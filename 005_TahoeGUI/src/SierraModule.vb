@@ -121,7 +121,7 @@ Module SierraModule
         sierraRegList.Add(Sierra.SADDR_BASE)
         sierraRegList.Add(Sierra.XV_SADDR_OVERRIDE)
         sierraRegList.Add(Sierra.USE_TRIM_XV_SADDR)
-        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, sierraRegList) Then Return False
+        If ReadRegisterList(groupIndex, deviceIndex, sierraRegList) Then Return False
 
         ' Values read back from the chip. The *_tmp and _rb names hold the chip's current state;
         ' the same names without a suffix hold the wanted state.
@@ -136,9 +136,9 @@ Module SierraModule
         If saddr_override_xv_tmp = 1 Then
             If saddr_override_xv = 1 Then
                 'Update SADR_PMB only
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.NVM_PMB_SADDR, sadr_pmb)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sierra.NVM_PMB_SADDR, sadr_pmb)
                 sierraRegList.Add(Sierra.NVM_PMB_SADDR)
-                If WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, sierraRegList) Then
+                If WriteRegisterList(groupIndex, deviceIndex, sierraRegList) Then
                     Return False
                 Else
                     Board.Group(groupIndex).Device(deviceIndex).i2cAddress = sadr_pmb
@@ -170,10 +170,10 @@ Module SierraModule
                 End If
             End If
 
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.XV_DECODE_SEL, xv_decode_sel)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.SADDR_BASE, saddr_base)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.USE_TRIM_XV_SADDR, xv_trim_sel)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.XV_SADDR_OVERRIDE, saddr_override_xv)
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.XV_DECODE_SEL, xv_decode_sel)
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.SADDR_BASE, saddr_base)
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.USE_TRIM_XV_SADDR, xv_trim_sel)
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.XV_SADDR_OVERRIDE, saddr_override_xv)
 
             sierraRegList.Add(Sierra.XV_DECODE_SEL)
             sierraRegList.Add(Sierra.SADDR_BASE)
@@ -181,7 +181,7 @@ Module SierraModule
             sierraRegList.Add(Sierra.XV_SADDR_OVERRIDE)
             ' Zero from the write means success. A True or nonzero result is treated as failure
             ' throughout this function.
-            If WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, sierraRegList) = 0 Then
+            If WriteRegisterList(groupIndex, deviceIndex, sierraRegList) = 0 Then
                 ' Converts the step count back into an address offset for the wanted decode
                 ' select. With XV_SADDR &H44 and base &H40 read back under decode select 0, diff
                 ' is 2. The new address is base+4 for decode select 0, or base+2 for decode select
@@ -203,9 +203,9 @@ Module SierraModule
         Else
             If saddr_override_xv = 1 Then
                 'Update SADR_PMB only
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.NVM_PMB_SADDR, sadr_pmb)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.XV_SADDR_OVERRIDE, saddr_override_xv)
-                If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sierra.NVM_PMB_SADDR) = 0 Then
+                UpdateRegisterValue(groupIndex, deviceIndex, Sierra.NVM_PMB_SADDR, sadr_pmb)
+                UpdateRegisterValue(groupIndex, deviceIndex, Sierra.XV_SADDR_OVERRIDE, saddr_override_xv)
+                If WriteRegister(groupIndex, deviceIndex, Sierra.NVM_PMB_SADDR) = 0 Then
                     Board.Group(groupIndex).Device(deviceIndex).i2cAddress = sadr_pmb
                     Return True
                 Else
@@ -234,11 +234,11 @@ Module SierraModule
                 End If
             End If
 
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.SADDR_BASE, saddr_base)
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.SADDR_BASE, saddr_base)
             ' The registers are written one at a time here. After each write that succeeds,
             ' i2cAddress is set again, so if a later write fails it still shows the address
             ' produced by the steps already applied.
-            If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sierra.SADDR_BASE) = 0 Then
+            If WriteRegister(groupIndex, deviceIndex, Sierra.SADDR_BASE) = 0 Then
                 If xv_trim_sel_tmp = 1 Then
                     ' With trim base selected, a change to SADDR_BASE leaves the address at
                     ' XV_SADDR. Otherwise the address moves by the change in base: XV_SADDR &H44
@@ -253,13 +253,13 @@ Module SierraModule
             End If
             Board.Group(groupIndex).Device(deviceIndex).i2cAddress = newI2cAddress
             'Step 2:  Update register: USE_TRIM_XV_SADDR = xv_trim_sel
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.USE_TRIM_XV_SADDR, xv_trim_sel)
-            If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sierra.USE_TRIM_XV_SADDR) = 0 Then
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.USE_TRIM_XV_SADDR, xv_trim_sel)
+            If WriteRegister(groupIndex, deviceIndex, Sierra.USE_TRIM_XV_SADDR) = 0 Then
 
                 If xv_trim_sel = 1 Then
-                    newI2cAddress = diff + saddr_base_trim
+                    newI2cAddress = If(xv_decode_sel_rb = 0, diff * 2, diff) + saddr_base_trim
                 Else
-                    newI2cAddress = diff + saddr_base
+                    newI2cAddress = If(xv_decode_sel_rb = 0, diff * 2, diff) + saddr_base
                 End If
             Else
                 Return False
@@ -267,8 +267,8 @@ Module SierraModule
             End If
             Board.Group(groupIndex).Device(deviceIndex).i2cAddress = newI2cAddress
             'Step 5 : update  registers: XV_DECODE_SEL = Xvt_decode_sel_temp, USE_TRIM_XV_SADDR = xv_trim_sel and write the register
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.XV_DECODE_SEL, xv_decode_sel)
-            If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Sierra.XV_DECODE_SEL) = 0 Then
+            UpdateRegisterValue(groupIndex, deviceIndex, Sierra.XV_DECODE_SEL, xv_decode_sel)
+            If WriteRegister(groupIndex, deviceIndex, Sierra.XV_DECODE_SEL) = 0 Then
                 If xv_decode_sel = 0 Then
                     diff = diff * 2
                 End If
