@@ -16,7 +16,7 @@ Partial Public Class SierraMultiFunction
         ' and Fault1 lists.
         Dim LoopAStatus As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.BRIVERIA_MODE)
 
-        ' Any exception is swallowed here, for example a control name missing from
+        ' Any exception is caught here and marked on the control, for example a control name missing from
         ' ControlDictionary or a register value beyond a list. Each recursive call has its own
         ' handler, so a failure ends only that control's refresh and the parent loop goes on to
         ' the next sibling.
@@ -1174,9 +1174,9 @@ Partial Public Class SierraMultiFunction
                     End Select
             End Select
         Catch ex As Exception
-
+            SetError(controlItem, ex.Message)
         End Try
-        ' This runs at the end of every call, including each recursive one and after a swallowed
+        ' This runs at the end of every call, including each recursive one and after a caught
         ' exception.
         btnWrite.Text = "Write to device"
     End Sub
