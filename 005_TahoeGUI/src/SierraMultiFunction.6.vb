@@ -70,7 +70,7 @@ Partial Public Class SierraMultiFunction
         If (iTestTbusValue And 1) = 1 Then txtVREN.Text = "High" Else txtVREN.Text = "Low"
 
         'PIN_ALERT
-        If (iTestTbusValue And 6) = 6 Then txtPINALERT.Text = "High" Else txtPINALERT.Text = "Low"
+        If (iTestTbusValue And 6) <> 0 Then txtPINALERT.Text = "High" Else txtPINALERT.Text = "Low"
 
         'BVR_RDY
         If (iTestTbusValue And 8) = 8 Then txtBVRRDY.Text = "High" Else txtBVRRDY.Text = "Low"
