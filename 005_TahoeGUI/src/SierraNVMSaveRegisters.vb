@@ -63,11 +63,14 @@ Public Class SierraNVMSaveRegisters
                     If Use8BitAddress = True Then
                         addr = addr / 2
                     End If
+                    WriteArray = New List(Of Byte())
                     WriteArray.Add(New Byte() {addr, &H2, &H0, &H32})
                     WriteArray.Add(New Byte() {addr, &H3, &H1A, &HA1, &H8})
                     WriteArray.Add(New Byte() {addr, &H1, &H1D})
                     WriteArray.Add(New Byte() {addr, &H1, &H24})
+                    WriteRegisterList(WriteArray)
                     Threading.Thread.Sleep(500)
+                    WriteArray = New List(Of Byte())
                     WriteArray.Add(New Byte() {addr, &H3, &H1A, &H0, &H0})
                     WriteRegisterList(WriteArray)
 
@@ -82,6 +85,7 @@ Public Class SierraNVMSaveRegisters
                         End If
                     Else
                         tssMessage.Text = "i2c communication error"
+                        tssMessage.BackColor = Color.White
                         Exit Sub
                     End If
                 End If
