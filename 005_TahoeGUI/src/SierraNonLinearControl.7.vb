@@ -123,9 +123,9 @@ Partial Public Class SierraNonLinearControl
                         ' depends on the threshold control as well, not just this control.
                         Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc, (nudLoopAAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment) - (nudLoopAAtrlHysteresis.Value / nudLoopAAtrlHysteresis.Increment))
                     Case nudLoopBAtrlOnThreshold.Name
-                        Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc, (nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment))
+                        Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc, (nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment))
                     Case nudLoopBAtrlHysteresis.Name
-                        Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc, (nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment) - (nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment))
+                        Call UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc, (nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment) - (nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment))
                     Case nudLoopAFatrKpDelta.Name, nudLoopAFatrKdDelta.Name, nudLoopAFatrKfp1Delta.Name, nudLoopAFatrKfp2Delta.Name
                         ' FATR delta fields are written negated: a value of 3 increments is stored
                         ' as -3. The Decimal quotient is rounded when assigned to the Integer,
