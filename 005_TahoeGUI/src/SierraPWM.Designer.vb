@@ -207,7 +207,7 @@ Partial Class SierraPWM
         'nudLoopAPhaseCount
         '
         Me.nudLoopAPhaseCount.Font = New System.Drawing.Font("Lucida Sans", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.nudLoopAPhaseCount.Increment = New Decimal(New Integer() {5, 0, 0, 196608})
+        Me.nudLoopAPhaseCount.Increment = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudLoopAPhaseCount.Location = New System.Drawing.Point(157, 80)
         Me.nudLoopAPhaseCount.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
         Me.nudLoopAPhaseCount.Name = "nudLoopAPhaseCount"
@@ -323,7 +323,7 @@ Partial Class SierraPWM
         'nudLoopBPhaseCount
         '
         Me.nudLoopBPhaseCount.Font = New System.Drawing.Font("Lucida Sans", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.nudLoopBPhaseCount.Increment = New Decimal(New Integer() {5, 0, 0, 196608})
+        Me.nudLoopBPhaseCount.Increment = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudLoopBPhaseCount.Location = New System.Drawing.Point(157, 106)
         Me.nudLoopBPhaseCount.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
         Me.nudLoopBPhaseCount.Name = "nudLoopBPhaseCount"
