@@ -259,7 +259,7 @@ Public Class SierraPWM
         If clearChildren Then
             If targetControl.HasChildren Then
                 For Each tc As Control In targetControl.Controls
-                    ClearMessages(targetControl)
+                    ClearMessages(tc, clearChildren)
                 Next
             End If
         End If
@@ -331,15 +331,18 @@ Public Class SierraPWM
         If FormLoaded Then
             Select Case D
                 Case 1
-                    ' Only the maximum moves with DC0 here. The value is rebuilt from the stored
-                    ' slope register C, so an unwritten DC100 edit is replaced whenever DC0
-                    ' changes.
+                    ' The limits move with DC0, the minimum keeping DC100 at or above it. The
+                    ' value is rebuilt from the stored slope register C, so an unwritten DC100
+                    ' edit is replaced whenever DC0 changes.
+                    nudVoutDC100.Minimum = nudVoutDC0.Value
                     nudVoutDC100.Maximum = nudVoutDC0.Value + 0.005 * 1023 / 4
                     SetWarning(nudVoutDC100, SetValue(nudVoutDC100, nudVoutDC0.Value + 0.005 * C / 4))
                 Case 2
+                    nudVoutDC100.Minimum = nudVoutDC0.Value
                     nudVoutDC100.Maximum = nudVoutDC0.Value + 0.00625 * 1023 / 4
                     SetWarning(nudVoutDC100, SetValue(nudVoutDC100, nudVoutDC0.Value + 0.00625 * C / 4))
                 Case Else
+                    nudVoutDC100.Minimum = nudVoutDC0.Value
                     nudVoutDC100.Maximum = nudVoutDC0.Value + 0.01 * 1023 / 4
                     SetWarning(nudVoutDC100, SetValue(nudVoutDC100, nudVoutDC0.Value + 0.01 * C / 4))
             End Select
@@ -439,6 +442,9 @@ Public Class SierraPWM
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+
+        ' No device is selected, so there are no registers to load.
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         ' Change the window title to reflect the current device address
         If GlobalVariables.Use8BitAddress Then
@@ -760,8 +766,17 @@ Public Class SierraPWM
 
             ElseIf controlType = GetType(ComboBox) Then
                 If controlItem.Name = cboPinSelection.Name Then
-                    ' Only the chosen pad-select register is set to 1 and queued; the other three
-                    ' are not written. Index 4 ("N/A") or -1 queues nothing.
+                    ' With low performance mode on, a pad-select register left at 1 by an earlier
+                    ' pin is set back to 0 and queued, and the chosen one is then set to 1. A pin
+                    ' holding another function's code keeps it, and index 4 ("N/A") sets no pin.
+                    If chkLowPerformanceMode.Checked Then
+                        For Each pinRegister As RegisterClass In New RegisterClass() {Sierra.GP0_PAD_SEL, Sierra.GP1_PAD_SEL, Sierra.FAULT2_PAD_SEL, Sierra.FAULT1_PAD_SEL}
+                            If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, pinRegister) = 1 Then
+                                UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, pinRegister, 0)
+                                commandList.Add(pinRegister)
+                            End If
+                        Next
+                    End If
                     Select Case cboPinSelection.SelectedIndex
                         Case 0
                             UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.GP0_PAD_SEL, 1)
