@@ -123,8 +123,12 @@ Public Class SierraPhaseAndFrequency
         reglist.Add(Sierra.LP0_VOUT_SLOW)
         reglist.Add(Sierra.LP1_VOUT_SLOW)
 
-        ' Read first so GetRegisterValue below reflects the device and not the last refresh.
-        ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, reglist)
+        ' Read first so GetRegisterValue below reflects the device and not the last refresh. A device
+        ' that is not ready is written in the cache only, so only its failed read stops the write.
+        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, reglist) <> 0 And (Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = 2 Or ForceI2cPMBusOk) Then
+            MsgBox("Unable to read the output voltages from the device." + vbNewLine + "Please check communication and try again.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         Dim Loop0Vout As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_VOUT_SLOW)
         Dim Loop1Vout As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_VOUT_SLOW)
 
@@ -493,7 +497,7 @@ Public Class SierraPhaseAndFrequency
                 cboLoopBNphMax.Items.Add("Disabled")
                 cboLoopBNphMax.Text = "Disabled"
                 cboLoopBNphMax.SelectedIndex = 0
-                SierraPinoutDiagram.PictureBox1.Image = Nothing
+                If frmPinoutDiagram IsNot Nothing Then frmPinoutDiagram.PictureBox1.Image = Nothing
                 errString = "select a loop mode"
                 grpLoopB.Enabled = False
 
