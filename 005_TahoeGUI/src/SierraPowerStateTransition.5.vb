@@ -741,6 +741,9 @@ Partial Public Class SierraPowerStateTransition
                                 txtLoopBPhaseAddTo4Phase.Visible = True
                                 lblLoopBPhaseAddTo4PhaseUnit.Visible = True
                             End If
+                        Case txtLoopATonPulseWidth.Name, txtLoopBTonPulseWidth.Name
+                            ' The pulse-width text is written in the spin box case above.
+
                         Case Else
                             Dim reg As RegisterClass = ControlDictionary.Item(controlItem.Name)
                             Dim txtTxtControlItem As TextBox = CType(controlItem, TextBox)
@@ -755,9 +758,10 @@ Partial Public Class SierraPowerStateTransition
 
 
         Catch ex As Exception
+            SetError(controlItem, ex.Message)
         End Try
         ' The button label is reset at the end of every call, including each nested call and any
-        ' call that ended in a swallowed exception.
+        ' call that ended in a caught exception.
         btnWrite.Text = "Write to device"
     End Sub
 
