@@ -304,6 +304,10 @@ Public Class SierraSVI2
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        'With no device selected, the error timer shows the disabled state
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
 
         'Set window title with I2C address
         If Use8BitAddress = True Then
