@@ -230,9 +230,9 @@ Partial Public Class SierraSVID
                             ' register and queued after it.
                             Dim controlValue As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LPD_MULT_VR_CONF_OTP), 16)
                             If cbx.SelectedIndex = 0 Then
-                                controlValue = controlValue.Substring(0, 12) & "1" & controlValue.Substring(14, 2)
+                                controlValue = controlValue.Substring(0, 12) & "1" & controlValue.Substring(13, 3)
                             Else
-                                controlValue = controlValue.Substring(0, 12) & "0" & controlValue.Substring(14, 2)
+                                controlValue = controlValue.Substring(0, 12) & "0" & controlValue.Substring(13, 3)
                             End If
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LPD_MULT_VR_CONF_OTP, Bin2Int(controlValue, False))
                             commandList.Add(Sierra.LPD_MULT_VR_CONF_OTP)
