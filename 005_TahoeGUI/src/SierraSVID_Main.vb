@@ -38,12 +38,14 @@ Partial Public Class SierraSVID
             If ReturnValue = 0 Then
                 ReturnValue = ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, Write_List1)
             End If
+            Dim List1ReturnValue As Integer = ReturnValue
 
             'Write List 2
             ReturnValue = WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, Write_List2)
             If ReturnValue = 0 Then
                 ReturnValue = ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, Write_List2)
             End If
+            If List1ReturnValue <> 0 Then ReturnValue = List1ReturnValue
         Else
             'write everything in the register list if 127 or fewer
             ReturnValue = WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, RegList)
