@@ -32,7 +32,8 @@ Public Class SierraSummary
         ' This must run before ListRegisters, because ListRegisters clears and fills the list view
         ' that this call creates.
         GenerateListView()
-        ListRegisters()
+        RefreshForm()
+        FormLoaded = True
 
     End Sub
 
