@@ -304,6 +304,9 @@ Public Class SierraTorritix
         ' Get the index of the loop that is being shown in this form.
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
 
         If GlobalVariables.Use8BitAddress Then
             Me.Text = "Torritix - 0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, CChar("0"))
@@ -616,6 +619,7 @@ Public Class SierraTorritix
                 Case chkEnableDriverID.Name
                     UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, cmd, Bln2Int(chkTmp.Checked))
                     UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.DRIVER_ID_EN, Bln2Int(chkEnableDriverID.Checked))
+                    commandList.Add(Sierra.DRIVER_ID_EN)
                 Case chkDriverId0V.Name
                     ' Only this checkbox's bit is cleared, and the other bits come from tmpValue.
                     ' For example, 10 with 0V checked gives (10 And &HFFFFFFFE) Or 1 = 11.
