@@ -361,7 +361,7 @@ Partial Public Class SvidMFEmulator
 
     Private Sub btnStLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStLoad.Click
 
-        Dim myReader As StreamReader
+        Dim myReader As StreamReader = Nothing
         Dim inputstring As String
         Dim tempstring As String
         Dim i As Integer
@@ -482,8 +482,14 @@ Partial Public Class SvidMFEmulator
                 myReader.Close()
 
             Catch ex As Exception
-                ' Rows read before a bad row stay in the list. nudStLpFrame.Maximum is not
-                ' updated, yet SequenceSvidTool below still renumbers them.
+                ' Complete rows read before a bad row stay in the list, and SequenceSvidTool below
+                ' still renumbers them.
+                If myReader IsNot Nothing Then myReader.Close()
+                If lvwSvidTool.Items.Count > 0 AndAlso lvwSvidTool.Items(lvwSvidTool.Items.Count - 1).SubItems.Count < 16 Then
+                    lvwSvidTool.Items(lvwSvidTool.Items.Count - 1).Remove()
+                End If
+                NoSvidFrame = lvwSvidTool.Items.Count
+                nudStLpFrame.Maximum = NoSvidFrame
                 MessageBox.Show(ex.ToString)
             End Try
 
@@ -553,7 +559,7 @@ Partial Public Class SvidMFEmulator
 
     Private Sub btnStSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStSave.Click
 
-        Dim myWriter As StreamWriter
+        Dim myWriter As StreamWriter = Nothing
         Dim lvwSvidCommand As System.Windows.Forms.ListViewItem
         Dim tempstring As String
         Dim i As Integer
@@ -590,6 +596,7 @@ Partial Public Class SvidMFEmulator
                 Next
                 myWriter.Close()
             Catch ex As Exception
+                If myWriter IsNot Nothing Then myWriter.Close()
                 MessageBox.Show(ex.ToString)
             End Try
         End If
