@@ -546,10 +546,13 @@ Partial Public Class SvidMFEmulator
                 file = New System.IO.StreamWriter(FileToWriteTo)
             Catch ex As Exception  ' Handle any possible Exceptions
                 ' Only an IOException gets one retry after the prompt, and a second failure is not
-                ' caught.
+                ' caught. Any other error is shown and the test does not start.
                 If TypeOf ex Is System.IO.IOException Then
                     MsgBox("File is open. Close it, then click OK.")
                     file = New System.IO.StreamWriter(FileToWriteTo)
+                Else
+                    MsgBox(ex.Message)
+                    Exit Sub
                 End If
             End Try
 
