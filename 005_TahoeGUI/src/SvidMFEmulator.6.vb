@@ -145,10 +145,14 @@ Partial Public Class SvidMFEmulator
         Try
             obj = New System.IO.StreamWriter(filename)
         Catch ex As Exception
-            ' After one prompt the open is retried once; a second failure propagates.
+            ' After one prompt the open is retried once; a second failure propagates. Any other
+            ' error is shown and this register is skipped.
             If TypeOf ex Is IOException Then
                 MsgBox("File is open. Close it, then click OK.")
                 obj = New System.IO.StreamWriter(filename)
+            Else
+                MsgBox(ex.Message)
+                Exit Sub
             End If
         End Try
 
