@@ -261,7 +261,7 @@ Partial Public Class TDA38640R1Wizard
 
     Private Sub RestoreBasicSettings()
 
-        ' Any exception ends the restore at that step with no message; controls not yet reached
+        ' Any exception ends the restore at that step and shows a message; controls not yet reached
         ' keep the blank values from CleanUpSettings.
         Try
             Dim accumulator As Integer
@@ -303,11 +303,10 @@ Partial Public Class TDA38640R1Wizard
             nudVin.Value = DeviceInDesign.LoopNumber(0).nudVin
 
             If DeviceInDesign.DeviceMode = "SVID" Then
-                accumulator = GetBufferValue(MalibuR1RegisterModule.MalibuR1.SVID_ICC_MAX)
+                nudIccMax.Value = GetBufferValue(MalibuR1RegisterModule.MalibuR1.SVID_ICC_MAX)
             ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
-                accumulator = DecodeLinear11Value(&H46)
+                nudIccMax.Value = DecodeLinear11Value(&H46)
             End If
-            nudIccMax.Value = accumulator
 
             mode = GetBufferValue(MalibuR1RegisterModule.MalibuR1.AOCP_THRESH_SEL)
             ' Any register value above 5 maps to index 6, so cboAOCP needs at least seven items.
@@ -396,7 +395,7 @@ Partial Public Class TDA38640R1Wizard
             radDEM.Checked = Not (Int2Bln(GetBufferValue(MalibuR1RegisterModule.MalibuR1.FCCM_MODE)))
 
         Catch ex As Exception
-
+            MessageBox.Show("Some settings could not be loaded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
