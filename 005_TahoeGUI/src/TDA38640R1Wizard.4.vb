@@ -465,6 +465,7 @@ Partial Public Class TDA38640R1Wizard
                Next
 
           Catch ex As Exception
+               MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
           End Try
 
