@@ -182,10 +182,14 @@ Partial Public Class TDA38640R1Wizard
                 If nudI2cAddress.Value = 0 Then
                     i2cAddressFound = True
                 Else
+                    ' The offset text is parsed as hex; text that is not hex marks the target
+                    ' address as invalid.
+                    Dim offsetValue As Integer
+                    If Not Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, offsetValue) Then
+                        i2cAddressFound = True
+                    End If
                     For Each addr As Integer In lstInvalidAddress
-                        ' The offset text is parsed as hex, so text that is not hex makes CInt
-                        ' throw here.
-                        If nudI2cAddress.Value + CInt("&H" + txtAddrOffset.Text) = addr Then
+                        If nudI2cAddress.Value + offsetValue = addr Then
                             i2cAddressFound = True
                             Exit For
                         End If
@@ -533,15 +537,21 @@ Partial Public Class TDA38640R1Wizard
             ' base 0x40 the label shows "4A".
             txtAddrOffset.Text = txtAddrOffset.Text.PadLeft(2, "0").ToUpper
             ' PadLeft only adds leading zeros, so a sum above 0xFF shows three digits.
-            lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" + txtAddrOffset.Text)).PadLeft(2, "0")
+            Dim offsetValue As Integer
+            If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, offsetValue) Then
+                lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + offsetValue).PadLeft(2, "0")
+            End If
         End If
     End Sub
 
     Private Sub nudI2cAddress_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudI2cAddress.ValueChanged
         If formLoaded Then
             ' Uses the current offset text even when the offset box is unchecked, so the label
-            ' always shows base plus the typed offset.
-            lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" + txtAddrOffset.Text)).PadLeft(2, "0")
+            ' always shows base plus the typed offset; text that is not hex leaves it unchanged.
+            Dim offsetValue As Integer
+            If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, offsetValue) Then
+                lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + offsetValue).PadLeft(2, "0")
+            End If
         End If
     End Sub
 
