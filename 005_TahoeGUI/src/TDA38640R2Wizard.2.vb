@@ -232,7 +232,7 @@ Partial Public Class TDA38640R2Wizard
     End Sub
 
     Private Sub RestoreBasicSettings()
-        ' Any exception stops the restore at that point without a message. Every control after the
+        ' Any exception stops the restore at that point and shows its message. Every control after the
         ' failing step keeps its cleared value.
         Try
             CleanUpSettings()
@@ -264,13 +264,13 @@ Partial Public Class TDA38640R2Wizard
 
 
 
-            ' icc is an Integer, so CInt rounds the PMBus value to a whole number before it is
+            ' icc is a Decimal, so the PMBus value keeps its fractional part when it is
             ' shown.
-            Dim icc As Integer
+            Dim icc As Decimal
             If DeviceInDesign.DeviceMode = "SVID" Then
                 icc = GetBufferValue(MalibuR1.SVID_ICC_MAX)
             ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
-                icc = CInt(DecodeLinear11Value(70))
+                icc = CDec(DecodeLinear11Value(70))
             End If
             ' Setting Value outside the control's Minimum to Maximum range throws, and the outer
             ' Catch takes it.
@@ -370,6 +370,7 @@ Partial Public Class TDA38640R2Wizard
             radFCCM.Checked = Int2Bln(GetBufferValue(MalibuR1.FCCM_MODE))
             radDEM.Checked = Not Int2Bln(GetBufferValue(MalibuR1.FCCM_MODE))
         Catch ex As Exception
+            MessageBox.Show("Some settings could not be loaded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
