@@ -322,9 +322,9 @@ Partial Public Class TDA38640R2Wizard
                             End If
                         Case "vboot"
                             Dim BuffValue As Byte = GetBufferValue(MalibuR1.SVID_VBOOT)
-                            ' Raw 254 means 0 V. Other codes use the same (raw + 49) × vidStep
+                            ' Raw 254 and raw 0 mean 0 V. Other codes use the same (raw + 49) × vidStep
                             ' scale as RestoreExtendedSettings.
-                            If BuffValue = 254 Then
+                            If BuffValue = 254 Or BuffValue = 0 Then
                                 lvwDecodeItem(i, 1) = "0.000 V"
                             Else
                                 lvwDecodeItem(i, 1) = Format((BuffValue + 49) * vidStep, "0.000") & " V"
@@ -342,7 +342,7 @@ Partial Public Class TDA38640R2Wizard
                             lvwDecodeItem(i, 1) = DeviceInDesign.DeviceMode.ToString
 
                         Case "svid address"
-                            lvwDecodeItem(i, 1) = "0x0" & GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS).ToString
+                            lvwDecodeItem(i, 1) = "0x" & Hex(GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS)).PadLeft(2, "0"c)
                         Case "allcall"
                             ' Value 3 enables both all-call addresses, 2 enables only 0x0E, and 1
                             ' enables only 0x0F. Anything else is reported as none.
