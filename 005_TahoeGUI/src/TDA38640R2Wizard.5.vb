@@ -69,12 +69,12 @@ Partial Public Class TDA38640R2Wizard
             ' CByte raises OverflowException if the sum exceeds 255.
             newI2cAddress = baseAddress + actualAddressOffset
 
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress = CByte(newI2cAddress)
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).I2CAddressOffset = CByte(actualAddressOffset)
+            DeviceInDesign.i2cAddress = CByte(newI2cAddress)
+            DeviceInDesign.I2CAddressOffset = CByte(actualAddressOffset)
 
             ' The design object becomes the board's device entry, and WriteMalibu writes the
-            ' settings from that entry. The address and offset set just above were set on the
-            ' entry that this line replaces.
+            ' settings from that entry. The address and offset set just above are carried
+            ' into the entry by this line.
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex) = DeviceInDesign
 
             ' 0 means success, -1 points to the USB link, and any other non-zero value points to
@@ -189,13 +189,14 @@ Partial Public Class TDA38640R2Wizard
             Else
                 ' With an offset, an address of 0 is always rejected. Otherwise the sum is tested:
                 ' 0x20 plus offset text "05" compares 0x25.
-                If nudI2cAddress.Value = 0 Then
+                Dim addrOffset As Integer
+                If nudI2cAddress.Value = 0 OrElse Not Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, addrOffset) Then
                     invalidAddress = True
                 Else
                     For Each value In lstInvalidAddress
-                        ' CInt("&H" & text) raises InvalidCastException if the offset box holds
-                        ' non-hex text.
-                        If nudI2cAddress.Value + CInt("&H" & txtAddrOffset.Text) = value Then
+                        ' Non-hex text in the offset box is treated as an invalid address
+                        ' above.
+                        If nudI2cAddress.Value + addrOffset = value Then
                             invalidAddress = True
                             Exit For
                         End If
@@ -286,10 +287,10 @@ Partial Public Class TDA38640R2Wizard
                 SetError(nudExtVoutMax, "")
                 If nudExtVoutMax.Value < nudExtVboot.Value Then
                     SetError(nudExtVoutMax, "Vboot cannot be greater than Vout Max")
-                    SetError(nudVboot, "Vboot cannot be greater than Vout Max")
+                    SetError(nudExtVboot, "Vboot cannot be greater than Vout Max")
                 Else
                     SetError(nudExtVoutMax, "")
-                    SetError(nudVboot, "")
+                    SetError(nudExtVboot, "")
                 End If
             End If
 
@@ -538,12 +539,18 @@ Partial Public Class TDA38640R2Wizard
     Private Sub txtAddrOffset_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAddrOffset.TextChanged
         If formLoaded Then
             txtAddrOffset.Text = txtAddrOffset.Text.PadLeft(2, "0").ToUpper
-            lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" & txtAddrOffset.Text)).PadLeft(2, "0")
+            Dim offsetValue As Integer
+            If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, offsetValue) Then
+                lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + offsetValue).PadLeft(2, "0")
+            End If
         End If
     End Sub
     Private Sub nudI2cAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudI2cAddress.ValueChanged
         If formLoaded Then
-            lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" & txtAddrOffset.Text)).PadLeft(2, "0")
+            Dim offsetValue As Integer
+            If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, offsetValue) Then
+                lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + offsetValue).PadLeft(2, "0")
+            End If
         End If
     End Sub
 #End Region
