@@ -325,7 +325,7 @@ Partial Public Class TDA38640Wizard
                         Case "mode"
                             lvwDecodeItem(lvwIDX, 1) = (DeviceInDesign.DeviceMode).ToString
                         Case "svid address"
-                            lvwDecodeItem(lvwIDX, 1) = "0x0" & GetBufferValue(Malibu.SVID_LOCAL_ADDRESS).ToString
+                            lvwDecodeItem(lvwIDX, 1) = "0x" & Hex(GetBufferValue(Malibu.SVID_LOCAL_ADDRESS)).PadLeft(2, "0")
                         Case "allcall"
                             If GetBufferValue(Malibu.SVID_ALLCALL_ACT) = 3 Then
                                 lvwDecodeItem(lvwIDX, 1) = "0x0E & 0x0F"
