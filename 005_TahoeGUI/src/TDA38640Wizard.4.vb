@@ -171,10 +171,15 @@ Partial Public Class TDA38640Wizard
                     isInvalid = True
                 Else
                     ' Check I2C address with address offset.
+                    Dim offsetValue As Integer
                     For Each num As Integer In lstInvalidAddress
                         ' The offset text is parsed as hex. For example, base 0x40 and text "0A"
-                        ' are compared as 0x4A. Text that is not hex makes CInt throw.
-                        If nudI2cAddress.Value + CInt("&H" + txtAddrOffset.Text) = num Then
+                        ' are compared as 0x4A. Text that is not hex marks the address invalid.
+                        If Not Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, offsetValue) Then
+                            isInvalid = True
+                            Exit For
+                        End If
+                        If nudI2cAddress.Value + offsetValue = num Then
                             isInvalid = True
                             Exit For
                         End If
@@ -498,14 +503,20 @@ Partial Public Class TDA38640Wizard
             txtAddrOffset.Text = txtAddrOffset.Text.PadLeft(2, "0"c).ToUpper()
             ' For example, base 0x40 (64) with offset "0A" gives 74, shown as "4A". This label
             ' always shows the sum, even when offsetting is off.
-            lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" + txtAddrOffset.Text)).PadLeft(2, "0"c)
+            Dim offsetValue As Integer
+            If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, offsetValue) Then
+                lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + offsetValue).PadLeft(2, "0"c)
+            End If
         End If
     End Sub
 
     Private Sub nudI2cAddress_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudI2cAddress.ValueChanged
         If formLoaded Then
-            ' This depends on txtAddrOffset already holding hex digits.
-            lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" + txtAddrOffset.Text)).PadLeft(2, "0"c)
+            ' The label is updated only when txtAddrOffset holds hex digits.
+            Dim offsetValue As Integer
+            If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, offsetValue) Then
+                lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + offsetValue).PadLeft(2, "0"c)
+            End If
         End If
     End Sub
 
