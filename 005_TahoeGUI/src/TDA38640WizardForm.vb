@@ -272,10 +272,10 @@ Partial Public Class TDA38640Wizard
 
             If DeviceInDesign.DeviceMode = "SVID" Then
                 tmpValue = GetBufferValue(Malibu.SVID_ICC_MAX)
+                Me.nudIccMax.Value = tmpValue
             ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
-                tmpValue = DecodeLinear11Value(&H46)
+                Me.nudIccMax.Value = DecodeLinear11Value(&H46)
             End If
-            Me.nudIccMax.Value = tmpValue
 
             tmpValue = GetBufferValue(Malibu.AOCP_THRESH_SEL)
             ' Any stored value above 5 selects item 6. So cboAOCP must hold at least seven items,
