@@ -290,7 +290,7 @@ Partial Public Class TDA38641R1Wizard
             cboIccMax.Visible = True
             nudIccMax.Visible = False
         Else
-            Dim iccmax As Integer
+            Dim iccmax As Single
             If DeviceInDesign.DeviceMode = "SVID" Then
                 iccmax = GetBufferValue(MalibuR1.SVID_ICC_MAX)
             ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
@@ -329,9 +329,9 @@ Partial Public Class TDA38641R1Wizard
         'ZeroSettings 
         'strange but firmware has flag to distinguish if it is open card, if so, the way pin is used, 
         'Please notice that if open card, the pin is driven as different as hardware card
-        If GetBufferValue(MalibuR1.LCF_ZERO_OVERRIDE_PIN) Then
-            ' Here the pin table applies when the override flag is nonzero, and zero reads the
-            ' filter-zero register instead.
+        If GetBufferValue(MalibuR1.LCF_ZERO_OVERRIDE_PIN) = 0 Then
+            ' Here the pin table applies when the override flag is zero, and a nonzero flag reads
+            ' the filter-zero register instead.
             For k As Integer = 0 To cboZeroSettings.Items.Count - 1
                 If cboZeroSettings.Items(k).ToString = pinILIMZeroSetting(GetBufferValue(MalibuR1.ILIM_PIN_VALUE)) Then
                     cboZeroSettings.SelectedIndex = k
@@ -493,7 +493,7 @@ Partial Public Class TDA38641R1Wizard
 
 
         'FCCM
-        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) Then
+        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) = 0 Then
             ' A pinTONMode entry of 1 selects FCCM and 0 selects DEM. For example, Ton pin 4 has
             ' mode 0 and gives DEM. The two radio buttons are always set to opposite states.
             radFCCM.Checked = Int2Bln(pinTONMode(GetBufferValue(MalibuR1.TON_PIN_VALUE)))
