@@ -120,7 +120,7 @@ Partial Public Class TDA38641R1Wizard
                         Case "mode"
                             lvwDecodeItem(j, 1) = DeviceInDesign.DeviceMode.ToString
                         Case "svid address"
-                            lvwDecodeItem(j, 1) = "0x0" & GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS).ToString
+                            lvwDecodeItem(j, 1) = "0x" & Hex(GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS)).PadLeft(2, "0"c)
                         Case "allcall"
                             If GetBufferValue(MalibuR1.SVID_ALLCALL_ACT) = 3 Then
                                 lvwDecodeItem(j, 1) = "0x0E & 0x0F"
