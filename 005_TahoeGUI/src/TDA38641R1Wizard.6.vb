@@ -43,7 +43,7 @@ Partial Public Class TDA38641R1Wizard
                     Else
                         ' Compares Icc Max against the AOCP item read as a whole number. This runs
                         ' before the AOCP selection check further down.
-                        If nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
+                        If cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                             Call SetError(nudIccMax, "Icc Max should be smaller than AOCP Limit")
                         Else
                             Call SetError(nudIccMax, "")
@@ -53,7 +53,7 @@ Partial Public Class TDA38641R1Wizard
                     If nudIccMax.Value > 63.9375 Then
                         Call SetError(nudIccMax, "Icc Max range is 0A to 63.9375A")
                     Else
-                        If nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
+                        If cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                             Call SetError(nudIccMax, "Icc max should be smaller than AOCP limit")
                         Else
                             Call SetError(nudIccMax, "")
@@ -173,7 +173,7 @@ Partial Public Class TDA38641R1Wizard
             Else
                 ' Margin high must lie between Vboot and maxMarginhigh. For example, Vboot 1.8
                 ' with margin high 1.7 is flagged.
-                If nudExtMarginHigh.Value < CSng(cboExtVboot.SelectedItem.ToString) Then
+                If cboExtVboot.SelectedIndex <> -1 AndAlso nudExtMarginHigh.Value < CSng(cboExtVboot.SelectedItem.ToString) Then
                     Call SetError(nudExtMarginHigh, "Min > Vout(" & CSng(cboExtVboot.SelectedItem.ToString) & " V)")
                 Else
                     Call SetError(nudExtMarginHigh, "")
@@ -184,7 +184,7 @@ Partial Public Class TDA38641R1Wizard
                 Call SetError(nudExtMarginLow, "Max = " & maxMarginLow & " V")
             Else
                 ' Margin low must not be above Vboot or maxMarginLow. Equal to Vboot is accepted.
-                If nudExtMarginLow.Value > CSng(cboExtVboot.SelectedItem.ToString) Then
+                If cboExtVboot.SelectedIndex <> -1 AndAlso nudExtMarginLow.Value > CSng(cboExtVboot.SelectedItem.ToString) Then
                     Call SetError(nudExtMarginLow, "Max < Vout(" & CSng(cboExtVboot.SelectedItem.ToString) & " V)")
                 Else
                     Call SetError(nudExtMarginLow, "")
