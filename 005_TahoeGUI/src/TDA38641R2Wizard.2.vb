@@ -367,7 +367,7 @@ Partial Public Class TDA38641R2Wizard
         nudVin.Value = CDec(DeviceInDesign.LoopNumber(0).nudVin)
 
         'Icc Max
-        Dim iccMaxValue As Integer
+        Dim iccMaxValue As Decimal
         If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
             ' With no override, the ILIM pin value is used directly as the item index. It must be
             ' below cboIccMax.Items.Count.
@@ -379,7 +379,7 @@ Partial Public Class TDA38641R2Wizard
                 iccMaxValue = GetBufferValue(MalibuR1.SVID_ICC_MAX)
             ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
                 ' 70 is 0x46, the register listed as "Iout OC fault Limit" in SummaryItem.
-                iccMaxValue = CInt(DecodeLinear11Value(70))
+                iccMaxValue = CDec(DecodeLinear11Value(70))
             End If
             nudIccMax.Value = iccMaxValue
             cboIccMax.Visible = False
@@ -407,7 +407,7 @@ Partial Public Class TDA38641R2Wizard
         End If
 
         'Zero settings
-        If GetBufferValue(MalibuR1.LCF_ZERO_OVERRIDE_PIN) <> 0 Then
+        If GetBufferValue(MalibuR1.LCF_ZERO_OVERRIDE_PIN) = 0 Then
             For zeroIndex As Integer = 0 To cboZeroSettings.Items.Count - 1
                 If cboZeroSettings.Items(zeroIndex).ToString() = pinILIMZeroSetting(GetBufferValue(MalibuR1.ILIM_PIN_VALUE)) Then
                     cboZeroSettings.SelectedIndex = zeroIndex
@@ -552,7 +552,7 @@ Partial Public Class TDA38641R2Wizard
         End If
 
         'FCCM / DEM
-        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) <> 0 Then
+        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) = 0 Then
             ' pinTONMode uses 1 for FCCM and 0 for DEM. Both radios are set explicitly because
             ' CleanUpBasicSettings unchecked both.
             radFCCM.Checked = Int2Bln(pinTONMode(GetBufferValue(MalibuR1.TON_PIN_VALUE)))
