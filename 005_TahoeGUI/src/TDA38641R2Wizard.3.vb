@@ -39,7 +39,7 @@ Partial Public Class TDA38641R2Wizard
             Next i
         Else
             opValue = DecodeLinear11Value(51)
-            For i = 0 To cboFsw.Items.Count - 1
+            For i = 0 To cboExtFsw.Items.Count - 1
                 If opValue = CInt(cboExtFsw.Items(i)) Then
                     cboExtFsw.SelectedIndex = i
                     Exit For
@@ -241,7 +241,7 @@ Partial Public Class TDA38641R2Wizard
         End If
 
         'DOCP
-        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             nudExtDOCP.Value = DecodeLinear11Value(70)
             cboExtDOCP.Visible = False
             nudExtDOCP.Visible = True
@@ -650,7 +650,9 @@ Partial Public Class TDA38641R2Wizard
         EncodeLinear11Value(80, otValueByte)
 
         'Vcore Ocp
-        EncodeLinear11Value(70, nudExtDOCP.Value)
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
+            EncodeLinear11Value(70, nudExtDOCP.Value)
+        End If
 
         'OC Fault Response
         OCFR = Int2Bin(0, 8)
