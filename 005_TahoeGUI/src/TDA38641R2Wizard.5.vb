@@ -118,7 +118,7 @@ Partial Public Class TDA38641R2Wizard
                     Case "mode"
                         lvwDecodeItem(intItem, 1) = DeviceInDesign.DeviceMode.ToString
                     Case "svid address"
-                        lvwDecodeItem(intItem, 1) = "0x0" & GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS).ToString
+                        lvwDecodeItem(intItem, 1) = "0x" & Hex(GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS)).PadLeft(2, "0"c)
                     Case "allcall"
                         ' A value of 3 enables both all-call addresses, 2 enables 0x0E and 1
                         ' enables 0x0F. Any other value means none.
