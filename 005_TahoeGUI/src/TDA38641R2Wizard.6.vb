@@ -40,7 +40,7 @@ Partial Public Class TDA38641R2Wizard
                 If DeviceInDesign.DeviceMode = "SVID" Then
                     If nudIccMax.Value > 255 Then
                         SetError(nudIccMax, "Icc Max range is 0A to 255A")
-                    ElseIf nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
+                    ElseIf cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                         SetError(nudIccMax, "Icc Max should be smaller than AOCP Limit")
                     Else
                         SetError(nudIccMax, "")
@@ -48,7 +48,7 @@ Partial Public Class TDA38641R2Wizard
                 ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
                     If ToDouble(nudIccMax.Value) > 63.9375 Then
                         SetError(nudIccMax, "Icc Max range is 0A to 63.9375A")
-                    ElseIf nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
+                    ElseIf cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                         SetError(nudIccMax, "Icc max should be smaller than AOCP limit")
                     Else
                         SetError(nudIccMax, "")
@@ -94,6 +94,7 @@ Partial Public Class TDA38641R2Wizard
 
             If cboFsw.SelectedIndex = -1 Then
                 SetError(cboFsw, "Please choose a valid switch frequency value from the list")
+            Else
                 SetError(cboFsw, "")
             End If
 
@@ -167,14 +168,14 @@ Partial Public Class TDA38641R2Wizard
             ' must be no more than Vboot and no more than maxMarginLow.
             If ToSingle(nudExtMarginHigh.Value) > maxMarginhigh Then
                 SetError(nudExtMarginHigh, "Max = " & maxMarginhigh & " V")
-            ElseIf ToSingle(nudExtMarginHigh.Value) < CSng(cboExtVboot.SelectedItem.ToString) Then
+            ElseIf cboExtVboot.SelectedIndex <> -1 AndAlso ToSingle(nudExtMarginHigh.Value) < CSng(cboExtVboot.SelectedItem.ToString) Then
                 SetError(nudExtMarginHigh, "Min > Vout(" & CSng(cboExtVboot.SelectedItem.ToString) & " V)")
             Else
                 SetError(nudExtMarginHigh, "")
             End If
             If ToSingle(nudExtMarginLow.Value) > maxMarginLow Then
                 SetError(nudExtMarginLow, "Max = " & maxMarginLow & " V")
-            ElseIf ToSingle(nudExtMarginLow.Value) > CSng(cboExtVboot.SelectedItem.ToString) Then
+            ElseIf cboExtVboot.SelectedIndex <> -1 AndAlso ToSingle(nudExtMarginLow.Value) > CSng(cboExtVboot.SelectedItem.ToString) Then
                 SetError(nudExtMarginLow, "Max < Vout(" & CSng(cboExtVboot.SelectedItem.ToString) & " V)")
             Else
                 SetError(nudExtMarginLow, "")
