@@ -389,7 +389,7 @@ Partial Public Class TDA38641Wizard
 
         ' Set the zero setting to what it was
         Dim zeroSettingsIndex As Integer
-        If (GetBufferValue(MalibuRegisterModule.Malibu.LCF_ZERO_OVERRIDE_PIN) <> 0) Then
+        If (GetBufferValue(MalibuRegisterModule.Malibu.LCF_ZERO_OVERRIDE_PIN) = 0) Then
             For zeroSettingsIndex = 0 To cboZeroSettings.Items.Count - 1
                 If (cboZeroSettings.Items(zeroSettingsIndex).ToString() = pinILIMZeroSetting(GetBufferValue(MalibuRegisterModule.Malibu.ILIM_PIN_VALUE))) Then
                     Me.cboZeroSettings.SelectedIndex = zeroSettingsIndex
@@ -548,7 +548,7 @@ Partial Public Class TDA38641Wizard
         End If
 
         ' Set the FCCM mode
-        If (GetBufferValue(MalibuRegisterModule.Malibu.FCCM_OVERRIDE_PIN) <> 0) Then
+        If (GetBufferValue(MalibuRegisterModule.Malibu.FCCM_OVERRIDE_PIN) = 0) Then
             Me.radFCCM.Checked = Int2Bln(pinTONMode(GetBufferValue(MalibuRegisterModule.Malibu.TON_PIN_VALUE)))
             Me.radDEM.Checked = Not Int2Bln(pinTONMode(GetBufferValue(MalibuRegisterModule.Malibu.TON_PIN_VALUE)))
         Else
