@@ -263,7 +263,7 @@ Partial Public Class TDA38641Wizard
         End If
 
         'Iccmax/Idcmax
-        If GetBufferValue(Malibu.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(Malibu.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             nudExtDOCP.Value = CType(DecodeLinear11Value(70), Decimal)
             cboExtDOCP.Visible = False
             nudExtDOCP.Visible = True
@@ -510,9 +510,9 @@ Partial Public Class TDA38641Wizard
 
         'SVID Addr
         Dim newAddress As Integer
-        ' The basic page passes the displayed address as text through Hex2Int. The extended page
-        ' stores nudExtSvidAddress as a plain integer.
-        newAddress = Hex2Int(CStr(nudSvidAddress.Value))
+        ' The basic page stores nudSvidAddress as a plain integer, the same as the extended page
+        ' stores nudExtSvidAddress.
+        newAddress = CType(nudSvidAddress.Value, Integer)
         UpdateBufferValue(Malibu.SVID_LOCAL_ADDRESS, newAddress)
 
         'AllCall Addr value
@@ -753,7 +753,9 @@ Partial Public Class TDA38641Wizard
         EncodeLinear11Value(80, x7)
 
         ' IOUT - for just fault limit
-        EncodeLinear11Value(70, CType(nudExtDOCP.Value, Single))
+        If GetBufferValue(Malibu.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
+            EncodeLinear11Value(70, CType(nudExtDOCP.Value, Single))
+        End If
 
         ' IOUT OCP Fault Response
         Dim x8 As String
