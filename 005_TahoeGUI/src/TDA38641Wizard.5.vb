@@ -100,9 +100,9 @@ Partial Public Class TDA38641Wizard
                     Case "mode"
                         lvwDecodeItem(i, 1) = DeviceInDesign.DeviceMode.ToString
                     Case "svid address"
-                        ' The value is appended in decimal after a fixed prefix, e.g. 5 shows as
+                        ' The value is shown in hex, padded to two digits, e.g. 5 shows as
                         ' 0x05.
-                        lvwDecodeItem(i, 1) = "0x0" & GetBufferValue(Malibu.SVID_LOCAL_ADDRESS).ToString
+                        lvwDecodeItem(i, 1) = "0x" & Hex(GetBufferValue(Malibu.SVID_LOCAL_ADDRESS)).PadLeft(2, "0"c)
                     Case "allcall"
                         ' 3 enables both all-call addresses, 2 only 0x0E, 1 only 0x0F.
                         If GetBufferValue(Malibu.SVID_ALLCALL_ACT) = &H3 Then
