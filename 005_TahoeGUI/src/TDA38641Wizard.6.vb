@@ -50,7 +50,7 @@ Partial Public Class TDA38641Wizard
                 If DeviceInDesign.DeviceMode = "SVID" Then
                     If nudIccMax.Value > 255 Then
                         SetError(nudIccMax, "Icc Max range is 0A to 255A")
-                    ElseIf nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
+                    ElseIf cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                         SetError(nudIccMax, "Icc Max should be smaller than AOCP Limit")
                     Else
                         SetError(nudIccMax, "")
@@ -58,7 +58,7 @@ Partial Public Class TDA38641Wizard
                 ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
                     If nudIccMax.Value > CDbl(63.9375) Then
                         SetError(nudIccMax, "Icc Max range is 0A to 63.9375A")
-                    ElseIf nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
+                    ElseIf cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                         SetError(nudIccMax, "Icc max should be smaller than AOCP limit")
                     Else
                         SetError(nudIccMax, "")
@@ -183,7 +183,7 @@ Partial Public Class TDA38641Wizard
             'Check Margin High
             If CSng(nudExtMarginHigh.Value) > maxMarginhigh Then
                 SetError(nudExtMarginHigh, "Max = " & maxMarginhigh & " V")
-            ElseIf CSng(nudExtMarginHigh.Value) < CSng(cboExtVboot.SelectedItem.ToString()) Then
+            ElseIf cboExtVboot.SelectedIndex <> -1 AndAlso CSng(nudExtMarginHigh.Value) < CSng(cboExtVboot.SelectedItem.ToString()) Then
                 SetError(nudExtMarginHigh, "Min > Vout(" & CSng(cboExtVboot.SelectedItem.ToString()) & " V)")
             Else
                 SetError(nudExtMarginHigh, "")
@@ -192,7 +192,7 @@ Partial Public Class TDA38641Wizard
             'Check Margin Low
             If CSng(nudExtMarginLow.Value) > maxMarginLow Then
                 SetError(nudExtMarginLow, "Max = " & maxMarginLow & " V")
-            ElseIf CSng(nudExtMarginLow.Value) > CSng(cboExtVboot.SelectedItem.ToString()) Then
+            ElseIf cboExtVboot.SelectedIndex <> -1 AndAlso CSng(nudExtMarginLow.Value) > CSng(cboExtVboot.SelectedItem.ToString()) Then
                 SetError(nudExtMarginLow, "Max < Vout(" & CSng(cboExtVboot.SelectedItem.ToString()) & " V)")
             Else
                 SetError(nudExtMarginLow, "")
