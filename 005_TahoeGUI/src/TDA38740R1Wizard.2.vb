@@ -189,7 +189,7 @@ Partial Public Class TDA38740R1Wizard
             cboFOVP.Enabled = False
         End If
 
-        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) <> 0 Then
+        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) = 0 Then
             pnlFCCM.Enabled = False
         End If
 
