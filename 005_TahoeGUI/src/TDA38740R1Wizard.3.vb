@@ -360,7 +360,7 @@ Partial Public Class TDA38740R1Wizard
                         lvwDecodeItem(i, 1) = DeviceInDesign.DeviceMode.ToString
 
                     Case "svid address"
-                        lvwDecodeItem(i, 1) = ("0x0" + GetBufferValue(MalibuR1RegisterModule.MalibuR1.SVID_LOCAL_ADDRESS).ToString)
+                        lvwDecodeItem(i, 1) = "0x" & Hex(GetBufferValue(MalibuR1RegisterModule.MalibuR1.SVID_LOCAL_ADDRESS)).PadLeft(2, CChar("0"))
                     Case "allcall"
                         If GetBufferValue(MalibuR1RegisterModule.MalibuR1.SVID_ALLCALL_ACT) = 3 Then
                             lvwDecodeItem(i, 1) = "0x0E & 0x0F"
