@@ -118,8 +118,8 @@ Partial Public Class TDA38740R1Wizard
         If formLoaded = True Then
             ' Setting Text here raises TextChanged again. The second pass finds the text already
             ' padded and upper-cased, so it stops. Empty text becomes "00", and "3" becomes "03".
-            ' CInt with "&h" raises InvalidCastException for non-hex text.
-            txtAddrOffset.Text = txtAddrOffset.Text.PadLeft(2, "0"c).ToUpper
+            ' Characters that are not hex digits are dropped, so CInt with "&h" always parses.
+            txtAddrOffset.Text = System.Text.RegularExpressions.Regex.Replace(txtAddrOffset.Text, "[^0-9A-Fa-f]", "").PadLeft(2, "0"c).ToUpper
             ' Change offset and update the address pin value
             lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" & txtAddrOffset.Text)).PadLeft(2, "0"c)
             ' The sum is shown in hex, padded to two digits. Example: 0x50 plus offset "03" shows
@@ -163,7 +163,7 @@ Partial Public Class TDA38740R1Wizard
 
     Private Sub txtextAddrOffset_TextChanged(sender As Object, e As EventArgs) Handles txtExtAddrOffset.TextChanged
         If formLoaded = True Then
-            txtExtAddrOffset.Text = txtExtAddrOffset.Text.PadLeft(2, "0"c).ToUpper
+            txtExtAddrOffset.Text = System.Text.RegularExpressions.Regex.Replace(txtExtAddrOffset.Text, "[^0-9A-Fa-f]", "").PadLeft(2, "0"c).ToUpper
             ' Change offset and update the address pin value
             lblExtActualI2CAddr.Text = Hex(nudExtI2CAddress.Value + CInt("&h" & txtExtAddrOffset.Text)).PadLeft(2, "0"c)
             lblExtActualPMBusAddr.Text = Hex(nudExtPMBusAddress.Value + CInt("&h" & txtExtAddrOffset.Text)).PadLeft(2, "0"c)
