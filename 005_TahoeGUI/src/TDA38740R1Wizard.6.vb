@@ -84,6 +84,7 @@ Partial Public Class TDA38740R1Wizard
             ' Without the offset, the entered values are compared as they stand. A PMBus address
             ' of 0 is never checked against the reserved list, so 0 means no PMBus address.
             If chkAddressOffset.Checked = False Then
+                SetError(txtAddrOffset, "")
                 For Each address As Integer In lstInvalidAddress
                     If (nudI2cAddress.Value = address) Then
                         rI2c = True
@@ -101,13 +102,19 @@ Partial Public Class TDA38740R1Wizard
             Else
                 ' With the offset on, an I2C address of 0 is always flagged. Otherwise the
                 ' effective address is the value plus the offset text read as hex. For example,
-                ' 0x10 with offset "20" is checked as 0x30. The offset text must be plain hex
-                ' digits whenever the box is checked, or CInt raises an exception on this tick.
+                ' 0x10 with offset "20" is checked as 0x30. Offset text that is not plain hex
+                ' digits is marked on the offset box, and no offset is added on this tick.
+                Dim addrOffset As Integer = 0
+                If Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, addrOffset) Then
+                    SetError(txtAddrOffset, "")
+                Else
+                    SetError(txtAddrOffset, "Address offset must be a hex value")
+                End If
                 If (nudI2cAddress.Value = 0) Then
                     rI2c = True
                 Else
                     For Each address As Integer In lstInvalidAddress
-                        If ((nudI2cAddress.Value + CInt("&H" + txtAddrOffset.Text)) = address) Then
+                        If ((nudI2cAddress.Value + addrOffset) = address) Then
                             rI2c = True
                             Exit For
                         End If
@@ -116,7 +123,7 @@ Partial Public Class TDA38740R1Wizard
 
                 If (nudPMBusAddress.Value <> 0) Then
                     For Each address As Integer In lstInvalidAddress
-                        If ((nudPMBusAddress.Value + CInt("&H" + txtAddrOffset.Text)) = address) Then
+                        If ((nudPMBusAddress.Value + addrOffset) = address) Then
                             rPMbus = True
                             Exit For
                         End If
@@ -205,6 +212,7 @@ Partial Public Class TDA38740R1Wizard
             Dim sameAddress As Boolean = False
 
             If chkExtUseExtAddressOffset.Checked = False Then
+                SetError(txtExtAddrOffset, "")
                 For Each address As Integer In lstInvalidAddress
                     If (nudExtI2CAddress.Value = address) Then
                         rI2c = True
@@ -220,11 +228,17 @@ Partial Public Class TDA38740R1Wizard
                     Next
                 End If
             Else
+                Dim extAddrOffset As Integer = 0
+                If Integer.TryParse(txtExtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, Nothing, extAddrOffset) Then
+                    SetError(txtExtAddrOffset, "")
+                Else
+                    SetError(txtExtAddrOffset, "Address offset must be a hex value")
+                End If
                 If (nudExtI2CAddress.Value = 0) Then
                     rI2c = True
                 Else
                     For Each address As Integer In lstInvalidAddress
-                        If ((nudExtI2CAddress.Value + CInt("&H" + txtExtAddrOffset.Text)) = address) Then
+                        If ((nudExtI2CAddress.Value + extAddrOffset) = address) Then
                             rI2c = True
                             Exit For
                         End If
@@ -233,7 +247,7 @@ Partial Public Class TDA38740R1Wizard
 
                 If (nudExtPMBusAddress.Value <> 0) Then
                     For Each address As Integer In lstInvalidAddress
-                        If ((nudExtPMBusAddress.Value + CInt("&H" + txtExtAddrOffset.Text)) = address) Then
+                        If ((nudExtPMBusAddress.Value + extAddrOffset) = address) Then
                             rPMbus = True
                             Exit For
                         End If
