@@ -171,9 +171,9 @@ Partial Public Class TDA38740R2Wizard
         ' A zero override bit means the value comes from a pin, and the control is disabled.
         If GetBufferValue(MalibuR1.ROVP_OVERRIDE_PIN) = 0 Then cboROVP.Enabled = False
         If GetBufferValue(MalibuR1.FOVP_OVERRIDE_PIN) = 0 Then cboFOVP.Enabled = False
-        ' This test is the opposite of the other override checks: the FCCM panel is disabled when
-        ' the override is nonzero.
-        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) <> 0 Then pnlFCCM.Enabled = False
+        ' The FCCM panel follows the same test as the other override checks: it is disabled when
+        ' the override is zero.
+        If GetBufferValue(MalibuR1.FCCM_OVERRIDE_PIN) = 0 Then pnlFCCM.Enabled = False
         If GetBufferValue(MalibuR1.TON_OVERRIDE_PIN) = 0 Then cboFsw.Enabled = False
         If GetBufferValue(MalibuR1.VBOOT_OVERRIDE_PIN) = 0 Then cboVboot.Enabled = False
         If GetBufferValue(MalibuR1.LCF_ZERO_OVERRIDE_PIN) = 0 Then cboZeroSettings.Enabled = False
