@@ -44,7 +44,7 @@ Partial Public Class TDA38740R2Wizard
             Next
         Else
             tempValue = DecodeLinear11Value(51)
-            For i = 0 To cboFsw.Items.Count - 1
+            For i = 0 To cboExtFsw.Items.Count - 1
                 If tempValue = cboExtFsw.Items(i) Then
                     cboExtFsw.SelectedIndex = i
                     Exit For
