@@ -17,9 +17,8 @@ Partial Public Class TDA38740R2Wizard
 
     Private Sub tmrErrorProvider_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrErrorProvider.Tick
         ' The timer is stopped while the checks run and started again at the end, so the next tick
-        ' counts from when this pass finishes. If any check throws, for example on offset text
-        ' that is not hex, the Start below is never reached and checking stops until the timer is
-        ' started again.
+        ' counts from when this pass finishes. If any check throws, the Start below is never
+        ' reached and checking stops until the timer is started again.
         tmrErrorProvider.Stop()
 
         ' Loop all controls to display any error to user
@@ -106,24 +105,26 @@ Partial Public Class TDA38740R2Wizard
             Else
                 ' With the offset enabled, an I2C address of 0 is rejected outright, before the
                 ' offset is considered.
-                If (nudI2cAddress.Value = 0) Then
+                Dim addrOffset As Integer
+                Dim bOffsetValid As Boolean = Integer.TryParse(txtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, addrOffset)
+                If (nudI2cAddress.Value = 0 OrElse Not bOffsetValid) Then
                     bInvalidAddress = True
                 Else
 
                     For Each valAdd In lstInvalidAddress
-                        ' The offset text gets an "&H" prefix so it is read as hex. For example,
+                        ' The offset text is read as hex. For example,
                         ' "10" gives 16, so I2C 0x20 with offset "10" is checked as 0x30. Empty or
-                        ' non-hex text makes CType throw.
-                        If ((nudI2cAddress.Value + CType("&H" & txtAddrOffset.Text, Integer)) = valAdd) Then
+                        ' non-hex text flags the I2C address.
+                        If ((nudI2cAddress.Value + addrOffset) = valAdd) Then
                             bInvalidAddress = True
                             Exit For
                         End If
                     Next
                 End If
 
-                If (nudPMBusAddress.Value <> 0) Then
+                If (nudPMBusAddress.Value <> 0 AndAlso bOffsetValid) Then
                     For Each valAdd In lstInvalidAddress
-                        If ((nudPMBusAddress.Value + CType("&H" & txtAddrOffset.Text, Integer)) = valAdd) Then
+                        If ((nudPMBusAddress.Value + addrOffset) = valAdd) Then
                             bInvalidOpPMBusAddress = True
                             Exit For
                         End If
@@ -228,21 +229,23 @@ Partial Public Class TDA38740R2Wizard
                     Next
                 End If
             Else
-                If (nudExtI2CAddress.Value = 0) Then
+                Dim extAddrOffset As Integer
+                Dim bExtOffsetValid As Boolean = Integer.TryParse(txtExtAddrOffset.Text, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, extAddrOffset)
+                If (nudExtI2CAddress.Value = 0 OrElse Not bExtOffsetValid) Then
                     bExtInvalidAddress = True
                 Else
 
                     For Each valAdd In lstInvalidAddress
-                        If ((nudExtI2CAddress.Value + CType("&H" & txtExtAddrOffset.Text, Integer)) = valAdd) Then
+                        If ((nudExtI2CAddress.Value + extAddrOffset) = valAdd) Then
                             bExtInvalidAddress = True
                             Exit For
                         End If
                     Next
                 End If
 
-                If (nudExtPMBusAddress.Value <> 0) Then
+                If (nudExtPMBusAddress.Value <> 0 AndAlso bExtOffsetValid) Then
                     For Each valAdd In lstInvalidAddress
-                        If ((nudExtPMBusAddress.Value + CType("&H" & txtExtAddrOffset.Text, Integer)) = valAdd) Then
+                        If ((nudExtPMBusAddress.Value + extAddrOffset) = valAdd) Then
                             bExtInvalidOpPMBusAddress = True
                             Exit For
                         End If
