@@ -87,13 +87,13 @@ Partial Public Class TDA38740R2Wizard
         Address = bufSlaveAddress + actualCalculatedOffset
         PMBusAddress = bufPMBusAddress + actualCalculatedOffset
 
+        'Save device from design wizard to board device
+        GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex) = DeviceInDesign
+
         GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress = Address
         GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).I2CAddressOffset = actualCalculatedOffset
         GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(0).PMBusAddress = PMBusAddress
         GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusAddressOffset = actualCalculatedOffset
-
-        'Save device from design wizard to board device
-        GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex) = DeviceInDesign
 
         ' The return code mapped below: 0 means success, -1 means a USB failure, and any other
         ' value means the device did not respond.
