@@ -167,7 +167,7 @@ Partial Public Class TDA38740Wizard
         ' An override flag of 0 means the value comes from the pin.
         If GetBufferValue(Malibu.ROVP_OVERRIDE_PIN) = 0 Then cboROVP.Enabled = False
         If GetBufferValue(Malibu.FOVP_OVERRIDE_PIN) = 0 Then cboFOVP.Enabled = False
-        If GetBufferValue(Malibu.FCCM_OVERRIDE_PIN) <> 0 Then pnlFCCM.Enabled = False
+        If GetBufferValue(Malibu.FCCM_OVERRIDE_PIN) = 0 Then pnlFCCM.Enabled = False
         If GetBufferValue(Malibu.TON_OVERRIDE_PIN) = 0 Then cboFsw.Enabled = False
         If GetBufferValue(Malibu.VBOOT_OVERRIDE_PIN) = 0 Then cboVboot.Enabled = False
         If GetBufferValue(Malibu.LCF_ZERO_OVERRIDE_PIN) = 0 Then cboZeroSettings.Enabled = False
@@ -342,8 +342,9 @@ Partial Public Class TDA38740Wizard
         Else
             bufferTempValue = DecodeLinear16Value(Data.VOUT_COMMAND)
             For item = 0 To cboVboot.Items.Count - 1
-                ' Same exact-match rule. An unmatched value leaves the combo cleared.
-                If bufferTempValue = cboVboot.Items.Item(item) Then
+                ' The decoded value is rounded to the two decimals of the list text before the
+                ' Single comparison. An unmatched value leaves the combo cleared.
+                If CSng(Math.Round(bufferTempValue, 2)) = CSng(cboVboot.Items.Item(item)) Then
                     cboVboot.SelectedIndex = item
                     Exit For
                 End If
