@@ -44,7 +44,7 @@ Partial Public Class TDA38740Wizard
         Else
             Dim tempFsw As Integer = DecodeLinear11Value(51)
 
-            For j = 0 To cboFsw.Items.Count - 1
+            For j = 0 To cboExtFsw.Items.Count - 1
                 If tempFsw = cboExtFsw.Items(j) Then
                     cboExtFsw.SelectedIndex = j
                     Exit For
