@@ -58,15 +58,15 @@ Partial Public Class TDA38740Wizard
             ' addresses are used. For example, base 0x40 with a pin offset of 3 gives 0x43.
             i2cAddress = i2cDevAddr + actualAddrOffset
             pmbusAddress = pmbDevAddr + actualAddrOffset
+
+            ' The design object goes into the board's device list before WriteMalibu is called
+            ' with the same indexes.
+            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex) = DeviceInDesign
             '----- Store offset address in device object
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress = i2cAddress
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).I2CAddressOffset = CByte(actualAddrOffset)
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress = pmbusAddress
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusAddressOffset = CByte(actualAddrOffset)
-
-            ' The design object goes into the board's device list before WriteMalibu is called
-            ' with the same indexes.
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex) = DeviceInDesign
             ErrorCode = WriteMalibu(SelectedGroupIndex, SelectedDeviceIndex)
             ' 0 means success, -1 points at the USB link, and any other value points at the device
             ' supply or its bus address.
