@@ -42,7 +42,7 @@ Partial Public Class TDA38740Wizard
             If Me.nudDOCP.Visible = True Then
                 If Me.nudDOCP.Value > 63.9375 Then
                     SetError(nudDOCP, "Digital OC fault limit range is 0A to 63.9375A")
-                ElseIf Me.nudDOCP.Value > CInt(Me.cboAOCP.SelectedItem.ToString) Then
+                ElseIf Me.cboAOCP.SelectedIndex <> -1 AndAlso Me.nudDOCP.Value > CInt(Me.cboAOCP.SelectedItem.ToString) Then
                     SetError(nudDOCP, "Digital OC fault limit should be smaller than AOCP limit")
                 Else
                     SetError(nudDOCP, "")
@@ -316,7 +316,7 @@ Partial Public Class TDA38740Wizard
             ' accepted, e.g. with Vboot 1.8, 1.8 passes and 1.79 fails.
             If Me.nudExtMarginHigh.Value > maxMarginhigh Then
                 SetError(Me.nudExtMarginHigh, "Max = " & maxMarginhigh & " V")
-            ElseIf Me.nudExtMarginHigh.Value < CSng(Me.cboExtVboot.SelectedItem.ToString) Then
+            ElseIf Me.cboExtVboot.SelectedIndex <> -1 AndAlso Me.nudExtMarginHigh.Value < CSng(Me.cboExtVboot.SelectedItem.ToString) Then
                 SetError(Me.nudExtMarginHigh, "Min > Vout(" & CSng(Me.cboExtVboot.SelectedItem.ToString) & " V)")
             Else
                 SetError(Me.nudExtMarginHigh, "")
@@ -326,7 +326,7 @@ Partial Public Class TDA38740Wizard
             ' pass.
             If Me.nudExtMarginLow.Value > maxMarginLow Then
                 SetError(Me.nudExtMarginLow, "Max = " & maxMarginLow & " V")
-            ElseIf Me.nudExtMarginLow.Value > CSng(Me.cboExtVboot.SelectedItem.ToString) Then
+            ElseIf Me.cboExtVboot.SelectedIndex <> -1 AndAlso Me.nudExtMarginLow.Value > CSng(Me.cboExtVboot.SelectedItem.ToString) Then
                 SetError(Me.nudExtMarginLow, "Max < Vout(" & CSng(Me.cboExtVboot.SelectedItem.ToString) & " V)")
             Else
                 SetError(Me.nudExtMarginLow, "")
