@@ -57,11 +57,11 @@ Public Class TOB
 
     'Restores the form
     Private Sub TobClass_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cboDevicePersonality.SelectedIndex = 0
         RestoreSettings()
         cboMarketSegment.SelectedIndex = 1
         ' Not stored per device, so every load starts in "VR 12.5".
         cboAppMode.SelectedIndex = 1
-        cboDevicePersonality.SelectedIndex = 0
     End Sub
 
     'RestoreSettings of the form. Reads the stored settings of the selected device
@@ -151,7 +151,6 @@ Public Class TOB
         Dim YincHight As Single, XincHight As Single, YAxpos As Single, XAxpos As Single
         Dim LeftMargin As Single, BottomMargin As Single
         Dim FontAxis As New Font("Microsoft Sans Serif", 7, FontStyle.Regular)
-        Dim FontTitle As New Font("Microsoft Sans Serif", 9, FontStyle.Bold)
         Dim XincWidth As Single
         ' 10 A per grid column, 15 at 150 A; the Minimum of 10 keeps this at least 1.
         ' Convert.ToInt32 rounds half to even, so 155 A gives 16.
@@ -211,7 +210,6 @@ Public Class TOB
             YAxpos = YAxpos - (YincHight * 2)  ' for every row calculating the new y axis position to draw the next title
 
         Next
-        gTOB.DrawString("Load Line TOB Max : " + LLTobMax, FontTitle, Brushes.Black, 150, 3) ' Display TOB Max on the top of the chart
 
         ' Draw vertical line
         XincWidth = GraphAreaWidth / GridNumApplied
@@ -269,6 +267,13 @@ Public Class TOB
         startpt.Y = CInt(EndTopYCord + yCord1 + vOffsetFactor * 2)
         endpt.Y = startpt.Y + yCord2
         gTOB.DrawLine(penload, startpt, endpt)
+
+        PenDarkGray.Dispose()
+        PenBlack.Dispose()
+        PenDarkGray2.Dispose()
+        FontAxis.Dispose()
+        sf.Dispose()
+        penload.Dispose()
 
     End Sub
 
@@ -407,13 +412,18 @@ Public Class TOB
         Next I
 
         ' TOB still holds the last pass, I = IoutMax, about "9.677 mV" with the defaults;
-        ' DrawTobOutline reads LLTobMax for the chart title.
+        ' the chart title below reads LLTobMax.
         LLTobMax = Format(TOB, "#0.000") & " mV" ' Display the Max Tob value on the  load line
+        Using FontTitle As New Font("Microsoft Sans Serif", 9, FontStyle.Bold)
+            gTOB.DrawString("Load Line TOB Max : " + LLTobMax, FontTitle, Brushes.Black, 150, 3) ' Display TOB Max on the top of the chart
+        End Using
         Dim Pen1 As New Pen(Color.Green, 2)
         Dim Hb1 As Drawing2D.HatchBrush = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Percent50, Color.YellowGreen, Color.Transparent)
 
         gTOB.DrawPolygon(Pen1, Points)
         gTOB.FillPolygon(Hb1, Points)
+        Pen1.Dispose()
+        Hb1.Dispose()
 
     End Sub
 
@@ -527,6 +537,13 @@ Public Class TOB
             startpt.Y = CInt(YAxpos)
             endpt.Y = CInt(YAxpos)
         Next
+
+        PenDarkGray.Dispose()
+        PenBlack.Dispose()
+        PenDarkGray2.Dispose()
+        FontAxis.Dispose()
+        FontTitle.Dispose()
+        sf.Dispose()
 
     End Sub
 
@@ -685,6 +702,8 @@ Public Class TOB
             Imon = ImonGainError
         Next
         gIMON.DrawPath(PenLineGreen, pathIMON)
+        PenLineGreen.Dispose()
+        pathIMON.Dispose()
 
     End Sub
 
