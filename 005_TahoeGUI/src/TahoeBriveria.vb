@@ -111,7 +111,9 @@ Public Class TahoeBriveria
         'Check for almost every type of error that would limit user input
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
-        If GlobalVariables.Use8BitAddress Then
+        If SelectedDeviceIndex = -1 Then
+            ' No device is selected, so the title keeps its current address.
+        ElseIf GlobalVariables.Use8BitAddress Then
             ' In 8-bit mode the 7-bit address is shown doubled, for example 0x28 shown as 0x50.
             Me.Text = "Briveria - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0"c)
         Else
@@ -325,6 +327,7 @@ Public Class TahoeBriveria
 
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
         If GlobalVariables.Use8BitAddress Then
             Me.Text = "BRIVERIA - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0"c)
         Else
