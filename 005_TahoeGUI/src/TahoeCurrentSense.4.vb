@@ -96,13 +96,14 @@ Partial Public Class TahoeCurrentSense
                             controlReg.Length) * controlReg.Delta * 10000))
 
                     Case nudLoopBPh2IOffset.Name
-                        Dim controlReg As RegisterClass = Tahoe.CH4_IOFFSET
+                        Dim controlReg As RegisterClass = Tahoe.CH7_IOFFSET
+                        If bondOption = 1 And loopMode = 3 Then controlReg = Tahoe.CH4_IOFFSET
                         controlNud.Minimum = CDec(controlReg.Min)
                         controlNud.Maximum = CDec(controlReg.Max)
                         controlNud.Increment = CDec(controlReg.Delta)
-                        ' The limits are always taken from CH4_IOFFSET; only the value shown
-                        ' depends on loopMode.
-                        If loopMode = 3 Then
+                        ' The limits and the value shown come from CH4_IOFFSET when bondOption
+                        ' is 1 and loopMode is 3; otherwise from CH7_IOFFSET.
+                        If bondOption = 1 And loopMode = 3 Then
                             controlReg = Tahoe.CH4_IOFFSET
                             SetValue(controlNud, CSng(UInt2Int( _
                                  GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, controlReg), _
