@@ -96,9 +96,6 @@ Public Class TahoeCurrentSenseDesignTool
             picCurrentSenseType.Image = My.Resources.DCRSenseShunt
         End If
 
-        Action_48_2()
-        Action_48_3()
-
         ' Each branch sets LSB, MaxCode and MaxIsense for its type and shows only the fields that
         ' type uses.
         If cboCurrentSenseType.SelectedIndex = CSTDCR Then
@@ -272,6 +269,9 @@ Public Class TahoeCurrentSenseDesignTool
             lblDCR.Location = New Point(9, 68)
             lblDCRUnit.Text = "mV/A"
         End If
+
+        Action_48_2()
+        Action_48_3()
     End Sub
 
     ''' <summary>
@@ -391,7 +391,8 @@ Public Class TahoeCurrentSenseDesignTool
         ' The SSN fields hold kΩ; CInt rounds them to whole ohms.
         Dim Rb As Integer = CInt(nudSSNRb.Value * 1000)
         Dim Rc As Integer = CInt(nudSSNRc.Value * 1000)
-        Dim Cb As Single = CSng(cboRecCb.SelectedItem.ToString)
+        Dim Cb As Single = 0.47
+        If cboRecCb.SelectedItem IsNot Nothing Then Cb = CSng(cboRecCb.SelectedItem.ToString)
         Dim DCR As Single = CSng(nudDCR.Value)
         Dim ISenseGain As Single = 0.0
 
