@@ -6,8 +6,8 @@ Partial Public Class TahoeFeedbackLoop
 
     ''' <summary>
     ''' The combo box SelectedIndex indexes the point lists and margin arrays directly, so its item
-    ''' order must match the BODETYPE_ constants. Frequencies are plotted in kHz. Any exception is
-    ''' dropped silently.
+    ''' order must match the BODETYPE_ constants. Frequencies are plotted in kHz. On any exception the
+    ''' margin readings are cleared.
     ''' </summary>
     Private Sub RedrawLoopABodeplot()
         Dim intChartType As Integer
@@ -89,13 +89,16 @@ Partial Public Class TahoeFeedbackLoop
 
 
         Catch ex As Exception
-
+            txtLoopAGM.Text = ""
+            txtLoopAPM.Text = ""
+            txtLoopABW.Text = ""
         End Try
 
     End Sub
 
     ''' <summary>
     ''' Recomputes every plot type from the controls on each call, then the margins for each.
+    ''' Any exception is passed on to the caller.
     ''' </summary>
     Private Sub CalculateLoopAGainPhase()
         'calculate it and store in an array for use.
@@ -381,6 +384,7 @@ Partial Public Class TahoeFeedbackLoop
 
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
