@@ -482,9 +482,9 @@ Public Class SierraCurrentBalance
         nudLoopBIsenGainAdjust.Leave
         Dim nud As NumericUpDown = DirectCast(sender, NumericUpDown)
         ' Item(1) is the edit box inside the NumericUpDown. If the user empties it and leaves, the
-        ' text is refilled from Value. DecimalPlaces 4 gives format "0.00000" and 0 gives "0.0".
+        ' text is refilled from Value. DecimalPlaces 4 gives format "0.0000" and 0 gives "0.".
         If nud.Controls.Item(1).Text = "" Then
-            nud.Controls.Item(1).Text = Format(nud.Value, "0.".PadRight(nud.DecimalPlaces + 3, "0"c))
+            nud.Controls.Item(1).Text = Format(nud.Value, "0.".PadRight(nud.DecimalPlaces + 2, "0"c))
         End If
     End Sub
 
