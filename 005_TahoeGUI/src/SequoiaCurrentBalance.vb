@@ -510,10 +510,10 @@ Public Class SequoiaCurrentBalance
 
         Dim objNud As NumericUpDown = sender
         ' Controls(1) is the text part of the NumericUpDown. When the user leaves it blank, it is
-        ' refilled from Value. With 4 decimal places the pattern is "0.00000"; with 0 decimal
-        ' places it is "0.000".
+        ' refilled from Value. With 4 decimal places the pattern is "0.0000"; with 0 decimal
+        ' places it is "0.".
         If objNud.Controls(1).Text = "" Then
-            objNud.Controls(1).Text = Format(objNud.Value, "0.".PadRight(objNud.DecimalPlaces + 3, "0"))
+            objNud.Controls(1).Text = Format(objNud.Value, "0.".PadRight(objNud.DecimalPlaces + 2, "0"))
         End If
 
 

@@ -430,9 +430,9 @@ Public Class SierraBCurrentBalance
         Dim tmp As NumericUpDown = CType(sender, NumericUpDown)
         ' Controls(1) of a NumericUpDown is its text box. When the user empties it and leaves,
         ' Value keeps the previous number, so the text is rebuilt from Value. With DecimalPlaces =
-        ' 4 the pattern is "0.00000", and with 0 it is "0.0".
+        ' 4 the pattern is "0.0000", and with 0 it is "0.".
         If tmp.Controls(1).Text = "" Then
-            tmp.Controls(1).Text = Format$(tmp.Value, "0.".PadRight(tmp.DecimalPlaces + 3, "0"c))
+            tmp.Controls(1).Text = Format$(tmp.Value, "0.".PadRight(tmp.DecimalPlaces + 2, "0"c))
         End If
     End Sub
     Private Sub RefreshForm()
