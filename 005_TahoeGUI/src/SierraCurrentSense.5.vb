@@ -310,8 +310,8 @@ Partial Public Class SierraCurrentSense
                     picLoopBCurrentSenseCircuit.Image = My.Resources.DCRSenseNormal
                     ShowDCRGroup()
                     ShowResistorGroup()
-                    lblLoopBRb.Visible = False
-                    nudLoopBRb.Visible = False
+                    lblLoopBRb.Visible = True
+                    nudLoopBRb.Visible = True
 
                 ElseIf value = 3 Then
                     cboLoopBPowerStage.SelectedIndex = 1
