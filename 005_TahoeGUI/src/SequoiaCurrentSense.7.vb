@@ -204,8 +204,8 @@ Partial Public Class SequoiaCurrentSense
                     ShowDCRGroupLoopB()
                     ShowResistorGroupLoopB()
 
-                    lblLoopBRb.Visible = False
-                    nudLoopBRb.Visible = False
+                    lblLoopBRb.Visible = True
+                    nudLoopBRb.Visible = True
 
                 ElseIf value = 3 Then  'shunt
                     cboLoopBPowerStage.SelectedIndex = 1

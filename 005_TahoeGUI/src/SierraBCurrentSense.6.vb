@@ -327,8 +327,7 @@ Partial Public Class SierraBCurrentSense
     End Sub
 
     Private Sub Action_26_1_15()
-        ' This is the loop B twin of Action_26_15. Here the DCR-normal case hides Rb instead of
-        ' showing it.
+        ' This is the loop B twin of Action_26_15.
         Dim intLoopBCurrentSelTraveler As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_TRAVELER)
         'cboLoopBPowerStage
         Select Case cboLoopBCurrentSenseType.SelectedIndex
@@ -340,8 +339,8 @@ Partial Public Class SierraBCurrentSense
                     ShowDCRGroup()
                     ShowResistorGroup()
 
-                    lblLoopBRb.Visible = False
-                    nudLoopBRb.Visible = False
+                    lblLoopBRb.Visible = True
+                    nudLoopBRb.Visible = True
                 ElseIf intLoopBCurrentSelTraveler = 3 Then
                     cboLoopBPowerStage.SelectedIndex = 1
 
