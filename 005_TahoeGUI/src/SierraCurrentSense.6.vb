@@ -162,8 +162,9 @@ Partial Public Class SierraCurrentSense
                     ShowDCRGroupLoopB()
                     ShowResistorGroupLoopB()
                 ElseIf loop_b_traveler_index = 4 Then
-                    ' The power stage selection is left as it is here, and Rb is the only input
-                    ' left visible.
+                    ' The third power stage is selected here, and Rb is the only input left
+                    ' visible.
+                    cboLoopBPowerStage.SelectedIndex = 2
                     picLoopBCurrentSenseCircuit.Image = My.Resources.Denali
                     HideDCRGRoupLoopB()
                     HideResistorGroupLoopB()
