@@ -99,7 +99,9 @@ Public Class TahoeCurrentBalance
         tmrErrorProvider.Stop()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
-        If Use8BitAddress Then
+        If SelectedDeviceIndex = -1 Then
+            ' The title keeps its last address while no device is selected.
+        ElseIf Use8BitAddress Then
             ' The 8-bit form doubles the 7-bit address, e.g. 0x2C shows as 0x58. PadLeft keeps at
             ' least two hex digits.
             Me.Text = "Current Balance - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0"c)
