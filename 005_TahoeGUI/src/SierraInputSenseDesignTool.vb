@@ -281,8 +281,8 @@ Public Class SierraInputSenseDesignTool
             Dim R1Value As Single
 
 
-            ' nudRshunt is in mΩ. Dividing by 1000 gives ohms for the Rp check.
-            Rshunt = System.Convert.ToSingle(nudRshunt.Value / 1000)
+            ' nudRshunt is in mΩ, as in the formulas of Action_11_3.
+            Rshunt = System.Convert.ToSingle(nudRshunt.Value)
 
             Dim Val1 As Single = System.Convert.ToSingle(nudIinMax.Value) * Rshunt / 54
             ' Rp is computed only when IinMax × Rshunt exceeds 54. This also keeps the denominator
@@ -291,7 +291,7 @@ Public Class SierraInputSenseDesignTool
 
                 ' This reads back the kΩ value written just above and converts it to ohms.
                 R1Value = CDbl(txtRecR1.Text) * 1000
-                ' Example with IinMax = 100, Rshunt = 1000 mΩ (1 Ω) and R1 = 47 kΩ:
+                ' Example with IinMax = 100, Rshunt = 1 mΩ and R1 = 47 kΩ:
                 ' 2*47000*54/(100-54) ≈ 110348 Ω, shown as 110.
                 DetermineRSNRp = (2 * R1Value * 54) / (System.Convert.ToSingle(nudIinMax.Value) * Rshunt - 54)
                 txtRSNRp.Text = Format(DetermineRSNRp / 1000, "0")
