@@ -310,10 +310,10 @@ Public Class SequoiaInputSenseDesignTool
             lblRSNC1Unit.Text = "pF"
             txtRecC1.Text = 100
             ' RSNRp (C8->C8, R24->D24, R39->E39) (N21, P26, O34) *
-            Dim Rshunt As Single = nudRshunt.Value / 1000
+            Dim Rshunt As Single = nudRshunt.Value
 
-            ' A recommended Rp exists only when IinMax × Rshunt in ohms exceeds 54, which also
-            ' keeps the divisor below positive. Example: 60000 A with 1 mΩ gives 60, and with R1 =
+            ' A recommended Rp exists only when IinMax × Rshunt in mΩ exceeds 54, which also
+            ' keeps the divisor below positive. Example: 60 A with 1 mΩ gives 60, and with R1 =
             ' 47 kΩ, Rp = 2 × 47000 × 54 / (60 − 54) = 846000 Ω, shown as 846.
             If nudIinMax.Value * Rshunt / 54 > 1 Then
                 ' The text holds kΩ and is converted implicitly from the string.

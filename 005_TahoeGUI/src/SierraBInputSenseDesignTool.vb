@@ -244,8 +244,8 @@ Public Class SierraBInputSenseDesignTool
             txtRecC1.Text = 100
 
 
-            ' The control holds mΩ, so this converts it to Ω.
-            Dim Rshunt As Single = nudRshunt.Value / 1000
+            ' The control holds mΩ, as in the formulas of Action_11_3.
+            Dim Rshunt As Single = nudRshunt.Value
             Dim Rp As Single
 
             ' Rp is only computed when IinMax × Rshunt exceeds 54. At or below that, the
@@ -254,7 +254,7 @@ Public Class SierraBInputSenseDesignTool
                 ' This relies on the numeric text set just above, converted implicitly. The value
                 ' is in kΩ, so it is scaled to Ω.
                 Dim ReqVin As Single = txtRecR1.Text * 1000
-                ' Example: 16V (R1 = 47), IinMax 1000 A and 100 mΩ give 2 × 47000 × 54 / 46 ≈
+                ' Example: 16V (R1 = 47), IinMax 100 A and 1 mΩ give 2 × 47000 × 54 / 46 ≈
                 ' 110348 Ω, shown as 110.
                 Rp = 2 * ReqVin * 54 / (nudIinMax.Value * Rshunt - 54)
                 txtRSNRp.Text = Format(Rp / 1000, "0")

@@ -345,13 +345,13 @@ Public Class TahoeInputSenseDesignTool
             lblRSNC1Unit.Text = "pF"
             txtRecC1.Text = 47
 
-            ' nudRshunt is in mΩ, so this converts it to ohms.
-            Rs = Convert.ToSingle(nudRshunt.Value / 1000)
+            ' nudRshunt is in mΩ, as in the formulas of Action_11_3.
+            Rs = Convert.ToSingle(nudRshunt.Value)
 
             Iin = Convert.ToSingle(nudIinMax.Value)
 
             ' Rp is only computed when Iin * Rs exceeds 54, which keeps the denominator below
-            ' positive. Example: 100 A and 1000 mΩ (Rs = 1 Ω) give Rp = 2 * 100000 * 54 / (100 -
+            ' positive. Example: 100 A and 1 mΩ give Rp = 2 * 100000 * 54 / (100 -
             ' 54) ≈ 234783 Ω, shown as "235" kΩ. With the default 1 A and 1 mΩ the result is
             ' "N/A".
             If Iin * Rs / 54 > 1 Then
