@@ -438,4 +438,23 @@ Public Class SierraTests
         Assert.Empty(DesignPageFaults(BoardFromMenu(MainModule.frmMain.tsmXDPE12284A)))
     End Sub
 
+    ''' <summary>
+    ''' Current Sense, loop B: a stored Sapphire/Denali stage (diff-amp sensing, LP1_TRAVELER 4) is
+    ''' shown selected, and DCR sensing picked on the normal stage shows Rb, as for loop A.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseLoopBShowsTheStoredStageAndRb()
+        Dim frm = OfflineBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_NPH_MAX, 2)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_DCR_MODE, 0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_TRAVELER, 4)
+        Click(frm, "tsmCurrentSense_Click")
+        Dim page = CType(VisiblePage("SierraCurrentSense"), SierraCurrentSense)
+        Assert.Equal("Sapphire/Denali", CStr(page.cboLoopBPowerStage.SelectedItem))
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_TRAVELER, 0)
+        page.tbcTopLevel.SelectedTab = page.tabLoopB
+        page.cboLoopBCurrentSenseType.SelectedIndex = 0
+        Assert.True(page.nudLoopBRb.Visible)
+    End Sub
+
 End Class
