@@ -365,4 +365,22 @@ Public Class TahoeTests
         Assert.Empty(DesignPageFaults(BoardFromMenu(MainModule.frmMain.tsmXDPE10280)))
     End Sub
 
+    ''' <summary>
+    ''' Current Sense in loop mode 3 on bond option 0: loop B's phase 2 offset shows and writes back
+    ''' CH7_IOFFSET, the register that Write puts it in.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseKeepsLoopBPhase2OffsetInItsRegister()
+        Dim frm = TahoeBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LOOP_MODE, 3)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.BOND_OPTION_TRIM, 0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.CH4_IOFFSET, 5)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.CH7_IOFFSET, 2)
+        AnswerMessages()
+        Click(frm, "tsmCurrentSense_Click")
+        Click(ShownPage(frm), "btnWrite_Click")
+        Assert.Equal(2, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.CH7_IOFFSET))
+        Assert.Empty(Messages)
+    End Sub
+
 End Class
