@@ -383,4 +383,19 @@ Public Class TahoeTests
         Assert.Empty(Messages)
     End Sub
 
+    ''' <summary>Current Balance's error timer ticks on while no device is selected in the main window.</summary>
+    <Fact>
+    Public Sub CurrentBalanceTimerTicksWithNoDeviceSelected()
+        Dim frm = TahoeBoard()
+        Click(frm, "tsmCurrentBalance_Click")
+        Dim page = OpenPage(Of TahoeCurrentBalance)()
+        Try
+            GlobalVariables.SelectedDeviceIndex = -1
+            Run(page, "tmrErrorProvider_Tick", page.tmrErrorProvider, EventArgs.Empty)
+            Assert.True(page.tmrErrorProvider.Enabled)
+        Finally
+            SelectDevice(0, 0)
+        End Try
+    End Sub
+
 End Class
