@@ -325,21 +325,21 @@ Partial Public Class SierraBFeedbackLoop
                         ' and a written value of 105. Values of 16384 and up, or below 32, give a
                         ' mantissa outside 0..31.
                         If oneOverL > 8191 Then
-                            tempBinary = Int2Bin(8, 4) & Int2Bin(CInt((1 / 256) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(8, 4) & Int2Bin(Math.Min(31, CInt((1 / 256) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 4095 Then
-                            tempBinary = Int2Bin(7, 4) & Int2Bin(CInt((1 / 128) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(7, 4) & Int2Bin(Math.Min(31, CInt((1 / 128) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 2047 Then
-                            tempBinary = Int2Bin(6, 4) & Int2Bin(CInt((1 / 64) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(6, 4) & Int2Bin(Math.Min(31, CInt((1 / 64) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 1023 Then
-                            tempBinary = Int2Bin(5, 4) & Int2Bin(CInt((1 / 32) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(5, 4) & Int2Bin(Math.Min(31, CInt((1 / 32) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 511 Then
-                            tempBinary = Int2Bin(4, 4) & Int2Bin(CInt((1 / 16) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(4, 4) & Int2Bin(Math.Min(31, CInt((1 / 16) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 255 Then
-                            tempBinary = Int2Bin(3, 4) & Int2Bin(CInt((1 / 8) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(3, 4) & Int2Bin(Math.Min(31, CInt((1 / 8) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 127 Then
-                            tempBinary = Int2Bin(2, 4) & Int2Bin(CInt((1 / 4) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(2, 4) & Int2Bin(Math.Min(31, CInt((1 / 4) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 63 Then
-                            tempBinary = Int2Bin(1, 4) & Int2Bin(CInt((1 / 2) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(1, 4) & Int2Bin(Math.Min(31, CInt((1 / 2) * oneOverL - 32)), 5)
                         Else
                             tempBinary = Int2Bin(0, 4) & Int2Bin(CInt((1 / 1) * oneOverL - 32), 5)
                         End If
@@ -377,21 +377,21 @@ Partial Public Class SierraBFeedbackLoop
                         'write OneoverLbuck with 4 bit exponent and 5 bit mantissa
                         Dim tempBinary As String
                         If oneOverL > 8191 Then
-                            tempBinary = Int2Bin(8, 4) & Int2Bin(CInt((1 / 256) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(8, 4) & Int2Bin(Math.Min(31, CInt((1 / 256) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 4095 Then
-                            tempBinary = Int2Bin(7, 4) & Int2Bin(CInt((1 / 128) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(7, 4) & Int2Bin(Math.Min(31, CInt((1 / 128) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 2047 Then
-                            tempBinary = Int2Bin(6, 4) & Int2Bin(CInt((1 / 64) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(6, 4) & Int2Bin(Math.Min(31, CInt((1 / 64) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 1023 Then
-                            tempBinary = Int2Bin(5, 4) & Int2Bin(CInt((1 / 32) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(5, 4) & Int2Bin(Math.Min(31, CInt((1 / 32) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 511 Then
-                            tempBinary = Int2Bin(4, 4) & Int2Bin(CInt((1 / 16) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(4, 4) & Int2Bin(Math.Min(31, CInt((1 / 16) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 255 Then
-                            tempBinary = Int2Bin(3, 4) & Int2Bin(CInt((1 / 8) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(3, 4) & Int2Bin(Math.Min(31, CInt((1 / 8) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 127 Then
-                            tempBinary = Int2Bin(2, 4) & Int2Bin(CInt((1 / 4) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(2, 4) & Int2Bin(Math.Min(31, CInt((1 / 4) * oneOverL - 32)), 5)
                         ElseIf oneOverL > 63 Then
-                            tempBinary = Int2Bin(1, 4) & Int2Bin(CInt((1 / 2) * oneOverL - 32), 5)
+                            tempBinary = Int2Bin(1, 4) & Int2Bin(Math.Min(31, CInt((1 / 2) * oneOverL - 32)), 5)
                         Else
                             tempBinary = Int2Bin(0, 4) & Int2Bin(CInt((1 / 1) * oneOverL - 32), 5)
                         End If

@@ -299,21 +299,21 @@ Partial Public Class TahoeFeedbackLoop
                         ' 3276.8, which takes the 2047 branch. That is exponent 6, and
                         ' CInt(3276.8/64 - 32) = 19 for the mantissa.
                         If initial_100term > 8191 Then
-                            kSlope_DIdv_binary = Int2Bin(8, 4) + Int2Bin(CInt(initial_100term / 256 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(8, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 256 - 32)), 5)
                         ElseIf initial_100term > 4095 Then
-                            kSlope_DIdv_binary = Int2Bin(7, 4) + Int2Bin(CInt(initial_100term / 128 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(7, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 128 - 32)), 5)
                         ElseIf initial_100term > 2047 Then
-                            kSlope_DIdv_binary = Int2Bin(6, 4) + Int2Bin(CInt(initial_100term / 64 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(6, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 64 - 32)), 5)
                         ElseIf initial_100term > 1023 Then
-                            kSlope_DIdv_binary = Int2Bin(5, 4) + Int2Bin(CInt(initial_100term / 32 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(5, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 32 - 32)), 5)
                         ElseIf initial_100term > 511 Then
-                            kSlope_DIdv_binary = Int2Bin(4, 4) + Int2Bin(CInt(initial_100term / 16 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(4, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 16 - 32)), 5)
                         ElseIf initial_100term > 255 Then
-                            kSlope_DIdv_binary = Int2Bin(3, 4) + Int2Bin(CInt(initial_100term / 8 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(3, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 8 - 32)), 5)
                         ElseIf initial_100term > 127 Then
-                            kSlope_DIdv_binary = Int2Bin(2, 4) + Int2Bin(CInt(initial_100term / 4 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(2, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 4 - 32)), 5)
                         ElseIf initial_100term > 63 Then
-                            kSlope_DIdv_binary = Int2Bin(1, 4) + Int2Bin(CInt(initial_100term / 2 - 32), 5)
+                            kSlope_DIdv_binary = Int2Bin(1, 4) + Int2Bin(Math.Min(31, CInt(initial_100term / 2 - 32)), 5)
                         Else
                             kSlope_DIdv_binary = Int2Bin(0, 4) + Int2Bin(CInt(initial_100term / 1 - 32), 5)
                         End If
@@ -349,21 +349,21 @@ Partial Public Class TahoeFeedbackLoop
                         initial_1000term = 327680.0! / inputVin0DC
                         Dim kSlope_DIdV_binary As String
                         If initial_1000term > 8191 Then
-                            kSlope_DIdV_binary = Int2Bin(8, 4) + Int2Bin(CInt(initial_1000term / 256 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(8, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 256 - 32)), 5)
                         ElseIf initial_1000term > 4095 Then
-                            kSlope_DIdV_binary = Int2Bin(7, 4) + Int2Bin(CInt(initial_1000term / 128 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(7, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 128 - 32)), 5)
                         ElseIf initial_1000term > 2047 Then
-                            kSlope_DIdV_binary = Int2Bin(6, 4) + Int2Bin(CInt(initial_1000term / 64 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(6, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 64 - 32)), 5)
                         ElseIf initial_1000term > 1023 Then
-                            kSlope_DIdV_binary = Int2Bin(5, 4) + Int2Bin(CInt(initial_1000term / 32 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(5, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 32 - 32)), 5)
                         ElseIf initial_1000term > 511 Then
-                            kSlope_DIdV_binary = Int2Bin(4, 4) + Int2Bin(CInt(initial_1000term / 16 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(4, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 16 - 32)), 5)
                         ElseIf initial_1000term > 255 Then
-                            kSlope_DIdV_binary = Int2Bin(3, 4) + Int2Bin(CInt(initial_1000term / 8 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(3, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 8 - 32)), 5)
                         ElseIf initial_1000term > 127 Then
-                            kSlope_DIdV_binary = Int2Bin(2, 4) + Int2Bin(CInt(initial_1000term / 4 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(2, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 4 - 32)), 5)
                         ElseIf initial_1000term > 63 Then
-                            kSlope_DIdV_binary = Int2Bin(1, 4) + Int2Bin(CInt(initial_1000term / 2 - 32), 5)
+                            kSlope_DIdV_binary = Int2Bin(1, 4) + Int2Bin(Math.Min(31, CInt(initial_1000term / 2 - 32)), 5)
                         Else
                             kSlope_DIdV_binary = Int2Bin(0, 4) + Int2Bin(CInt(initial_1000term / 1 - 32), 5)
                         End If
