@@ -433,7 +433,9 @@ Partial Public Class TahoeFeedbackLoop
 
 
         Catch ex As Exception
-
+            Me.txtLoopBGM.Text = ""
+            Me.txtLoopBPM.Text = ""
+            Me.txtLoopBBW.Text = ""
         End Try
     End Sub
 #End Region
