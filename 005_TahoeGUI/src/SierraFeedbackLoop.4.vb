@@ -6,7 +6,8 @@ Partial Public Class SierraFeedbackLoop
 
     ''' <summary>
     ''' The axes and curves follow cboLoopAPlotType.SelectedIndex, which also indexes the curve and
-    ''' margin lists, so the combo order must match the BODETYPE values.
+    ''' margin lists, so the combo order must match the BODETYPE values. A failed calculation clears
+    ''' the margin readings.
     ''' </summary>
     Private Sub RedrawLoopABodeplot()
         ' Redraw Loop A Bodeplot
@@ -88,7 +89,9 @@ Partial Public Class SierraFeedbackLoop
             ' Bandwidth is shown in kHz, and a value of 0 formats as ".00".
             txtLoopABW.Text = Format(loopAcrossFsw(cboLoopAPlotType.SelectedIndex) / 1000I, "#.00")
         Catch ex As Exception
-            ' do nothing.
+            txtLoopAGM.Text = ""
+            txtLoopAPM.Text = ""
+            txtLoopABW.Text = ""
         End Try
     End Sub
 
@@ -194,7 +197,7 @@ Partial Public Class SierraFeedbackLoop
 
                 loopA_Gm1 = 1 / (loopA_zzloop + loopA_Zl)
                 ' These textboxes are parsed on every frequency point. Non-numeric text throws,
-                ' and the outer Catch leaves the curve lists partly updated.
+                ' and the outer Catch passes the error on to the caller.
                 Dim loopA_a1 As Integer = CInt(txtLoopANphKpAVP.Text)
                 Dim loopA_bin As String = Int2Bin(loopA_a1, 6)
                 ' Int2Bin is asked for 6 digits. The first three are read as an exponent m and the
@@ -367,6 +370,7 @@ Partial Public Class SierraFeedbackLoop
             End Try
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
