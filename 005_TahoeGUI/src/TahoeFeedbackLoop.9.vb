@@ -53,7 +53,7 @@ Partial Public Class TahoeFeedbackLoop
         For o = 0 To 15
             tempkdRes = Math.Round(kd * (2 ^ (16 - o)) - 8)
 
-            If (tempkdRes < 16 And tempkdRes >= 0) Then
+            If (tempkdRes < 8 And tempkdRes >= 0) Then
                 i0 = o
                 mDNN = CInt(tempkdRes)
                 Exit For
