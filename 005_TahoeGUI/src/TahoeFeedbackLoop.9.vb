@@ -127,22 +127,25 @@ Partial Public Class TahoeFeedbackLoop
             Dim myCultureInfo As CultureInfo = CultureInfo.InvariantCulture
 
             outputStream = New IO.StreamWriter(saveDialog.FileName)
-            outputStream.WriteLine("Freq(kHz), Gain(dB), Phase(deg)")
+            Try
+                outputStream.WriteLine("Freq(kHz), Gain(dB), Phase(deg)")
 
-            ' Exports the series for the current plot type of the visible tab. Any tab other than
-            ' tabLoopA exports loop B.
-            If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
-                ' Frequencies are kept in Hz and written in kHz to match the header.
-                For ctr = 0 To numOfPoints - 1
-                    outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(ctr) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(ctr), myCultureInfo)
-                Next
-            Else
-                For ctr = 0 To numOfPoints - 1
-                    outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(ctr) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(ctr), myCultureInfo)
-                Next
-            End If
+                ' Exports the series for the current plot type of the visible tab. Any tab other than
+                ' tabLoopA exports loop B.
+                If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
+                    ' Frequencies are kept in Hz and written in kHz to match the header.
+                    For ctr = 0 To numOfPoints - 1
+                        outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(ctr) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(ctr), myCultureInfo)
+                    Next
+                Else
+                    For ctr = 0 To numOfPoints - 1
+                        outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(ctr) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(ctr), myCultureInfo)
+                    Next
+                End If
 
-            outputStream.Close()
+            Finally
+                outputStream.Close()
+            End Try
         End If
 
         ' Disposed whether or not the user saved.
