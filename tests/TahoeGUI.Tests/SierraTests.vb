@@ -457,4 +457,19 @@ Public Class SierraTests
         Assert.True(page.nudLoopBRb.Visible)
     End Sub
 
+    ''' <summary>
+    ''' Feedback Loop writes 1/L for 161 nH, whose quotient 327680 / 161 / 32 = 63.6 rounds to the
+    ''' top of its band, as exponent 5 and the largest mantissa, not as mantissa 0 (half the value).
+    ''' </summary>
+    <Fact>
+    Public Sub FeedbackLoopWritesOneOverLAtTheTopOfItsBand()
+        Dim frm = OfflineBoard()
+        Click(frm, "tsmFeedbackLoop_Click")
+        Dim page = VisiblePage("SierraFeedbackLoop")
+        CType(page.Controls.Find("nudLoopALbuck", True).Single(), NumericUpDown).Value = 161
+        WriteButton(page).PerformClick()
+        ' Exponent 0101, mantissa 11111.
+        Assert.Equal(&B010111111, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_ONE_OVER_L))
+    End Sub
+
 End Class
