@@ -110,32 +110,38 @@ Public Class SierraMicFileGenerator
             recentlyLoadedRegMap = OpenFileDialog1.FileName
 
             sr = New StreamReader(OpenFileDialog1.FileName)
-            DialogLine = sr.ReadLine()
-
-            'Add devices from XSF file to combobox
-            Do Until sr.EndOfStream
-                'XSF file device section will provide name and slave address, others just need to advance to new line
-                '   Need name and SA to create array to enter into combo box and then
-                '   to make sure a selected device matches the device the regmap belongs to
-                If DialogLine.Contains("//Device") Then
-                    part_number = DialogLine.Substring(DialogLine.IndexOf(":") + 2)         ' Get part number
-
-                    DialogLine = sr.ReadLine()      ' Go to next line to move to device i2c address
-
-                    DialogLine = sr.ReadLine()
-                    DialogLine.Substring(DialogLine.IndexOf(":") + 2)     ' Get i2c address of device
-
-                    DialogLine = sr.ReadLine()
-                    CurrentAddress = DialogLine.Substring(DialogLine.IndexOf(":") + 2)    ' Get i2c address of device
-
-                    DeviceStringArray.Add(CurrentAddress & " - " & part_number)
-                    DeviceCount += 1
-                End If
-
+            Try
                 DialogLine = sr.ReadLine()
-            Loop
 
-            sr.Close()
+                'Add devices from XSF file to combobox
+                Do Until sr.EndOfStream
+                    'XSF file device section will provide name and slave address, others just need to advance to new line
+                    '   Need name and SA to create array to enter into combo box and then
+                    '   to make sure a selected device matches the device the regmap belongs to
+                    If DialogLine.Contains("//Device") Then
+                        part_number = DialogLine.Substring(DialogLine.IndexOf(":") + 2)         ' Get part number
+
+                        DialogLine = sr.ReadLine()      ' Go to next line to move to device i2c address
+
+                        DialogLine = sr.ReadLine()
+                        DialogLine.Substring(DialogLine.IndexOf(":") + 2)     ' Get i2c address of device
+
+                        DialogLine = sr.ReadLine()
+                        CurrentAddress = DialogLine.Substring(DialogLine.IndexOf(":") + 2)    ' Get i2c address of device
+
+                        DeviceStringArray.Add(CurrentAddress & " - " & part_number)
+                        DeviceCount += 1
+                    End If
+
+                    DialogLine = sr.ReadLine()
+                Loop
+
+            Catch ex As Exception
+                MsgBox(ex.Message, vbCritical + vbOKOnly)
+                Exit Sub
+            Finally
+                sr.Close()
+            End Try
 
             'If there is more than one device, present user with a combobox containing all
             '   devices from which to select the one containing the UROM to write to the ASIC
@@ -157,8 +163,6 @@ Public Class SierraMicFileGenerator
             LoadDeviceFile(OpenFileDialog1.FileName, CurrentAddress)
             OpenFileDialog1.Dispose()
             OpenFileDialog1 = Nothing
-
-            lblConfigFile(SelectedIndex).ForeColor = Color.Black
 
         End If
     End Sub
@@ -264,6 +268,7 @@ Public Class SierraMicFileGenerator
 
         lblConfigFile(SelectedIndex).Text = Path.GetFileName(systemFile)
         lblAddress(SelectedIndex).Text = selectedAddress
+        lblConfigFile(SelectedIndex).ForeColor = Color.Black
 
     End Sub
 
@@ -300,6 +305,9 @@ Public Class SierraMicFileGenerator
         Dim ImageIndex As Integer = 0
         Dim ImageCount As Integer = 0
         Dim i As Integer
+        Dim CommitIndex As Integer = -1
+        Dim SavedConfigLine As String = ""
+        Dim SavedChecksum As String = ""
 
         Dim RegistryKey64BitCheck As RegistryKey
 
@@ -333,7 +341,6 @@ Public Class SierraMicFileGenerator
         'Now open the file for output (note that this will not work if there are any
         '  formatting errors or unexpected content in the file!)
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            Dim SaveToFile As New StreamWriter(SaveFileDialog1.FileName)
             ' show the file name on the form.
             Me.Text = Path.GetFileName(SaveFileDialog1.FileName)
 
@@ -352,7 +359,9 @@ Public Class SierraMicFileGenerator
             TmpArray(index) = "Created by : " & System.Windows.Forms.SystemInformation.UserName
             index = index + 1
 
-            TmpArray(index) = "Company : " & RegistryKey64BitCheck.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
+            Using CurrentVersionKey As RegistryKey = RegistryKey64BitCheck.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                TmpArray(index) = "Company : " & CurrentVersionKey.GetValue("RegisteredOrganization", "").ToString
+            End Using
             index = index + 1
 
             TmpArray(index) = "Image Count : " & ImageCount.ToString
@@ -364,6 +373,9 @@ Public Class SierraMicFileGenerator
             '(bit 2 in 4000) and recalculate Mcfg0 checksum.
             For ImageIndex = 15 To 0 Step -1
                 If Not lblConfigFile(ImageIndex).Text.Contains("Click here to add") And (ImageIndex <> 0) Then
+                    CommitIndex = ImageIndex
+                    SavedConfigLine = ConfigData(ImageIndex, 10)
+                    SavedChecksum = Mcfg0Checksum(ImageIndex)
                     Dim commitbyte As String = Hex(CInt("&H" + ConfigData(ImageIndex, 10).Substring(70, 1)) Or 4)
                     ConfigData(ImageIndex, 10) = ConfigData(ImageIndex, 10).Substring(0, 70) + commitbyte + ConfigData(ImageIndex, 10).Substring(71)
                     Mcfg0Checksum(ImageIndex) = Mcfg1Checksum(ImageIndex)
@@ -383,9 +395,17 @@ Public Class SierraMicFileGenerator
                 End If
             Next
 
+            ' The commit is written to this file only, so a later Create commits only its own last
+            ' image.
+            If CommitIndex >= 0 Then
+                ConfigData(CommitIndex, 10) = SavedConfigLine
+                Mcfg0Checksum(CommitIndex) = SavedChecksum
+            End If
+
             TmpArray(index) = "[End]"
             index += 1
 
+            Dim SaveToFile As New StreamWriter(SaveFileDialog1.FileName)
 
             SaveToFile.WriteLine("//*********************************")
             SaveToFile.WriteLine("// Add comments here.")
@@ -403,6 +423,7 @@ Public Class SierraMicFileGenerator
 
             Me.Text = Path.GetFileName(SaveFileDialog1.FileName) + " file created"
         End If
+        RegistryKey64BitCheck.Dispose()
         SaveFileDialog1.Dispose()
         SaveFileDialog1 = Nothing
     End Sub
