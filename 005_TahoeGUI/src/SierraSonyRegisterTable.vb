@@ -1009,7 +1009,7 @@ Public Class SierraSonyRegisterTable
 
         Dim frm As EditItemForm = New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If FilenameIsOK(OpenPath) Then
+            If FilenameIsOK(OpenPath & "\" & frm.newText & ".cmd") AndAlso frm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                 lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = frm.newText
                 Dim RenamedFile As String = OpenPath & "\" & frm.newText & ".cmd"
 
