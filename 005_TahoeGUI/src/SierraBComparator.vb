@@ -1013,7 +1013,7 @@ Public Class SierraBComparator
 
     ''' <summary>
     ''' The form is hidden rather than closed, so the device read buttons are re-evaluated each time
-    ''' it becomes visible.
+    ''' it becomes visible, and Read 2 only once config 1 is in the sets.
     ''' </summary>
     Private Sub ListViewConfigComparator_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If TotalDevices = 0 Then
@@ -1021,7 +1021,7 @@ Public Class SierraBComparator
             btnReadRegisters2.Enabled = False
         Else
             btnReadRegisters1.Enabled = True
-            btnReadRegisters2.Enabled = True
+            btnReadRegisters2.Enabled = configAddedtoSets(CONFIG_1_INDEX)
         End If
     End Sub
 

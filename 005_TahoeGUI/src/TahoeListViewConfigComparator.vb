@@ -868,7 +868,7 @@ Public Class TahoeListViewConfigComparator
 
     ''' <summary>
     ''' Runs on every show, since closing only hides the form, so the device read buttons follow the
-    ''' current device count.
+    ''' current device count, and Read 2 waits until config 1 is in the sets.
     ''' </summary>
     Private Sub ListViewConfigComparator_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If GlobalVariables.TotalDevices = 0 Then
@@ -876,7 +876,7 @@ Public Class TahoeListViewConfigComparator
             btnReadRegisters2.Enabled = False
         Else
             btnReadRegisters1.Enabled = True
-            btnReadRegisters2.Enabled = True
+            btnReadRegisters2.Enabled = configAddedtoSets(CONFIG_1_INDEX)
         End If
 
     End Sub
