@@ -78,7 +78,7 @@ Module TahoeModule
 
         ' A nonzero status from the read returns False before anything is written, leaving
         ' i2cAddress unchanged.
-        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, listReg) <> 0 Then
+        If ReadRegisterList(groupIndex, deviceIndex, listReg) <> 0 Then
             TahoeConfigureI2cAddress = False
             Exit Function
         End If
@@ -99,10 +99,10 @@ Module TahoeModule
             ' When the override is requested, only NVM_PMB_SADDR is written and the device address
             ' becomes that value. The offset steps are skipped.
             If xvSaddrOverride = 1 Then
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.NVM_PMB_SADDR, nvmPmbSaddr)
+                UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.NVM_PMB_SADDR, nvmPmbSaddr)
                 listReg.Add(Tahoe.NVM_PMB_SADDR)
 
-                If WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, listReg) = 0 Then
+                If WriteRegisterList(groupIndex, deviceIndex, listReg) = 0 Then
                     Board.Group(groupIndex).Device(deviceIndex).i2cAddress = nvmPmbSaddr
                     TahoeConfigureI2cAddress = True
                     Exit Function
@@ -135,10 +135,10 @@ Module TahoeModule
                 End If
             End If
 
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.XV_DECODE_SEL, decodeSel)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.SADDR_BASE, saddrBase)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.USE_TRIM_XV_SADDR, useTrimXvSaddrBase)
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.XV_SADDR_OVERRIDE, xvSaddrOverride)
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.XV_DECODE_SEL, decodeSel)
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.SADDR_BASE, saddrBase)
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.USE_TRIM_XV_SADDR, useTrimXvSaddrBase)
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.XV_SADDR_OVERRIDE, xvSaddrOverride)
 
             listReg.Add(Tahoe.XV_DECODE_SEL)
             listReg.Add(Tahoe.SADDR_BASE)
@@ -147,7 +147,7 @@ Module TahoeModule
 
             ' All four fields go out in one list here, and i2cAddress is set once, only after the
             ' list write succeeds.
-            If WriteRegisterList(SelectedGroupIndex, SelectedDeviceIndex, listReg) = 0 Then
+            If WriteRegisterList(groupIndex, deviceIndex, listReg) = 0 Then
                 ' Offset is in the step of the decode selection read from the device. It is
                 ' doubled back when the requested decode selection is 0. For example, an Offset of
                 ' 4 with decodeSel 0 and a base of 0x40 gives an address of 0x48.
@@ -168,10 +168,10 @@ Module TahoeModule
         Else
             If xvSaddrOverride = 1 Then
                 ' Set the PMBs address to the NVM address
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.NVM_PMB_SADDR, nvmPmbSaddr)
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.XV_SADDR_OVERRIDE, xvSaddrOverride)
+                UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.NVM_PMB_SADDR, nvmPmbSaddr)
+                UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.XV_SADDR_OVERRIDE, xvSaddrOverride)
 
-                If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.NVM_PMB_SADDR) = 0 Then
+                If WriteRegister(groupIndex, deviceIndex, Tahoe.NVM_PMB_SADDR) = 0 Then
                     Board.Group(groupIndex).Device(deviceIndex).i2cAddress = nvmPmbSaddr
                     TahoeConfigureI2cAddress = True
                     Exit Function
@@ -203,8 +203,8 @@ Module TahoeModule
             ' In this branch each field is written on its own, in the order SADDR_BASE,
             ' USE_TRIM_XV_SADDR, XV_DECODE_SEL. i2cAddress is updated after every successful
             ' write, so the next write uses the address worked out from the fields written so far.
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.SADDR_BASE, saddrBase)
-            If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.SADDR_BASE) = 0 Then
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.SADDR_BASE, saddrBase)
+            If WriteRegister(groupIndex, deviceIndex, Tahoe.SADDR_BASE) = 0 Then
 
                 'I2CAddress:=SaddrBase - (XV_SADDR_BASE - XV_SADDR)
                 If useTrimXvSaddrBase1 = 1 Then
@@ -221,13 +221,15 @@ Module TahoeModule
             End If
             Board.Group(groupIndex).Device(deviceIndex).i2cAddress = Address
 
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.USE_TRIM_XV_SADDR, useTrimXvSaddrBase)
-            If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.USE_TRIM_XV_SADDR) = 0 Then
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.USE_TRIM_XV_SADDR, useTrimXvSaddrBase)
+            If WriteRegister(groupIndex, deviceIndex, Tahoe.USE_TRIM_XV_SADDR) = 0 Then
+                ' XV_DECODE_SEL is not written yet, so the read-back decode select still doubles
+                ' the offset.
                 If useTrimXvSaddrBase = 1 Then
-                    Address = Offset + xvSaddrBaseTrim
+                    Address = If(xvDecodeSel = 0, Offset * 2, Offset) + xvSaddrBaseTrim
 
                 Else
-                    Address = Offset + saddrBase
+                    Address = If(xvDecodeSel = 0, Offset * 2, Offset) + saddrBase
                 End If
             Else
                 TahoeConfigureI2cAddress = False
@@ -235,8 +237,8 @@ Module TahoeModule
             End If
             Board.Group(groupIndex).Device(deviceIndex).i2cAddress = Address
 
-            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.XV_DECODE_SEL, decodeSel)
-            If WriteRegister(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.XV_DECODE_SEL) = 0 Then
+            UpdateRegisterValue(groupIndex, deviceIndex, Tahoe.XV_DECODE_SEL, decodeSel)
+            If WriteRegister(groupIndex, deviceIndex, Tahoe.XV_DECODE_SEL) = 0 Then
                 ' Same doubling rule as in the single-list branch.
                 If decodeSel = 0 Then Offset = Offset * 2
 
