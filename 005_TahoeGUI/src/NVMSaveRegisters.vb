@@ -131,6 +131,8 @@ Public Class NVMSaveRegisters
                         ' address the writes use.
                         address_HB = address_HB / 2
                     End If
+                    ' Each rail sends only its own save sequence.
+                    registerData.Clear()
                     Select Case dgvRailList.Rows(i).Cells(1).Value.ToString
                         Case "Tahoe"
                             registerData.Add({address_HB, &H2, 0, &H32})
@@ -250,6 +252,7 @@ Public Class NVMSaveRegisters
                         ' Stops at the first rail whose fault read fails. Later rows are not
                         ' attempted and no success or failure summary is shown.
                         tssMessage.Text = "i2c communication error"
+                        tssMessage.BackColor = Color.White
                         Exit Sub
                     End If
                 End If
