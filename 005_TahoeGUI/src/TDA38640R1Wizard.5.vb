@@ -79,7 +79,7 @@ Partial Public Class TDA38640R1Wizard
         DeviceInDesign.i2cAddress = CInt("&H" & lblActualI2CAddr.Text)
 
         'SVID Address
-        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, Hex2Int(nudSvidAddress.Value))
+        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, nudSvidAddress.Value)
         UpdateBufferValue(MalibuR1.SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)
 
         ' VID protocol
@@ -383,7 +383,9 @@ Partial Public Class TDA38640R1Wizard
             iCounter += 1
             PacketLines(iCounter) = "Created by : " & SystemInformation.UserName
             iCounter += 1
-            PacketLines(iCounter) = "Company : " & CStr(K400Reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString)
+            Using NTKey As RegistryKey = K400Reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                PacketLines(iCounter) = "Company : " & CStr(NTKey.GetValue("RegisteredOrganization", "").ToString)
+            End Using
             iCounter += 1
             If Use8BitAddress Then
                 PacketLines(iCounter) = "i2c Address Format : 8-Bit"
@@ -460,7 +462,7 @@ Partial Public Class TDA38640R1Wizard
             SW.WriteLine("CRC32 : 0x" & strCRC32)
 
             For i = 0 To iCounter - 1
-                SW.WriteLine(PacketLines(i), enUS)
+                SW.WriteLine(PacketLines(i))
             Next
 
         Catch ex As Exception
@@ -469,6 +471,7 @@ Partial Public Class TDA38640R1Wizard
             If SW IsNot Nothing Then
                 SW.Close()
             End If
+            K400Reg.Close()
         End Try
     End Sub
 
