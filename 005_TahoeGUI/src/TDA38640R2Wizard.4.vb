@@ -73,7 +73,7 @@ Partial Public Class TDA38640R2Wizard
         UpdateBufferValue(MalibuR1.I2C_DISABLE_ADDR_OFFSET, Bln2Int(Not chkAddressOffset.Checked))
         DeviceInDesign.I2CAddressOffset = If(chkAddressOffset.Checked, Hex2Int(txtAddrOffset.Text), 0)
         DeviceInDesign.i2cAddress = CInt("&H" & lblActualI2CAddr.Text)
-        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, Hex2Int(nudSvidAddress.Value))
+        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, CInt(nudSvidAddress.Value))
         UpdateBufferValue(MalibuR1.SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)
 
         Dim vrmode As Integer = 0
@@ -308,7 +308,7 @@ Partial Public Class TDA38640R2Wizard
         End If
 
         Try
-            ' Set the culture of the writer. This controls the decimal separator and number format (1,000 or 1.000)
+            ' The created date is written in the en-us format.
             Dim writerCulture = Globalization.CultureInfo.CreateSpecificCulture("en-us")
             objCrcFile = New System.IO.StreamWriter(fileName)
 
@@ -421,9 +421,9 @@ Partial Public Class TDA38640R2Wizard
             crc32 = Hex(CalculateCRC32(arrLine, lastLine)).PadLeft(8, "0"c)
             objCrcFile.WriteLine("CRC32 : 0x" & crc32)
 
-            ' Write the information of the device to the file.  Uses the writer's number format
+            ' Write the information of the device to the file.
             For i = 0 To lastLine - 1
-                objCrcFile.WriteLine(arrLine(i), writerCulture)
+                objCrcFile.WriteLine(arrLine(i))
             Next
 
         Catch ex As Exception
@@ -451,7 +451,7 @@ Partial Public Class TDA38640R2Wizard
 
         Dim bufStartIdx As Integer = register.Address - register.Address Mod 2
         Dim bufString As String = Hex2Bin(DeviceInDesign.Buffer(bufStartIdx + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(bufStartIdx), -1)
-        If registerValue > (2 ^ register.Length) Then registerValue = 2 ^ register.Length
+        If registerValue > (2 ^ register.Length) - 1 Then registerValue = 2 ^ register.Length - 1
         bufString = bufString.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & bufString.Substring(16 - register.Start)
 
         DeviceInDesign.Buffer(bufStartIdx) = Bin2Hex(bufString.Substring(8, 8))
@@ -542,6 +542,9 @@ Partial Public Class TDA38640R2Wizard
                 mval = Math.Round(value / 2 ^ ival)
                 i = CByte(mval Mod 256)
                 m = Bin2Byte(Sng2Bin(ival, 5) & "000") + CByte(mval \ 256)
+
+            Case 1, 2, 65, 69, 71, 80 ' Single byte commands
+                i = CByte(value)
 
             Case 79, 81 ' OT_FAULT_LIMIT & OT_WARN_LIMIT
                 ival = 0
