@@ -69,7 +69,7 @@ Partial Public Class TDA38640Wizard
         End If
 
         DeviceInDesign.i2cAddress = CInt("&H" & lblActualI2CAddr.Text)
-        UpdateBufferValue(Malibu.SVID_LOCAL_ADDRESS, Hex2Int(CStr(nudSvidAddress.Value)))
+        UpdateBufferValue(Malibu.SVID_LOCAL_ADDRESS, nudSvidAddress.Value)
         UpdateBufferValue(Malibu.SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)
 
         temp = 0
@@ -448,7 +448,7 @@ Partial Public Class TDA38640Wizard
             scriptwriter.WriteLine("CRC32 : 0x" & scriptCrc32)
 
             For i = 0 To scriptCount - 1
-                scriptwriter.WriteLine(scriptData(i), enUS)
+                scriptwriter.WriteLine(scriptData(i))
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -478,9 +478,9 @@ Partial Public Class TDA38640Wizard
         tempAddress = register.Address - (register.Address Mod 2)
         tempString = Hex2Bin(DeviceInDesign.Buffer(tempAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(tempAddress), -1)
 
-        If registerValue > (2 ^ register.Length) Then
+        If registerValue > (2 ^ register.Length) - 1 Then
             ' Protect against any manipulation of the index that would result in out-of-range value for a register.
-            registerValue = 2 ^ register.Length
+            registerValue = (2 ^ register.Length) - 1
         End If
         ' Replace the applicable sub-string with the new value of the specified register, then break the new string into two 8-bit values.
         ' Convert each of them to its hexadecimal equivalent and save in the buffer.
@@ -599,6 +599,12 @@ Partial Public Class TDA38640Wizard
                 lsb = mantissaValue Mod 256
                 'High Byte of mantissa is 3 bits - thus divided by 256
                 msb = Bin2Byte(Sng2Bin(exponentValue, 5) & "000") + (mantissaValue \ 256)
+
+            Case PMBusCommands.ON_OFF_CONFIG, PMBusCommands.OPERATION, PMBusCommands.FAULT_RESPONSE_OV_FAULT, PMBusCommands.FAULT_RESPONSE_UV_FAULT, PMBusCommands.IOUT_OC_FAULT_RESPONSE, PMBusCommands.OT_FAULT_RESPONSE
+
+                'Byte commands carry the value in the low byte only
+                msb = 0
+                lsb = value
 
         End Select
         ' The low byte occupies the lower index.
