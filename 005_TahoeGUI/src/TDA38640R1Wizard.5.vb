@@ -489,8 +489,8 @@ Partial Public Class TDA38640R1Wizard
         Dim binValue As String = Hex2Bin(DeviceInDesign.Buffer(AlignedAddress + 1)) & Hex2Bin(DeviceInDesign.Buffer(AlignedAddress))
 
         ' check to make sure the value is not larger than the value of the # of bits to hold it
-        If registerValue > 2 ^ register.Length Then
-            registerValue = 2 ^ register.Length
+        If registerValue > 2 ^ register.Length - 1 Then
+            registerValue = 2 ^ register.Length - 1
         End If
 
         binValue = binValue.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & binValue.Substring(16 - register.Start)
@@ -541,6 +541,9 @@ Partial Public Class TDA38640R1Wizard
         Dim AlignedAddress As Integer = 512 + (pmbusCommand * 2)
         Dim toByte, fromByte As Byte, N, Y As Single
         Select Case pmbusCommand
+            Case 1, 2, 65, 69, 71, 80
+                'Byte commands carry the value in the low byte only
+                toByte = value
             Case 51
                 If value > 1023 Then
                     fromByte = 8 + (CInt(value) \ 2 ^ 9)
