@@ -327,7 +327,9 @@ Partial Public Class TDA38640R2Wizard
             arrLine(lastLine) = "Created by : " & SystemInformation.UserName
             lastLine = lastLine + 1
 
-            arrLine(lastLine) = "Company : " & winReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
+            Using versionKey As RegistryKey = winReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                arrLine(lastLine) = "Company : " & versionKey.GetValue("RegisteredOrganization", "").ToString
+            End Using
             lastLine = lastLine + 1
 
             If GlobalVariables.Use8BitAddress Then
@@ -430,6 +432,7 @@ Partial Public Class TDA38640R2Wizard
             MsgBox(ex.ToString)
         Finally
             If objCrcFile IsNot Nothing Then objCrcFile.Close()
+            winReg.Close()
         End Try
 
     End Sub

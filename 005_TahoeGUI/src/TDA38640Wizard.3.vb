@@ -365,7 +365,9 @@ Partial Public Class TDA38640Wizard
             scriptCount += 1
             scriptData(scriptCount) = "Created by : " & SystemInformation.UserName
             scriptCount += 1
-            scriptData(scriptCount) = "Company : " + myReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString()
+            Using versionKey As Microsoft.Win32.RegistryKey = myReg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                scriptData(scriptCount) = "Company : " + versionKey.GetValue("RegisteredOrganization", "").ToString()
+            End Using
 
             scriptCount += 1
             If Use8BitAddress Then
@@ -456,6 +458,7 @@ Partial Public Class TDA38640Wizard
             If scriptwriter IsNot Nothing Then
                 scriptwriter.Close()
             End If
+            myReg.Close()
         End Try
     End Sub
 
