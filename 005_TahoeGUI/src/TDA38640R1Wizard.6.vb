@@ -67,8 +67,8 @@ Partial Public Class TDA38640R1Wizard
             'If address offset is disabled, then value in the pin register should be 0.
 
             i2cAddr = intAddr + ActualAddrOffset
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress = i2cAddr
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).I2CAddressOffset = ActualAddrOffset
+            DeviceInDesign.i2cAddress = i2cAddr
+            DeviceInDesign.I2CAddressOffset = ActualAddrOffset
 
             'Write everthing in the device object to EEPROM of the device.
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex) = DeviceInDesign

@@ -66,8 +66,8 @@ Partial Public Class TDA38640Wizard
             i2cWriteRegister(SelectedGroupIndex, SelectedDeviceIndex, CInt(Malibu.I2C_DISABLE_ADDR_OFFSET.Address))
             'Write back the original register by adding the value read in for address offset
             nResult = otherregister + SelectedDeviceInGroupOffsetValue
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress = CByte(nResult)
-            Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).I2CAddressOffset = CByte(SelectedDeviceInGroupOffsetValue)
+            DeviceInDesign.i2cAddress = CByte(nResult)
+            DeviceInDesign.I2CAddressOffset = CByte(SelectedDeviceInGroupOffsetValue)
 
             'Now update the design to the actual hardware.
             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex) = DeviceInDesign
