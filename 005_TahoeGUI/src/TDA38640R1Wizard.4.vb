@@ -391,7 +391,7 @@ Partial Public Class TDA38640R1Wizard
                                    Dim vboot As Single
                                    vboot_byte = GetBufferValue(MalibuR1.SVID_VBOOT)
 
-                                   If vboot_byte = 254 Then
+                                   If vboot_byte = 254 Or vboot_byte = 0 Then
                                         lvwDecodeItem(nCount, 1) = "0.000" & " V"
                                    Else
                                         vboot = ((vboot_byte) + 49) * vidStep
@@ -410,7 +410,7 @@ Partial Public Class TDA38640R1Wizard
 
 
                               Case "svid address"
-                                   lvwDecodeItem(nCount, 1) = "0x0" & GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS).ToString         'MFR_SVID_ADDR
+                                   lvwDecodeItem(nCount, 1) = "0x" & Hex(GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS)).PadLeft(2, "0")         'MFR_SVID_ADDR
 
                               Case "allcall"
                                    If GetBufferValue(MalibuR1.SVID_ALLCALL_ACT) = 3 Then

@@ -308,10 +308,9 @@ Partial Public Class TDA38640Wizard
                             End If
 
                         Case "vboot"
-                            ' Unlike the Vboot restore, code 0 shows 49 × vidStep here, for
-                            ' example 0.245 V at 5 mV.
+                            ' As in the Vboot restore, codes 254 and 0 show 0 V.
                             Dim intVvalue As Byte = GetBufferValue(Malibu.SVID_VBOOT)
-                            If intVvalue = 254 Then
+                            If intVvalue = 254 Or intVvalue = 0 Then
                                 lvwDecodeItem(lvwIDX, 1) = "0.000 V"
                             Else
                                 lvwDecodeItem(lvwIDX, 1) = Format((intVvalue + 49) * vidStep, "0.000") & " V"
