@@ -270,7 +270,7 @@ Partial Public Class TDA38640R2Wizard
 
         Array.Clear(lvwDecodeItem, 0, lvwDecodeItem.Length)
 
-        ' Any exception ends the fill loop without a message. Rows not yet reached keep the empty
+        ' Any exception ends the fill loop and shows a message. Rows not yet reached keep the empty
         ' values left by Array.Clear.
         Try
             For i = 0 To SummaryItem.GetUpperBound(0)
@@ -393,7 +393,7 @@ Partial Public Class TDA38640R2Wizard
                 End If
             Next
         Catch ex As Exception
-            'Nothing
+            MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 

@@ -370,6 +370,7 @@ Partial Public Class TDA38640Wizard
 
             Next
         Catch ex As Exception
+            MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         ' Populate Summary Listview 1

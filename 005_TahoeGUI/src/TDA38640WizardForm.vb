@@ -240,8 +240,8 @@ Partial Public Class TDA38640Wizard
         Dim tmpValue As Integer
         Dim tmpCombo As Integer
         Dim tmpSingle As Single
-        ' One handler covers the whole restore. The first exception stops it silently, so every
-        ' control after the failing step keeps the value CleanUpSettings gave it.
+        ' One handler covers the whole restore. The first exception stops it with a message, so
+        ' every control after the failing step keeps the value CleanUpSettings gave it.
         Try
             Call CleanUpSettings()
 
@@ -349,6 +349,7 @@ Partial Public Class TDA38640Wizard
             Me.radFCCM.Checked = Int2Bln(GetBufferValue(Malibu.FCCM_MODE))
             Me.radDEM.Checked = Not (Int2Bln(GetBufferValue(Malibu.FCCM_MODE)))
         Catch ex As Exception
+            MessageBox.Show("Some settings could not be loaded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
