@@ -527,4 +527,16 @@ Public Class MalibuTests
         Assert.Single(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = pageType AndAlso f.Visible))
     End Sub
 
+    <Fact>
+    Public Sub MalibuR1DesignWizardWritesAnSvidAddressAboveNine()
+        Dim frm = BoardWith("TDA38640R1")
+        InDesignWizard(Of TDA38640R1Wizard)(frm,
+            Sub(wizard)
+                wizard.nudSvidAddress.Value = &HA
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Assert.Equal(&HA, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_LOCAL_ADDRESS))
+    End Sub
+
 End Class
