@@ -539,4 +539,20 @@ Public Class MalibuTests
         Assert.Equal(&HA, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_LOCAL_ADDRESS))
     End Sub
 
+    <Fact>
+    Public Sub MalibuR2DesignWizardWritesTheExtendedOperation()
+        Dim frm = BoardWith("TDA38640R2")
+        InDesignWizard(Of TDA38640R2Wizard)(frm,
+            Sub(wizard)
+                wizard.btnSettingOptions.PerformClick()
+                wizard.cboExtFsw.SelectedIndex = 0
+                ' Regulator On without Margining: OPERATION (01h) = 40h.
+                wizard.cboExtOperation.SelectedIndex = 1
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        ' A command's low byte sits at 200h + 2 x its code in the device image.
+        Assert.Equal("40", GlobalVariables.Board.Group(0).Device(0).Buffer(&H202))
+    End Sub
+
 End Class
