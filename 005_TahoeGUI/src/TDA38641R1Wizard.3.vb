@@ -239,9 +239,9 @@ Partial Public Class TDA38641R1Wizard
         End If
 
         ' DOCP
-        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             ' Only one of the two DOCP controls is visible at a time. SaveExtendedSettings writes
-            ' register 70 from nudExtDOCP in either case.
+            ' register 70 from nudExtDOCP only in this case.
             nudExtDOCP.Value = DecodeLinear11Value(70)
             cboExtDOCP.Visible = False
             nudExtDOCP.Visible = True
@@ -678,7 +678,9 @@ Partial Public Class TDA38641R1Wizard
         EncodeLinear11Value(80, tempByte)
 
         ' IOUT_OC_FAULT_LIMIT
-        EncodeLinear11Value(70, CSng(nudExtDOCP.Value))
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
+            EncodeLinear11Value(70, CSng(nudExtDOCP.Value))
+        End If
 
         'IOUT_OC_Fault_Response
         Dim strIoutOCFR As String = Int2Bin(0, 8)
