@@ -444,7 +444,7 @@ Partial Public Class TDA38641R1Wizard
         End If
 
         ' SVID_ADDRESS
-        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, Hex2Int(CStr(nudSvidAddress.Value)))
+        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, CInt(nudSvidAddress.Value))
 
         ' SVID_ALL_CALL
         UpdateBufferValue(MalibuR1.SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)

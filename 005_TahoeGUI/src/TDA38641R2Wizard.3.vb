@@ -437,7 +437,7 @@ Partial Public Class TDA38641R2Wizard
         End If
 
         'SVID Address
-        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, Hex2Int(nudSvidAddress.Value))
+        UpdateBufferValue(MalibuR1.SVID_LOCAL_ADDRESS, nudSvidAddress.Value)
 
         'All Call Address
         UpdateBufferValue(MalibuR1.SVID_ALLCALL_ACT, cboAllCallAddr.SelectedIndex)
