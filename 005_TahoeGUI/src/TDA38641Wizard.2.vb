@@ -344,7 +344,7 @@ Partial Public Class TDA38641Wizard
         nudVin.Value = DeviceInDesign.LoopNumber(0).nudVin
 
         ' Set Iout Max to what it was
-        Dim iccMax As Integer
+        Dim iccMax As Single
         If (GetBufferValue(MalibuRegisterModule.Malibu.ILIM_DOCP_OVERRIDE_PIN) = 0) Then
             ' In pin mode the ILIM pin value indexes the list directly, so the order of cboIccMax
             ' items must follow the pin value.
@@ -355,9 +355,9 @@ Partial Public Class TDA38641Wizard
             If (DeviceInDesign.DeviceMode = "SVID") Then
                 iccMax = GetBufferValue(MalibuRegisterModule.Malibu.SVID_ICC_MAX)
             ElseIf (DeviceInDesign.DeviceMode = "PMBus") Then
-                ' Command 0x46 is the PMBus output overcurrent fault limit in Linear11. Math.Round
-                ' rounds halves to even, so 12.5 becomes 12.
-                iccMax = Math.Round(DecodeLinear11Value(&H46))
+                ' Command 0x46 is the PMBus output overcurrent fault limit in Linear11, kept with its
+                ' fraction for the 0.0625 A steps of PMBus mode.
+                iccMax = DecodeLinear11Value(&H46)
             End If
             ' The value must lie between nudIccMax.Minimum and Maximum, or the assignment throws.
             Me.nudIccMax.Value = iccMax
