@@ -673,7 +673,7 @@ Partial Class TDA38641R2Wizard
         '
         Me.nudVin.DecimalPlaces = 1
         Me.nudVin.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.nudVin.Increment = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.nudVin.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
         Me.nudVin.Location = New System.Drawing.Point(116, 113)
         Me.nudVin.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
         Me.nudVin.Name = "nudVin"
