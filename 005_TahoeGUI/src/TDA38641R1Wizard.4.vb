@@ -28,7 +28,9 @@ Partial Public Class TDA38641R1Wizard
             fileContent(fileIndex) = "Created Date : " & System.DateTime.Now.ToString("G", cultureInfo) : fileIndex += 1
             fileContent(fileIndex) = "GUI Build : " & My.Application.Info.Version.Build.ToString() : fileIndex += 1
             fileContent(fileIndex) = "Created by : " & SystemInformation.UserName : fileIndex += 1
-            fileContent(fileIndex) = "Company : " & registryKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString : fileIndex += 1
+            Using subKey As Microsoft.Win32.RegistryKey = registryKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                fileContent(fileIndex) = "Company : " & subKey.GetValue("RegisteredOrganization", "").ToString : fileIndex += 1
+            End Using
             If GlobalVariables.Use8BitAddress = True Then
                 fileContent(fileIndex) = "i2c Address Format : 8-Bit"
             Else
@@ -85,12 +87,13 @@ Partial Public Class TDA38641R1Wizard
             crc = Hex(CalculateCRC32(fileContent, fileIndex)).PadLeft(8, "0")
             writer.WriteLine("CRC32 : 0x" & crc)
             For i = 0 To fileIndex - 1
-                writer.WriteLine(fileContent(i), cultureInfo)
+                writer.WriteLine(fileContent(i))
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
             If writer IsNot Nothing Then writer.Close()
+            registryKey.Close()
         End Try
 
     End Sub
@@ -111,7 +114,7 @@ Partial Public Class TDA38641R1Wizard
         Dim byteAddress As Integer = register.Address - register.Address Mod 2, textBuffer As String
 
         textBuffer = UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress + 1), -1) & UtilityModule.Hex2Bin(DeviceInDesign.Buffer(byteAddress), -1)
-        If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
+        If registerValue > 2 ^ register.Length - 1 Then registerValue = 2 ^ register.Length - 1
         textBuffer = textBuffer.Substring(0, 16 - (register.Start + register.Length)) & UtilityModule.Int2Bin(registerValue, register.Length) & textBuffer.Substring(16 - register.Start)
         DeviceInDesign.Buffer(byteAddress) = UtilityModule.Bin2Hex(textBuffer.Substring(8, 8))
         DeviceInDesign.Buffer(byteAddress + 1) = UtilityModule.Bin2Hex(textBuffer.Substring(0, 8))
@@ -202,7 +205,7 @@ Partial Public Class TDA38641R1Wizard
         Dim temp As Single = value / 2 ^ voutMode
 
         high = CLng(temp) \ 256
-        low = temp Mod 256
+        low = CLng(temp) Mod 256
 
         DeviceInDesign.Buffer(byteAddress + 1) = Hex(high).PadLeft(2, "0")
         DeviceInDesign.Buffer(byteAddress) = Hex(low).PadLeft(2, "0")
