@@ -41,7 +41,9 @@ Partial Public Class TDA38641R2Wizard
             LineCount += 1
             LinesOfData(LineCount) = "Created by : " & SystemInformation.UserName
             LineCount += 1
-            LinesOfData(LineCount) = "Company : " & CStr(currentKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString)
+            Using versionKey As RegistryKey = currentKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                LinesOfData(LineCount) = "Company : " & CStr(versionKey.GetValue("RegisteredOrganization", "").ToString)
+            End Using
             LineCount += 1
 
             If (Use8BitAddress) Then
@@ -115,12 +117,13 @@ Partial Public Class TDA38641R2Wizard
             MyStreamWriter.WriteLine("CRC32 : 0x" & checksum)
 
             For i As Integer = 0 To LineCount - 1
-                MyStreamWriter.WriteLine(LinesOfData(i), usCulture)
+                MyStreamWriter.WriteLine(LinesOfData(i))
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
             If MyStreamWriter IsNot Nothing Then MyStreamWriter.Close()
+            currentKey.Close()
         End Try
     End Sub
 
@@ -134,7 +137,7 @@ Partial Public Class TDA38641R2Wizard
         Dim bufferAddress As Integer = register.Address - (register.Address Mod 2)
         Dim bufferBin As String = Hex2Bin(DeviceInDesign.Buffer(bufferAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(bufferAddress), -1)
 
-        If registerValue > 2 ^ register.Length Then registerValue = CInt(2 ^ register.Length)
+        If registerValue > 2 ^ register.Length - 1 Then registerValue = CInt(2 ^ register.Length - 1)
         bufferBin = bufferBin.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & bufferBin.Substring(16 - register.Start)
         DeviceInDesign.Buffer(bufferAddress) = Bin2Hex(bufferBin.Substring(8, 8))
         DeviceInDesign.Buffer(bufferAddress + 1) = Bin2Hex(bufferBin.Substring(0, 8))
