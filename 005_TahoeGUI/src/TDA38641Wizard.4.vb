@@ -45,7 +45,9 @@ Partial Public Class TDA38641Wizard
             LineCount += 1
             ListOfOutputRows(LineCount) = "Created by : " & SystemInformation.UserName
             LineCount += 1
-            ListOfOutputRows(LineCount) = "Company : " & regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
+            Using cvKey As Microsoft.Win32.RegistryKey = regKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                ListOfOutputRows(LineCount) = "Company : " & cvKey.GetValue("RegisteredOrganization", "").ToString
+            End Using
             LineCount += 1
             If (GlobalVariables.Use8BitAddress = True) Then
                 ListOfOutputRows(LineCount) = "i2c Address Format : 8-Bit"
@@ -130,7 +132,7 @@ Partial Public Class TDA38641Wizard
             objWriter.WriteLine("CRC32 : 0x" & crc32)
 
             For I = 0 To (LineCount - 1)
-                objWriter.WriteLine(ListOfOutputRows(I), userCulture)
+                objWriter.WriteLine(ListOfOutputRows(I))
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -138,6 +140,7 @@ Partial Public Class TDA38641Wizard
             If objWriter IsNot Nothing Then
                 objWriter.Close()
             End If
+            regKey.Close()
         End Try
 
     End Sub
@@ -160,7 +163,7 @@ Partial Public Class TDA38641Wizard
         addr = register.Address - (register.Address Mod 2)
         value = Hex2Bin(DeviceInDesign.Buffer(addr + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(addr), -1)
 
-        If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
+        If registerValue > 2 ^ register.Length - 1 Then registerValue = 2 ^ register.Length - 1
         value = value.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & value.Substring(16 - register.Start)
 
         DeviceInDesign.Buffer(addr) = Bin2Hex(value.Substring(8, 8))
