@@ -555,4 +555,22 @@ Public Class MalibuTests
         Assert.Equal("40", GlobalVariables.Board.Group(0).Device(0).Buffer(&H202))
     End Sub
 
+    <Fact>
+    Public Sub MalibuR2DesignWizardWritesBackTheBasicSettingsAsShown()
+        Dim frm = BoardWith("TDA38641R2")
+        ' In test mode, FCCM set by register (DEM) while the Ton pin (0) would give FCCM.
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.TEST_IN_PROGRESS_RMAP, 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.FCCM_OVERRIDE_PIN, 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.FCCM_MODE, 0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.TON_PIN_VALUE, 0)
+        InDesignWizard(Of TDA38641R2Wizard)(frm,
+            Sub(wizard)
+                wizard.nudSvidAddress.Value = 10
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        Assert.Equal(0, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.FCCM_MODE))
+        Assert.Equal(10, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_LOCAL_ADDRESS))
+    End Sub
+
 End Class
