@@ -573,4 +573,21 @@ Public Class MalibuTests
         Assert.Equal(10, UsbCommandModule.GetRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.SVID_LOCAL_ADDRESS))
     End Sub
 
+    <Fact>
+    Public Sub MalibuR2DesignWizardExtendedWriteKeepsTheOverriddenCurrentLimit()
+        Dim frm = BoardWith("TDA38641R2")
+        Dim device = GlobalVariables.Board.Group(0).Device(0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, MalibuR1RegisterModule.MalibuR1.ILIM_DOCP_OVERRIDE_PIN, 1)
+        ' IOUT_OC_FAULT_LIMIT (46h) = 30 A: mantissa 480 at 2^-4.
+        device.Buffer(&H28C) = "E0" : device.Buffer(&H28D) = "E1"
+        InDesignWizard(Of TDA38641R2Wizard)(frm,
+            Sub(wizard)
+                wizard.btnSettingOptions.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        device = GlobalVariables.Board.Group(0).Device(0)
+        Assert.Equal({"E0", "E1"}, {device.Buffer(&H28C), device.Buffer(&H28D)})
+    End Sub
+
 End Class
