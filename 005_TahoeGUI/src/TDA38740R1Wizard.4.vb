@@ -68,7 +68,7 @@ Partial Public Class TDA38740R1Wizard
         DeviceInDesign.LoopNumber(0).nudVin = Convert.ToSingle(nudVin.Value)
 
         'Verifying if DOCP is calculated by the GUI
-        If GetBufferValue(MalibuR1RegisterModule.MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1RegisterModule.MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             EncodeLinear11Value(70, Convert.ToSingle(nudDOCP.Value))
         End If
 
@@ -389,7 +389,9 @@ Partial Public Class TDA38740R1Wizard
             intNotesIndex += 1
 
 
-            arrNotes(intNotesIndex) = "Company : " + getOs64Bits.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString()
+            Using cvKey As RegistryKey = getOs64Bits.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                arrNotes(intNotesIndex) = "Company : " + cvKey.GetValue("RegisteredOrganization", "").ToString()
+            End Using
             intNotesIndex += 1
 
             'Selection Address Format
@@ -506,7 +508,7 @@ Partial Public Class TDA38740R1Wizard
             For i = 0 To intNotesIndex - 1
 
 
-                swDevice.WriteLine(arrNotes(i), objProvider)
+                swDevice.WriteLine(arrNotes(i))
 
 
             Next i
@@ -519,6 +521,7 @@ Partial Public Class TDA38740R1Wizard
             If swDevice IsNot Nothing Then
                 swDevice.Close()
             End If
+            getOs64Bits.Close()
 
         End Try
 
@@ -671,6 +674,9 @@ Partial Public Class TDA38740R1Wizard
 
                 mantissaLow = mantissa Mod 256
                 mantissaHigh = Bin2Byte(Sng2Bin(exp, 5) + "000") + CLng(Math.Round(mantissa)) \ 256
+
+            Case 1, 2, 65, 69, 71, 80
+                mantissaLow = value Mod 256
 
             Case 79, 81
                 exp = 0
