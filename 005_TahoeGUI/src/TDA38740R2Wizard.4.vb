@@ -71,7 +71,7 @@ Partial Public Class TDA38740R2Wizard
         DeviceInDesign.LoopNumber(0).nudVin = nudVin.Value
 
         'Save overcurrent protection
-        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(MalibuR1.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             EncodeLinear11Value(70, nudDOCP.Value)
         End If
 
@@ -448,7 +448,9 @@ Partial Public Class TDA38740R2Wizard
             strLines(iLineNumber) = "Created by : " & SystemInformation.UserName
             iLineNumber += 1
 
-            strLines(iLineNumber) = "Company : " & reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
+            Using regVersion As Microsoft.Win32.RegistryKey = reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                strLines(iLineNumber) = "Company : " & regVersion.GetValue("RegisteredOrganization", "").ToString
+            End Using
             iLineNumber += 1
 
             If GlobalVariables.Use8BitAddress Then
@@ -549,12 +551,13 @@ Partial Public Class TDA38740R2Wizard
             streamDevFile.WriteLine("CRC32 : 0x" & strCRC)
 
             For iIndex = 0 To iLineNumber - 1
-                streamDevFile.WriteLine(strLines(iIndex), ci)
+                streamDevFile.WriteLine(strLines(iIndex))
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
             If streamDevFile IsNot Nothing Then streamDevFile.Close()
+            reg.Close()
         End Try
 
     End Sub
@@ -697,6 +700,9 @@ Partial Public Class TDA38740R2Wizard
                 intMantissa = Math.Round(value / (2 ^ intExponent))
                 pmbusCommandByte0 = CInt(intMantissa) Mod 256
                 pmbusCommandByte1 = (Bin2Byte(Sng2Bin(intExponent, 5) & Int2Bin(0, 3))) + CInt(intMantissa) \ 256
+
+            Case &H1, &H2, &H41, &H45, &H47, &H50 ' Single byte commands
+                pmbusCommandByte0 = CInt(value) Mod 256
 
             Case &H4F, &H51 ' Exp = 0
 
