@@ -55,7 +55,7 @@ Partial Public Class TDA38740Wizard
         DeviceInDesign.LoopNumber(0).LoopText = txtRailName.Text
         DeviceInDesign.LoopNumber(0).nudVin = CSng(nudVin.Value)
         '1.3 Case 16363
-        If GetBufferValue(Malibu.ILIM_DOCP_OVERRIDE_PIN) = 0 Then
+        If GetBufferValue(Malibu.ILIM_DOCP_OVERRIDE_PIN) = 1 Then
             EncodeLinear11Value(70, CSng(nudDOCP.Value))
         End If
         'AOCP
@@ -318,7 +318,9 @@ Partial Public Class TDA38740Wizard
             rowCount += 1
             FileStrings(rowCount) = "Created by : " + System.Windows.Forms.SystemInformation.UserName
             rowCount += 1
-            FileStrings(rowCount) = "Company : " + reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString
+            Using subKey As Microsoft.Win32.RegistryKey = reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                FileStrings(rowCount) = "Company : " + subKey.GetValue("RegisteredOrganization", "").ToString
+            End Using
             rowCount += 1
             If GlobalVariables.Use8BitAddress Then
                 FileStrings(rowCount) = "i2c Address Format : 8-Bit"
@@ -391,7 +393,7 @@ Partial Public Class TDA38740Wizard
             crcCalc = Hex(CalculateCRC32(FileStrings, rowCount)).PadLeft(8, "0"c)
             fs.WriteLine("CRC32 : 0x" + crcCalc)
             For i = 0 To rowCount - 1
-                fs.WriteLine(FileStrings(i), ci)
+                fs.WriteLine(FileStrings(i))
             Next i
 
         Catch ex As Exception
@@ -399,6 +401,7 @@ Partial Public Class TDA38740Wizard
 
         Finally
             If fs IsNot Nothing Then fs.Close()
+            reg.Close()
         End Try
 
     End Sub
@@ -503,6 +506,9 @@ Partial Public Class TDA38740Wizard
                 xValue = CSng(Math.Round(value / (2 ^ exp)))
                 buffLowHex = CByte(xValue Mod 256)
                 buffHighHex = CByte(Bin2Byte(Sng2Bin(exp, 5) & "000") + CByte(xValue \ 256))
+
+            Case 1, 2, 65, 69, 71, 80
+                buffLowHex = CByte(value)
 
             Case 79, 81
                 exp = 0
