@@ -382,7 +382,7 @@ Partial Public Class TDA38740R1Wizard
         Else
             Dim vbt As Single = DecodeLinear16Value(&H21)
             For idx = 0 To cboVboot.Items.Count - 1
-                If vbt = cboVboot.Items(idx) Then
+                If CSng(Math.Round(vbt, 2)) = CSng(cboVboot.Items(idx)) Then
                     cboVboot.SelectedIndex = idx
                     Exit For
                 End If

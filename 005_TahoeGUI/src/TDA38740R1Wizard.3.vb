@@ -130,7 +130,7 @@ Partial Public Class TDA38740R1Wizard
             ' Linear11.
             t1 = DecodeLinear16Value(&H21)
             For l = 0 To cboExtVboot.Items.Count - 1
-                If t1 = cboExtVboot.Items(l) Then
+                If CSng(Math.Round(t1, 2)) = CSng(cboExtVboot.Items(l)) Then
                     cboExtVboot.SelectedIndex = l
                     Exit For
                 End If

@@ -335,9 +335,9 @@ Partial Public Class TDA38740R2Wizard
         Else
             tempVboot = DecodeLinear16Value(&H21)
             For index As Integer = 0 To cboVboot.Items.Count - 1
-                ' Exact equality again, so a VOUT_COMMAND value not in the list leaves cboVboot
-                ' unselected.
-                If tempVboot = cboVboot.Items(index) Then
+                ' The decoded value is rounded to the two decimals of the list text, so a
+                ' VOUT_COMMAND value not in the list leaves cboVboot unselected.
+                If CSng(Math.Round(tempVboot, 2)) = CSng(cboVboot.Items(index)) Then
                     cboVboot.SelectedIndex = index
                     Exit For
                 End If

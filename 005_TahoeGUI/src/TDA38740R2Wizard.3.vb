@@ -116,7 +116,7 @@ Partial Public Class TDA38740R2Wizard
         Else
             tempSingle = DecodeLinear16Value(33)
             For i = 0 To cboExtVboot.Items.Count - 1
-                If tempSingle = cboExtVboot.Items(i) Then
+                If CSng(Math.Round(tempSingle, 2)) = CSng(cboExtVboot.Items(i)) Then
                     cboExtVboot.SelectedIndex = i
                     Exit For
                 End If

@@ -114,7 +114,7 @@ Partial Public Class TDA38740Wizard
         Else
             Dim vBoot As Single = DecodeLinear16Value(33)
             For j = 0 To cboExtVboot.Items.Count - 1
-                If vBoot = cboExtVboot.Items(j) Then
+                If CSng(Math.Round(vBoot, 2)) = CSng(cboExtVboot.Items(j)) Then
                     cboExtVboot.SelectedIndex = j
                     Exit For
                 End If
