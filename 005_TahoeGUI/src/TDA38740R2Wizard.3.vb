@@ -312,7 +312,7 @@ Partial Public Class TDA38740R2Wizard
                         Case "mode"
                             lvwDecodeItem(i, 1) = DeviceInDesign.DeviceMode.ToString
                         Case "svid address"
-                            lvwDecodeItem(i, 1) = "0x0" & GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS).ToString
+                            lvwDecodeItem(i, 1) = "0x" & Hex(GetBufferValue(MalibuR1.SVID_LOCAL_ADDRESS)).PadLeft(2, "0"c)
                         Case "allcall"
                             ' 3 enables both all-call addresses, 2 only 0x0E, 1 only 0x0F.
                             If GetBufferValue(MalibuR1.SVID_ALLCALL_ACT) = 3 Then

@@ -309,7 +309,7 @@ Partial Public Class TDA38740Wizard
                         Case "mode"
                             lvwDecodeItem(i, 1) = DeviceInDesign.DeviceMode.ToString
                         Case "svid address"
-                            lvwDecodeItem(i, 1) = "0x0" & GetBufferValue(Malibu.SVID_LOCAL_ADDRESS).ToString
+                            lvwDecodeItem(i, 1) = "0x" & Hex(GetBufferValue(Malibu.SVID_LOCAL_ADDRESS)).PadLeft(2, "0"c)
 
                         Case "allcall"
                             ' 3 shows both AllCall addresses, 2 and 1 one each, anything else
