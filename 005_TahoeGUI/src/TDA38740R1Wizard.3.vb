@@ -46,7 +46,7 @@ Partial Public Class TDA38740R1Wizard
             Next
         Else
             i = DecodeLinear11Value(&H33)
-            For j = 0 To cboFsw.Items.Count - 1
+            For j = 0 To cboExtFsw.Items.Count - 1
                 If i = cboExtFsw.Items(j) Then
                     cboExtFsw.SelectedIndex = j
                     Exit For
