@@ -135,8 +135,8 @@ Partial Public Class TDA38740R2Wizard
         If formLoaded Then
 
             'Ensure that 2 characters are always displayed in textbox 
-            txtAddrOffset.Text = txtAddrOffset.Text.PadLeft(2, "0").ToUpper()
-            ' The offset text must hold hex digits for CInt to parse it. For example, "A" pads to
+            txtAddrOffset.Text = System.Text.RegularExpressions.Regex.Replace(txtAddrOffset.Text, "[^0-9A-Fa-f]", "").PadLeft(2, "0").ToUpper()
+            ' Characters that are not hex digits are dropped above. For example, "A" pads to
             ' "0A", and 0x40 + 0x0A shows as "4A". PadLeft keeps results below 0x10 at two
             ' characters.
             lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" & txtAddrOffset.Text)).PadLeft(2, "0")
@@ -181,7 +181,7 @@ Partial Public Class TDA38740R2Wizard
         If formLoaded Then
 
             'Ensure that 2 characters are always displayed in textbox 
-            txtExtAddrOffset.Text = txtExtAddrOffset.Text.PadLeft(2, "0").ToUpper()
+            txtExtAddrOffset.Text = System.Text.RegularExpressions.Regex.Replace(txtExtAddrOffset.Text, "[^0-9A-Fa-f]", "").PadLeft(2, "0").ToUpper()
             lblExtActualI2CAddr.Text = Hex(nudExtI2CAddress.Value + CInt("&h" & txtExtAddrOffset.Text)).PadLeft(2, "0")
             lblExtActualPMBusAddr.Text = Hex(nudExtPMBusAddress.Value + CInt("&h" & txtExtAddrOffset.Text)).PadLeft(2, "0")
         End If

@@ -99,8 +99,8 @@ Partial Public Class TDA38740Wizard
         If formLoaded Then
             ' Padding turns "A" into "0A" and an empty box into "00", which is 0. Setting Text
             ' raises TextChanged once more, but the padded text is already two digits, so it stops
-            ' there. Text that is not hex makes CInt throw InvalidCastException.
-            txtAddrOffset.Text = txtAddrOffset.Text.PadLeft(2, "0"c).ToUpper
+            ' there. Characters that are not hex digits are dropped, so CInt always parses.
+            txtAddrOffset.Text = System.Text.RegularExpressions.Regex.Replace(txtAddrOffset.Text, "[^0-9A-Fa-f]", "").PadLeft(2, "0"c).ToUpper
             ' For example, a base of 0x40 plus offset "0A" shows "4A".
             lblActualI2CAddr.Text = Hex(nudI2cAddress.Value + CInt("&h" & txtAddrOffset.Text)).PadLeft(2, "0"c)
             lblActualPMBusAddr.Text = Hex(nudPMBusAddress.Value + CInt("&h" & txtAddrOffset.Text)).PadLeft(2, "0"c)
@@ -139,7 +139,7 @@ Partial Public Class TDA38740Wizard
     End Sub
     Private Sub txtextAddrOffset_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtExtAddrOffset.TextChanged
         If formLoaded Then
-            txtExtAddrOffset.Text = txtExtAddrOffset.Text.PadLeft(2, "0"c).ToUpper
+            txtExtAddrOffset.Text = System.Text.RegularExpressions.Regex.Replace(txtExtAddrOffset.Text, "[^0-9A-Fa-f]", "").PadLeft(2, "0"c).ToUpper
             lblExtActualI2CAddr.Text = Hex(nudExtI2CAddress.Value + CInt("&h" & txtExtAddrOffset.Text)).PadLeft(2, "0"c)
             lblExtActualPMBusAddr.Text = Hex(nudExtPMBusAddress.Value + CInt("&h" & txtExtAddrOffset.Text)).PadLeft(2, "0"c)
         End If
