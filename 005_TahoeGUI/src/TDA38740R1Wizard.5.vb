@@ -70,14 +70,14 @@ Partial Public Class TDA38740R1Wizard
             ' Now to keep track of device address, we add the address offset of the device back on the GUI address
             ActualI2CAddr = DesiredI2CAddr + ActualAddressOffset
             ActualPMBusAddr = DesiredPMBusAddr + ActualAddressOffset
+
+            ' The board entry is replaced by the design object before WriteMalibu, so the write
+            ' uses the wizard's settings with the addresses set below.
+            GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex) = DeviceInDesign
             GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress = ActualI2CAddr
             GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).I2CAddressOffset = ActualAddressOffset
             GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(0).PMBusAddress = ActualPMBusAddr
             GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PMBusAddressOffset = ActualAddressOffset
-
-            ' The board entry is replaced by the design object before WriteMalibu, so the write
-            ' uses the wizard's settings.
-            GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex) = DeviceInDesign
 
             ' ----Writing part is of MalibuR1wizard_CloseFormAndWriteAll module changed accordingly----
             Status = WriteMalibu(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex)
