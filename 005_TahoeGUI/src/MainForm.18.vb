@@ -717,7 +717,7 @@ Partial Public Class MainForm
             SW.WriteLine("//*********************************")
             SW.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(PacketLines, iCounter)).PadLeft(8, "0"c))
             For i = 0 To iCounter - 1
-                SW.WriteLine(PacketLines(i), enUS)
+                SW.WriteLine(PacketLines(i))
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -843,7 +843,7 @@ Partial Public Class MainForm
             sw.WriteLine("//*********************************")
             sw.WriteLine("CRC32 : 0x" & Hex(CalculateCRC32(line, lineCount)).PadLeft(8, "0"c))
             For i As Integer = 0 To lineCount - 1
-                sw.WriteLine(line(i), culture)
+                sw.WriteLine(line(i))
             Next
         End Using
     End Sub
