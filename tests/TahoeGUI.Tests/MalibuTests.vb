@@ -590,4 +590,20 @@ Public Class MalibuTests
         Assert.Equal({"E0", "E1"}, {device.Buffer(&H28C), device.Buffer(&H28D)})
     End Sub
 
+    <Fact>
+    Public Sub TDA38740DesignWizardWritesTheExtendedOperation()
+        Dim frm = BoardWith("TDA38740")
+        InDesignWizard(Of TDA38740Wizard)(frm,
+            Sub(wizard)
+                wizard.btnSettingOptions.PerformClick()
+                wizard.cboExtFsw.SelectedIndex = 0
+                ' Open Loop Voltage - No Slew Rate
+                wizard.cboExtOperation.SelectedIndex = 2
+                wizard.btnWriteToDevice.PerformClick()
+                wizard.btnWriteToDevice.PerformClick()
+            End Sub)
+        ' OPERATION (01h) is a byte command: 80h in the low byte of its buffer slot.
+        Assert.Equal("80", GlobalVariables.Board.Group(0).Device(0).Buffer(512 + 2))
+    End Sub
+
 End Class
