@@ -525,26 +525,32 @@ Public Class SierraPMBus
 
     Private Sub lvwSummary_click(ByVal sender As Object, ByVal e As EventArgs) Handles lvwSummary.Click
         Dim index As Integer = 0
+        Dim torritix_en = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.PMB_TORRITIX_EN)
+        Dim hp_en = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.PMB_HP_EN)
         Try
             If lvwSummary.SelectedItems.Count > 0 Then
                 Dim Code As Integer = Hex2Int(lvwSummary.SelectedItems(0).SubItems(0).Text)
                 ' "123" on the button means the combo holds the by-name order, so the search walks
-                ' the same list the combo was filled from.
+                ' the same list, with the same customer filter, that the combo was filled from.
                 If btnSortCommand.Text = "123" Then
                     For Each ci In SierraPMBusCommandList.SierraPMBusCommandByName
-                        If ci.Code = Code Then
-                            cboPMBcommand.SelectedIndex = index
-                            Exit For
+                        If ci.Customer = "" Or ci.Customer = "BRIRARA" Or (ci.Customer = "TORRITIX" And torritix_en = 1) Or (ci.Customer = "IXVEVO" And hp_en = 1) Then
+                            If ci.Code = Code Then
+                                cboPMBcommand.SelectedIndex = index
+                                Exit For
+                            End If
+                            index += 1
                         End If
-                        index += 1
                     Next
                 Else
                     For Each ci In SierraPMBusCommandList.SierraPMBusCommandByCode
-                        If ci.Code = Code Then
-                            cboPMBcommand.SelectedIndex = index
-                            Exit For
+                        If ci.Customer = "" Or ci.Customer = "BRIRARA" Or (ci.Customer = "TORRITIX" And torritix_en = 1) Or (ci.Customer = "IXVEVO" And hp_en = 1) Then
+                            If ci.Code = Code Then
+                                cboPMBcommand.SelectedIndex = index
+                                Exit For
+                            End If
+                            index += 1
                         End If
-                        index += 1
                     Next
                 End If
             End If
@@ -1220,8 +1226,7 @@ Public Class SierraPMBus
                             cboLoop(1).Items.Add(element)
                         Next
                     Case PMB_TON_DELAY
-                        Dim Items() As String = {"0ms", _
-                                                 "0.2ms", _
+                        Dim Items() As String = {"0.2ms", _
                                                  "0.4ms", _
                                                  "0.6ms", _
                                                  "0.8ms", _
@@ -1626,10 +1631,10 @@ Public Class SierraPMBus
                             'Upper 5 bits are the exponent and lower 11 bits the mantissa
                             EXPONENT = Sbin2Sng(V.Substring(0, 5))
                             MANTISSA = Sbin2Sng(V.Substring(5))
-                            Value = MANTISSA * 2 ^ EXPONENT
+                            Value = Math.Round(MANTISSA * 2 ^ EXPONENT, 2)
 
-                            ' Each case covers everything up to the next listed level, so a value
-                            ' slightly off a level after rounding still selects it. For example,
+                            ' Value is rounded to two decimals first, so a level stored slightly
+                            ' low, such as 614/256 = 2.398, still selects it. For example,
                             ' 2.0 selects index 2 (1.8V), and anything from 3.4 up selects 3.45V.
                             ' These ranges must stay the same as in PMBusDecode.
                             Select Case Value
@@ -1697,9 +1702,9 @@ Public Class SierraPMBus
                         For I = 0 To 1
                             V = Hex2Bin(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(I, SelectedPMBusCommand.Code), -1)
                             If V = "10111001" Then
-                                cboLoop(I).SelectedIndex = 0
+                                ucCommonCbo.cboLoop.SelectedIndex = 0
                             Else
-                                cboLoop(I).SelectedIndex = -1
+                                ucCommonCbo.cboLoop.SelectedIndex = -1
                             End If
                         Next
                     Case PMB_MFR_SPECIFIC_08
@@ -1989,7 +1994,7 @@ Public Class SierraPMBus
                             Dim Exp As Single = Sbin2Sng(V1.Substring(0, 5))
                             Dim Man As Single = Sbin2Sng(V1.Substring(5))
                             Dim ArrayOfFailtLimits() As Single = {1.2, 1.5, 1.8, 2.1, 2.4, 2.8, 3.1, 3.45}
-                            Dim ReadBackFailtLimit As Single = Man * 2 ^ Exp
+                            Dim ReadBackFailtLimit As Single = Math.Round(Man * 2 ^ Exp, 2)
                             Dim Ret As Single = ReadBackFailtLimit
                             ' These are the same ranges UpdateControl uses for the combo, so the
                             ' summary and the editor agree.
@@ -2163,7 +2168,7 @@ Public Class SierraPMBus
         picWrite.Image = Nothing
 
         Try
-            ' Any exception from the read is swallowed below, leaving both icons cleared.
+            ' Any exception from the read is caught below and shown as a failed read.
             If UsbCommandModule.ReadPMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False) = 0 Then
                 UpdateControl()
                 picRead.Image = My.Resources.Ok
@@ -2172,6 +2177,7 @@ Public Class SierraPMBus
             End If
 
         Catch ex As Exception
+            picRead.Image = My.Resources.Close
         End Try
 
         btnRead.BackColor = Color.White
@@ -2347,7 +2353,8 @@ Public Class SierraPMBus
                 ' Writing 0xFF sets every bit, which under PMBus clears the latched status bits.
                 ' The button reads "Clear Fault" for the status byte commands other than
                 ' STATUS_BYTE.
-                GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(I, SelectedPMBusCommand.Code) = "FF"
+                GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code) = "FF"
+                GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, SelectedPMBusCommand.Code) = "FF"
             Case "read only"
 
             Case "CommonTxt"
