@@ -329,12 +329,12 @@ Partial Public Class SierraSVID
 
         ObjRegister = Sierra.LP3_PSYS_W1_LVL_H
         Writeback = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, ObjRegister) * ObjRegister.Delta + ObjRegister.Offset
-        SetWarning(txtPsysWarning1, SetValue(nudPsysWarning1, Writeback))
+        SetWarning(nudPsysWarning1, SetValue(nudPsysWarning1, Writeback))
         txtPsysWarning1.Text = Format(Convert.ToSingle(nudPsysWarning1.Value / 255) * nPinMaxScale, "0")
 
         ObjRegister = Sierra.LP3_PSYS_W2_LVL_H
         Writeback = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, ObjRegister) * ObjRegister.Delta + ObjRegister.Offset
-        SetWarning(txtPsysWarning2, SetValue(nudPsysWarning2, Writeback))
+        SetWarning(nudPsysWarning2, SetValue(nudPsysWarning2, Writeback))
         txtPsysWarning2.Text = Format(Convert.ToSingle(nudPsysWarning2.Value / 255) * nPinMaxScale, "0")
 
         ObjRegister = Sierra.LP3_PSYS_WARN1_CNT
