@@ -295,7 +295,7 @@ Partial Public Class SierraTelemetry
 
     If clearChildren And targetControl.HasChildren Then
       For Each inControl In targetControl.Controls
-        ClearMessages(targetControl)
+        ClearMessages(inControl, clearChildren)
       Next
 
     End If
@@ -455,6 +455,7 @@ Partial Public Class SierraTelemetry
     Dim NPH_Max As Integer
     SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
     SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+    If SelectedDeviceIndex = -1 Then Exit Sub
 
     ' A zero phase count on loop 1 is taken to mean Loop B is absent.
     NPH_Max = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraRegisterModule.Sierra.LP1_NPH_MAX)
@@ -635,8 +636,9 @@ Partial Public Class SierraTelemetry
           Try
             ' Setting SelectedIndex past the item count throws ArgumentOutOfRangeException. The
             ' catch blanks the box and marks it, CheckErrors then reports the mark, and writing is
-            ' blocked.
+            ' blocked until a refresh loads a listed value and clears the mark.
             inComboBox.SelectedIndex = value
+            SetError(inComboBox, "")
           Catch ex As Exception
             'The value was inconsistent with the available values
             'just use -1 and denote an error
@@ -910,7 +912,7 @@ Partial Public Class SierraTelemetry
       lvwLoop.Items(2).SubItems(2).Text = ""
       lvwLoop.Items(3).SubItems(2).Text = ""
 
-      For i = 0 To 3
+      For i = 0 To 8
         lvwLoop.Items(i + 4).SubItems(2).Text = ""
       Next
 
@@ -958,7 +960,7 @@ Partial Public Class SierraTelemetry
       lvwLoop.Items(2).SubItems(2).Text = ""
       lvwLoop.Items(3).SubItems(2).Text = ""
 
-      For i = 0 To 3
+      For i = 0 To 8
         lvwLoop.Items(i + 4).SubItems(2).Text = ""
       Next
 
