@@ -1036,7 +1036,7 @@ Public Class OpusPMBus
                             Exponent = Sbin2Sng(Binary.Substring(0, 5))
 
                             Mantissa = Sbin2Sng(Binary.Substring(5))
-                            VoutValue = Mantissa * (2 ^ Exponent)
+                            VoutValue = Math.Round(Mantissa * (2 ^ Exponent), 2)
 
                             ''Find the closest value
                             Select Case VoutValue
@@ -1409,7 +1409,7 @@ Public Class OpusPMBus
                         Dim Mantissa = Sbin2Sng(BinaryData.Substring(5))
 
                         Dim VoutOVFaultLimitData() As Single = {1.2, 1.5, 1.8, 2.1, 2.4, 2.8, 3.1, 3.45}
-                        Dim VoutValue As Single = Mantissa * (2 ^ Exponent)
+                        Dim VoutValue As Single = Math.Round(Mantissa * (2 ^ Exponent), 2)
                         ''Find the closest value
                         Select Case VoutValue
                             Case Is < 1.5

@@ -1562,7 +1562,7 @@ Public Class SequoiaPMBus
                         For i = 0 To 1
                             bin = Hex2Bin(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code), -1)
                             N = Sbin2Sng(bin.Substring(0, 5))
-                            P = Sbin2Sng(bin.Substring(5)) * 2 ^ (N)
+                            P = Math.Round(Sbin2Sng(bin.Substring(5)) * 2 ^ (N), 2)
 
                             ' Each band runs from one option up to the next, so a value between
                             ' options shows the lower one; for example, 2.0 V selects "1.8V".
@@ -1905,7 +1905,7 @@ Public Class SequoiaPMBus
                         N = Sbin2Sng(bin.Substring(0, 5))
                         Y = Sbin2Sng(bin.Substring(5))
                         Dim VoutIndex() As Single = {1.2, 1.5, 1.8, 2.1, 2.4, 2.8, 3.1, 3.45}
-                        Dim value As Single = Y * 2 ^ (N)
+                        Dim value As Single = Math.Round(Y * 2 ^ (N), 2)
 
                         ' These bands are the same as the combo bands in UpdateControl, and
                         ' VoutIndex plays no part in the lookup. Anything at or above 3.4 V shows

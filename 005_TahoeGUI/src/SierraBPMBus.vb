@@ -1475,7 +1475,7 @@ Public Class SierraBPMBus
                             LoopAbytehex = GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(LoopIndex, SelectedPMBusCommand.Code)
                             LoopAbyteValue = Hex2Bin(LoopAbytehex, -1)
                             N = Sbin2Sng(LoopAbyteValue.Substring(0, 5))
-                            ExpectedValue = Sbin2Sng(LoopAbyteValue.Substring(5)) * 2 ^ N
+                            ExpectedValue = Math.Round(Sbin2Sng(LoopAbyteValue.Substring(5)) * 2 ^ N, 2)
                             ' Each range ends at the next listed choice, so a value between two
                             ' steps shows the lower one (1.6 V shows 1.5V). Anything from 3.4 up
                             ' shows 3.45V.
@@ -1771,7 +1771,7 @@ Public Class SierraBPMBus
                         strBin = Hex2Bin(data, -1)
                         N = Sbin2Sng(strBin.Substring(0, 5))
                         Dim mantissa As Single = Sbin2Sng(strBin.Substring(5))
-                        ExpectedValue = mantissa * 2 ^ N
+                        ExpectedValue = Math.Round(mantissa * 2 ^ N, 2)
                         Select Case ExpectedValue
                             Case Is < 1.5
                                 strDecode = "1.2V"
