@@ -2089,7 +2089,8 @@ Public Class SierraBPMBus
                 Next
 
             Case "Status Byte"
-                GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(LoopIndex, SelectedPMBusCommand.Code) = "FF"
+                GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code) = "FF"
+                GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, SelectedPMBusCommand.Code) = "FF"
 
             Case "read only"
 
