@@ -1737,7 +1737,9 @@ Public Class OpusPMBus
                     Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code) = nData
                 Next
             Case "Status Byte"
-                Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code) = "FF"
+                For i = 0 To 2
+                    Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code) = "FF"
+                Next
             Case "read only"
             Case "CommonTxt"
                 ' The hex text is stored as typed for loops 0 and 1. MaxLength, set in
