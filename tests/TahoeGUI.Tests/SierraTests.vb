@@ -472,4 +472,21 @@ Public Class SierraTests
         Assert.Equal(&B010111111, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.LP0_ONE_OVER_L))
     End Sub
 
+    ''' <summary>
+    ''' Nvidia PWM in low performance mode: a pin moved to another pad writes the earlier pad's
+    ''' select back to 0, so only the chosen pin stays selected.
+    ''' </summary>
+    <Fact>
+    Public Sub PwmPinMovedLeavesOnlyTheNewPinSelected()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.PWM_VID_V12_AUX_EN, 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.GP0_PAD_SEL, 1)
+        Click(frm, "tsmNvidiaPWM_Click")
+        Dim page = CType(VisiblePage("SierraPWM"), SierraPWM)
+        page.cboPinSelection.SelectedIndex = 1
+        WriteButton(page).PerformClick()
+        Assert.Equal({0, 1}, {SierraRegisterModule.Sierra.GP0_PAD_SEL, SierraRegisterModule.Sierra.GP1_PAD_SEL}.Select(Function(r) UsbCommandModule.GetRegisterValue(0, 0, r)))
+    End Sub
+
 End Class
