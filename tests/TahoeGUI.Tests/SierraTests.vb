@@ -489,4 +489,24 @@ Public Class SierraTests
         Assert.Equal({0, 1}, {SierraRegisterModule.Sierra.GP0_PAD_SEL, SierraRegisterModule.Sierra.GP1_PAD_SEL}.Select(Function(r) UsbCommandModule.GetRegisterValue(0, 0, r)))
     End Sub
 
+    ''' <summary>
+    ''' PMBus Commands' lists: a TON_DELAY picked is written as that delay's code, and a 2.4 V
+    ''' VOUT_OV_FAULT_LIMIT as the Write stores it (614/256 V) shows again as 2.4V.
+    ''' </summary>
+    <Fact>
+    Public Sub PmbusListCommandsKeepThePickedLevel()
+        Dim frm = OfflineBoard()
+        Click(frm, "tsmPMBus_Click")
+        Dim page = CType(VisiblePage("SierraPMBus"), SierraPMBus)
+        Dim levels = CType(Member(page, "cboLoop"), ComboBox())
+        page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) CStr(item).StartsWith("60"))
+        levels(0).SelectedItem = "1.0ms"
+        levels(1).SelectedItem = "1.0ms"
+        page.btnWrite.PerformClick()
+        Assert.Equal("E808", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H60))
+        GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H40) = "C266"
+        page.cboPMBcommand.SelectedItem = page.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) CStr(item).StartsWith("40"))
+        Assert.Equal("2.4V", levels(0).Text)
+    End Sub
+
 End Class
