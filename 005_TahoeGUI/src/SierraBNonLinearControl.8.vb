@@ -98,9 +98,9 @@ Partial Public Class SierraBNonLinearControl
                         ' as well.
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regName, Convert.ToInt32(nudLoopAAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment - nudLoopAAtrlHysteresis.Value / nudLoopAAtrlHysteresis.Increment))
                     Case (nudLoopBAtrlOnThreshold.Name)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regName, Convert.ToInt32(nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment))
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regName, Convert.ToInt32(nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment))
                     Case (nudLoopBAtrlHysteresis.Name)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regName, Convert.ToInt32(nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment - nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment))
+                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regName, Convert.ToInt32(nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment - nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment))
                     Case nudLoopAFatrKpDelta.Name, nudLoopAFatrKdDelta.Name, nudLoopAFatrKfp1Delta.Name, nudLoopAFatrKfp2Delta.Name
                         ' Stored negated, with no Offset and without the Signed check. For
                         ' example, 0.2 with increment 0.1 gives -2.

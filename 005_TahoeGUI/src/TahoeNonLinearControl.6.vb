@@ -144,10 +144,10 @@ Partial Public Class TahoeNonLinearControl
                     UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpRgstr, nudLoopAAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment - nudLoopAAtrlHysteresis.Value / nudLoopAAtrlHysteresis.Increment)
 
                 Case nudLoopBAtrlOnThreshold.Name
-                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpRgstr, nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment)
+                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpRgstr, nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment)
 
                 Case nudLoopBAtrlHysteresis.Name
-                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpRgstr, nudLoopBAtrlOnThreshold.Value / nudLoopAAtrlOnThreshold.Increment - nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment)
+                    UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpRgstr, nudLoopBAtrlOnThreshold.Value / nudLoopBAtrlOnThreshold.Increment - nudLoopBAtrlHysteresis.Value / nudLoopBAtrlHysteresis.Increment)
 
                 Case nudLoopAFatrKpDelta.Name, nudLoopAFatrKdDelta.Name, nudLoopAFatrKfp1Delta.Name, nudLoopAFatrKfp2Delta.Name
 
