@@ -294,6 +294,9 @@ Public Class TahoeNorrano
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
 
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
 
         If Use8BitAddress Then
             Me.Text = "Norrano - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
