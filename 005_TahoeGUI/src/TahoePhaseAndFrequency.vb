@@ -411,7 +411,7 @@ Public Class TahoePhaseAndFrequency
             Case Else
                 nudLoopANphMax.Maximum = 8
                 cboLoopBNphMax.Items.Add("Disabled")
-                TahoePinoutDiagram.PictureBox1.Image = Nothing
+                If frmPinoutDiagram IsNot Nothing Then frmPinoutDiagram.PictureBox1.Image = Nothing
                 errString = "select a bond option"
                 grpLoopB.Enabled = False
         End Select
