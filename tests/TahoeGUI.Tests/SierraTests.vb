@@ -509,4 +509,14 @@ Public Class SierraTests
         Assert.Equal("2.4V", levels(0).Text)
     End Sub
 
+    ''' <summary>With input power measured, Input Settings caps Vin OVP at the PI slope's limit in half volts: slope 96 gives 4.5 V.</summary>
+    <Fact>
+    Public Sub InputSettingsCapsVinOvpInHalfVolts()
+        Dim frm = OfflineBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.PI_MEAS_EN, 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.PI_VIN_PWL_SLOPE, 96)
+        Click(frm, "tsmInputSettings_Click")
+        Assert.Equal(4.5D, CType(VisiblePage("SierraInputSettings"), SierraInputSettings).nudVinOVP.Maximum)
+    End Sub
+
 End Class
