@@ -27,8 +27,8 @@ Partial Public Class SequoiaMultiFunction
         ' combos use it. With the second customer and a value of 1 they offer an extra item.
         Dim dvidRiseFall As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.BRIVERIA_MODE)
         ' Each nested call has its own Try. An exception therefore stops only the current
-        ' control's call, and the caller's loop goes on with the next sibling. No message is shown
-        ' for it, and controls already filled keep their new values.
+        ' control's call, and the caller's loop goes on with the next sibling. The exception's message
+        ' is marked on that control, and controls already filled keep their new values.
         Try
             'This series of "If" statements addresses all container-type controls on a form
 
@@ -1353,6 +1353,7 @@ Partial Public Class SequoiaMultiFunction
 
 
         Catch ex As Exception
+            SetError(controlItem, ex.Message)
         End Try
         ' This runs at the end of every call, nested ones included, and also after an exception
         ' has been caught.

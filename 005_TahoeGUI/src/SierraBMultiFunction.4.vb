@@ -1285,9 +1285,10 @@ Partial Public Class SierraBMultiFunction
                     End Select
             End Select
         Catch ex As Exception
+            SetError(controlItem, ex.Message)
         End Try
         ' This runs at the end of every call, including each recursive one and after any exception
-        ' swallowed above.
+        ' caught above.
         btnWrite.Text = "Write to device"
     End Sub
 End Class
