@@ -169,7 +169,7 @@ Partial Public Class TDA38641R1Wizard
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         'Update ListView

@@ -16,7 +16,7 @@ Partial Public Class TDA38641Wizard
 
         Dim i As Integer = 0
         Try
-            ' Any exception ends this loop silently. Rows after the failing one keep the Nothing
+            ' Any exception ends this loop with a message. Rows after the failing one keep the Nothing
             ' left by Array.Clear.
             For i = 0 To SummaryItem.GetUpperBound(0)
                 lvwDecodeItem(i, 0) = SummaryItem(i, 1)
@@ -148,7 +148,7 @@ Partial Public Class TDA38641Wizard
                 End Select
             Next
         Catch Ex As Exception
-            'Do Nothing
+            MessageBox.Show("Some summary items could not be decoded: " & Ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         ' Stripes follow the overall row index, so lvwSummary2 starts on LightGray (25 Mod 2 = 1).

@@ -422,7 +422,7 @@ Partial Public Class TDA38740R1Wizard
 
             Next
         Catch ex As Exception
-
+            MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         ' add to listview control

@@ -361,7 +361,7 @@ Partial Public Class TDA38740R2Wizard
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         bgColor = {Color.White, Color.LightGray}

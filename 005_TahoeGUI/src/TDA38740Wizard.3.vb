@@ -359,6 +359,7 @@ Partial Public Class TDA38740Wizard
                 End If
             Next
         Catch ex As Exception
+            MessageBox.Show("Some summary items could not be decoded: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         ' display on page 
