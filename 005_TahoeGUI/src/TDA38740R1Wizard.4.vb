@@ -551,8 +551,8 @@ Partial Public Class TDA38740R1Wizard
         Dim buffer As String = Hex2Bin(DeviceInDesign.Buffer(writeAddress + 1), -1) & _
            Hex2Bin(DeviceInDesign.Buffer(writeAddress), -1)
 
-        If registerValue > 2 ^ register.Length Then
-            registerValue = CInt(2 ^ register.Length)
+        If registerValue > 2 ^ register.Length - 1 Then
+            registerValue = CInt(2 ^ register.Length - 1)
         End If
 
         ' Replace the string with the new register value

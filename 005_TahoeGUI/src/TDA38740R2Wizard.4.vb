@@ -590,8 +590,8 @@ Partial Public Class TDA38740R2Wizard
 
         registerBin = Hex2Bin(DeviceInDesign.Buffer(address + 1)) & Hex2Bin(DeviceInDesign.Buffer(address))
 
-        If registerValue > (2 ^ register.Length) Then
-            registerValue = 2 ^ register.Length
+        If registerValue > (2 ^ register.Length) - 1 Then
+            registerValue = 2 ^ register.Length - 1
         End If
         'Convert registerValue to binary string, length dependent
         'Overwrite the value to the appropriate spot in registerBin (bits overwritten dependent on length)

@@ -421,7 +421,7 @@ Partial Public Class TDA38740Wizard
         Dim DoubleBuffer As String = Hex2Bin(DeviceInDesign.Buffer(RegStartIndex + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(RegStartIndex), -1)
 
         'Error Prevention
-        If registerValue > 2 ^ register.Length Then registerValue = CInt(2 ^ (register.Length))
+        If registerValue > 2 ^ register.Length - 1 Then registerValue = CInt(2 ^ register.Length - 1)
 
         'Update Temporary Buffer
         DoubleBuffer = DoubleBuffer.Substring(0, 16 - (register.Start + register.Length)) & Int2Bin(registerValue, register.Length) & DoubleBuffer.Substring(16 - register.Start)
