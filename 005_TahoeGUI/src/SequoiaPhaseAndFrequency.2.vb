@@ -81,7 +81,10 @@ Partial Public Class SequoiaPhaseAndFrequency
         updatedRegisters.Add(Sequoia.LP1_VOUT_SLOW)
         ' These two registers are read from the device first, so the check below uses live output
         ' voltages rather than values left from an earlier read.
-        ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, updatedRegisters)
+        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, updatedRegisters) <> 0 And (Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = 2 Or ForceI2cPMBusOk) Then
+            MsgBox("Unable to read the output voltages from the device." + vbNewLine + "Please check communication and try again.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         Dim intLoopVoutSlow As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP0_VOUT_SLOW)
         Dim intLoop2VoutSlow As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.LP1_VOUT_SLOW)

@@ -85,7 +85,10 @@ Partial Public Class SierraBPhaseAndFrequency
         regList.Clear()
         regList.Add(SierraB.LP0_VOUT_SLOW)
         regList.Add(SierraB.LP1_VOUT_SLOW)
-        ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, regList)
+        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, regList) <> 0 And (Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = 2 Or ForceI2cPMBusOk) Then
+            MsgBox("Unable to read the output voltages from the device." + vbNewLine + "Please check communication and try again.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         Dim loop0_vout As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VOUT_SLOW)
         Dim loop1_vout As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VOUT_SLOW)
         ' Volts = raw code * Delta. For example, a raw 80 with a Delta of 0.005 gives 0.4 V, which

@@ -117,7 +117,10 @@ Public Class TahoePhaseAndFrequency
         comList.Add(Tahoe.LP1_VOUT_SLOW)
         ' Both voltage registers are read fresh from the device so the check does not rest on
         ' cached values.
-        ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, comList)
+        If ReadRegisterList(SelectedGroupIndex, SelectedDeviceIndex, comList) <> 0 And (Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cOK = 2 Or ForceI2cPMBusOk) Then
+            MsgBox("Unable to read the output voltages from the device." + vbNewLine + "Please check communication and try again.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         Dim Lp0_vout As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_VOUT_SLOW)
         Dim Lp1_vout As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_VOUT_SLOW)
         ' Raw × Delta gives the volts used for both the check and the message.
