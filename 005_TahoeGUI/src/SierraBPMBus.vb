@@ -455,6 +455,8 @@ Public Class SierraBPMBus
     ''' </summary>
     Private Sub lvwSummary_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwSummary.Click
         Dim itemIndex As Integer = 0
+        Dim PMB_TORRITIX_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.PMB_TORRITIX_EN)
+        Dim PMB_HP_EN As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.PMB_HP_EN)
         Try
             If lvwSummary.SelectedItems.Count > 0 Then
                 Dim commandCodeItemText As String = lvwSummary.SelectedItems(0).SubItems(0).Text
@@ -462,20 +464,25 @@ Public Class SierraBPMBus
                 Dim commandcode As Integer = UtilityModule.Hex2Int(commandCodeItemText)
 
                 If btnSortCommand.Text = "123" Then
+                    ' Only the commands the combo was filled with are counted, under the same customer filter.
                     For Each optPMBusCommand As GlobalVariables.stPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByName
-                        If optPMBusCommand.Code = commandcode Then
-                            cboPMBcommand.SelectedIndex = itemIndex
-                            Exit For
+                        If optPMBusCommand.Customer = "" Or optPMBusCommand.Customer = "BRIRARA" Or (optPMBusCommand.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or (optPMBusCommand.Customer = "IXVEVO" And PMB_HP_EN = 1) Then
+                            If optPMBusCommand.Code = commandcode Then
+                                cboPMBcommand.SelectedIndex = itemIndex
+                                Exit For
+                            End If
+                            itemIndex += 1
                         End If
-                        itemIndex += 1
                     Next
                 Else
                     For Each optPMBusCommand As GlobalVariables.stPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByCode
-                        If optPMBusCommand.Code = commandcode Then
-                            cboPMBcommand.SelectedIndex = itemIndex
-                            Exit For
+                        If optPMBusCommand.Customer = "" Or optPMBusCommand.Customer = "BRIRARA" Or (optPMBusCommand.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or (optPMBusCommand.Customer = "IXVEVO" And PMB_HP_EN = 1) Then
+                            If optPMBusCommand.Code = commandcode Then
+                                cboPMBcommand.SelectedIndex = itemIndex
+                                Exit For
+                            End If
+                            itemIndex += 1
                         End If
-                        itemIndex += 1
                     Next
                 End If
             End If
