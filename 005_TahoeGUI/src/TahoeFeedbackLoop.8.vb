@@ -405,12 +405,12 @@ Partial Public Class TahoeFeedbackLoop
                         End If
                 End Select
             Case GetType(ComboBox)
-                If ControlDictionary.ContainsKey(controlItem.Name) Then
+                If ControlDictionary.ContainsKey(controlItem.Name) AndAlso CType(controlItem, ComboBox).SelectedIndex <> -1 Then
                     register = ControlDictionary(controlItem.Name)
                     commandList.Add(register)
                     With CType(controlItem, ComboBox)
-                        ' The selected index is stored as the raw value, including -1 when nothing
-                        ' is selected.
+                        ' The selected index is stored as the raw value. A combo with nothing
+                        ' selected is skipped and its register is not written.
                         UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, .SelectedIndex)
                     End With
                 End If
