@@ -13,8 +13,8 @@ Partial Public Class TahoeMisc
         Dim theComboBox As ComboBox
         Dim theNumericUpDown As NumericUpDown
         Dim hiBit, loBit, chargeRegister, dischargeRegister As Integer
-        ' This is read again on every call, recursive ones included. Only the Loop B Ph2 gain
-        ' spinner uses it, and the Loop B Ph2 open-loop box also needs the bond option trim.
+        ' This is read again on every call, recursive ones included. The Loop B Ph2 gain
+        ' spinner and open-loop box use it, together with the bond option trim.
         Dim loopMode As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LOOP_MODE)
 
         ' Types are matched exactly. Containers other than TabControl and GroupBox are not
@@ -66,10 +66,10 @@ Partial Public Class TahoeMisc
                             .Increment = registerValue.Delta / 1000
                             SetValue(theNumericUpDown, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerValue) * Convert.ToSingle(.Increment))
                         End With
-                    ' No dictionary entry is used here. Loop mode 3 maps this spinner to CH4_APC,
-                    ' and any other mode maps it to CH7_APC.
+                    ' No dictionary entry is used here. BOND_OPTION_TRIM 1 with loop mode 3 maps
+                    ' this spinner to CH4_APC, and anything else maps it to CH7_APC.
                     Case nudLoopBIsenGainPh2.Name
-                        If loopMode = 3 Then
+                        If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.BOND_OPTION_TRIM) = 1 And loopMode = 3 Then
                             registerValue = Tahoe.CH4_APC
                         Else
                             registerValue = Tahoe.CH7_APC
@@ -265,7 +265,7 @@ Partial Public Class TahoeMisc
                     SetError(theComboBox, errorString)
                 ElseIf controlItem.Name = cboLoopBOpenLoopPh2.Name Then
                     ' Channel 4 is used only when BOND_OPTION_TRIM is 1 and the loop mode is 3.
-                    ' The Ph2 gain spinner checks the loop mode alone.
+                    ' The Ph2 gain spinner checks the same two conditions.
                     If GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.BOND_OPTION_TRIM) = 1 And loopMode = 3 Then
                         hiBit = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.CH4_PWM_FORCE_HI_BIF)
                         loBit = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.CH4_PWM_FORCE_LO_BIF)
