@@ -62,11 +62,12 @@ Partial Public Class TahoeMisc
                         ' throws DivideByZeroException.
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, rc, Convert.ToInt32(nud.Value / nud.Increment))
                         commandList.Add(rc)
-                    ' This gain takes its register from the loop mode, not from ControlDictionary:
-                    ' CH4_APC when the mode is 3 and CH7_APC otherwise. It is left out of the case
+                    ' This gain takes its register from the loop mode and BOND_OPTION_TRIM, not from
+                    ' ControlDictionary: CH4_APC when BOND_OPTION_TRIM is 1 and the mode is 3, and
+                    ' CH7_APC otherwise. It is left out of the case
                     ' list above because Select Case takes the first matching case.
                     Case nudLoopBIsenGainPh2.Name
-                        If myLoopMode = 3 Then
+                        If (UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.BOND_OPTION_TRIM) = 1) And (myLoopMode = 3) Then
                             rc = Tahoe.CH4_APC
                         Else
                             rc = Tahoe.CH7_APC
@@ -261,7 +262,7 @@ Partial Public Class TahoeMisc
                         If cboLoopBOpenLoopPh2.Visible = True Then
                             ' Loop B phase 2 forces CH4 only when BOND_OPTION_TRIM is 1 and the
                             ' loop mode is 3, and CH7 otherwise. The gain for the same phase
-                            ' checks the loop mode alone.
+                            ' follows the same rule.
                             If (myPhaseMode = 1) And (myLoopMode = 3) Then
                                 If cboLoopBOpenLoopPh2.SelectedIndex = 0 Then
                                     UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.CH4_PWM_FORCE_HI_BIF, 0)
