@@ -677,9 +677,13 @@ Partial Public Class TahoeMultiFunction
                             ElseIf FAULT2PADSEL = 1 Then
                                 cboVRENSelectionLoopB.SelectedIndex = 3
                             ElseIf FAULT1PADSEL = 1 Then
-                                ' If code 2 is set but no pad holds code 1, no branch runs and the
-                                ' selection is left as it was.
                                 cboVRENSelectionLoopB.SelectedIndex = 4
+                            Else
+                                ' If code 2 is set but no pad holds code 1, the box is cleared
+                                ' and marked with an error.
+                                cboVRENSelectionLoopB.SelectedIndex = -1
+                                cboVRENSelectionLoopB.Text = ""
+                                SetError(cboVRENSelectionLoopB, "Select a valid item")
                             End If
                         Else
                             cboVRENSelectionLoopB.SelectedIndex = -1
