@@ -475,7 +475,7 @@ Partial Public Class TahoeNonLinearControl
                         ' ControlDictionary.
                         Case Me.trkLoopADvidOvershoot.Name
                             Me.Action_35_2A()
-                        Case Me.trkLoopADvidOvershoot.Name
+                        Case Me.trkLoopBDvidOvershoot.Name
                             Me.Action_35_2B()
                     End Select
                 Case GetType(Button)
