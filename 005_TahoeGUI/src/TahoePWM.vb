@@ -530,6 +530,11 @@ Public Class TahoePWM
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
 
+        ' Device(-1) would throw, so nothing is refreshed until a device is selected.
+        If SelectedDeviceIndex = -1 Then
+            Exit Sub
+        End If
+
         'if the user selects a different device from the main window, update the device info at the top of the window
         If GlobalVariables.Use8BitAddress = True Then
             Me.Text = "nVidia" & " "c & "PWM" & " "c & "-" & " "c & "0x" & Hex(GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
