@@ -840,7 +840,12 @@ Public Class TahoePhaseAndFrequency
                             lA_phaseMax = 1
                         End If
                         SetValue(nudLoopANphMax, lA_phaseMax)
-                        cboLoopBNphMax.SelectedIndex = lB_phaseMax
+                        If lB_phaseMax > cboLoopBNphMax.Items.Count - 1 Then
+                            cboLoopBNphMax.SelectedIndex = -1
+                            SetError(cboLoopBNphMax, "Please select a value value.")
+                        Else
+                            cboLoopBNphMax.SelectedIndex = lB_phaseMax
+                        End If
 
                         grpLoopB.Enabled = True
                     Case Else
