@@ -797,11 +797,16 @@ Partial Public Class TahoePowerStateTransition
 
                     theRegister = ControlDictionary.Item(controlItem.Name)
                     Dim txt As TextBox = CType(controlItem, TextBox)
-                    ' Every register reaching this case goes through UInt2Int with its Length,
-                    ' whatever its Signed flag. The result is scaled by Delta and Offset and shown
+                    ' Signed registers reaching this case go through UInt2Int with their Length,
+                    ' and unsigned ones are used as read. The result is scaled by Delta and Offset and shown
                     ' with two decimals. Example: a UInt2Int result of -3 with Delta 0.25 and
                     ' Offset 0 shows -0.75.
-                    Dim tempValue As Single = UInt2Int(UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, theRegister), theRegister.Length) * theRegister.Delta + theRegister.Offset
+                    Dim tempValue As Single
+                    If theRegister.Signed Then
+                        tempValue = UInt2Int(UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, theRegister), theRegister.Length) * theRegister.Delta + theRegister.Offset
+                    Else
+                        tempValue = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, theRegister) * theRegister.Delta + theRegister.Offset
+                    End If
                     txt.Text = Format(tempValue, "0.00")
 
 
