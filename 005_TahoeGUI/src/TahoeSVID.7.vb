@@ -185,6 +185,7 @@ Partial Public Class TahoeSVID
                             Else
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerData, currentVal + 192)
                             End If
+                            commandList.Add(registerData)
                         Case cboLoopBVoutMax.Name
                             Dim registerData As RegisterClass = ControlDictionary(controlItem.Name)
                             Dim cboBox As ComboBox = CType(controlItem, ComboBox)
@@ -194,6 +195,7 @@ Partial Public Class TahoeSVID
                             Else
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerData, currentVal + 192)
                             End If
+                            commandList.Add(registerData)
                         Case cboSVIDAddressSetting.Name
                             ' Each index selects a fixed set of four values, and all four
                             ' registers are written and queued together for every index from 0 to
@@ -442,6 +444,7 @@ Partial Public Class TahoeSVID
                             Else
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerData, cboLoopAVIDTable.SelectedIndex)
                             End If
+                            commandList.Add(registerData)
                         Case cboLoopBVIDTable.Name
                             Dim registerData As RegisterClass = ControlDictionary(controlItem.Name)
                             If cboLoopBVIDTable.SelectedIndex = 2 Then
@@ -449,6 +452,7 @@ Partial Public Class TahoeSVID
                             Else
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registerData, cboLoopBVIDTable.SelectedIndex)
                             End If
+                            commandList.Add(registerData)
                         Case cboLoopAI2CSRSlow.Name, cboLoopBI2CSRSlow.Name
                             Dim cboBox As ComboBox = CType(controlItem, ComboBox)
                             Dim registerData As RegisterClass = ControlDictionary(controlItem.Name)
