@@ -15,9 +15,13 @@ Public Class TahoeSummary
 
     Private Sub RegisterUpdate_Event(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
         ' Other property changes on the main form are ignored here.
-        If e.PropertyName = "Tahoe" Then
+        If e.PropertyName = "Tahoe" And FormLoaded Then
             RefreshForm()
         End If
+    End Sub
+
+    Private Sub TahoeSummary_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RegisterUpdate = Nothing
     End Sub
 
 #End Region
@@ -34,11 +38,12 @@ Public Class TahoeSummary
         ' GenerateListView must run first, because ListRegisters uses the lvwSummary it creates.
         GenerateListView()
         ListRegisters()
+        FormLoaded = True
     End Sub
 
 
     Private Sub RefreshForm()
-        ' Until the first refresh, rows are read with both indices at 0.
+        ' Load lists device 0 of group 0; showing the form then refreshes for the selected device.
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
         ListRegisters()
