@@ -543,8 +543,8 @@ Public Class TahoeTempSettings
                 commandList.Add(reg)
                 Dim nud As NumericUpDown = DirectCast(controlItem, NumericUpDown)
                 If reg.Signed Then
-                    ' A value of zero takes the second branch, not this one.
-                    If nud.Value > 0 Then   'positive value
+                    ' A value of zero takes this branch, not the second one.
+                    If nud.Value >= 0 Then   'positive value
                         integerValue = (Convert.ToSingle(nud.Value) - reg.Offset) / reg.Delta
                     Else 'negative value
                         ' Negative values are stored in two's complement over reg.Length bits. For
