@@ -43,9 +43,11 @@ Public Class ThermalNTC
     Private Sub nud1ThermalBeta_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudChilBeta.ValueChanged, nudChilNTC.ValueChanged, nudChilFixed.ValueChanged, nudThermalSeries.ValueChanged, nudThermalNTC.ValueChanged, nudThermalFixed.ValueChanged, nudThermalBeta.ValueChanged
         ' Skips the ValueChanged events raised by the designer before the form is first shown.
         If FormLoaded Then
-            ' Release the previous Graphics, since DrawThermal1Outline replaces it with one on a
-            ' new bitmap.
+            ' Release the previous Graphics and bitmap, since DrawThermal1Outline replaces them
+            ' with a new bitmap and a Graphics on it.
             gLoop1Thermal.Dispose()
+            picLoop1Thermal.Image = Nothing
+            bmpLoop1Thermal.Dispose()
 
             Call DrawThermal1Outline()
             Call DrawThermal1CHiL()
@@ -362,7 +364,9 @@ Public Class ThermalNTC
 
         ' Size is read from the picture box on every redraw, so the chart follows the box's
         ' current size.
-        bmpLoop1Thermal = New Bitmap(picLoop1Thermal.Width, picLoop1Thermal.Height, picLoop1Thermal.CreateGraphics)
+        Using gControl As Graphics = picLoop1Thermal.CreateGraphics
+            bmpLoop1Thermal = New Bitmap(picLoop1Thermal.Width, picLoop1Thermal.Height, gControl)
+        End Using
         gLoop1Thermal = Graphics.FromImage(bmpLoop1Thermal)
 
         gLoop1Thermal.Clear(Color.White)
@@ -449,6 +453,9 @@ Public Class ThermalNTC
         dashedPen.Dispose()
         penBlack.Dispose()
         penGray.Dispose()
+        FontGraphSmall.Dispose()
+        FontGraph.Dispose()
+        stringFormat.Dispose()
 
     End Sub
 
