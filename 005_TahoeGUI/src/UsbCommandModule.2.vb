@@ -229,10 +229,10 @@ Partial Module UsbCommandModule
                                 ' set to 2.
                                 If ForceI2cPMBusOk Then
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = 2
-                                    DataIndex = DataIndex + 1
                                 Else
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = inBuffer(DataIndex)
-                                    DataIndex = DataIndex + 1
+                                End If
+                                DataIndex = DataIndex + 1
 
                                     ' A 15-bit signed current built from the low 7 bits of the
                                     ' high byte and all of the low byte, scaled by the family
@@ -280,17 +280,16 @@ Partial Module UsbCommandModule
                                         Next
                                         DataIndex = DataIndex + 1
                                     Next
-                                End If
 
                             ' Sierra and SierraB/Sequoia share the 37-byte Tahoe layout and differ
                             ' only in their scaling constants.
                             Case "Sierra"
                                 If ForceI2cPMBusOk Then
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = 2
-                                    DataIndex = DataIndex + 1
                                 Else
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = inBuffer(DataIndex)
-                                    DataIndex = DataIndex + 1
+                                End If
+                                DataIndex = DataIndex + 1
 
                                     strMagn = Int2Bin(inBuffer(DataIndex + 1), 7) & Int2Bin(inBuffer(DataIndex), 8)
                                     GlobalVariables.Board.Group(i).Device(j).LoopAIout = (Bin2Int(strMagn, True) * Sierra.LP0_IOUT_SLOW.Delta)
@@ -329,15 +328,14 @@ Partial Module UsbCommandModule
                                         Next
                                         DataIndex = DataIndex + 1
                                     Next
-                                End If
 
                             Case "SierraB", "Sequoia"
                                 If ForceI2cPMBusOk Then
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = 2
-                                    DataIndex = DataIndex + 1
                                 Else
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = inBuffer(DataIndex)
-                                    DataIndex = DataIndex + 1
+                                End If
+                                DataIndex = DataIndex + 1
 
                                     strMagn = Int2Bin(inBuffer(DataIndex + 1), 7) & Int2Bin(inBuffer(DataIndex), 8)
                                     GlobalVariables.Board.Group(i).Device(j).LoopAIout = (Bin2Int(strMagn, True) * SierraB.LP0_IOUT_SLOW.Delta)
@@ -376,15 +374,14 @@ Partial Module UsbCommandModule
                                         Next
                                         DataIndex = DataIndex + 1
                                     Next
-                                End If
 
                             Case "Opus"
                                 If ForceI2cPMBusOk Then
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = 2
-                                    DataIndex = DataIndex + 1
                                 Else
                                     GlobalVariables.Board.Group(i).Device(j).i2cOK = inBuffer(DataIndex)
-                                    DataIndex = DataIndex + 1
+                                End If
+                                DataIndex = DataIndex + 1
 
                                     strMagn = Int2Bin(inBuffer(DataIndex + 1), 7) & Int2Bin(inBuffer(DataIndex), 8)
                                     GlobalVariables.Board.Group(i).Device(j).LoopAIout = (Bin2Int(strMagn, True) * Opus.LP0_IOUT_SLOW.Delta)
@@ -444,7 +441,6 @@ Partial Module UsbCommandModule
                                         Next
                                         DataIndex = DataIndex + 1
                                     Next
-                                End If
 
 
                             Case "ManhattanSVID"
@@ -457,7 +453,7 @@ Partial Module UsbCommandModule
                                 DataIndex = DataIndex + 1
                                 Select Case GlobalVariables.Board.Group(i).Device(j).PartNumber
                                     'According to CSMP-739
-                                    Case "IR38165R1", "IR38265R1", "IR38365R1"
+                                    Case "IR38165", "IR38265", "IR38365"
                                         GlobalVariables.Board.Group(i).Device(j).Vin = (inBuffer(DataIndex) / 8)
                                         DataIndex = DataIndex + 1
                                         GlobalVariables.Board.Group(i).Device(j).Iin = (inBuffer(DataIndex) / 16)
