@@ -125,8 +125,8 @@ Partial Module UsbCommandModule
         Dim bin As String
         Dim hex As String
 
-        If registerValue > Pow(2, register.Length) Then
-            registerValue = CInt(Pow(2, register.Length))
+        If registerValue >= Pow(2, register.Length) Then
+            registerValue = CInt(Pow(2, register.Length)) - 1
         End If
         bin = UtilityModule.Hex2Bin(Board.Group(groupIndex).Device(deviceIndex).PageBuffer(register.PageIndex, register.Address), 4)
         ' The binary string is 16 characters with the most significant bit first, so bit n sits at
@@ -151,8 +151,8 @@ Partial Module UsbCommandModule
         Dim bin As String
         Dim hex As String
 
-        If registerValue > Pow(2, register.Length) Then
-            registerValue = CInt(Pow(2, register.Length))
+        If registerValue >= Pow(2, register.Length) Then
+            registerValue = CInt(Pow(2, register.Length)) - 1
         End If
         ' Buffer holds one byte per address as hex text, with the low byte at Address and the high
         ' byte at Address + 1. Address is used as given here, while the Malibu GetRegisterValue
@@ -177,8 +177,8 @@ Partial Module UsbCommandModule
         Dim bin As String
         Dim hex As String
 
-        If registerValue > Pow(2, register.Length) Then
-            registerValue = CInt(Pow(2, register.Length))
+        If registerValue >= Pow(2, register.Length) Then
+            registerValue = CInt(Pow(2, register.Length)) - 1
         End If
         ' This is the same bit-field merge, applied to a caller-supplied [page, address] buffer
         ' instead of Board.
@@ -408,8 +408,7 @@ Partial Module UsbCommandModule
         Dim usbPacketIndex As Integer = 5
         Dim hex As String
 
-        ' Any exception is swallowed, and the function then returns 0 unless a result was already
-        ' assigned.
+        ' Any exception is swallowed, and the function then returns -2.
         Try
             If OnLineMode Then
 
@@ -442,7 +441,7 @@ Partial Module UsbCommandModule
                                 UsbIOBuffer(usbPacketIndex) = CByte("&H" & hex.Substring(0, 2))
                                 usbPacketIndex += 1
                             Case Else
-                                ' Other access types add no bytes, but byte 4 below still counts
+                                ' Other access types add no bytes, and byte 4 below does not count
                                 ' them.
                                 MsgBox("WriteRegisterList() register : " & register.Register & " " & register.AccessType, MsgBoxStyle.Critical)
                         End Select
@@ -455,7 +454,7 @@ Partial Module UsbCommandModule
                     UsbIOBuffer(1) = ((usbPacketIndex - 2) \ 256)
                     UsbIOBuffer(2) = &H9
                     UsbIOBuffer(3) = 0
-                    UsbIOBuffer(4) = registerList.Count * 2
+                    UsbIOBuffer(4) = registerList.FindAll(Function(r) r.AccessType = "RW_2").Count * 2
 
                     ' The timeout grows with packet size: 3 registers make 32 bytes and a timeout
                     ' of 52.
@@ -473,7 +472,7 @@ Partial Module UsbCommandModule
                 WriteRegisterList = 0
             End If
         Catch ex As Exception
-
+            WriteRegisterList = -2
         End Try
 
     End Function
@@ -521,7 +520,7 @@ Partial Module UsbCommandModule
                 UsbIOBuffer(1) = ((usbPacketIndex - 2) \ 256)
                 UsbIOBuffer(2) = &H9
                 UsbIOBuffer(3) = 0
-                UsbIOBuffer(4) = registerList.Count * 2
+                UsbIOBuffer(4) = 1 + registerList.FindAll(Function(r) r.AccessType = "RW").Count
 
                 WriteRegisterList = UsbTxRequest(usbPacketIndex, 1, 20 + usbPacketIndex)   ' timeout is at least 20 msec
 
@@ -575,7 +574,7 @@ Partial Module UsbCommandModule
         UsbIOBuffer(1) = ((usbPacketIndex - 2) \ 256)
         UsbIOBuffer(2) = &H9
         UsbIOBuffer(3) = 0
-        UsbIOBuffer(4) = registerList.Count * 2
+        UsbIOBuffer(4) = registerList.FindAll(Function(r) r.AccessType = "RW_2").Count * 2
 
         i2cWriteRegisterList = UsbTxRequest(usbPacketIndex, 1, 20 + usbPacketIndex)   ' timeout is at least 20 msec
 
