@@ -409,9 +409,9 @@ Partial Module UsbCommandModule
                             Board.Group(groupIndex).Device(deviceIndex).Buffer(index) = Hex(UsbIOBuffer(1 + index)).PadLeft(2, "0")
                         Next
                         For index As Integer = 0 To 7
-                            ' \ binds tighter than +, so only the second byte is divided by 64.
-                            ' Bytes &H01 and &HC0 give 256 + 3 = 259.
-                            Board.Group(groupIndex).Device(deviceIndex).PhaseCurrent(index) = UsbIOBuffer(1 + 256 + index * 2) * 256 + UsbIOBuffer(1 + 256 + index * 2 + 1) \ 64
+                            ' The two bytes form a 16-bit value that is divided by 64.
+                            ' Bytes &H01 and &HC0 give 448 \ 64 = 7.
+                            Board.Group(groupIndex).Device(deviceIndex).PhaseCurrent(index) = (UsbIOBuffer(1 + 256 + index * 2) * 256 + UsbIOBuffer(1 + 256 + index * 2 + 1)) \ 64
                         Next
                     Case "Katahdin"
                         For index As Integer = 0 To 255
@@ -519,9 +519,9 @@ Partial Module UsbCommandModule
                     UsbIOBuffer(1) = (bufferIndex - 2) \ 256
                     UsbIOBuffer(2) = 9 'Command
                     UsbIOBuffer(3) = 0
-                    ' This count assumes every entry is RW_2 or R_2. Other access types add no
-                    ' bytes to the frame but are still counted here.
-                    UsbIOBuffer(4) = registerList.Count * 2
+                    ' This count covers only the RW_2 and R_2 entries framed above; other access
+                    ' types add no bytes to the frame and are not counted.
+                    UsbIOBuffer(4) = transferSize
                     ' The last argument grows with frame size: two registers give bufferIndex 21
                     ' and 41.
                     _error = UsbTxRequest(bufferIndex, transferSize + 1, 20 + bufferIndex)
@@ -558,7 +558,7 @@ Partial Module UsbCommandModule
                 _error = 0
             End If
         Catch ex As Exception
-            Return _error
+            Return -2
         End Try
 
 
