@@ -81,10 +81,10 @@ Partial Module UsbCommandModule
                     UsbIOBuffer(1) = (BufferIndex - 2) \ 256
                     UsbIOBuffer(2) = &H9
                     UsbIOBuffer(3) = &H0
-                    ' Here byte 4 is twice the register count, which is the number of data bytes
-                    ' expected back. It is a Byte, so the list must stay at 127 registers or
+                    ' Here byte 4 is the number of operations: the leading write plus one read
+                    ' per register. It is a Byte, so the list must stay at 254 registers or
                     ' fewer.
-                    UsbIOBuffer(4) = registerList.Count * 2
+                    UsbIOBuffer(4) = registerList.Count + 1
 
                     ' The second argument is the expected reply length: the data bytes plus the
                     ' leading status byte. The third argument grows with the frame length.
@@ -135,6 +135,7 @@ Partial Module UsbCommandModule
 
         Catch e As Exception
 
+            If Index = 0 Then Index = -2
             Return Index
 
         End Try
