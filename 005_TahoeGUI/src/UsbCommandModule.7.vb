@@ -135,7 +135,7 @@ Partial Module UsbCommandModule
                         BufferIndex = 0
                         ' Page 0's bytes come first, then page 1's, in the order the requests were
                         ' built.
-                        For Loop0 = 0 To 1
+                        For Loop0 = 0 To Loop2
                             Select Case register.Type
                                 Case "R_1", "RW_1"
                                     Board.Group(groupIndex).Device(deviceIndex).PMBusData(Loop0, register.Code) = Hex(InputBuffer(BufferIndex)).PadLeft(2, "0")
@@ -202,7 +202,7 @@ Partial Module UsbCommandModule
 
                 ' A single transaction with no page select, so the device answers from whatever
                 ' page it last had selected. Byte 4 is therefore 1.
-                UsbIOBuffer(BufferIndex) = (Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(0).PMBusAddress * 2) + 1
+                UsbIOBuffer(BufferIndex) = (Board.Group(groupIndex).Device(deviceIndex).LoopNumber(0).PMBusAddress * 2) + 1
                 BufferIndex += 1
                 UsbIOBuffer(BufferIndex) = 1
                 BufferIndex += 1
@@ -363,7 +363,7 @@ Partial Module UsbCommandModule
                     Else
                         Array.Copy(UsbIOBuffer, 1, InputBuffer, 0, InputBufferLength)
                         BufferIndex = 0
-                        For Loop0 = 0 To 1
+                        For Loop0 = 0 To Loop2
                             Select Case register.Type
                                 Case "R_1", "RW_1"
                                     Board.Group(groupIndex).Device(deviceIndex).PMBusData(Loop0, register.Code) = Hex(InputBuffer(BufferIndex)).PadLeft(2, "0")
@@ -562,7 +562,7 @@ Partial Module UsbCommandModule
 
                 UsbIOBuffer(BufferIndex) = (Board.Group(groupIndex).Device(deviceIndex).LoopNumber(0).PMBusAddress * 2)
                 BufferIndex += 1
-                UsbIOBuffer(BufferIndex) = length + 2
+                UsbIOBuffer(BufferIndex) = length + 1
                 BufferIndex += 1
                 UsbIOBuffer(BufferIndex) = code
                 BufferIndex += 1
@@ -710,7 +710,7 @@ Partial Module UsbCommandModule
                     Case "SEND_0"
                 End Select
 
-                If (ReturnValue = 0) Then
+                If (ReturnValue = 0) AndAlso (register.AccessType = "RW_2" OrElse register.AccessType = "R_2") Then
                     If (UsbIOBuffer(0) >= 1) Then
                         ReturnValue = -2
                     Else
