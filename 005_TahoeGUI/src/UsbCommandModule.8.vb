@@ -88,6 +88,10 @@ Partial Friend Module UsbCommandModule
                 nack = UsbTxRequest(13, 3, 5)
 
             Case "SEND_0"
+                nack = -2
+
+            Case Else
+                nack = -2
 
         End Select
 
@@ -213,7 +217,7 @@ Partial Friend Module UsbCommandModule
                 Return &HFF
             End If
         Else
-            Return CByte(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(regAddress))
+            Return Convert.ToByte(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).Buffer(regAddress), 16)
         End If
 
 
@@ -560,7 +564,7 @@ Partial Friend Module UsbCommandModule
             UsbError = -1
         End Try
 
-        If UsbIOBuffer(0) >= 1 Then                      ' nack form slave
+        If noReadRequest > 0 AndAlso UsbIOBuffer(0) >= 1 Then                      ' nack form slave
             UsbError = -2
         End If
 
