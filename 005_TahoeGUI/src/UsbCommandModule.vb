@@ -281,21 +281,20 @@ Partial Module UsbCommandModule
     End Sub
     Private Sub DebugReadRegister(ByVal address As Byte, ByVal register As Integer)
 
-        UsbIOBuffer(0) = 5
-        UsbIOBuffer(1) = 0
-        UsbIOBuffer(2) = 5
-        ' Shifts the 7-bit address left one bit for the bus byte; for example, &H08 becomes &H10.
-        ' An address of &H80 or more overflows the Byte, and the Catch turns that into UsbError =
-        ' -1. The same applies to a register above 255 below.
-        UsbIOBuffer(3) = address * 2
-        UsbIOBuffer(4) = 1
-        UsbIOBuffer(5) = 1
-        UsbIOBuffer(6) = register
-
-        Dim BufferSize As Integer
-        Dim noByteWrite As Integer
-
         Try
+            UsbIOBuffer(0) = 5
+            UsbIOBuffer(1) = 0
+            UsbIOBuffer(2) = 5
+            ' Shifts the 7-bit address left one bit for the bus byte; for example, &H08 becomes &H10.
+            ' An address of &H80 or more overflows the Byte, and the Catch turns that into UsbError =
+            ' -1. The same applies to a register above 255 below.
+            UsbIOBuffer(3) = address * 2
+            UsbIOBuffer(4) = 1
+            UsbIOBuffer(5) = 1
+            UsbIOBuffer(6) = register
+
+            Dim BufferSize As Integer
+            Dim noByteWrite As Integer
 
             USBXpressModule.SI_FlushBuffers(hUSBDevice, 64, 64)
 
