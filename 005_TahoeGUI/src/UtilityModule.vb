@@ -1248,7 +1248,7 @@ Module UtilityModule
         If Not (arr Is Nothing) Then
             Array.Resize(arr, arr.Length + 1)
             ' Elements move up from the end, so none is overwritten before it is copied.
-            For i = arr.Length - 1 To position Step -1
+            For i = arr.Length - 1 To position + 1 Step -1
                 arr(i) = arr(i - 1)
             Next i
             arr(position) = item
@@ -2176,8 +2176,7 @@ Module UtilityModule
                 sampleCount = data(6) * &H10000 + (data(5) * &H100) + data(4)
 
                 If (sampleCount < LastSampleCountIn) Then
-                    sampleCount = MaxSampleCount - LastSampleCountIn + energyCount
-                    LastSampleCountIn = 0
+                    LastSampleCountIn = LastSampleCountIn - MaxSampleCount
                 End If
 
                 sampleCountAmp = Bin2Int(Byte2Bin(data(2)) & Byte2Bin(data(1)))
@@ -2203,8 +2202,7 @@ Module UtilityModule
                 sampleCount = Bin2Int(Byte2Bin(data(6)) & Byte2Bin(data(5)) & Byte2Bin(data(4)))
 
                 If (sampleCount < LastSampleCountOut) Then
-                    sampleCount = MaxSampleCount - LastSampleCountOut + energyCount
-                    LastSampleCountOut = 0
+                    LastSampleCountOut = LastSampleCountOut - MaxSampleCount
                 End If
 
                 sampleCountAmp = Bin2Int(Byte2Bin(data(2)) & Byte2Bin(data(1)))
