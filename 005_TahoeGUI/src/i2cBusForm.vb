@@ -115,7 +115,7 @@ Public Class i2cBusForm
                             ' Clearing the response flag keeps a later loop pass from listing this
                             ' PMBus address as its own device. Addresses the loop has already
                             ' passed are handled by the duplicate pass below.
-                            ScanBuffer(ScanBuffer(&H100 + bHex)) = &H0
+                            ScanBuffer(ScanBuffer(&H100 + bHex) Mod &H80) = &H0
                         End If
 
                         If ScanBuffer(&H180 + bHex) <> 0 Then
@@ -125,7 +125,7 @@ Public Class i2cBusForm
                                 pmbusAddress2 = "0x" & Hex(ScanBuffer(&H180 + bHex) Mod &H80).PadLeft(2, "0")
                             End If
 
-                            ScanBuffer(ScanBuffer(&H180 + bHex)) = &H0
+                            ScanBuffer(ScanBuffer(&H180 + bHex) Mod &H80) = &H0
                         End If
 
 
