@@ -17,12 +17,17 @@ Public Class i2cSnifferUC
             UsbIOBuffer(3) = CByte(Bln2Byte(chkSnifferAddress.Checked) + Bln2Byte(chkSnifferByte1.Checked) * &H2 + Bln2Byte(chkSnifferByte2.Checked) * &H4 + Bln2Byte(chkSnifferByte3.Checked) * &H8) 'Trigger Condition
             ' Example: slider 4 gives 250 - 100 = 150; slider 0 gives 250.
             UsbIOBuffer(4) = 250 - CByte(trkTriggerPos.Value * 25) 'Trigger Position in Samples, Watchout for byte arithmatic, 10 * 25 = 250 zero means 0 after byte arithmatic
-            ' Empty or non-hex text makes the conversion throw before anything is sent; MaxLength
+            ' Empty or non-hex text is refused with a message before anything is sent; MaxLength
             ' 2 keeps the value at or below FF.
-            UsbIOBuffer(5) = CByte("&H" & txtSnifferAddress.Text) 'Trigger Pattern Address
-            UsbIOBuffer(6) = CByte("&H" & txtSnifferByte1.Text) 'Trigger Pattern Byte 1
-            UsbIOBuffer(7) = CByte("&H" & txtSnifferByte2.Text) 'Trigger Pattern Byte 2
-            UsbIOBuffer(8) = CByte("&H" & txtSnifferByte3.Text) 'Trigger Pattern Byte 3
+            Try
+                UsbIOBuffer(5) = CByte("&H" & txtSnifferAddress.Text) 'Trigger Pattern Address
+                UsbIOBuffer(6) = CByte("&H" & txtSnifferByte1.Text) 'Trigger Pattern Byte 1
+                UsbIOBuffer(7) = CByte("&H" & txtSnifferByte2.Text) 'Trigger Pattern Byte 2
+                UsbIOBuffer(8) = CByte("&H" & txtSnifferByte3.Text) 'Trigger Pattern Byte 3
+            Catch ex As Exception
+                lblSnifferState.Text = "Error: invalid trigger pattern!"
+                Exit Sub
+            End Try
 
             'Execute Run The Trigger Setting
             If UsbTxRequest(9, 0, 10) = 0 Then
@@ -94,7 +99,8 @@ Public Class i2cSnifferUC
         ControlBitStatus = SnifferBuffer(1538)
         TriggerState = SnifferBuffer(1536)
 
-        If TriggerState = 1 Then 'Triggerred
+        If TriggerState <> 1 Then 'not yet triggered
+            TriggerPositon = -1
             If ControlBitStatus = 1 Then 'CircularBufferOverFlow
                 'Sniffer from Sample before trigger point to the end of sniffer buffer
                 SnifferStartpoint = (SnifferBuffer(1537) + 1) Mod 256
@@ -104,7 +110,7 @@ Public Class i2cSnifferUC
                 SnifferStartpoint = 0
                 SnifferNumberPacket = SnifferBuffer(1537) + 1
             End If
-        Else 'not yet triggered
+        Else 'Triggerred
             TriggerPositon = SnifferBuffer(1539)
             If ControlBitStatus = 1 Then 'CircularBufferOverFlow
                 ' Adding 250 keeps the sum non-negative so Mod stays in 0 to 255. Example:
