@@ -468,12 +468,12 @@ Partial Public Class SierraFeedbackLoop
                 End Select
 
             Case GetType(ComboBox)
-                If ControlDictionary.ContainsKey(controlItem.Name) Then
+                If ControlDictionary.ContainsKey(controlItem.Name) AndAlso DirectCast(controlItem, ComboBox).SelectedIndex >= 0 Then
                     tempControl = ControlDictionary(controlItem.Name)
                     commandList.Add(tempControl)
                     With DirectCast(controlItem, ComboBox)
                         ' The item index is sent as the register code, so item order must match
-                        ' code order. With nothing selected this sends -1.
+                        ' code order. A combo box with nothing selected is skipped.
                         UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempControl, .SelectedIndex)
                     End With
                 End If
