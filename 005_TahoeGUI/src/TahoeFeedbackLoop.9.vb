@@ -135,11 +135,11 @@ Partial Public Class TahoeFeedbackLoop
                 If tbcTopLevel.SelectedTab.Name = "tabLoopA" Then
                     ' Frequencies are kept in Hz and written in kHz to match the header.
                     For ctr = 0 To numOfPoints - 1
-                        outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(ctr) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(ctr), myCultureInfo)
+                        outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString(myCultureInfo) & "," & lstLoopAGainPoints(cboLoopAPlotType.SelectedIndex)(ctr).ToString(myCultureInfo) & "," & lstLoopAPhasePoints(cboLoopAPlotType.SelectedIndex)(ctr).ToString(myCultureInfo))
                     Next
                 Else
                     For ctr = 0 To numOfPoints - 1
-                        outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(ctr) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(ctr), myCultureInfo)
+                        outputStream.WriteLine((frequencyPoints(ctr) / 1000).ToString(myCultureInfo) & "," & lstLoopBGainPoints(cboLoopBPlotType.SelectedIndex)(ctr).ToString(myCultureInfo) & "," & lstLoopBPhasePoints(cboLoopBPlotType.SelectedIndex)(ctr).ToString(myCultureInfo))
                     Next
                 End If
 
