@@ -212,6 +212,7 @@ Public Class TahoeInputSenseDesignTool
             End If
             'Call UI Design
             Call Action_11_3()
+            Call cboVinMax_SelectedIndexChanged(cboVinMax, EventArgs.Empty)
 
         End If
     End Sub
