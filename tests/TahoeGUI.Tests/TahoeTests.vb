@@ -398,4 +398,21 @@ Public Class TahoeTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Feedback Loop: a loop B PID scaling the device holds past the list's items is refreshed as no
+    ''' selection, and Write leaves it as the device holds it.
+    ''' </summary>
+    <Fact>
+    Public Sub FeedbackLoopWriteKeepsAnUnlistedPidScaling()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, "tsmFeedbackLoop_Click")
+        Dim page = OpenPage(Of TahoeFeedbackLoop)()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP1_PID_NPH_SCALE_STRENGTH, 5)
+        frm.NotifyPropertyChanged("Tahoe")
+        Assert.Equal(-1, page.cboLoopBPidScaling.SelectedIndex)
+        Click(page, "btnWrite_Click")
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP1_PID_NPH_SCALE_STRENGTH))
+    End Sub
+
 End Class
