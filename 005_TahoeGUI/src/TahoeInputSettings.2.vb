@@ -424,7 +424,9 @@ Partial Public Class TahoeInputSettings
             Case Else
         End Select
         ' The star marks unwritten edits. It is cleared only by Refresh.
-        btnWrite.Text = "Write to device*"
+        If FormLoaded Then
+            btnWrite.Text = "Write to device*"
+        End If
     End Sub
 
 
