@@ -415,4 +415,21 @@ Public Class TahoeTests
         Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP1_PID_NPH_SCALE_STRENGTH))
     End Sub
 
+    ''' <summary>
+    ''' Misc in loop mode 3 on bond option 0: loop B's phase 2 gain shows CH7_APC, the channel that its
+    ''' open-loop box uses, not loop A's phase 4 channel.
+    ''' </summary>
+    <Fact>
+    Public Sub MiscShowsLoopBPhase2GainFromItsChannel()
+        Dim frm = TahoeBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LOOP_MODE, 3)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.BOND_OPTION_TRIM, 0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.CH4_APC, 5)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.CH7_APC, 2)
+        AnswerMessages()
+        Click(frm, "tsmMISC_Click")
+        Assert.Equal(0.002D, OpenPage(Of TahoeMisc)().nudLoopBIsenGainPh2.Value)
+        Assert.Empty(Messages)
+    End Sub
+
 End Class
