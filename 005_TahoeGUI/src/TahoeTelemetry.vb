@@ -470,6 +470,7 @@ Public Class TahoeTelemetry
 
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
         ' A zero loop B NPH_MAX disables every loop B group before the walk below.
         Dim loopBnph_max As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, TahoeRegisterModule.Tahoe.LP1_NPH_MAX)
 
@@ -858,7 +859,7 @@ Public Class TahoeTelemetry
             lvwLoop.Items(1).SubItems(2).Text = ""
             lvwLoop.Items(2).SubItems(2).Text = ""
             lvwLoop.Items(3).SubItems(2).Text = ""
-            For LpIdx As Integer = 0 To 3
+            For LpIdx As Integer = 0 To 8
                 lvwLoop.Items(LpIdx + 4).SubItems(2).Text = ""
             Next
 
