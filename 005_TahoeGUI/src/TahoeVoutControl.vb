@@ -621,6 +621,11 @@ Public Class TahoeVoutControl
             MsgBox("Please select a device in the main window before attempting to set the voltage.")
             Exit Sub
 
+        ElseIf cboLoopAVout.SelectedIndex = -1 Or cboLoopBVout.SelectedIndex = -1 Then
+
+            ' A voltage list left with no selection has no target to send, so nothing is written.
+            errWriteButton.SetError(btnWrite, "Select a valid voltage before writing to the device.")
+
         Else
 
             'To properly account for the settings when going into manual mode, set the VID 
