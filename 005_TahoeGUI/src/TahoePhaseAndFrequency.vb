@@ -689,6 +689,7 @@ Public Class TahoePhaseAndFrequency
 
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         Dim bondCfg As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.BOND_OPTION_TRIM)
         Dim bond As Integer = bondCfg Mod 2

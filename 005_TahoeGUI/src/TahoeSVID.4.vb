@@ -11,6 +11,7 @@ Partial Public Class TahoeSVID
         ' The selection is copied once so the whole refresh works on one device.
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         'the text of this form 
         If GlobalVariables.Use8BitAddress Then

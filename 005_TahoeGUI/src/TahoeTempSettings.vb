@@ -296,6 +296,7 @@ Public Class TahoeTempSettings
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
         ' Display I2C address that is being addressed in form title  
         Dim iLoop2_Enable As Int32 = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP1_NPH_MAX)
 
