@@ -432,4 +432,22 @@ Public Class TahoeTests
         Assert.Empty(Messages)
     End Sub
 
+    ''' <summary>
+    ''' Pages left open while the board node is selected (no device) stay quiet when the main window
+    ''' reads the devices and tells the pages that the Tahoe registers changed.
+    ''' </summary>
+    <Fact>
+    Public Sub OpenPagesStayQuietWhenTheBoardIsReadWithNoDeviceSelected()
+        Dim frm = TahoeBoard()
+        For Each item In {"tsmPhaseFrequency_Click", "tsmPowerStateTransition_Click", "tsmNvidiaPWM_Click", "tsmIntelSVID_Click", "tsmTempSettings_Click", "tsmTelemetry_Click"}
+            Click(frm, item)
+        Next
+        Try
+            GlobalVariables.SelectedDeviceIndex = -1
+            frm.NotifyPropertyChanged("Tahoe")
+        Finally
+            SelectDevice(0, 0)
+        End Try
+    End Sub
+
 End Class
