@@ -450,4 +450,16 @@ Public Class TahoeTests
         End Try
     End Sub
 
+    ''' <summary>Summary, opened with the board's second device selected, lists that device's values.</summary>
+    <Fact>
+    Public Sub SummaryListsTheSelectedDevicesValues()
+        Dim frm = TahoeBoard()
+        Run(frm, "AddDevice", 0, "XDPE10280", CByte(&H42))
+        UsbCommandModule.UpdateRegisterValue(0, 1, Tahoe.LP0_NPH_MAX, 7)
+        SelectDevice(0, 1)
+        Click(frm, "tsbSummary_Click")
+        Dim summary = OpenPage(Of TahoeSummary)().Controls.OfType(Of ListView)().Single()
+        Assert.Equal("0x7", summary.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "lp0_nph_max").SubItems(3).Text)
+    End Sub
+
 End Class
