@@ -348,8 +348,8 @@ Friend Class UsbAdapterStandIn
             Select Case payload(index)
                 Case 17 ' Opus
                     requestLength = 5 : replyLength = 55
-                Case 8 ' ManhattanSVID
-                    requestLength = 5 : replyLength = 16
+                Case 8 ' ManhattanSVID: 8 bytes for product IDs 100, 102 and 104 (IR38165, IR38265, IR38365)
+                    requestLength = 5 : replyLength = If(payload(index + 1) = 100 Or payload(index + 1) = 102 Or payload(index + 1) = 104, 8, 16)
                 Case 18 ' Malibu
                     requestLength = 4 : replyLength = 18
             End Select
