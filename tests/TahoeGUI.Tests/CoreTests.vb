@@ -573,4 +573,17 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' The status poll reads a Manhattan part with the short reply and the device after it.
+    <Fact>
+    Public Sub StatusPollReadsTheDeviceAfterAShortReplyPart()
+        Dim frm = BoardWith("IR38165")
+        Run(frm, "AddDevice", 0, "XDPE12284B", CByte(&H41))
+        PlugAdapter("40:64,41")
+        Try
+            Assert.Equal({2, 2}, GlobalVariables.Board.Group(0).Device.Select(Function(d) d.i2cOK))
+        Finally
+            UnplugAdapter()
+        End Try
+    End Sub
+
 End Class
