@@ -395,7 +395,7 @@ Public Class TahoeRegisterTable
             ' write and load parse them back as hex.
             .Cells(1).Value = Hex(selectedReg.Page).PadLeft(2, "0"c)
             .Cells(2).Value = Hex(selectedReg.Address).PadLeft(2, "0"c)
-            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, selectedReg))
             Me.dgvGroupCommand.Rows.Item(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
         AddRowNumbers()
@@ -480,7 +480,7 @@ Public Class TahoeRegisterTable
                 .Cells(0).Value = selectedReg.Register
                 .Cells(1).Value = Hex(selectedReg.Page).PadLeft(2, "0"c)
                 .Cells(2).Value = Hex(selectedReg.Address).PadLeft(2, "0"c)
-                .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+                .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, selectedReg))
                 Me.dgvGroupCommand.Rows.Item(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             End With
             AddRowNumbers()
@@ -533,6 +533,8 @@ Public Class TahoeRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             'Reset the color of the status strip
             tssMessage.BackColor = Color.White
@@ -643,10 +645,10 @@ Public Class TahoeRegisterTable
 
         ' Take 1st and 2nd charactor from Text box for 8 bit Page address
         ' Take 3rd and 4th charactor from Text box for 8 bit register address
-        PageIndex = CInt("&H" & txtWordAddress.Text.Substring(0, 2))
-        ' Expects exactly four hex digits: page index, then register. For example, "0324" gives
-        ' page index 3 and register 0x24.
-        RegAddress = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+        PageIndex = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(0, 2))
+        ' Expects four hex digits, left-padded with zeros: page index, then register. For example,
+        ' "0324" or "324" gives page index 3 and register 0x24.
+        RegAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
 
         ' Covert register address to table row index
         Dim RowNum As Integer = RegAddress \ 16   ' x\y is integer divide
@@ -680,6 +682,8 @@ Public Class TahoeRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             'Reset the color of the status strip
             tssMessage.BackColor = Color.White
@@ -701,7 +705,7 @@ Public Class TahoeRegisterTable
         ' page from the selected register tab
         PageIndex = tbcRegister.SelectedIndex
         ' 3rd and 4rd charactor from Text box
-        RegAddress = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+        RegAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
         ' data from the data Text box
         RegValue = CInt("&H" & txtWordData.Text)
 
@@ -878,10 +882,11 @@ Public Class TahoeRegisterTable
 
             fileName = saveFileDialog.FileName
             fileName = Path.GetFileName(fileName)
-            ' The listed name is the text before the first dot. Later load, rename and delete
+            ' The listed name is the name without its .cmd extension. Later load, rename and delete
             ' rebuild the path as that name & ".cmd" inside the Group Commands folder.
-            fileName = fileName.Substring(0, fileName.IndexOf("."))
-            lbxGroupCommand.Items.Add(fileName)
+            If Path.GetExtension(fileName) = ".cmd" Then
+                lbxGroupCommand.Items.Add(Path.GetFileNameWithoutExtension(fileName))
+            End If
         End If
     End Sub
 
@@ -907,25 +912,30 @@ Public Class TahoeRegisterTable
             ' The current grid is replaced, not appended to.
             dgvGroupCommand.Rows.Clear()
             streamReader = New StreamReader(openFileDialog.FileName)
-            line = streamReader.ReadLine
-            ' Reading stops at the first empty line or at end of file, since ReadLine returns
-            ' Nothing, which VB compares equal to "".
-            Do Until line = ""
-                row = Me.dgvGroupCommand.Rows.Add
-                dgvRow = Me.dgvGroupCommand.Rows.Item(row)
-                With dgvRow
-                    .Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                    ' The value takes everything after the third comma.
-                    .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                    Me.dgvGroupCommand.Rows.Item(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
+            Try
                 line = streamReader.ReadLine
-            Loop
-            streamReader.Close()
+                ' Reading stops at the first empty line or at end of file, since ReadLine returns
+                ' Nothing, which VB compares equal to "".
+                Do Until line = ""
+                    row = Me.dgvGroupCommand.Rows.Add
+                    dgvRow = Me.dgvGroupCommand.Rows.Item(row)
+                    With dgvRow
+                        .Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                        ' The value takes everything after the third comma.
+                        .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                        Me.dgvGroupCommand.Rows.Item(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+                    line = streamReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                streamReader.Close()
+            End Try
             AddRowNumbers()
         End If
     End Sub
@@ -939,7 +949,7 @@ Public Class TahoeRegisterTable
             Dim di As DirectoryInfo = New DirectoryInfo(fileFolder)
             For Each fi As FileInfo In di.GetFiles
                 If fi.Extension = ".cmd" Then
-                    filename = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    filename = Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(filename)
                 End If
             Next
@@ -1006,11 +1016,15 @@ Public Class TahoeRegisterTable
 
         frmEditItem = New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
         If frmEditItem.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' The new name is checked before the list entry and the file are renamed.
-            If FilenameIsOK(fileFolder & "\" & frmEditItem.newText & ".cmd") Then
-                lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = frmEditItem.newText
+            ' The new name is checked before the file and then the list entry are renamed.
+            If FilenameIsOK(fileFolder & "\" & frmEditItem.newText & ".cmd") AndAlso frmEditItem.newText.IndexOfAny("\/:*?""<>|".ToCharArray()) < 0 Then
                 newfileName = fileFolder & "\" & frmEditItem.newText & ".cmd"
-                Rename(cmdFile, newfileName)
+                If File.Exists(newfileName) Then
+                    MsgBox("A command with this name already exists.")
+                Else
+                    Rename(cmdFile, newfileName)
+                    lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = frmEditItem.newText
+                End If
             Else
                 MsgBox("The filename cannot contain \ / : * ? "" < > | ")
             End If
@@ -1033,22 +1047,27 @@ Public Class TahoeRegisterTable
         If File.Exists(fileName) Then
             dgvGroupCommand.Rows.Clear()
             streamReader = New StreamReader(fileName)
-            line = streamReader.ReadLine
-            Do Until line = ""
-                row = Me.dgvGroupCommand.Rows.Add
-                dgvRow = Me.dgvGroupCommand.Rows.Item(row)
-                With dgvRow
-                    .Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                    line = line.Substring(line.IndexOf(",") + 1)
-                    .Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                    .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                    Me.dgvGroupCommand.Rows.Item(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
+            Try
                 line = streamReader.ReadLine
-            Loop
-            streamReader.Close()
+                Do Until line = ""
+                    row = Me.dgvGroupCommand.Rows.Add
+                    dgvRow = Me.dgvGroupCommand.Rows.Item(row)
+                    With dgvRow
+                        .Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                        line = line.Substring(line.IndexOf(",") + 1)
+                        .Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                        .Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                        Me.dgvGroupCommand.Rows.Item(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+                    line = streamReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                streamReader.Close()
+            End Try
         End If
         AddRowNumbers()
     End Sub
