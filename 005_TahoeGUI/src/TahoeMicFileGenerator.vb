@@ -89,22 +89,33 @@ Public Class TahoeMicFileGenerator
             recentlyLoadedRegMap = WaveFileOpener.FileName
 
             Dim systemFileReader As New StreamReader(WaveFileOpener.FileName)
-            Line = systemFileReader.ReadLine
-            Do Until systemFileReader.EndOfStream
-                If Line.Contains("//Device") Then
-                    'For checking the waveform file, add one dummy line before the //Device line.
-                    waveType = Line.Substring(Line.IndexOf(":") + 2) 'Store the device Name 
-                    Line = systemFileReader.ReadLine
-                    Line = systemFileReader.ReadLine
-                    Line.Substring(Line.IndexOf(":") + 2) 'FamiltyType
-                    Line = systemFileReader.ReadLine
-                    grb = Line.Substring(Line.IndexOf(":") + 2)
-                    VecList.Add(grb & " - " & waveType)
-                    counter += 1
-                End If
+            Try
                 Line = systemFileReader.ReadLine
-            Loop
-            systemFileReader.Close()
+                Do Until systemFileReader.EndOfStream
+                    If Line.Contains("//Device") Then
+                        'For checking the waveform file, add one dummy line before the //Device line.
+                        waveType = Line.Substring(Line.IndexOf(":") + 2) 'Store the device Name 
+                        Line = systemFileReader.ReadLine
+                        Line = systemFileReader.ReadLine
+                        Line.Substring(Line.IndexOf(":") + 2) 'FamiltyType
+                        Line = systemFileReader.ReadLine
+                        grb = Line.Substring(Line.IndexOf(":") + 2)
+                        VecList.Add(grb & " - " & waveType)
+                        counter += 1
+                    End If
+                    Line = systemFileReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox("This is not a xsf file.")
+                Exit Sub
+            Finally
+                systemFileReader.Close()
+            End Try
+
+            If counter = 0 Then
+                MsgBox("This is not a xsf file.")
+                Exit Sub
+            End If
 
             If counter > 1 Then
                 frmDeviceFileList = New DeviceFileList(VecList)
@@ -120,8 +131,6 @@ Public Class TahoeMicFileGenerator
             LoadDeviceFile(WaveFileOpener.FileName, grb)
             WaveFileOpener.Dispose()
             WaveFileOpener = Nothing
-
-            lblConfigFile(SelectedIndex).ForeColor = Color.Black
         End If
 
     End Sub
@@ -203,6 +212,7 @@ Public Class TahoeMicFileGenerator
 
         lblConfigFile(SelectedIndex).Text = Path.GetFileName(systemFile)
         lblAddress(SelectedIndex).Text = selectedAddress
+        lblConfigFile(SelectedIndex).ForeColor = Color.Black
 
     End Sub
     Private Sub lblConfigFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -260,58 +270,66 @@ Public Class TahoeMicFileGenerator
         If SaveFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
             Dim systemFileWriter As New StreamWriter(SaveFile.FileName)
-            Me.Text = Path.GetFileName(SaveFile.FileName)
-            Dim UStimeFormat As CultureInfo = CultureInfo.CreateSpecificCulture("en-us")
+            Try
+                Me.Text = Path.GetFileName(SaveFile.FileName)
+                Dim UStimeFormat As CultureInfo = CultureInfo.CreateSpecificCulture("en-us")
 
-            fileData(index) = "XCF File Version" & " : " & "1.0"
-            index += 1
-            fileData(index) = "Device Family" & " : " & "Tahoe" & " (" & PartNumber & ")"
-            index += 1
-            fileData(index) = "Created Date" & " : " & DateTime.Now.ToString("G", UStimeFormat)
-            index += 1
-            fileData(index) = "Created by" & " : " & SystemInformation.UserName
-            index += 1
-            fileData(index) = "Company" & " : " & regHKLM.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization", "").ToString()
-            index += 1
-            fileData(index) = "Image Count" & " : " & numberOfFile.ToString
-            index += 1
-            For i As Integer = 15 To 0 Step -1
-                If lblConfigFile(i).Text.Contains("Click here to add") = False And i <> 0 Then
-                    Dim reg = Hex(CInt("&H" & ConfigData(i, 8).Substring(70, 1)) Or &H4)
-                    ConfigData(i, 8) = ConfigData(i, 8).Substring(0, 70) & reg & ConfigData(i, 8).Substring(71)
-                    Mcfg0Checksum(i) = Mcfg1Checksum(i)
-                    Exit For
-                End If
-            Next
+                fileData(index) = "XCF File Version" & " : " & "1.0"
+                index += 1
+                fileData(index) = "Device Family" & " : " & "Tahoe" & " (" & PartNumber & ")"
+                index += 1
+                fileData(index) = "Created Date" & " : " & DateTime.Now.ToString("G", UStimeFormat)
+                index += 1
+                fileData(index) = "Created by" & " : " & SystemInformation.UserName
+                index += 1
+                Using cvKey As RegistryKey = regHKLM.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion")
+                    fileData(index) = "Company" & " : " & cvKey.GetValue("RegisteredOrganization", "").ToString()
+                End Using
+                index += 1
+                fileData(index) = "Image Count" & " : " & numberOfFile.ToString
+                index += 1
+                For i As Integer = 15 To 0 Step -1
+                    If lblConfigFile(i).Text.Contains("Click here to add") = False And i <> 0 Then
+                        Dim reg = Hex(CInt("&H" & ConfigData(i, 8).Substring(70, 1)) Or &H4)
+                        ConfigData(i, 8) = ConfigData(i, 8).Substring(0, 70) & reg & ConfigData(i, 8).Substring(71)
+                        Mcfg0Checksum(i) = Mcfg1Checksum(i)
+                        Exit For
+                    End If
+                Next
 
-            For i As Integer = 0 To 15
-                If lblConfigFile(i).Text.Contains("Click here to add") = False Then
-                    fileData(index) = "[Image " & i.ToString.PadLeft(2, "0"c) & "] : " & Mcfg0Checksum(i)
-                    index += 1
-                    For j As Integer = 0 To 12
-                        fileData(index) = ConfigData(i, j)
+                For i As Integer = 0 To 15
+                    If lblConfigFile(i).Text.Contains("Click here to add") = False Then
+                        fileData(index) = "[Image " & i.ToString.PadLeft(2, "0"c) & "] : " & Mcfg0Checksum(i)
                         index += 1
-                    Next
-                End If
-            Next
-            fileData(index) = "[End]"
-            index += 1
-            systemFileWriter.WriteLine("//*********************************")
-            systemFileWriter.WriteLine("// Add comments here.")
-            systemFileWriter.WriteLine("// Do not edit any line below CRC32")
-            systemFileWriter.WriteLine("//*********************************")
-            systemFileWriter.WriteLine("CRC32 : " & "0x" & Hex(UtilityModule.CalculateCRC32(fileData, index)).PadLeft(8, "0"c))
-            For LineCounter = 0 To index - 1
-                systemFileWriter.WriteLine(fileData(LineCounter))
-            Next
+                        For j As Integer = 0 To 12
+                            fileData(index) = ConfigData(i, j)
+                            index += 1
+                        Next
+                    End If
+                Next
+                fileData(index) = "[End]"
+                index += 1
+                systemFileWriter.WriteLine("//*********************************")
+                systemFileWriter.WriteLine("// Add comments here.")
+                systemFileWriter.WriteLine("// Do not edit any line below CRC32")
+                systemFileWriter.WriteLine("//*********************************")
+                systemFileWriter.WriteLine("CRC32 : " & "0x" & Hex(UtilityModule.CalculateCRC32(fileData, index)).PadLeft(8, "0"c))
+                For LineCounter = 0 To index - 1
+                    systemFileWriter.WriteLine(fileData(LineCounter))
+                Next
 
-            systemFileWriter.Close()
-            SaveFile.InitialDirectory = Path.GetFullPath(SaveFile.FileName)
-            Me.Text = System.IO.Path.GetFileName(SaveFile.FileName) & " file created"
+                SaveFile.InitialDirectory = Path.GetFullPath(SaveFile.FileName)
+                Me.Text = System.IO.Path.GetFileName(SaveFile.FileName) & " file created"
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Finally
+                systemFileWriter.Close()
+            End Try
 
         End If
         SaveFile.Dispose()
         SaveFile = Nothing
+        regHKLM.Dispose()
 
     End Sub
     Private Sub btnLoad_Click(sender As Object, e As EventArgs) Handles btnLoad.Click
