@@ -24,6 +24,8 @@ Public Class TahoeListViewConfigComparator
     ''' already carry an entry for config i, so later loads overwrite in place instead of appending.
     ''' </summary>
     Dim configLoaded(1), configAddedtoSets(1) As Boolean
+    ' Set by LoadDeviceFile once the whole xsf file has been read into the buffer.
+    Dim deviceFileLoaded As Boolean
     Dim CONFIG_1_INDEX As Integer = 0, CONFIG_2_INDEX As Integer = 1
     ''' <summary>
     ''' Width of each of the six columns as a fraction of its list view's width, captured once at
@@ -203,6 +205,7 @@ Public Class TahoeListViewConfigComparator
         Dim calculatedCRC32 As String
 
         Dim SR As IO.StreamReader
+        deviceFileLoaded = False
         SR = New IO.StreamReader(systemFile)
 
         Try
@@ -350,6 +353,7 @@ Public Class TahoeListViewConfigComparator
                 'test if the next line is End of file
                 fileLine = SR.ReadLine
             End While
+            deviceFileLoaded = True
         Catch ex As Exception
             ' On any error the buffer keeps whatever lines were stored before the failure.
             MsgBox(ex.ToString)
@@ -362,6 +366,7 @@ Public Class TahoeListViewConfigComparator
         Dim fcdConfig As OpenFileDialog = New OpenFileDialog
         Dim lastPath As String = ""
         Dim lastDisplayName As String = ""
+        Dim fileLoaded As Boolean = False
 
         '- Set the DefaultExt property to a default file extension if you want to show files
         'of a certain file type, or to show an extension in the File Name, even if the user
@@ -379,7 +384,7 @@ Public Class TahoeListViewConfigComparator
 
         '- Set the Title property to change the title of the dialog from the system default.
         fcdConfig.Title = "Open File"
-        fcdConfig.CheckFileExists = False
+        fcdConfig.CheckFileExists = True
 
         ' The previous path and name are kept so the text boxes can be restored.
         Select Case configIndex
@@ -393,7 +398,7 @@ Public Class TahoeListViewConfigComparator
 
         If fcdConfig.ShowDialog() = DialogResult.OK Then
             'Do something with the file
-            Dim reader As New StreamReader(fcdConfig.FileName)
+            Using reader As New StreamReader(fcdConfig.FileName)
             Dim fileLine As String
 
             'From the received FileName, read either a xsf or a pcf file
@@ -402,9 +407,14 @@ Public Class TahoeListViewConfigComparator
                     fileLine = reader.ReadLine()
 
                     ' Only single-device xsf files are accepted.
-                    While Not fileLine.Contains("Number of Devices")
+                    While fileLine IsNot Nothing AndAlso Not fileLine.Contains("Number of Devices")
                         fileLine = reader.ReadLine()
                     End While
+
+                    If fileLine Is Nothing Then
+                        MsgBox("This is not a xsf file.")
+                        Exit Sub
+                    End If
 
                     Select Case fileLine.Substring(fileLine.IndexOf(":") + 2)
                         Case Is = "1"
@@ -423,6 +433,7 @@ Public Class TahoeListViewConfigComparator
                         Case Is = CONFIG_2_INDEX
                             LoadDeviceFile(fcdConfig.FileName, config2Buffer)
                     End Select
+                    fileLoaded = deviceFileLoaded
 
                     reader.Close()
 
@@ -431,15 +442,15 @@ Public Class TahoeListViewConfigComparator
                     fileLine = reader.ReadLine()
 
                     ' Lines before the first one containing "4001" are skipped.
-                    While Not fileLine.Contains("4001")
+                    While fileLine IsNot Nothing AndAlso Not fileLine.Contains("4001")
                         fileLine = reader.ReadLine()
                     End While
 
                     Dim address, pageNumber As Integer
 
-                    While Not fileLine = "//%CONFIG_END"
+                    While fileLine IsNot Nothing AndAlso Not fileLine = "//%CONFIG_END"
                         ' Lines starting with "//" are markers and are skipped.
-                        If Not fileLine.Substring(0, 2) = "//" Then
+                        If fileLine.Length >= 21 AndAlso Not fileLine.Substring(0, 2) = "//" Then
                             ' Prefixes 40, 42, 44 and 80 map to pages 0, 1, 2 and 6; any other
                             ' prefix keeps the previous pageNumber, which starts at 0.
                             Select Case fileLine.Substring(0, 2)
@@ -466,12 +477,14 @@ Public Class TahoeListViewConfigComparator
                         fileLine = reader.ReadLine()
                     End While
 
+                    fileLoaded = fileLine IsNot Nothing
                     reader.Close()
             End Select
+            End Using
 
             Select Case configIndex
                 Case Is = CONFIG_1_INDEX
-                    If Not config1Buffer Is Nothing Then
+                    If fileLoaded Then
                         'put your file path and name into the textbox control.
                         txtConfigPath1.Text = fcdConfig.FileName
                         txtDisplayName1.Text = "Config File 1"
@@ -482,7 +495,7 @@ Public Class TahoeListViewConfigComparator
                         configLoaded(configIndex) = False
                     End If
                 Case Is = CONFIG_2_INDEX
-                    If Not config2Buffer Is Nothing Then
+                    If fileLoaded Then
                         'put your file path and name into the textbox control.
                         txtConfigPath2.Text = fcdConfig.FileName
                         txtDisplayName2.Text = "Config File 2"
@@ -509,7 +522,7 @@ Public Class TahoeListViewConfigComparator
             i2cAddress = Hex(GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress).PadLeft(2, "0"c)
         End If
 
-        config1Buffer = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PageBuffer
+        config1Buffer = CType(GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PageBuffer.Clone(), String(,))
         ' Config 1 now counts as loaded even though no file is involved.
         configLoaded(CONFIG_1_INDEX) = True
 
@@ -530,7 +543,7 @@ Public Class TahoeListViewConfigComparator
             i2cAddress = Hex(GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).i2cAddress).PadLeft(2, "0"c)
         End If
 
-        config2Buffer = GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PageBuffer
+        config2Buffer = CType(GlobalVariables.Board.Group(GlobalVariables.SelectedGroupIndex).Device(GlobalVariables.SelectedDeviceIndex).PageBuffer.Clone(), String(,))
         configLoaded(CONFIG_2_INDEX) = True
 
         AddCompareSetsConfig2()
@@ -565,6 +578,7 @@ Public Class TahoeListViewConfigComparator
                     newRegister.Length = CInt(regMap(I, LENGTH_INDEX))
                     newRegister.Signed = CBool(regMap(I, SIGNED_INDEX))
                     newRegister.Delta = CSng(regMap(I, DELTA_INDEX))
+                    newRegister.Offset = CSng(regMap(I, OFFSET_INDEX))
                     newRegister.Max = CSng(regMap(I, MAX_INDEX))
                     newRegister.Min = CSng(regMap(I, MIN_INDEX))
                     newRegister.Unit = regMap(I, UNIT_INDEX)
@@ -702,6 +716,7 @@ Public Class TahoeListViewConfigComparator
                     newRegister.Length = CInt(regMap(I, LENGTH_INDEX))
                     newRegister.Signed = CBool(regMap(I, SIGNED_INDEX))
                     newRegister.Delta = CSng(regMap(I, DELTA_INDEX))
+                    newRegister.Offset = CSng(regMap(I, OFFSET_INDEX))
                     newRegister.Max = CSng(regMap(I, MAX_INDEX))
                     newRegister.Min = CSng(regMap(I, MIN_INDEX))
                     newRegister.Unit = regMap(I, UNIT_INDEX)
