@@ -462,4 +462,26 @@ Public Class TahoeTests
         Assert.Equal("0x7", summary.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "lp0_nph_max").SubItems(3).Text)
     End Sub
 
+    ''' <summary>
+    ''' Register Map: a search result double-clicked into the group list, while its page list still holds
+    ''' it and a register of another page was picked since, carries its own value into Write Group.
+    ''' </summary>
+    <Fact>
+    Public Sub RegisterMapSearchResultJoinsTheGroupWithItsOwnValue()
+        Dim frm = TahoeBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Tahoe.LP0_KAVP, 6)
+        AnswerMessages()
+        Dim table = RegisterMap(frm)
+        DirectCast(table.tbcRegister.TabPages(2).Controls(0), ListBox).SelectedItem = "lp0_nph_max"
+        DirectCast(table.tbcRegister.TabPages(0).Controls(0), ListBox).SelectedItem = "lp0_kavp"
+        table.txtKeyWord.Text = "nph_max"
+        table.lbxSearchResult.SelectedItem = "lp0_nph_max"
+        Run(table.lbxSearchResult, "OnClick", EventArgs.Empty)
+        table.dgvGroupCommand.Rows.Clear()
+        Run(table, "lbxSearchResult_DoubleClick", table.lbxSearchResult, EventArgs.Empty)
+        Click(table, "btnGroupWrite_Click")
+        Assert.Equal(4, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.LP0_NPH_MAX))
+        Assert.Empty(Messages)
+    End Sub
+
 End Class
