@@ -359,7 +359,7 @@ Public Class SierraRegisterTable
         dgvrow.Cells(0).Value = Register.Register
         dgvrow.Cells(1).Value = Hex(Register.Page).PadLeft(2, "0")
         dgvrow.Cells(2).Value = Hex(Register.Address).PadLeft(2, "0")
-        dgvrow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        dgvrow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Register))
         dgvGroupCommand.Rows(idx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         AddRowNumbers()
     End Sub
@@ -434,7 +434,7 @@ Public Class SierraRegisterTable
             dgvrow.Cells(0).Value = Register.Register
             dgvrow.Cells(1).Value = Hex(Register.Page).PadLeft(2, "0")
             dgvrow.Cells(2).Value = Hex(Register.Address).PadLeft(2, "0")
-            dgvrow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            dgvrow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Register))
             dgvGroupCommand.Rows(idx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             AddRowNumbers()
         End If
@@ -479,6 +479,8 @@ Public Class SierraRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -565,9 +567,9 @@ Public Class SierraRegisterTable
     Private Sub btnWordRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
         Dim pagebuffer As Integer
         Dim regptr As Integer = tbcRegister.SelectedIndex
-        ' Only the last two characters of the four-digit address box are used, so "012A" gives
-        ' 0x2A. Text shorter than four characters throws.
-        Dim addr As Integer = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+        ' Only the last two characters of the address box, left-padded to four digits, are used,
+        ' so "012A" or "2A" gives 0x2A.
+        Dim addr As Integer = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
         ' The row is the high nibble and the column is the low nibble plus one, skipping the label
         ' column. For 0x2A that is row 2, column 11.
         Dim hcnt As Integer = addr \ 16
@@ -598,6 +600,8 @@ Public Class SierraRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -608,7 +612,7 @@ Public Class SierraRegisterTable
     Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
         Dim pagebuffer As Integer
         Dim regptr As Integer = tbcRegister.SelectedIndex
-        Dim addr As Integer = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+        Dim addr As Integer = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
         ' The data is parsed before padding; padding only normalises the text shown and compared
         ' with the grid.
         Dim dat As Integer = CInt("&H" & txtWordData.Text)
@@ -769,11 +773,12 @@ Public Class SierraRegisterTable
                 objWriter.WriteLine(line)
             Next
             objWriter.Close()
-            ' The list name is the file name up to its first dot, e.g. "boot.cmd" becomes "boot".
-            ' Saving over an existing file still adds another entry with that name.
+            ' The list name is the file name without its .cmd extension, e.g. "boot.1.cmd" becomes
+            ' "boot.1". Saving over an existing file still adds another entry with that name.
             groupname = IO.Path.GetFileName(dlgSave.FileName)
-            groupname = groupname.Substring(0, groupname.IndexOf("."))
-            lbxGroupCommand.Items.Add(groupname)
+            If IO.Path.GetExtension(groupname) = ".cmd" Then
+                lbxGroupCommand.Items.Add(IO.Path.GetFileNameWithoutExtension(groupname))
+            End If
         End If
     End Sub
 
@@ -797,25 +802,31 @@ Public Class SierraRegisterTable
             Dim line As String
             Dim idx As Integer
             Dim objReader As New System.IO.StreamReader(dlgLoad.FileName)
-            line = objReader.ReadLine()
-            ' ReadLine returns Nothing at end of file, which compares equal to "". Reading
-            ' therefore also stops at the first blank line, and later lines are ignored.
-            Do Until line = ""
-                idx = dgvGroupCommand.Rows.Add()
-                Dim dgvrow As DataGridViewRow
-                dgvrow = dgvGroupCommand.Rows(idx)
-                ' The first three comma-separated fields fill Register, Page and Address, and the
-                ' remainder is the value. A line with fewer than three commas throws.
-                dgvrow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                dgvrow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                dgvrow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                dgvrow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(idx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                line = objReader.ReadLine
-            Loop
-            objReader.Close()
+            Try
+                line = objReader.ReadLine()
+                ' ReadLine returns Nothing at end of file, which compares equal to "". Reading
+                ' therefore also stops at the first blank line, and later lines are ignored.
+                Do Until line = ""
+                    idx = dgvGroupCommand.Rows.Add()
+                    Dim dgvrow As DataGridViewRow
+                    dgvrow = dgvGroupCommand.Rows(idx)
+                    ' The first three comma-separated fields fill Register, Page and Address, and the
+                    ' remainder is the value. A line with fewer than three commas ends the load with a
+                    ' message.
+                    dgvrow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    dgvrow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    dgvrow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                    dgvrow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(idx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    line = objReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                objReader.Close()
+            End Try
             AddRowNumbers()
         End If
 
@@ -829,8 +840,8 @@ Public Class SierraRegisterTable
             Dim groupname As String
             For Each fileinfo In dirinfo.GetFiles()
                 If fileinfo.Extension = ".cmd" Then
-                    ' Same naming rule as saving: the text before the first dot.
-                    groupname = fileinfo.Name.Substring(0, fileinfo.Name.IndexOf("."))
+                    ' Same naming rule as saving: the name without its .cmd extension.
+                    groupname = IO.Path.GetFileNameWithoutExtension(fileinfo.Name)
                     lbxGroupCommand.Items.Add(groupname)
                 End If
             Next
@@ -882,13 +893,16 @@ Public Class SierraRegisterTable
             retval = frmEditName.ShowDialog
 
             If retval = Windows.Forms.DialogResult.OK Then
-                ' FilenameIsOK checks the folder path, and the new name is checked separately for
-                ' invalid file-name characters. Appending "" turns a Nothing result into an empty
-                ' string.
-                If FilenameIsOK(cmdPath) AndAlso (frmEditName.newText & "").IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) = -1 Then
-                    lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = frmEditName.newText
+                ' The new name is checked for invalid file-name characters, then the file and only
+                ' then the list entry are renamed; a name already taken is refused.
+                If FilenameIsOK(cmdPath & "\" & frmEditName.newText & ".cmd") AndAlso frmEditName.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     Dim newname As String = cmdPath & "\" & frmEditName.newText + ".cmd"
-                    Rename(oldname, newname)
+                    If System.IO.File.Exists(newname) Then
+                        MsgBox("A command with this name already exists.")
+                    Else
+                        Rename(oldname, newname)
+                        lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = frmEditName.newText
+                    End If
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
@@ -915,21 +929,28 @@ Public Class SierraRegisterTable
             Dim line As String
             Dim idx As Integer
             Dim objReader As New System.IO.StreamReader(CmdPath)
-            line = objReader.ReadLine()
-            Do Until line = ""
-                idx = dgvGroupCommand.Rows.Add()
-                Dim dgvrow As DataGridViewRow
-                dgvrow = dgvGroupCommand.Rows(idx)
-                dgvrow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                dgvrow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                dgvrow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                dgvrow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(idx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                line = objReader.ReadLine
-            Loop
-            objReader.Close()
+            Try
+                line = objReader.ReadLine()
+                Do Until line = ""
+                    idx = dgvGroupCommand.Rows.Add()
+                    Dim dgvrow As DataGridViewRow
+                    dgvrow = dgvGroupCommand.Rows(idx)
+                    dgvrow.Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    dgvrow.Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    dgvrow.Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                    dgvrow.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(idx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    line = objReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                AddRowNumbers()
+                Exit Sub
+            Finally
+                objReader.Close()
+            End Try
         End If
         AddRowNumbers()
 
