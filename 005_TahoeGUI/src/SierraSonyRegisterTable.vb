@@ -376,7 +376,7 @@ Public Class SierraSonyRegisterTable
             .Cells(0).Value = reg.Register
             .Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
             .Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
             dgvGroupCommand.Rows(newrow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
         AddRowNumbers()
@@ -457,7 +457,7 @@ Public Class SierraSonyRegisterTable
                 .Cells(0).Value = foundRegister.Register
                 .Cells(1).Value = Hex(foundRegister.Page).PadLeft(2, "0")
                 .Cells(2).Value = Hex(foundRegister.Address).PadLeft(2, "0")
-                .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+                .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, foundRegister))
                 dgvGroupCommand.Rows(newrow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 AddRowNumbers()
             End If
@@ -508,6 +508,8 @@ Public Class SierraSonyRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -648,7 +650,8 @@ Public Class SierraSonyRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -861,11 +864,12 @@ Public Class SierraSonyRegisterTable
 
             sw.Close()
 
-            ' List name is the file name up to its first dot; "a.b.cmd" shows as "a".
+            ' List name is the file name without its .cmd extension; "a.b.cmd" shows as "a.b".
             formsName = IO.Path.GetFileName(saveFileDialog1.FileName)
-            formsName = formsName.Substring(0, formsName.IndexOf("."))
 
-            lbxGroupCommand.Items.Add(formsName)
+            If IO.Path.GetExtension(formsName) = ".cmd" Then
+                lbxGroupCommand.Items.Add(IO.Path.GetFileNameWithoutExtension(formsName))
+            End If
 
         End If
 
@@ -903,26 +907,30 @@ Public Class SierraSonyRegisterTable
 
             Dim sr As New IO.StreamReader(ofd.FileName)
 
-            groupcolumnName = sr.ReadLine()
-
-            Do While groupcolumnName <> ""
-
-                newrow = dgvGroupCommand.Rows.Add()
-
-                With dgvGroupCommand.Rows(newrow)
-                    .Cells(0).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
-                    groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
-                    .Cells(1).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
-                    groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
-                    .Cells(2).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
-                    .Cells(3).Value = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(newrow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
-
+            Try
                 groupcolumnName = sr.ReadLine()
-            Loop
 
-            sr.Close()
+                Do While groupcolumnName <> ""
+
+                    newrow = dgvGroupCommand.Rows.Add()
+
+                    With dgvGroupCommand.Rows(newrow)
+                        .Cells(0).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
+                        groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
+                        .Cells(1).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
+                        groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
+                        .Cells(2).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
+                        .Cells(3).Value = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(newrow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+
+                    groupcolumnName = sr.ReadLine()
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
             AddRowNumbers()
 
         End If
@@ -931,7 +939,7 @@ Public Class SierraSonyRegisterTable
 
 
     ''' <summary>
-    ''' Only files whose extension is exactly ".cmd" are listed, by name up to the first dot.
+    ''' Only files whose extension is exactly ".cmd" are listed, by name without that extension.
     ''' </summary>
     Private Sub AddGroupCommands()
         Dim path As String = Application.StartupPath & "\Group Commands"
@@ -944,7 +952,7 @@ Public Class SierraSonyRegisterTable
             ' Loop through each command file in the directory and add to the list box
             For Each fi As System.IO.FileInfo In myInfo.GetFiles()
                 If fi.Extension = ".cmd" Then
-                    s = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    s = IO.Path.GetFileNameWithoutExtension(fi.Name)
 
                     lbxGroupCommand.Items.Add(s)
                 End If
@@ -1010,10 +1018,14 @@ Public Class SierraSonyRegisterTable
         Dim frm As EditItemForm = New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             If FilenameIsOK(OpenPath & "\" & frm.newText & ".cmd") AndAlso frm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
-                lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = frm.newText
                 Dim RenamedFile As String = OpenPath & "\" & frm.newText & ".cmd"
 
-                Rename(existingFile, RenamedFile)
+                If IO.File.Exists(RenamedFile) Then
+                    MsgBox("A command with this name already exists.")
+                Else
+                    Rename(existingFile, RenamedFile)
+                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = frm.newText
+                End If
             Else
                 MsgBox("The filename cannot contain \ / : * ? "" < > | ")
             End If
@@ -1034,28 +1046,32 @@ Public Class SierraSonyRegisterTable
             dgvGroupCommand.Rows.Clear()
             Dim sr As New IO.StreamReader(path)
 
-            groupcolumnName = sr.ReadLine()
-            Dim newrow As Integer
-
-            Do While groupcolumnName <> ""
-
-                newrow = dgvGroupCommand.Rows.Add()
-
-                With dgvGroupCommand.Rows(newrow)
-                    .Cells(0).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
-                    groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
-                    .Cells(1).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
-                    groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
-                    .Cells(2).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
-                    .Cells(3).Value = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
-
-                    dgvGroupCommand.Rows(newrow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                End With
-
+            Try
                 groupcolumnName = sr.ReadLine()
-            Loop
+                Dim newrow As Integer
 
-            sr.Close()
+                Do While groupcolumnName <> ""
+
+                    newrow = dgvGroupCommand.Rows.Add()
+
+                    With dgvGroupCommand.Rows(newrow)
+                        .Cells(0).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
+                        groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
+                        .Cells(1).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
+                        groupcolumnName = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
+                        .Cells(2).Value = groupcolumnName.Substring(0, groupcolumnName.IndexOf(","))
+                        .Cells(3).Value = groupcolumnName.Substring(groupcolumnName.IndexOf(",") + 1)
+
+                        dgvGroupCommand.Rows(newrow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    End With
+
+                    groupcolumnName = sr.ReadLine()
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
 
         End If
         AddRowNumbers()
