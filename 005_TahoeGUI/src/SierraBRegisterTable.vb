@@ -434,7 +434,7 @@ Public Class SierraBRegisterTable
         newRow.Cells(0).Value = reg.Register
         newRow.Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
         newRow.Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-        newRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        newRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
         dgvGroupCommand.Rows(newRowIndx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         AddRowNumbers()
     End Sub
@@ -536,7 +536,7 @@ Public Class SierraBRegisterTable
             newRow.Cells(0).Value = reg.Register
             newRow.Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
             newRow.Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-            newRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            newRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
             dgvGroupCommand.Rows(newRowIndx).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             AddRowNumbers()
         End If
@@ -700,10 +700,9 @@ Public Class SierraBRegisterTable
     Private Sub btnWordRead_Click(sender As Object, e As EventArgs) Handles btnWordRead.Click
         Dim tmp As Integer
         Dim Page As Integer = tbcRegister.SelectedIndex
-        ' The field must hold at least four characters or Substring throws here, outside any Try.
-        ' Characters 2 and 3 give the register address within the page of the current tab. Row and
-        ' column follow from it: 0x3A is row 3, column 11.
-        Dim Addr As Integer = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+        ' The field is left-padded to four characters; characters 2 and 3 give the register address
+        ' within the page of the current tab. Row and column follow from it: 0x3A is row 3, column 11.
+        Dim Addr As Integer = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
 
         ' Get position on the register map
         Dim row As Integer = Addr \ 16
@@ -738,7 +737,8 @@ Public Class SierraBRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -757,7 +757,7 @@ Public Class SierraBRegisterTable
         ' and compared.
         Dim Data As Integer
         Try
-            Addr = CInt("&H" & txtWordAddress.Text.Substring(2, 2))
+            Addr = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
             Data = CInt("&H" & txtWordData.Text)
         Catch ex As Exception
             MsgBox("Please enter hex values for the address and data.")
@@ -1165,6 +1165,10 @@ Public Class SierraBRegisterTable
 
                     LineText = sr.ReadLine
                 End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                AddRowNumbers()
+                Exit Sub
             Finally
                 sr.Close()
             End Try
