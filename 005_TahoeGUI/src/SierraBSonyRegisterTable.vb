@@ -291,9 +291,7 @@ Public Class SierraBSonyRegisterTable
         row.Cells(0).Value = _register.Register
         row.Cells(1).Value = Hex(_register.Page).PadLeft(2, "0"c)
         row.Cells(2).Value = Hex(_register.Address).PadLeft(2, "0"c)
-        ' The value comes from SelectedRegister, which the first click of the double click has
-        ' just set.
-        row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
+        row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, _register))
         dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         AddRowNumbers()
@@ -358,7 +356,7 @@ Public Class SierraBSonyRegisterTable
             row.Cells(0).Value = _register.Register
             row.Cells(1).Value = Hex(_register.Page).PadLeft(2, "0"c)
             row.Cells(2).Value = Hex(_register.Address).PadLeft(2, "0"c)
-            row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
+            row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, _register))
             dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
             AddRowNumbers()
@@ -528,7 +526,8 @@ Public Class SierraBSonyRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -727,22 +726,26 @@ Public Class SierraBSonyRegisterTable
         dgvGroupCommand.Rows.Clear()
 
         Using sr As New IO.StreamReader(ofdOpenDialog.FileName)
-            linestr = sr.ReadLine()
-            ' Reading stops at the first empty line or at end of file, since ReadLine returns Nothing
-            ' there and Nothing equals "". A line with fewer than three commas throws. The fourth
-            ' field takes everything after the third comma.
-            While linestr <> ""
-                RowNumber = dgvGroupCommand.Rows.Add()
-                Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
-                row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
-                linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-                row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
-                linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-                row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
-                row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 linestr = sr.ReadLine()
-            End While
+                ' Reading stops at the first empty line or at end of file, since ReadLine returns Nothing
+                ' there and Nothing equals "". A line with fewer than three commas ends the load with a
+                ' message. The fourth field takes everything after the third comma.
+                While linestr <> ""
+                    RowNumber = dgvGroupCommand.Rows.Add()
+                    Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
+                    row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
+                    linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                    row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
+                    linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                    row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
+                    row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    linestr = sr.ReadLine()
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
             sr.Close()
         End Using
         AddRowNumbers()
@@ -835,19 +838,23 @@ Public Class SierraBSonyRegisterTable
             dgvGroupCommand.Rows.Clear()
 
             Using sr As New IO.StreamReader(CmdFile)
-                linestr = sr.ReadLine()
-                While linestr <> ""
-                    RowNumber = dgvGroupCommand.Rows.Add()
-                    Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
-                    row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
-                    linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-                    row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
-                    linestr = linestr.Substring(linestr.IndexOf(",") + 1)
-                    row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
-                    row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
-                    dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                Try
                     linestr = sr.ReadLine()
-                End While
+                    While linestr <> ""
+                        RowNumber = dgvGroupCommand.Rows.Add()
+                        Dim row As DataGridViewRow = dgvGroupCommand.Rows(RowNumber)
+                        row.Cells(0).Value = linestr.Substring(0, linestr.IndexOf(","))
+                        linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                        row.Cells(1).Value = linestr.Substring(0, linestr.IndexOf(","))
+                        linestr = linestr.Substring(linestr.IndexOf(",") + 1)
+                        row.Cells(2).Value = linestr.Substring(0, linestr.IndexOf(","))
+                        row.Cells(3).Value = linestr.Substring(linestr.IndexOf(",") + 1)
+                        dgvGroupCommand.Rows(RowNumber).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                        linestr = sr.ReadLine()
+                    End While
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 sr.Close()
             End Using
         End If
