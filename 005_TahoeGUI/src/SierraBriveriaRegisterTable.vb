@@ -302,9 +302,8 @@ Public Class SierraBriveriaRegisterTable
             .Cells(0).Value = reg.Register
             .Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
             .Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-            ' The double-click selected this item first, so SelectedRegister already holds the
-            ' same register. The value is unpadded hex.
-            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            ' The value is unpadded hex.
+            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
         End With
         dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         ' Row headers are renumbered from 1 after every change to the grid.
@@ -769,10 +768,11 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
 
             Dim filename As String
             filename = IO.Path.GetFileName(sfd.FileName)
-            ' The name is cut at its first dot, so "a.b.cmd" is listed as "a". Overwriting an
-            ' existing file adds a second entry.
-            filename = filename.Substring(0, filename.IndexOf("."))
-            lbxGroupCommand.Items.Add(filename)
+            ' The name is listed without its .cmd extension, so "a.b.cmd" is listed as "a.b".
+            ' Overwriting an existing file adds a second entry.
+            If IO.Path.GetExtension(filename) = ".cmd" Then
+                lbxGroupCommand.Items.Add(IO.Path.GetFileNameWithoutExtension(filename))
+            End If
         End If
 
     End Sub
@@ -840,7 +840,7 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
             For Each fi In di.GetFiles
                 ' The extension test is case-sensitive, so ".CMD" files are not listed.
                 If fi.Extension = ".cmd" Then
-                    CmdName = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    CmdName = IO.Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(CmdName)
                 End If
             Next
@@ -898,9 +898,13 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
 
             If result = Windows.Forms.DialogResult.OK Then
                 If FilenameIsOK(cmdDir & "\" & editform.newText & ".cmd") AndAlso editform.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
-                    lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = editform.newText
                     Dim cmdNewName As String = cmdDir & "\" & editform.newText & ".cmd"
-                    Rename(cmdOldName, cmdNewName)
+                    If IO.File.Exists(cmdNewName) Then
+                        MsgBox("A command with this name already exists.")
+                    Else
+                        Rename(cmdOldName, cmdNewName)
+                        lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = editform.newText
+                    End If
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
@@ -935,6 +939,8 @@ ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
                     End With
                     s = sr.ReadLine
                 Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 sr.Close()
             End Try
