@@ -303,9 +303,7 @@ Public Class SierraBBriveriaRegisterTable
         dgvr.Cells(0).Value = r.Register
         dgvr.Cells(1).Value = Hex(r.Page).PadLeft(2, "0")
         dgvr.Cells(2).Value = Hex(r.Address).PadLeft(2, "0")
-        ' The value column comes from SelectedRegister, which the selection handler set on the
-        ' first click.
-        dgvr.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        dgvr.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, r))
         dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         AddRowNumbers()
     End Sub
@@ -392,7 +390,7 @@ Public Class SierraBBriveriaRegisterTable
             dgvr.Cells(0).Value = RegisterInstance.Register
             dgvr.Cells(1).Value = Hex(RegisterInstance.Page).PadLeft(2, "0")
             dgvr.Cells(2).Value = Hex(RegisterInstance.Address).PadLeft(2, "0")
-            dgvr.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            dgvr.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, RegisterInstance))
             dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             AddRowNumbers()
         End If
@@ -445,7 +443,8 @@ Public Class SierraBBriveriaRegisterTable
                     tssMessage.ForeColor = Drawing.Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Drawing.Color.Red
             End Try
             tssMessage.BackColor = Color.White
             ' A read clears the error icons left by earlier writes.
@@ -576,7 +575,8 @@ Public Class SierraBBriveriaRegisterTable
                     tssMessage.ForeColor = Drawing.Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Drawing.Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -748,11 +748,12 @@ Public Class SierraBBriveriaRegisterTable
             Next
             file.Close()
             Dim fileName As String = sfd.FileName
-            ' The list shows the name without folder or extension, cut at the first dot, so
-            ' "boot.v2.cmd" appears as "boot", the same rule as AddGroupCommands.
+            ' The list shows the name without folder or .cmd extension, so "boot.v2.cmd" appears
+            ' as "boot.v2", the same rule as AddGroupCommands.
             fileName = Path.GetFileName(fileName)
-            fileName = fileName.Substring(0, fileName.IndexOf("."))
-            lbxGroupCommand.Items.Add(fileName)
+            If Path.GetExtension(fileName) = ".cmd" Then
+                lbxGroupCommand.Items.Add(Path.GetFileNameWithoutExtension(fileName))
+            End If
         End If
     End Sub
 
@@ -775,26 +776,31 @@ Public Class SierraBBriveriaRegisterTable
             ' The grid is cleared before reading, so a load replaces the current commands.
             dgvGroupCommand.Rows.Clear()
             Dim objReader As New System.IO.StreamReader(ofd.FileName)
-            line = objReader.ReadLine
-
-            ' ReadLine gives Nothing at the end of the file, which compares equal to "", so
-            ' reading stops there or at the first blank line; later lines are ignored.
-            While line <> ""
-                i = dgvGroupCommand.Rows.Add()
-                Dim RegisterInstance As DataGridViewRow = dgvGroupCommand.Rows(i)
-
-                ' The first three fields end at a comma and the value takes the rest of the line;
-                ' a line with fewer than three commas makes Substring throw.
-                RegisterInstance.Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                RegisterInstance.Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                RegisterInstance.Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                RegisterInstance.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 line = objReader.ReadLine
-            End While
-            objReader.Close()
+
+                ' ReadLine gives Nothing at the end of the file, which compares equal to "", so
+                ' reading stops there or at the first blank line; later lines are ignored.
+                While line <> ""
+                    i = dgvGroupCommand.Rows.Add()
+                    Dim RegisterInstance As DataGridViewRow = dgvGroupCommand.Rows(i)
+
+                    ' The first three fields end at a comma and the value takes the rest of the line;
+                    ' a line with fewer than three commas ends the load with a message.
+                    RegisterInstance.Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    RegisterInstance.Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    RegisterInstance.Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                    RegisterInstance.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    line = objReader.ReadLine
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                objReader.Close()
+            End Try
             Call AddRowNumbers()
         End If
     End Sub
@@ -807,7 +813,7 @@ Public Class SierraBBriveriaRegisterTable
             Dim filename As String
             For Each fi In dir.GetFiles
                 If fi.Extension = ".cmd" Then
-                    filename = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    filename = Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(filename)
                 End If
 
@@ -862,12 +868,16 @@ Public Class SierraBBriveriaRegisterTable
         oldFileName = filePath + "\" + oldName + ".cmd"
         Dim myForm As New EditItemForm(oldName)
         If myForm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If FilenameIsOK(filePath + "\" + myForm.newText + ".cmd") Then
-                ' The list entry changes before Rename runs, so if Rename throws, the list already
-                ' shows the new name.
-                lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = myForm.newText
+            If FilenameIsOK(filePath + "\" + myForm.newText + ".cmd") AndAlso myForm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
+                ' The file is renamed first and the list entry only then; a name already taken is
+                ' refused.
                 newFileName = filePath + "\" + myForm.newText + ".cmd"
-                Rename(oldFileName, newFileName)
+                If File.Exists(newFileName) Then
+                    MsgBox("A command with this name already exists.")
+                Else
+                    Rename(oldFileName, newFileName)
+                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = myForm.newText
+                End If
             Else
                 MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 Exit Sub
@@ -920,22 +930,27 @@ Public Class SierraBBriveriaRegisterTable
         If File.Exists(cmdPath) Then
             dgvGroupCommand.Rows.Clear()
             Dim objReader As New System.IO.StreamReader(cmdPath)
-            line = objReader.ReadLine
-
-            While line <> ""
-                i = dgvGroupCommand.Rows.Add()
-                Dim RegisterInstance As DataGridViewRow = dgvGroupCommand.Rows(i)
-
-                RegisterInstance.Cells(0).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                RegisterInstance.Cells(1).Value = line.Substring(0, line.IndexOf(","))
-                line = line.Substring(line.IndexOf(",") + 1)
-                RegisterInstance.Cells(2).Value = line.Substring(0, line.IndexOf(","))
-                RegisterInstance.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
-                dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 line = objReader.ReadLine
-            End While
-            objReader.Close()
+
+                While line <> ""
+                    i = dgvGroupCommand.Rows.Add()
+                    Dim RegisterInstance As DataGridViewRow = dgvGroupCommand.Rows(i)
+
+                    RegisterInstance.Cells(0).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    RegisterInstance.Cells(1).Value = line.Substring(0, line.IndexOf(","))
+                    line = line.Substring(line.IndexOf(",") + 1)
+                    RegisterInstance.Cells(2).Value = line.Substring(0, line.IndexOf(","))
+                    RegisterInstance.Cells(3).Value = line.Substring(line.IndexOf(",") + 1)
+                    dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    line = objReader.ReadLine
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                objReader.Close()
+            End Try
 
         End If
         Call AddRowNumbers()
