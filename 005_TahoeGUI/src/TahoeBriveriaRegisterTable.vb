@@ -342,7 +342,7 @@ Public Class TahoeBriveriaRegisterTable
             .Cells(0).Value = r.Register
             .Cells(1).Value = Hex(r.Page).PadLeft(2, "0")
             .Cells(2).Value = Hex(r.Address).PadLeft(2, "0")
-            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, r))
         End With
 
         dgvGroupCommand.Rows(nRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -441,7 +441,7 @@ Public Class TahoeBriveriaRegisterTable
             .Cells(0).Value = r.Register
             .Cells(1).Value = Hex(r.Page).PadLeft(2, "0")
             .Cells(2).Value = Hex(r.Address).PadLeft(2, "0")
-            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            .Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, r))
         End With
 
         dgvGroupCommand.Rows(nRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -507,6 +507,8 @@ Public Class TahoeBriveriaRegisterTable
                 tssMessage.ForeColor = Color.Red
             End If
         Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
         End Try
 
         tssMessage.BackColor = Color.White
@@ -662,6 +664,8 @@ Public Class TahoeBriveriaRegisterTable
                 tssMessage.ForeColor = Color.Red
             End If
         Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
         End Try
 
         tssMessage.BackColor = Color.White
@@ -851,10 +855,11 @@ Public Class TahoeBriveriaRegisterTable
             strFilePath = SaveFilePath.FileName
 
             strLbxItem = Path.GetFileName(strFilePath)
-            ' The list entry is the file name up to its first dot. For example, "a.b.cmd" is
-            ' listed as "a".
-            strLbxItem = strLbxItem.Substring(0, strLbxItem.IndexOf("."))
-            lbxGroupCommand.Items.Add(strLbxItem)
+            ' The list entry is the file name without its .cmd extension. For example, "a.b.cmd"
+            ' is listed as "a.b".
+            If Path.GetExtension(strLbxItem) = ".cmd" Then
+                lbxGroupCommand.Items.Add(Path.GetFileNameWithoutExtension(strLbxItem))
+            End If
 
         End If
     End Sub
@@ -885,27 +890,32 @@ Public Class TahoeBriveriaRegisterTable
             ' A load replaces the table rather than adding to it.
             dgvGroupCommand.Rows.Clear()
             myStream = New StreamReader(LoadFilePath.FileName)
-            sLine = myStream.ReadLine()
-            ' In Visual Basic, a Nothing string compares equal to "". So the loop stops at end of
-            ' file and also at the first blank line. Any lines after a blank line are not loaded.
-            While sLine <> ""
-                nRow = dgvGroupCommand.Rows.Add
-                dgvrow = dgvGroupCommand.Rows(nRow)
-                With dgvrow
-                    ' Each line is read as name,page,address,value. The first three commas split
-                    ' the fields, and the value takes the rest of the line. For example,
-                    ' "name,20,05,1F" fills the four columns in that order.
-                    .Cells(0).Value = sLine.Substring(0, sLine.IndexOf(","))
-                    sLine = sLine.Substring(sLine.IndexOf(",") + 1)
-                    .Cells(1).Value = sLine.Substring(0, sLine.IndexOf(","))
-                    sLine = sLine.Substring(sLine.IndexOf(",") + 1)
-                    .Cells(2).Value = sLine.Substring(0, sLine.IndexOf(","))
-                    .Cells(3).Value = sLine.Substring(sLine.IndexOf(",") + 1)
-                End With
-                dgvGroupCommand.Rows(nRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 sLine = myStream.ReadLine()
-            End While
-            myStream.Close()
+                ' In Visual Basic, a Nothing string compares equal to "". So the loop stops at end of
+                ' file and also at the first blank line. Any lines after a blank line are not loaded.
+                While sLine <> ""
+                    nRow = dgvGroupCommand.Rows.Add
+                    dgvrow = dgvGroupCommand.Rows(nRow)
+                    With dgvrow
+                        ' Each line is read as name,page,address,value. The first three commas split
+                        ' the fields, and the value takes the rest of the line. For example,
+                        ' "name,20,05,1F" fills the four columns in that order.
+                        .Cells(0).Value = sLine.Substring(0, sLine.IndexOf(","))
+                        sLine = sLine.Substring(sLine.IndexOf(",") + 1)
+                        .Cells(1).Value = sLine.Substring(0, sLine.IndexOf(","))
+                        sLine = sLine.Substring(sLine.IndexOf(",") + 1)
+                        .Cells(2).Value = sLine.Substring(0, sLine.IndexOf(","))
+                        .Cells(3).Value = sLine.Substring(sLine.IndexOf(",") + 1)
+                    End With
+                    dgvGroupCommand.Rows(nRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    sLine = myStream.ReadLine()
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                myStream.Close()
+            End Try
             AddRowNumbers()
         End If
     End Sub
@@ -923,7 +933,7 @@ Public Class TahoeBriveriaRegisterTable
 
                 If fileinfo.Extension = ".cmd" Then
 
-                    strLbxItem = fileinfo.Name.Substring(0, fileinfo.Name.IndexOf("."))
+                    strLbxItem = Path.GetFileNameWithoutExtension(fileinfo.Name)
                     lbxGroupCommand.Items.Add(strLbxItem)
                 End If
             Next fileinfo
@@ -985,11 +995,15 @@ Public Class TahoeBriveriaRegisterTable
         Dim frmEditItem As New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
         If frmEditItem.ShowDialog = DialogResult.OK Then
             ' The new name is checked against the invalid path and file name characters before the
-            ' list entry is updated and the file is renamed.
-            If FilenameIsOK(sFilePath & "\" & frmEditItem.newText) = True Then
-                lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = frmEditItem.newText
+            ' file is renamed and then the list entry is updated; a name already taken is refused.
+            If FilenameIsOK(sFilePath & "\" & frmEditItem.newText) = True AndAlso frmEditItem.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                 sNewFilename = sFilePath & "\" & frmEditItem.newText & ".cmd"
-                Rename(sCurrentFilename, sNewFilename)
+                If File.Exists(sNewFilename) Then
+                    MsgBox("A command with this name already exists.")
+                Else
+                    Rename(sCurrentFilename, sNewFilename)
+                    lbxGroupCommand.Items.Item(lbxGroupCommand.SelectedIndex) = frmEditItem.newText
+                End If
             Else
                 MsgBox("The filename cannot contain \ / : * ? "" < > | ")
             End If
@@ -1014,22 +1028,27 @@ Public Class TahoeBriveriaRegisterTable
         If File.Exists(sLoadFilename) Then
             dgvGroupCommand.Rows.Clear()
             myStream = New StreamReader(sLoadFilename)
-            sLine = myStream.ReadLine()
-            While sLine <> ""
-                nRow = dgvGroupCommand.Rows.Add
-                dgvrow = dgvGroupCommand.Rows(nRow)
-                With dgvrow
-                    .Cells(0).Value = sLine.Substring(0, sLine.IndexOf(","))
-                    sLine = sLine.Substring(sLine.IndexOf(",") + 1)
-                    .Cells(1).Value = sLine.Substring(0, sLine.IndexOf(","))
-                    sLine = sLine.Substring(sLine.IndexOf(",") + 1)
-                    .Cells(2).Value = sLine.Substring(0, sLine.IndexOf(","))
-                    .Cells(3).Value = sLine.Substring(sLine.IndexOf(",") + 1)
-                End With
-                dgvGroupCommand.Rows(nRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 sLine = myStream.ReadLine()
-            End While
-            myStream.Close()
+                While sLine <> ""
+                    nRow = dgvGroupCommand.Rows.Add
+                    dgvrow = dgvGroupCommand.Rows(nRow)
+                    With dgvrow
+                        .Cells(0).Value = sLine.Substring(0, sLine.IndexOf(","))
+                        sLine = sLine.Substring(sLine.IndexOf(",") + 1)
+                        .Cells(1).Value = sLine.Substring(0, sLine.IndexOf(","))
+                        sLine = sLine.Substring(sLine.IndexOf(",") + 1)
+                        .Cells(2).Value = sLine.Substring(0, sLine.IndexOf(","))
+                        .Cells(3).Value = sLine.Substring(sLine.IndexOf(",") + 1)
+                    End With
+                    dgvGroupCommand.Rows(nRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    sLine = myStream.ReadLine()
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                myStream.Close()
+            End Try
 
         End If
         AddRowNumbers()
