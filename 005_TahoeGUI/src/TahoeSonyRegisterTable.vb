@@ -321,9 +321,7 @@ Public Class TahoeSonyRegisterTable
         row.Cells(0).Value = r.Register
         row.Cells(1).Value = Hex(r.Page).PadLeft(2, "0")
         row.Cells(2).Value = Hex(r.Address).PadLeft(2, "0")
-        ' Uses SelectedRegister, which the selection handler has already set to this register on
-        ' the click before the double click.
-        row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
+        row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, r))
         dgvGroupCommand.Rows(total).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         AddRowNumbers()
     End Sub
@@ -395,9 +393,8 @@ Public Class TahoeSonyRegisterTable
             row.Cells(0).Value = r.Register
             row.Cells(1).Value = Hex(r.Page).PadLeft(2, "0")
             row.Cells(2).Value = Hex(r.Address).PadLeft(2, "0")
-            ' Uses SelectedRegister, which lbxSearchResult_Click set by selecting the same
-            ' register in its page list. A row is added before the dictionary check.
-            row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
+            ' A row is added before the dictionary check.
+            row.Cells(3).Value = Hex(GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, r))
             dgvGroupCommand.Rows(total).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             AddRowNumbers()
 
@@ -448,6 +445,8 @@ Public Class TahoeSonyRegisterTable
             End If
 
         Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
         End Try
 
         tssMessage.BackColor = System.Drawing.Color.White
@@ -596,6 +595,8 @@ Public Class TahoeSonyRegisterTable
             End If
 
         Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
         End Try
         tssMessage.BackColor = System.Drawing.Color.White
 
@@ -788,11 +789,12 @@ Public Class TahoeSonyRegisterTable
             Next
             sw.Close()
 
-            ' The list shows the file name up to its first dot, so "init.v2.cmd" is listed as
-            ' "init". Overwriting an existing file adds its name to the list again.
+            ' The list shows the file name without its .cmd extension, so "init.v2.cmd" is listed
+            ' as "init.v2". Overwriting an existing file adds its name to the list again.
             targetFilename = IO.Path.GetFileName(sfdGroupCommand.FileName)
-            targetFilename = targetFilename.Substring(0, targetFilename.IndexOf("."))
-            lbxGroupCommand.Items.Add(targetFilename)
+            If IO.Path.GetExtension(targetFilename) = ".cmd" Then
+                lbxGroupCommand.Items.Add(IO.Path.GetFileNameWithoutExtension(targetFilename))
+            End If
 
         End If
     End Sub
@@ -827,30 +829,34 @@ Public Class TahoeSonyRegisterTable
 
             ' Open specified file to read.
             Dim sr As New System.IO.StreamReader(sfd.FileName)
-            commandline = sr.ReadLine
-            ' Reading stops at end of file, where ReadLine returns Nothing and Nothing <> "" is
-            ' False. It also stops at the first blank line, so rows after a blank line are never
-            ' loaded.
-            While commandline <> ""
-                row = dgvGroupCommand.Rows.Add()
-                With dgvGroupCommand.Rows(row)
-                    ' Each line needs at least three commas. The first three fields end at a comma
-                    ' and the value takes everything after the third, so "name,20,0A,1F" fills
-                    ' four cells and a shorter line makes Substring throw.
-                    .Cells(0).Value = commandline.Substring(0, commandline.IndexOf(","))
-                    commandline = commandline.Substring(commandline.IndexOf(",") + 1)
-                    .Cells(1).Value = commandline.Substring(0, commandline.IndexOf(","))
-                    commandline = commandline.Substring(commandline.IndexOf(",") + 1)
-                    .Cells(2).Value = commandline.Substring(0, commandline.IndexOf(","))
-                    .Cells(3).Value = commandline.Substring(commandline.IndexOf(",") + 1)
-                End With
-
-                dgvGroupCommand.Rows(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 commandline = sr.ReadLine
+                ' Reading stops at end of file, where ReadLine returns Nothing and Nothing <> "" is
+                ' False. It also stops at the first blank line, so rows after a blank line are never
+                ' loaded.
+                While commandline <> ""
+                    row = dgvGroupCommand.Rows.Add()
+                    With dgvGroupCommand.Rows(row)
+                        ' Each line needs at least three commas. The first three fields end at a comma
+                        ' and the value takes everything after the third, so "name,20,0A,1F" fills
+                        ' four cells and a shorter line ends the load with a message.
+                        .Cells(0).Value = commandline.Substring(0, commandline.IndexOf(","))
+                        commandline = commandline.Substring(commandline.IndexOf(",") + 1)
+                        .Cells(1).Value = commandline.Substring(0, commandline.IndexOf(","))
+                        commandline = commandline.Substring(commandline.IndexOf(",") + 1)
+                        .Cells(2).Value = commandline.Substring(0, commandline.IndexOf(","))
+                        .Cells(3).Value = commandline.Substring(commandline.IndexOf(",") + 1)
+                    End With
 
-            End While
+                    dgvGroupCommand.Rows(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    commandline = sr.ReadLine
 
-            sr.Close()
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
             AddRowNumbers()
 
         End If
@@ -868,9 +874,9 @@ Public Class TahoeSonyRegisterTable
             di = New System.IO.DirectoryInfo(targetFolder)
             For Each fi In di.GetFiles
                 ' The extension check is case-sensitive, so ".CMD" files are not listed. Names are
-                ' cut at the first dot, as in btnGroupSave_Click.
+                ' listed without their .cmd extension, as in btnGroupSave_Click.
                 If fi.Extension = ".cmd" Then
-                    targetFilename = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    targetFilename = IO.Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(targetFilename)
                 End If
             Next
@@ -933,11 +939,15 @@ Public Class TahoeSonyRegisterTable
 
         ef = New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
         If ef.ShowDialog() = DialogResult.OK Then
-            If FilenameIsOK(strAppPath) Then
-                lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = ef.newText
+            If FilenameIsOK(strAppPath & "\" & ef.newText & ".cmd") AndAlso ef.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                 newFilename = strAppPath & "\" & ef.newText & ".cmd"
 
-                Rename(oldFilename, newFilename)
+                If System.IO.File.Exists(newFilename) Then
+                    MsgBox("A command with this name already exists.")
+                Else
+                    Rename(oldFilename, newFilename)
+                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = ef.newText
+                End If
             Else
                 MsgBox("The filename cannot contain \ / : * ? " & Chr(&H22) & " < > | ")
             End If
@@ -961,26 +971,30 @@ Public Class TahoeSonyRegisterTable
 
             ' Open specified file to read.
             Dim sr As New System.IO.StreamReader(targetFilename)
-            commandline = sr.ReadLine
-            ' Same format and stop rule as btnGroupLoad_Click: reading ends at end of file or at
-            ' the first blank line, and each line needs three commas.
-            While commandline <> ""
-                row = dgvGroupCommand.Rows.Add()
-                With dgvGroupCommand.Rows(row)
-                    .Cells(0).Value = commandline.Substring(0, commandline.IndexOf(","))
-                    commandline = commandline.Substring(commandline.IndexOf(",") + 1)
-                    .Cells(1).Value = commandline.Substring(0, commandline.IndexOf(","))
-                    commandline = commandline.Substring(commandline.IndexOf(",") + 1)
-                    .Cells(2).Value = commandline.Substring(0, commandline.IndexOf(","))
-                    .Cells(3).Value = commandline.Substring(commandline.IndexOf(",") + 1)
-                End With
-
-                dgvGroupCommand.Rows(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 commandline = sr.ReadLine
+                ' Same format and stop rule as btnGroupLoad_Click: reading ends at end of file or at
+                ' the first blank line, and each line needs three commas.
+                While commandline <> ""
+                    row = dgvGroupCommand.Rows.Add()
+                    With dgvGroupCommand.Rows(row)
+                        .Cells(0).Value = commandline.Substring(0, commandline.IndexOf(","))
+                        commandline = commandline.Substring(commandline.IndexOf(",") + 1)
+                        .Cells(1).Value = commandline.Substring(0, commandline.IndexOf(","))
+                        commandline = commandline.Substring(commandline.IndexOf(",") + 1)
+                        .Cells(2).Value = commandline.Substring(0, commandline.IndexOf(","))
+                        .Cells(3).Value = commandline.Substring(commandline.IndexOf(",") + 1)
+                    End With
 
-            End While
+                    dgvGroupCommand.Rows(row).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    commandline = sr.ReadLine
 
-            sr.Close()
+                End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                sr.Close()
+            End Try
 
         End If
         AddRowNumbers()
