@@ -403,9 +403,7 @@ Partial Public Class SequoiaRegisterTable
         ' load keep this text form, and group write parses it with "&H".
         dRow.Cells(1).Value = Hex(registermp.Page).PadLeft(2, "0"c)
         dRow.Cells(2).Value = Hex(registermp.Address).PadLeft(2, "0"c)
-        ' The value column takes SelectedRegister, which the selection change from the first click
-        ' of the double-click has already set to this item.
-        dRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        dRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, registermp))
         dgvGroupCommand.Rows(RowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         AddRowNumbers()
     End Sub
@@ -507,7 +505,7 @@ Partial Public Class SequoiaRegisterTable
             row.Cells(0).Value = tempregs.Register
             row.Cells(1).Value = Hex(tempregs.Page).PadLeft(2, "0"c)
             row.Cells(2).Value = Hex(tempregs.Address).PadLeft(2, "0"c)
-            row.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            row.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempregs))
             dgvGroupCommand.Rows(RowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             AddRowNumbers()
         End If
@@ -699,7 +697,8 @@ Partial Public Class SequoiaRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             tssMessage.BackColor = Color.White
             errWriteButton.SetError(btnWriteRegister, "")
@@ -1061,6 +1060,10 @@ Partial Public Class SequoiaRegisterTable
                     dgvGroupCommand.Rows(selectline).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     str = objReader.ReadLine
                 End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                AddRowNumbers()
+                Exit Sub
             Finally
                 objReader.Close()
             End Try
