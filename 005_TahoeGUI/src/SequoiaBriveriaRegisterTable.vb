@@ -313,8 +313,7 @@ Partial Class SequoiaBriveriaRegisterTable
         ' Page and address are stored as two-digit hex. For example, page 32 is "20".
         row.Cells(1).Value = Hex(reg.Page).PadLeft(2, "0")
         row.Cells(2).Value = Hex(reg.Address).PadLeft(2, "0")
-        ' The preceding single click has already made this register SelectedRegister.
-        row.Cells(3).Value = Hex(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
+        row.Cells(3).Value = Hex(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, reg))
         dgvGroupCommand.Rows(newRow).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         Call AddRowNumbers()
@@ -455,7 +454,8 @@ Partial Class SequoiaBriveriaRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -801,12 +801,13 @@ Partial Class SequoiaBriveriaRegisterTable
             End Try
 
             Dim fileName As String
-            ' The list name is the file name up to its first dot. For example, "boost.v2.cmd"
-            ' lists as "boost". Saving over an existing file adds the name to the list a second
+            ' The list name is the file name without its .cmd extension. For example, "boost.v2.cmd"
+            ' lists as "boost.v2". Saving over an existing file adds the name to the list a second
             ' time.
             fileName = IO.Path.GetFileName(dlg.FileName)
-            fileName = fileName.Substring(0, fileName.IndexOf("."))
-            lbxGroupCommand.Items.Add(fileName)
+            If IO.Path.GetExtension(fileName) = ".cmd" Then
+                lbxGroupCommand.Items.Add(IO.Path.GetFileNameWithoutExtension(fileName))
+            End If
         End If
 
     End Sub
@@ -853,6 +854,8 @@ Partial Class SequoiaBriveriaRegisterTable
 
                     strTemp = sr.ReadLine
                 Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 sr.Close()
             End Try
@@ -873,8 +876,8 @@ Partial Class SequoiaBriveriaRegisterTable
             dir = New System.IO.DirectoryInfo(path)
             For Each f As System.IO.FileInfo In dir.GetFiles
                 If f.Extension = ".cmd" Then
-                    ' The name is cut at the first dot, the same rule used when saving.
-                    fileName = f.Name.Substring(0, f.Name.IndexOf("."))
+                    ' The name is listed without its .cmd extension, the same rule used when saving.
+                    fileName = IO.Path.GetFileNameWithoutExtension(f.Name)
 
                     lbxGroupCommand.Items.Add(fileName)
                 End If
@@ -910,8 +913,7 @@ Partial Class SequoiaBriveriaRegisterTable
             MsgBox("Please select a command first.")
         Else
             If MessageBox.Show("Delete command : " & lbxGroupCommand.SelectedItem.ToString, "", MessageBoxButtons.OKCancel) <> Windows.Forms.DialogResult.Cancel Then
-                ' The file path is rebuilt from the list text plus ".cmd". A name shortened at a
-                ' dot on load will not point to its file.
+                ' The file path is rebuilt from the list text plus ".cmd".
                 System.IO.File.Delete(Application.StartupPath & "\Group Commands" & "\" & lbxGroupCommand.SelectedItem.ToString & ".cmd")
                 lbxGroupCommand.Items.Remove(lbxGroupCommand.SelectedItem)
 
@@ -931,11 +933,15 @@ Partial Class SequoiaBriveriaRegisterTable
                 'Check for invalid characters in file name.
                 If FilenameIsOK(path & "\" & itemToEdit.newText & ".cmd") AndAlso itemToEdit.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     Dim newFileNameAndPath As String
-                    ' The list entry is renamed before the file. Rename here is the VB file
-                    ' rename.
-                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = itemToEdit.newText
+                    ' The file is renamed before the list entry, and a name already taken is
+                    ' refused. Rename here is the VB file rename.
                     newFileNameAndPath = path & "\" & itemToEdit.newText & ".cmd"
-                    Rename(fileNameAndPath, newFileNameAndPath)
+                    If System.IO.File.Exists(newFileNameAndPath) Then
+                        MsgBox("A command with this name already exists.")
+                    Else
+                        Rename(fileNameAndPath, newFileNameAndPath)
+                        lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = itemToEdit.newText
+                    End If
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
@@ -969,6 +975,8 @@ Partial Class SequoiaBriveriaRegisterTable
                     dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     strTemp = sr.ReadLine
                 Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 sr.Close()
             End Try
