@@ -315,9 +315,7 @@ Public Class SequoiaSonyRegisterTable
         thisDataGridViewRow.Cells(0).Value = thisRegister.Register
         thisDataGridViewRow.Cells(1).Value = Hex(thisRegister.Page).PadLeft(2, "0")
         thisDataGridViewRow.Cells(2).Value = Hex(thisRegister.Address).PadLeft(2, "0")
-        ' SelectedRegister was set by the selection change that the first click of the
-        ' double-click raises.
-        thisDataGridViewRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        thisDataGridViewRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisRegister))
 
         dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
@@ -395,9 +393,7 @@ Public Class SequoiaSonyRegisterTable
             thisDataGridViewRow.Cells(0).Value = thisRegister.Register
             thisDataGridViewRow.Cells(1).Value = Hex(thisRegister.Page).PadLeft(2, "0")
             thisDataGridViewRow.Cells(2).Value = Hex(thisRegister.Address).PadLeft(2, "0")
-            ' SelectedRegister comes from the Click handler, which runs before DoubleClick and
-            ' selects the register through its page list.
-            thisDataGridViewRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            thisDataGridViewRow.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisRegister))
 
             dgvGroupCommand.Rows(rowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
@@ -591,6 +587,8 @@ Public Class SequoiaSonyRegisterTable
                     tssMessage.ForeColor = Color.Red
                 End If
             Catch ex As Exception
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
 
             tssMessage.BackColor = Color.White
@@ -938,6 +936,8 @@ Public Class SequoiaSonyRegisterTable
 
                     line = sr.ReadLine
                 End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 sr.Close()
             End Try
