@@ -394,10 +394,9 @@ Public Class OpusRegisterTable
         row.Cells(0).Value = register.Register
         row.Cells(1).Value = Hex(register.Page).PadLeft(2, "0")
         row.Cells(2).Value = Hex(register.Address).PadLeft(2, "0")
-        ' The value comes from SelectedRegister, which the single click before the double-click
-        ' set to the same register. It is stored as unpadded hex, e.g. "5", the same form
-        ' btnGroupRead_Click writes back.
-        row.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        ' The value is stored as unpadded hex, e.g. "5", the same form btnGroupRead_Click writes
+        ' back.
+        row.Cells(3).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register))
         dgvGroupCommand.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         AddRowNumbers()
@@ -659,11 +658,10 @@ Public Class OpusRegisterTable
         'Reads the word at the entered address and updates the data box and the register map
         Dim intStatus As Integer
         Dim page As Integer = tbcRegister.SelectedIndex
-        ' The register address is the last two hex digits of the box. The first two are skipped
-        ' and the page comes from the selected tab. For "2134", regAddress is 0x34 = 52, so row =
-        ' 3 and col = 5, because column 0 holds the row labels. The box must hold at least four
-        ' characters or Substring throws.
-        Dim regAddress As Integer = CType("&H" & txtWordAddress.Text.Substring(2, 2), Integer)
+        ' The register address is the last two hex digits of the box, left-padded to four. The
+        ' first two are skipped and the page comes from the selected tab. For "2134" or "34",
+        ' regAddress is 0x34 = 52, so row = 3 and col = 5, because column 0 holds the row labels.
+        Dim regAddress As Integer = CType("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2), Integer)
         Dim row As Integer = regAddress \ 16
         Dim col As Integer = regAddress Mod 16 + 1
 
@@ -720,7 +718,7 @@ Public Class OpusRegisterTable
         Dim page As Integer = tbcRegister.SelectedIndex
         ' Same address rule as btnWordRead_Click: only the last two of the four hex digits count,
         ' and the page is the selected tab's index.
-        Dim regAddress As Integer = CType("&H" & txtWordAddress.Text.Substring(2, 2), Integer)
+        Dim regAddress As Integer = CType("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2), Integer)
         ' The data is parsed as hex before it is padded, so "ab" writes 171 and is then shown as
         ' "00AB".
         Dim writeData As Integer = CType("&H" & txtWordData.Text, Integer)
@@ -729,8 +727,6 @@ Public Class OpusRegisterTable
 
         'Format the data to XXXX and ADYY
         txtWordData.Text = txtWordData.Text.ToUpper.PadLeft(4, "0")
-        ' The parse above already needs four characters in the address, so this only changes its
-        ' case.
         txtWordAddress.Text = txtWordAddress.Text.ToUpper.PadLeft(4, "0")
 
         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, page, regAddress, writeData)
@@ -910,11 +906,11 @@ Public Class OpusRegisterTable
 
                 'Add file name to the listbox
                 Dim filename = Path.GetFileName(objFile.FileName)
-                ' The name is cut at the first dot, so "a.b.cmd" is listed as "a" and loading it
-                ' by name looks for "a.cmd". Saving over an existing file adds its name to the
-                ' list a second time.
-                filename = filename.Substring(0, filename.IndexOf("."))
-                lbxGroupCommand.Items.Add(filename)
+                ' The name is listed without its .cmd extension, so "a.b.cmd" is listed as "a.b".
+                ' Saving over an existing file adds its name to the list a second time.
+                If Path.GetExtension(filename) = ".cmd" Then
+                    lbxGroupCommand.Items.Add(Path.GetFileNameWithoutExtension(filename))
+                End If
             End If
         End If
     End Sub
@@ -975,6 +971,8 @@ Public Class OpusRegisterTable
                     End With
                     line = objReader.ReadLine()
                 End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 objReader.Close()
             End Try
@@ -992,7 +990,7 @@ Public Class OpusRegisterTable
             For Each fi As FileInfo In dirInfo.GetFiles()
                 ' The extension test is case-sensitive, so ".CMD" files are not listed.
                 If fi.Extension = ".cmd" Then
-                    Dim fnm = fi.Name.Substring(0, fi.Name.IndexOf("."))
+                    Dim fnm = Path.GetFileNameWithoutExtension(fi.Name)
                     lbxGroupCommand.Items.Add(fnm)
                 End If
             Next
@@ -1045,15 +1043,16 @@ Public Class OpusRegisterTable
 
             ' Determine if the OK button was clicked on dialog. 
             If result = Windows.Forms.DialogResult.OK Then
-                ' Only the characters are checked; whether a file with the new name already exists
-                ' is not.
-                If FilenameIsOK(dirPath + "\" + editItemForm.newText + ".cmd") = True Then
-                    'Change the text on the listbox
-                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = editItemForm.newText
-
-                    'Change the text on the actual file name
+                ' The characters are checked, and a name already taken is refused.
+                If FilenameIsOK(dirPath + "\" + editItemForm.newText + ".cmd") = True AndAlso editItemForm.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
+                    'Change the text on the actual file name, then on the listbox
                     Dim newPath As String = dirPath + "\" + editItemForm.newText + ".cmd"
-                    Rename(oldPath, newPath)
+                    If File.Exists(newPath) Then
+                        MsgBox("A command with this name already exists.")
+                    Else
+                        Rename(oldPath, newPath)
+                        lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = editItemForm.newText
+                    End If
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
@@ -1115,6 +1114,10 @@ Public Class OpusRegisterTable
                     End With
                     line = objReader.ReadLine()
                 End While
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                AddRowNumbers()
+                Exit Sub
             Finally
                 objReader.Close()
             End Try
