@@ -366,9 +366,7 @@ Public Class MalibuR1RegisterTable
 
         curRow.Cells(0).Value = curRegister.Register
         curRow.Cells(1).Value = Hex(curRegister.Address).PadLeft(2, "0")
-        ' The value comes from SelectedRegister, which was set when the first click of the
-        ' double-click went through SelectedIndexChanged.
-        curRow.Cells(2).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+        curRow.Cells(2).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, curRegister))
 
         dgvGroupCommand.Rows(newRowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
@@ -446,7 +444,7 @@ Public Class MalibuR1RegisterTable
 
             curRow.Cells(0).Value = curRegister.Register
             curRow.Cells(1).Value = Hex(curRegister.Address).PadLeft(2, "0")
-            curRow.Cells(2).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
+            curRow.Cells(2).Value = Hex(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, curRegister))
 
             dgvGroupCommand.Rows(newRowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
@@ -485,7 +483,8 @@ Public Class MalibuR1RegisterTable
                 tssMessage.ForeColor = Color.Red
             End If
         Catch ex As Exception
-
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
         End Try
         ' Any read attempt clears the error icons on both write buttons.
         errWriteButton.SetError(btnWriteRegister, "")
@@ -628,7 +627,8 @@ Public Class MalibuR1RegisterTable
                 tssMessage.ForeColor = Color.Red
             End If
         Catch ex As Exception
-
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
         End Try
         errWriteButton.SetError(btnWriteRegister, "")
         errWriteButton.SetError(btnWordWrite, "")
@@ -809,9 +809,11 @@ Public Class MalibuR1RegisterTable
             Next
             streamWriter.Close()
             Dim newGroupCmd As String = Path.GetFileName(dlgSaveFile.FileName)
-            ' The list entry is the file name up to its first dot, so "a.b.cmd" is listed as "a".
-            newGroupCmd = newGroupCmd.Substring(0, newGroupCmd.IndexOf("."))
-            lbxGroupCommand.Items.Add(newGroupCmd)
+            ' The list entry is the file name without its .cmd extension, so "a.b.cmd" is listed
+            ' as "a.b".
+            If Path.GetExtension(newGroupCmd) = ".cmd" Then
+                lbxGroupCommand.Items.Add(Path.GetFileNameWithoutExtension(newGroupCmd))
+            End If
         End If
     End Sub
 
@@ -833,25 +835,30 @@ Public Class MalibuR1RegisterTable
             Dim newRowIndex As Integer
             dgvGroupCommand.Rows.Clear()
             Dim streamReader As New StreamReader(dlgOpenFile.FileName)
-            curline = streamReader.ReadLine
-            ' ReadLine returns Nothing at end of file, which compares equal to "". Loading also
-            ' stops at the first blank line.
-            Do While curline <> ""
-                newRowIndex = dgvGroupCommand.Rows.Add
-                With dgvGroupCommand.Rows(newRowIndex)
-                    ' Each line must contain at least two commas. The register is the text before
-                    ' the first comma, the address the text before the second, and the value
-                    ' everything after it.
-                    .Cells(0).Value = curline.Substring(0, curline.IndexOf(","))
-                    curline = curline.Substring(curline.IndexOf(",") + 1)
-                    .Cells(1).Value = curline.Substring(0, curline.IndexOf(","))
-                    curline = curline.Substring(curline.IndexOf(",") + 1)
-                    .Cells(2).Value = curline
-                End With
-                dgvGroupCommand.Rows(newRowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 curline = streamReader.ReadLine
-            Loop
-            streamReader.Close()
+                ' ReadLine returns Nothing at end of file, which compares equal to "". Loading also
+                ' stops at the first blank line.
+                Do While curline <> ""
+                    newRowIndex = dgvGroupCommand.Rows.Add
+                    With dgvGroupCommand.Rows(newRowIndex)
+                        ' Each line must contain at least two commas, or the load ends with a
+                        ' message. The register is the text before the first comma, the address the
+                        ' text before the second, and the value everything after it.
+                        .Cells(0).Value = curline.Substring(0, curline.IndexOf(","))
+                        curline = curline.Substring(curline.IndexOf(",") + 1)
+                        .Cells(1).Value = curline.Substring(0, curline.IndexOf(","))
+                        curline = curline.Substring(curline.IndexOf(",") + 1)
+                        .Cells(2).Value = curline
+                    End With
+                    dgvGroupCommand.Rows(newRowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    curline = streamReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                streamReader.Close()
+            End Try
 
             AddRowNumbers()
         End If
@@ -867,7 +874,7 @@ Public Class MalibuR1RegisterTable
             For Each file As System.IO.FileInfo In dirInfo.GetFiles()
                 ' The extension comparison is case-sensitive, so ".CMD" files are not listed.
                 If file.Extension = ".cmd" Then
-                    newCmd = file.Name.Substring(0, file.Name.IndexOf("."))
+                    newCmd = Path.GetFileNameWithoutExtension(file.Name)
                     lbxGroupCommand.Items.Add(newCmd)
                 End If
             Next
@@ -917,12 +924,16 @@ Public Class MalibuR1RegisterTable
             Dim filename2change As String = groupcmd & "\" & lbxGroupCommand.SelectedItem.ToString & ".cmd"
             Dim dlg As New EditItemForm(lbxGroupCommand.SelectedItem.ToString)
             If (dlg.ShowDialog() = DialogResult.OK) Then
-                ' Only the new name is checked. The list entry is updated before the file is
-                ' renamed.
-                If FilenameIsOK(groupcmd & "\" & dlg.newText) Then
-                    lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = dlg.newText
+                ' Only the new name is checked, and a name already taken is refused. The file is
+                ' renamed before the list entry is updated.
+                If FilenameIsOK(groupcmd & "\" & dlg.newText) AndAlso dlg.newText.IndexOfAny("\/:*?""<>|".ToCharArray) < 0 Then
                     Dim newfilename As String = groupcmd & "\" & dlg.newText & ".cmd"
-                    Rename(filename2change, newfilename)
+                    If File.Exists(newfilename) Then
+                        MsgBox("A command with this name already exists.")
+                    Else
+                        Rename(filename2change, newfilename)
+                        lbxGroupCommand.Items(lbxGroupCommand.SelectedIndex) = dlg.newText
+                    End If
                 Else
                     MsgBox("The filename cannot contain \ / : * ? "" < > | ")
                 End If
@@ -947,22 +958,29 @@ Public Class MalibuR1RegisterTable
             Dim newRowIndex As Integer
             dgvGroupCommand.Rows.Clear()
             Dim streamReader As New StreamReader(groupcmd)
-            curline = streamReader.ReadLine
-            ' This parses the same Register,Address,Value line format as btnGroupLoad_Click.
-            ' Loading stops at end of file or the first blank line.
-            Do While curline <> ""
-                newRowIndex = dgvGroupCommand.Rows.Add
-                With dgvGroupCommand.Rows(newRowIndex)
-                    .Cells(0).Value = curline.Substring(0, curline.IndexOf(","))
-                    curline = curline.Substring(curline.IndexOf(",") + 1)
-                    .Cells(1).Value = curline.Substring(0, curline.IndexOf(","))
-                    curline = curline.Substring(curline.IndexOf(",") + 1)
-                    .Cells(2).Value = curline
-                End With
-                dgvGroupCommand.Rows(newRowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Try
                 curline = streamReader.ReadLine
-            Loop
-            streamReader.Close()
+                ' This parses the same Register,Address,Value line format as btnGroupLoad_Click.
+                ' Loading stops at end of file or the first blank line.
+                Do While curline <> ""
+                    newRowIndex = dgvGroupCommand.Rows.Add
+                    With dgvGroupCommand.Rows(newRowIndex)
+                        .Cells(0).Value = curline.Substring(0, curline.IndexOf(","))
+                        curline = curline.Substring(curline.IndexOf(",") + 1)
+                        .Cells(1).Value = curline.Substring(0, curline.IndexOf(","))
+                        curline = curline.Substring(curline.IndexOf(",") + 1)
+                        .Cells(2).Value = curline
+                    End With
+                    dgvGroupCommand.Rows(newRowIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    curline = streamReader.ReadLine
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                AddRowNumbers()
+                Exit Sub
+            Finally
+                streamReader.Close()
+            End Try
 
         End If
         AddRowNumbers()
