@@ -39,7 +39,7 @@ Partial Public Class SequoiaNonLinearControl
         setIconPadding(WarningProvider, ErrorProvider1.ContainerControl.Controls)
         errWriteButton.SetIconPadding(btnWrite, 5)
 
-        FormGroupIndex = SelectedDeviceIndex
+        FormGroupIndex = SelectedGroupIndex
         FormDeviceIndex = SelectedDeviceIndex
 
         trkLoopADvidOvershoot.Value = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).trkLoopAOvershoot

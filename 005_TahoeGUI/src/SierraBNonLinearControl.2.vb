@@ -55,7 +55,7 @@ Partial Public Class SierraBNonLinearControl
         setIconPadding(ErrorProvider1, ErrorProvider1.ContainerControl.Controls)
         setIconPadding(WarningProvider, ErrorProvider1.ContainerControl.Controls)
         errWriteButton.SetIconPadding(btnWrite, 5)
-        FormGroupIndex = SelectedDeviceIndex
+        FormGroupIndex = SelectedGroupIndex
         FormDeviceIndex = SelectedDeviceIndex
         ' TrackBar.Value throws if a stored setting lies outside the bar's Minimum to Maximum
         ' range, so the device values must stay within it.

@@ -57,7 +57,7 @@ Partial Public Class SierraNonLinearControl
         setIconPadding(WarningProvider, ErrorProvider1.ContainerControl.Controls)
         errWriteButton.SetIconPadding(btnWrite, 5)
 
-        FormGroupIndex = SelectedDeviceIndex
+        FormGroupIndex = SelectedGroupIndex
         FormDeviceIndex = SelectedDeviceIndex
 
         ' These reads use indices 0 and 0, because the timer has not copied the global selection

@@ -6,7 +6,7 @@ Partial Public Class TahoeNonLinearControl
         setIconPadding(ErrorProvider1, ErrorProvider1.ContainerControl.Controls)
         setIconPadding(WarningProvider, ErrorProvider1.ContainerControl.Controls)
         errWriteButton.SetIconPadding(btnWrite, 5)
-        FormGroupIndex = SelectedDeviceIndex
+        FormGroupIndex = SelectedGroupIndex
         FormDeviceIndex = SelectedDeviceIndex
         ' A TrackBar throws if the stored value lies outside its Minimum..Maximum.
         trkLoopADvidOvershoot.Value = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).trkLoopAOvershoot
