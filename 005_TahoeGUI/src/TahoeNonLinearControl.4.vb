@@ -276,6 +276,7 @@ Partial Public Class TahoeNonLinearControl
         ' selected globally at that moment.
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         'Get the number of phases for group A and B
         Dim NoOfPhasesA As Integer

@@ -421,6 +421,7 @@ Public Class TahoeOnOffSettings
         'Reinitialize itinerary variables
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         'Read the register value of current IMVP8 Gen2 and VR config settings 
         Dim loopSs_sr_rateA As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.LP0_SS_RATE)

@@ -11,6 +11,7 @@ Partial Public Class TahoeOverclocking
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
 
         If Use8BitAddress = True Then
             ' In 8-bit mode the 7-bit address is shifted left one bit, so 0x40 shows as 0x80.
