@@ -648,8 +648,8 @@ End Sub
             ' Single and Double division by zero gives Infinity or NaN instead of throwing.
             ' Whether the message appears for a zero count or capacitance depends on SetValue
             ' rejecting that value.
-            Dim ESR As Single = (N1 * RC1 * C1 * C1 + N1 * RC1 * C1 * C1 + N1 * RC1 * C1 * C1 + N1 * RC1 * C1 * C1) / Pow(N1 * C1 + N1 * C1 + N1 * C1 + N1 * C1, 2.0)
-            Dim SumC As Single = N1 * C1 + N1 * C1 + N1 * C1 + N1 * C1
+            Dim ESR As Single = (N1 * RC1 * C1 * C1 + N2 * RC2 * C2 * C2 + N3 * RC3 * C3 * C3 + N4 * RC4 * C4 * C4) / Pow(N1 * C1 + N2 * C2 + N3 * C3 + N4 * C4, 2.0)
+            Dim SumC As Single = N1 * C1 + N2 * C2 + N3 * C3 + N4 * C4
 
             ' The index is 4096 / (ESR * SumC * 0.03), rounded half to even. For example, ESR *
             ' SumC = 2 gives 4096 / 0.06 = 68266.67, which rounds to 68267.
@@ -680,8 +680,8 @@ End Sub
 
         Try
             ' Same formula as loop A. Keep the two in step.
-            Dim ESR As Single = (N1 * RC1 * C1 * C1 + N1 * RC1 * C1 * C1 + N1 * RC1 * C1 * C1 + N1 * RC1 * C1 * C1) / Pow(N1 * C1 + N1 * C1 + N1 * C1 + N1 * C1, 2.0)
-            Dim SumC As Single = N1 * C1 + N1 * C1 + N1 * C1 + N1 * C1
+            Dim ESR As Single = (N1 * RC1 * C1 * C1 + N2 * RC2 * C2 * C2 + N3 * RC3 * C3 * C3 + N4 * RC4 * C4 * C4) / Pow(N1 * C1 + N2 * C2 + N3 * C3 + N4 * C4, 2.0)
+            Dim SumC As Single = N1 * C1 + N2 * C2 + N3 * C3 + N4 * C4
 
             SetValue(nudLoopBDvidEsrCompensationIndex, CSng(Round(4096 / (ESR * SumC * 0.03), MidpointRounding.ToEven)))
         Catch ex As Exception
