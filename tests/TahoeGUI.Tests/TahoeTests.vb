@@ -439,12 +439,15 @@ Public Class TahoeTests
     <Fact>
     Public Sub OpenPagesStayQuietWhenTheBoardIsReadWithNoDeviceSelected()
         Dim frm = TahoeBoard()
-        For Each item In {"tsmPhaseFrequency_Click", "tsmPowerStateTransition_Click", "tsmNvidiaPWM_Click", "tsmIntelSVID_Click", "tsmTempSettings_Click", "tsmTelemetry_Click"}
+        AnswerMessages()
+        For Each item In {"tsmPhaseFrequency_Click", "tsmPowerStateTransition_Click", "tsmNvidiaPWM_Click", "tsmIntelSVID_Click", "tsmTempSettings_Click", "tsmTelemetry_Click",
+                          "tsmOnOffSettings_Click", "tsmNonlinearControl_Click", "tsmOverclocking_Click"}
             Click(frm, item)
         Next
         Try
             GlobalVariables.SelectedDeviceIndex = -1
             frm.NotifyPropertyChanged("Tahoe")
+            Assert.Empty(Messages)
         Finally
             SelectDevice(0, 0)
         End Try
