@@ -399,87 +399,87 @@ Public Class TahoeListViewConfigComparator
         If fcdConfig.ShowDialog() = DialogResult.OK Then
             'Do something with the file
             Using reader As New StreamReader(fcdConfig.FileName)
-            Dim fileLine As String
+                Dim fileLine As String
 
-            'From the received FileName, read either a xsf or a pcf file
-            Select Case Path.GetExtension(fcdConfig.FileName)
-                Case Is = ".xsf"
-                    fileLine = reader.ReadLine()
-
-                    ' Only single-device xsf files are accepted.
-                    While fileLine IsNot Nothing AndAlso Not fileLine.Contains("Number of Devices")
+                'From the received FileName, read either a xsf or a pcf file
+                Select Case Path.GetExtension(fcdConfig.FileName)
+                    Case Is = ".xsf"
                         fileLine = reader.ReadLine()
-                    End While
 
-                    If fileLine Is Nothing Then
-                        MsgBox("This is not a xsf file.")
-                        Exit Sub
-                    End If
-
-                    Select Case fileLine.Substring(fileLine.IndexOf(":") + 2)
-                        Case Is = "1"
+                        ' Only single-device xsf files are accepted.
+                        While fileLine IsNot Nothing AndAlso Not fileLine.Contains("Number of Devices")
                             fileLine = reader.ReadLine()
-                        Case Else
-                            MsgBox("There are more than one device in this file.")
-                            reader.Close()
+                        End While
+
+                        If fileLine Is Nothing Then
+                            MsgBox("This is not a xsf file.")
                             Exit Sub
-                    End Select
-
-                    Select Case configIndex
-                        Case Is = CONFIG_1_INDEX
-                            ' reader is still open here; the second reader on the same path can
-                            ' open because both open it read-only with read sharing.
-                            LoadDeviceFile(fcdConfig.FileName, config1Buffer)
-                        Case Is = CONFIG_2_INDEX
-                            LoadDeviceFile(fcdConfig.FileName, config2Buffer)
-                    End Select
-                    fileLoaded = deviceFileLoaded
-
-                    reader.Close()
-
-                Case Is = ".pcf"
-                    'pcf file
-                    fileLine = reader.ReadLine()
-
-                    ' Lines before the first one containing "4001" are skipped.
-                    While fileLine IsNot Nothing AndAlso Not fileLine.Contains("4001")
-                        fileLine = reader.ReadLine()
-                    End While
-
-                    Dim address, pageNumber As Integer
-
-                    While fileLine IsNot Nothing AndAlso Not fileLine = "//%CONFIG_END"
-                        ' Lines starting with "//" are markers and are skipped.
-                        If fileLine.Length >= 21 AndAlso Not fileLine.Substring(0, 2) = "//" Then
-                            ' Prefixes 40, 42, 44 and 80 map to pages 0, 1, 2 and 6; any other
-                            ' prefix keeps the previous pageNumber, which starts at 0.
-                            Select Case fileLine.Substring(0, 2)
-                                Case Is = "40"
-                                    pageNumber = 0
-                                Case Is = "42"
-                                    pageNumber = 1
-                                Case Is = "44"
-                                    pageNumber = 2
-                                Case Is = "80"
-                                    pageNumber = 6
-                            End Select
-
-                            address = CInt("&H" & fileLine.Substring(2, 2))
-
-                            Select Case configIndex
-                                Case Is = CONFIG_1_INDEX
-                                    ' The 16 characters from column 5 are passed to Bin2Hex.
-                                    config1Buffer(pageNumber, address) = Bin2Hex(fileLine.Substring(5, 16))
-                                Case Is = CONFIG_2_INDEX
-                                    config2Buffer(pageNumber, address) = Bin2Hex(fileLine.Substring(5, 16))
-                            End Select
                         End If
-                        fileLine = reader.ReadLine()
-                    End While
 
-                    fileLoaded = fileLine IsNot Nothing
-                    reader.Close()
-            End Select
+                        Select Case fileLine.Substring(fileLine.IndexOf(":") + 2)
+                            Case Is = "1"
+                                fileLine = reader.ReadLine()
+                            Case Else
+                                MsgBox("There are more than one device in this file.")
+                                reader.Close()
+                                Exit Sub
+                        End Select
+
+                        Select Case configIndex
+                            Case Is = CONFIG_1_INDEX
+                                ' reader is still open here; the second reader on the same path can
+                                ' open because both open it read-only with read sharing.
+                                LoadDeviceFile(fcdConfig.FileName, config1Buffer)
+                            Case Is = CONFIG_2_INDEX
+                                LoadDeviceFile(fcdConfig.FileName, config2Buffer)
+                        End Select
+                        fileLoaded = deviceFileLoaded
+
+                        reader.Close()
+
+                    Case Is = ".pcf"
+                        'pcf file
+                        fileLine = reader.ReadLine()
+
+                        ' Lines before the first one containing "4001" are skipped.
+                        While fileLine IsNot Nothing AndAlso Not fileLine.Contains("4001")
+                            fileLine = reader.ReadLine()
+                        End While
+
+                        Dim address, pageNumber As Integer
+
+                        While fileLine IsNot Nothing AndAlso Not fileLine = "//%CONFIG_END"
+                            ' Lines starting with "//" are markers and are skipped.
+                            If fileLine.Length >= 21 AndAlso Not fileLine.Substring(0, 2) = "//" Then
+                                ' Prefixes 40, 42, 44 and 80 map to pages 0, 1, 2 and 6; any other
+                                ' prefix keeps the previous pageNumber, which starts at 0.
+                                Select Case fileLine.Substring(0, 2)
+                                    Case Is = "40"
+                                        pageNumber = 0
+                                    Case Is = "42"
+                                        pageNumber = 1
+                                    Case Is = "44"
+                                        pageNumber = 2
+                                    Case Is = "80"
+                                        pageNumber = 6
+                                End Select
+
+                                address = CInt("&H" & fileLine.Substring(2, 2))
+
+                                Select Case configIndex
+                                    Case Is = CONFIG_1_INDEX
+                                        ' The 16 characters from column 5 are passed to Bin2Hex.
+                                        config1Buffer(pageNumber, address) = Bin2Hex(fileLine.Substring(5, 16))
+                                    Case Is = CONFIG_2_INDEX
+                                        config2Buffer(pageNumber, address) = Bin2Hex(fileLine.Substring(5, 16))
+                                End Select
+                            End If
+                            fileLine = reader.ReadLine()
+                        End While
+
+                        fileLoaded = fileLine IsNot Nothing
+                        reader.Close()
+                End Select
             End Using
 
             Select Case configIndex

@@ -64,8 +64,8 @@ Partial Public Class TahoeMisc
                         commandList.Add(rc)
                     ' This gain takes its register from the loop mode and BOND_OPTION_TRIM, not from
                     ' ControlDictionary: CH4_APC when BOND_OPTION_TRIM is 1 and the mode is 3, and
-                    ' CH7_APC otherwise. It is left out of the case
-                    ' list above because Select Case takes the first matching case.
+                    ' CH7_APC otherwise. It is left out of the case list above because Select Case takes
+                    ' the first matching case.
                     Case nudLoopBIsenGainPh2.Name
                         If (UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.BOND_OPTION_TRIM) = 1) And (myLoopMode = 3) Then
                             rc = Tahoe.CH4_APC
