@@ -90,7 +90,7 @@ Friend Class UsbAdapterStandIn
     Private Sub New(ByVal setting As String)
         For Each entry As String In setting.Split(","c)
             Dim fields() As String = entry.Trim().Split(":"c)
-            Dim value As Integer
+            Dim address As Integer
             If fields(0).ToLower() = "svid" Then
                 SvidDongle = True
                 For i = 1 To fields.Length - 1
@@ -98,14 +98,14 @@ Friend Class UsbAdapterStandIn
                 Next
                 Continue For
             End If
-            If Not Integer.TryParse(fields(0), Globalization.NumberStyles.HexNumber, Nothing, value) OrElse value > 127 Then Continue For
+            If Not Integer.TryParse(fields(0), Globalization.NumberStyles.HexNumber, Nothing, address) OrElse address > 127 Then Continue For
             Dim info(3) As Byte
             For i = 1 To Math.Min(fields.Length - 1, 4)
                 info(i - 1) = Convert.ToByte(fields(i), 16)
             Next
-            Devices(value) = info
+            Devices(address) = info
             For Each attempts In AttemptsRegisters
-                Registers(AttemptsKey(value, attempts)) = {CByte(NvmAttempts), CByte(0)}
+                Registers(AttemptsKey(address, attempts)) = {CByte(NvmAttempts), CByte(0)}
             Next
         Next
     End Sub
