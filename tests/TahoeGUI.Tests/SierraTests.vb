@@ -329,9 +329,9 @@ Public Class SierraTests
 
     ''' <summary>Each password item writes its unlock code into its password register.</summary>
     <Theory>
-    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", 60761)>
-    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", 2209)>
-    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", 29739)>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", SierraModule.SIERRA_TRIM_PASSWORD)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", SierraModule.SIERRA_NVM_PASSWORD)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", SierraModule.SIERRA_REG_PASSWORD)>
     Public Sub PasswordItemWritesItsCode(handler As String, registerName As String, code As Integer)
         Dim frm = OfflineBoard()
         Click(frm, handler)
