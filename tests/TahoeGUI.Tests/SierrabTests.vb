@@ -443,9 +443,9 @@ Public Class SierrabTests
     End Sub
 
     <Theory>
-    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", &HED59)>
-    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", &H8A1)>
-    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", &H742B)>
+    <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", SierraBModule.SIERRAB_TRIM_PASSWORD)>
+    <InlineData("tsmSetNvmPassword_Click", "NVM_PASSWORD", SierraBModule.SIERRAB_NVM_PASSWORD)>
+    <InlineData("tsmSetRegPassword_Click", "REG_PASSWORD", SierraBModule.SIERRAB_REG_PASSWORD)>
     Public Sub PasswordItemWritesItsCodeToTheDevice(handler As String, registerName As String, code As Integer)
         Dim frm = BoardWith("XDPE12284B")
         ConnectAdapter()
