@@ -1029,9 +1029,8 @@ Partial Module SequoiaRegisterModule
         ''' </summary>
         Public Sub New()
             For i As Integer = 0 To SequoiaRegisterArray.GetUpperBound(0)
-                Dim f As Reflection.FieldInfo = GetType(SequoiaRegister).GetField(SequoiaRegisterArray(i, 0),
-                    Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
-                f.SetValue(Me, NewSequoiaRegister(SequoiaRegisterArray, i))
+                GetType(SequoiaRegister).GetField(SequoiaRegisterArray(i, 0),
+                    Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase).SetValue(Me, NewSequoiaRegister(SequoiaRegisterArray, i))
             Next
         End Sub
     End Class
