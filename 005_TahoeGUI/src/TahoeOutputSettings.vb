@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The output (Vout) registers of each loop, one row per register of TahoeRegisterDictionary whose
-''' name starts with the loop's prefix (LP0_ Loop A, LP1_ Loop B) and holds VOUT or VID. Write
+''' name starts with the loop's prefix (lp0_ Loop A, lp1_ Loop B) and holds vout or vid. Write
 ''' sends the rows whose value was changed and refreshes the other open pages.
 ''' </summary>
 Public Class TahoeOutputSettings
