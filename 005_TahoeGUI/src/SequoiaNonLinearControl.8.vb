@@ -386,17 +386,17 @@ Private Sub btnLoopADVIDDefaultDVIDSetting_Click(sender As Object, e As EventArg
     trkLoopADvidOvershoot.Value = 12
     trkLoopADvidUndershoot.Value = 16
 
-    SetValue(Of Single)(Me.nudLoopADvidOvershootCurrentGain, 1)
-    SetValue(Of Single)(Me.nudLoopADvidOvershootVoltageGain, 1)
-    SetValue(Of Single)(Me.nudLoopADvidUndershootCurrentGain, 0)
-    SetValue(Of Single)(Me.nudLoopADvidUndershootVoltageGain, 0.5)
+    SetValue(Me.nudLoopADvidOvershootCurrentGain, 1)
+    SetValue(Me.nudLoopADvidOvershootVoltageGain, 1)
+    SetValue(Me.nudLoopADvidUndershootCurrentGain, 0)
+    SetValue(Me.nudLoopADvidUndershootVoltageGain, 0.5)
     UpdateLoopACompensationIndex()
 
     ' All four step offsets and durations return to 0 as part of the default.
-    SetValue(Of Single)(Me.nudLoopADvidPositiveStepVoffsetDuration, 0)
-    SetValue(Of Single)(Me.nudLoopADvidPositiveStepVoffset, 0)
-    SetValue(Of Single)(Me.nudLoopADvidNegativeStepVoffsetDuration, 0)
-    SetValue(Of Single)(Me.nudLoopADvidNegativeStepVoffset, 0)
+    SetValue(Me.nudLoopADvidPositiveStepVoffsetDuration, 0)
+    SetValue(Me.nudLoopADvidPositiveStepVoffset, 0)
+    SetValue(Me.nudLoopADvidNegativeStepVoffsetDuration, 0)
+    SetValue(Me.nudLoopADvidNegativeStepVoffset, 0)
 
     MsgBox("Please note that the compensation is set based on your output model.", MsgBoxStyle.Information)
 
@@ -407,16 +407,16 @@ Private Sub btnLoopBDVIDDefaultDVIDSetting_Click(sender As Object, e As EventArg
     trkLoopBDvidOvershoot.Value = 12
     trkLoopBDvidUndershoot.Value = 16
 
-    SetValue(Of Single)(Me.nudLoopBDvidOvershootCurrentGain, 1)
-    SetValue(Of Single)(Me.nudLoopBDvidOvershootVoltageGain, 1)
-    SetValue(Of Single)(Me.nudLoopBDvidUndershootCurrentGain, 0)
-    SetValue(Of Single)(Me.nudLoopBDvidUndershootVoltageGain, 0.5)
+    SetValue(Me.nudLoopBDvidOvershootCurrentGain, 1)
+    SetValue(Me.nudLoopBDvidOvershootVoltageGain, 1)
+    SetValue(Me.nudLoopBDvidUndershootCurrentGain, 0)
+    SetValue(Me.nudLoopBDvidUndershootVoltageGain, 0.5)
     UpdateLoopBCompensationIndex()
 
-    SetValue(Of Single)(Me.nudLoopBDvidPositiveStepVoffsetDuration, 0)
-    SetValue(Of Single)(Me.nudLoopBDvidPositiveStepVoffset, 0)
-    SetValue(Of Single)(Me.nudLoopBDvidNegativeStepVoffsetDuration, 0)
-    SetValue(Of Single)(Me.nudLoopBDvidNegativeStepVoffset, 0)
+    SetValue(Me.nudLoopBDvidPositiveStepVoffsetDuration, 0)
+    SetValue(Me.nudLoopBDvidPositiveStepVoffset, 0)
+    SetValue(Me.nudLoopBDvidNegativeStepVoffsetDuration, 0)
+    SetValue(Me.nudLoopBDvidNegativeStepVoffset, 0)
 
     MsgBox("Please note that the compensation is set based on your output model.", MsgBoxStyle.Information)
 
@@ -431,8 +431,8 @@ Private Sub trkLoopADVIDOvershoot_Scroll(sender As Object, e As EventArgs) Handl
         Dim CompGain As Single = 0.0
         Dim GainAdjust As Single = 0.0
         GetOvershootValues(trackerValue, CompGain, GainAdjust)
-        SetValue(Of Single)(Me.nudLoopADvidOvershootCurrentGain, CompGain)
-        SetValue(Of Single)(Me.nudLoopADvidOvershootVoltageGain, GainAdjust)
+        SetValue(Me.nudLoopADvidOvershootCurrentGain, CompGain)
+        SetValue(Me.nudLoopADvidOvershootVoltageGain, GainAdjust)
     End If
 End Sub
 
@@ -442,8 +442,8 @@ Private Sub trkLoopBDVIDOvershoot_Scroll(sender As Object, e As EventArgs) Handl
         Dim CompGain As Single = 0.0
         Dim GainAdjust As Single = 0.0
         GetOvershootValues(trackerValue, CompGain, GainAdjust)
-        SetValue(Of Single)(Me.nudLoopBDvidOvershootCurrentGain, CompGain)
-        SetValue(Of Single)(Me.nudLoopBDvidOvershootVoltageGain, GainAdjust)
+        SetValue(Me.nudLoopBDvidOvershootCurrentGain, CompGain)
+        SetValue(Me.nudLoopBDvidOvershootVoltageGain, GainAdjust)
     End If
     btnWrite.Text = "Write to device*"
 End Sub
@@ -454,8 +454,8 @@ Private Sub trkLoopADVIDUndershoot_Scroll(sender As Object, e As EventArgs) Hand
         Dim CompGain As Single = 0.0
         Dim GainAdjust As Single = 0.0
         GetUndershootValues(trackerValue, CompGain, GainAdjust)
-        SetValue(Of Single)(Me.nudLoopADvidUndershootCurrentGain, CompGain)
-        SetValue(Of Single)(Me.nudLoopADvidUndershootVoltageGain, GainAdjust)
+        SetValue(Me.nudLoopADvidUndershootCurrentGain, CompGain)
+        SetValue(Me.nudLoopADvidUndershootVoltageGain, GainAdjust)
     End If
     btnWrite.Text = "Write to device*"
 End Sub
@@ -466,8 +466,8 @@ Private Sub trkLoopBDVIDUndershoot_Scroll(sender As Object, e As EventArgs) Hand
         Dim CompGain As Single = 0.0
         Dim GainAdjust As Single = 0.0
         GetUndershootValues(trackerValue, CompGain, GainAdjust)
-        SetValue(Of Single)(Me.nudLoopBDvidUndershootCurrentGain, CompGain)
-        SetValue(Of Single)(Me.nudLoopBDvidUndershootVoltageGain, GainAdjust)
+        SetValue(Me.nudLoopBDvidUndershootCurrentGain, CompGain)
+        SetValue(Me.nudLoopBDvidUndershootVoltageGain, GainAdjust)
     End If
 End Sub
 
