@@ -134,8 +134,8 @@ Partial Public Class SequoiaVR14
             DirectCast(Controls(lblUnitsSuffix & i), Label).Visible = True
             DirectCast(Controls(lblAlertPrefix & i), Label).Visible = True
             DirectCast(Controls(lblSRPrefix & i), Label).Visible = True
-            DirectCast(Controls(pnlAlertPrefix & i), Control).Visible = True
-            DirectCast(Controls(cboAlertPrefix & i), Control).Visible = True
+            Controls(pnlAlertPrefix & i).Visible = True
+            Controls(cboAlertPrefix & i).Visible = True
         Next
         grpLoopBWp.Visible = True
         lblLoopBWpFast.Visible = True
@@ -163,8 +163,8 @@ Partial Public Class SequoiaVR14
                 For i = 0 To 7
                     DirectCast(Controls(lblAlertPrefix & i), Label).Visible = False
                     DirectCast(Controls(lblSRPrefix & i), Label).Visible = False
-                    DirectCast(Controls(pnlAlertPrefix & i), Control).Visible = False
-                    DirectCast(Controls(cboAlertPrefix & i), Control).Visible = False
+                    Controls(pnlAlertPrefix & i).Visible = False
+                    Controls(cboAlertPrefix & i).Visible = False
                 Next
 
 
