@@ -359,7 +359,7 @@ Public Class MalibuR1PMBus
         If GlobalVariables.Use8BitAddress Then
             ' The title shows the address as at least two hex digits. For example, address 10 is
             ' shown as "0x0A", and as "0x14" in 8-bit form.
-            Me.Text = "PMBus - 0x" & Hex(CInt(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress) * 2).PadLeft(2, "0")
+            Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
         Else
             Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
         End If
