@@ -333,7 +333,7 @@ Partial Public Class MalibuR2PMBus
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
         If GlobalVariables.Use8BitAddress Then
-            Me.Text = "PMBus - 0x" & Hex(CInt(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress) * 2).PadLeft(2, "0")
+            Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
         Else
             Me.Text = "PMBus - 0x" & Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress).PadLeft(2, "0")
         End If
