@@ -271,8 +271,7 @@ Partial Public Class TDA38640Wizard
             Me.nudVin.Value = DeviceInDesign.LoopNumber(0).nudVin
 
             If DeviceInDesign.DeviceMode = "SVID" Then
-                tmpValue = GetBufferValue(Malibu.SVID_ICC_MAX)
-                Me.nudIccMax.Value = tmpValue
+                Me.nudIccMax.Value = GetBufferValue(Malibu.SVID_ICC_MAX)
             ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
                 Me.nudIccMax.Value = DecodeLinear11Value(&H46)
             End If
