@@ -1366,7 +1366,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 127.5, _
                                 0, _
-                                CInt(1), _
+                                1, _
                                 "A", _
                                 "Linear Format", _
                                 "", _
@@ -1381,7 +1381,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 15.75, _
                                 -16, _
-                                CInt(2), _
+                                2, _
                                 "A", _
                                 "Linear Format", _
                                 "", _
@@ -1396,7 +1396,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 1023, _
                                 0, _
-                                CInt(0), _
+                                0, _
                                 "A", _
                                 "Linear Format", _
                                 "", _
@@ -1426,7 +1426,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 1023, _
                                 0, _
-                                CInt(0), _
+                                0, _
                                 "A", _
                                 "Linear Format", _
                                 "", _
@@ -1951,7 +1951,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 255, _
                                 0, _
-                                CInt(0), _
+                                0, _
                                 "C", _
                                 "Linear Format", _
                                 "", _
@@ -2101,7 +2101,7 @@ Module SierraBPMBusCommandList
                                 0.245, _
                                 1.52, _
                                 0.25, _
-                                CInt(3), _
+                                3, _
                                 "V", _
                                 "VID Table", _
                                 "", _
@@ -2461,7 +2461,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 255, _
                                 0, _
-                                CInt(3), _
+                                3, _
                                 "V", _
                                 "VID Table", _
                                 "", _
@@ -2476,7 +2476,7 @@ Module SierraBPMBusCommandList
                                 0, _
                                 255, _
                                 0, _
-                                CInt(3), _
+                                3, _
                                 "V", _
                                 "VID Table", _
                                 "", _
