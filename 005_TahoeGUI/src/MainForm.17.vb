@@ -545,21 +545,21 @@ Partial Public Class MainForm
             ' 20 rows and i runs from 0 to 19. Only columns 0 to 14 are read, and the last
             ' constructor argument is passed as an empty string.
             For i As Integer = 0 To SequoiaSonyRegisters.Length / 16 - 1
-                RegisterName = CStr(SequoiaSonyRegisters(i, 0))
+                RegisterName = SequoiaSonyRegisters(i, 0)
                 PageIndex = CByte(SequoiaSonyRegisters(i, 1))
                 Address = CInt(SequoiaSonyRegisters(i, 2))
                 DefaultValue = CByte(SequoiaSonyRegisters(i, 3))
                 StartBit = CInt(SequoiaSonyRegisters(i, 4))
                 BitLength = CInt(SequoiaSonyRegisters(i, 5))
-                Read = CStr(SequoiaSonyRegisters(i, 6))
+                Read = SequoiaSonyRegisters(i, 6)
                 DisplayType = CInt(SequoiaSonyRegisters(i, 7))
-                Write = CStr(SequoiaSonyRegisters(i, 8))
+                Write = SequoiaSonyRegisters(i, 8)
                 ReadOnly_Renamed = CBool(SequoiaSonyRegisters(i, 9))
                 RMin = CSng(SequoiaSonyRegisters(i, 10))
                 RMax = CSng(SequoiaSonyRegisters(i, 11))
                 WMin = CSng(SequoiaSonyRegisters(i, 12))
                 WMax = CSng(SequoiaSonyRegisters(i, 13))
-                Description = CStr(SequoiaSonyRegisters(i, 14))
+                Description = SequoiaSonyRegisters(i, 14)
 
                 ' Create an instance of the DeviceRegister object class
                 ObjRegister = New RegisterClass(RegisterName, PageIndex, Address, DefaultValue, StartBit, BitLength,
