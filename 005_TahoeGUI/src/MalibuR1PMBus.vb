@@ -1708,7 +1708,7 @@ Public Class MalibuR1PMBus
                         ' The number of decimals equals the magnitude of the exponent. For
                         ' example, exponent -3 shows "0.000", and magnitudes above 5 show whole
                         ' numbers.
-                        command.DecimalPlaces = CInt(Math.Abs(Exponent))
+                        command.DecimalPlaces = Math.Abs(Exponent)
                         Select Case command.DecimalPlaces
                             Case 0
                                 PMBusDecode = Format(Value, "0") & command.Unit
