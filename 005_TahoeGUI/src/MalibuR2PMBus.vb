@@ -632,7 +632,7 @@ Partial Public Class MalibuR2PMBus
 
         ' STATUS_WORD is taken as all 16 bits. Character 0 of the binary string is bit 15, hence
         ' the 15 - x label index.
-        StatusWordBin = Hex2Bin(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, CInt(&H79)), 4)
+        StatusWordBin = Hex2Bin(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, &H79), 4)
         For x As Integer = 0 To 15
             If StatusWordBin.Substring(x, 1) = 0 Then
                 lblStatusWord(15 - x).ForeColor = Color.Black
@@ -1963,7 +1963,7 @@ Partial Public Class MalibuR2PMBus
 
                 ' mant is an Integer, so the division rounds. For example, 1.5 V at exponent -8 is
                 ' 384, stored as "0180".
-                mant = CDec(ucCommonNud.nudLoop.Value) / 2 ^ expo
+                mant = ucCommonNud.nudLoop.Value / 2 ^ expo
                 Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, SelectedPMBusCommand.Code) = Hex(mant).PadLeft(4, "0"c)
 
 
@@ -1973,30 +1973,30 @@ Partial Public Class MalibuR2PMBus
                     ' With exponent -7, a gain of 0.5 becomes mantissa 64.
                     Case "IOUT_CAL_GAIN"
                         expo = -7 ' Set at 0.0078125
-                        mant = CDec(ucCommonNud.nudLoop.Value) / 2 ^ expo
+                        mant = ucCommonNud.nudLoop.Value / 2 ^ expo
                     Case "IOUT_CAL_OFFSET"
                         expo = -2 'Set at 0.25
-                        mant = CDec(ucCommonNud.nudLoop.Value) / 2 ^ expo
+                        mant = ucCommonNud.nudLoop.Value / 2 ^ expo
                     Case "FREQUENCY_SWITCH"
                         ' With exponent 0 the mantissa tops out at 1023. Above 1000 the exponent
                         ' rises to 1 and the value is stored in steps of 2; for example, 1200
                         ' becomes mantissa 600.
-                        If CDec(ucCommonNud.nudLoop.Value) > CDec(1000) Then
+                        If ucCommonNud.nudLoop.Value > CDec(1000) Then
                             expo = 1
                         Else
                             expo = 0
                         End If
 
-                        mant = CDec(ucCommonNud.nudLoop.Value) / 2 ^ expo
+                        mant = ucCommonNud.nudLoop.Value / 2 ^ expo
 
                     Case PMB_VIN_ON, PMB_VIN_OFF
                         ' Half-unit resolution: 9.5 becomes mantissa 19.
                         expo = -1
-                        mant = CDec(ucCommonNud.nudLoop.Value) / 2 ^ expo
+                        mant = ucCommonNud.nudLoop.Value / 2 ^ expo
                     Case "IOUT_OC_FAULT_LIMIT"
                         ' Resolution of 1/16: 30 becomes mantissa 480.
                         expo = -4
-                        mant = CDec(ucCommonNud.nudLoop.Value) / 2 ^ expo
+                        mant = ucCommonNud.nudLoop.Value / 2 ^ expo
 
                     Case Else
                         ' In the generic case the exponent comes from the step size. For example,
