@@ -420,9 +420,9 @@ Public Class MalibuPMBus
     ''' </summary>
     Private Sub AddlvwSummary()
         Dim lvw As New FlickerFreeListView
-        lvw.Columns.Add("Code", CInt(37), HorizontalAlignment.Center)
-        lvw.Columns.Add("Command", CInt(179), HorizontalAlignment.Center)
-        lvw.Columns.Add("Value", CInt(309), HorizontalAlignment.Center)
+        lvw.Columns.Add("Code", 37, HorizontalAlignment.Center)
+        lvw.Columns.Add("Command", 179, HorizontalAlignment.Center)
+        lvw.Columns.Add("Value", 309, HorizontalAlignment.Center)
         lvw.Location = New Point(0, 0)
         lvw.Name = "lvwSummary"
         ' xUnit and yUnit are 1, so sizes and positions built in code are in pixels as written.
