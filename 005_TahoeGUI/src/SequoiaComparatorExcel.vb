@@ -1030,7 +1030,7 @@ Public Class SequoiaComparatorExcel
 
         ' This produces " yyyy_MMdd_HHmmss", with a leading space. The name only changes once per
         ' second, so two runs within the same second target the same file.
-        date_String = " " & CInt(Now.Year).ToString() & "_" & CInt(Now.Month).ToString().PadLeft(2, "0"c) & CInt(Now.Day).ToString().PadLeft(2, "0"c) & "_" & CInt(Now.Hour).ToString().PadLeft(2, "0"c) & CInt(Now.Minute).ToString().PadLeft(2, "0"c) & CInt(Now.Second).ToString().PadLeft(2, "0"c)
+        date_String = " " & Now.Year.ToString() & "_" & Now.Month.ToString().PadLeft(2, "0"c) & Now.Day.ToString().PadLeft(2, "0"c) & "_" & Now.Hour.ToString().PadLeft(2, "0"c) & Now.Minute.ToString().PadLeft(2, "0"c) & Now.Second.ToString().PadLeft(2, "0"c)
 
         Dim excelFileName As String = myCurrentDirectory & "\Config_Comparison_" & date_String & ".xlsx"
 
