@@ -429,14 +429,14 @@ Partial Public Class SequoiaFeedbackLoop
 
                 ' With AVP on, the input admittance, gen_const and Gavp feed back into the
                 ' denominator. The no-AVP gain below omits this term.
-                LoopAGain(idx) = GcI(idx) * CSng(vin) * ZON(idx) / (1 + GcI(idx) * CSng(vin) * Yin * CSng(gen_const) * Gavp)
+                LoopAGain(idx) = GcI(idx) * vin * ZON(idx) / (1 + GcI(idx) * vin * Yin * gen_const * Gavp)
 
                 'Let's calculate the loopA gain with Avp off 2/28/14
-                LoopAGainNoAvp(idx) = GcI(idx) * CSng(vin) * ZON(idx)
+                LoopAGainNoAvp(idx) = GcI(idx) * vin * ZON(idx)
 
                 ' Closed-loop output impedance uses the AVP loop gain, so LoopAGain must be set
                 ' before this line.
-                ZOUTA(idx) = (Zout + ZCG_Avp * Gavp * CSng(gen_const) * LoopAGain(idx)) / (1 + LoopAGain(idx))
+                ZOUTA(idx) = (Zout + ZCG_Avp * Gavp * gen_const * LoopAGain(idx)) / (1 + LoopAGain(idx))
                 '------------------------------------------------------------------------------------------------------
                 'Loop gains and Zout
                 'plotting these out in both magnitude And phase
