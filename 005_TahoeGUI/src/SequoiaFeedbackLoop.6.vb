@@ -21,8 +21,8 @@ Partial Public Class SequoiaFeedbackLoop
         Dim Nph As Integer = CInt(txtLoopBNph.Text)  'number of phases
         Dim Fsw As Single = SequoiaFsw(Nph, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SequoiaRegisterModule.Sequoia.LP1_OSRATE)) * 1000
 
-        Dim Tpwm = CInt(50000000)
-        Dim Tadc = CInt(200000000)
+        Dim Tpwm = 50000000
+        Dim Tadc = 200000000
 
         'PhaseA, Phase B, and 1P calculations
         Dim Lbuck As Single = CSng(nudLoopBLbuck.Value * 0.000000001)      'convert L from nH to H
@@ -375,7 +375,7 @@ Partial Public Class SequoiaFeedbackLoop
 
     Private Sub btnLoopBRecCalculate_Click(sender As System.Object, e As System.EventArgs) Handles btnLoopBRecCalculate.Click
         ' Note: The rec buttons use minimum unit: nF
-        Dim Wpwm As Integer = CInt(50000000)
+        Dim Wpwm As Integer = 50000000
         Dim Fsw As Integer = CInt(txtLoopBFsw.Text) * 1000
         ' Index 0 of the dropdown is one phase.
         Dim Nph As Integer = cboLoopBSelectedPhase.SelectedIndex + 1                  ' Get the selected phase from the dropdown list
