@@ -161,7 +161,7 @@ Partial Public Class SequoiaNonLinearControl
                 If (nudLoopBKpAvp.Value < 8) Then
                     txtLoopBF1.Text = Format(0.19073486328125 * low3Bits / (6.28 * (1 - 2 ^ ( -18 ) * low3Bits)), "0.000")
                 Else
-                    txtLoopBF1.Text = Format(0.19073486328125 * (8 + low3Bits) * 2 ^ (CInt(high4Bits) - 1) / (6.28 * (1 - 2 ^ ( -18 ) * (8 + low3Bits) * 2 ^ (CInt(high4Bits) - 1))), "0.000")
+                    txtLoopBF1.Text = Format(0.19073486328125 * (8 + low3Bits) * 2 ^ (high4Bits - 1) / (6.28 * (1 - 2 ^ ( -18 ) * (8 + low3Bits) * 2 ^ (high4Bits - 1))), "0.000")
                 End If
             Case nudLoopBKpAvpF2.Name
                 ' PowerState tracking for Loop B F2
