@@ -20,7 +20,7 @@ Partial Public Class SequoiaOnOffSettings
 
         CommandItem = ControlDictionary("cboVRShutdownOnFault")
         UpdateCommandList.Add(CommandItem)
-        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, CommandItem, CInt(cboVRShutdownOnFault.SelectedIndex))
+        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, CommandItem, cboVRShutdownOnFault.SelectedIndex)
 
         CommandItem = ControlDictionary("nudConfigDelay")
         UpdateCommandList.Add(CommandItem)
