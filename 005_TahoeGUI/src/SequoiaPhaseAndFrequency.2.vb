@@ -30,9 +30,9 @@ Partial Public Class SequoiaPhaseAndFrequency
 
         ' These lines must follow setIconPadding, which sets 25 on these combo boxes. These values
         ' replace it.
-        ErrorProvider1.SetIconPadding(cboLoopAFsw, CInt(30))
-        ErrorProvider1.SetIconPadding(cboLoopBFsw, CInt(30))
-        ErrorProvider1.SetIconPadding(cboLoopBNphMax, CInt(10))
+        ErrorProvider1.SetIconPadding(cboLoopAFsw, 30)
+        ErrorProvider1.SetIconPadding(cboLoopBFsw, 30)
+        ErrorProvider1.SetIconPadding(cboLoopBNphMax, 10)
 
 
         'Build the control dictionary
@@ -241,7 +241,7 @@ Partial Public Class SequoiaPhaseAndFrequency
 
     Private Sub setIconPadding(ByVal Provider As ErrorProvider, ByVal controls As System.Windows.Forms.Control.ControlCollection)
         For Each ctl As Control In controls
-            Provider.SetIconPadding(ctl, CInt(5))
+            Provider.SetIconPadding(ctl, 5)
             Provider.SetIconAlignment(ctl, ErrorIconAlignment.MiddleRight)
 
             'Recursive part. 
@@ -249,8 +249,8 @@ Partial Public Class SequoiaPhaseAndFrequency
         Next
 
         'Set specialty controls
-        Provider.SetIconPadding(cboLoopAFsw, CInt(25))
-        Provider.SetIconPadding(cboLoopBFsw, CInt(25))
+        Provider.SetIconPadding(cboLoopAFsw, 25)
+        Provider.SetIconPadding(cboLoopBFsw, 25)
 
     End Sub
 
