@@ -75,22 +75,22 @@ Partial Public Class SequoiaSVID
             ' 0.600, and register 0 is 0.000 in every table.
             Select Case vidTableValue
                 Case 0  '10mV table
-                    If CInt(registerValue) = 0 Then
+                    If registerValue = 0 Then
                         textControl.Text = "0.000"
                     Else
-                        textControl.Text = Format(0.5 + 0.01 * (CInt(registerValue) - 1), "0.000")
+                        textControl.Text = Format(0.5 + 0.01 * (registerValue - 1), "0.000")
                     End If
                 Case 1  '5mV table
-                    If CInt(registerValue) = 0 Then
+                    If registerValue = 0 Then
                         textControl.Text = "0.000"
                     Else
-                        textControl.Text = Format(0.25 + 0.005 * (CInt(registerValue) - 1), "0.000")
+                        textControl.Text = Format(0.25 + 0.005 * (registerValue - 1), "0.000")
                     End If
                 Case 3  'IMVP9
-                    If CInt(registerValue) = 0 Then
+                    If registerValue = 0 Then
                         textControl.Text = "0.000"
                     Else
-                        textControl.Text = Format(0.2 + 0.01 * (CInt(registerValue) - 1), "0.000")
+                        textControl.Text = Format(0.2 + 0.01 * (registerValue - 1), "0.000")
                     End If
                 Case Else
                     textControl.Text = "N/A"
