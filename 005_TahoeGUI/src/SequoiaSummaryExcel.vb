@@ -737,7 +737,7 @@ Public Class SequoiaSummaryExcel
                         r.Offset = CSng(regArrays(i, 11))
                         r.Max = CSng(regArrays(i, 12))
                         r.Min = CSng(regArrays(i, 13))
-                        r.Unit = CStr(regArrays(i, 14))
+                        r.Unit = regArrays(i, 14)
                         preGroup = regArrays(i, 0)
 
                         ' Address and bit field, high bit first: address 26, Start 4 and Length 3
