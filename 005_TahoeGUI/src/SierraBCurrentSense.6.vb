@@ -472,7 +472,7 @@ Partial Public Class SierraBCurrentSense
     End Function
 
     Private Function Equation_26_5() As Single
-        Dim Max_duty_period_at_IUVP_thr As Single = CSng(Equation_26_4())
+        Dim Max_duty_period_at_IUVP_thr As Single = Equation_26_4()
         Dim ICC_MAX As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_ICC_MAX)
 
         Dim NPHMAX As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_NPH_MAX)
