@@ -427,9 +427,9 @@ Partial Public Class SierraBFeedbackLoop
                             ' RefreshForm.
                             Dim value = CInt((CSng(DirectCast(controlItem, NumericUpDown).Value) - tempRegister.Offset) / tempRegister.Delta)
                             If value < 0 Then
-                                UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempRegister, Int2UInt(CInt(value), tempRegister.Length))
+                                UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempRegister, Int2UInt(value, tempRegister.Length))
                             Else
-                                UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempRegister, CInt(value))
+                                UsbCommandModule.UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tempRegister, value)
                             End If
 
                         End If
