@@ -354,13 +354,13 @@ Partial Public Class SierraBOutputSettings
 
             ' Assigning a register value outside a control's Minimum/Maximum throws and ends the
             ' refresh.
-            nudLoopAOffset.Value = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_OFFSET_I2C))
+            nudLoopAOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_OFFSET_I2C)
 
-            nudLoopAVidCode.Value = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VID_SETTING_I2C))
+            nudLoopAVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP0_VID_SETTING_I2C)
 
-            nudLoopBOffset.Value = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_OFFSET_I2C))
+            nudLoopBOffset.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_OFFSET_I2C)
 
-            nudLoopBVidCode.Value = CInt(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VID_SETTING_I2C))
+            nudLoopBVidCode.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.LP1_VID_SETTING_I2C)
             '---V Out calculation---
             Dim LoopAVidTableStepSize As Single
             Dim LoopAVidTableOffsetResult As Single
