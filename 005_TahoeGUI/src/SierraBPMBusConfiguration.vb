@@ -600,7 +600,7 @@ Public Class SierraBPMBusConfiguration
                     cbo = DirectCast(controlItem, ComboBox)
                     ' The list index is the register code itself. PopulateVoutComboBox builds the
                     ' items so that item i shows the voltage for code i.
-                    Dim setting As Integer = CType(cbo.SelectedIndex, Integer)
+                    Dim setting As Integer = cbo.SelectedIndex
                     UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, setting)
                     commandList.Add(reg) 'ADD THE REGISTER TO THE WRITE AND READ COLLECTION
                 Case cboLoopAOperation.Name, cboLoopBOperation.Name
