@@ -37,7 +37,7 @@ Partial Public Class SierraBPhaseAndFrequency
             Case GetType(CheckBox)
                 ' ControlDictionary must hold every checkbox, numeric box and generic combo by
                 ' name; a missing name throws KeyNotFoundException.
-                tempRegItem = CType(ControlDictionary(controlItem.Name), RegisterClass)
+                tempRegItem = ControlDictionary(controlItem.Name)
                 commandList.Add(tempRegItem)
                 Select Case controlItem.Name
                     Case chkLoopAUseDoubler.Name, chkLoopBUseDoubler.Name
@@ -194,7 +194,7 @@ Partial Public Class SierraBPhaseAndFrequency
                         Equation_7_6(commandList)
                         Exit Sub
                     Case Else
-                        tempRegItem = CType(ControlDictionary(controlItem.Name), RegisterClass)
+                        tempRegItem = ControlDictionary(controlItem.Name)
                         commandList.Add(tempRegItem)
                         ' Any other combo writes its selected index as the raw register value.
                         ' With nothing selected this is -1.
