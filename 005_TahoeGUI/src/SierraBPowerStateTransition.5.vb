@@ -117,7 +117,7 @@ Partial Public Class SierraBPowerStateTransition
                             ' kavpValue is (16 * 0.5 + 0) / 8 = 1. A loadline of 3 then gives 3 /
                             ' 1 - 1 = 2.
                             Dim kavpValue As Single = ((kavpInt * kavp.Delta + kavp.Offset) / 8)
-                            Dim regValue As Int32 = CInt((nud.Value / CSng(kavpValue) - 1))
+                            Dim regValue As Int32 = CInt((nud.Value / kavpValue - 1))
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, regValue)
                             commandList.Add(reg)
                         End If
@@ -129,7 +129,7 @@ Partial Public Class SierraBPowerStateTransition
                         kavpInt = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, kavp)
                         If kavpInt Then
                             Dim kavpValue As Single = ((kavpInt * kavp.Delta + kavp.Offset) / 8)
-                            Dim regValue As Int32 = CInt((nud.Value / CSng(kavpValue) - 1))
+                            Dim regValue As Int32 = CInt((nud.Value / kavpValue - 1))
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, regValue)
                             commandList.Add(reg)
                         End If
@@ -234,7 +234,7 @@ Partial Public Class SierraBPowerStateTransition
                         If intValue < 0 Then
                             UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, Int2UInt(intValue, reg.Length))
                         Else
-                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, CInt(intValue))
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, intValue)
                         End If
                 End Select
             Case GetType(ComboBox)
