@@ -1217,7 +1217,7 @@ Public Class SierraBSummary
                 regTempA.Offset = CSng(regArray(i, 11))
                 regTempA.Max = CSng(regArray(i, 12))
                 regTempA.Min = CSng(regArray(i, 13))
-                regTempA.Unit = CStr(regArray(i, 14))
+                regTempA.Unit = regArray(i, 14)
 
                 register = regTempA.Register
                 ' The bit range is printed high bit first. For example, address 0x3A, start 4 and
@@ -1376,7 +1376,7 @@ Public Class SierraBSummary
                     regTempA.Offset = CSng(regArray(i, 11))
                     regTempA.Max = CSng(regArray(i, 12))
                     regTempA.Min = CSng(regArray(i, 13))
-                    regTempA.Unit = CStr(regArray(i, 14))
+                    regTempA.Unit = regArray(i, 14)
 
                     ' The address and bit range share one CSV cell, separated by a space, for
                     ' example "0x3A [6:4]".
