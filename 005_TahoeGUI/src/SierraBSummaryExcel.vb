@@ -1327,7 +1327,7 @@ ByVal wParam As Integer, ByVal lParam As Integer) As Integer
         End If
 
         'create excel object
-        xlApp = CType(New Excel.Application, Excel.Application)
+        xlApp = New Excel.Application
         ' The Excel instance created just above is kept in the xlApp field because the OK handler
         ' makes it visible after this method returns. It is never quit here, so Excel stays
         ' running with the saved workbook open.
