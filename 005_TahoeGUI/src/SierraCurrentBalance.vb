@@ -862,7 +862,7 @@ Public Class SierraCurrentBalance
             Select Case controlItem.Name
                 Case nudLoopANewFsw.Name, nudLoopBNewFsw.Name   ' the value is signed number but no sign off
                     Dim newFsw As Integer
-                    If CDec(nud.Value) < 0 Then
+                    If nud.Value < 0 Then
                         ' Inverse of the read mapping in RefreshForm: -1 to -7 become 9 to 15.
                         ' Zero and positive steps are written unchanged.
                         newFsw = CInt(8 - nud.Value)
