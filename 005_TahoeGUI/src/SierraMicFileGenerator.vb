@@ -36,7 +36,7 @@ Public Class SierraMicFileGenerator
                 .Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 .Location = New System.Drawing.Point(20, 25 + i * 29)
                 .Text = irc(i)
-                .Tag = CInt(i)
+                .Tag = i
                 Me.Controls.Add(lblImageIndex)
             End With
 
@@ -49,7 +49,7 @@ Public Class SierraMicFileGenerator
                 .Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 .Location = New System.Drawing.Point(65, 25 + i * 29)
                 .Size = New System.Drawing.Size(350, 20)
-                .Tag = CInt(i)
+                .Tag = i
                 .Name = "lblConfigFile" + i.ToString
                 .Text = "Click here to add or delete the configuration file"
                 .ForeColor = Color.DarkGray
@@ -66,7 +66,7 @@ Public Class SierraMicFileGenerator
                 .Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 .Location = New System.Drawing.Point(425, 25 + i * 29)
                 .Size = New System.Drawing.Size(40, 20)
-                .Tag = CInt(i)
+                .Tag = i
                 .TextAlign = ContentAlignment.TopCenter
                 .Name = "lblAddress" + i.ToString
                 Me.Controls.Add(lblSave)
