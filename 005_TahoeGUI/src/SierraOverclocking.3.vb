@@ -506,7 +506,7 @@ Partial Public Class SierraOverclocking
         ' For example, NPH_MAX 4, OSRate 30 and delta 5 give 50000 / (4 * 25) = 500.0.
         FswSSMax = 50000 / (NPH_MAX * (OSRate - FswSSMaxDelta))
 
-        txtLoopAFswSSMax.Text = CStr(Format(FswSSMax, "000.0"))
+        txtLoopAFswSSMax.Text = Format(FswSSMax, "000.0")
     End Sub
     Private Sub Equation_51_2()
         'Equation 5.2
@@ -524,7 +524,7 @@ Partial Public Class SierraOverclocking
         ' result is 50000 / (4 * 35) = 357.1.
         FswSSMin = 50000 / (NPH_MAX * (OSRate + FswSSMaxDelta))
 
-        txtLoopAFswSSMin.Text = CStr(Format(FswSSMin, "000.0"))
+        txtLoopAFswSSMin.Text = Format(FswSSMin, "000.0")
     End Sub
 
     Private Sub Equation_51_1_1()
@@ -542,7 +542,7 @@ Partial Public Class SierraOverclocking
 
         FswSSMax = 50000 / (NPH_MAX * (OSRate - FswSSMaxDelta))
 
-        txtLoopBFswSSMax.Text = CStr(Format(FswSSMax, "000.0"))
+        txtLoopBFswSSMax.Text = Format(FswSSMax, "000.0")
     End Sub
 
     Private Sub Equation_51_1_2()
@@ -559,7 +559,7 @@ Partial Public Class SierraOverclocking
 
         FswSSMin = 50000 / (NPH_MAX * (OSRate + FswSSMaxDelta))
 
-        txtLoopBFswSSMin.Text = CStr(Format(FswSSMin, "000.0"))
+        txtLoopBFswSSMin.Text = Format(FswSSMin, "000.0")
     End Sub
 
 
