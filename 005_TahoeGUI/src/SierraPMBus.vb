@@ -1054,7 +1054,7 @@ Public Class SierraPMBus
 
         txtPMBus.Visible = True
         txtPMBus.Location = New Point(12, 130)
-        txtPMBus.Size = New Size(CInt(263), CInt(367))
+        txtPMBus.Size = New Size(263, 367)
 
         btnRead.Enabled = True
         btnWrite.Enabled = True
@@ -1137,7 +1137,7 @@ Public Class SierraPMBus
             Case Is = "Status Byte"
                 ucStatusByte.Visible = True
                 txtPMBus.Location = New Point(12, 261)
-                txtPMBus.Size = New Size(CInt(263), CInt(225))
+                txtPMBus.Size = New Size(263, 225)
                 Select Case SelectedPMBusCommand.Command
                     Case "STATUS_BYTE"
                         For I = 0 To 7
@@ -1204,7 +1204,7 @@ Public Class SierraPMBus
                     Case PMB_ON_OFF_CONFIG
                         ucOnOffConfig.Visible = True
                         txtPMBus.Location = New Point(12, 162)
-                        txtPMBus.Size = New Size(CInt(263), CInt(335))
+                        txtPMBus.Size = New Size(263, 335)
                     Case PMB_WRITE_PROTECT
                         Dim Items() As String = {"Enable all commands", _
                                                  "Disable all commands except 00, 01, 02, 10, 21", _
@@ -1322,7 +1322,7 @@ Public Class SierraPMBus
                     Case "MFR_SPECIFIC_10"
                         ucMfrSpecific10.Visible = True
                         txtPMBus.Location = New Point(12, 197)
-                        txtPMBus.Size = New Size(CInt(263), CInt(300))
+                        txtPMBus.Size = New Size(263, 300)
                     Case "MFR_SPECIFIC_44"
                         ucMfrSpecific44.Visible = True
                 End Select
