@@ -476,11 +476,11 @@ Public Class SierraPMBusConfiguration
                         Dim value As Integer
                         value = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP0_VOUT_MODE)
                         ' Shows the register value plus 32 in hex; a value of 0 shows "20".
-                        txtLoopAVoutMode.Text = Hex(32 + CInt(value))
+                        txtLoopAVoutMode.Text = Hex(32 + value)
                     Case txtLoopBVoutMode.Name
                         Dim value As Integer
                         value = UsbCommandModule.GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sierra.LP1_VOUT_MODE)
-                        txtLoopBVoutMode.Text = Hex(32 + CInt(value))
+                        txtLoopBVoutMode.Text = Hex(32 + value)
                 End Select
             End If
         Catch ex As Exception
