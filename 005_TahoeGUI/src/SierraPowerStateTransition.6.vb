@@ -71,24 +71,24 @@ Partial Public Class SierraPowerStateTransition
             Case GetType(NumericUpDown)
                 Select Case controlItem.Name
                     Case nudLoopAVdropThresholdExitPFM.Name
-                        Dim nud As NumericUpDown = DirectCast(nudLoopAVdropThresholdExitPFM, NumericUpDown)
+                        Dim nud As NumericUpDown = nudLoopAVdropThresholdExitPFM
                         Dim register As RegisterClass = ControlDictionary(controlItem.Name)
                         ' The register holds the entry in steps of the control's Increment.
                         ' Example: 12 with an Increment of 4 stores 3.
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, nud.Value / nud.Increment)
                         commandList.Add(register)
                     Case nudLoopAPhaseAddVerrorThreshold.Name
-                        Dim nud As NumericUpDown = DirectCast(nudLoopAPhaseAddVerrorThreshold, NumericUpDown)
+                        Dim nud As NumericUpDown = nudLoopAPhaseAddVerrorThreshold
                         Dim register As RegisterClass = ControlDictionary(controlItem.Name)
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, nud.Value / nud.Increment)
                         commandList.Add(register)
                     Case nudLoopBVdropThresholdExitPFM.Name
-                        Dim nud As NumericUpDown = DirectCast(nudLoopBVdropThresholdExitPFM, NumericUpDown)
+                        Dim nud As NumericUpDown = nudLoopBVdropThresholdExitPFM
                         Dim register As RegisterClass = ControlDictionary(controlItem.Name)
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, nud.Value / nud.Increment)
                         commandList.Add(register)
                     Case nudLoopBPhaseAddVerrorThreshold.Name
-                        Dim nud As NumericUpDown = DirectCast(nudLoopBPhaseAddVerrorThreshold, NumericUpDown)
+                        Dim nud As NumericUpDown = nudLoopBPhaseAddVerrorThreshold
                         Dim register As RegisterClass = ControlDictionary(controlItem.Name)
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, register, nud.Value / nud.Increment)
                         commandList.Add(register)
