@@ -194,7 +194,7 @@ Public Class SierraSonyRegisterTable
                 ' gives the row count for a 15-column table. Column 0 is the name and column 1 the
                 ' page.
                 For register As Integer = 0 To (SierraSonyRegisters.Length / 15) - 1
-                    registerName = CType(SierraSonyRegisters(register, 0), String)
+                    registerName = SierraSonyRegisters(register, 0)
                     registerAddress = SierraSonyRegisters(register, 1)
                     ' A page missing from PageAddress gives -1, and the Add below throws. The
                     ' Catch then shows the error and the remaining registers are not listed.
