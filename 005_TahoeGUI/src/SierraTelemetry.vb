@@ -281,7 +281,7 @@ Partial Public Class SierraTelemetry
     ' Recurses through all descendants, so controls inside group boxes and tabs get the same
     ' 25-pixel right-hand icon offset.
     For Each currentControl In controls
-      Provider.SetIconPadding(currentControl, CInt(25)) 'sets padding to 25 pixels
+      Provider.SetIconPadding(currentControl, 25) 'sets padding to 25 pixels
       Provider.SetIconAlignment(currentControl, ErrorIconAlignment.MiddleRight)
       setIconPadding(Provider, currentControl.Controls) ' recursive call
     Next
