@@ -445,7 +445,7 @@ Partial Public Class SvidMFEmulator
                 End If
 
                 For i = 0 To 15    ' alternate 2 Colors on subitems column
-                    If CInt(j) Mod 2 = 0 Then
+                    If j Mod 2 = 0 Then
                         lvwItem.SubItems(i).BackColor = Color.PaleGreen
                     Else
                         lvwItem.SubItems(i).BackColor = Color.White
