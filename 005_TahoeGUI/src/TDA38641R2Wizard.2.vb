@@ -364,7 +364,7 @@ Partial Public Class TDA38641R2Wizard
             txtDeviceName.Text = DeviceInDesign.PartNumber
         End If
         txtRailName.Text = DeviceInDesign.LoopNumber(0).LoopText
-        nudVin.Value = CDec(DeviceInDesign.LoopNumber(0).nudVin)
+        nudVin.Value = DeviceInDesign.LoopNumber(0).nudVin
 
         'Icc Max
         Dim iccMaxValue As Decimal
