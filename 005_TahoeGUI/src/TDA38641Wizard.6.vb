@@ -56,7 +56,7 @@ Partial Public Class TDA38641Wizard
                         SetError(nudIccMax, "")
                     End If
                 ElseIf DeviceInDesign.DeviceMode = "PMBus" Then
-                    If nudIccMax.Value > CDbl(63.9375) Then
+                    If nudIccMax.Value > 63.9375 Then
                         SetError(nudIccMax, "Icc Max range is 0A to 63.9375A")
                     ElseIf cboAOCP.SelectedIndex <> -1 AndAlso nudIccMax.Value > CInt(cboAOCP.SelectedItem.ToString) Then
                         SetError(nudIccMax, "Icc max should be smaller than AOCP limit")
