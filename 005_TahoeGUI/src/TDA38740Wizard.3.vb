@@ -341,7 +341,7 @@ Partial Public Class TDA38740Wizard
                             ' Fast rate scaled by the slow-rate ratio.
                             lvwDecodeItem(i, 1) = (slewRateFast(GetBufferValue(Malibu.SVID_SLEW_RATE_FAST)) * slewRateSlowRatio(GetBufferValue(Malibu.SVID_SLEW_RATE_SLOW))).ToString & " mV/s"
                         Case Else
-                            If CStr(SummaryItem(i, 3)) = "1" Then
+                            If SummaryItem(i, 3) = "1" Then
                                 ' PMBus registers start at buffer entry 512, two entries per
                                 ' command code; command 0x21 gives 512 + 33 * 2 = 578. A "1" in
                                 ' column 3 reads one entry; otherwise the two entries go into
