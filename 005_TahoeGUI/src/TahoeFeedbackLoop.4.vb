@@ -507,7 +507,7 @@ Partial Public Class TahoeFeedbackLoop
         Dim DigitalKp_CONV As Integer = CType(KP + (CalculateSF_SQRTN(scaling, perPhase)), Integer)
         SetValue(nudLoopAIndexKp, CType(DigitalKp_CONV, Single))
 
-        SetValue(nudLoopAIndexKi, CType(KI, Single))
+        SetValue(nudLoopAIndexKi, KI)
 
         Dim DigitalKD_CONV As Integer = CType(KD + CalculateSF_N(scaling, perPhase), Integer)
         SetValue(nudLoopAIndexKd, CType(DigitalKD_CONV, Single))
