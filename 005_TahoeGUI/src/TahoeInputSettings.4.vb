@@ -97,7 +97,7 @@ Partial Public Class TahoeInputSettings
                             If tmpValue < 0 Then
                                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpObject, Int2UInt(tmpValue, tmpObject.Length))
                             Else
-                                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpObject, CType(tmpValue, Integer))
+                                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, tmpObject, tmpValue)
                             End If
                         End If
 
