@@ -119,7 +119,7 @@ Partial Public Class TahoeMisc
     Dim tabError As Boolean = False
 
     For Each Parent As TabPage In tbcTopLevel.TabPages
-      itsSender = CType(Parent, TabPage)
+      itsSender = Parent
       ' Tags are reset on every pass, so a tab turns back to normal once its last error is
       ' cleared.
       itsSender.Tag = 0
