@@ -716,7 +716,7 @@ Partial Public Class TahoeMultiFunction
                         For i As Integer = 0 To 29
                             ' Only bits with an entry in ListboxIndexDict have a row in the list.
                             ' Other bits are skipped, whatever their value.
-                            If ListboxIndexDict.ContainsKey(CInt(i)) Then
+                            If ListboxIndexDict.ContainsKey(i) Then
                                 ' The string is bit 29 first and bit 0 last, so bit i sits at
                                 ' index 29 - i. For example, bit 0 is character 29, the low bit of
                                 ' the 15..0 half, and bit 16 is character 13, the low bit of the
@@ -724,9 +724,9 @@ Partial Public Class TahoeMultiFunction
                                 If fault1SignalDouble.Substring(29 - i, 1) = "1" Then
                                     ' Several bits can be set at once, so the list needs a
                                     ' multi-select mode to show them all.
-                                    lstFault1SignalMapping.SetSelected(ListboxIndexDict(CInt(i)), True)
+                                    lstFault1SignalMapping.SetSelected(ListboxIndexDict(i), True)
                                 Else
-                                    lstFault1SignalMapping.SetSelected(ListboxIndexDict(CInt(i)), False)
+                                    lstFault1SignalMapping.SetSelected(ListboxIndexDict(i), False)
                                 End If
                             End If
                         Next
@@ -735,11 +735,11 @@ Partial Public Class TahoeMultiFunction
                         Dim fault2SignalDouble As String = Int2Bin(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Tahoe.FAULT2_MASK_29_16), 14) + Int2Bin(fault2signal15_0, 16)
 
                         For i As Integer = 0 To 29
-                            If ListboxIndexDict.ContainsKey(CInt(i)) Then
+                            If ListboxIndexDict.ContainsKey(i) Then
                                 If fault2SignalDouble.Substring(29 - i, 1) = "1" Then
-                                    lstFault2SignalMapping.SetSelected(ListboxIndexDict(CInt(i)), True)
+                                    lstFault2SignalMapping.SetSelected(ListboxIndexDict(i), True)
                                 Else
-                                    lstFault2SignalMapping.SetSelected(ListboxIndexDict(CInt(i)), False)
+                                    lstFault2SignalMapping.SetSelected(ListboxIndexDict(i), False)
                                 End If
                             End If
                         Next
