@@ -448,7 +448,7 @@ Public Class TahoeNorrano
             If (tempbyte < 0) Then
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisReg, Int2UInt(tempbyte, thisReg.Length))
             Else
-                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisReg, CInt(tempbyte))
+                UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisReg, tempbyte)
             End If
 
         ElseIf ThisType Is GetType(ComboBox) Then
