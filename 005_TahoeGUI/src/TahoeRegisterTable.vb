@@ -121,7 +121,7 @@ Public Class TahoeRegisterTable
 #Region " Events & Actions - Register Table Refresh " '------------------ Register Table - Refresh Actions 
     Private Sub RefreshSelectedRegister()
         ' Tab index and list index match because both were created in the same loop.
-        Dim selectedList = CType(lbxRegisterPage(Me.tbcRegister.SelectedIndex), ListBox)
+        Dim selectedList = lbxRegisterPage(Me.tbcRegister.SelectedIndex)
         ' This happens when the register page is selected before the virtual register is added.
         If selectedList.SelectedItem <> "" Then
             Dim reg As RegisterClass = TahoeRegisterDictionary(selectedList.SelectedItem.ToString())
@@ -200,7 +200,7 @@ Public Class TahoeRegisterTable
             For intIndex = 0 To TahoeRegisterArray.Length / 15 - 1
                 ' The register tables have 15 columns per row, so Length / 15 is the row count.
                 ' Column 0 is the name and column 1 is the page value.
-                tmpRegName = CType(TahoeRegisterArray(intIndex, 0), String)
+                tmpRegName = TahoeRegisterArray(intIndex, 0)
                 tmpRegPage = CType(TahoeRegisterArray(intIndex, 1), Integer)
                 ' A page missing from RegPages gives -1, and the indexing throws. The Catch below
                 ' reports it, and no further registers are added.
@@ -212,7 +212,7 @@ Public Class TahoeRegisterTable
             ' UserLevel.
             If Board.Customer = "BRIVERIA" Or Board.UserLevel = "MOUNTAIN" Then
                 For intIndex = 0 To TahoeBriveriaRegisters.Length / 15 - 1
-                    tmpRegName = CType(TahoeBriveriaRegisters(intIndex, 0), String)
+                    tmpRegName = TahoeBriveriaRegisters(intIndex, 0)
                     tmpRegPage = CType(TahoeBriveriaRegisters(intIndex, 1), Integer)
                     tmpPageIndex = Array.IndexOf(RegPages, tmpRegPage)
                     lbxRegisterPage(tmpPageIndex).Items.Add(tmpRegName)
@@ -221,7 +221,7 @@ Public Class TahoeRegisterTable
 
             If Board.Customer = "NORRANO" Or Board.UserLevel = "MOUNTAIN" Then
                 For intIndex = 0 To TahoeNorranoRegisters.Length / 15 - 1
-                    tmpRegName = CType(TahoeNorranoRegisters(intIndex, 0), String)
+                    tmpRegName = TahoeNorranoRegisters(intIndex, 0)
                     tmpRegPage = CType(TahoeNorranoRegisters(intIndex, 1), Integer)
                     tmpPageIndex = Array.IndexOf(RegPages, tmpRegPage)
                     lbxRegisterPage(tmpPageIndex).Items.Add(tmpRegName)
@@ -419,7 +419,7 @@ Public Class TahoeRegisterTable
         lbxSearchResult.Items.Clear()
 
         For r = 0 To TahoeRegisterArray.GetUpperBound(0)
-            regname = CType(TahoeRegisterArray(r, 0), String)
+            regname = TahoeRegisterArray(r, 0)
             ' Only the lowercased keyword is searched, and Contains is case-sensitive. An empty
             ' keyword matches every name in TahoeRegisterArray.
             If regname.Contains(txtKeyWord.Text.ToLower) Then
