@@ -109,7 +109,7 @@ Partial Module UsbCommandModule
                     Case "Tahoe"
                         outBuffer(DataIndex) = CByte(13)
                         DataIndex = DataIndex + 1
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).ProductID)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).ProductID
                         DataIndex = DataIndex + 1
                         outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).i2cAddress * 2)
                         DataIndex = DataIndex + 1
@@ -118,9 +118,9 @@ Partial Module UsbCommandModule
                         payloadETO += 37
                         'Expected Total outputs
                     Case "Sierra", "SierraB", "Sequoia"
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).FamilyCode)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).FamilyCode
                         DataIndex = DataIndex + 1
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).ProductID)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).ProductID
                         DataIndex = DataIndex + 1
                         outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).i2cAddress * 2)
                         DataIndex = DataIndex + 1
@@ -130,7 +130,7 @@ Partial Module UsbCommandModule
                         PartNumber = GlobalVariables.Board.Group(i).Device(j).PartNumber
                         outBuffer(DataIndex) = CByte(17)
                         DataIndex = DataIndex + 1
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).ProductID)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).ProductID
                         DataIndex = DataIndex + 1
                         outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).i2cAddress * 2)
                         DataIndex = DataIndex + 1
@@ -145,14 +145,14 @@ Partial Module UsbCommandModule
                     Case "ManhattanSVID"
                         outBuffer(DataIndex) = CByte(8)
                         DataIndex = DataIndex + 1
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).ProductID)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).ProductID
                         DataIndex = DataIndex + 1
                         outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).i2cAddress * 2)
                         DataIndex = DataIndex + 1
                         outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).LoopNumber(0).PMBusAddress * 2)
                         DataIndex = DataIndex + 1
 
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).SiliconVersion)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).SiliconVersion
                         DataIndex = DataIndex + 1
                         TotalDelay = TotalDelay + 5
                         PartNumber = GlobalVariables.Board.Group(i).Device(j).PartNumber
@@ -164,7 +164,7 @@ Partial Module UsbCommandModule
                     Case "Malibu", "MalibuR1", "MalibuR2"
                         outBuffer(DataIndex) = CByte(18)
                         DataIndex = DataIndex + 1
-                        outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).ProductID)
+                        outBuffer(DataIndex) = GlobalVariables.Board.Group(i).Device(j).ProductID
                         DataIndex = DataIndex + 1
                         outBuffer(DataIndex) = CByte(GlobalVariables.Board.Group(i).Device(j).i2cAddress * 2)
                         DataIndex = DataIndex + 1
