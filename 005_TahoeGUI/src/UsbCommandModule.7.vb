@@ -115,7 +115,7 @@ Partial Module UsbCommandModule
                 UsbIOBuffer(1) = (BufferIndex - 2) \ 256
                 UsbIOBuffer(2) = 9
                 UsbIOBuffer(3) = 0
-                UsbIOBuffer(4) = CByte(DeviceCount)
+                UsbIOBuffer(4) = DeviceCount
 
                 If direct = True Then
                     ' Asks for one status byte plus the data. The timeout grows with the frame
@@ -349,7 +349,7 @@ Partial Module UsbCommandModule
                 UsbIOBuffer(1) = (BufferIndex - 2) \ 256
                 UsbIOBuffer(2) = 9
                 UsbIOBuffer(3) = 0
-                UsbIOBuffer(4) = CByte(DeviceCount)
+                UsbIOBuffer(4) = DeviceCount
 
                 If direct = True Then
                     ReturnValue = UsbTxRequestDirect(BufferIndex, InputBufferLength + 1, 10 + (BufferIndex / 7))
@@ -514,7 +514,7 @@ Partial Module UsbCommandModule
                 UsbIOBuffer(1) = (BufferIndex - 2) \ 256
                 UsbIOBuffer(2) = 9
                 UsbIOBuffer(3) = 0
-                UsbIOBuffer(4) = CByte(DeviceCount)
+                UsbIOBuffer(4) = DeviceCount
 
                 If direct = True Then
                     ' A write expects only the status byte back.
@@ -576,7 +576,7 @@ Partial Module UsbCommandModule
                 UsbIOBuffer(1) = (BufferIndex - 2) \ 256
                 UsbIOBuffer(2) = 9
                 UsbIOBuffer(3) = 0
-                UsbIOBuffer(4) = CByte(DeviceCount)
+                UsbIOBuffer(4) = DeviceCount
 
                 ReturnValue = UsbTxRequest(BufferIndex, 1, 10 + (BufferIndex / 7))
 
