@@ -157,7 +157,7 @@ Partial Friend Module UsbCommandModule
                     UsbIOBuffer(3) = Board.Group(groupIndex).Device(deviceIndex).i2cAddress * 2
                     UsbIOBuffer(4) = 1
                     UsbIOBuffer(5) = 1
-                    UsbIOBuffer(6) = CByte(address)
+                    UsbIOBuffer(6) = address
 
                     UsbTxRequest(7, 2, 5)
 
