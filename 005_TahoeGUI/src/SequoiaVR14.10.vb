@@ -149,18 +149,18 @@ Partial Public Class SequoiaVR14
 
                         Case cboLoopBSvidSupport.Name
 
-                            Dim lp0_vr14_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_VR14_ENABLE)
-                            Dim lp0_hi_precision_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_HI_PRECISION_EN)
-                            Dim lp0_hc_support As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_HC_SUPPORT)
+                            Dim lp1_vr14_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_VR14_ENABLE)
+                            Dim lp1_hi_precision_en As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_HI_PRECISION_EN)
+                            Dim lp1_hc_support As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.LP1_HC_SUPPORT)
                             Dim vr_rdy_mode_sel As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.VR_RDY_MODE_SEL)
                             Dim pd_ignore_ps As Integer = GetRegisterValue(Me.SelectedGroupIndex, Me.SelectedDeviceIndex, Sequoia.PD_IGNORE_PS)
-                            If lp0_vr14_en = 1 And lp0_hi_precision_en = 1 And lp0_hc_support = 0 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
+                            If lp1_vr14_en = 1 And lp1_hi_precision_en = 1 And lp1_hc_support = 0 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
                                 cboLoopBSvidSupport.SelectedIndex = 0
-                            ElseIf lp0_vr14_en = 0 And lp0_hi_precision_en = 1 And lp0_hc_support = 1 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
+                            ElseIf lp1_vr14_en = 0 And lp1_hi_precision_en = 1 And lp1_hc_support = 1 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
                                 cboLoopBSvidSupport.SelectedIndex = 1
-                            ElseIf lp0_vr14_en = 0 And lp0_hi_precision_en = 1 And lp0_hc_support = 0 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
+                            ElseIf lp1_vr14_en = 0 And lp1_hi_precision_en = 1 And lp1_hc_support = 0 And vr_rdy_mode_sel = 0 And pd_ignore_ps = 1 Then
                                 cboLoopBSvidSupport.SelectedIndex = 2
-                            ElseIf lp0_vr14_en = 0 And lp0_hi_precision_en = 1 And lp0_hc_support = 0 And vr_rdy_mode_sel = 1 And pd_ignore_ps = 0 Then
+                            ElseIf lp1_vr14_en = 0 And lp1_hi_precision_en = 1 And lp1_hc_support = 0 And vr_rdy_mode_sel = 1 And pd_ignore_ps = 0 Then
                                 cboLoopBSvidSupport.SelectedIndex = 3
                             End If
 
