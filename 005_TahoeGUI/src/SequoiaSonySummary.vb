@@ -116,30 +116,6 @@ Public Class SequoiaSonySummary
                 lvi.SubItems(1).BackColor = colors(c)
                 ' c alternates between 0 and 1 so consecutive rows swap background colors.
                 c = (c + 1) Mod 2
-
-                regClass.PageIndex = CType(regArray(i, 2), Integer)
-                regClass.Address = CType(regArray(i, 3), Byte)
-                regClass.Register = regArray(i, 0)
-                regClass.Start = CType(regArray(i, 4), Integer)
-                regClass.Length = CType(regArray(i, 5), Integer)
-                regClass.Signed = CType(regArray(i, 9), Boolean)
-                regClass.Delta = CType(regArray(i, 10), Single)
-                regClass.Offset = CType(regArray(i, 11), Single)
-                regClass.Max = CType(regArray(i, 12), Single)
-                regClass.Min = CType(regArray(i, 13), Single)
-                regClass.Unit = regArray(i, 14)
-                regAddress = "0x" + Hex(regClass.Address) + " [" + (regClass.Start + regClass.Length - 1).ToString + ":" + regClass.Start.ToString + "]"
-                regvalue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regClass)
-                regMeaning = RegisterDecoder(regClass, regvalue)
-                Dim lvi2 As ListViewItem = lvwSummary.Items.Add(regClass.Register)
-                lvi2.SubItems.Add("0x" + Hex(regClass.Page).PadLeft(2, "0"c))
-                lvi2.SubItems.Add(regAddress)
-                lvi2.SubItems.Add("0x" + Hex(regvalue))
-                lvi2.SubItems.Add(regMeaning)
-                lvi2.BackColor = colors(c)               'Alternate color of the row
-                lvi2.SubItems(0).BackColor = colors(c)
-                lvi2.SubItems(1).BackColor = colors(c)
-                c = (c + 1) Mod 2
             End If
         Next
 

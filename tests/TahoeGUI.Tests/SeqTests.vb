@@ -161,7 +161,7 @@ Public Class SeqTests
         IO.File.Delete(path)
     End Sub
 
-    ''' <summary>The Sony summary lists each register of the loop and global configuration pages with its value, and exports the list as CSV.</summary>
+    ''' <summary>The Sony summary lists each register of the loop and global configuration pages once, with its value, and exports the list as CSV.</summary>
     <Fact>
     Public Sub SonySummaryListsAndExportsTheRegisterValues()
         Const summaryType = "SequoiaSonySummary"
@@ -170,7 +170,7 @@ Public Class SeqTests
         Click(frm, "tsmSonySequoiaSummary_Click")
         Dim summary = Page(summaryType)
         Dim list = CType(summary.Controls.Find("lvwSummary", True).Single(), ListView)
-        Dim row = list.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = "lp0_nph_max")
+        Dim row = list.Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "lp0_nph_max")
         Assert.Equal("0x4", row.SubItems(3).Text)
 
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), summaryType & ".csv")
