@@ -87,6 +87,7 @@ Public Class SequoiaSummary
         ' e.g. 640 cells give rows 0 to 39.
         For i As Integer = 0 To regArray.Length / 16 - 1
             reg.Page = regArray(i, 1)
+            reg.Customer = regArray(i, 15)
             ' Only pages 32 to 34 (0x20 to 0x22) are listed.
             If reg.Page >= 32 And reg.Page <= 34 Then
                 If reg.Customer = "General" Or GlobalVariables.Board.UserLevel = "FAE" Then
@@ -123,34 +124,6 @@ Public Class SequoiaSummary
                     ' light green.
                     RowColorIndex = (RowColorIndex + 1) Mod 2
                 End If
-
-                reg.PageIndex = regArray(i, 2)
-                reg.Address = regArray(i, 3)
-                reg.Register = regArray(i, 0)
-                reg.Start = regArray(i, 4)
-                reg.Length = regArray(i, 5)
-                reg.Signed = regArray(i, 9)
-                reg.Delta = regArray(i, 10)
-                reg.Offset = regArray(i, 11)
-                reg.Max = regArray(i, 12)
-                reg.Min = regArray(i, 13)
-                reg.Unit = regArray(i, 14)
-                addrString = "0x" & Hex(reg.Address) & " [" & (reg.Start + reg.Length - 1).ToString & ":" & reg.Start.ToString & "]"
-                registerValue = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg)
-
-                mainInfo = RegisterDecoder(reg, registerValue)
-
-                Dim TempItem2 As ListViewItem = lvwSummary.Items.Add(reg.Register)
-                TempItem2.SubItems.Add("0x" & Hex(reg.Page).PadLeft(2, "0"))
-                TempItem2.SubItems.Add(addrString)
-                TempItem2.SubItems.Add("0x" & Hex(registerValue))
-                TempItem2.SubItems.Add(mainInfo)
-
-                TempItem2.BackColor = RowColors(RowColorIndex)
-                TempItem2.SubItems(0).BackColor = RowColors(RowColorIndex)
-                TempItem2.SubItems(1).BackColor = RowColors(RowColorIndex)
-
-                RowColorIndex = (RowColorIndex + 1) Mod 2
             End If
         Next i
 

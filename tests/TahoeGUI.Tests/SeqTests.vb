@@ -180,6 +180,26 @@ Public Class SeqTests
         IO.File.Delete(csv)
     End Sub
 
+    ''' <summary>The summary lists each register of the loop and global configuration pages once, with its value, at the user level the program starts with and at FAE.</summary>
+    <Theory>
+    <InlineData("DESIGNER")>
+    <InlineData("FAE")>
+    Public Sub SummaryListsEachRegisterOnce(userLevel As String)
+        SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 4)
+        Dim level = GlobalVariables.Board.UserLevel
+        Using login As New PelrebexUserLogin
+            login.txtUSerLevel.Text = userLevel
+            Click(login, "btnOK_Click")
+        End Using
+        Dim summary As New SequoiaSummary()
+        summary.Show()
+        GlobalVariables.Board.UserLevel = level
+        Dim list = CType(summary.Controls.Find("lvwSummary", True).Single(), ListView)
+        Dim row = list.Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "lp0_nph_max")
+        Assert.Equal("0x4", row.SubItems(3).Text)
+    End Sub
+
     ''' <summary>Set Trim / NVM / Reg Password write the unlock code into the device's password register.</summary>
     <Theory>
     <InlineData("tsmSetTrimPassword_Click", "TRIM_PASSWORD", SequoiaModule.Sequoia_TRIM_PASSWORD)>
