@@ -305,6 +305,7 @@ Public Class SequoiaSonyRegisterTable
         Dim thisRegister As RegisterClass
 
         thisListBox = sender
+        If thisListBox.SelectedItem Is Nothing Then Return
 
         rowIndex = dgvGroupCommand.Rows.Add()
         thisDataGridViewRow = dgvGroupCommand.Rows(rowIndex)

@@ -95,6 +95,17 @@ Public Class SeqTests
         Assert.Equal(3, UsbCommandModule.GetRegisterValue(0, 0, field))
     End Sub
 
+    ''' <summary>A double-click on the Sony table's page list while it lists nothing (the user is neither Sony nor MOUNTAIN) adds no group row.</summary>
+    <Fact>
+    Public Sub SonyTableDoubleClickOnAnEmptyPageListAddsNoRow()
+        Dim frm = SequoiaBoard()
+        Click(frm, "tsmSonyRegisterTable_Click")
+        Dim table = Page("SequoiaSonyRegisterTable")
+        Dim pageList = CType(table.GetType().GetField("lbxRegisterPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(table), ListBox())
+        Run(table, "lbxRegisterPage_DoubleClick", pageList(0), EventArgs.Empty)
+        Assert.Equal(0, CType(table.Controls.Find("dgvGroupCommand", True).Single(), DataGridView).RowCount)
+    End Sub
+
     ''' <summary>The Register Map writes a whole word by page and address, and a saved group of registers (.cmd) once loaded.</summary>
     <Fact>
     Public Sub RegisterMapWritesAWordAndAGroup()
