@@ -108,7 +108,8 @@ Partial Public Class SierraBCurrentSense
                 commandList.Add(SierraB.CH7_IOFFSET)
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH8_IOFFSET, ch8_ioffset_previous)
                 commandList.Add(SierraB.CH8_IOFFSET)
-            Case 2
+            ' Modes 2 and 7 share one channel set, as do 5, 1 and 6 below.
+            Case 2, 7
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH5_IOFFSET, ch5_ioffset_previous)
                 commandList.Add(SierraB.CH5_IOFFSET)
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH6_IOFFSET, ch6_ioffset_previous)
@@ -117,8 +118,7 @@ Partial Public Class SierraBCurrentSense
                 commandList.Add(SierraB.CH7_IOFFSET)
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH8_IOFFSET, ch8_ioffset_previous)
                 commandList.Add(SierraB.CH8_IOFFSET)
-            ' Modes 3 and 7 share one channel set, as do 5, 1 and 6 below.
-            Case 3, 7
+            Case 3
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH4_IOFFSET, ch4_ioffset_previous)
                 commandList.Add(SierraB.CH4_IOFFSET)
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH5_IOFFSET, ch5_ioffset_previous)

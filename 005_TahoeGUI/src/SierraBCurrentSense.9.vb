@@ -407,7 +407,7 @@ RestoreSettings:
                 commandList.Add(SierraB.CH8_IOFFSET)
             Case 1, 6 'LB_1PH_2CH, 1-phase 2-channel current loop
 
-            Case 2 'LB_1PH_1CH_FF, 1-phase 1-channel current loop fast feedback
+            Case 2, 7 'LB_1PH_1CH_FF, 1-phase 1-channel current loop fast feedback
                 ch5_ioffset_previous = ch5_ioffset
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH5_IOFFSET, 0)
                 commandList.Add(SierraB.CH5_IOFFSET)
@@ -420,7 +420,7 @@ RestoreSettings:
                 ch8_ioffset_previous = ch8_ioffset
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH8_IOFFSET, 0)
                 commandList.Add(SierraB.CH8_IOFFSET)
-            Case 3, 7 'LB_2PH_3CH_FF, 2-phase 3-channel current loop fast feedback
+            Case 3 'LB_2PH_3CH_FF, 2-phase 3-channel current loop fast feedback
                 ch4_ioffset_previous = ch4_ioffset
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH4_IOFFSET, 0)
                 commandList.Add(SierraB.CH4_IOFFSET)

@@ -300,6 +300,40 @@ Public Class SierrabTests
         Assert.Equal(Format(25000 * CSng(CType(find("cboLoop#Cb"), ComboBox).SelectedItem), "0"), find("txtLoop#tNetwork").Text)
     End Sub
 
+    ''' <summary>
+    ''' Loop B's calibration with LOOP_MODE 7 (loop A on channels 1 to 4, as in mode 2) zeroes loop B's
+    ''' channel offsets 5 to 8 while it measures, leaves loop A's channel 4, and puts them back when the
+    ''' load prompt is cancelled.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseLoopBCalibrationInMode7ZeroesLoopBsChannelOffsets()
+        Dim frm = BoardWith("XDPE12284B")
+        Dim channels = {"CH4_IOFFSET", "CH5_IOFFSET", "CH6_IOFFSET", "CH7_IOFFSET", "CH8_IOFFSET"}
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LOOP_MODE"), 7)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        For Each name In channels
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(name), 5)
+        Next
+        AnswerMessages()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = Page("SierraBCurrentSense")
+        ' The load prompt is a plain modal Form: the offsets are read while it shows, then it is cancelled.
+        Dim measured As Integer() = Nothing
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim prompt = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType() Is GetType(Form) AndAlso f.Visible)
+                                   If prompt Is Nothing Then Return
+                                   watch.Stop()
+                                   measured = channels.Select(AddressOf Value).ToArray()
+                                   prompt.DialogResult = DialogResult.Cancel
+                               End Sub
+        watch.Start()
+        Click(currentSense, "btnloopBCalibrating_Click")
+        Assert.Equal({5, 0, 0, 0, 0}, measured)
+        Assert.Equal({5, 5, 5, 5, 5}, channels.Select(AddressOf Value).ToArray())
+    End Sub
+
     ''' <summary>On Current Sense Estimator a change of loop A's auto-zero list is written, though loop B's list shows the same register.</summary>
     <Fact>
     Public Sub CurrentSenseEstimatorWritesLoopAAutoZero()
