@@ -377,7 +377,7 @@ RestoreSettings:
 
     ''' <summary>
     ''' Saves each selected channel offset into its _previous field, then sets it to zero and queues
-    ''' it. Which channels depends on LOOP_MODE. Modes 1 and 6, and modes outside 0 to 7, change
+    ''' it. Which channels depends on LOOP_MODE. Mode 1, and modes outside 0 to 7, change
     ''' nothing.
     ''' </summary>
     Private Sub Action_69_11(ByRef commandList As List(Of RegisterClass))
@@ -405,7 +405,7 @@ RestoreSettings:
                 ch8_ioffset_previous = ch8_ioffset
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH8_IOFFSET, 0)
                 commandList.Add(SierraB.CH8_IOFFSET)
-            Case 1, 6 'LB_1PH_2CH, 1-phase 2-channel current loop
+            Case 1 'LB_1PH_2CH, 1-phase 2-channel current loop
 
             Case 2, 7 'LB_1PH_1CH_FF, 1-phase 1-channel current loop fast feedback
                 ch5_ioffset_previous = ch5_ioffset
@@ -432,7 +432,7 @@ RestoreSettings:
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH8_IOFFSET, 0)
                 commandList.Add(SierraB.CH8_IOFFSET)
 
-            Case 5 'LB_3PH_3CH_FF, 3-phase 3-channel current loop fast feedback
+            Case 5, 6 'LB_3PH_3CH_FF, 3-phase 3-channel current loop fast feedback
                 ch6_ioffset_previous = ch6_ioffset
                 UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraB.CH6_IOFFSET, 0)
                 commandList.Add(SierraB.CH6_IOFFSET)

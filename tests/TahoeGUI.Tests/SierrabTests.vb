@@ -301,15 +301,17 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
-    ''' Loop B's calibration with LOOP_MODE 7 (loop A on channels 1 to 4, as in mode 2) zeroes loop B's
-    ''' channel offsets 5 to 8 while it measures, leaves loop A's channel 4, and puts them back when the
-    ''' load prompt is cancelled.
+    ''' Loop B's calibration zeroes loop B's channel offsets while it measures, as loop A's takes the
+    ''' channels before them for the same LOOP_MODE (7 as 2: loop A on 1 to 4; 6 as 5: loop A on 1 to 5),
+    ''' leaves loop A's, and puts them back when the load prompt is cancelled.
     ''' </summary>
-    <Fact>
-    Public Sub CurrentSenseLoopBCalibrationInMode7ZeroesLoopBsChannelOffsets()
+    <Theory>
+    <InlineData(7, 5)>
+    <InlineData(6, 6)>
+    Public Sub CurrentSenseLoopBCalibrationZeroesLoopBsChannelOffsets(loopMode As Integer, firstLoopBChannel As Integer)
         Dim frm = BoardWith("XDPE12284B")
         Dim channels = {"CH4_IOFFSET", "CH5_IOFFSET", "CH6_IOFFSET", "CH7_IOFFSET", "CH8_IOFFSET"}
-        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LOOP_MODE"), 7)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LOOP_MODE"), loopMode)
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
         For Each name In channels
@@ -330,7 +332,7 @@ Public Class SierrabTests
                                End Sub
         watch.Start()
         Click(currentSense, "btnloopBCalibrating_Click")
-        Assert.Equal({5, 0, 0, 0, 0}, measured)
+        Assert.Equal(Enumerable.Range(4, 5).Select(Function(ch) If(ch < firstLoopBChannel, 5, 0)).ToArray(), measured)
         Assert.Equal({5, 5, 5, 5, 5}, channels.Select(AddressOf Value).ToArray())
     End Sub
 
