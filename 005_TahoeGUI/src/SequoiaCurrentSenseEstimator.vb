@@ -305,8 +305,6 @@ Public Class SequoiaCurrentSenseEstimator
 
         ControlDictionary.Add(chkLoopABifVsStepLim.Name, SequoiaRegisterModule.Sequoia.LP0_BIF_VS_STEP_LIM_EN)
         ControlDictionary.Add(chkLoopABifVsStep.Name, SequoiaRegisterModule.Sequoia.LP0_BIF_VS_STEP_EN)
-        ' Loop A and Loop B auto_zero both map to VS0_AUTO_ZERO, so after a read the two combo
-        ' boxes show the same register value.
         ControlDictionary.Add(cboLoopAAutoZero.Name, SequoiaRegisterModule.Sequoia.VS0_AUTO_ZERO)
         ControlDictionary.Add(cboLoopAVerrBigThr.Name, SequoiaRegisterModule.Sequoia.LP0_VERR_BIG_THR)
         ControlDictionary.Add(nudLoopABifVsStepLim.Name, SequoiaRegisterModule.Sequoia.LP0_BIF_VS_STEP_LIM)
@@ -325,7 +323,7 @@ Public Class SequoiaCurrentSenseEstimator
 
         ControlDictionary.Add(chkLoopBBifVsStepLim.Name, SequoiaRegisterModule.Sequoia.LP1_BIF_VS_STEP_LIM_EN)
         ControlDictionary.Add(chkLoopBBifVsStep.Name, SequoiaRegisterModule.Sequoia.LP1_BIF_VS_STEP_EN)
-        ControlDictionary.Add(cboLoopBAutoZero.Name, SequoiaRegisterModule.Sequoia.VS0_AUTO_ZERO)
+        ControlDictionary.Add(cboLoopBAutoZero.Name, SequoiaRegisterModule.Sequoia.VS1_AUTO_ZERO)
         ControlDictionary.Add(cboLoopBVerrBigThr.Name, SequoiaRegisterModule.Sequoia.LP1_VERR_BIG_THR)
         ControlDictionary.Add(nudLoopBBifVsStepLim.Name, SequoiaRegisterModule.Sequoia.LP1_BIF_VS_STEP_LIM)
         ControlDictionary.Add(nudLoopBBifVsStep.Name, SequoiaRegisterModule.Sequoia.LP1_BIF_VS_STEP)
@@ -348,12 +346,6 @@ Public Class SequoiaCurrentSenseEstimator
             End If
 
             Me.SetError(sampleBox, errorString)
-            ' Both auto-zero combos share one register, so they are kept in step.
-            If sampleBox Is cboLoopAAutoZero Then
-                cboLoopBAutoZero.SelectedIndex = sampleBox.SelectedIndex
-            ElseIf sampleBox Is cboLoopBAutoZero Then
-                cboLoopAAutoZero.SelectedIndex = sampleBox.SelectedIndex
-            End If
 
             ''For registers
             Me.btnWrite.Text = "Write to device*"
@@ -577,8 +569,7 @@ Public Class SequoiaCurrentSenseEstimator
         ''associated register values.
         ''Second, add all the register values to the list only if it is not already present.
         For Each currentTabPage As TabPage In tbcTopLevel.TabPages
-            ' Each visited input control appends its register in turn. A register reached from two
-            ' controls, such as VS0_AUTO_ZERO, appears in commandList twice.
+            ' Each visited input control appends its register in turn.
             For Each controlItem As Control In currentTabPage.Controls
                 UpdateRegisters(controlItem, commandList)
             Next

@@ -968,6 +968,7 @@ Partial Module SequoiaRegisterModule
         {"vr_rdy_mode_sel", "&H22", "2", "&H59", "1", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},
         {"vr_rdy_out_sel", "&H22", "2", "&H59", "3", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},
         {"vs0_auto_zero", "&H22", "2", "&H1F", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", "", "General"},
+        {"vs1_auto_zero", "&H22", "2", "&H53", "0", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", "", "General"},
         {"wait_for_temp_ok", "&H22", "2", "&H58", "4", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},
         {"wdt_cfg", "&H22", "2", "&H35", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", "", "General"},
         {"wdt_clk_high_enable", "&H22", "2", "&H59", "11", "1", "RW_2", "0", "", "False", "1", "0", "1", "0", "", "General"},

@@ -73,6 +73,20 @@ Public Class SeqTests
         Assert.Equal(expected, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
     End Sub
 
+    ''' <summary>Current Sense Estimator writes each loop's auto-zero setting into that loop's own register.</summary>
+    <Fact>
+    Public Sub CurrentSenseEstimatorWritesEachLoopsAutoZero()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.LP1_NPH_MAX, 1)
+        Click(frm, "tsmCurrentSenseEstimator_Click")
+        Dim estimator = Page("SequoiaCurrentSenseEstimator")
+        SetAsAUserWould(estimator.Controls.Find("cboLoopAAutoZero", True).Single(), "2")
+        SetAsAUserWould(estimator.Controls.Find("cboLoopBAutoZero", True).Single(), "5")
+        Click(estimator, "btnWrite_Click")
+        Assert.Equal(2, UsbCommandModule.GetRegisterValue(0, 0, Register("VS0_AUTO_ZERO")))
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, Register("VS1_AUTO_ZERO")))
+    End Sub
+
     ''' <summary>A register table opened from its menu item writes the field selected in its page list.</summary>
     <Theory>
     <InlineData("tsmBriveriaRegisterTable_Click", "SequoiaRegisterTable")>
