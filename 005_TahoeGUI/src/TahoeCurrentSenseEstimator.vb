@@ -367,7 +367,7 @@ Public Class TahoeCurrentSenseEstimator
         ControlDictionary.Add(nudLoopBKtrackOff.Name, Tahoe.LP1_KTRACK_OFF)
         ControlDictionary.Add(chkLoopBBifVsStepLim.Name, Tahoe.LP1_BIF_VS_STEP_LIM_EN)
         ControlDictionary.Add(chkLoopBBifVsStep.Name, Tahoe.LP1_BIF_VS_STEP_EN)
-        ControlDictionary.Add(cboLoopBAutoZero.Name, Tahoe.VS0_AUTO_ZERO)
+        ControlDictionary.Add(cboLoopBAutoZero.Name, Tahoe.VS1_AUTO_ZERO)
         ControlDictionary.Add(cboLoopBVerrBigThr.Name, Tahoe.LP1_VERR_BIG_THR)
         ControlDictionary.Add(nudLoopBBifVsStepLim.Name, Tahoe.LP1_BIF_VS_STEP_LIM)
         ControlDictionary.Add(nudLoopBBifVsStep.Name, Tahoe.LP1_BIF_VS_STEP)
@@ -391,12 +391,6 @@ Public Class TahoeCurrentSenseEstimator
                 newError = ""
             End If
             Call SetError(cbo, newError)
-            ' Both auto-zero combos share one register, so they are kept in step.
-            If cbo Is cboLoopAAutoZero Then
-                cboLoopBAutoZero.SelectedIndex = cbo.SelectedIndex
-            ElseIf cbo Is cboLoopBAutoZero Then
-                cboLoopAAutoZero.SelectedIndex = cbo.SelectedIndex
-            End If
             ' The asterisk marks edits not yet written. RefreshForm and btnRefresh_Click restore
             ' the plain text.
             btnWrite.Text = "Write to device*"

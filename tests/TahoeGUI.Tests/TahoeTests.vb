@@ -85,6 +85,21 @@ Public Class TahoeTests
         Assert.Empty(Messages)
     End Sub
 
+    ''' <summary>Current Sense Estimator writes each loop's auto-zero setting into that loop's own register.</summary>
+    <Fact>
+    Public Sub CurrentSenseEstimatorWritesEachLoopsAutoZero()
+        Dim frm = TahoeBoard()
+        AnswerMessages()
+        Click(frm, "tsmCurrentSenseEstimator_Click")
+        Dim page = ShownPage(frm)
+        DirectCast(page.Controls.Find("cboLoopAAutoZero", True).Single(), ComboBox).SelectedIndex = 2
+        DirectCast(page.Controls.Find("cboLoopBAutoZero", True).Single(), ComboBox).SelectedIndex = 5
+        Click(page, "btnWrite_Click")
+        Assert.Equal(2, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.VS0_AUTO_ZERO))
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, Tahoe.VS1_AUTO_ZERO))
+        Assert.Empty(Messages)
+    End Sub
+
     <Theory>
     <InlineData("tsmVoutSettings_Click", "LP0_VOUT_MAX")>
     <InlineData("tsmMFRInfo_Click", "MFR_REVISION")>
