@@ -397,6 +397,7 @@ Public Class TahoeSVI2
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
+        If SelectedDeviceIndex = -1 Then Exit Sub
         If Use8BitAddress Then
             Me.Text = "LANLETRA SVI2 - 0x" + Hex(Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress * 2).PadLeft(2, "0")
         Else

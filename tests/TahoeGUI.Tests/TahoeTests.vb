@@ -456,7 +456,7 @@ Public Class TahoeTests
         Dim frm = TahoeBoard()
         AnswerMessages()
         For Each item In {"tsmPhaseFrequency_Click", "tsmPowerStateTransition_Click", "tsmNvidiaPWM_Click", "tsmIntelSVID_Click", "tsmTempSettings_Click", "tsmTelemetry_Click",
-                          "tsmOnOffSettings_Click", "tsmNonlinearControl_Click", "tsmOverclocking_Click"}
+                          "tsmOnOffSettings_Click", "tsmNonlinearControl_Click", "tsmOverclocking_Click", "tsmAMDSVI2_Click"}
             Click(frm, item)
         Next
         Try
