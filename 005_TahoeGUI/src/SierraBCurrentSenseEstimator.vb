@@ -333,9 +333,7 @@ Public Class SierraBCurrentSenseEstimator
         ControlDictionary.Add(nudLoopBKtrackOff.Name, SierraB.LP1_KTRACK_OFF)
         ControlDictionary.Add(chkLoopBBifVsStepLim.Name, SierraB.LP1_BIF_VS_STEP_LIM_EN)
         ControlDictionary.Add(chkLoopBBifVsStep.Name, SierraB.LP1_BIF_VS_STEP_EN)
-        ' This maps to the same VS0_AUTO_ZERO register as cboLoopAAutoZero, so both combos show
-        ' the same value and both are written on save.
-        ControlDictionary.Add(cboLoopBAutoZero.Name, SierraB.VS0_AUTO_ZERO)
+        ControlDictionary.Add(cboLoopBAutoZero.Name, SierraB.VS1_AUTO_ZERO)
         ControlDictionary.Add(cboLoopBVerrBigThr.Name, SierraB.LP1_VERR_BIG_THR)
         ControlDictionary.Add(nudLoopBBifVsStepLim.Name, SierraB.LP1_BIF_VS_STEP_LIM)
         ControlDictionary.Add(nudLoopBBifVsStep.Name, SierraB.LP1_BIF_VS_STEP)
@@ -369,12 +367,6 @@ Public Class SierraBCurrentSenseEstimator
             End If
 
             SetError(changedControl, ErrorString)
-            ' Both auto-zero combos share one register, so they are kept in step.
-            If changedControl Is cboLoopAAutoZero Then
-                cboLoopBAutoZero.SelectedIndex = changedControl.SelectedIndex
-            ElseIf changedControl Is cboLoopBAutoZero Then
-                cboLoopAAutoZero.SelectedIndex = changedControl.SelectedIndex
-            End If
             btnWrite.Text = "Write to device*"
         End If
 

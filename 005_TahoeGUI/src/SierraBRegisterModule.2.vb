@@ -455,6 +455,7 @@ Partial Module SierraBRegisterModule
         {"lp1_gamer_vid", "&H21", "1", "&H2A", "8", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", "", "General"},
         {"lp1_gamer_offset", "&H21", "1", "&H2B", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", "", "General"},
         {"vs0_auto_zero", "&H22", "2", "&H1F", "12", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", "", "General"},
+        {"vs1_auto_zero", "&H22", "2", "&H53", "0", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", "", "General"},
         {"ptat_min_code", "&H22", "2", "&H29", "0", "8", "RW_2", "0", "", "False", "1", "0", "255", "0", "", "General"},
         {"atsen_temp_trim", "&H22", "2", "&H46", "0", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", "", "General"},
         {"btsen_temp_trim", "&H22", "2", "&H46", "4", "4", "RW_2", "0", "", "False", "1", "0", "15", "0", "", "General"},

@@ -336,9 +336,9 @@ Public Class SierrabTests
         Assert.Equal({5, 5, 5, 5, 5}, channels.Select(AddressOf Value).ToArray())
     End Sub
 
-    ''' <summary>On Current Sense Estimator a change of loop A's auto-zero list is written, though loop B's list shows the same register.</summary>
+    ''' <summary>On Current Sense Estimator each loop's auto-zero list is written into that loop's own register.</summary>
     <Fact>
-    Public Sub CurrentSenseEstimatorWritesLoopAAutoZero()
+    Public Sub CurrentSenseEstimatorWritesEachLoopsAutoZero()
         Dim frm = BoardWith("XDPE12284B")
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
         UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 1)
@@ -348,8 +348,10 @@ Public Class SierrabTests
             Dim estimator = Page("SierraBCurrentSenseEstimator")
             Change(estimator, "cboLoopAAutoZero")
             Dim chosen = CType(estimator.Controls.Find("cboLoopAAutoZero", True).Single(), ComboBox).SelectedIndex
+            CType(estimator.Controls.Find("cboLoopBAutoZero", True).Single(), ComboBox).SelectedIndex = 5
             Write(estimator)
             Assert.Equal(chosen, Value("VS0_AUTO_ZERO"))
+            Assert.Equal(5, Value("VS1_AUTO_ZERO"))
         Finally
             DisconnectAdapter()
         End Try
