@@ -312,10 +312,7 @@ Public Class SierraCurrentSenseEstimator
         ControlDictionary.Add(nudLoopBKtrackOff.Name, Sierra.LP1_KTRACK_OFF)
         ControlDictionary.Add(chkLoopBBifVsStepLim.Name, Sierra.LP1_BIF_VS_STEP_LIM_EN)
         ControlDictionary.Add(chkLoopBBifVsStep.Name, Sierra.LP1_BIF_VS_STEP_EN)
-        ' The Loop A and Loop B auto_zero combos share the VS0_AUTO_ZERO register. Both read the
-        ' same value. On write the register is queued twice, and Loop B's selection is applied
-        ' after Loop A's when its tab is shown.
-        ControlDictionary.Add(cboLoopBAutoZero.Name, Sierra.VS0_AUTO_ZERO)
+        ControlDictionary.Add(cboLoopBAutoZero.Name, Sierra.VS1_AUTO_ZERO)
         ControlDictionary.Add(cboLoopBVerrBigThr.Name, Sierra.LP1_VERR_BIG_THR)
         ControlDictionary.Add(nudLoopBBifVsStepLim.Name, Sierra.LP1_BIF_VS_STEP_LIM)
         ControlDictionary.Add(nudLoopBBifVsStep.Name, Sierra.LP1_BIF_VS_STEP)
@@ -343,12 +340,6 @@ Public Class SierraCurrentSenseEstimator
                 errorString = ""
             End If
             SetError(cboControl, errorString)
-            ' Both auto-zero combos share one register, so they are kept in step.
-            If cboControl Is cboLoopAAutoZero Then
-                cboLoopBAutoZero.SelectedIndex = cboControl.SelectedIndex
-            ElseIf cboControl Is cboLoopBAutoZero Then
-                cboLoopAAutoZero.SelectedIndex = cboControl.SelectedIndex
-            End If
             btnWrite.Text = "Write to device*"
         End If
     End Sub

@@ -72,6 +72,20 @@ Public Class SierraTests
         Assert.Equal(shown, ValueOf(control))
     End Sub
 
+    ''' <summary>Current Sense Estimator writes each loop's auto-zero setting into that loop's own register.</summary>
+    <Fact>
+    Public Sub CurrentSenseEstimatorWritesEachLoopsAutoZero()
+        Dim frm = OfflineBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.Sierra.LP1_NPH_MAX, 1)
+        Click(frm, "tsmCurrentSenseEstimator_Click")
+        Dim page = VisiblePage("SierraCurrentSenseEstimator")
+        CType(page.Controls.Find("cboLoopAAutoZero", True).Single(), ComboBox).SelectedIndex = 2
+        CType(page.Controls.Find("cboLoopBAutoZero", True).Single(), ComboBox).SelectedIndex = 5
+        WriteButton(page).PerformClick()
+        Assert.Equal(2, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.VS0_AUTO_ZERO))
+        Assert.Equal(5, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.Sierra.VS1_AUTO_ZERO))
+    End Sub
+
     ''' <summary>
     ''' The pages that show the device rather than set it open from their menu items: the Output
     ''' Settings page (its register controls are not in this tree), Telemetry and the configuration
