@@ -219,7 +219,7 @@ Public Class MalibuR1MicFileGenerator
     End Sub
 
     Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
-        For i As Integer = 0 To 15
+        For i As Integer = 0 To NumberOfImages - 1
             lblConfigFile(i).Text = "Click here to add or delete the configuration file"
             lblConfigFile(i).ForeColor = Color.DarkGray
         Next

@@ -189,6 +189,23 @@ Public Class MalibuTests
         Assert.Equal(DeviceClassConstants.PN_TDA38640, device.PartNumber)
     End Sub
 
+    ''' <summary>
+    ''' The R1 programming-file generator's Clear All resets the image slots it has, here the one
+    ''' it opens with.
+    ''' </summary>
+    <Fact>
+    Public Sub MalibuR1GeneratorClearAllResetsTheSlotsItHas()
+        Dim frm = BoardWith("TDA38640R1")
+        Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
+        Dim generator = OpenPage(Of MalibuR1MicFileGenerator)()
+        Try
+            Click(generator, "btnClearAll_Click")
+            Assert.Equal("Click here to add or delete the configuration file", generator.Controls("lblConfigFile0").Text)
+        Finally
+            generator.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MalibuR1DesignWizardCountsBitsAsTheRegisterTableDoes()
         Dim frm = BoardWith("TDA38640R1")
