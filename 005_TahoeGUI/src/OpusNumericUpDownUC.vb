@@ -117,13 +117,13 @@ Public Class OpusNumericUpDownUC
 
 
     ''' <summary>
-    ''' Same conversion as loop A, with the table mode read from LP1_VID_TABLE.
+    ''' Same conversion as loop A, with the table mode read from LP2_VID_TABLE.
     ''' </summary>
     Private Sub nudLoopC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoopC.ValueChanged
         Dim reg As Integer
         Dim value As Integer
 
-        reg = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Opus.LP1_VID_TABLE)
+        reg = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Opus.LP2_VID_TABLE)
         value = nudLoopC.Value
 
         Select Case SelectedPMBusCommand.Format

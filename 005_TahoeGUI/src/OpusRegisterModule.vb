@@ -63,7 +63,8 @@ Partial Module OpusRegisterModule
         {"PIN_SLOW", "&H20", "0", "49", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
         {"PMB_HP_EN", "&H20", "0", "50", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
         {"PMB_TORRITIX_EN", "&H20", "0", "51", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
-        {"REG_PASSWORD", "&H20", "0", "52", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""}}
+        {"REG_PASSWORD", "&H20", "0", "52", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""},
+        {"LP2_VID_TABLE", "&H20", "0", "53", "0", "16", "RW_2", "0", "", "False", "1", "0", "65535", "0", ""}}
 
     ''' <summary>
     ''' The single register set of the Opus family, in the design of MalibuR1RegisterModule: one
