@@ -498,8 +498,12 @@ Partial Public Class SierraMultiFunction
         End If
 
         ' Only each page's direct children are tested for Enabled, and a disabled child is not
-        ' refreshed. The part-number group states set below come after this loop, so the loop sees
-        ' the states from the previous refresh.
+        ' refreshed. The groups that the part-number settings below disable are enabled first, so
+        ' that they hold this device's values.
+        grpBVREN.Enabled = True
+        grpPINALERT.Enabled = True
+        grpFAULT2.Enabled = True
+        grpFAULT1.Enabled = True
         For Each tp As TabPage In Me.tbcTopLevel.TabPages
             For Each ctlItem As Control In tp.Controls
                 If ctlItem.Enabled = True Then

@@ -145,6 +145,25 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
+    ''' Multi Function, refreshed for a part that uses a pin group another part greys out, shows that
+    ''' group from the registers: the FAULT2 pin of an XDPE12286A after an XDPE12284A.
+    ''' </summary>
+    <Fact>
+    Public Sub MultiFunctionRefreshFillsTheGroupsThePartEnables()
+        Dim frm = OfflineBoard()
+        Run(frm, "AddDevice", 0, "XDPE12286A", CByte(&H41))
+        ' Code 3 is the Fault2 function.
+        UsbCommandModule.UpdateRegisterValue(0, 1, SierraRegisterModule.Sierra.FAULT2_PAD_SEL, 3)
+        SelectDevice(0, 0)
+        Click(frm, "tsmMultiFunction_Click")
+        Dim page = CType(VisiblePage("SierraMultiFunction"), SierraMultiFunction)
+        SelectDevice(0, 1)
+        Click(page, "btnRefresh_Click")
+        Assert.True(page.grpFAULT2.Enabled)
+        Assert.Equal("Fault2", page.cboFault2Function.Text)
+    End Sub
+
+    ''' <summary>
     ''' Save Registers to NVM lists the Sierra rail with the attempts the device has left, and its
     ''' Upload, once confirmed, commits the registers and reports success.
     ''' </summary>
