@@ -244,7 +244,7 @@ Public Class MalibuR1MicFileGenerator
         End If
 
         For i = 0 To nudNoImages.Value - 1
-            If lblConfigFile(i).Text.Contains("Double click") Then
+            If lblConfigFile(i).Text.Contains("Double click") OrElse lblConfigFile(i).Text.Contains("Click here") Then
                 MsgBox("Please select configuration files first.")
                 Exit Sub
             End If

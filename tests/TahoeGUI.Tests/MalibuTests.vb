@@ -190,18 +190,33 @@ Public Class MalibuTests
     End Sub
 
     ''' <summary>
-    ''' The R1 programming-file generator's Clear All resets the image slots it has, here the one
-    ''' it opens with.
+    ''' The R1 programming-file generator's Clear All empties the image slots it has, here the one it
+    ''' opens with, and Create then asks for configuration files before it asks where to save.
     ''' </summary>
     <Fact>
-    Public Sub MalibuR1GeneratorClearAllResetsTheSlotsItHas()
+    Public Sub MalibuR1GeneratorClearAllEmptiesTheSlotsItHas()
         Dim frm = BoardWith("TDA38640R1")
         Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
         Dim generator = OpenPage(Of MalibuR1MicFileGenerator)()
+        Dim saveAsked = False
+        ' A save dialog that opens is cancelled, so that a Create that goes on to it ends.
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible).ToList()
+                                       saveAsked = True
+                                       dialog.DialogResult = DialogResult.Cancel
+                                   Next
+                               End Sub
         Try
             Click(generator, "btnClearAll_Click")
             Assert.Equal("Click here to add or delete the configuration file", generator.Controls("lblConfigFile0").Text)
+            AnswerMessages()
+            watch.Start()
+            Click(generator, "btnCreate_Click")
+            Assert.False(saveAsked)
+            Assert.Equal({"Please select configuration files first."}, Messages)
         Finally
+            watch.Dispose()
             generator.Close()
         End Try
     End Sub
