@@ -481,7 +481,13 @@ Partial Public Class SierraBMultiFunction
                     cboVrEnSelectionLoopB.Enabled = True
                 End If
 
-                ' Only controls that are enabled at this moment are refreshed from registers.
+                ' Only controls that are enabled at this moment are refreshed from registers. The
+                ' groups that the part-number settings below disable are enabled first, so that
+                ' they hold this device's values.
+                grpBVREN.Enabled = True
+                grpPINALERT.Enabled = True
+                grpFAULT2.Enabled = True
+                grpFAULT1.Enabled = True
                 For Each Page As TabPage In tbcTopLevel.TabPages
                     For Each ctrl As Control In Page.Controls
                         If ctrl.Enabled = True Then

@@ -388,6 +388,25 @@ Public Class SierrabTests
         Assert.Equal("MP_FAULT1", pwm.cboPinSelection.SelectedItem)
     End Sub
 
+    ''' <summary>
+    ''' Multi Function, refreshed for a part that uses a pin group another part greys out, shows that
+    ''' group from the registers: the FAULT2 pin of an XDPE12286C after an XDPE12284B.
+    ''' </summary>
+    <Fact>
+    Public Sub MultiFunctionRefreshFillsTheGroupsThePartEnables()
+        Dim frm = BoardWith("XDPE12284B")
+        Run(frm, "AddDevice", 0, "XDPE12286C", CByte(&H41))
+        ' Code 3 is the Fault2 function.
+        UsbCommandModule.UpdateRegisterValue(0, 1, Register("FAULT2_PAD_SEL"), 3)
+        AnswerMessages()
+        Click(frm, "tsmMultiFunction_Click")
+        Dim multiFunction = OpenPage(Of SierraBMultiFunction)()
+        SelectDevice(0, 1)
+        Click(multiFunction, "btnRefresh_Click")
+        Assert.True(multiFunction.grpFAULT2.Enabled)
+        Assert.Equal("Fault2", multiFunction.cboFault2Function.Text)
+    End Sub
+
     <Theory>
     <InlineData("tsmBriveriaRegisterTable_Click", "SierraBRegisterTable", "")>
     <InlineData("tsmSonyRegisterTable_Click", "SierraBSonyRegisterTable", "Sony")>
