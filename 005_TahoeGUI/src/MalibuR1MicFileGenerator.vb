@@ -53,14 +53,15 @@ Public Class MalibuR1MicFileGenerator
     End Sub
 
     Private Sub nudNoImages_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNoImages.ValueChanged
-        If nudNoImages.Value > NumberOfImages Then
+        Do While nudNoImages.Value > NumberOfImages
             AddConfigFileLabel(NumberOfImages)
             NumberOfImages += 1
-        ElseIf nudNoImages.Value < NumberOfImages Then
+        Loop
+        Do While nudNoImages.Value < NumberOfImages
             NumberOfImages -= 1
             Me.lblConfigFile(NumberOfImages).Dispose()
             Me.lblResistor(NumberOfImages).Dispose()
-        End If
+        Loop
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click

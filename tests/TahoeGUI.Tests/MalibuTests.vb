@@ -190,8 +190,8 @@ Public Class MalibuTests
     End Sub
 
     ''' <summary>
-    ''' The R1 programming-file generator's Clear All empties the image slots it has, here the one it
-    ''' opens with, and Create then asks for configuration files before it asks where to save.
+    ''' The R1 programming-file generator's Clear All empties the image slots it has, here the five
+    ''' typed in at once, and Create then asks for configuration files before it asks where to save.
     ''' </summary>
     <Fact>
     Public Sub MalibuR1GeneratorClearAllEmptiesTheSlotsItHas()
@@ -208,8 +208,9 @@ Public Class MalibuTests
                                    Next
                                End Sub
         Try
+            generator.nudNoImages.Value = 5
             Click(generator, "btnClearAll_Click")
-            Assert.Equal("Click here to add or delete the configuration file", generator.Controls("lblConfigFile0").Text)
+            Assert.Equal("Click here to add or delete the configuration file", generator.Controls("lblConfigFile4").Text)
             AnswerMessages()
             watch.Start()
             Click(generator, "btnCreate_Click")
