@@ -11,6 +11,7 @@ Public Class MalibuR1MicFileGenerator
     Dim MalibuR1CRC(15) As String
     Dim PartNumber As String
     Dim NumberOfImages As Integer = 1
+    Dim DeviceFileLoaded As Boolean
 
     Public Sub New(ByVal pn As String)
         InitializeComponent()
@@ -119,6 +120,11 @@ Public Class MalibuR1MicFileGenerator
             End If
 
             LoadDeviceFile(openFile.FileName, selectedAddress)
+            If Not DeviceFileLoaded Then
+                lblConfigFile(SelectedIndex).Text = "Double click here to add the configuration file"
+                lblConfigFile(SelectedIndex).ForeColor = Color.Red
+                Exit Sub
+            End If
             lblConfigFile(SelectedIndex).Text = System.IO.Path.GetFileName(openFile.FileName)
             lblConfigFile(SelectedIndex).ForeColor = Color.Black
 
@@ -133,6 +139,7 @@ Public Class MalibuR1MicFileGenerator
         Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(systemFile)
         Dim Line_Counter As Integer
         Dim devicefileCRC, genSysFileCRC As String
+        DeviceFileLoaded = False
 
         With New StreamReader(systemFile)
             Try
@@ -197,6 +204,7 @@ Public Class MalibuR1MicFileGenerator
                     lineOfText = .ReadLine
                     Line_Counter += 1
                 End While
+                DeviceFileLoaded = True
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.OkOnly, Nothing)
             Finally

@@ -191,13 +191,16 @@ Public Class MalibuTests
 
     ''' <summary>
     ''' The R1 programming-file generator's Clear All empties the image slots it has, here the five
-    ''' typed in at once, and Create then asks for configuration files before it asks where to save.
+    ''' typed in at once; a file browsed into a slot that is no device file leaves the slot to be
+    ''' filled; and Create then asks for configuration files before it asks where to save.
     ''' </summary>
     <Fact>
     Public Sub MalibuR1GeneratorClearAllEmptiesTheSlotsItHas()
         Dim frm = BoardWith("TDA38640R1")
         Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
         Dim generator = OpenPage(Of MalibuR1MicFileGenerator)()
+        Dim notes = Path.Combine(Path.GetTempPath(), "malibur1-notes.txt")
+        File.WriteAllLines(notes, {"Notes", "on the board"})
         Dim saveAsked = False
         ' A save dialog that opens is cancelled, so that a Create that goes on to it ends.
         Dim watch As New Timer With {.Interval = 200}
@@ -211,6 +214,11 @@ Public Class MalibuTests
             generator.nudNoImages.Value = 5
             Click(generator, "btnClearAll_Click")
             Assert.Equal("Click here to add or delete the configuration file", generator.Controls("lblConfigFile4").Text)
+            AnswerMessages()
+            AnswerFileDialog(notes)
+            Click(generator, "btnBrowse_Click")
+            Assert.Equal({"This is not a xsf file."}, Messages)
+            Assert.Equal("Double click here to add the configuration file", generator.Controls("lblConfigFile0").Text)
             AnswerMessages()
             watch.Start()
             Click(generator, "btnCreate_Click")
