@@ -385,11 +385,6 @@ Public Class MalibuR1MicFileGenerator
                         Exit Sub
                     End If
 
-                    For i As Integer = 0 To nudNoImages.Value - 1
-                        lblConfigFile(i).Dispose()
-                        lblResistor(i).Dispose()
-                    Next
-
                     .DiscardBufferedData()
                     .BaseStream.Position = 0
 
@@ -400,6 +395,11 @@ Public Class MalibuR1MicFileGenerator
                     End While
 
                     nudNoImages.Value = CInt(lineOfText.Substring(lineOfText.IndexOf(":") + 2))
+
+                    For i As Integer = 0 To nudNoImages.Value - 1
+                        lblConfigFile(i).Dispose()
+                        lblResistor(i).Dispose()
+                    Next
 
                     For i As Integer = 0 To nudNoImages.Value - 1
                         AddConfigFileLabel(i)

@@ -230,6 +230,31 @@ Public Class MalibuTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Two saved R1 devices through Browse into two image slots make a programming file; loaded into a
+    ''' new generator, which opens with one slot, it shows each image once.
+    ''' </summary>
+    <Fact>
+    Public Sub MalibuR1ProgrammingFileLoadedAndCreatedAgainKeepsItsImages()
+        Dim frm = BoardWith("TDA38640R1")
+        Run(frm, "AddDevice", 0, "TDA38640R1", CByte(&H42))
+        Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
+        Dim generator = OpenPage(Of MalibuR1MicFileGenerator)()
+        generator.nudNoImages.Value = 2
+        Dim saved = ProgrammingFileOfTwoSavedDevices(frm, generator)
+        generator.Close()
+        Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
+        generator = OpenPage(Of MalibuR1MicFileGenerator)()
+        Try
+            AnswerFileDialog(Path.ChangeExtension(saved.Files(0), "xcf"))
+            Click(generator, "btnLoad_Click")
+            Assert.Empty(Messages)
+            Assert.Equal({"[Image 00]", "[Image 01]"}, generator.Controls.Cast(Of Control)().Where(Function(c) c.Name.StartsWith("lblConfigFile")).Select(Function(c) c.Text.Substring(0, 10)))
+        Finally
+            generator.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MalibuR1DesignWizardCountsBitsAsTheRegisterTableDoes()
         Dim frm = BoardWith("TDA38640R1")
