@@ -408,6 +408,8 @@ Public Class MalibuR1MicFileGenerator
 
                     lineOfText = .ReadLine
                     lineOfText = .ReadLine
+                    ' Create takes the user bank byte from image 0's row 0000, at the place this line holds it.
+                    ConfigData(0, 0) = lineOfText
                     nudFirstUSerImage.Value = CInt("&H" + lineOfText.Substring(8, 2))
                     nudGPR.Value = CInt("&H" + lineOfText.Substring(lineOfText.LastIndexOf(" ") + 1))
 

@@ -231,25 +231,34 @@ Public Class MalibuTests
     End Sub
 
     ''' <summary>
-    ''' Two saved R1 devices through Browse into two image slots make a programming file; loaded into a
-    ''' new generator, which opens with one slot, it shows each image once.
+    ''' Two saved devices through Browse into two image slots make a programming file; loaded into a
+    ''' new generator, which opens with one slot, it shows each image once and, created again, holds the
+    ''' same settings.
     ''' </summary>
-    <Fact>
-    Public Sub MalibuR1ProgrammingFileLoadedAndCreatedAgainKeepsItsImages()
-        Dim frm = BoardWith("TDA38640R1")
-        Run(frm, "AddDevice", 0, "TDA38640R1", CByte(&H42))
-        Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
-        Dim generator = OpenPage(Of MalibuR1MicFileGenerator)()
-        generator.nudNoImages.Value = 2
+    <Theory>
+    <InlineData("TDA38640R1", "MalibuR1")>
+    Public Sub MalibuProgrammingFileLoadedAndCreatedAgainKeepsItsImages(partNumber As String, family As String)
+        Dim frm = BoardWith(partNumber)
+        Run(frm, "AddDevice", 0, partNumber, CByte(&H42))
+        ' The user bank byte that the [CNFG] line carries: byte 2 of the first image's row 0000.
+        GlobalVariables.Board.Group(0).Device(0).Buffer(2) = "5A"
+        Run(frm, family & "GenerateMicFile", partNumber)
+        Dim generator = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = family & "MicFileGenerator")
+        CType(generator.Controls("nudNoImages"), NumericUpDown).Value = 2
         Dim saved = ProgrammingFileOfTwoSavedDevices(frm, generator)
         generator.Close()
-        Run(frm, "MalibuR1GenerateMicFile", "TDA38640R1")
-        generator = OpenPage(Of MalibuR1MicFileGenerator)()
+        Run(frm, family & "GenerateMicFile", partNumber)
+        generator = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = family & "MicFileGenerator")
         Try
             AnswerFileDialog(Path.ChangeExtension(saved.Files(0), "xcf"))
             Click(generator, "btnLoad_Click")
             Assert.Empty(Messages)
             Assert.Equal({"[Image 00]", "[Image 01]"}, generator.Controls.Cast(Of Control)().Where(Function(c) c.Name.StartsWith("lblConfigFile")).Select(Function(c) c.Text.Substring(0, 10)))
+            Dim again = Path.ChangeExtension(saved.Files(1), "xcf")
+            File.Delete(again)
+            AnswerFileDialog(again)
+            Click(generator, "btnCreate_Click")
+            Assert.Equal(saved.Xcf.SkipWhile(Function(line) line <> "[CNFG]").Take(2), File.ReadAllLines(again).SkipWhile(Function(line) line <> "[CNFG]").Take(2))
         Finally
             generator.Close()
         End Try
