@@ -398,6 +398,8 @@ Public Class MalibuR2MicFileGenerator
                 NumberOfImages = nudNoImages.Value
                 strLine = srArray.ReadLine
                 strLine = srArray.ReadLine
+                ' Create takes the user bank byte from image 0's row 0000, at the place this line holds it.
+                ConfigData(0, 0) = strLine
 
 
                 nudFirstUSerImage.Value = CInt("&H" & strLine.Substring(8, 2))

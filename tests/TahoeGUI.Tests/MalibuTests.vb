@@ -237,6 +237,7 @@ Public Class MalibuTests
     ''' </summary>
     <Theory>
     <InlineData("TDA38640R1", "MalibuR1")>
+    <InlineData("TDA38640R2", "MalibuR2")>
     Public Sub MalibuProgrammingFileLoadedAndCreatedAgainKeepsItsImages(partNumber As String, family As String)
         Dim frm = BoardWith(partNumber)
         Run(frm, "AddDevice", 0, partNumber, CByte(&H42))
