@@ -418,6 +418,7 @@ Public Class MalibuR1MicFileGenerator
                         lblConfigFile(i).Text = lineOfText
                         lblConfigFile(i).ForeColor = Color.Black
                         ConfigDatas(i) = lineOfText.Substring(lineOfText.LastIndexOf(" ") + 1)
+                        MalibuR1CRC(i) = ConfigDatas(i)
 
                         lineOfText = .ReadLine
 

@@ -233,7 +233,7 @@ Public Class MalibuTests
     ''' <summary>
     ''' Two saved devices through Browse into two image slots make a programming file; loaded into a
     ''' new generator, which opens with one slot, it shows each image once and, created again, holds the
-    ''' same settings.
+    ''' same settings, images and checksums.
     ''' </summary>
     <Theory>
     <InlineData("TDA38640R1", "MalibuR1")>
@@ -259,7 +259,7 @@ Public Class MalibuTests
             File.Delete(again)
             AnswerFileDialog(again)
             Click(generator, "btnCreate_Click")
-            Assert.Equal(saved.Xcf.SkipWhile(Function(line) line <> "[CNFG]").Take(2), File.ReadAllLines(again).SkipWhile(Function(line) line <> "[CNFG]").Take(2))
+            Assert.Equal(saved.Xcf.SkipWhile(Function(line) line <> "[CNFG]"), File.ReadAllLines(again).SkipWhile(Function(line) line <> "[CNFG]"))
         Finally
             generator.Close()
         End Try
