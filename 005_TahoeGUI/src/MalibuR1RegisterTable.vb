@@ -985,9 +985,11 @@ Public Class MalibuR1RegisterTable
         End If
         AddRowNumbers()
 
-        ' The grid must hold at least one row here, because the first row's description is shown.
-        Dim firstRegister As MalibuRegisterClass = RegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
-        txtGroupDesription.Text = firstRegister.Description
+        ' The first row's description is shown when the grid holds a row.
+        If dgvGroupCommand.Rows.Count > 0 Then
+            Dim firstRegister As MalibuRegisterClass = RegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
+            txtGroupDesription.Text = firstRegister.Description
+        End If
     End Sub
 
     Public Shared Function FilenameIsOK(fileNameAndPath As String) As Boolean

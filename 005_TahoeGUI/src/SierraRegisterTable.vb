@@ -954,10 +954,11 @@ Public Class SierraRegisterTable
         End If
         AddRowNumbers()
 
-        ' Shows the description of the first command. With no rows, because the file is empty or
-        ' missing, indexing row 0 throws.
-        Dim register As RegisterClass = SierraRegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
-        txtGroupDesription.Text = register.Description
+        ' Shows the description of the first command, when the grid holds one.
+        If dgvGroupCommand.RowCount > 0 Then
+            Dim register As RegisterClass = SierraRegisterDictionary(dgvGroupCommand(0, 0).Value.ToString)
+            txtGroupDesription.Text = register.Description
+        End If
     End Sub
 
     ''' <summary>

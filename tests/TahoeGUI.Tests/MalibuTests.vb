@@ -171,6 +171,18 @@ Public Class MalibuTests
         Assert.Equal(9, UsbCommandModule.GetRegisterValue(0, 0, If(partNumber.EndsWith("R1"), MalibuR1RegisterModule.MalibuR1.IIN_GAIN_USER, MalibuR2RegisterModule.MalibuR2.IIN_GAIN_USER)))
     End Sub
 
+    ''' <summary>A listed group command whose file is not in the Group Commands folder loads nothing into an empty grid.</summary>
+    <Fact>
+    Public Sub MalibuR1GroupCommandWithNoFileLeavesTheGridEmpty()
+        Dim frm = BoardWith("TDA38640R1")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
+        Dim table = OpenPage(Of MalibuR1RegisterTable)()
+        table.dgvGroupCommand.Rows.Clear()
+        table.lbxGroupCommand.SelectedIndex = table.lbxGroupCommand.Items.Add("saved elsewhere")
+        Run(table, "LoadGroupCommand")
+        Assert.Equal(0, table.dgvGroupCommand.RowCount)
+    End Sub
+
     <Fact>
     Public Sub DesignWizardWalksToSummaryAndWritesToTheGui()
         Dim frm = BoardWith("TDA38640")

@@ -282,6 +282,19 @@ Public Class SierraTests
         Assert.Equal(&H2A, UsbCommandModule.GetRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(CStr(row.Cells(0).Value))))
     End Sub
 
+    ''' <summary>A listed group command whose file is not in the Group Commands folder loads nothing into an empty grid.</summary>
+    <Fact>
+    Public Sub RegisterMapGroupCommandWithNoFileLeavesTheGridEmpty()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, "tsmBriveriaRegisterTable_Click")
+        Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
+        table.dgvGroupCommand.Rows.Clear()
+        table.lbxGroupCommand.SelectedIndex = table.lbxGroupCommand.Items.Add("saved elsewhere")
+        Run(table, "LoadGroupCommand")
+        Assert.Equal(0, table.dgvGroupCommand.RowCount)
+    End Sub
+
     ''' <summary>The Register Map's search lists the registers whose names hold the keyword typed.</summary>
     <Fact>
     Public Sub RegisterMapSearchFindsTheTypedName()
