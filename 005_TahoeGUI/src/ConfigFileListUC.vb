@@ -117,6 +117,8 @@ Public Class ConfigFileListUC
                     End While
 
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 Finally
                     ' Runs on every way out of the Try, including the Exit Sub paths, so the file
                     ' is always closed.

@@ -231,6 +231,20 @@ Public Class CoreTests
         Assert.Single(Messages)
     End Sub
 
+    ' A device file picked for a config slot that cannot be read is reported, and the slot is not
+    ' shown as loaded.
+    <Fact>
+    Public Sub ConfigFileListReportsADeviceFileItCannotRead()
+        Dim row As New ConfigFileListUC
+        row.lblConfigFile.Tag = "0"
+        Dim shown = row.lblConfigFile.ForeColor
+        AnswerMessages()
+        AnswerFileDialog(Path.Combine(Path.GetTempPath(), "core-no-such-device.xsf"))
+        Run(row, "lblConfigFile_Click", row.lblConfigFile, EventArgs.Empty)
+        Assert.Single(Messages)
+        Assert.Equal(shown, row.lblConfigFile.ForeColor)
+    End Sub
+
     ' With Append CRC and Time Stamp checked, Save Whole System As names the file after its
     ' checksum and time, and the recent-files item opens that file.
     <Fact>
