@@ -33,11 +33,13 @@ Public Class SequoiaSonySummary
 
     ''' <summary>
     ''' GenerateListView must run before ListRegisters, which uses lvwSummary; the first listing
-    ''' uses device and group index 0 because the globals are not read here.
+    ''' uses device and group index 0 because the globals are not read here. FormLoaded is set
+    ''' after it, so the VisibleChanged that follows Load lists the selected device.
     ''' </summary>
     Private Sub Sequoia_Summary_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GenerateListView()
         ListRegisters()
+        FormLoaded = True
     End Sub
 
     Private Sub RefreshForm()

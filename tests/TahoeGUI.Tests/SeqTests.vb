@@ -205,6 +205,18 @@ Public Class SeqTests
         IO.File.Delete(csv)
     End Sub
 
+    ''' <summary>The Sony summary opened while the second device is selected lists that device's values.</summary>
+    <Fact>
+    Public Sub SonySummaryListsTheSelectedDevice()
+        Dim frm = SequoiaBoard()
+        Run(frm, "AddDevice", 0, "XDPE14284A", CByte(&H42))
+        UsbCommandModule.UpdateRegisterValue(0, 1, SequoiaRegisterModule.Sequoia.LP0_NPH_MAX, 5)
+        SelectDevice(0, 1)
+        Click(frm, "tsmSonySequoiaSummary_Click")
+        Dim list = CType(Page("SequoiaSonySummary").Controls.Find("lvwSummary", True).Single(), ListView)
+        Assert.Equal("0x5", list.Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "lp0_nph_max").SubItems(3).Text)
+    End Sub
+
     ''' <summary>The summary lists each register of the loop and global configuration pages once, with its value, at the user level the program starts with and at FAE.</summary>
     <Theory>
     <InlineData("DESIGNER")>
