@@ -19,8 +19,9 @@ Public Class SequoiaSonySummary
     ''Register Changed Property. If register is changed in main form.
     ''----------------------------------------------
     Private Sub RegisterUpdate_Event(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
-        ' Only a change named "Sequoia" redraws this list; other property changes are ignored.
-        If e.PropertyName = "Sequoia" Then RefreshForm()
+        ' Only a change named "Sequoia" redraws this list, once Load has made it; other property
+        ' changes are ignored.
+        If e.PropertyName = "Sequoia" And FormLoaded Then RefreshForm()
     End Sub
 
 

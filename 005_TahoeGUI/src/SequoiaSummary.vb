@@ -8,13 +8,13 @@ Public Class SequoiaSummary
     WithEvents lvwSummary As FlickerFreeListView
     ''' <summary>
     ''' Bound to the main form instance when this form is constructed; a "Sequoia" property change
-    ''' re-reads and relists every register.
+    ''' re-reads and relists every register once Load has made the list.
     ''' </summary>
     Public WithEvents RegisterUpdate As MainForm = MainModule.frmMain
     Dim SelectedDeviceIndex, SelectedGroupIndex As Integer
     Dim recentlyLoadedExcel As String
     Private Sub RegisterUpdate_Event(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
-        If e.PropertyName = "Sequoia" Then
+        If e.PropertyName = "Sequoia" And FormLoaded Then
             RefreshForm()
         End If
     End Sub

@@ -12,7 +12,7 @@ Public Class SierraSummary
 
     Private Sub RegisterUpdate_Event(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles RegisterUpdate.PropertyChanged
         ' Only the "Sierra" notification refreshes this form; other property changes are ignored.
-        If e.PropertyName = "Sierra" Then
+        If e.PropertyName = "Sierra" And FormLoaded Then
             RefreshForm()
         End If
     End Sub

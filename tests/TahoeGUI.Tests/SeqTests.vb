@@ -217,6 +217,16 @@ Public Class SeqTests
         Assert.Equal("0x5", list.Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "lp0_nph_max").SubItems(3).Text)
     End Sub
 
+    ''' <summary>A Write on another page before the summary is first shown leaves the summary to list at its Load.</summary>
+    <Fact>
+    Public Sub SummaryTakesAWriteBeforeItIsShown()
+        Dim frm = SequoiaBoard()
+        Dim summary As New SequoiaSummary()
+        frm.NotifyPropertyChanged("Sequoia")
+        summary.Show()
+        Assert.NotEmpty(CType(summary.Controls.Find("lvwSummary", True).Single(), ListView).Items)
+    End Sub
+
     ''' <summary>The summary lists each register of the loop and global configuration pages once, with its value, at the user level the program starts with and at FAE.</summary>
     <Theory>
     <InlineData("DESIGNER")>
