@@ -159,9 +159,10 @@ Partial Public Class SequoiaMultiFunction
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
 
-        ' Any exception ends the refresh with nothing reported, leaving some controls updated and
-        ' others not.
+        ' Any exception ends the refresh, leaving some controls updated and others not. Its message
+        ' is marked on the Refresh button until a refresh goes through.
         Try
+            SetError(btnRefresh, "")
             ' -1 means no device is selected, and the form is left unchanged.
             If SelectedDeviceIndex <> -1 Then
                 ' An 8-bit address is the stored address doubled, e.g. 0x40 shown as 0x80. PadLeft
@@ -236,7 +237,7 @@ Partial Public Class SequoiaMultiFunction
                 End Select
             End If
         Catch ex As Exception
-
+            SetError(btnRefresh, ex.Message)
         End Try
 
     End Sub

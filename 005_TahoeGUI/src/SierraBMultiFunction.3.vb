@@ -453,9 +453,11 @@ Partial Public Class SierraBMultiFunction
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
         SelectedGroupIndex = GlobalVariables.SelectedGroupIndex
 
-        ' Any exception in this block is caught and dropped. A failure partway leaves earlier
-        ' controls updated and later ones unchanged.
+        ' Any exception in this block is caught, and its message is marked on the Refresh button until
+        ' a refresh goes through. A failure partway leaves earlier controls updated and later ones
+        ' unchanged.
         Try
+            SetError(btnRefresh, "")
 
             If SelectedDeviceIndex <> -1 Then
 
@@ -535,7 +537,7 @@ Partial Public Class SierraBMultiFunction
                 End Select
             End If
         Catch ex As Exception
-
+            SetError(btnRefresh, ex.Message)
         End Try
 
     End Sub
