@@ -437,8 +437,8 @@ Partial Public Class SierraBCurrentSense
                                 Me.lblLoopARbUnit.Visible = True
                             Case 2 'Denali
                                 picLoopACurrentSenseCircuit.Image = My.Resources.Denali
-                                HideDCRGRoupLoopB()
-                                HideResistorGroupLoopB()
+                                HideDCRGRoup()
+                                HideResistorGroup()
                                 Me.lblLoopARb.Visible = True
                                 Me.nudLoopARb.Visible = True
                                 Me.lblLoopARbUnit.Visible = True

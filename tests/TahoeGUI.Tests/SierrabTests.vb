@@ -301,6 +301,31 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
+    ''' On Current Sense loop A's resistor sense switched from Big Rock to Sapphire/Denali hides loop A's
+    ''' DCR and resistor groups, as loading that stage does, and leaves loop B's DCR group shown.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseLoopADenaliHidesLoopAsGroups()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_DCR_MODE"), 0)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_TRAVELER"), 2)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_DCR_MODE"), 1)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_TRAVELER"), 0)
+        AnswerMessages()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = OpenPage(Of SierraBCurrentSense)()
+        currentSense.tbcTopLevel.SelectedTab = currentSense.tabLoopA
+        Assert.True(currentSense.cboLoopACb.Visible)
+        currentSense.cboLoopAPowerStage.SelectedIndex = 2
+        Assert.False(currentSense.cboLoopACb.Visible)
+        Assert.False(currentSense.nudLoopARc.Visible)
+        currentSense.tbcTopLevel.SelectedTab = currentSense.tabLoopB
+        Assert.True(currentSense.cboLoopBCb.Visible)
+    End Sub
+
+    ''' <summary>
     ''' Loop B's calibration zeroes loop B's channel offsets while it measures, as loop A's takes the
     ''' channels before them for the same LOOP_MODE (7 as 2: loop A on 1 to 4; 6 as 5: loop A on 1 to 5),
     ''' leaves loop A's, and puts them back when the load prompt is cancelled.
