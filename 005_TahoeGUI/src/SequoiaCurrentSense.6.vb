@@ -406,8 +406,7 @@ Partial Public Class SequoiaCurrentSense
 
         ' These branches match the exact item text added in
         ' cboLoopACurrentSenseType_SelectedIndexChanged, so renaming a list item changes which
-        ' equation runs. "N/A (Sense Resistor)", "Sapphire/Denali" and no selection all fall
-        ' through to Equation_26_14.
+        ' equation runs. "N/A (Sense Resistor)" and no selection fall through to Equation_26_14.
         If cboLoopAPowerStage.SelectedItem = "N/A (DCR)" Then
             ' DCR Sense
             fltResult = Equation_26_1()
@@ -417,7 +416,7 @@ Partial Public Class SequoiaCurrentSense
             fltResult = Equation_26_2()
             chkLoopAUseRc.Text = "Use Rc"
             lblLoopADCReff.Text = "DCReff@25°C"
-        ElseIf cboLoopAPowerStage.SelectedItem = "Traveler/Voyager" Then
+        ElseIf cboLoopAPowerStage.SelectedItem = "Traveler/Voyager" Or cboLoopAPowerStage.SelectedItem = "Sapphire/Denali" Then
             ' This branch leaves chkLoopAUseRc and lblLoopADCReff with whatever text the last
             ' selection gave them.
             fltResult = Equation_26_3()

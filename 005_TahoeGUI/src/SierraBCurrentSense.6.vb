@@ -149,7 +149,7 @@ Partial Public Class SierraBCurrentSense
 
         If cboLoopAPowerStage.SelectedIndex <> -1 Then
             ' Items are matched by their text, so these strings must equal the combo entries
-            ' exactly. The Traveler branch leaves the Rc and DCReff labels as they were.
+            ' exactly. The Traveler and Denali branch leaves the Rc and DCReff labels as they were.
             If cboLoopAPowerStage.SelectedItem = "N/A (DCR)" Then
                 Imax_cap = Equation_26_1()
 
@@ -160,7 +160,7 @@ Partial Public Class SierraBCurrentSense
 
                 chkLoopAUseRc.Text = "Use Rc"
                 lblLoopADCReff.Text = "DCReff@25°C"
-            ElseIf cboLoopAPowerStage.SelectedItem = "Traveler/Voyager" Then
+            ElseIf cboLoopAPowerStage.SelectedItem = "Traveler/Voyager" Or cboLoopAPowerStage.SelectedItem = "Sapphire/Denali" Then
                 Imax_cap = Equation_26_3()
             Else 'shunt
                 Imax_cap = Equation_26_14()

@@ -604,6 +604,25 @@ Public Class SeqTests
         Assert.True(currentSense.cboLoopACb.Visible)
     End Sub
 
+    ''' <summary>
+    ''' On the Current Sense page loop A's Sapphire/Denali stage, as LP0_TRAVELER 4 loads it, takes the
+    ''' Traveler capability and labels, as loop B's does, not the shunt ones.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseLoopADenaliTakesLoopBsCapabilityLabels()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        For Each loopName In {"LP0_", "LP1_"}
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(loopName & "DCR_MODE"), 0)
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(loopName & "TRAVELER"), 4)
+        Next
+        AnswerMessages()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = OpenPage(Of SequoiaCurrentSense)()
+        Assert.Equal({2, 2}, {currentSense.cboLoopAPowerStage.SelectedIndex, currentSense.cboLoopBPowerStage.SelectedIndex})
+        Assert.Equal({currentSense.chkLoopBUseRc.Text, currentSense.lblLoopBDCReff.Text}, {currentSense.chkLoopAUseRc.Text, currentSense.lblLoopADCReff.Text})
+    End Sub
+
     ''' <summary>On Current Balance a new-Fsw step equal to OSRATE is taken and written; the new frequency stays as last shown.</summary>
     <Fact>
     Public Sub CurrentBalanceTakesAStepEqualToOsrate()

@@ -326,6 +326,26 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
+    ''' On Current Sense loop A's Sapphire/Denali stage, as LP0_TRAVELER 4 loads it, takes the
+    ''' Traveler capability and labels, as loop B's does, not the shunt ones.
+    ''' </summary>
+    <Fact>
+    Public Sub CurrentSenseLoopADenaliTakesLoopBsCapabilityLabels()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_NPH_MAX"), 4)
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        For Each loopName In {"LP0_", "LP1_"}
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(loopName & "DCR_MODE"), 0)
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register(loopName & "TRAVELER"), 4)
+        Next
+        AnswerMessages()
+        Click(frm, "tsmCurrentSense_Click")
+        Dim currentSense = OpenPage(Of SierraBCurrentSense)()
+        Assert.Equal({2, 2}, {currentSense.cboLoopAPowerStage.SelectedIndex, currentSense.cboLoopBPowerStage.SelectedIndex})
+        Assert.Equal({currentSense.chkLoopBUseRc.Text, currentSense.lblLoopBDCReff.Text}, {currentSense.chkLoopAUseRc.Text, currentSense.lblLoopADCReff.Text})
+    End Sub
+
+    ''' <summary>
     ''' Loop B's calibration zeroes loop B's channel offsets while it measures, as loop A's takes the
     ''' channels before them for the same LOOP_MODE (7 as 2: loop A on 1 to 4; 6 as 5: loop A on 1 to 5),
     ''' leaves loop A's, and puts them back when the load prompt is cancelled.
