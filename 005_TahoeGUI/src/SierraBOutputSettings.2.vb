@@ -78,7 +78,7 @@ Partial Public Class SierraBOutputSettings
     ''' <summary>
     ''' Reloads every control from the device's register values. The caption is reset to the
     ''' unmarked text only when the whole refresh completes, because any exception jumps past that
-    ''' reset.
+    ''' reset; the exception's message is then marked on the Refresh button until a refresh completes.
     ''' </summary>
     Private Sub RefreshForm()
         SelectedDeviceIndex = GlobalVariables.SelectedDeviceIndex
@@ -583,8 +583,9 @@ Partial Public Class SierraBOutputSettings
             ' This is reached only after every step above succeeded, marking the form as matching
             ' the device.
             btnWrite.Text = "Write to device"
+            SetError(btnRefresh, "")
         Catch ex As Exception
-
+            SetError(btnRefresh, ex.Message)
         End Try
     End Sub
 End Class

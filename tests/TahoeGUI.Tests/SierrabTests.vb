@@ -212,6 +212,17 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>Output Settings refreshed on a loop A VID table past its list marks the stop on its Refresh button.</summary>
+    <Fact>
+    Public Sub OutputSettingsMarksARefreshThatStops()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP0_VID_TABLE"), 7)
+        AnswerMessages()
+        Click(frm, "tsmVoutSettings_Click")
+        Dim output = OpenPage(Of SierraBOutputSettings)()
+        Assert.NotEqual("", output.ErrorProvider1.GetError(output.Controls.Find("btnRefresh", True).Single()))
+    End Sub
+
     ''' <summary>Output Settings shows loop B's own VID table, and Write leaves it as the device holds it.</summary>
     <Fact>
     Public Sub OutputSettingsKeepsLoopBsVidTable()
