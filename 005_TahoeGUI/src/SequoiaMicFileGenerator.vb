@@ -297,6 +297,9 @@ Public Class SequoiaMicFileGenerator
         Dim index1 As Integer = 0
         Dim index2 As Integer = 0
         Dim imageCount As Integer = 0
+        Dim CommitIndex As Integer = -1
+        Dim SavedConfigLine As String = ""
+        Dim SavedChecksum As String = ""
         Dim MyRegKey As RegistryKey
         If Environment.Is64BitOperatingSystem Then
             MyRegKey = RegistryKey.OpenBaseKey(RegistryHive.LocalMachine, RegistryView.Registry64)
@@ -346,6 +349,9 @@ Public Class SequoiaMicFileGenerator
                 For index1 = 15 To 0 Step -1
                     If Not lblConfigFile(index1).Text.Contains("Click here to add") And index1 <> 0 Then
                         'Correct the MCFG0 parameter and checksum:
+                        CommitIndex = index1
+                        SavedConfigLine = ConfigData(index1, 12)
+                        SavedChecksum = Mcfg0Checksum(index1)
                         Dim newByte As String = Hex(CInt("&H" & ConfigData(index1, 12).Substring(70, 1)) Or &H4)
                         ConfigData(index1, 12) = ConfigData(index1, 12).Substring(0, 70) & newByte & ConfigData(index1, 12).Substring(71)
                         Mcfg1Checksum(index1) = GenerateMcfg1Checksum(index1)
@@ -366,6 +372,12 @@ Public Class SequoiaMicFileGenerator
                         Next
                     End If
                 Next
+
+                ' The select pin is enabled in this file only, so a later Create enables it for its own last image alone.
+                If CommitIndex >= 0 Then
+                    ConfigData(CommitIndex, 12) = SavedConfigLine
+                    Mcfg0Checksum(CommitIndex) = SavedChecksum
+                End If
 
                 totalWriteData(lineIndex) = "[End]"
                 lineIndex += 1

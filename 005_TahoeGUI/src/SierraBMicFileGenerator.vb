@@ -265,6 +265,9 @@ ExitMe:
         Dim data(6000) As String
         Dim ctImages As Integer = 0
         Dim RegChecksum As Integer
+        Dim CommitIndex As Integer = -1
+        Dim SavedConfigLine As String = ""
+        Dim SavedChecksum As String = ""
         Dim regTemp As Microsoft.Win32.RegistryKey
 
         If System.Environment.Is64BitOperatingSystem Then
@@ -306,6 +309,9 @@ ExitMe:
             '' Enable image select pin
             For lb As Integer = 15 To 0 Step -1
                 If Not lblConfigFile(lb).Text.Contains("Click here to add") And lb <> 0 Then
+                    CommitIndex = lb
+                    SavedConfigLine = ConfigData(lb, 12)
+                    SavedChecksum = Mcfg0Checksum(lb)
                     RegChecksum = CInt("&H" & ConfigData(lb, 12).Substring(70, 1)) Or &H4
                     ConfigData(lb, 12) = ConfigData(lb, 12).Substring(0, 70) & Hex(RegChecksum) & _
                             ConfigData(lb, 12).Substring(71)
@@ -323,6 +329,11 @@ ExitMe:
                     Next
                 End If
             Next
+            ' The select pin is enabled in this file only, so a later Create enables it for its own last image alone.
+            If CommitIndex >= 0 Then
+                ConfigData(CommitIndex, 12) = SavedConfigLine
+                Mcfg0Checksum(CommitIndex) = SavedChecksum
+            End If
             data(i) = "[End]" : i += 1
 
             SW.WriteLine("//*********************************")

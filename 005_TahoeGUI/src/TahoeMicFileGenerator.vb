@@ -247,6 +247,9 @@ Public Class TahoeMicFileGenerator
         Dim fileData(6000) As String
         Dim index As Integer = 0, LineCounter As Integer = 0
         Dim numberOfFile As Integer = 0
+        Dim CommitIndex As Integer = -1
+        Dim SavedConfigLine As String = ""
+        Dim SavedChecksum As String = ""
         Dim regHKLM As RegistryKey
         If Environment.Is64BitOperatingSystem Then
             regHKLM = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64)
@@ -290,6 +293,9 @@ Public Class TahoeMicFileGenerator
                 index += 1
                 For i As Integer = 15 To 0 Step -1
                     If lblConfigFile(i).Text.Contains("Click here to add") = False And i <> 0 Then
+                        CommitIndex = i
+                        SavedConfigLine = ConfigData(i, 8)
+                        SavedChecksum = Mcfg0Checksum(i)
                         Dim reg = Hex(CInt("&H" & ConfigData(i, 8).Substring(70, 1)) Or &H4)
                         ConfigData(i, 8) = ConfigData(i, 8).Substring(0, 70) & reg & ConfigData(i, 8).Substring(71)
                         Mcfg0Checksum(i) = Mcfg1Checksum(i)
@@ -307,6 +313,11 @@ Public Class TahoeMicFileGenerator
                         Next
                     End If
                 Next
+                ' The select pin is enabled in this file only, so a later Create enables it for its own last image alone.
+                If CommitIndex >= 0 Then
+                    ConfigData(CommitIndex, 8) = SavedConfigLine
+                    Mcfg0Checksum(CommitIndex) = SavedChecksum
+                End If
                 fileData(index) = "[End]"
                 index += 1
                 systemFileWriter.WriteLine("//*********************************")

@@ -317,6 +317,32 @@ Public Class SeqTests
     End Sub
 
     ''' <summary>
+    ''' Created once, then a higher image slot added and created again: the second file enables the select
+    ''' pin of its own last image alone, as the first did of its last one.
+    ''' </summary>
+    <Fact>
+    Public Sub ProgrammingFileCreatedAgainEnablesOnlyItsLastImage()
+        Dim frm = SequoiaBoard()
+        Run(frm, "AddDevice", 0, "XDPE14284A", CByte(&H42))
+        Run(frm, "SequoiaGenerateMicFile", "XDPE14284A")
+        Dim generator = OpenPage(Of SequoiaMicFileGenerator)()
+        Dim first = ProgrammingFileOfTwoSavedDevices(frm, generator)
+        Dim again = IO.Path.ChangeExtension(first.Files(1), "xcf")
+        IO.File.Delete(again)
+        Run(generator, "lblConfigFile_Click", generator.Controls("lblConfigFile2"), EventArgs.Empty)
+        AnswerFileDialog(first.Files(1))
+        Run(generator, "btnBrowse_Click", generator, EventArgs.Empty)
+        AnswerFileDialog(again)
+        Run(generator, "btnCreate_Click", generator, EventArgs.Empty)
+        Assert.Empty(Messages)
+        Dim second = IO.File.ReadAllLines(again)
+        Dim image = Function(xcf As String(), n As Integer) xcf.SkipWhile(Function(line) Not line.StartsWith("[Image 0" & n & "]")).Take(19).Select(Function(line) line.Replace("[Image 0" & n & "]", "")).ToList()
+        ' The same device file in slots 1 and 2: only slot 2 is enabled now, as slot 1 was the first time.
+        Assert.Equal(image(first.Xcf, 1), image(second, 2))
+        Assert.NotEqual(image(first.Xcf, 1), image(second, 1))
+    End Sub
+
+    ''' <summary>
     ''' Multi Function shows the pins of the device selected: after an XDPE14284A, whose BVR enable group
     ''' is disabled, an XDPE14286A shows its own BVR enable function, and its PIN alert LPM# opens the LPM
     ''' output selection.
