@@ -511,32 +511,35 @@ Public Class OpusPMBus
                     PMBusBusy = True
                     tmrPMBus.Stop()
 
-                    Dim ret As Integer
-                    ret = ReadOpusPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True)
-                    If ret = 0 Then
-                        ' This filter must match PopulateSummary exactly. idx walks the list rows
-                        ' in the same order, and a different filter puts values on the wrong rows
-                        ' or past the last row.
-                        For Each PMBusCommand In OpusPMBusCommandByCode
-                            If PMBusCommand.Type.Contains("R") = True Then
-                                If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Or (PMBusCommand.Customer = "TORRITIX" And pmb_torritix_en = 1) Or (PMBusCommand.Customer = "IXVEVO" And pmb_hp_en = 1) Then
-                                    lvi = lvwSummary.Items(idx)
-                                    lvi.SubItems(2).Text = PMBusDecode(0, PMBusCommand, Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code))
-                                    ' With lp1_npm_max at 0 the loop B column is blanked. Loop C
-                                    ' (column 4) is never filled in the summary.
-                                    If lp1_npm_max = 0 Then
-                                        lvi.SubItems(3).Text = ""
-                                    ElseIf PMBusCommand.Command <> "MFR_SPECIFIC_10" Then
-                                        lvi.SubItems(3).Text = PMBusDecode(1, PMBusCommand, Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(1, PMBusCommand.Code))
+                    Try
+                        Dim ret As Integer
+                        ret = ReadOpusPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True)
+                        If ret = 0 Then
+                            ' This filter must match PopulateSummary exactly. idx walks the list rows
+                            ' in the same order, and a different filter puts values on the wrong rows
+                            ' or past the last row.
+                            For Each PMBusCommand In OpusPMBusCommandByCode
+                                If PMBusCommand.Type.Contains("R") = True Then
+                                    If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Or (PMBusCommand.Customer = "TORRITIX" And pmb_torritix_en = 1) Or (PMBusCommand.Customer = "IXVEVO" And pmb_hp_en = 1) Then
+                                        lvi = lvwSummary.Items(idx)
+                                        lvi.SubItems(2).Text = PMBusDecode(0, PMBusCommand, Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code))
+                                        ' With lp1_npm_max at 0 the loop B column is blanked. Loop C
+                                        ' (column 4) is never filled in the summary.
+                                        If lp1_npm_max = 0 Then
+                                            lvi.SubItems(3).Text = ""
+                                        ElseIf PMBusCommand.Command <> "MFR_SPECIFIC_10" Then
+                                            lvi.SubItems(3).Text = PMBusDecode(1, PMBusCommand, Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(1, PMBusCommand.Code))
+                                        End If
+                                        idx = idx + 1
                                     End If
-                                    idx = idx + 1
                                 End If
-                            End If
-                        Next
-                    End If
-
-                    tmrPMBus.Start()
-                    PMBusBusy = False
+                            Next
+                        End If
+                        ' A tick that throws leaves the timer stopped, so its error shows once; the button starts it again.
+                        tmrPMBus.Start()
+                    Finally
+                        PMBusBusy = False
+                    End Try
                 End If
             End If
         End If
@@ -548,8 +551,11 @@ Public Class OpusPMBus
     Private Sub btnReadOnce_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadOnce.Click
         If PMBusBusy = False Then
             PMBusBusy = True
-            ReadOnce()
-            PMBusBusy = False
+            Try
+                ReadOnce()
+            Finally
+                PMBusBusy = False
+            End Try
         End If
     End Sub
 
@@ -1600,35 +1606,38 @@ Public Class OpusPMBus
         Loop
 
         PMBusBusy = True
-        ' UpdatePMBusRegister fills PMBusData from the editor controls and has to run before
-        ' WritePMBusRegister for the same command.
-        UpdatePMBusRegister()
-        picRead.Image = Nothing
-        picWrite.Image = Nothing
+        Try
+            ' UpdatePMBusRegister fills PMBusData from the editor controls and has to run before
+            ' WritePMBusRegister for the same command.
+            UpdatePMBusRegister()
+            picRead.Image = Nothing
+            picWrite.Image = Nothing
 
-        ret = WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
-        If ret = 0 Then
-            picWrite.Image = My.Resources.Ok
-            frmMain.NotifyPropertyChanged("Opus")
-            ret = ReadOnce()
+            ret = WritePMBusRegister(SelectedGroupIndex, SelectedDeviceIndex, SelectedPMBusCommand, False)
+            If ret = 0 Then
+                picWrite.Image = My.Resources.Ok
+                frmMain.NotifyPropertyChanged("Opus")
+                ret = ReadOnce()
 
-        Else
-            picWrite.Image = My.Resources.Close
-        End If
+            Else
+                picWrite.Image = My.Resources.Close
+            End If
 
-        ' ret is reused, so a failed write also marks the read icon failed and skips
-        ' UpdateControl.
-        If ret = 0 Then
+            ' ret is reused, so a failed write also marks the read icon failed and skips
+            ' UpdateControl.
+            If ret = 0 Then
 
-            picRead.Image = My.Resources.Ok
-            UpdateControl()
-        Else
-            picRead.Image = My.Resources.Close
-        End If
+                picRead.Image = My.Resources.Ok
+                UpdateControl()
+            Else
+                picRead.Image = My.Resources.Close
+            End If
 
-        btnRead.BackColor = Color.White
-        btnWrite.BackColor = Color.White
-        PMBusBusy = False
+            btnRead.BackColor = Color.White
+            btnWrite.BackColor = Color.White
+        Finally
+            PMBusBusy = False
+        End Try
 
     End Sub
 

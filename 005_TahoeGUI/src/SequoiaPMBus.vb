@@ -843,43 +843,46 @@ Public Class SequoiaPMBus
                 ' overlap.
                 tmrPMBus.[Stop]()
 
-                ' read PMBus register values
-                If ReadPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True) = 0 Then
-                    For Each command In SequoiaPMBusCommandList.SequoiaPMBusCommandByCode
-                        If command.Type.Contains("R") Then
+                Try
+                    ' read PMBus register values
+                    If ReadPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True) = 0 Then
+                        For Each command In SequoiaPMBusCommandList.SequoiaPMBusCommandByCode
+                            If command.Type.Contains("R") Then
 
-                            ' VB's And binds tighter than Or, so the last term reads (Customer =
-                            ' "IXVEVO" And PMB_HP_EN = 1) without brackets. Together the terms
-                            ' accept the same commands as PopulateSummary's two branches.
-                            If command.Customer = "" Or command.Customer = "BRIRARA" Or (command.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or command.Customer = "IXVEVO" And PMB_HP_EN = 1 Then
-                                item = lvwSummary.Items(itemIndex)
-                                item.SubItems(2).Text = PMBusDecode(0, command, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, command.Code))
+                                ' VB's And binds tighter than Or, so the last term reads (Customer =
+                                ' "IXVEVO" And PMB_HP_EN = 1) without brackets. Together the terms
+                                ' accept the same commands as PopulateSummary's two branches.
+                                If command.Customer = "" Or command.Customer = "BRIRARA" Or (command.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or command.Customer = "IXVEVO" And PMB_HP_EN = 1 Then
+                                    item = lvwSummary.Items(itemIndex)
+                                    item.SubItems(2).Text = PMBusDecode(0, command, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, command.Code))
 
-                                If LP1_NPH_MAX = 0 Then 'The chip is one phase only
-                                    item.SubItems(3).Text = ""
-                                Else
-                                    ' For MFR_SPECIFIC_10 the loop B cell keeps the empty text
-                                    ' PopulateSummary gave it.
-                                    If command.Command <> "MFR_SPECIFIC_10" Then
-                                        item.SubItems(3).Text = PMBusDecode(1, command, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, command.Code))
+                                    If LP1_NPH_MAX = 0 Then 'The chip is one phase only
+                                        item.SubItems(3).Text = ""
+                                    Else
+                                        ' For MFR_SPECIFIC_10 the loop B cell keeps the empty text
+                                        ' PopulateSummary gave it.
+                                        If command.Command <> "MFR_SPECIFIC_10" Then
+                                            item.SubItems(3).Text = PMBusDecode(1, command, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, command.Code))
+                                        End If
                                     End If
+
+                                    ' itemIndex advances only for rows that pass the same Type and
+                                    ' Customer test PopulateSummary used, so the Nth matching command
+                                    ' fills the Nth row. Changing the filter in one place but not the
+                                    ' other shifts every later value onto the wrong command.
+                                    itemIndex += 1
                                 End If
-
-                                ' itemIndex advances only for rows that pass the same Type and
-                                ' Customer test PopulateSummary used, so the Nth matching command
-                                ' fills the Nth row. Changing the filter in one place but not the
-                                ' other shifts every later value onto the wrong command.
-                                itemIndex += 1
                             End If
-                        End If
-                    Next
-                End If
+                        Next
+                    End If
 
 
-                UpdateStatus()
-                tmrPMBus.Start()
-
-                PMBusBusy = False
+                    UpdateStatus()
+                    ' A tick that throws leaves the timer stopped, so its error shows once; the button starts it again.
+                    tmrPMBus.Start()
+                Finally
+                    PMBusBusy = False
+                End Try
 
             End If
         End If
@@ -893,9 +896,12 @@ Public Class SequoiaPMBus
         If Not PMBusBusy Then
             PMBusBusy = True
 
-            ReadOnce()
-            UpdateStatus()
-            PMBusBusy = False
+            Try
+                ReadOnce()
+                UpdateStatus()
+            Finally
+                PMBusBusy = False
+            End Try
         End If
     End Sub
 

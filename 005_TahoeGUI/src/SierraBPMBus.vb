@@ -808,40 +808,44 @@ Public Class SierraBPMBus
                     tmrPMBus.Stop()
 
 
-                    If ReadPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True) = 0 Then
-                        For Each optPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByCode
-                            If optPMBusCommand.Type.Contains("R") Then ' include Read and RW 
-                                If optPMBusCommand.Customer = "" Or optPMBusCommand.Customer = "BRIRARA" Or (optPMBusCommand.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or (optPMBusCommand.Customer = "IXVEVO" And PMB_HP_EN = 1) Then
+                    Try
+                        If ReadPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True) = 0 Then
+                            For Each optPMBusCommand In SierraBPMBusCommandList.SierraBPMBusCommandByCode
+                                If optPMBusCommand.Type.Contains("R") Then ' include Read and RW 
+                                    If optPMBusCommand.Customer = "" Or optPMBusCommand.Customer = "BRIRARA" Or (optPMBusCommand.Customer = "TORRITIX" And PMB_TORRITIX_EN = 1) Or (optPMBusCommand.Customer = "IXVEVO" And PMB_HP_EN = 1) Then
 
-                                    ' Summary rows are matched to commands by position, not by
-                                    ' code. This works only while the Type and Customer tests here
-                                    ' pick exactly the same commands, in the same order, as
-                                    ' PopulateSummary did. If they differ, values land in the
-                                    ' wrong rows, or Items(itemIndex) runs past the end and
-                                    ' throws.
-                                    item = lvwSummary.Items(itemIndex)
-                                    registerCode = optPMBusCommand.Code
-                                    item.SubItems(2).Text = PMBusDecode(0, optPMBusCommand, GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, registerCode))
-                                    ' When LP1_NPH_MAX reads 0, the LoopB column is blanked. For
-                                    ' MFR_SPECIFIC_10 the LoopB cell is left unchanged, since that
-                                    ' command is decoded from page 0 only.
-                                    If LP1_NPH_MAX = 0 Then
-                                        item.SubItems(3).Text = ""
-                                    ElseIf optPMBusCommand.Command = "MFR_SPECIFIC_10" Then
-                                    Else
-                                        item.SubItems(3).Text = PMBusDecode(1, optPMBusCommand, GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, registerCode))
+                                        ' Summary rows are matched to commands by position, not by
+                                        ' code. This works only while the Type and Customer tests here
+                                        ' pick exactly the same commands, in the same order, as
+                                        ' PopulateSummary did. If they differ, values land in the
+                                        ' wrong rows, or Items(itemIndex) runs past the end and
+                                        ' throws.
+                                        item = lvwSummary.Items(itemIndex)
+                                        registerCode = optPMBusCommand.Code
+                                        item.SubItems(2).Text = PMBusDecode(0, optPMBusCommand, GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, registerCode))
+                                        ' When LP1_NPH_MAX reads 0, the LoopB column is blanked. For
+                                        ' MFR_SPECIFIC_10 the LoopB cell is left unchanged, since that
+                                        ' command is decoded from page 0 only.
+                                        If LP1_NPH_MAX = 0 Then
+                                            item.SubItems(3).Text = ""
+                                        ElseIf optPMBusCommand.Command = "MFR_SPECIFIC_10" Then
+                                        Else
+                                            item.SubItems(3).Text = PMBusDecode(1, optPMBusCommand, GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, registerCode))
+                                        End If
+
+                                        itemIndex += 1
                                     End If
-
-                                    itemIndex += 1
                                 End If
-                            End If
-                        Next
-                    End If
-                    ' Status labels are redrawn even when the read failed, using whatever
-                    ' PMBusData already held.
-                    UpdateStatus()
-                    tmrPMBus.Start()
-                    PMBusBusy = False
+                            Next
+                        End If
+                        ' Status labels are redrawn even when the read failed, using whatever
+                        ' PMBusData already held.
+                        UpdateStatus()
+                        ' A tick that throws leaves the timer stopped, so its error shows once; the button starts it again.
+                        tmrPMBus.Start()
+                    Finally
+                        PMBusBusy = False
+                    End Try
                 End If
             End If
         End If
@@ -854,9 +858,12 @@ Public Class SierraBPMBus
     Private Sub btnReadOnce_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadOnce.Click
         If Not PMBusBusy Then
             PMBusBusy = True
-            ReadOnce()
-            UpdateStatus()
-            PMBusBusy = False
+            Try
+                ReadOnce()
+                UpdateStatus()
+            Finally
+                PMBusBusy = False
+            End Try
         End If
     End Sub
 

@@ -873,35 +873,38 @@ Public Class SierraPMBus
                 ' labels are updated.
                 tmrPMBus.Stop()
 
-                If UsbCommandModule.ReadPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True) = 0 Then
-                    For Each PMBusCommand In SierraPMBusCommandList.SierraPMBusCommandByCode
-                        If PMBusCommand.Type.Contains("R") Then
-                            If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Or (PMBusCommand.Customer = "TORRITIX" And torritix_en = 1) Or (PMBusCommand.Customer = "IXVEVO" And hp_en = 1) Then
-                                ' Index counts only the commands that passed the filter, which is
-                                ' exactly how PopulateSummary numbered the rows.
-                                it = lvwSummary.Items.Item(Index)
-                                it.SubItems(2).Text = PMBusDecode(0, PMBusCommand, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code))
+                Try
+                    If UsbCommandModule.ReadPMBusRegisters(SelectedGroupIndex, SelectedDeviceIndex, True) = 0 Then
+                        For Each PMBusCommand In SierraPMBusCommandList.SierraPMBusCommandByCode
+                            If PMBusCommand.Type.Contains("R") Then
+                                If PMBusCommand.Customer = "" Or PMBusCommand.Customer = "BRIRARA" Or (PMBusCommand.Customer = "TORRITIX" And torritix_en = 1) Or (PMBusCommand.Customer = "IXVEVO" And hp_en = 1) Then
+                                    ' Index counts only the commands that passed the filter, which is
+                                    ' exactly how PopulateSummary numbered the rows.
+                                    it = lvwSummary.Items.Item(Index)
+                                    it.SubItems(2).Text = PMBusDecode(0, PMBusCommand, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, PMBusCommand.Code))
 
-                                ' When LP1_NPH_MAX reads 0, the Loop B column is blanked.
-                                ' MFR_SPECIFIC_10 holds one word that UpdatePMBusRegister stores
-                                ' for both loops, so its Loop B cell is left untouched.
-                                If sixphases = 0 Then
-                                    it.SubItems(3).Text = ""
-                                Else
-                                    If PMBusCommand.Command <> "MFR_SPECIFIC_10" Then
-                                        it.SubItems(3).Text = PMBusDecode(1, PMBusCommand, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, PMBusCommand.Code))
+                                    ' When LP1_NPH_MAX reads 0, the Loop B column is blanked.
+                                    ' MFR_SPECIFIC_10 holds one word that UpdatePMBusRegister stores
+                                    ' for both loops, so its Loop B cell is left untouched.
+                                    If sixphases = 0 Then
+                                        it.SubItems(3).Text = ""
+                                    Else
+                                        If PMBusCommand.Command <> "MFR_SPECIFIC_10" Then
+                                            it.SubItems(3).Text = PMBusDecode(1, PMBusCommand, Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(1, PMBusCommand.Code))
+                                        End If
                                     End If
+                                    Index = Index + 1
                                 End If
-                                Index = Index + 1
                             End If
-                        End If
-                    Next
-                End If
+                        Next
+                    End If
 
-                UpdateStatus()
-                tmrPMBus.Start()
-
-                PMBusBusy = False
+                    UpdateStatus()
+                    ' A tick that throws leaves the timer stopped, so its error shows once; the button starts it again.
+                    tmrPMBus.Start()
+                Finally
+                    PMBusBusy = False
+                End Try
             End If
         End If
 
@@ -911,10 +914,12 @@ Public Class SierraPMBus
         ' The flag keeps Read Once from starting during a Read, a Write or a poll.
         If Not (PMBusBusy) Then
             PMBusBusy = True
-            ReadOnce()
-            UpdateStatus()
-
-            PMBusBusy = False
+            Try
+                ReadOnce()
+                UpdateStatus()
+            Finally
+                PMBusBusy = False
+            End Try
         End If
 
     End Sub

@@ -662,6 +662,32 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
+    ''' A Read Once or poll that throws, here on a summary listed before the TORRITIX commands were
+    ''' enabled, leaves the PMBus line free: the next one, on the summary listed again, fills it.
+    ''' </summary>
+    <Theory>
+    <InlineData("btnReadOnce_Click")>
+    <InlineData("tmrPMBus_Tick")>
+    Public Sub PMBusReadThatThrowsLeavesTheNextReadToRun(handler As String)
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmPMBus_Click")
+            Dim pmbus = OpenPage(Of SierraBPMBus)()
+            UsbCommandModule.UpdateRegisterValue(0, 0, Register("PMB_TORRITIX_EN"), 1)
+            Assert.ThrowsAny(Of Exception)(Sub() Click(pmbus, handler))
+            pmbus.PopulateSummary()
+            Click(pmbus, handler)
+            pmbus.tmrPMBus.Stop()
+            Dim summary = CType(pmbus.GetType().GetField("_lvwSummary", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(pmbus), ListView)
+            Assert.NotEqual("", summary.Items(0).SubItems(2).Text)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A new XDPE12284C from the Device menu, on its default image: each Design page opens and
     ''' its Write writes with no exception and no validation mark.
     ''' </summary>
