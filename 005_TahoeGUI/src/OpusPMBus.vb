@@ -1844,6 +1844,7 @@ Public Class OpusPMBus
                     Case PMB_TON_DELAY
                         Dim TonDelayCode() As String = {"E801", "E803", "E805", "E806", "E808", "E809", "E80B", "E80D", "E810", "E813", "E816", "E819", "E820", "E826", "E82D", "E833", "E840", "E84D", "E859", "E866", "E880", "E899", "E8B3", "E8CD", "E900", "E933", "E966", "E999", "EA00", "EA66", "EACD"}
                         For i = 0 To 2
+                            If cboLoop(i).SelectedIndex = -1 Then Continue For
                             Board.Group(Me.SelectedGroupIndex).Device(Me.SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code) = TonDelayCode(cboLoop(i).SelectedIndex)
                         Next
 
@@ -1863,6 +1864,7 @@ Public Class OpusPMBus
                         Dim VoutUVFaultLimitData() As Single = {0.1, 0.2, 0.3, 0.4, 0.5, 0.6, 0.7, 0.8}
                         Exponent = -8
                         For i = 0 To 2
+                            If cboLoop(i).SelectedIndex = -1 Then Continue For
                             ' Same encoding as the OV limit: 0.3 V is 76.8 counts, stored as 77.
                             VoutModeValue = VoutUVFaultLimitData(cboLoop(i).SelectedIndex) / (2 ^ Exponent)
                             nData = "11000" & Int2Bin(VoutModeValue, 11)

@@ -2398,8 +2398,9 @@ Public Class SequoiaPMBus
                                                           "E840", "E84D", "E859", "E866", "E880", "E899", "E8B3", "E8CD", _
                                                           "E900", "E933", "E966", "E999", "EA00", "EA66", "EACD"}
                         For i = 0 To 1
-                            ' The combo index picks the code at the same position, so both loop
-                            ' combos need a selection.
+                            ' The combo index picks the code at the same position; a loop with no
+                            ' selection keeps the value it holds.
+                            If cboLoop(i).SelectedIndex = -1 Then Continue For
                             Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(i, SelectedPMBusCommand.Code) = deltaTimeIndex(cboLoop(i).SelectedIndex)
                         Next
 
@@ -2427,6 +2428,7 @@ Public Class SequoiaPMBus
                         N = -8
 
                         For i = 0 To 1
+                            If cboLoop(i).SelectedIndex = -1 Then Continue For
                             ' For example, 0.5 V x 256 = 128, stored as C080. Its rounded readback
                             ' of 0.5 maps back to index 4.
                             P = CInt(VoutIndex(cboLoop(i).SelectedIndex) / (2 ^ N))

@@ -2212,6 +2212,7 @@ Public Class SierraBPMBus
                                                  "E8CD", "E900", "E933", "E966", "E999", "EA00", "EA66", "EACD"}
 
                         For LoopIndex = 0 To 1
+                            If cboLoop(LoopIndex).SelectedIndex = -1 Then Continue For
                             ' Index i writes entry i of the same 31-entry table used to read the
                             ' value back.
                             GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(LoopIndex, SelectedPMBusCommand.Code) = arrModeIndex(cboLoop(LoopIndex).SelectedIndex)
@@ -2233,6 +2234,7 @@ Public Class SierraBPMBus
                         Dim strLoopAData As String
                         N = -8
                         For LoopIndex = 0 To 1
+                            If cboLoop(LoopIndex).SelectedIndex = -1 Then Continue For
                             ' 0.1 V / 2^-8 = 25.6, rounded to 26. This reads back as 26 / 256 =
                             ' 0.102, which UpdateControl rounds to 0.1.
                             LoopAdesiredInt = CInt(arrModeIndex(cboLoop(LoopIndex).SelectedIndex) / 2 ^ N)

@@ -2488,8 +2488,9 @@ Public Class SierraPMBus
                                         "EA66", _
                                         "EACD"}
                         For I = 0 To 1
-                            ' The selected combo index is used directly as the table position, so
-                            ' a selection is required; -1 throws.
+                            ' The selected combo index is used directly as the table position; a
+                            ' loop with no selection keeps the value it holds.
+                            If cboLoop(I).SelectedIndex = -1 Then Continue For
                             GlobalVariables.Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(I, SelectedPMBusCommand.Code) = TonDelayRegisterValues(cboLoop(I).SelectedIndex)
                         Next
                     Case PMB_VOUT_OV_FAULT_LIMIT
@@ -2508,6 +2509,7 @@ Public Class SierraPMBus
                         Dim Limits() As Single = {0.1, 0.2, 0.3, 0.4, 0.5, 0.6, 0.7, 0.8}
                         EXPONENT = -8
                         For I = 0 To 1
+                            If cboLoop(I).SelectedIndex = -1 Then Continue For
                             ' Example: 0.3 / 2^-8 = 76.8 becomes mantissa 77. This reads back as
                             ' 77/256 ≈ 0.301, which UpdateControl rounds to 0.3 and maps to index
                             ' 2.

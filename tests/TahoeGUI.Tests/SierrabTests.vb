@@ -662,6 +662,37 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
+    ''' A TON_DELAY that matches no listed delay on loop A leaves its list with no selection; Write, with
+    ''' a delay chosen for loop B, writes loop B's and keeps loop A's.
+    ''' </summary>
+    <Fact>
+    Public Sub PMBusWriteKeepsALoopWithNoSelection()
+        Dim frm = BoardWith("XDPE12284B")
+        ConnectAdapter()
+        Try
+            AnswerMessages()
+            Click(frm, "tsmPMBus_Click")
+            Dim pmbus = OpenPage(Of SierraBPMBus)()
+            Dim command = SierraBPMBusCommandList.SierraBPMBusCommandByCode.First(Function(c) c.Command = "TON_DELAY")
+            pmbus.cboPMBcommand.SelectedItem = pmbus.cboPMBcommand.Items.Cast(Of Object)().First(Function(item) CByte("&H" & item.ToString().Substring(0, 2)) = command.Code)
+            Dim device = GlobalVariables.Board.Group(0).Device(0)
+            device.PMBusData(0, command.Code) = "E800"
+            device.PMBusData(1, command.Code) = "E801"
+            Assert.Equal(0, UsbCommandModule.WritePMBusRegister(0, 0, command, False))
+            pmbus.btnRead.PerformClick()
+            Dim lists = CType(pmbus.GetType().GetField("cboLoop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(pmbus), ComboBox())
+            Assert.Equal(-1, lists(0).SelectedIndex)
+            lists(1).SelectedIndex = 2
+            Click(pmbus, "btnWrite_Click")
+            Assert.Equal(0, UsbCommandModule.ReadPMBusRegister(0, 0, command, False))
+            Assert.Equal({"E800", "E805"}, {device.PMBusData(0, command.Code), device.PMBusData(1, command.Code)})
+            Assert.Empty(Messages)
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A Read Once or poll that throws, here on a summary listed before the TORRITIX commands were
     ''' enabled, leaves the PMBus line free: the next one, on the summary listed again, fills it.
     ''' </summary>
