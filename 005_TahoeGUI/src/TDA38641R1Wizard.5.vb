@@ -215,7 +215,8 @@ Partial Public Class TDA38641R1Wizard
     Private Sub cboExtSlewRateFast_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboExtSlewRateFast.SelectedIndexChanged
         cboExtSlewRateSlow.Items.Clear()
 
-        ' Assumes an item is selected and that its text parses as a number.
+        ' With no fast rate selected (as the page's clean-up leaves it) the slow list stays empty.
+        If cboExtSlewRateFast.SelectedIndex = -1 Then Exit Sub
         Dim slewRateFast As Single = CSng(cboExtSlewRateFast.SelectedItem.ToString)
 
         For i As Integer = 0 To 3

@@ -219,6 +219,8 @@ Partial Public Class TDA38641R2Wizard
 
         cboExtSlewRateSlow.Items.Clear()
 
+        ' With no fast rate selected (as the page's clean-up leaves it) the slow list stays empty.
+        If cboExtSlewRateFast.SelectedIndex = -1 Then Exit Sub
         fast = CSng(cboExtSlewRateFast.SelectedItem.ToString)
 
         For i = 0 To 3

@@ -191,7 +191,8 @@ Partial Public Class TDA38641Wizard
 
     Private Sub cboExtSlewRateFast_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboExtSlewRateFast.SelectedIndexChanged
         cboExtSlewRateSlow.Items.Clear()
-        ' Needs a selected numeric item. Nothing or non-numeric text throws here.
+        ' With no fast rate selected (as the page's clean-up leaves it) the slow list stays empty.
+        If cboExtSlewRateFast.SelectedIndex = -1 Then Exit Sub
         Dim slewRateFast As Single = cboExtSlewRateFast.SelectedItem.ToString
         ' Offers fast/2, /4, /8 and /16, e.g. 20 gives 10, 5, 2.5 and 1.25.
         For i = 0 To 3

@@ -412,6 +412,31 @@ Public Class MalibuTests
         Assert.Equal(1200.0F, GlobalVariables.Board.Group(0).Device(0).LoopNumber(0).SwitchFrequency)
     End Sub
 
+    ' Back from the summary to the extended page clears the page first: the fast slew rate loses
+    ' its selection on the way, which must not stop the wizard.
+    <Theory>
+    <InlineData("TDA38641R1")>
+    <InlineData("TDA38641R2")>
+    <InlineData("TDA38641")>
+    Public Sub TDA38641DesignWizardGoesBackFromTheSummaryToTheExtendedPage(partNumber As String)
+        Dim frm = BoardWith(partNumber)
+        Dim page As Integer = -1
+        Dim steps As Action(Of Form) =
+            Sub(wizard)
+                Dim options = CType(wizard.Controls.Find("btnSettingOptions", True).Single(), Button)
+                options.PerformClick()
+                CType(wizard.Controls.Find("btnWriteToDevice", True).Single(), Button).PerformClick()
+                options.PerformClick()
+                page = CType(wizard.Controls.Find("tabDesignWizard", True).Single(), TabControl).SelectedIndex
+            End Sub
+        Select Case partNumber
+            Case "TDA38641R1" : InDesignWizard(Of TDA38641R1Wizard)(frm, steps)
+            Case "TDA38641R2" : InDesignWizard(Of TDA38641R2Wizard)(frm, steps)
+            Case Else : InDesignWizard(Of TDA38641Wizard)(frm, steps)
+        End Select
+        Assert.Equal(1, page)
+    End Sub
+
     ''' <summary>
     ''' Clicks the design wizard's menu item and answers Yes to its warning. The pages are modal, so
     ''' timers step through them as a user would (a Mono timer does not tick again inside its own
