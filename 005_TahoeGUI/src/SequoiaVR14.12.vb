@@ -428,10 +428,11 @@ Partial Public Class SequoiaVR14
                         commandList.Add(Sequoia.LP3_HIGH_PWR)
 
                     Else 'VR12.5 Loop
-                        ' This path handles every SVID index other than 0. Empty text makes CInt
-                        ' throw InvalidCastException. An odd input leaves a .5 fraction in the
+                        ' This path handles every SVID index other than 0. As on the VR14 path,
+                        ' an empty box counts as 0. An odd input leaves a .5 fraction in the
                         ' Double that is passed on, for example 301 / 2 = 150.5.
-                        Dim pinMax2EhVal As Double = CInt(txtBoxLoopAPwrInMax2Eh.Text) / 2
+                        Dim pinMax2EhVal As Double = 0
+                        If txtBoxLoopAPwrInMax2Eh.Text <> "" Then pinMax2EhVal = CInt(txtBoxLoopAPwrInMax2Eh.Text) / 2
                         UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, Sequoia.PIN_MAX, pinMax2EhVal)
                         commandList.Add(Sequoia.PIN_MAX)
                     End If

@@ -73,6 +73,19 @@ Public Class SeqTests
         Assert.Equal(expected, UsbCommandModule.GetRegisterValue(0, 0, Register(registerName)))
     End Sub
 
+    ''' <summary>Outside VR14 mode, the Intel VR14 page's Write takes an empty power-in-max box as 0, as VR14 mode does.</summary>
+    <Fact>
+    Public Sub VR14WriteTakesAnEmptyPowerInMaxAsZeroOutsideVR14Mode()
+        Dim frm = SequoiaBoard()
+        UsbCommandModule.UpdateRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.PIN_MAX, 100)
+        Click(frm, "tsmIntelSVID_Click")
+        Dim vr14 = OpenPage(Of SequoiaVR14)()
+        vr14.cboLoopASvidSupport.SelectedIndex = 1
+        vr14.txtBoxLoopAPwrInMax2Eh.Text = ""
+        Click(vr14, "btnWrite_Click")
+        Assert.Equal(0, UsbCommandModule.GetRegisterValue(0, 0, SequoiaRegisterModule.Sequoia.PIN_MAX))
+    End Sub
+
     ''' <summary>Current Sense Estimator writes each loop's auto-zero setting into that loop's own register.</summary>
     <Fact>
     Public Sub CurrentSenseEstimatorWritesEachLoopsAutoZero()
