@@ -641,8 +641,10 @@ Public Class TOB
             ' Volts across the load line at the per-phase OCP times the active phases: 45 A × 4 ×
             ' 0.8 mΩ × 0.001 = 0.144.
             phIoutI = (Convert.ToSingle(nudOCP.Value) * PhaseCnt * Convert.ToSingle(nudLoadline.Value)) * 0.001
-            ' The thresholds add up: 0.144 V passes the first two and gives 0.75; below 0.0736 V
-            ' all four apply and give 2.5.
+            ' The thresholds add up from 0 on each step: 0.144 V passes the first two and gives
+            ' 0.75; below 0.0736 V all four apply and give 2.5. At 0.5 V and over none applies, so
+            ' the term below is unbounded and the bounds test leaves that step's segment out.
+            IsenseOffset = 0
             If phIoutI < 0.5 Then
                 IsenseOffset = 0.25 ' Less than one power stage
             End If

@@ -383,6 +383,37 @@ Public Class ToolsTests
         Assert.Equal("1.5", page.txtValue.Text)
     End Sub
 
+    ''' <summary>
+    ''' The TOB tool's current-measurement chart draws its curve up to the step where OCP × phases × load line
+    ''' reaches 0.5 V (8 phases of 45 A at 2 mΩ and 30 A a phase: past 150 A), and none after it, where no
+    ''' offset factor applies, instead of the previous step's value.
+    ''' </summary>
+    <Fact>
+    Public Sub TobCurrentChartStopsWhereTheOffsetFactorEnds()
+        Dim frm = BoardWith("XDPE12284B")
+        Using tob As New TOB()
+            tob.Show()
+            tob.nudLoadline.Value = 2
+            tob.nudNphase.Value = 8
+            tob.nudOCP.Value = 45
+            tob.nudPhaseCurrent.Value = 30
+            tob.nudIoutMax.Value = 200
+            Using chart As New System.Drawing.Bitmap(tob.picImon.Width, tob.picImon.Height)
+                tob.picImon.DrawToBitmap(chart, New System.Drawing.Rectangle(0, 0, chart.Width, chart.Height))
+                ' The axis runs from x = 35 to 15 px short of the right edge.
+                Dim at = Function(amps As Integer) CInt(35 + amps * (chart.Width - 50) / 200)
+                Dim greenColumns = Enumerable.Range(0, chart.Width).Where(
+                    Function(x) Enumerable.Range(0, chart.Height).Any(
+                        Function(y)
+                            Dim c = chart.GetPixel(x, y)
+                            Return CInt(c.G) - c.R > 40 AndAlso CInt(c.G) - c.B > 40
+                        End Function)).ToList()
+                Assert.Contains(at(140), greenColumns)
+                Assert.DoesNotContain(greenColumns, Function(x) x >= at(152) + 2)
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub CustomerCodeShowsItsMenu()
         Dim frm = BoardWith("XDPE12284B")
