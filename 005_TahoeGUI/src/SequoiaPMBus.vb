@@ -1998,7 +1998,7 @@ Public Class SequoiaPMBus
                 code = pmbCommand.Code
                 VID_Mode = OUTPUT_VID_MODE(loopIndex)
                 ' The table mode comes per loop from LP0_VID_TABLE or LP1_VID_TABLE. A mode
-                ' outside 0..3 matches no case, and the function then returns Nothing.
+                ' outside 0..3 matches no case, and the function then returns an empty text.
                 Select Case VID_Mode
 
                     ' Code 1 is 0.500 and each step adds 0.01, so code 100 gives 1.490. Code 0
@@ -2066,6 +2066,7 @@ Public Class SequoiaPMBus
                 ' Formats without a decoder show the raw cached hex.
                 Return "0x" & data
         End Select
+        Return ""
     End Function
 
     ''' <summary>

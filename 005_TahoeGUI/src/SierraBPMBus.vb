@@ -1658,7 +1658,7 @@ Public Class SierraBPMBus
     ''' btnSaveConfig. Formats not handled below are shown as 0x followed by the raw hex.
     ''' </summary>
     Private Function PMBusDecode(ByVal loopIndex As Integer, ByVal pmbCommand As GlobalVariables.stPMBusCommand, ByVal data As String) As String
-        Dim strDecode As String = Nothing
+        Dim strDecode As String = ""
         Dim PMB_LP0_VID_TABLE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP0_VID_TABLE)
         Dim PMB_LP1_VID_TABLE As Integer = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SierraBRegisterModule.SierraB.LP1_VID_TABLE)
         Dim arrVidtable() As Integer = {PMB_LP0_VID_TABLE, PMB_LP1_VID_TABLE}
@@ -1851,7 +1851,7 @@ Public Class SierraBPMBus
                 ' Only the low byte counts, because Mod 256 drops any higher digits.
                 vidCode = CInt("&H" & data) Mod 256
                 ' The VID table is chosen per loop: LP0_VID_TABLE for LoopA and LP1_VID_TABLE for
-                ' LoopB. A table number other than 0 to 3 leaves the result as Nothing.
+                ' LoopB. A table number other than 0 to 3 leaves the result empty.
                 Select Case arrVidtable(loopIndex)
                     Case 0
                         ' Table 0: code 0 is 0 V, otherwise 0.5 V + (code - 1) * 10 mV. For

@@ -1817,6 +1817,7 @@ Public Class SierraPMBus
 
         Dim Vid_Table() As Integer = {LoopA_Vid_Table, LoopB_Vid_Table}
 
+        PMBusDecode = ""
         With pmbCommand
             Select Case .Format
                 Case "Varies"
@@ -2086,7 +2087,7 @@ Public Class SierraPMBus
                     ' gives 1.000: table 0 code 51 (0.5 + 50 × 0.01), table 1 code 151 (0.25 + 150
                     ' × 0.005), table 2 code 88 ((248 - 88) × 0.00625) and table 3 code 81 (0.2 +
                     ' 80 × 0.01). Code 0, or for table 2 any code above 247, reads as 0.000. A
-                    ' table value other than 0..3 leaves the result as Nothing.
+                    ' table value other than 0..3 leaves the result empty.
                     Select Case Vid_Table(loopIndex)
                         Case Is = 0
 

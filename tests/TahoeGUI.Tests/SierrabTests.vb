@@ -718,6 +718,21 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>Save Config with the TORRITIX commands listed writes each readable one, MFR_SPECIFIC_10 among them.</summary>
+    <Fact>
+    Public Sub PMBusSaveConfigWritesTheTorritixCommands()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("PMB_TORRITIX_EN"), 1)
+        AnswerMessages()
+        Click(frm, "tsmPMBus_Click")
+        Dim pmbus = OpenPage(Of SierraBPMBus)()
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "sierrab-pmbus.csv")
+        IO.File.Delete(csv)
+        AnswerFileDialog(csv)
+        Click(pmbus, "btnSaveConfig_Click")
+        Assert.Contains(IO.File.ReadAllLines(csv), Function(line) line.Contains(",MFR_SPECIFIC_10,"))
+    End Sub
+
     ''' <summary>
     ''' A new XDPE12284C from the Device menu, on its default image: each Design page opens and
     ''' its Write writes with no exception and no validation mark.
