@@ -605,43 +605,46 @@ Partial Public Class SierraBOutputSettings
 
             Case GetType(TextBox)
                 Dim reg As RegisterClass
-                Select Case controlItem.Name
-                    Case txtLoopAInstOcpTotalThr.Name
-                        reg = SierraBRegisterModule.SierraB.LP0_OCP_ITOT_FSW_PS0
-                        ' CInt on text throws InvalidCastException for empty or non-numeric input.
-                        ' It is not caught here, so the walk stops with commandList already
-                        ' holding the registers added so far. A decimal entry is rounded with
-                        ' halves to even, so "12.5" becomes 12. The number is stored raw, with no
-                        ' Offset or Delta.
-                        Dim code As Integer = CInt(txtLoopAInstOcpTotalThr.Text)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
-                        commandList.Add(reg)
-                    Case txtLoopAAvgOcpTotalThr.Name
-                        reg = SierraBRegisterModule.SierraB.LP0_OCP_ITOT_AVG_PS0
-                        Dim code As Integer = CInt(txtLoopAAvgOcpTotalThr.Text)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
-                        commandList.Add(reg)
-                    Case txtLoopAOcWarningTotalThr.Name
-                        reg = SierraBRegisterModule.SierraB.LP0_OCP_ITOT_WARN_PS0
-                        Dim code As Integer = CInt(txtLoopAOcWarningTotalThr.Text)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
-                        commandList.Add(reg)
-                    Case txtLoopBInstOcpTotalThr.Name
-                        reg = SierraBRegisterModule.SierraB.LP1_OCP_ITOT_FSW_PS0
-                        Dim code As Integer = CInt(txtLoopBInstOcpTotalThr.Text)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
-                        commandList.Add(reg)
-                    Case txtLoopBAvgOcpTotalThr.Name
-                        reg = SierraBRegisterModule.SierraB.LP1_OCP_ITOT_AVG_PS0
-                        Dim code As Integer = CInt(txtLoopBAvgOcpTotalThr.Text)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
-                        commandList.Add(reg)
-                    Case txtLoopBOcWarningTotalThr.Name
-                        reg = SierraBRegisterModule.SierraB.LP1_OCP_ITOT_WARN_PS0
-                        Dim code As Integer = CInt(txtLoopBOcWarningTotalThr.Text)
-                        UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
-                        commandList.Add(reg)
-                End Select
+                Try
+                    Select Case controlItem.Name
+                        Case txtLoopAInstOcpTotalThr.Name
+                            reg = SierraBRegisterModule.SierraB.LP0_OCP_ITOT_FSW_PS0
+                            ' CInt on text throws InvalidCastException for empty or non-numeric input;
+                            ' the catch below then leaves that box's register as it is, and the walk
+                            ' goes on with the other controls. A decimal entry is rounded with
+                            ' halves to even, so "12.5" becomes 12. The number is stored raw, with no
+                            ' Offset or Delta.
+                            Dim code As Integer = CInt(txtLoopAInstOcpTotalThr.Text)
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
+                            commandList.Add(reg)
+                        Case txtLoopAAvgOcpTotalThr.Name
+                            reg = SierraBRegisterModule.SierraB.LP0_OCP_ITOT_AVG_PS0
+                            Dim code As Integer = CInt(txtLoopAAvgOcpTotalThr.Text)
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
+                            commandList.Add(reg)
+                        Case txtLoopAOcWarningTotalThr.Name
+                            reg = SierraBRegisterModule.SierraB.LP0_OCP_ITOT_WARN_PS0
+                            Dim code As Integer = CInt(txtLoopAOcWarningTotalThr.Text)
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
+                            commandList.Add(reg)
+                        Case txtLoopBInstOcpTotalThr.Name
+                            reg = SierraBRegisterModule.SierraB.LP1_OCP_ITOT_FSW_PS0
+                            Dim code As Integer = CInt(txtLoopBInstOcpTotalThr.Text)
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
+                            commandList.Add(reg)
+                        Case txtLoopBAvgOcpTotalThr.Name
+                            reg = SierraBRegisterModule.SierraB.LP1_OCP_ITOT_AVG_PS0
+                            Dim code As Integer = CInt(txtLoopBAvgOcpTotalThr.Text)
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
+                            commandList.Add(reg)
+                        Case txtLoopBOcWarningTotalThr.Name
+                            reg = SierraBRegisterModule.SierraB.LP1_OCP_ITOT_WARN_PS0
+                            Dim code As Integer = CInt(txtLoopBOcWarningTotalThr.Text)
+                            UpdateRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg, code)
+                            commandList.Add(reg)
+                    End Select
+                Catch ex As Exception
+                End Try
         End Select
     End Sub
 

@@ -212,6 +212,20 @@ Public Class SierrabTests
         End Try
     End Sub
 
+    ''' <summary>Output Settings' Write with a total threshold box left empty still writes the controls after it.</summary>
+    <Fact>
+    Public Sub OutputSettingsWritesPastAnEmptyTotalThreshold()
+        Dim frm = BoardWith("XDPE12284B")
+        UsbCommandModule.UpdateRegisterValue(0, 0, Register("LP1_NPH_MAX"), 2)
+        AnswerMessages()
+        Click(frm, "tsmVoutSettings_Click")
+        Dim output = OpenPage(Of SierraBOutputSettings)()
+        output.txtLoopAInstOcpTotalThr.Text = ""
+        output.nudLoopBVidCode.Value = 100
+        Write(output)
+        Assert.Equal(100, Value("LP1_VID_SETTING_I2C"))
+    End Sub
+
     ''' <summary>Output Settings refreshed on a loop A VID table past its list marks the stop on its Refresh button.</summary>
     <Fact>
     Public Sub OutputSettingsMarksARefreshThatStops()
