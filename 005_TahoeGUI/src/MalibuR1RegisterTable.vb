@@ -135,13 +135,10 @@ Public Class MalibuR1RegisterTable
     End Sub
 
     Private Sub RefreshSelectedRegister()
-        Dim curRegisterListBox As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        ' A missing selection compares equal to "", so this is skipped when the list has nothing
-        ' selected.
-        If curRegisterListBox.SelectedItem <> "" Then
-            Dim selectedRegisterKey As String = curRegisterListBox.SelectedItem.ToString
-            Dim curRegister As MalibuRegisterClass = RegisterDictionary(selectedRegisterKey)
-            nudRegisterValue.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, curRegister)
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            nudRegisterValue.Value = GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister)
             btnWriteRegister.Text = "Write"
         End If
     End Sub

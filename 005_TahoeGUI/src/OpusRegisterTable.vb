@@ -124,13 +124,10 @@ Public Class OpusRegisterTable
     ''' </summary>
     Private Sub RefreshSelectedRegister()
         'Refreshes the selected register based on register I2C traffic.
-        Dim selectedPageListBox As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-
-        ' Comparing Nothing with "" is True in Visual Basic, so this also skips the case where no
-        ' item is selected.
-        If selectedPageListBox.SelectedItem = "" = False Then
-            Dim listRegister As RegisterClass = OpusRegisterDictionary(selectedPageListBox.SelectedItem.ToString)
-            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, listRegister))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
             btnWriteRegister.Text = "Write"
         End If
     End Sub

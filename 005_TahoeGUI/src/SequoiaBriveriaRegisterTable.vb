@@ -67,12 +67,10 @@ Partial Class SequoiaBriveriaRegisterTable
     End Sub
 
     Private Sub RefreshSelectedRegister()
-        Dim I As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        ' With no selection, SelectedItem is Nothing, which VB compares equal to "", so nothing is
-        ' read.
-        If I.SelectedItem <> "" Then
-            Dim reg As RegisterClass = SequoiaRegisterDictionary(I.SelectedItem.ToString)
-            SetValue(nudRegisterValue, UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, reg))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            SetValue(nudRegisterValue, UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
             ' Any value change made by SetValue raises ValueChanged, which marks the caption
             ' "Write*". This line runs after it to clear that mark.
             btnWriteRegister.Text = "Write"

@@ -103,16 +103,10 @@ Partial Public Class SequoiaRegisterTable
 
     Private Sub RefreshSelectedRegister()
         Try
-            Dim selectedTab As Integer
-            Dim lbxtemp As ListBox
-            Dim regTemp As RegisterClass
-            selectedTab = tbcRegister.SelectedIndex
-            lbxtemp = lbxRegisterPage(selectedTab)
-            ' Comparing with "" also catches no selection, because Nothing equals "" in a Visual
-            ' Basic string comparison. Names without a dictionary entry are skipped.
-            If lbxtemp.SelectedItem <> "" AndAlso SequoiaRegisterDictionary.ContainsKey(lbxtemp.SelectedItem.ToString) Then
-                regTemp = SequoiaRegisterDictionary(lbxtemp.SelectedItem.ToString)
-                SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, regTemp))
+            ' The register picked last, which Write writes, even where the list of the page turned
+            ' to shows another; none is picked until Load selects the first.
+            If SelectedRegister IsNot Nothing Then
+                SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
                 ' This is reset after SetValue because a changed value raises ValueChanged, which
                 ' marks the button "Write*".
                 btnWriteRegister.Text = "Write"

@@ -82,11 +82,10 @@ Public Class SequoiaSonyRegisterTable
     End Sub
 
     Private Sub RefreshSelectedRegister()
-        Dim thisListBox As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        Dim thisRegister As RegisterClass
-        If thisListBox.SelectedItem <> "" Then
-            thisRegister = SequoiaRegisterDictionary(thisListBox.SelectedItem.ToString)
-            Call SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, thisRegister))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            Call SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
             ' This resets the "Write*" marker that a value change during the refresh may have set,
             ' so a refresh does not look like an unsent edit.
             btnWriteRegister.Text = "Write"

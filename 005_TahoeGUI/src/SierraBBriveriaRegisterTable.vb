@@ -64,12 +64,10 @@ Public Class SierraBBriveriaRegisterTable
         tmrErrorProvider.Start()
     End Sub
     Private Sub RefreshSelectedRegister()
-        Dim page As Integer = tbcRegister.SelectedIndex
-        Dim lbx As ListBox = lbxRegisterPage(page)
-        ' An unselected item is Nothing, which compares equal to "" here, so no register is read.
-        If lbx.SelectedItem <> "" Then
-            Dim c As RegisterClass = SierraBRegisterDictionary(lbx.SelectedItem.ToString)
-            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, c))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
             ' Resetting the caption after SetValue clears the "Write*" mark that a value change
             ' sets.
             btnWriteRegister.Text = "Write"

@@ -124,10 +124,10 @@ Public Class SierraBRegisterTable
     ''' </summary>
     Private Sub RefreshSelectedRegister()
         Try
-            Dim lbx As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-            If lbx.SelectedItem <> "" Then
-                Dim reg As RegisterClass = SierraBRegisterDictionary(lbx.SelectedItem.ToString)
-                nudRegisterValue.SetValue(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
+            ' The register picked last, which Write writes, even where the list of the page turned
+            ' to shows another; none is picked until Load selects the first.
+            If SelectedRegister IsNot Nothing Then
+                nudRegisterValue.SetValue(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
                 ' Must follow SetValue, because the ValueChanged handler sets the caption to
                 ' "Write*". The shown value now matches the buffer, so nothing is pending.
                 btnWriteRegister.Text = "Write"

@@ -62,11 +62,10 @@ Public Class SierraBSonyRegisterTable
     End Sub
     Private Sub RefreshSelectedRegister()
         ' Refresh the currently selected register 
-        Dim lbx = lbxRegisterPage(tbcRegister.SelectedIndex)
-        ' Nothing compares equal to "" here, so a list with no selection is skipped.
-        If lbx.SelectedItem <> "" Then
-            Dim _register = SierraBRegisterDictionary(lbx.SelectedItem.ToString)
-            SetValue(nudRegisterValue, GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, _register))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            SetValue(nudRegisterValue, GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
             ' Reset after reloading, because ValueChanged marks the button "Write*" even when the
             ' value comes from the buffer.
             btnWriteRegister.Text = "Write"

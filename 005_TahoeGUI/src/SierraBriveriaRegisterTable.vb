@@ -59,11 +59,10 @@ Public Class SierraBriveriaRegisterTable
     End Sub
 
     Private Sub RefreshSelectedRegister()
-        Dim lbxRegister As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        ' With late binding, no selection compares equal to "", so nothing is read.
-        If lbxRegister.SelectedItem <> "" Then
-            Dim reg As RegisterClass = SierraRegisterDictionary(lbxRegister.SelectedItem.ToString)
-            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
             ' This resets the Write* mark left by the value change in SetValue.
             btnWriteRegister.Text = "Write"
         End If

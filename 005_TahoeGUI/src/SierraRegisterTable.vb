@@ -99,11 +99,11 @@ Public Class SierraRegisterTable
     End Sub
 
     Private Sub RefreshSelectedRegister()
-        Dim register As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        If register.SelectedItem <> "" Then
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
 
-            Dim currentregister As RegisterClass = SierraRegisterDictionary(register.SelectedItem.ToString)
-            nudRegisterValue.SetValue(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, currentregister))
+            nudRegisterValue.SetValue(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
             ' Any ValueChanged raised by SetValue marks the button "Write*"; this resets it
             ' because the shown value now matches the cache.
             btnWriteRegister.Text = "Write"

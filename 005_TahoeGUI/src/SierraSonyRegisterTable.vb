@@ -94,13 +94,11 @@ Public Class SierraSonyRegisterTable
 
 
     Private Sub RefreshSelectedRegister()
-        Dim lbx As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        ' No selection gives Nothing, which VB compares as equal to "", so the dictionary lookup
-        ' runs only when an item is selected.
-        If lbx.SelectedItem <> "" Then
-            Dim reg As RegisterClass = SierraRegisterDictionary(lbx.SelectedItem.ToString)
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
 
-            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg))
+            SetValue(nudRegisterValue, GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
 
 
             ' Set after SetValue so that a ValueChanged raised by it does not leave the "*" that

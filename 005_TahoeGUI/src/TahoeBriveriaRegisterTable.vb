@@ -87,14 +87,10 @@ Public Class TahoeBriveriaRegisterTable
     ' June 22, 2011 - Added header
     '===========================================================================
     Private Sub RefreshSelectedRegister()
-        ' The list box is chosen by the current tab index. This relies on the tabs and
-        ' lbxRegisterPage sharing the same order.
-        Dim lbx As ListBox = lbxRegisterPage(tbcRegister.SelectedIndex)
-        ' When nothing is selected, SelectedItem is Nothing, which compares equal to "". The
-        ' dictionary lookup is then skipped.
-        If lbx.SelectedItem <> "" Then
-            Dim r As RegisterClass = TahoeRegisterDictionary(lbx.SelectedItem.ToString)
-            nudRegisterValue.SetValue(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, r))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            nudRegisterValue.SetValue(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister))
             btnWriteRegister.Text = "Write"
         End If
     End Sub

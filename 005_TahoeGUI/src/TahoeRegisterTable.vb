@@ -120,12 +120,10 @@ Public Class TahoeRegisterTable
 
 #Region " Events & Actions - Register Table Refresh " '------------------ Register Table - Refresh Actions 
     Private Sub RefreshSelectedRegister()
-        ' Tab index and list index match because both were created in the same loop.
-        Dim selectedList = lbxRegisterPage(Me.tbcRegister.SelectedIndex)
-        ' This happens when the register page is selected before the virtual register is added.
-        If selectedList.SelectedItem <> "" Then
-            Dim reg As RegisterClass = TahoeRegisterDictionary(selectedList.SelectedItem.ToString())
-            SetValue(nudRegisterValue, CSng(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, reg)))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another; none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            SetValue(nudRegisterValue, CSng(GetRegisterValue(SelectedGroupIndex, SelectedDeviceIndex, SelectedRegister)))
             ' Reset after SetValue, because a change of value raises
             ' nudRegisterValue_ValueChanged, which marks the button "Write*".
             btnWriteRegister.Text = "Write"

@@ -64,17 +64,11 @@ Public Class TahoeSonyRegisterTable
     End Sub
 
     Private Sub RefreshSelectedRegister()
-        Dim RegisterName As String
-        Dim iPage = tbcRegister.SelectedIndex
-
-
-        ' A page the user turned to has no item selected until one is clicked (and "70 PWM" has
-        ' none to select): SelectedItem is then Nothing, which compares equal to "".
-        If lbxRegisterPage(iPage).SelectedItem = "" Then Exit Sub
-        RegisterName = lbxRegisterPage(iPage).SelectedItem.ToString()
-        If TahoeRegisterDictionary.ContainsKey(RegisterName) Then
-            Dim reg = TahoeRegisterDictionary(RegisterName)
-            UtilityModule.SetValue(nudRegisterValue, GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, reg))
+        ' The register picked last, which Write writes, even where the list of the page turned to
+        ' shows another or none (a page turned to has no item selected until one is clicked, and
+        ' "70 PWM" has none to select); none is picked until Load selects the first.
+        If SelectedRegister IsNot Nothing Then
+            UtilityModule.SetValue(nudRegisterValue, GetRegisterValue(GlobalVariables.SelectedGroupIndex, GlobalVariables.SelectedDeviceIndex, SelectedRegister))
             ' The value came from the buffer, not the user, so the "Write*" mark that
             ' nudRegisterValue_ValueChanged sets is cleared after SetValue.
             btnWriteRegister.Text = "Write"

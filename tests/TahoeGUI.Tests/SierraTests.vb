@@ -262,6 +262,34 @@ Public Class SierraTests
     End Sub
 
     ''' <summary>
+    ''' The Register Map and the Sony register table, turned back to a page whose list shows another
+    ''' register, keep the value of the register picked last in the edit box after a Write, so a
+    ''' second Write puts the same value into it again.
+    ''' </summary>
+    <Theory>
+    <InlineData("tsmBriveriaRegisterTable_Click", "SierraRegisterTable")>
+    <InlineData("tsmSonyRegisterTable_Click", "SierraSonyRegisterTable")>
+    Public Sub RegisterTableWritesThePickedRegisterAfterATabTurn(handler As String, tableName As String)
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, handler)
+        Dim table = VisiblePage(tableName)
+        Dim lists = CType(Member(table, "lbxRegisterPage"), ListBox())
+        Dim tabs = CType(Member(table, "tbcRegister"), TabControl)
+        ' Load selects the first register of the first page.
+        UsbCommandModule.UpdateRegisterValue(0, 0, SierraRegisterModule.SierraRegisterDictionary(CStr(lists(0).SelectedItem)), 1)
+        tabs.SelectedIndex = 1
+        lists(1).SelectedIndex = 2
+        Dim picked = SierraRegisterModule.SierraRegisterDictionary(CStr(lists(1).SelectedItem))
+        tabs.SelectedIndex = 0
+        CType(Member(table, "nudRegisterValue"), NumericUpDown).Value = 0
+        CType(Member(table, "btnWriteRegister"), Button).PerformClick()
+        CType(Member(table, "btnWriteRegister"), Button).PerformClick()
+
+        Assert.Equal(0, UsbCommandModule.GetRegisterValue(0, 0, picked))
+    End Sub
+
+    ''' <summary>
     ''' The Register Map's command group writes the value of each row: a register double-clicked in
     ''' a page's list becomes a row. (Saving and loading a group as .cmd asks for the file in a
     ''' dialog.)
