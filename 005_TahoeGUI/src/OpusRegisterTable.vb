@@ -802,16 +802,16 @@ Public Class OpusRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveUp_Click(sender As Object, e As EventArgs) Handles btnGroupCmdMoveUp.Click
-        'Makes sure the row is not the first row of the table
-        If dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
+        'Makes sure the table has a current row and it is not the first row of the table
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
             MoveRow(-1)
             AddRowNumbers()
         End If
     End Sub
 
     Private Sub btnGroupCmdMoveDown_Click(sender As Object, e As EventArgs) Handles btnGroupCmdMoveDown.Click
-        'Makes sure the row is not the last row of the table
-        If dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
+        'Makes sure the table has a current row and it is not the last row of the table
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
             MoveRow(1)
             AddRowNumbers()
         End If

@@ -691,6 +691,8 @@ Partial Class SequoiaBriveriaRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveUp.Click
+        ' An empty grid has no current cell.
+        If dgvGroupCommand.CurrentCell Is Nothing Then Exit Sub
         Dim iRow As Integer = dgvGroupCommand.CurrentCell.RowIndex
 
         ' The first row cannot move up, and MoveDown has the matching guard for the last row.
@@ -702,6 +704,7 @@ Partial Class SequoiaBriveriaRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveDown.Click
+        If dgvGroupCommand.CurrentCell Is Nothing Then Exit Sub
         Dim iRow As Integer = dgvGroupCommand.CurrentCell.RowIndex
 
         If iRow = dgvGroupCommand.RowCount - 1 Then Exit Sub

@@ -676,14 +676,14 @@ Public Class SequoiaSonyRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveUp.Click
-        If (dgvGroupCommand.CurrentCell.RowIndex <> 0) Then
+        If (dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> 0) Then
             MoveRow(-1)
             AddRowNumbers()
         End If
     End Sub
 
     Private Sub btnGroupCmdMoveDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveDown.Click
-        If (dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1) Then
+        If (dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1) Then
             MoveRow(1)
             AddRowNumbers()
         End If

@@ -660,14 +660,14 @@ Public Class SierraBBriveriaRegisterTable
         Next
     End Sub
     Private Sub btnGroupCmdMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveUp.Click
-        ' Needs a current cell; the top row cannot move up.
-        If dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
+        ' An empty grid has no current cell; the top row cannot move up.
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
             Call MoveRow(-1)
             Call AddRowNumbers()
         End If
     End Sub
     Private Sub btnGroupCmdMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveDown.Click
-        If dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
             Call MoveRow(1)
             Call AddRowNumbers()
         End If

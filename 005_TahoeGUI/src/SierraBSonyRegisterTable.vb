@@ -603,14 +603,15 @@ Public Class SierraBSonyRegisterTable
         Next
     End Sub
     Private Sub btnGroupCmdMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveUp.Click
-        ' The first row cannot move up, and the last row cannot move down (see below).
-        If dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
+        ' An empty grid has no current cell. The first row cannot move up, and the last row
+        ' cannot move down (see below).
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
             MoveRow(-1)
             AddRowNumbers()
         End If
     End Sub
     Private Sub btnGroupCmdMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveDown.Click
-        If dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
             MoveRow(1)
             AddRowNumbers()
         End If

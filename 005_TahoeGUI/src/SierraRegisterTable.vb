@@ -682,9 +682,9 @@ Public Class SierraRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveUp.Click
-        ' The top row cannot move up and the bottom row cannot move down; MoveRow would otherwise
-        ' insert out of range.
-        If dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
+        ' An empty grid has no current cell. The top row cannot move up and the bottom row cannot
+        ' move down; MoveRow would otherwise insert out of range.
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> 0 Then
             MoveRow(-1)
             AddRowNumbers()
         End If
@@ -692,7 +692,7 @@ Public Class SierraRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGroupCmdMoveDown.Click
-        If dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
+        If dgvGroupCommand.CurrentCell IsNot Nothing AndAlso dgvGroupCommand.CurrentCell.RowIndex <> dgvGroupCommand.RowCount - 1 Then
             MoveRow(1)
             AddRowNumbers()
         End If

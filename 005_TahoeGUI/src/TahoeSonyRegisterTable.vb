@@ -679,8 +679,8 @@ Public Class TahoeSonyRegisterTable
         Next
     End Sub
     Private Sub btnGroupCmdMoveUp_Click(sender As Object, e As EventArgs) Handles btnGroupCmdMoveUp.Click
-        ' Needs a current cell; with an empty grid CurrentCell is Nothing.
-        If dgvGroupCommand.CurrentCell.RowIndex = 0 Then
+        ' An empty grid has no current cell.
+        If dgvGroupCommand.CurrentCell Is Nothing OrElse dgvGroupCommand.CurrentCell.RowIndex = 0 Then
             'Do nothing
         Else
             Call MoveRow(-1)
@@ -690,7 +690,7 @@ Public Class TahoeSonyRegisterTable
     End Sub
 
     Private Sub btnGroupCmdMoveDown_Click(sender As Object, e As EventArgs) Handles btnGroupCmdMoveDown.Click
-        If dgvGroupCommand.CurrentCell.RowIndex = dgvGroupCommand.RowCount - 1 Then
+        If dgvGroupCommand.CurrentCell Is Nothing OrElse dgvGroupCommand.CurrentCell.RowIndex = dgvGroupCommand.RowCount - 1 Then
             'Do nothing
         Else
             Call MoveRow(1)

@@ -323,6 +323,20 @@ Public Class SierraTests
         Assert.Equal(0, table.dgvGroupCommand.RowCount)
     End Sub
 
+    ''' <summary>The Register Map's Move Up and Move Down with an empty command group leave it empty.</summary>
+    <Fact>
+    Public Sub RegisterMapMovesNothingInAnEmptyCommandGroup()
+        Dim frm = OfflineBoard()
+        GlobalVariables.Board.UserLevel = "MOUNTAIN"
+        Click(frm, "tsmBriveriaRegisterTable_Click")
+        Dim table = CType(VisiblePage("SierraRegisterTable"), SierraRegisterTable)
+        table.dgvGroupCommand.Rows.Clear()
+        table.tabRegMapOrGrpCommand.SelectedTab = table.tabGroupCommand
+        table.btnGroupCmdMoveUp.PerformClick()
+        table.btnGroupCmdMoveDown.PerformClick()
+        Assert.Equal(0, table.dgvGroupCommand.RowCount)
+    End Sub
+
     ''' <summary>The Register Map's search lists the registers whose names hold the keyword typed.</summary>
     <Fact>
     Public Sub RegisterMapSearchFindsTheTypedName()
