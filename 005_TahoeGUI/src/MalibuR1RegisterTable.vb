@@ -591,7 +591,14 @@ Public Class MalibuR1RegisterTable
         Dim rtnrqt As ReturnInfo
         Dim ustr As String = ""
         Dim targetAddr As Byte = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress
-        Dim totalvalue As Integer = "&H" & txtWordAddress.Text
+        Dim totalvalue As Integer
+        Try
+            totalvalue = "&H" & txtWordAddress.Text
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' The Page+Reg text is used directly as the byte index into Buffer and the grid. For
         ' example, "0123" gives totalvalue 291, row 18 and column (3 \ 2) + 1 = 2. The page byte
         ' comes from the first two digits and the register byte from the last two.
@@ -634,8 +641,15 @@ Public Class MalibuR1RegisterTable
     Private Sub btnWordWrite_Click(sender As Object, e As EventArgs) Handles btnWordWrite.Click
         Dim rtnrqt As ReturnInfo
         Dim targetAddr As Byte = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).i2cAddress
-        Dim totalvalue As Integer = "&H" & txtWordAddress.Text
-        Dim writenvalue As Integer = "&H" & txtWordData.Text
+        Dim totalvalue As Integer
+        Dim writenvalue As Integer
+        Try
+            totalvalue = "&H" & txtWordAddress.Text
+            writenvalue = "&H" & txtWordData.Text
+        Catch ex As Exception
+            errWriteButton.SetError(btnWordWrite, ex.Message)
+            Exit Sub
+        End Try
         Dim pageind As Integer = totalvalue \ 16
         Dim regind As Integer = (totalvalue Mod 16) \ 2 + 1
         Dim ustr As String = ""

@@ -658,7 +658,14 @@ Public Class OpusRegisterTable
         ' The register address is the last two hex digits of the box, left-padded to four. The
         ' first two are skipped and the page comes from the selected tab. For "2134" or "34",
         ' regAddress is 0x34 = 52, so row = 3 and col = 5, because column 0 holds the row labels.
-        Dim regAddress As Integer = CType("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2), Integer)
+        Dim regAddress As Integer
+        Try
+            regAddress = CType("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2), Integer)
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         Dim row As Integer = regAddress \ 16
         Dim col As Integer = regAddress Mod 16 + 1
 
@@ -715,10 +722,17 @@ Public Class OpusRegisterTable
         Dim page As Integer = tbcRegister.SelectedIndex
         ' Same address rule as btnWordRead_Click: only the last two of the four hex digits count,
         ' and the page is the selected tab's index.
-        Dim regAddress As Integer = CType("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2), Integer)
+        Dim regAddress As Integer
         ' The data is parsed as hex before it is padded, so "ab" writes 171 and is then shown as
         ' "00AB".
-        Dim writeData As Integer = CType("&H" & txtWordData.Text, Integer)
+        Dim writeData As Integer
+        Try
+            regAddress = CType("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2), Integer)
+            writeData = CType("&H" & txtWordData.Text, Integer)
+        Catch ex As Exception
+            errWriteButton.SetError(btnWordWrite, ex.Message)
+            Exit Sub
+        End Try
         Dim row As Integer = regAddress \ 16
         Dim col As Integer = regAddress Mod 16 + 1
 

@@ -568,7 +568,14 @@ Partial Class SequoiaBriveriaRegisterTable
         ' The address box is parsed as hex and split into grid coordinates. For example, "002A" =
         ' 42 gives row 2 and column 10 + 1 = 11. Only addresses up to 00FF fall inside the 16x16
         ' grid.
-        Dim regIndex As Integer = CInt("&H" & txtWordAddress.Text)
+        Dim regIndex As Integer
+        Try
+            regIndex = CInt("&H" & txtWordAddress.Text)
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         Dim rowIndex As Integer = regIndex \ 16
         Dim colIndex As Integer = regIndex Mod 16 + 1
         Dim error_code As Integer

@@ -659,7 +659,13 @@ Partial Public Class SequoiaRegisterTable
         ' Only the low two hex digits are the register address. Padding first makes short input
         ' work: "5" becomes "0005" and gives address 5. The page always comes from the selected
         ' tab, not from the text box.
-        regAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
+        Try
+            regAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' For address &H3A this gives row 3 and column 11. Column 0 of the grid holds the row
         ' label.
         RowAddress = regAddress \ 16

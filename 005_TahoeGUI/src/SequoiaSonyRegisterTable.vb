@@ -556,7 +556,13 @@ Public Class SequoiaSonyRegisterTable
         thisTab = tbcRegister.SelectedIndex
         ' The text is parsed as hex. For example, "0034" is 52, which gives row 3 and column 5 of
         ' the current page's grid.
-        thisAddress = "&H" & txtWordAddress.Text
+        Try
+            thisAddress = "&H" & txtWordAddress.Text
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         row = thisAddress \ 16
         col = (thisAddress Mod 16) + 1
 

@@ -542,7 +542,13 @@ Public Class SierraBBriveriaRegisterTable
         Dim address As Integer
         Dim row, col As Integer
         selectTab = tbcRegister.SelectedIndex
-        address = CInt("&H" & txtWordAddress.Text)
+        Try
+            address = CInt("&H" & txtWordAddress.Text)
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' For example "0035" is 53, giving row 3 and column 6; only 0000 to 00FF fall inside the
         ' 16 by 16 grid.
         row = address \ 16 '(dump extra remainder after divison)'
@@ -589,8 +595,13 @@ Public Class SierraBBriveriaRegisterTable
         Dim page As Integer
         Dim row As Integer
         Dim col As Integer
-        address = CInt("&H" & txtWordAddress.Text)
-        data = CInt("&H" & txtWordData.Text)
+        Try
+            address = CInt("&H" & txtWordAddress.Text)
+            data = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            errWriteButton.SetError(btnWordWrite, ex.Message)
+            Exit Sub
+        End Try
         page = tbcRegister.SelectedIndex
         row = address \ 16 '(dump extra remainder after divison)'
         col = (address Mod 16) + 1  'plus 1 becos first column of the datagrid begin with page header'

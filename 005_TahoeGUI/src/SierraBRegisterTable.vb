@@ -702,7 +702,14 @@ Public Class SierraBRegisterTable
         Dim Page As Integer = tbcRegister.SelectedIndex
         ' The field is left-padded to four characters; characters 2 and 3 give the register address
         ' within the page of the current tab. Row and column follow from it: 0x3A is row 3, column 11.
-        Dim Addr As Integer = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
+        Dim Addr As Integer
+        Try
+            Addr = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
 
         ' Get position on the register map
         Dim row As Integer = Addr \ 16

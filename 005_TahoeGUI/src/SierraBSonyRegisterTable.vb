@@ -497,7 +497,14 @@ Public Class SierraBSonyRegisterTable
         Dim pageindex As Integer = tbcRegister.SelectedIndex
         ' Address text is read as hex. Row is address \ 16 and column is address Mod 16 + 1; e.g.
         ' 0x3A is row 3, column 11. Only 0x00-0xFF fall inside the 16x16 grid.
-        Dim wordaddress As Integer = "&H" & txtWordAddress.Text
+        Dim wordaddress As Integer
+        Try
+            wordaddress = "&H" & txtWordAddress.Text
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         Dim r As Integer = (wordaddress \ 16)
         Dim c As Integer = (wordaddress Mod 16) + 1
         Dim status As Integer

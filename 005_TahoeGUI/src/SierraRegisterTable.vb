@@ -569,7 +569,14 @@ Public Class SierraRegisterTable
         Dim regptr As Integer = tbcRegister.SelectedIndex
         ' Only the last two characters of the address box, left-padded to four digits, are used,
         ' so "012A" or "2A" gives 0x2A.
-        Dim addr As Integer = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
+        Dim addr As Integer
+        Try
+            addr = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' The row is the high nibble and the column is the low nibble plus one, skipping the label
         ' column. For 0x2A that is row 2, column 11.
         Dim hcnt As Integer = addr \ 16
@@ -612,10 +619,17 @@ Public Class SierraRegisterTable
     Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
         Dim pagebuffer As Integer
         Dim regptr As Integer = tbcRegister.SelectedIndex
-        Dim addr As Integer = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
+        Dim addr As Integer
         ' The data is parsed before padding; padding only normalises the text shown and compared
         ' with the grid.
-        Dim dat As Integer = CInt("&H" & txtWordData.Text)
+        Dim dat As Integer
+        Try
+            addr = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0").Substring(2, 2))
+            dat = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         Dim hcnt As Integer = addr \ 16
         Dim wcnt As Integer = addr Mod 16 + 1
         ' The padded, upper-case text is what the grid comparison below sees, so "3f" and "003F"

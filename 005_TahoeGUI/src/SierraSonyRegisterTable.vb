@@ -618,8 +618,15 @@ Public Class SierraSonyRegisterTable
     Private Sub btnWordRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
         Dim err As Integer
         Dim pageIndex As Integer = tbcRegister.SelectedIndex
-        ' Text is parsed as hex; non-hex text throws before the busy flag is set.
-        Dim address As Integer = "&H" & txtWordAddress.Text
+        ' Text is parsed as hex; non-hex text is reported before the busy flag is set.
+        Dim address As Integer
+        Try
+            address = "&H" & txtWordAddress.Text
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' Address to grid position: "0023" gives row 2, column 4.
         Dim rowIndex As Integer = address \ 16
         Dim columnIndex As Integer = (address Mod 16) + 1
@@ -663,8 +670,15 @@ Public Class SierraSonyRegisterTable
     Private Sub btnWordWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
         ' Same cache-then-write-then-read-back order as btnWriteRegister_Click, addressed by page
         ' and word address instead of a named field.
-        Dim wordAddress As Integer = "&H" & txtWordAddress.Text
-        Dim wordData As Integer = "&H" & txtWordData.Text
+        Dim wordAddress As Integer
+        Dim wordData As Integer
+        Try
+            wordAddress = "&H" & txtWordAddress.Text
+            wordData = "&H" & txtWordData.Text
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         Dim pageIndex As Integer = tbcRegister.SelectedIndex
         Dim rowIndex As Integer = wordAddress \ 16
         Dim columnIndex As Integer = (wordAddress Mod 16) + 1

@@ -623,7 +623,14 @@ Public Class TahoeBriveriaRegisterTable
         Dim current_page As Integer = tbcRegister.SelectedIndex
         ' The address text is parsed as hex and split into a grid cell. For example, &H25 gives
         ' row 2 (&H25 \ 16) and column 6 (5 + 1, because column 0 is the label).
-        Dim word_address As Integer = CInt("&H" & txtWordAddress.Text)
+        Dim word_address As Integer
+        Try
+            word_address = CInt("&H" & txtWordAddress.Text)
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         Dim row As Integer = word_address \ 16
         Dim col As Integer = word_address Mod 16 + 1
         Dim dgv As DataGridView
@@ -671,8 +678,15 @@ Public Class TahoeBriveriaRegisterTable
 
     Private Sub btnWordWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
         Dim retval As Integer
-        Dim word_address As Integer = CInt("&H" & txtWordAddress.Text)
-        Dim word_data As Integer = CInt("&H" & txtWordData.Text)
+        Dim word_address As Integer
+        Dim word_data As Integer
+        Try
+            word_address = CInt("&H" & txtWordAddress.Text)
+            word_data = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            errWriteButton.SetError(btnWordWrite, ex.Message)
+            Exit Sub
+        End Try
         Dim current_page As Integer = tbcRegister.SelectedIndex
         Dim row As Integer = word_address \ 16
         Dim col As Integer = word_address Mod 16 + 1

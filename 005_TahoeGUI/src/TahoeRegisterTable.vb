@@ -643,10 +643,16 @@ Public Class TahoeRegisterTable
 
         ' Take 1st and 2nd charactor from Text box for 8 bit Page address
         ' Take 3rd and 4th charactor from Text box for 8 bit register address
-        PageIndex = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(0, 2))
-        ' Expects four hex digits, left-padded with zeros: page index, then register. For example,
-        ' "0324" or "324" gives page index 3 and register 0x24.
-        RegAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
+        Try
+            PageIndex = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(0, 2))
+            ' Expects four hex digits, left-padded with zeros: page index, then register. For example,
+            ' "0324" or "324" gives page index 3 and register 0x24.
+            RegAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
 
         ' Covert register address to table row index
         Dim RowNum As Integer = RegAddress \ 16   ' x\y is integer divide
@@ -702,10 +708,15 @@ Public Class TahoeRegisterTable
 
         ' page from the selected register tab
         PageIndex = tbcRegister.SelectedIndex
-        ' 3rd and 4rd charactor from Text box
-        RegAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
-        ' data from the data Text box
-        RegValue = CInt("&H" & txtWordData.Text)
+        Try
+            ' 3rd and 4rd charactor from Text box
+            RegAddress = CInt("&H" & txtWordAddress.Text.PadLeft(4, "0"c).Substring(2, 2))
+            ' data from the data Text box
+            RegValue = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
 
         ' Covert register address to table row index
         Dim RowNum As Integer = RegAddress \ 16   ' x\y is integer divide

@@ -547,8 +547,15 @@ Public Class TahoeSonyRegisterTable
 
 
         page = tbcRegister.SelectedIndex
-        ' The box is read as hex by prepending "&H". An empty or non-hex box makes CInt throw.
-        addr = CInt("&H" & txtWordAddress.Text)
+        ' The box is read as hex by prepending "&H". An empty or non-hex box is reported in the
+        ' status bar.
+        Try
+            addr = CInt("&H" & txtWordAddress.Text)
+        Catch ex As Exception
+            tssMessage.Text = ex.Message
+            tssMessage.ForeColor = Color.Red
+            Exit Sub
+        End Try
         ' Only addresses 00..FF map onto a grid cell. For example, &H2B gives row 2 and column 12,
         ' because column 0 is the row label.
         row = addr \ 16
@@ -607,8 +614,13 @@ Public Class TahoeSonyRegisterTable
         Dim response As Integer
 
 
-        addr = CInt("&H" & txtWordAddress.Text)
-        val = CInt("&H" & txtWordData.Text)
+        Try
+            addr = CInt("&H" & txtWordAddress.Text)
+            val = CInt("&H" & txtWordData.Text)
+        Catch ex As Exception
+            MsgBox("Please enter hex values for the address and data.")
+            Exit Sub
+        End Try
         page = tbcRegister.SelectedIndex
         row = addr \ 16
         col = (addr Mod 16) + 1

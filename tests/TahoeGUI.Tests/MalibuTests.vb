@@ -183,6 +183,20 @@ Public Class MalibuTests
         Assert.Equal(0, table.dgvGroupCommand.RowCount)
     End Sub
 
+    ''' <summary>Word Read and Word Write with an address that is not hex report it and read or write nothing.</summary>
+    <Fact>
+    Public Sub MalibuR1WordReadAndWriteReportAnAddressThatIsNotHex()
+        Dim frm = BoardWith("TDA38640R1")
+        Click(frm, "tsmBriveriaRegisterTable_Click")
+        Dim table = OpenPage(Of MalibuR1RegisterTable)()
+        table.txtWordAddress.Text = "G1"
+        table.txtWordData.Text = "0012"
+        Click(table, "btnWordRead_Click")
+        Assert.Equal(Drawing.Color.Red, table.tssMessage.ForeColor)
+        Click(table, "btnWordWrite_Click")
+        Assert.NotEqual("", table.errWriteButton.GetError(table.btnWordWrite))
+    End Sub
+
     <Fact>
     Public Sub DesignWizardWalksToSummaryAndWritesToTheGui()
         Dim frm = BoardWith("TDA38640")
