@@ -738,7 +738,7 @@ Public Class MalibuPMBus
         Dim i As Integer
         Dim s As String
         ' These are the indices of the five status entries, in the same order as STATUS_REGISTER
-        ' in PopulateSummary, so sub-row k under SMBALERT_MASK shows caddr(k).
+        ' in PopulateSummary, so sub-row k under SMBALERT_MASK shows the mask byte of caddr(k).
         Dim caddr() As Integer = {122, 123, 124, 125, 126}
         Dim miscData() As Byte = New Byte(6) {}
 
@@ -766,7 +766,7 @@ Public Class MalibuPMBus
                                 x += 1
                                 For i = 0 To 4
                                     With lvwSummary.Items(x)
-                                        s = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, caddr(i))
+                                        s = Board.Group(SelectedGroupIndex).Device(SelectedDeviceIndex).PMBusData(0, caddr(i)).Substring(0, 2)
                                         .SubItems(2).Text = s
                                     End With
                                     x += 1

@@ -500,6 +500,23 @@ Public Class MalibuTests
         Assert.Equal("B9", GlobalVariables.Board.Group(0).Device(0).PMBusData(0, &H5A))
     End Sub
 
+    ''' <summary>A poll of the PMBus page fills the rows under SMBALERT_MASK with the mask bytes that Read Once shows there.</summary>
+    <Fact>
+    Public Sub MalibuPMBusPollShowsTheSmbAlertMasksAsReadOnceDoes()
+        WithAdapter(
+            Sub(frm, device)
+                Click(frm, "tsmPMBus_Click")
+                Dim page = OpenPage(Of MalibuPMBus)()
+                Dim summary = CType(page.Controls.Find("lvwSummary", True).Single(), ListView)
+                Dim masks = Function() summary.Items.Cast(Of ListViewItem)().Where(Function(row) row.Text = "").Select(Function(row) row.SubItems(2).Text).ToList()
+                Click(page, "tmrPMBus_Tick")
+                Dim polled = masks()
+                Assert.DoesNotContain("", polled)
+                Click(page, "btnReadOnce_Click")
+                Assert.Equal(masks(), polled)
+            End Sub, "TDA38640")
+    End Sub
+
     <Fact>
     Public Sub MalibuR2WriteAndReadGoThroughTheAdapter()
         WithAdapter(
