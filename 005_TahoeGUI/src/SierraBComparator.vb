@@ -428,9 +428,13 @@ Public Class SierraBComparator
                 Case ".xsf"
 
                     currentLine = fileptr.ReadLine
-                    While Not currentLine.Contains("Number of Devices")
+                    While currentLine IsNot Nothing AndAlso Not currentLine.Contains("Number of Devices")
                         currentLine = fileptr.ReadLine
                     End While
+                    If currentLine Is Nothing Then
+                        MsgBox("This is not a xsf file.")
+                        Return
+                    End If
 
                     ' Only files declaring exactly one device are accepted; the text after ": "
                     ' must be "1".

@@ -104,9 +104,14 @@ Public Class SierraBComparatorExcel
         If dlgOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim fileReader As New IO.StreamReader(dlgOpen.FileName)
             lineReadin = fileReader.ReadLine
-            Do Until lineReadin.Contains("Number of Devices")
+            Do Until lineReadin Is Nothing OrElse lineReadin.Contains("Number of Devices")
                 lineReadin = fileReader.ReadLine
             Loop
+            If lineReadin Is Nothing Then
+                MsgBox("This is not a xsf file.")
+                fileReader.Close()
+                Exit Sub
+            End If
             ' The +2 skips the colon and the space after it. Example: "Number of Devices : 1"
             ' gives "1".
             deviceCount = lineReadin.Substring(lineReadin.IndexOf(":") + 2)
@@ -146,9 +151,14 @@ Public Class SierraBComparatorExcel
         If dlgOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim fileReader As New IO.StreamReader(dlgOpen.FileName)
             lineReadin = fileReader.ReadLine
-            Do Until lineReadin.Contains("Number of Devices")
+            Do Until lineReadin Is Nothing OrElse lineReadin.Contains("Number of Devices")
                 lineReadin = fileReader.ReadLine
             Loop
+            If lineReadin Is Nothing Then
+                MsgBox("This is not a xsf file.")
+                fileReader.Close()
+                Exit Sub
+            End If
             deviceCount = lineReadin.Substring(lineReadin.IndexOf(":") + 2)
             If deviceCount <> "1" Then
                 MsgBox("There are more than one device in this file.")

@@ -398,7 +398,7 @@ Public Class SierraComparator
         OpenFileDialog1.Filter = "XDP System File (*.xsf)|*.xsf|Taldelix Config File (*.pcf)|*.pcf|All files (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.Title = "Open File"
-        OpenFileDialog1.CheckFileExists = False
+        OpenFileDialog1.CheckFileExists = True
 
         'Save the path in case there is no file selected (or cancel button is clicked.)
         Select Case configIndex
@@ -432,9 +432,14 @@ Public Class SierraComparator
                 header = streamReader.ReadLine
 
                 'Read file properties and device information
-                Do Until (header.Contains("Number of Devices"))
+                Do Until header Is Nothing OrElse header.Contains("Number of Devices")
                     header = streamReader.ReadLine
                 Loop
+                If header Is Nothing Then
+                    MsgBox("This is not a xsf file.")
+                    streamReader.Close()
+                    Exit Sub
+                End If
 
                 ' Only files describing exactly one device are accepted. Exiting here leaves the
                 ' previous path, display name and loaded state unchanged.

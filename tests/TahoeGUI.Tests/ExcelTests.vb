@@ -109,4 +109,25 @@ Public Class ExcelTests
         Assert.True(page.Visible)
     End Sub
 
+    ''' <summary>
+    ''' Load Config of either slot, given a file with no device-count line, says it is not a system
+    ''' file and leaves the slot empty.
+    ''' </summary>
+    <Theory>
+    <InlineData("XDPE12284B", "SierraBConfigComparator")>
+    Public Sub ComparatorRefusesAFileWithoutTheDeviceCount(partNumber As String, opener As String)
+        BoardWith(partNumber)
+        Run(MainModule.frmMain, opener)
+        Dim page = ExcelPage("ComparatorExcel")
+        Dim file = Path.Combine(Path.GetTempPath(), "comparator-no-count.xsf")
+        System.IO.File.WriteAllText(file, "Not a system file" & vbCrLf)
+        For slot As Integer = 1 To 2
+            AnswerMessages()
+            AnswerFileDialog(file)
+            Click(page, $"btnLoadConfig{slot}_Click")
+            Assert.Equal({"This is not a xsf file."}, Messages)
+            Assert.Equal("", page.Controls.Find($"txtConfigPath{slot}", True).Single().Text)
+        Next
+    End Sub
+
 End Class
