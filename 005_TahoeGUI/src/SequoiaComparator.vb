@@ -354,9 +354,13 @@ Public Class SequoiaComparator
                     Case ".xsf"
                         ''Get all needed info to initial device and group
                         lineIn = configReader.ReadLine
-                        While Not lineIn.Contains("Number of Devices")
+                        While lineIn IsNot Nothing AndAlso Not lineIn.Contains("Number of Devices")
                             lineIn = configReader.ReadLine
                         End While
+                        If lineIn Is Nothing Then
+                            MsgBox("This is not a xsf file.")
+                            Exit Sub
+                        End If
 
                         ' Only single-device .xsf files are accepted. The value after ": " must be
                         ' exactly "1".

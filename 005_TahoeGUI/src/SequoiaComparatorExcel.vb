@@ -734,11 +734,14 @@ Public Class SequoiaComparatorExcel
         If openFileDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             sr = New System.IO.StreamReader(openFileDlg.FileName)
             line = sr.ReadLine
-            ' The file must contain a "Number of Devices" line, because this loop has no
-            ' end-of-file check.
-            Do Until line.Contains("Number of Devices")
+            Do Until line Is Nothing OrElse line.Contains("Number of Devices")
                 line = sr.ReadLine
             Loop
+            If line Is Nothing Then
+                MsgBox("This is not a xsf file.")
+                sr.Close()
+                Exit Sub
+            End If
 
             ' The value is taken two characters after the colon, so "Number of Devices: 1" yields
             ' "1". Anything other than exactly "1" is refused.
@@ -778,9 +781,14 @@ Public Class SequoiaComparatorExcel
         If openFileDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             sr = New System.IO.StreamReader(openFileDlg.FileName)
             line = sr.ReadLine
-            Do Until line.Contains("Number of Devices")
+            Do Until line Is Nothing OrElse line.Contains("Number of Devices")
                 line = sr.ReadLine
             Loop
+            If line Is Nothing Then
+                MsgBox("This is not a xsf file.")
+                sr.Close()
+                Exit Sub
+            End If
 
             If line.Substring(line.IndexOf(":") + 2) <> "1" Then
                 MsgBox("There are more than one device in this file.")

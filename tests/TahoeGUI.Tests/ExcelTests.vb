@@ -115,6 +115,7 @@ Public Class ExcelTests
     ''' </summary>
     <Theory>
     <InlineData("XDPE12284B", "SierraBConfigComparator")>
+    <InlineData("XDPE14284A", "SequoiaConfigComparator")>
     Public Sub ComparatorRefusesAFileWithoutTheDeviceCount(partNumber As String, opener As String)
         BoardWith(partNumber)
         Run(MainModule.frmMain, opener)
