@@ -526,6 +526,8 @@ Partial Module UsbCommandModule
                 If (UsbIOBuffer(0) >= 1) Then
                     ReturnValue = -2
                 End If
+            Else
+                ReturnValue = -2
             End If
         Else
 

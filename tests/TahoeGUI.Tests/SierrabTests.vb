@@ -707,6 +707,27 @@ Public Class SierrabTests
     End Sub
 
     ''' <summary>
+    ''' With the adapter plugged in and no device answering at the device's address, as the status
+    ''' poll finds it, a PMBus command's write reaches no device and reports a failure, as its read does.
+    ''' </summary>
+    <Fact>
+    Public Sub PMBusWriteToADeviceThatDoesNotAnswerFails()
+        GuiSteps.ConnectAdapter("41")
+        Try
+            Dim frm = BoardWith("XDPE12284B")
+            Run(frm, "Timer1_Tick", frm, EventArgs.Empty)
+            frm.Timer1.Stop()
+            Assert.True(GlobalVariables.OnLineMode)
+            Assert.NotEqual(2, CInt(GlobalVariables.Board.Group(0).Device(0).i2cOK))
+            Dim command = SierraBPMBusCommandList.SierraBPMBusCommandByCode.First(Function(c) c.Command = "OT_WARN_LIMIT")
+            Assert.Equal(-2, UsbCommandModule.ReadPMBusRegister(0, 0, command, False))
+            Assert.Equal(-2, UsbCommandModule.WritePMBusRegister(0, 0, command, False))
+        Finally
+            DisconnectAdapter()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A Read Once or poll that throws, here on a summary listed before the TORRITIX commands were
     ''' enabled, leaves the PMBus line free: the next one, on the summary listed again, fills it.
     ''' </summary>
