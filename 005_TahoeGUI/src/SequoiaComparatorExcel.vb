@@ -22,6 +22,8 @@ Public Class SequoiaComparatorExcel
 
     Private configLoaded(1) As Boolean
     Private configAddedtoSets(1) As Boolean
+    ' Set by LoadDeviceFile once the whole file has been read into the buffer.
+    Private deviceFileLoaded As Boolean
 
     Private CONFIG_1_INDEX As Integer = 0
     Private CONFIG_2_INDEX As Integer = 1
@@ -754,7 +756,7 @@ Public Class SequoiaComparatorExcel
             ' LoadDeviceFile clears the buffer before it writes the file's words.
             LoadDeviceFile(openFileDlg.FileName, configBuffer1)
 
-            If Not configBuffer1 Is Nothing Then
+            If deviceFileLoaded Then
                 txtConfigPath1.Text = IO.Path.GetFileName(openFileDlg.FileName)
             End If
 
@@ -798,7 +800,7 @@ Public Class SequoiaComparatorExcel
 
             LoadDeviceFile(openFileDlg.FileName, configBuffer2)
 
-            If Not configBuffer2 Is Nothing Then
+            If deviceFileLoaded Then
                 txtConfigPath2.Text = IO.Path.GetFileName(openFileDlg.FileName)
             End If
 
@@ -829,6 +831,7 @@ Public Class SequoiaComparatorExcel
         Dim addStr As String
 
         sr = New System.IO.StreamReader(systemFile)
+        deviceFileLoaded = False
         Try
 
             '//CRC32 :    12345678
@@ -988,6 +991,7 @@ Public Class SequoiaComparatorExcel
                 ' or the start of another device block.
                 line = sr.ReadLine
             Loop
+            deviceFileLoaded = True
         Catch ex As Exception
             ' Words stored before the error stay in the buffer.
             MsgBox(ex.ToString)

@@ -19,6 +19,8 @@ Public Class SierraBComparatorExcel
     Dim configBuffer2(11, 255) As String
     Dim configLoaded(1) As Boolean
     Dim configAddedtoSets(1) As Boolean
+    ' Set by LoadDeviceFile once the whole file has been read into the buffer.
+    Dim deviceFileLoaded As Boolean
     Dim CONFIG_1_INDEX As Integer = 0
     Dim CONFIG_2_INDEX As Integer = 1
     Dim columnWidthCoefficient(5) As Single
@@ -126,7 +128,7 @@ Public Class SierraBComparatorExcel
             LoadDeviceFile(dlgOpen.FileName, configBuffer1)
 
             ' The path box is what btnOK checks, so filling it marks this slot as loaded.
-            If configBuffer1 IsNot Nothing Then
+            If deviceFileLoaded Then
                 ' Only the file name is kept. It also appears in the
                 ' sheet header.
                 txtConfigPath1.Text = Path.GetFileName(dlgOpen.FileName)
@@ -169,7 +171,7 @@ Public Class SierraBComparatorExcel
 
             LoadDeviceFile(dlgOpen.FileName, configBuffer2)
 
-            If configBuffer2 IsNot Nothing Then
+            If deviceFileLoaded Then
                 txtConfigPath2.Text = Path.GetFileName(dlgOpen.FileName)
             End If
             dlgOpen.Dispose()
@@ -193,6 +195,7 @@ Public Class SierraBComparatorExcel
         'open file
         Dim fileReader As New IO.StreamReader(systemFile)
         Dim lineReadin As String
+        deviceFileLoaded = False
 
         Try
             'find 'CRC32' 
@@ -328,6 +331,7 @@ Public Class SierraBComparatorExcel
                 ' the same buffer.
                 lineReadin = fileReader.ReadLine
             Loop
+            deviceFileLoaded = True
         Catch ex As Exception
             ' Any parse error is shown as a message box. Words stored before the error stay in the
             ' buffer.

@@ -131,4 +131,26 @@ Public Class ExcelTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Load Config of either slot, given a one-device file whose checksum does not match, says so
+    ''' and leaves the slot empty, so OK does not compare it.
+    ''' </summary>
+    <Theory>
+    <InlineData("XDPE12284B", "SierraBConfigComparator")>
+    <InlineData("XDPE14284A", "SequoiaConfigComparator")>
+    Public Sub ComparatorRefusesAFileThatFailsItsChecksum(partNumber As String, opener As String)
+        BoardWith(partNumber)
+        Run(MainModule.frmMain, opener)
+        Dim page = ExcelPage("ComparatorExcel")
+        Dim file = Path.Combine(Path.GetTempPath(), "comparator-bad-crc.xsf")
+        System.IO.File.WriteAllLines(file, {"Number of Devices : 1", "CRC32 :   12345678", "[End]"})
+        For slot As Integer = 1 To 2
+            AnswerMessages()
+            AnswerFileDialog(file)
+            Click(page, $"btnLoadConfig{slot}_Click")
+            Assert.Equal({"Error: CRC32 verificatin failed."}, Messages)
+            Assert.Equal("", page.Controls.Find($"txtConfigPath{slot}", True).Single().Text)
+        Next
+    End Sub
+
 End Class
