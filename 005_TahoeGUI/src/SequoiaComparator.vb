@@ -359,6 +359,7 @@ Public Class SequoiaComparator
                         End While
                         If lineIn Is Nothing Then
                             MsgBox("This is not a xsf file.")
+                            configReader.Close()
                             Exit Sub
                         End If
 

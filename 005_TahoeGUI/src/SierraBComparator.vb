@@ -433,6 +433,7 @@ Public Class SierraBComparator
                     End While
                     If currentLine Is Nothing Then
                         MsgBox("This is not a xsf file.")
+                        fileptr.Close()
                         Return
                     End If
 
